@@ -1,0 +1,793 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmDanhSachHuongTroCapNoiTru
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmDanhSachHuongTroCapNoiTru))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Me.ToolStrip = New System.Windows.Forms.ToolStrip
+        Me.cmdSeach = New System.Windows.Forms.ToolStripButton
+        Me.cmdCopy = New System.Windows.Forms.ToolStripButton
+        Me.cmdPrint = New System.Windows.Forms.ToolStripDropDownButton
+        Me.cmdPrint_DanhSachTheoLop = New System.Windows.Forms.ToolStripMenuItem
+        Me.cmdExportExcel = New System.Windows.Forms.ToolStripButton
+        Me.cmdClose = New System.Windows.Forms.ToolStripButton
+        Me.optAll = New System.Windows.Forms.CheckBox
+        Me.lblDoi_tuong = New System.Windows.Forms.Label
+        Me.cmbDoi_tuong_hb = New System.Windows.Forms.ComboBox
+        Me.grdDanhSachSinhVien = New System.Windows.Forms.DataGridView
+        Me.Chon = New System.Windows.Forms.DataGridViewCheckBoxColumn
+        Me.Ma_sv = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Ho_ten = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Ngay_sinh = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Gioi_tinh = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Ten_lop = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Chuyen_nganh = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Ten_khoa = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Ten_he = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ErrorProvider1 = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.grdDanhSachHuongTroCapNoiTru = New System.Windows.Forms.DataGridView
+        Me.DataGridViewCheckBoxColumn1 = New System.Windows.Forms.DataGridViewCheckBoxColumn
+        Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Gioi_tinh1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Ten_lop1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Muc_huong_tro_cap_thang = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Tong_so_thang_huong = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Tong_muc_huong_theo_khoa_hoc = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.So_tin_chi_huong_trong_ky = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.So_tin_chi_khoa_hoc = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.So_tien_huong_theo_ky = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Ho_tro_do_dung_ca_nhan = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Ho_tro_tien_di_lai = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Tong_tien_huong_trong_ky = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.btnReMove1 = New System.Windows.Forms.Button
+        Me.btnAdd1 = New System.Windows.Forms.Button
+        Me.optAll1 = New System.Windows.Forms.CheckBox
+        Me.lblSo_sv = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.txtMuc_huong_tro_cap_thang = New System.Windows.Forms.TextBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.lblSo_sv_trocap = New System.Windows.Forms.Label
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.lblNam_hoc = New System.Windows.Forms.Label
+        Me.lblHoc_ky = New System.Windows.Forms.Label
+        Me.cmbNam_hoc = New System.Windows.Forms.ComboBox
+        Me.cmbHoc_ky = New System.Windows.Forms.ComboBox
+        Me.C1Report1 = New C1.C1Report.C1Report
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.txtTong_so_thang_huong = New System.Windows.Forms.TextBox
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.txtSo_tin_chi_huong_trong_ky = New System.Windows.Forms.TextBox
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.txtSo_tin_chi_khoa_hoc = New System.Windows.Forms.TextBox
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.txtHo_tro_do_dung_ca_nhan = New System.Windows.Forms.TextBox
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.txtHo_tro_tien_di_lai = New System.Windows.Forms.TextBox
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.Label13 = New System.Windows.Forms.Label
+        Me.Label14 = New System.Windows.Forms.Label
+        Me.Label15 = New System.Windows.Forms.Label
+        Me.txtHo_ten = New System.Windows.Forms.TextBox
+        Me.HeKhoaKhoaLop1 = New UniStudent.HeKhoaKhoaLop
+        Me.cmdPrint_DanhSachTongHop = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStrip.SuspendLayout()
+        CType(Me.grdDanhSachSinhVien, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ErrorProvider1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.grdDanhSachHuongTroCapNoiTru, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.C1Report1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ToolStrip
+        '
+        resources.ApplyResources(Me.ToolStrip, "ToolStrip")
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdSeach, Me.cmdCopy, Me.cmdPrint, Me.cmdExportExcel, Me.cmdClose})
+        Me.ToolStrip.Name = "ToolStrip"
+        Me.ToolStrip.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
+        '
+        'cmdSeach
+        '
+        resources.ApplyResources(Me.cmdSeach, "cmdSeach")
+        Me.cmdSeach.Image = My.Resources.Resources.search_pointer
+        Me.cmdSeach.Name = "cmdSeach"
+        '
+        'cmdCopy
+        '
+        Me.cmdCopy.Image = My.Resources.Resources.ChuyenLop
+        resources.ApplyResources(Me.cmdCopy, "cmdCopy")
+        Me.cmdCopy.Name = "cmdCopy"
+        '
+        'cmdPrint
+        '
+        Me.cmdPrint.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdPrint_DanhSachTheoLop, Me.cmdPrint_DanhSachTongHop})
+        Me.cmdPrint.Image = My.Resources.Resources.Print
+        resources.ApplyResources(Me.cmdPrint, "cmdPrint")
+        Me.cmdPrint.Name = "cmdPrint"
+        '
+        'cmdPrint_DanhSachTheoLop
+        '
+        Me.cmdPrint_DanhSachTheoLop.Image = My.Resources.Resources.Print
+        Me.cmdPrint_DanhSachTheoLop.Name = "cmdPrint_DanhSachTheoLop"
+        resources.ApplyResources(Me.cmdPrint_DanhSachTheoLop, "cmdPrint_DanhSachTheoLop")
+        '
+        'cmdExportExcel
+        '
+        Me.cmdExportExcel.Image = My.Resources.Resources.excel
+        resources.ApplyResources(Me.cmdExportExcel, "cmdExportExcel")
+        Me.cmdExportExcel.Name = "cmdExportExcel"
+        '
+        'cmdClose
+        '
+        Me.cmdClose.Image = My.Resources.Resources.Close
+        resources.ApplyResources(Me.cmdClose, "cmdClose")
+        Me.cmdClose.Name = "cmdClose"
+        '
+        'optAll
+        '
+        Me.optAll.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.optAll, "optAll")
+        Me.optAll.Name = "optAll"
+        Me.optAll.UseVisualStyleBackColor = False
+        '
+        'lblDoi_tuong
+        '
+        Me.lblDoi_tuong.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.lblDoi_tuong, "lblDoi_tuong")
+        Me.lblDoi_tuong.Name = "lblDoi_tuong"
+        '
+        'cmbDoi_tuong_hb
+        '
+        Me.cmbDoi_tuong_hb.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbDoi_tuong_hb.DropDownWidth = 350
+        resources.ApplyResources(Me.cmbDoi_tuong_hb, "cmbDoi_tuong_hb")
+        Me.cmbDoi_tuong_hb.Name = "cmbDoi_tuong_hb"
+        '
+        'grdDanhSachSinhVien
+        '
+        Me.grdDanhSachSinhVien.AllowUserToAddRows = False
+        Me.grdDanhSachSinhVien.AllowUserToDeleteRows = False
+        resources.ApplyResources(Me.grdDanhSachSinhVien, "grdDanhSachSinhVien")
+        Me.grdDanhSachSinhVien.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.grdDanhSachSinhVien.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.AppWorkspace
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Arial", 10.0!)
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.CadetBlue
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.grdDanhSachSinhVien.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.grdDanhSachSinhVien.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Chon, Me.Ma_sv, Me.Ho_ten, Me.Ngay_sinh, Me.Gioi_tinh, Me.Ten_lop, Me.Chuyen_nganh, Me.Ten_khoa, Me.Ten_he})
+        Me.grdDanhSachSinhVien.Name = "grdDanhSachSinhVien"
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle12.BackColor = System.Drawing.Color.Red
+        DataGridViewCellStyle12.Font = New System.Drawing.Font("Arial", 10.0!)
+        DataGridViewCellStyle12.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle12.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle12.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle12.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.grdDanhSachSinhVien.RowHeadersDefaultCellStyle = DataGridViewCellStyle12
+        '
+        'Chon
+        '
+        Me.Chon.DataPropertyName = "Chon"
+        Me.Chon.FalseValue = "False"
+        resources.ApplyResources(Me.Chon, "Chon")
+        Me.Chon.Name = "Chon"
+        Me.Chon.TrueValue = "True"
+        '
+        'Ma_sv
+        '
+        Me.Ma_sv.DataPropertyName = "Ma_sv"
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.Ma_sv.DefaultCellStyle = DataGridViewCellStyle10
+        resources.ApplyResources(Me.Ma_sv, "Ma_sv")
+        Me.Ma_sv.Name = "Ma_sv"
+        Me.Ma_sv.ReadOnly = True
+        '
+        'Ho_ten
+        '
+        Me.Ho_ten.DataPropertyName = "Ho_ten"
+        resources.ApplyResources(Me.Ho_ten, "Ho_ten")
+        Me.Ho_ten.Name = "Ho_ten"
+        Me.Ho_ten.ReadOnly = True
+        '
+        'Ngay_sinh
+        '
+        Me.Ngay_sinh.DataPropertyName = "Ngay_sinh"
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle11.Format = "dd/MM/yyyy"
+        Me.Ngay_sinh.DefaultCellStyle = DataGridViewCellStyle11
+        resources.ApplyResources(Me.Ngay_sinh, "Ngay_sinh")
+        Me.Ngay_sinh.Name = "Ngay_sinh"
+        Me.Ngay_sinh.ReadOnly = True
+        '
+        'Gioi_tinh
+        '
+        Me.Gioi_tinh.DataPropertyName = "Gioi_tinh"
+        resources.ApplyResources(Me.Gioi_tinh, "Gioi_tinh")
+        Me.Gioi_tinh.Name = "Gioi_tinh"
+        Me.Gioi_tinh.ReadOnly = True
+        '
+        'Ten_lop
+        '
+        Me.Ten_lop.DataPropertyName = "Ten_lop"
+        resources.ApplyResources(Me.Ten_lop, "Ten_lop")
+        Me.Ten_lop.Name = "Ten_lop"
+        Me.Ten_lop.ReadOnly = True
+        '
+        'Chuyen_nganh
+        '
+        Me.Chuyen_nganh.DataPropertyName = "Chuyen_nganh"
+        resources.ApplyResources(Me.Chuyen_nganh, "Chuyen_nganh")
+        Me.Chuyen_nganh.Name = "Chuyen_nganh"
+        Me.Chuyen_nganh.ReadOnly = True
+        '
+        'Ten_khoa
+        '
+        Me.Ten_khoa.DataPropertyName = "Ten_khoa"
+        resources.ApplyResources(Me.Ten_khoa, "Ten_khoa")
+        Me.Ten_khoa.Name = "Ten_khoa"
+        Me.Ten_khoa.ReadOnly = True
+        '
+        'Ten_he
+        '
+        Me.Ten_he.DataPropertyName = "Ten_he"
+        resources.ApplyResources(Me.Ten_he, "Ten_he")
+        Me.Ten_he.Name = "Ten_he"
+        Me.Ten_he.ReadOnly = True
+        '
+        'ErrorProvider1
+        '
+        Me.ErrorProvider1.ContainerControl = Me
+        '
+        'grdDanhSachHuongTroCapNoiTru
+        '
+        Me.grdDanhSachHuongTroCapNoiTru.AllowUserToAddRows = False
+        Me.grdDanhSachHuongTroCapNoiTru.AllowUserToDeleteRows = False
+        resources.ApplyResources(Me.grdDanhSachHuongTroCapNoiTru, "grdDanhSachHuongTroCapNoiTru")
+        Me.grdDanhSachHuongTroCapNoiTru.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.grdDanhSachHuongTroCapNoiTru.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle14.BackColor = System.Drawing.SystemColors.AppWorkspace
+        DataGridViewCellStyle14.Font = New System.Drawing.Font("Arial", 10.0!)
+        DataGridViewCellStyle14.ForeColor = System.Drawing.Color.CadetBlue
+        DataGridViewCellStyle14.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle14.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle14.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.grdDanhSachHuongTroCapNoiTru.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle14
+        Me.grdDanhSachHuongTroCapNoiTru.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewCheckBoxColumn1, Me.DataGridViewTextBoxColumn1, Me.DataGridViewTextBoxColumn2, Me.DataGridViewTextBoxColumn3, Me.Gioi_tinh1, Me.Ten_lop1, Me.DataGridViewTextBoxColumn4, Me.Muc_huong_tro_cap_thang, Me.Tong_so_thang_huong, Me.Tong_muc_huong_theo_khoa_hoc, Me.So_tin_chi_huong_trong_ky, Me.So_tin_chi_khoa_hoc, Me.So_tien_huong_theo_ky, Me.Ho_tro_do_dung_ca_nhan, Me.Ho_tro_tien_di_lai, Me.Tong_tien_huong_trong_ky})
+        Me.grdDanhSachHuongTroCapNoiTru.Name = "grdDanhSachHuongTroCapNoiTru"
+        DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle17.BackColor = System.Drawing.Color.Red
+        DataGridViewCellStyle17.Font = New System.Drawing.Font("Arial", 10.0!)
+        DataGridViewCellStyle17.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle17.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle17.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle17.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.grdDanhSachHuongTroCapNoiTru.RowHeadersDefaultCellStyle = DataGridViewCellStyle17
+        '
+        'DataGridViewCheckBoxColumn1
+        '
+        Me.DataGridViewCheckBoxColumn1.DataPropertyName = "Chon"
+        Me.DataGridViewCheckBoxColumn1.FalseValue = "False"
+        resources.ApplyResources(Me.DataGridViewCheckBoxColumn1, "DataGridViewCheckBoxColumn1")
+        Me.DataGridViewCheckBoxColumn1.Name = "DataGridViewCheckBoxColumn1"
+        Me.DataGridViewCheckBoxColumn1.TrueValue = "True"
+        '
+        'DataGridViewTextBoxColumn1
+        '
+        Me.DataGridViewTextBoxColumn1.DataPropertyName = "Ma_sv"
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.DataGridViewTextBoxColumn1.DefaultCellStyle = DataGridViewCellStyle15
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn1, "DataGridViewTextBoxColumn1")
+        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        Me.DataGridViewTextBoxColumn1.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn2
+        '
+        Me.DataGridViewTextBoxColumn2.DataPropertyName = "Ho_ten"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn2, "DataGridViewTextBoxColumn2")
+        Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
+        Me.DataGridViewTextBoxColumn2.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn3
+        '
+        Me.DataGridViewTextBoxColumn3.DataPropertyName = "Ngay_sinh"
+        DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle16.Format = "dd/MM/yyyy"
+        Me.DataGridViewTextBoxColumn3.DefaultCellStyle = DataGridViewCellStyle16
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn3, "DataGridViewTextBoxColumn3")
+        Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
+        Me.DataGridViewTextBoxColumn3.ReadOnly = True
+        '
+        'Gioi_tinh1
+        '
+        Me.Gioi_tinh1.DataPropertyName = "Gioi_tinh"
+        resources.ApplyResources(Me.Gioi_tinh1, "Gioi_tinh1")
+        Me.Gioi_tinh1.Name = "Gioi_tinh1"
+        Me.Gioi_tinh1.ReadOnly = True
+        '
+        'Ten_lop1
+        '
+        Me.Ten_lop1.DataPropertyName = "Ten_lop"
+        resources.ApplyResources(Me.Ten_lop1, "Ten_lop1")
+        Me.Ten_lop1.Name = "Ten_lop1"
+        Me.Ten_lop1.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn4
+        '
+        Me.DataGridViewTextBoxColumn4.DataPropertyName = "Ten_dt_hb"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn4, "DataGridViewTextBoxColumn4")
+        Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
+        Me.DataGridViewTextBoxColumn4.ReadOnly = True
+        '
+        'Muc_huong_tro_cap_thang
+        '
+        Me.Muc_huong_tro_cap_thang.DataPropertyName = "Muc_huong_tro_cap_thang"
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle13.Format = "###,###"
+        Me.Muc_huong_tro_cap_thang.DefaultCellStyle = DataGridViewCellStyle13
+        resources.ApplyResources(Me.Muc_huong_tro_cap_thang, "Muc_huong_tro_cap_thang")
+        Me.Muc_huong_tro_cap_thang.Name = "Muc_huong_tro_cap_thang"
+        Me.Muc_huong_tro_cap_thang.ReadOnly = True
+        '
+        'Tong_so_thang_huong
+        '
+        Me.Tong_so_thang_huong.DataPropertyName = "Tong_so_thang_huong"
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.Tong_so_thang_huong.DefaultCellStyle = DataGridViewCellStyle9
+        resources.ApplyResources(Me.Tong_so_thang_huong, "Tong_so_thang_huong")
+        Me.Tong_so_thang_huong.Name = "Tong_so_thang_huong"
+        Me.Tong_so_thang_huong.ReadOnly = True
+        '
+        'Tong_muc_huong_theo_khoa_hoc
+        '
+        Me.Tong_muc_huong_theo_khoa_hoc.DataPropertyName = "Tong_muc_huong_theo_khoa_hoc"
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle2.Format = "###,###"
+        Me.Tong_muc_huong_theo_khoa_hoc.DefaultCellStyle = DataGridViewCellStyle2
+        resources.ApplyResources(Me.Tong_muc_huong_theo_khoa_hoc, "Tong_muc_huong_theo_khoa_hoc")
+        Me.Tong_muc_huong_theo_khoa_hoc.Name = "Tong_muc_huong_theo_khoa_hoc"
+        Me.Tong_muc_huong_theo_khoa_hoc.ReadOnly = True
+        '
+        'So_tin_chi_huong_trong_ky
+        '
+        Me.So_tin_chi_huong_trong_ky.DataPropertyName = "So_tin_chi_huong_trong_ky"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.So_tin_chi_huong_trong_ky.DefaultCellStyle = DataGridViewCellStyle3
+        resources.ApplyResources(Me.So_tin_chi_huong_trong_ky, "So_tin_chi_huong_trong_ky")
+        Me.So_tin_chi_huong_trong_ky.Name = "So_tin_chi_huong_trong_ky"
+        Me.So_tin_chi_huong_trong_ky.ReadOnly = True
+        '
+        'So_tin_chi_khoa_hoc
+        '
+        Me.So_tin_chi_khoa_hoc.DataPropertyName = "So_tin_chi_khoa_hoc"
+        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.So_tin_chi_khoa_hoc.DefaultCellStyle = DataGridViewCellStyle4
+        resources.ApplyResources(Me.So_tin_chi_khoa_hoc, "So_tin_chi_khoa_hoc")
+        Me.So_tin_chi_khoa_hoc.Name = "So_tin_chi_khoa_hoc"
+        Me.So_tin_chi_khoa_hoc.ReadOnly = True
+        '
+        'So_tien_huong_theo_ky
+        '
+        Me.So_tien_huong_theo_ky.DataPropertyName = "So_tien_huong_theo_ky"
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle5.Format = "###,###"
+        DataGridViewCellStyle5.NullValue = Nothing
+        Me.So_tien_huong_theo_ky.DefaultCellStyle = DataGridViewCellStyle5
+        resources.ApplyResources(Me.So_tien_huong_theo_ky, "So_tien_huong_theo_ky")
+        Me.So_tien_huong_theo_ky.Name = "So_tien_huong_theo_ky"
+        Me.So_tien_huong_theo_ky.ReadOnly = True
+        '
+        'Ho_tro_do_dung_ca_nhan
+        '
+        Me.Ho_tro_do_dung_ca_nhan.DataPropertyName = "Ho_tro_do_dung_ca_nhan"
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle6.Format = "###,###"
+        DataGridViewCellStyle6.NullValue = Nothing
+        Me.Ho_tro_do_dung_ca_nhan.DefaultCellStyle = DataGridViewCellStyle6
+        resources.ApplyResources(Me.Ho_tro_do_dung_ca_nhan, "Ho_tro_do_dung_ca_nhan")
+        Me.Ho_tro_do_dung_ca_nhan.Name = "Ho_tro_do_dung_ca_nhan"
+        Me.Ho_tro_do_dung_ca_nhan.ReadOnly = True
+        '
+        'Ho_tro_tien_di_lai
+        '
+        Me.Ho_tro_tien_di_lai.DataPropertyName = "Ho_tro_tien_di_lai"
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle7.Format = "###,###"
+        DataGridViewCellStyle7.NullValue = Nothing
+        Me.Ho_tro_tien_di_lai.DefaultCellStyle = DataGridViewCellStyle7
+        resources.ApplyResources(Me.Ho_tro_tien_di_lai, "Ho_tro_tien_di_lai")
+        Me.Ho_tro_tien_di_lai.Name = "Ho_tro_tien_di_lai"
+        Me.Ho_tro_tien_di_lai.ReadOnly = True
+        '
+        'Tong_tien_huong_trong_ky
+        '
+        Me.Tong_tien_huong_trong_ky.DataPropertyName = "Tong_tien_huong_trong_ky"
+        DataGridViewCellStyle8.Format = "###,###"
+        DataGridViewCellStyle8.NullValue = Nothing
+        Me.Tong_tien_huong_trong_ky.DefaultCellStyle = DataGridViewCellStyle8
+        resources.ApplyResources(Me.Tong_tien_huong_trong_ky, "Tong_tien_huong_trong_ky")
+        Me.Tong_tien_huong_trong_ky.Name = "Tong_tien_huong_trong_ky"
+        Me.Tong_tien_huong_trong_ky.ReadOnly = True
+        '
+        'btnReMove1
+        '
+        Me.btnReMove1.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.btnReMove1, "btnReMove1")
+        Me.btnReMove1.ForeColor = System.Drawing.Color.Brown
+        Me.btnReMove1.Image = My.Resources.Resources.Remove
+        Me.btnReMove1.Name = "btnReMove1"
+        Me.btnReMove1.UseVisualStyleBackColor = False
+        '
+        'btnAdd1
+        '
+        Me.btnAdd1.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.btnAdd1, "btnAdd1")
+        Me.btnAdd1.ForeColor = System.Drawing.Color.Brown
+        Me.btnAdd1.Image = My.Resources.Resources.Add
+        Me.btnAdd1.Name = "btnAdd1"
+        Me.btnAdd1.UseVisualStyleBackColor = False
+        '
+        'optAll1
+        '
+        Me.optAll1.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.optAll1, "optAll1")
+        Me.optAll1.Name = "optAll1"
+        Me.optAll1.UseVisualStyleBackColor = False
+        '
+        'lblSo_sv
+        '
+        resources.ApplyResources(Me.lblSo_sv, "lblSo_sv")
+        Me.lblSo_sv.BackColor = System.Drawing.Color.Transparent
+        Me.lblSo_sv.ForeColor = System.Drawing.Color.Red
+        Me.lblSo_sv.Name = "lblSo_sv"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Name = "Label2"
+        '
+        'txtMuc_huong_tro_cap_thang
+        '
+        resources.ApplyResources(Me.txtMuc_huong_tro_cap_thang, "txtMuc_huong_tro_cap_thang")
+        Me.txtMuc_huong_tro_cap_thang.Name = "txtMuc_huong_tro_cap_thang"
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.Name = "Label1"
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Name = "Label3"
+        '
+        'lblSo_sv_trocap
+        '
+        resources.ApplyResources(Me.lblSo_sv_trocap, "lblSo_sv_trocap")
+        Me.lblSo_sv_trocap.BackColor = System.Drawing.Color.Transparent
+        Me.lblSo_sv_trocap.ForeColor = System.Drawing.Color.Red
+        Me.lblSo_sv_trocap.Name = "lblSo_sv_trocap"
+        '
+        'Label5
+        '
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.ForeColor = System.Drawing.Color.Red
+        Me.Label5.Name = "Label5"
+        '
+        'Label6
+        '
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label6, "Label6")
+        Me.Label6.ForeColor = System.Drawing.Color.Red
+        Me.Label6.Name = "Label6"
+        '
+        'lblNam_hoc
+        '
+        Me.lblNam_hoc.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.lblNam_hoc, "lblNam_hoc")
+        Me.lblNam_hoc.Name = "lblNam_hoc"
+        '
+        'lblHoc_ky
+        '
+        Me.lblHoc_ky.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.lblHoc_ky, "lblHoc_ky")
+        Me.lblHoc_ky.Name = "lblHoc_ky"
+        '
+        'cmbNam_hoc
+        '
+        Me.cmbNam_hoc.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbNam_hoc, "cmbNam_hoc")
+        Me.cmbNam_hoc.Name = "cmbNam_hoc"
+        '
+        'cmbHoc_ky
+        '
+        Me.cmbHoc_ky.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbHoc_ky, "cmbHoc_ky")
+        Me.cmbHoc_ky.Name = "cmbHoc_ky"
+        '
+        'C1Report1
+        '
+        Me.C1Report1.ReportDefinition = resources.GetString("C1Report1.ReportDefinition")
+        Me.C1Report1.ReportName = "C1Report1"
+        '
+        'Label7
+        '
+        Me.Label7.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label7, "Label7")
+        Me.Label7.Name = "Label7"
+        '
+        'txtTong_so_thang_huong
+        '
+        resources.ApplyResources(Me.txtTong_so_thang_huong, "txtTong_so_thang_huong")
+        Me.txtTong_so_thang_huong.Name = "txtTong_so_thang_huong"
+        '
+        'Label9
+        '
+        Me.Label9.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label9, "Label9")
+        Me.Label9.Name = "Label9"
+        '
+        'txtSo_tin_chi_huong_trong_ky
+        '
+        resources.ApplyResources(Me.txtSo_tin_chi_huong_trong_ky, "txtSo_tin_chi_huong_trong_ky")
+        Me.txtSo_tin_chi_huong_trong_ky.Name = "txtSo_tin_chi_huong_trong_ky"
+        '
+        'Label10
+        '
+        Me.Label10.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label10, "Label10")
+        Me.Label10.Name = "Label10"
+        '
+        'txtSo_tin_chi_khoa_hoc
+        '
+        resources.ApplyResources(Me.txtSo_tin_chi_khoa_hoc, "txtSo_tin_chi_khoa_hoc")
+        Me.txtSo_tin_chi_khoa_hoc.Name = "txtSo_tin_chi_khoa_hoc"
+        '
+        'Label11
+        '
+        Me.Label11.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label11, "Label11")
+        Me.Label11.Name = "Label11"
+        '
+        'txtHo_tro_do_dung_ca_nhan
+        '
+        resources.ApplyResources(Me.txtHo_tro_do_dung_ca_nhan, "txtHo_tro_do_dung_ca_nhan")
+        Me.txtHo_tro_do_dung_ca_nhan.Name = "txtHo_tro_do_dung_ca_nhan"
+        '
+        'Label12
+        '
+        Me.Label12.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label12, "Label12")
+        Me.Label12.Name = "Label12"
+        '
+        'txtHo_tro_tien_di_lai
+        '
+        resources.ApplyResources(Me.txtHo_tro_tien_di_lai, "txtHo_tro_tien_di_lai")
+        Me.txtHo_tro_tien_di_lai.Name = "txtHo_tro_tien_di_lai"
+        '
+        'Label4
+        '
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.ForeColor = System.Drawing.Color.Red
+        Me.Label4.Name = "Label4"
+        '
+        'Label8
+        '
+        Me.Label8.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label8, "Label8")
+        Me.Label8.ForeColor = System.Drawing.Color.Red
+        Me.Label8.Name = "Label8"
+        '
+        'Label13
+        '
+        Me.Label13.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label13, "Label13")
+        Me.Label13.ForeColor = System.Drawing.Color.Red
+        Me.Label13.Name = "Label13"
+        '
+        'Label14
+        '
+        Me.Label14.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label14, "Label14")
+        Me.Label14.ForeColor = System.Drawing.Color.Red
+        Me.Label14.Name = "Label14"
+        '
+        'Label15
+        '
+        Me.Label15.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label15, "Label15")
+        Me.Label15.Name = "Label15"
+        '
+        'txtHo_ten
+        '
+        resources.ApplyResources(Me.txtHo_ten, "txtHo_ten")
+        Me.txtHo_ten.Name = "txtHo_ten"
+        '
+        'HeKhoaKhoaLop1
+        '
+        resources.ApplyResources(Me.HeKhoaKhoaLop1, "HeKhoaKhoaLop1")
+        Me.HeKhoaKhoaLop1.BackColor = System.Drawing.Color.Transparent
+        Me.HeKhoaKhoaLop1.dtLop = Nothing
+        Me.HeKhoaKhoaLop1.Name = "HeKhoaKhoaLop1"
+        '
+        'cmdPrint_DanhSachTongHop
+        '
+        Me.cmdPrint_DanhSachTongHop.Image = My.Resources.Resources.Print
+        Me.cmdPrint_DanhSachTongHop.Name = "cmdPrint_DanhSachTongHop"
+        resources.ApplyResources(Me.cmdPrint_DanhSachTongHop, "cmdPrint_DanhSachTongHop")
+        '
+        'frmDanhSachHuongTroCapNoiTru
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
+        resources.ApplyResources(Me, "$this")
+        Me.Controls.Add(Me.Label14)
+        Me.Controls.Add(Me.Label13)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.btnReMove1)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.lblNam_hoc)
+        Me.Controls.Add(Me.lblHoc_ky)
+        Me.Controls.Add(Me.cmbNam_hoc)
+        Me.Controls.Add(Me.cmbHoc_ky)
+        Me.Controls.Add(Me.txtSo_tin_chi_khoa_hoc)
+        Me.Controls.Add(Me.txtHo_tro_tien_di_lai)
+        Me.Controls.Add(Me.txtHo_tro_do_dung_ca_nhan)
+        Me.Controls.Add(Me.txtSo_tin_chi_huong_trong_ky)
+        Me.Controls.Add(Me.txtTong_so_thang_huong)
+        Me.Controls.Add(Me.txtHo_ten)
+        Me.Controls.Add(Me.txtMuc_huong_tro_cap_thang)
+        Me.Controls.Add(Me.HeKhoaKhoaLop1)
+        Me.Controls.Add(Me.lblSo_sv_trocap)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.lblSo_sv)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.optAll1)
+        Me.Controls.Add(Me.btnAdd1)
+        Me.Controls.Add(Me.Label12)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.grdDanhSachHuongTroCapNoiTru)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.grdDanhSachSinhVien)
+        Me.Controls.Add(Me.cmbDoi_tuong_hb)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.Label15)
+        Me.Controls.Add(Me.optAll)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.lblDoi_tuong)
+        Me.Controls.Add(Me.ToolStrip)
+        Me.KeyPreview = True
+        Me.Name = "frmDanhSachHuongTroCapNoiTru"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.ToolStrip.ResumeLayout(False)
+        Me.ToolStrip.PerformLayout()
+        CType(Me.grdDanhSachSinhVien, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ErrorProvider1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.grdDanhSachHuongTroCapNoiTru, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.C1Report1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents optAll As System.Windows.Forms.CheckBox
+    Friend WithEvents lblDoi_tuong As System.Windows.Forms.Label
+    Friend WithEvents cmbDoi_tuong_hb As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdExportExcel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents grdDanhSachSinhVien As System.Windows.Forms.DataGridView
+    Friend WithEvents ErrorProvider1 As System.Windows.Forms.ErrorProvider
+    Friend WithEvents grdDanhSachHuongTroCapNoiTru As System.Windows.Forms.DataGridView
+    Friend WithEvents btnReMove1 As System.Windows.Forms.Button
+    Friend WithEvents btnAdd1 As System.Windows.Forms.Button
+    Friend WithEvents optAll1 As System.Windows.Forms.CheckBox
+    Friend WithEvents lblSo_sv As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents HeKhoaKhoaLop1 As UniStudent.HeKhoaKhoaLop
+    Public WithEvents cmdSeach As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdPrint As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents cmdPrint_DanhSachTheoLop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtMuc_huong_tro_cap_thang As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblSo_sv_trocap As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblNam_hoc As System.Windows.Forms.Label
+    Friend WithEvents lblHoc_ky As System.Windows.Forms.Label
+    Friend WithEvents cmbNam_hoc As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbHoc_ky As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Chon As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents Ma_sv As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Ho_ten As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Ngay_sinh As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Gioi_tinh As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Ten_lop As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Chuyen_nganh As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Ten_khoa As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Ten_he As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C1Report1 As C1.C1Report.C1Report
+    Friend WithEvents cmdCopy As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtTong_so_thang_huong As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtSo_tin_chi_huong_trong_ky As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtSo_tin_chi_khoa_hoc As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtHo_tro_tien_di_lai As System.Windows.Forms.TextBox
+    Friend WithEvents txtHo_tro_do_dung_ca_nhan As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtHo_ten As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewCheckBoxColumn1 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Gioi_tinh1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Ten_lop1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Muc_huong_tro_cap_thang As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Tong_so_thang_huong As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Tong_muc_huong_theo_khoa_hoc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents So_tin_chi_huong_trong_ky As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents So_tin_chi_khoa_hoc As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents So_tien_huong_theo_ky As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Ho_tro_do_dung_ca_nhan As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Ho_tro_tien_di_lai As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Tong_tien_huong_trong_ky As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmdPrint_DanhSachTongHop As System.Windows.Forms.ToolStripMenuItem
+End Class
