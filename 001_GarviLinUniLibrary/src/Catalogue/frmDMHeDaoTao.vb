@@ -1,0 +1,28 @@
+Namespace Global.GarviLin.Catalogue
+    ''' <summary>Danh mục hệ đào tạo (svHe), function 271 of frmMain.Show_form.</summary>
+    Public Class frmDMHeDaoTao
+        Inherits frmDMBase
+
+        Public Sub New()
+            MyBase.New()
+            Khai_bao()
+        End Sub
+
+        Public Sub New(ByVal FunctionID As Integer, ByVal objUser As Object)
+            MyBase.New(FunctionID, objUser)
+            Khai_bao()
+        End Sub
+
+        Private Sub Khai_bao()
+            Me.Text = "Danh mục hệ đào tạo"
+            Ten_danh_muc = "danh mục hệ đào tạo"
+            Ten_bang = "svHe"
+            Truong_khoa = "ID_he"
+            Truong_ma = "Ma_he"
+            Truong_ten = "Ten_he"
+            Sap_xep = "Ma_he"
+            Them_cot("Ma_he", "Mã hệ", KieuCot.Chuoi, True, 100)
+            Them_cot("Ten_he", "Tên hệ đào tạo", KieuCot.Chuoi, True, 300)
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,28 @@
+Namespace Global.GarviLin.Catalogue
+    ''' <summary>Danh mục khoa (svKhoa), function 272 of frmMain.Show_form.</summary>
+    Public Class frmDMKhoa
+        Inherits frmDMBase
+
+        Public Sub New()
+            MyBase.New()
+            Khai_bao()
+        End Sub
+
+        Public Sub New(ByVal FunctionID As Integer, ByVal objUser As Object)
+            MyBase.New(FunctionID, objUser)
+            Khai_bao()
+        End Sub
+
+        Private Sub Khai_bao()
+            Me.Text = "Danh mục khoa"
+            Ten_danh_muc = "danh mục khoa"
+            Ten_bang = "svKhoa"
+            Truong_khoa = "ID_khoa"
+            Truong_ma = "Ma_khoa"
+            Truong_ten = "Ten_khoa"
+            Sap_xep = "Ma_khoa"
+            Them_cot("Ma_khoa", "Mã khoa", KieuCot.Chuoi, True, 100)
+            Them_cot("Ten_khoa", "Tên khoa", KieuCot.Chuoi, True, 300)
+        End Sub
+    End Class
+End Namespace

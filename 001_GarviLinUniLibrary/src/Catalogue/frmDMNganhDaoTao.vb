@@ -1,0 +1,28 @@
+Namespace Global.GarviLin.Catalogue
+    ''' <summary>Danh mục ngành đào tạo (svNganh), function 273 of frmMain.Show_form.</summary>
+    Public Class frmDMNganhDaoTao
+        Inherits frmDMBase
+
+        Public Sub New()
+            MyBase.New()
+            Khai_bao()
+        End Sub
+
+        Public Sub New(ByVal FunctionID As Integer, ByVal objUser As Object)
+            MyBase.New(FunctionID, objUser)
+            Khai_bao()
+        End Sub
+
+        Private Sub Khai_bao()
+            Me.Text = "Danh mục ngành đào tạo"
+            Ten_danh_muc = "danh mục ngành đào tạo"
+            Ten_bang = "svNganh"
+            Truong_khoa = "ID_nganh"
+            Truong_ma = "Ma_nganh"
+            Truong_ten = "Ten_nganh"
+            Sap_xep = "Ma_nganh"
+            Them_cot("Ma_nganh", "Mã ngành", KieuCot.Chuoi, True, 100)
+            Them_cot("Ten_nganh", "Tên ngành", KieuCot.Chuoi, True, 300)
+        End Sub
+    End Class
+End Namespace
