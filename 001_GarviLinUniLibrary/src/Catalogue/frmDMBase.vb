@@ -47,7 +47,7 @@ Namespace Global.GarviLin.Catalogue
         Protected Truong_ma As String = ""
         ''' <summary>The name column, never empty (unique too when the table has no code column).</summary>
         Protected Truong_ten As String = ""
-        ''' <summary>A foreign key the code is unique within (ID_tinh for the districts), or empty.</summary>
+        ''' <summary>The columns (comma-separated) the code is unique within (ID_tinh for the districts), or empty.</summary>
         Protected Truong_pham_vi As String = ""
         ''' <summary>A Danh_muc column the list can be narrowed by (a combo box above the list), or empty.</summary>
         Protected Truong_loc As String = ""
@@ -129,6 +129,37 @@ Namespace Global.GarviLin.Catalogue
         Private Shared Function Nut(ByVal Ten As String, ByVal Tieu_de As String) As Button
             Return New Button With {.Name = Ten, .Text = Tieu_de, .Size = New Size(80, 28), .Margin = New Padding(2, 0, 2, 0)}
         End Function
+
+        ''' <summary>The table, key, code and name columns this screen names (read-only, for callers and tests).</summary>
+        Public ReadOnly Property Bang() As String
+            Get
+                Return Ten_bang
+            End Get
+        End Property
+
+        Public ReadOnly Property Cot_khoa() As String
+            Get
+                Return Truong_khoa
+            End Get
+        End Property
+
+        Public ReadOnly Property Cot_ma() As String
+            Get
+                Return Truong_ma
+            End Get
+        End Property
+
+        Public ReadOnly Property Cot_ten() As String
+            Get
+                Return Truong_ten
+            End Get
+        End Property
+
+        Public ReadOnly Property Ds_cot() As IList(Of DMCot)
+            Get
+                Return Cot.AsReadOnly()
+            End Get
+        End Property
 
         ''' <summary>Adds a column to the list and an edit box for it.</summary>
         Protected Function Them_cot(ByVal Ten_truong As String, ByVal Tieu_de As String, Optional ByVal Kieu As KieuCot = KieuCot.Chuoi,
@@ -481,22 +512,42 @@ Namespace Global.GarviLin.Catalogue
             End Select
         End Function
 
-        Private Function Dem_trung(ByVal Truong As String, ByVal Gia_tri As Object, ByVal ID As Object, ByVal Pham_vi As Object) As Integer
+        Private Function Dem_trung(ByVal Truong As String, ByVal Gia_tri As Object, ByVal ID As Object,
+                                   ByVal gt As Dictionary(Of String, Object)) As Integer
             Dim sql As String = "SELECT COUNT(*) FROM " & Ten_bang & " WHERE " & Truong & " = @Gia_tri"
             Dim args As New List(Of Object) From {"@Gia_tri", Gia_tri}
             If ID IsNot Nothing Then
                 sql &= " AND " & Truong_khoa & " <> @ID"
                 args.Add("@ID") : args.Add(ID)
             End If
-            If Truong_pham_vi <> "" Then
-                If IsDBNull(Pham_vi) Then
-                    sql &= " AND " & Truong_pham_vi & " IS NULL"
+            Dim i As Integer = 0
+            For Each pv As String In Pham_vi()
+                Dim v As Object = If(gt.ContainsKey(pv), gt(pv), DBNull.Value)
+                If IsDBNull(v) Then
+                    sql &= " AND " & pv & " IS NULL"
                 Else
-                    sql &= " AND " & Truong_pham_vi & " = @Pham_vi"
-                    args.Add("@Pham_vi") : args.Add(Pham_vi)
+                    sql &= " AND " & pv & " = @Pham_vi" & i
+                    args.Add("@Pham_vi" & i) : args.Add(v)
                 End If
-            End If
+                i += 1
+            Next
             Return CInt(UDB.ExecuteScalar(sql, args.ToArray()))
+        End Function
+
+        Private Function Pham_vi() As String()
+            If Truong_pham_vi = "" Then Return New String() {}
+            Return Truong_pham_vi.Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(x) x.Trim).ToArray()
+        End Function
+
+        ''' <summary>The text a value shows: the list's text for a Danh_muc column.</summary>
+        Private Function Van_ban(ByVal c As DMCot, ByVal v As Object) As String
+            If v Is Nothing OrElse IsDBNull(v) Then Return ""
+            If c.Kieu = KieuCot.Danh_muc Then
+                For Each r As DataRow In Danh_muc(c).Rows
+                    If r("Gia_tri").ToString = v.ToString Then Return r("Hien_thi").ToString
+                Next
+            End If
+            Return v.ToString
         End Function
 
         Private Function Loi(ByVal c As DMCot, ByVal Noi_dung As String) As Boolean
@@ -518,13 +569,11 @@ Namespace Global.GarviLin.Catalogue
                     Return Loi(c, "Bạn chưa nhập " & c.Tieu_de.ToLower)
                 End If
             Next
-            Dim pham_vi As Object = DBNull.Value
-            If Truong_pham_vi <> "" AndAlso gt.ContainsKey(Truong_pham_vi) Then pham_vi = gt(Truong_pham_vi)
             Dim truong_duy_nhat As String = If(Truong_ma <> "", Truong_ma, Truong_ten)
             Dim cd As DMCot = Cot.Find(Function(k) String.Compare(k.Ten_truong, truong_duy_nhat, True) = 0)
             If cd IsNot Nothing AndAlso Not IsDBNull(gt(cd.Ten_truong)) Then
-                If Dem_trung(cd.Ten_truong, gt(cd.Ten_truong), ID, pham_vi) > 0 Then
-                    Return Loi(cd, cd.Tieu_de & " '" & gt(cd.Ten_truong).ToString & "' đã có trong " & Ten_hien_thi() & ", bạn hãy nhập " & cd.Tieu_de.ToLower & " khác")
+                If Dem_trung(cd.Ten_truong, gt(cd.Ten_truong), ID, gt) > 0 Then
+                    Return Loi(cd, cd.Tieu_de & " '" & Van_ban(cd, gt(cd.Ten_truong)) & "' đã có trong " & Ten_hien_thi() & ", bạn hãy nhập " & cd.Tieu_de.ToLower & " khác")
                 End If
             End If
             Return True
@@ -590,7 +639,8 @@ Namespace Global.GarviLin.Catalogue
                 Thongbao("Bạn chưa chọn dòng cần xóa")
                 Return False
             End If
-            Dim ten As String = drv(Truong_ten).ToString
+            Dim ct As DMCot = Cot.Find(Function(k) String.Compare(k.Ten_truong, Truong_ten, True) = 0)
+            Dim ten As String = If(ct Is Nothing, drv(Truong_ten).ToString, Van_ban(ct, drv(Truong_ten)))
             If Hoi AndAlso Thongbao("Bạn có chắc chắn muốn xóa '" & ten & "' không?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Return False
             Try
                 Dim id As Object = drv(Truong_khoa)

@@ -15,21 +15,14 @@ Namespace Global.GarviLin.Catalogue
 
         Private Sub Khai_bao()
             Me.Text = "Danh mục loại giấy tờ theo khóa học"
-            Ten_danh_muc = "danh mục loại giấy tờ theo khóa học"
+            Ten_danh_muc = "danh mục loại giấy tờ của khóa học"
             Ten_bang = "svLoaiGiayToKhoaHoc"
-            Truong_khoa = "ID_giay_to"
-            Truong_ma = "Ma_giay_to"
-            Truong_ten = "Ten_giay_to"
-            Truong_pham_vi = "ID_he"
-            Truong_loc = "ID_he"
-            Sap_xep = "STT"
-            Them_cot("Ma_giay_to", "Mã giấy tờ", KieuCot.Chuoi, True, 100)
-            Them_cot("Ten_giay_to", "Tên giấy tờ", KieuCot.Chuoi, True, 300)
-            Them_cot("ID_he", "Hệ đào tạo", KieuCot.Danh_muc, True, 200, "SELECT ID_he, Ten_he FROM svHe ORDER BY Ten_he")
-            Them_cot("Khoa_hoc", "Khóa học", KieuCot.So_nguyen, True, 80)
-            Them_cot("STT", "Số thứ tự", KieuCot.So_nguyen, False, 80)
-            Them_cot("Bat_buoc", "Bắt buộc", KieuCot.Logic, False, 80)
-            Them_cot("Nhom", "Nhóm", KieuCot.So_nguyen, False, 80)
+            Truong_khoa = "ID_giay_to_khoa_hoc"
+            Truong_ten = "ID_giay_to"
+            Truong_pham_vi = "Khoa_hoc"
+            Sap_xep = "Khoa_hoc DESC, ID_giay_to"
+            Them_cot("Khoa_hoc", "Khóa học", KieuCot.So_nguyen, True, 100)
+            Them_cot("ID_giay_to", "Loại giấy tờ", KieuCot.Danh_muc, True, 400, "SELECT a.ID_giay_to, CONCAT(a.Ten_giay_to, ' - ', COALESCE(b.Ten_he, '')) FROM svLoaiGiayTo a LEFT JOIN svHe b ON a.ID_he = b.ID_he ORDER BY b.Ten_he, a.STT")
         End Sub
     End Class
 End Namespace

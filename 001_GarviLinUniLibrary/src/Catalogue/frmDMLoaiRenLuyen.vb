@@ -23,9 +23,10 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ky_hieu"
             Them_cot("Ky_hieu", "Ký hiệu", KieuCot.Chuoi, True, 80)
             Them_cot("Ten_loai", "Tên loại rèn luyện", KieuCot.Chuoi, True, 300)
-            Them_cot("Diem_max", "Điểm tối đa", KieuCot.So_thuc, False, 100)
+            Them_cot("Diem_toi_da", "Điểm tối đa", KieuCot.So_thuc, False, 100)
             Them_cot("Diem_tru", "Điểm trừ", KieuCot.Logic, False, 80)
             Them_cot("Hoc_tap", "Học tập", KieuCot.Logic, False, 80)
+            Them_cot("Do_rong", "Độ rộng cột báo cáo", KieuCot.So_nguyen, False, 130)
         End Sub
     End Class
 End Namespace

@@ -20,13 +20,14 @@ Namespace Global.GarviLin.Catalogue
             Truong_khoa = "ID_phong_ktx"
             Truong_ma = "So_phong_ktx"
             Truong_ten = "So_phong_ktx"
-            Truong_pham_vi = "ID_nha_ktx"
+            Truong_pham_vi = "ID_nha_ktx,ID_tang"
             Truong_loc = "ID_nha_ktx"
-            Sap_xep = "So_phong_ktx"
+            Sap_xep = "ID_nha_ktx, ID_tang, So_phong_ktx"
             Them_cot("So_phong_ktx", "Số phòng", KieuCot.Chuoi, True, 100)
             Them_cot("ID_nha_ktx", "Tòa nhà", KieuCot.Danh_muc, True, 250, "SELECT ID_nha_ktx, Ten_nha FROM svToaNhaKyTucXa ORDER BY Ten_nha")
-            Them_cot("ID_tang", "Tầng", KieuCot.So_nguyen, False, 80)
-            Them_cot("So_cho", "Số chỗ", KieuCot.So_nguyen, False, 80)
+            Them_cot("ID_tang", "Tầng", KieuCot.So_nguyen, True, 80)
+            Them_cot("Suc_chua", "Sức chứa", KieuCot.So_nguyen, False, 80)
+            Them_cot("Thiet_bi", "Thiết bị", KieuCot.Chuoi, False, 250)
         End Sub
     End Class
 End Namespace
