@@ -246,16 +246,7 @@ Namespace Global.GarviLin.Catalogue
                     Case KieuCot.Danh_muc
                         Dim cmb As New ComboBox With {.Name = "cmb" & c.Ten_truong, .DropDownStyle = ComboBoxStyle.DropDownList,
                             .Size = New Size(250, 22)}
-                        Dim dt As DataTable = Danh_muc(c).Copy()
-                        If Not c.Bat_buoc Then
-                            Dim r As DataRow = dt.NewRow()
-                            r("Gia_tri") = DBNull.Value
-                            r("Hien_thi") = ""
-                            dt.Rows.InsertAt(r, 0)
-                        End If
-                        cmb.DataSource = dt
-                        cmb.ValueMember = "Gia_tri"
-                        cmb.DisplayMember = "Hien_thi"
+                        Gan_danh_muc(cmb, c, If(c.Bat_buoc, Nothing, ""))
                         o = cmb
                     Case Else
                         o = New TextBox With {.Name = "txt" & c.Ten_truong, .Size = New Size(250, 22)}
@@ -271,18 +262,59 @@ Namespace Global.GarviLin.Catalogue
 
             If Truong_loc <> "" Then
                 Dim c As DMCot = Cot.Find(Function(k) String.Compare(k.Ten_truong, Truong_loc, True) = 0)
-                Dim dt As DataTable = Danh_muc(c).Copy()
-                Dim r As DataRow = dt.NewRow()
-                r("Gia_tri") = DBNull.Value
-                r("Hien_thi") = "(Tất cả)"
-                dt.Rows.InsertAt(r, 0)
                 lblLoc.Text = c.Tieu_de & ":"
-                cmbLoc.DataSource = dt
-                cmbLoc.ValueMember = "Gia_tri"
-                cmbLoc.DisplayMember = "Hien_thi"
+                Gan_danh_muc(cmbLoc, c, "(Tất cả)")
                 lblLoc.Visible = True
                 cmbLoc.Visible = True
             End If
+        End Sub
+
+        ''' <summary>Fills a combo box with a column's list, after a first empty item when Dong_dau is not Nothing.</summary>
+        Private Sub Gan_danh_muc(ByVal cmb As ComboBox, ByVal c As DMCot, ByVal Dong_dau As String)
+            Dim dt As DataTable = Danh_muc(c).Copy()
+            If Dong_dau IsNot Nothing Then
+                Dim r As DataRow = dt.NewRow()
+                r("Gia_tri") = DBNull.Value
+                r("Hien_thi") = Dong_dau
+                dt.Rows.InsertAt(r, 0)
+            End If
+            cmb.DataSource = dt
+            cmb.ValueMember = "Gia_tri"
+            cmb.DisplayMember = "Hien_thi"
+        End Sub
+
+        ''' <summary>
+        ''' Reads the referenced lists and the table again, keeping the current row and filter, so a
+        ''' change made in another screen (a new province for the districts) shows here.
+        ''' </summary>
+        Public Sub Nap_lai()
+            If mDang_sua OrElse mO_nhap.Count = 0 Then Exit Sub
+            Dim ID As Object = If(Dong_hien_tai Is Nothing, Nothing, Dong_hien_tai(Truong_khoa))
+            mDanh_muc.Clear()
+            For Each c As DMCot In Cot
+                If c.Kieu = KieuCot.Danh_muc Then Gan_danh_muc(CType(mO_nhap(c.Ten_truong), ComboBox), c, If(c.Bat_buoc, Nothing, ""))
+            Next
+            If Truong_loc <> "" Then
+                Dim loc As Object = cmbLoc.SelectedValue
+                mNap_loc = True
+                Gan_danh_muc(cmbLoc, Cot.Find(Function(k) String.Compare(k.Ten_truong, Truong_loc, True) = 0), "(Tất cả)")
+                If loc IsNot Nothing AndAlso Not IsDBNull(loc) Then cmbLoc.SelectedValue = loc
+                If cmbLoc.SelectedIndex < 0 AndAlso cmbLoc.Items.Count > 0 Then cmbLoc.SelectedIndex = 0
+                mNap_loc = False
+            End If
+            Load_danh_sach(ID)
+            Trang_thai(False)
+        End Sub
+
+        Private mNap_loc As Boolean = False
+
+        Protected Overrides Sub OnActivated(ByVal e As EventArgs)
+            MyBase.OnActivated(e)
+            Try
+                Nap_lai()
+            Catch ex As Exception
+                Thongbao(ex.Message)
+            End Try
         End Sub
 
         Private Sub Tao_cot_luoi()
@@ -293,15 +325,14 @@ Namespace Global.GarviLin.Catalogue
                     Case KieuCot.Logic
                         col = New DataGridViewCheckBoxColumn()
                     Case KieuCot.Danh_muc
-                        Dim cc As New DataGridViewComboBoxColumn With {.DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing,
-                            .DataSource = Danh_muc(c), .ValueMember = "Gia_tri", .DisplayMember = "Hien_thi"}
-                        col = cc
+                        ' The list's text, which Load_danh_sach puts in a column of its own.
+                        col = New DataGridViewTextBoxColumn()
                     Case Else
                         col = New DataGridViewTextBoxColumn()
                         If c.Kieu <> KieuCot.Chuoi Then col.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 End Select
                 col.Name = c.Ten_truong
-                col.DataPropertyName = c.Ten_truong
+                col.DataPropertyName = If(c.Kieu = KieuCot.Danh_muc, Cot_hien_thi(c), c.Ten_truong)
                 col.HeaderText = c.Tieu_de
                 col.Width = c.Do_rong
                 col.ReadOnly = True
@@ -318,6 +349,14 @@ Namespace Global.GarviLin.Catalogue
             Dim sql As String = "SELECT * FROM " & Ten_bang
             If Sap_xep <> "" Then sql &= " ORDER BY " & Sap_xep
             dtDanh_muc = UDB.SelectTable(sql)
+            For Each c As DMCot In Cot
+                If c.Kieu <> KieuCot.Danh_muc Then Continue For
+                Dim ten As String = Cot_hien_thi(c)
+                If Not dtDanh_muc.Columns.Contains(ten) Then dtDanh_muc.Columns.Add(ten, GetType(String))
+                For Each r As DataRow In dtDanh_muc.Rows
+                    r(ten) = Van_ban(c, r(c.Ten_truong))
+                Next
+            Next
             Dim dv As DataView = dtDanh_muc.DefaultView
             dv.RowFilter = Loc_hien_tai()
             grdDanhMuc.DataSource = dv
@@ -325,13 +364,17 @@ Namespace Global.GarviLin.Catalogue
             Hien_thi()
         End Sub
 
+        Private Shared Function Cot_hien_thi(ByVal c As DMCot) As String
+            Return "Ten__" & c.Ten_truong
+        End Function
+
         Private Function Loc_hien_tai() As String
             If Truong_loc = "" OrElse cmbLoc.SelectedIndex <= 0 OrElse IsDBNull(cmbLoc.SelectedValue) Then Return ""
             Return Truong_loc & " = " & CStr(cmbLoc.SelectedValue)
         End Function
 
         Private Sub cmbLoc_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbLoc.SelectedIndexChanged
-            If dtDanh_muc Is Nothing OrElse mDang_sua Then Exit Sub
+            If dtDanh_muc Is Nothing OrElse mDang_sua OrElse mNap_loc Then Exit Sub
             Try
                 dtDanh_muc.DefaultView.RowFilter = Loc_hien_tai()
                 Hien_thi()
@@ -434,7 +477,7 @@ Namespace Global.GarviLin.Catalogue
         End Sub
 
         Private Sub grdDanhMuc_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles grdDanhMuc.DataError
-            ' A code no longer in a referenced list shows as an empty cell.
+            ' A value the grid cannot show stays as it is rather than raising a dialog.
             e.ThrowException = False
         End Sub
 
@@ -641,9 +684,9 @@ Namespace Global.GarviLin.Catalogue
             End If
             Dim ct As DMCot = Cot.Find(Function(k) String.Compare(k.Ten_truong, Truong_ten, True) = 0)
             Dim ten As String = If(ct Is Nothing, drv(Truong_ten).ToString, Van_ban(ct, drv(Truong_ten)))
+            Dim id As Object = drv(Truong_khoa)
             If Hoi AndAlso Thongbao("Bạn có chắc chắn muốn xóa '" & ten & "' không?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Return False
             Try
-                Dim id As Object = drv(Truong_khoa)
                 UDB.ExecuteSQL("DELETE FROM " & Ten_bang & " WHERE " & Truong_khoa & " = @ID", "@ID", id)
                 Load_danh_sach()
                 Trang_thai(False)
