@@ -54,6 +54,8 @@ Namespace Global.GarviLin.Catalogue
         Protected Sap_xep As String = ""
         Protected Ten_danh_muc As String = ""
         Protected ReadOnly Cot As New List(Of DMCot)
+        ''' <summary>Tables and columns that refer to this table's key: a row they use is not deleted.</summary>
+        Protected ReadOnly Tham_chieu As New List(Of String())
 
         Public FunctionID As Integer
         Public objUser As Object
@@ -160,6 +162,25 @@ Namespace Global.GarviLin.Catalogue
                 Return Cot.AsReadOnly()
             End Get
         End Property
+
+        ''' <summary>Names a table column that holds this table's key, so rows in use are kept.</summary>
+        Protected Sub Them_tham_chieu(ByVal Bang As String, ByVal Truong As String)
+            Tham_chieu.Add(New String() {Bang, Truong})
+        End Sub
+
+        ''' <summary>The first referring table that uses the key, or "" (a table the database lacks is passed over).</summary>
+        Private Function Dang_su_dung(ByVal ID As Object) As String
+            For Each tc As String() In Tham_chieu
+                Dim so As Integer = 0
+                Try
+                    so = CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM " & tc(0) & " WHERE " & tc(1) & " = @ID", "@ID", ID))
+                Catch ex As Exception
+                    so = 0
+                End Try
+                If so > 0 Then Return tc(0)
+            Next
+            Return ""
+        End Function
 
         ''' <summary>Adds a column to the list and an edit box for it.</summary>
         Protected Function Them_cot(ByVal Ten_truong As String, ByVal Tieu_de As String, Optional ByVal Kieu As KieuCot = KieuCot.Chuoi,
@@ -685,6 +706,11 @@ Namespace Global.GarviLin.Catalogue
             Dim ct As DMCot = Cot.Find(Function(k) String.Compare(k.Ten_truong, Truong_ten, True) = 0)
             Dim ten As String = If(ct Is Nothing, drv(Truong_ten).ToString, Van_ban(ct, drv(Truong_ten)))
             Dim id As Object = drv(Truong_khoa)
+            Dim bang_dung As String = Dang_su_dung(id)
+            If bang_dung <> "" Then
+                Thongbao("Không xóa được '" & ten & "' vì đang được sử dụng (bảng " & bang_dung & ")", MsgBoxStyle.Exclamation)
+                Return False
+            End If
             If Hoi AndAlso Thongbao("Bạn có chắc chắn muốn xóa '" & ten & "' không?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Return False
             Try
                 UDB.ExecuteSQL("DELETE FROM " & Ten_bang & " WHERE " & Truong_khoa & " = @ID", "@ID", id)

@@ -25,6 +25,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Ma_chuyen_nganh", "Mã chuyên ngành", KieuCot.Chuoi, True, 120)
             Them_cot("Chuyen_nganh", "Tên chuyên ngành", KieuCot.Chuoi, True, 300)
             Them_cot("ID_nganh", "Ngành", KieuCot.Danh_muc, True, 250, "SELECT ID_nganh, Ten_nganh FROM svNganh ORDER BY Ten_nganh")
+            Them_tham_chieu("svLop", "ID_chuyen_nganh")
         End Sub
     End Class
 End Namespace

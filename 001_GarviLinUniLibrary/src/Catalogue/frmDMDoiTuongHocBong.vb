@@ -24,6 +24,8 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Ma_dt_hb", "Mã đối tượng", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_dt_hb", "Tên đối tượng học bổng", KieuCot.Chuoi, True, 300)
             Them_cot("So_tien", "Số tiền trợ cấp", KieuCot.So_thuc, False, 150)
+            Them_tham_chieu("svHoSoSinhVien", "ID_doi_tuong_TC")
+            Them_tham_chieu("svDanhSachTroCap", "ID_dt_hb")
         End Sub
     End Class
 End Namespace

@@ -23,6 +23,9 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_he"
             Them_cot("Ma_he", "Mã hệ", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_he", "Tên hệ đào tạo", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svLop", "ID_he")
+            Them_tham_chieu("svLoaiGiayTo", "ID_he")
+            Them_tham_chieu("svXepLoaiHocBong", "ID_he")
         End Sub
     End Class
 End Namespace

@@ -23,6 +23,7 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_khoa"
             Them_cot("Ma_khoa", "Mã khoa", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_khoa", "Tên khoa", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svLop", "ID_khoa")
         End Sub
     End Class
 End Namespace

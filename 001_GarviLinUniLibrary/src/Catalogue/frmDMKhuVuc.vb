@@ -23,6 +23,7 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_kv"
             Them_cot("Ma_kv", "Mã khu vực", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_kv", "Tên khu vực", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svHoSoTuyenSinh", "ID_khu_vuc_tuyen_sinh")
         End Sub
     End Class
 End Namespace

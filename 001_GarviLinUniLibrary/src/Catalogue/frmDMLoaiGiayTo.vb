@@ -29,6 +29,8 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("STT", "Số thứ tự", KieuCot.So_nguyen, False, 80)
             Them_cot("Bat_buoc", "Bắt buộc", KieuCot.Logic, False, 80)
             Them_cot("Nhom", "Nhóm", KieuCot.So_nguyen, False, 80)
+            Them_tham_chieu("svHoSoNop", "ID_giay_to")
+            Them_tham_chieu("svLoaiGiayToKhoaHoc", "ID_giay_to")
         End Sub
     End Class
 End Namespace

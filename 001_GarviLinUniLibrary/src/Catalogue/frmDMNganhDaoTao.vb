@@ -23,6 +23,7 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_nganh"
             Them_cot("Ma_nganh", "Mã ngành", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_nganh", "Tên ngành", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svChuyenNganh", "ID_nganh")
         End Sub
     End Class
 End Namespace

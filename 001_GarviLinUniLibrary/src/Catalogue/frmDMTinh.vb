@@ -23,6 +23,9 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_tinh"
             Them_cot("Ma_tinh", "Mã tỉnh", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_tinh", "Tên tỉnh thành", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svHuyen", "ID_tinh")
+            Them_tham_chieu("svHoSoSinhVien", "ID_tinh_ns")
+            Them_tham_chieu("svHoSoSinhVien", "ID_tinh_tt")
         End Sub
     End Class
 End Namespace

@@ -24,6 +24,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Ma_nha", "Mã nhà", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_nha", "Tên nhà", KieuCot.Chuoi, True, 300)
             Them_cot("So_tang", "Số tầng", KieuCot.So_nguyen, False, 80)
+            Them_tham_chieu("svPhongKyTucXa", "ID_nha_ktx")
         End Sub
     End Class
 End Namespace
