@@ -439,6 +439,12 @@ Namespace Global.GarviLin.Catalogue
             Next
         End Sub
 
+        ''' <summary>Leaves a bound combo box with nothing chosen (the second call is needed when the first lands on an item).</summary>
+        Private Shared Sub Bo_chon(ByVal cmb As ComboBox)
+            cmb.SelectedIndex = -1
+            If cmb.SelectedIndex <> -1 Then cmb.SelectedIndex = -1
+        End Sub
+
         Private Sub Dat_gia_tri(ByVal c As DMCot, ByVal v As Object)
             Dim o As Control = mO_nhap(c.Ten_truong)
             Select Case c.Kieu
@@ -447,12 +453,12 @@ Namespace Global.GarviLin.Catalogue
                 Case KieuCot.Danh_muc
                     Dim cmb As ComboBox = CType(o, ComboBox)
                     If IsDBNull(v) OrElse v Is Nothing Then
-                        cmb.SelectedIndex = If(c.Bat_buoc, -1, If(cmb.Items.Count > 0, 0, -1))
+                        If c.Bat_buoc OrElse cmb.Items.Count = 0 Then Bo_chon(cmb) Else cmb.SelectedIndex = 0
                     Else
                         cmb.SelectedValue = v
                         If cmb.SelectedValue Is Nothing OrElse cmb.SelectedValue.ToString <> v.ToString Then
                             ' The value may come back as another numeric type than the list's.
-                            cmb.SelectedIndex = -1
+                            Bo_chon(cmb)
                             Dim dt As DataTable = CType(cmb.DataSource, DataTable)
                             For k As Integer = 0 To dt.Rows.Count - 1
                                 If dt.Rows(k)("Gia_tri").ToString = v.ToString Then cmb.SelectedIndex = k : Exit For
