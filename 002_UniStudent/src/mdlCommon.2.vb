@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Text.RegularExpressions
 Imports System.Data.Odbc
 
-Module mdlCommon
+Partial Module mdlCommon
     Public Structure cboData
         Private Display_member As Object
         Private Value_member As Object

@@ -27,14 +27,10 @@ Imports FenroVel.Extractor
 ''' Fields in this module are shared by every form, so a change made by one form is seen by all
 ''' readers.
 ''' </summary>
-Module mdlCommon
+Partial Module mdlCommon
 
 #Region "Các biến dùng chung"
 
-    ''' <summary>
-    ''' SetQuyenTruyCap reads isAdmin from this object, and the import screen passes its UserID.
-    ''' </summary>
-    Public gobjUser As New GarviLin.Entity.Entity.NguoiDung
 
     Public gobjSettings As New GarviLin.Entity.Entity.ThietLap
     Public gConStr As String
@@ -59,16 +55,6 @@ Module mdlCommon
 
     Public strTableName As String
 
-    ''' <summary>
-    ''' Start and end colours of the vertical background gradient drawn by form Paint handlers such
-    ''' as frmChuyenDuLieu.
-    ''' </summary>
-    Public gBgColor1 As Color
-    Public gBgColor2 As Color
-    ''' <summary>
-    ''' When this equals "CTBP", frmChuyenDuLieu narrows the target fields to a fixed list.
-    ''' </summary>
-    Public gDon_vi_su_dung As String
 #End Region
 
 
@@ -217,30 +203,6 @@ BeginLine:
 #End Region
 
 #Region "Method dùng chung"
-    ''' <summary>
-    ''' Đổ dữ liệu lên Combobox
-    ''' </summary>
-    ''' <param name="cboBox">Name combobox</param>
-    ''' <param name="dtview">dataview</param>
-    ''' <param name="strValue">Value Member</param>
-    ''' <param name="strDisplay">Display Member</param>
-    Public Sub FillCombo(ByVal cboBox As System.Windows.Forms.ComboBox, ByVal dtview As DataView, ByVal strValue As String, ByVal strDisplay As String)
-        ' Adds a placeholder row whose value and display are both a single space, giving the list
-        ' an empty choice. DataRowView.EndEdit commits it to the underlying table, so the caller's
-        ' table keeps the extra row.
-        Dim NewRow As DataRowView
-        ' Sorting on the display column places the " " placeholder ahead of most text entries.
-        dtview.Sort = strDisplay.Trim()
-        NewRow = dtview.AddNew()
-        NewRow.BeginEdit()
-        NewRow(strDisplay) = " "
-        NewRow(strValue) = " "
-        NewRow.EndEdit()
-        cboBox.DataSource = dtview
-        cboBox.ValueMember = strValue.Trim()
-        cboBox.DisplayMember = strDisplay.Trim()
-    End Sub
-
     ''' <summary>
     ''' Đổ dữ liệu lên combo báo cáo tổng kết
     ''' </summary>
@@ -418,20 +380,6 @@ BeginLine:
 #End Region
 
 #Region "Thiết lập quyền truy cập"
-    ''' <summary>
-    ''' Check quyền truy cập
-    ''' </summary>
-    ''' <param name="tsControl">ToolStripButton cần check</param>
-    ''' <param name="dgControl">DataGridView cần check</param>
-    ''' <param name="lsvControl">ListView cần check</param>
-    Public Sub SetQuyenTruyCap(Optional ByVal tsControl As System.Windows.Forms.ToolStripButton = Nothing, Optional ByVal dgControl As System.Windows.Forms.DataGridView = Nothing, Optional ByVal lsvControl As System.Windows.Forms.ListView = Nothing, Optional ByVal ctlControl As Object = Nothing)
-        'ToolStripButton
-        If Not tsControl Is Nothing Then
-            ' Only the ToolStripButton argument is used: the button is hidden for admin users and
-            ' shown for everyone else.
-            tsControl.Visible = Not (gobjUser.isAdmin)
-        End If
-    End Sub
 
 #End Region
 

@@ -60,12 +60,13 @@ Namespace GarviLin.Client
             Try
                 Dim sFolder As String = Setting("MailPickupFolder")
                 If sFolder = "" Then Return False
+                If Not Path.IsPathRooted(sFolder) Then sFolder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sFolder)
                 Directory.CreateDirectory(sFolder)
                 Using msg As New MailMessage(FromAddress, ToAddress, Subject, Body)
                     msg.IsBodyHtml = True
                     msg.BodyEncoding = System.Text.Encoding.UTF8
                     msg.SubjectEncoding = System.Text.Encoding.UTF8
-                    Dim smtp As New SmtpClient() With {.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory, .PickupDirectoryLocation = Path.GetFullPath(sFolder)}
+                    Dim smtp As New SmtpClient() With {.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory, .PickupDirectoryLocation = sFolder}
                     smtp.Send(msg)
                 End Using
                 Return True
