@@ -10,6 +10,8 @@ End Class
 
 ''' <summary>The status part of the bank's inquiry answer.</summary>
 Public Class statusOutput
+    Public Property code As String
+    Public Property message As String
 End Class
 
 ''' <summary>The agency part of one bank transaction.</summary>
