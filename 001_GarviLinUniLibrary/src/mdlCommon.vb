@@ -3,7 +3,7 @@ Imports System.Data.Odbc
 Imports GarviLin.UniLibrary.ModulCheDoBaoCao
 Imports GarviLin.Client
 
-Module mdlCommon
+Public Module mdlCommon
     Public gNam_hoc As String = ""
     Public gHoc_ky As Integer
     Public gTruong_he_thong As Boolean = True '0 la truong khong chuyen nhanh, 1 la truong chuyen nhanh
