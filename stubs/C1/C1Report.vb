@@ -1,0 +1,609 @@
+' Stand-in for the ComponentOne report engine (C1.C1Report): a plain banded report.
+' A report has sections (Header, PageHeader, Detail, Footer, PageFooter) holding fields placed in
+' twips (1/1440 inch). Load(xml or file, reportName) reads a simple report definition file:
+'   <Reports>
+'     <Report Name="TenBaoCao" Orientation="Portrait|Landscape" PaperSize="A4">
+'       <Section Type="Header|PageHeader|Detail|Footer|PageFooter" Height="1200">
+'         <Field Name="Tieu_de1" Text="..." Left="0" Top="0" Width="9000" Height="400"
+'                Calculated="False" FontName="Times New Roman" FontSize="12" FontBold="True"
+'                Align="CenterMiddle" BorderStyle="Solid" LineSlant="NoSlant" />
+'       </Section>
+'     </Report>
+'   </Reports>
+' DataSource.Recordset takes a DataTable or DataView; Document is a PrintDocument that lays out
+' the sections, printing the Detail section once per data row (calculated fields show the
+' column named by their text, expressions joined by &), so a preview control shows it and it prints.
+Option Strict Off
+
+Imports System.ComponentModel
+Imports System.Drawing
+Imports System.Drawing.Printing
+Imports System.Xml
+
+Namespace Global.C1.C1Report
+
+    Public Enum SectionTypeEnum
+        Detail = 0
+        Header = 1
+        Footer = 2
+        PageHeader = 3
+        PageFooter = 4
+    End Enum
+
+    Public Enum FieldAlignEnum
+        LeftTop = 0
+        LeftMiddle = 3
+        CenterMiddle = 4
+        CenterCenter = 5
+        RightMiddle = 6
+    End Enum
+
+    Public Enum LineSlantEnum
+        NoSlant = 0
+        Forward = 1
+        Back = 2
+        Slash = 3
+        Vertical = 4
+    End Enum
+
+    Public Enum BorderStyleEnum
+        Transparent = 0
+        Solid = 1
+    End Enum
+
+    Public Enum OrientationEnum
+        [Auto] = 0
+        Portrait = 1
+        Landscape = 2
+    End Enum
+
+    Public Enum AlignHorzEnum
+        Near = 0
+        Center = 1
+        Far = 2
+    End Enum
+
+    ''' <summary>Font of a field; its parts can be set one by one.</summary>
+    Public Class FieldFont
+        Public Property Name As String = "Times New Roman"
+        Public Property Size As Single = 11
+        Public Property Bold As Boolean
+        Public Property Italic As Boolean
+        Friend Function ToFont() As Font
+            Dim st As FontStyle = FontStyle.Regular
+            If Bold Then st = st Or FontStyle.Bold
+            If Italic Then st = st Or FontStyle.Italic
+            Return New Font(If(String.IsNullOrEmpty(Name), "Times New Roman", Name), If(Size > 0, Size, 11), st, GraphicsUnit.Point)
+        End Function
+    End Class
+
+    Public Class Field
+        Friend Section As Section
+        Public Property Name As String = ""
+        Public Property Text As String = ""
+        Public Property Left As Double
+        Public Property Top As Double
+        Public Property Width As Double
+        Public Property Height As Double
+        Public Property Align As FieldAlignEnum = FieldAlignEnum.LeftTop
+        Public Property Font As New FieldFont
+        Public Property Calculated As Boolean
+        Public Property CanGrow As Boolean
+        ''' <summary>Text angle in degrees (0 or 90/270 for vertical text).</summary>
+        Public Property TextDirection As Integer
+        Public Property LineSlant As LineSlantEnum = LineSlantEnum.NoSlant
+        Public Property LineWidth As Double
+        Public Property BorderStyle As BorderStyleEnum = BorderStyleEnum.Transparent
+        Public Property BorderColor As Color = Color.Black
+        Public Property Visible As Boolean = True
+        ''' <summary>A report drawn inside this field's box.</summary>
+        Public Property Subreport As C1Report
+    End Class
+
+    ''' <summary>Fields of one section, or (read only) of the whole report.</summary>
+    Public Class FieldCollection
+        Implements IEnumerable
+        Private ReadOnly _report As C1Report
+        Private ReadOnly _section As Section
+        Friend ReadOnly List As New List(Of Field)
+        Friend Sub New(ByVal report As C1Report, ByVal section As Section)
+            _report = report : _section = section
+        End Sub
+        Private Function AllFields() As List(Of Field)
+            If _section IsNot Nothing Then Return List
+            Dim all As New List(Of Field)
+            For Each s As Section In _report.Sections.List
+                all.AddRange(s.Fields.List)
+            Next
+            Return all
+        End Function
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return AllFields().Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(ByVal index As Integer) As Field
+            Get
+                Return AllFields()(index)
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(ByVal name As String) As Field
+            Get
+                For Each f As Field In AllFields()
+                    If String.Equals(f.Name, name, StringComparison.OrdinalIgnoreCase) Then Return f
+                Next
+                Throw New ArgumentException("Không có trường " & name & " trong báo cáo")
+            End Get
+        End Property
+        Public Function Contains(ByVal name As String) As Boolean
+            If String.IsNullOrEmpty(name) Then Return False
+            For Each f As Field In AllFields()
+                If String.Equals(f.Name, name, StringComparison.OrdinalIgnoreCase) Then Return True
+            Next
+            Return False
+        End Function
+        ''' <summary>Adds a field to this section (positions and sizes in twips).</summary>
+        Public Function Add(ByVal name As String, ByVal text As String, ByVal left As Double, ByVal top As Double, ByVal width As Double, ByVal height As Double) As Field
+            Dim sec As Section = If(_section, _report.Sections(SectionTypeEnum.Detail))
+            Dim f As New Field With {.Name = If(name, ""), .Text = If(text, ""), .Left = left, .Top = top, .Width = width, .Height = height, .Section = sec}
+            sec.Fields.List.Add(f)
+            Return f
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return AllFields().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Section
+        Private ReadOnly _fields As FieldCollection
+        Private ReadOnly _type As SectionTypeEnum
+        Friend Sub New(ByVal report As C1Report, ByVal type As SectionTypeEnum)
+            _type = type
+            _fields = New FieldCollection(report, Me)
+        End Sub
+        Public ReadOnly Property Type() As SectionTypeEnum
+            Get
+                Return _type
+            End Get
+        End Property
+        Public ReadOnly Property Fields() As FieldCollection
+            Get
+                Return _fields
+            End Get
+        End Property
+        ''' <summary>Height in twips; 0 means as high as its lowest field.</summary>
+        Public Property Height As Double
+        Public Property Visible As Boolean = True
+        Friend Function BandHeight() As Double
+            If Height > 0 Then Return Height
+            Dim h As Double = 0
+            For Each f As Field In _fields.List
+                h = Math.Max(h, f.Top + f.Height)
+            Next
+            Return h
+        End Function
+    End Class
+
+    Public Class SectionCollection
+        Friend ReadOnly List As New List(Of Section)
+        Friend Sub New(ByVal report As C1Report)
+            For Each t As SectionTypeEnum In New SectionTypeEnum() {SectionTypeEnum.Header, SectionTypeEnum.PageHeader, SectionTypeEnum.Detail, SectionTypeEnum.PageFooter, SectionTypeEnum.Footer}
+                List.Add(New Section(report, t))
+            Next
+        End Sub
+        Default Public ReadOnly Property Item(ByVal type As SectionTypeEnum) As Section
+            Get
+                For Each s As Section In List
+                    If s.Type = type Then Return s
+                Next
+                Throw New ArgumentException("Không có phần " & type.ToString())
+            End Get
+        End Property
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+    End Class
+
+    Public Class ReportDataSource
+        ''' <summary>A DataTable, DataView or DataSet whose rows fill the Detail section.</summary>
+        Public Property Recordset As Object
+        Friend Function Rows() As List(Of Object)
+            Dim result As New List(Of Object)
+            Dim rs As Object = Recordset
+            If TypeOf rs Is DataSet AndAlso CType(rs, DataSet).Tables.Count > 0 Then rs = CType(rs, DataSet).Tables(0)
+            If TypeOf rs Is DataTable Then rs = CType(rs, DataTable).DefaultView
+            If TypeOf rs Is DataView Then
+                For Each drv As DataRowView In CType(rs, DataView)
+                    result.Add(drv)
+                Next
+            End If
+            Return result
+        End Function
+    End Class
+
+    Public Class ReportLayout
+        Public Property Orientation As OrientationEnum = OrientationEnum.Portrait
+        Public Property PaperSize As PaperKind = PaperKind.A4
+        ''' <summary>Page margins in twips.</summary>
+        Public Property MarginLeft As Double = 720
+        Public Property MarginTop As Double = 720
+        Public Property MarginRight As Double = 720
+        Public Property MarginBottom As Double = 720
+    End Class
+
+    <DesignerCategory("Code")> _
+    Public Class C1Report
+        Inherits Component
+        Implements ISupportInitialize
+
+        Private _sections As SectionCollection
+        Private _fields As FieldCollection
+        Private ReadOnly _dataSource As New ReportDataSource
+        Private ReadOnly _layout As New ReportLayout
+        Private _document As ReportDocument
+        Private _reportName As String = ""
+        Private _definition As String = ""
+
+        Public Sub New()
+            Clear()
+        End Sub
+
+        Private Sub Clear()
+            _sections = New SectionCollection(Me)
+            _fields = New FieldCollection(Me, Nothing)
+        End Sub
+
+        Public Property ReportName() As String
+            Get
+                Return _reportName
+            End Get
+            Set(ByVal value As String)
+                _reportName = If(value, "")
+                If _document IsNot Nothing Then _document.DocumentName = _reportName
+            End Set
+        End Property
+
+        ''' <summary>Report definition saved with a form: the XML above (a Report or Reports element); other text is kept unread.</summary>
+        Public Property ReportDefinition() As String
+            Get
+                Return _definition
+            End Get
+            Set(ByVal value As String)
+                _definition = If(value, "")
+                If _definition.TrimStart().StartsWith("<") Then
+                    Try
+                        Dim doc As New XmlDocument()
+                        doc.XmlResolver = Nothing
+                        doc.LoadXml(_definition)
+                        Dim el As XmlElement = TryCast(doc.SelectSingleNode("//Report"), XmlElement)
+                        If el IsNot Nothing Then LoadElement(el)
+                    Catch ex As XmlException
+                        ' Not a definition of this stand-in: kept as text only.
+                    End Try
+                End If
+            End Set
+        End Property
+
+        Public ReadOnly Property Sections() As SectionCollection
+            Get
+                Return _sections
+            End Get
+        End Property
+        Public ReadOnly Property Fields() As FieldCollection
+            Get
+                Return _fields
+            End Get
+        End Property
+        Public ReadOnly Property DataSource() As ReportDataSource
+            Get
+                Return _dataSource
+            End Get
+        End Property
+        Public ReadOnly Property Layout() As ReportLayout
+            Get
+                Return _layout
+            End Get
+        End Property
+
+        ''' <summary>The printable document of this report (same object each time; laid out when printed).</summary>
+        Public ReadOnly Property Document() As PrintDocument
+            Get
+                If _document Is Nothing Then _document = New ReportDocument(Me)
+                _document.DocumentName = _reportName
+                Return _document
+            End Get
+        End Property
+
+        ''' <summary>Loads the report named reportName from a definition file.</summary>
+        Public Sub Load(ByVal fileName As String, ByVal reportName As String)
+            Dim doc As New XmlDocument()
+            doc.XmlResolver = Nothing
+            doc.Load(fileName)
+            Load(doc, reportName)
+        End Sub
+
+        ''' <summary>Loads the report named reportName from a definition document.</summary>
+        Public Sub Load(ByVal doc As XmlDocument, ByVal reportName As String)
+            For Each node As XmlNode In doc.SelectNodes("//Report")
+                Dim el As XmlElement = TryCast(node, XmlElement)
+                If el IsNot Nothing AndAlso String.Equals(ElementName(el), reportName, StringComparison.OrdinalIgnoreCase) Then
+                    LoadElement(el)
+                    Return
+                End If
+            Next
+            Throw New ArgumentException("Không tìm thấy báo cáo " & reportName & " trong tệp định nghĩa")
+        End Sub
+
+        Private Shared Function ElementName(ByVal el As XmlElement) As String
+            If el.HasAttribute("Name") Then Return el.GetAttribute("Name")
+            Dim n As XmlNode = el.SelectSingleNode("Name")
+            If n IsNot Nothing Then Return n.InnerText
+            Return ""
+        End Function
+
+        Private Shared Function Attr(ByVal el As XmlElement, ByVal name As String, ByVal def As String) As String
+            If el.HasAttribute(name) Then Return el.GetAttribute(name)
+            Return def
+        End Function
+
+        Private Shared Function Num(ByVal el As XmlElement, ByVal name As String) As Double
+            Dim d As Double
+            If Double.TryParse(Attr(el, name, "0"), Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, d) Then Return d
+            Return 0
+        End Function
+
+        Private Shared Function Flag(ByVal el As XmlElement, ByVal name As String) As Boolean
+            Dim v As String = Attr(el, name, "").Trim().ToLowerInvariant()
+            Return v = "true" OrElse v = "1" OrElse v = "-1"
+        End Function
+
+        Private Shared Function EnumOf(Of T As Structure)(ByVal el As XmlElement, ByVal name As String, ByVal def As T) As T
+            Dim v As T
+            If [Enum].TryParse(Of T)(Attr(el, name, ""), True, v) Then Return v
+            Return def
+        End Function
+
+        Private Sub LoadElement(ByVal el As XmlElement)
+            Clear()
+            _reportName = ElementName(el)
+            _layout.Orientation = EnumOf(el, "Orientation", OrientationEnum.Portrait)
+            _layout.PaperSize = EnumOf(el, "PaperSize", PaperKind.A4)
+            For Each sn As XmlNode In el.SelectNodes("Section")
+                Dim se As XmlElement = CType(sn, XmlElement)
+                Dim sec As Section = _sections(EnumOf(se, "Type", SectionTypeEnum.Detail))
+                sec.Height = Num(se, "Height")
+                If se.HasAttribute("Visible") Then sec.Visible = Flag(se, "Visible")
+                For Each fn As XmlNode In se.SelectNodes("Field")
+                    Dim fe As XmlElement = CType(fn, XmlElement)
+                    Dim f As Field = sec.Fields.Add(Attr(fe, "Name", ""), Attr(fe, "Text", ""), Num(fe, "Left"), Num(fe, "Top"), Num(fe, "Width"), Num(fe, "Height"))
+                    f.Calculated = Flag(fe, "Calculated")
+                    f.CanGrow = Flag(fe, "CanGrow")
+                    f.Font.Name = Attr(fe, "FontName", f.Font.Name)
+                    If fe.HasAttribute("FontSize") Then f.Font.Size = CSng(Num(fe, "FontSize"))
+                    f.Font.Bold = Flag(fe, "FontBold")
+                    f.Font.Italic = Flag(fe, "FontItalic")
+                    f.Align = EnumOf(fe, "Align", FieldAlignEnum.LeftTop)
+                    f.BorderStyle = EnumOf(fe, "BorderStyle", BorderStyleEnum.Transparent)
+                    f.LineSlant = EnumOf(fe, "LineSlant", LineSlantEnum.NoSlant)
+                    f.LineWidth = Num(fe, "LineWidth")
+                    f.TextDirection = CInt(Num(fe, "TextDirection"))
+                    If fe.HasAttribute("Visible") Then f.Visible = Flag(fe, "Visible")
+                Next
+            Next
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+
+#Region "Layout of the pages"
+        ''' <summary>One thing to draw on a page, in hundredths of an inch.</summary>
+        Friend Class DrawItem
+            Public Field As Field
+            Public Text As String
+            Public Rect As RectangleF
+            Public Record As Object
+        End Class
+
+        Private Const TwipsPerHundredth As Double = 14.4
+
+        ''' <summary>Value of a calculated field for one data row: column names, "quoted text" and numbers joined by &amp; or +.</summary>
+        Friend Shared Function Evaluate(ByVal expr As String, ByVal record As Object, ByVal page As Integer, ByVal pages As Integer) As String
+            If String.IsNullOrEmpty(expr) Then Return ""
+            Dim parts As New List(Of String)
+            Dim cur As New System.Text.StringBuilder()
+            Dim inQuote As Boolean = False
+            For Each ch As Char In expr
+                If ch = """"c Then inQuote = Not inQuote
+                If Not inQuote AndAlso (ch = "&"c OrElse ch = "+"c) Then
+                    parts.Add(cur.ToString()) : cur.Clear()
+                Else
+                    cur.Append(ch)
+                End If
+            Next
+            parts.Add(cur.ToString())
+            Dim sb As New System.Text.StringBuilder()
+            For Each p As String In parts
+                Dim t As String = p.Trim()
+                If t.StartsWith("[") AndAlso t.EndsWith("]") Then t = t.Substring(1, t.Length - 2)
+                If t.Length >= 2 AndAlso t.StartsWith("""") AndAlso t.EndsWith("""") Then
+                    sb.Append(t.Substring(1, t.Length - 2))
+                ElseIf String.Equals(t, "Page", StringComparison.OrdinalIgnoreCase) Then
+                    sb.Append(page)
+                ElseIf String.Equals(t, "Pages", StringComparison.OrdinalIgnoreCase) Then
+                    sb.Append(pages)
+                Else
+                    Dim drv As DataRowView = TryCast(record, DataRowView)
+                    If drv IsNot Nothing AndAlso drv.Row.Table.Columns.Contains(t) Then
+                        Dim v As Object = drv(t)
+                        If v Is DBNull.Value OrElse v Is Nothing Then
+                        ElseIf TypeOf v Is Date AndAlso CDate(v).TimeOfDay = TimeSpan.Zero Then
+                            sb.Append(CDate(v).ToString("dd/MM/yyyy"))
+                        Else
+                            sb.Append(v.ToString())
+                        End If
+                    ElseIf Double.TryParse(t, Nothing) Then
+                        sb.Append(t)
+                    End If
+                    ' A name with no column (or no data row) prints as nothing.
+                End If
+            Next
+            Return sb.ToString()
+        End Function
+
+        Private Shared Sub AddBand(ByVal page As List(Of DrawItem), ByVal sec As Section, ByVal x0 As Single, ByVal y As Single, ByVal record As Object)
+            For Each f As Field In sec.Fields.List
+                If Not f.Visible Then Continue For
+                Dim r As New RectangleF(x0 + CSng(f.Left / TwipsPerHundredth), y + CSng(f.Top / TwipsPerHundredth), CSng(f.Width / TwipsPerHundredth), CSng(f.Height / TwipsPerHundredth))
+                page.Add(New DrawItem With {.Field = f, .Rect = r, .Record = record})
+            Next
+        End Sub
+
+        ''' <summary>Splits the sections and data rows into pages of the given printable area.</summary>
+        Friend Function BuildPages(ByVal area As RectangleF) As List(Of List(Of DrawItem))
+            Dim pages As New List(Of List(Of DrawItem))
+            Dim rows As List(Of Object) = _dataSource.Rows()
+            Dim hdr As Section = _sections(SectionTypeEnum.Header), ph As Section = _sections(SectionTypeEnum.PageHeader)
+            Dim det As Section = _sections(SectionTypeEnum.Detail), pf As Section = _sections(SectionTypeEnum.PageFooter)
+            Dim ftr As Section = _sections(SectionTypeEnum.Footer)
+            Dim H As Func(Of Section, Single) = Function(s) If(s.Visible, CSng(s.BandHeight() / TwipsPerHundredth), 0.0F)
+            Dim first As Object = If(rows.Count > 0, rows(0), Nothing)
+            Dim page As List(Of DrawItem) = Nothing
+            Dim y As Single
+            Dim bottom As Single = area.Bottom - H(pf)
+            Dim newPage As Action = Sub()
+                                        If page IsNot Nothing AndAlso pf.Visible Then AddBand(page, pf, area.Left, bottom, first)
+                                        page = New List(Of DrawItem)
+                                        pages.Add(page)
+                                        y = area.Top
+                                        If ph.Visible Then AddBand(page, ph, area.Left, y, first) : y += H(ph)
+                                    End Sub
+            newPage()
+            If hdr.Visible Then
+                ' The report header comes before the page header on the first page.
+                Dim shift As Single = H(hdr)
+                For Each it As DrawItem In page
+                    it.Rect.Offset(0, shift)
+                Next
+                AddBand(page, hdr, area.Left, area.Top, first)
+                y += shift
+            End If
+            If det.Visible AndAlso H(det) > 0 Then
+                For Each rec As Object In rows
+                    If y + H(det) > bottom AndAlso y > area.Top + H(ph) + 1 Then newPage()
+                    AddBand(page, det, area.Left, y, rec)
+                    y += H(det)
+                Next
+            End If
+            If ftr.Visible AndAlso H(ftr) > 0 Then
+                If y + H(ftr) > bottom AndAlso y > area.Top + H(ph) + 1 Then newPage()
+                AddBand(page, ftr, area.Left, y, first)
+                y += H(ftr)
+            End If
+            If pf.Visible Then AddBand(page, pf, area.Left, bottom, first)
+            Return pages
+        End Function
+
+        ''' <summary>Draws one page of items.</summary>
+        Friend Sub DrawPage(ByVal g As Graphics, ByVal items As List(Of DrawItem), ByVal pageNo As Integer, ByVal pageCount As Integer)
+            For Each it As DrawItem In items
+                Dim f As Field = it.Field
+                Dim r As RectangleF = it.Rect
+                Dim lw As Single = Math.Max(1.0F, CSng(f.LineWidth / TwipsPerHundredth))
+                If f.LineSlant <> LineSlantEnum.NoSlant Then
+                    Using p As New Pen(f.BorderColor, lw)
+                        Select Case f.LineSlant
+                            Case LineSlantEnum.Forward, LineSlantEnum.Slash
+                                If r.Width <= lw * 2 Then g.DrawLine(p, r.Left, r.Top, r.Left, r.Bottom) Else g.DrawLine(p, r.Left, r.Bottom, r.Right, r.Top)
+                            Case LineSlantEnum.Back
+                                If r.Width <= lw * 2 Then g.DrawLine(p, r.Left, r.Top, r.Left, r.Bottom) Else g.DrawLine(p, r.Left, r.Top, r.Right, r.Bottom)
+                            Case LineSlantEnum.Vertical
+                                g.DrawLine(p, r.Left, r.Top, r.Left, r.Bottom)
+                        End Select
+                    End Using
+                    Continue For
+                End If
+                If f.Subreport IsNot Nothing Then
+                    DrawSubreport(g, f.Subreport, r)
+                Else
+                    Dim text As String = If(f.Calculated, Evaluate(f.Text, it.Record, pageNo, pageCount), f.Text)
+                    If Not String.IsNullOrEmpty(text) Then
+                        Using fnt As Font = f.Font.ToFont(), sf As New StringFormat()
+                            Select Case f.Align
+                                Case FieldAlignEnum.CenterMiddle, FieldAlignEnum.CenterCenter : sf.Alignment = StringAlignment.Center : sf.LineAlignment = StringAlignment.Center
+                                Case FieldAlignEnum.RightMiddle : sf.Alignment = StringAlignment.Far : sf.LineAlignment = StringAlignment.Center
+                                Case FieldAlignEnum.LeftMiddle : sf.Alignment = StringAlignment.Near : sf.LineAlignment = StringAlignment.Center
+                                Case Else : sf.Alignment = StringAlignment.Near : sf.LineAlignment = StringAlignment.Near
+                            End Select
+                            If f.TextDirection = 90 OrElse f.TextDirection = 270 Then sf.FormatFlags = StringFormatFlags.DirectionVertical
+                            g.DrawString(text, fnt, Brushes.Black, r, sf)
+                        End Using
+                    End If
+                End If
+                If f.BorderStyle = BorderStyleEnum.Solid Then
+                    Using p As New Pen(f.BorderColor, lw)
+                        g.DrawRectangle(p, r.X, r.Y, r.Width, r.Height)
+                    End Using
+                End If
+            Next
+        End Sub
+
+        ''' <summary>A subreport is laid out inside the field's box (its first page only).</summary>
+        Private Shared Sub DrawSubreport(ByVal g As Graphics, ByVal sub1 As C1Report, ByVal r As RectangleF)
+            Dim state As Drawing2D.GraphicsState = g.Save()
+            g.SetClip(r)
+            Dim pages As List(Of List(Of DrawItem)) = sub1.BuildPages(New RectangleF(r.X, r.Y, r.Width, Single.MaxValue / 4))
+            If pages.Count > 0 Then sub1.DrawPage(g, pages(0), 1, 1)
+            g.Restore(state)
+        End Sub
+#End Region
+
+        ''' <summary>Prints the report: pages are laid out when printing starts.</summary>
+        Private Class ReportDocument
+            Inherits PrintDocument
+            Private ReadOnly _report As C1Report
+            Private _pages As List(Of List(Of DrawItem))
+            Private _index As Integer
+
+            Public Sub New(ByVal report As C1Report)
+                _report = report
+            End Sub
+
+            Private Sub ApplyLayout(ByVal ps As PageSettings)
+                ps.Landscape = (_report.Layout.Orientation = OrientationEnum.Landscape)
+                Select Case _report.Layout.PaperSize
+                    Case PaperKind.A4 : ps.PaperSize = New PaperSize("A4", 827, 1169)
+                    Case PaperKind.A3 : ps.PaperSize = New PaperSize("A3", 1169, 1654)
+                    Case PaperKind.A5 : ps.PaperSize = New PaperSize("A5", 583, 827)
+                End Select
+                ps.Margins = New Margins(CInt(_report.Layout.MarginLeft / TwipsPerHundredth), CInt(_report.Layout.MarginRight / TwipsPerHundredth), _
+                                         CInt(_report.Layout.MarginTop / TwipsPerHundredth), CInt(_report.Layout.MarginBottom / TwipsPerHundredth))
+            End Sub
+
+            Protected Overrides Sub OnBeginPrint(ByVal e As PrintEventArgs)
+                ApplyLayout(DefaultPageSettings)
+                _pages = Nothing
+                _index = 0
+                MyBase.OnBeginPrint(e)
+            End Sub
+
+            Protected Overrides Sub OnQueryPageSettings(ByVal e As QueryPageSettingsEventArgs)
+                ApplyLayout(e.PageSettings)
+                MyBase.OnQueryPageSettings(e)
+            End Sub
+
+            Protected Overrides Sub OnPrintPage(ByVal e As PrintPageEventArgs)
+                MyBase.OnPrintPage(e)
+                If _pages Is Nothing Then _pages = _report.BuildPages(e.MarginBounds)
+                If _index < _pages.Count Then _report.DrawPage(e.Graphics, _pages(_index), _index + 1, _pages.Count)
+                _index += 1
+                e.HasMorePages = _index < _pages.Count
+            End Sub
+        End Class
+
+    End Class
+
+End Namespace
