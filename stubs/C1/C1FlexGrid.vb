@@ -41,10 +41,17 @@ Namespace Global.C1.Win.C1FlexGrid
         GeneralBottom = 11
     End Enum
 
-    Public Enum BorderStyleEnum
-        None = 0
-        Flat = 1
-    End Enum
+    ''' <summary>
+    ''' Kept in a module so that a file importing both C1.C1Report and C1.Win.C1FlexGrid takes the
+    ''' report's BorderStyleEnum for a bare BorderStyleEnum (module members rank below namespace types).
+    ''' </summary>
+    <Microsoft.VisualBasic.HideModuleName()> _
+    Public Module FlexGridBorderStyle
+        Public Enum BorderStyleEnum
+            None = 0
+            Flat = 1
+        End Enum
+    End Module
 
     Public Enum SelectionModeEnum
         [Default] = 0
