@@ -295,7 +295,7 @@ Public Class ExportToExcel
                     .Style.Font.Bold = True
                     .Style.WrapText = True
                     .Style.Fill.PatternType = Style.ExcelFillStyle.Solid                      'Set Pattern for the background to Solid
-                    .Style.Fill.BackgroundColor.SetColor(Drawing.Color.LightGray)
+                    .Style.Fill.BackgroundColor.SetColor(System.Drawing.Color.LightGray)
                     .Style.VerticalAlignment = Style.ExcelVerticalAlignment.Center
                     .Style.HorizontalAlignment = Style.ExcelHorizontalAlignment.Center
                 End With
@@ -309,7 +309,7 @@ Public Class ExportToExcel
                     .Style.Font.Name = "Times New Roman"
                     .Style.Font.Size = 12
                     .Style.Fill.PatternType = Style.ExcelFillStyle.Solid                      'Set Pattern for the background to Solid
-                    .Style.Fill.BackgroundColor.SetColor(Drawing.Color.White)
+                    .Style.Fill.BackgroundColor.SetColor(System.Drawing.Color.White)
                     .Style.VerticalAlignment = Style.ExcelVerticalAlignment.Center
                 End With
                 If hei_rate <> 1 Then
@@ -461,7 +461,7 @@ Public Class ExportToExcel
                     .Style.Font.Bold = True
                     .Style.WrapText = True
                     .Style.Fill.PatternType = Style.ExcelFillStyle.Solid                      'Set Pattern for the background to Solid
-                    .Style.Fill.BackgroundColor.SetColor(Drawing.Color.LightGray)
+                    .Style.Fill.BackgroundColor.SetColor(System.Drawing.Color.LightGray)
                     .Style.VerticalAlignment = Style.ExcelVerticalAlignment.Center
                     .Style.HorizontalAlignment = Style.ExcelHorizontalAlignment.Center
                 End With
@@ -474,7 +474,7 @@ Public Class ExportToExcel
                     .Style.Font.Size = 12
                     .Style.WrapText = True
                     .Style.Fill.PatternType = Style.ExcelFillStyle.Solid                      'Set Pattern for the background to Solid
-                    .Style.Fill.BackgroundColor.SetColor(Drawing.Color.White)
+                    .Style.Fill.BackgroundColor.SetColor(System.Drawing.Color.White)
                     .Style.VerticalAlignment = Style.ExcelVerticalAlignment.Center
                 End With
 
