@@ -80,6 +80,8 @@ Public Class frmLogin
                         Dim userbll1 As Users_BLL = New Users_BLL(2, mUser, mdlCommon.gLang_tran)
                         If userbll1.Count > 0 Then
                             mdlCommon.gobjUser = userbll1.Users(0)
+                        Else
+                            mdlCommon.gobjUser = New GarviLin.Entity.Entity.Users
                         End If
                         ' The account needs a positive UserID and a nonzero Active flag. Anything
                         ' else is reported as an unknown user name.
