@@ -17,7 +17,7 @@ Public Class frmSendSMS
     Private Sub frmSendSMS_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             'Lay cac tham so
-            Dim clsThamSo As New UniLibrary.ThamSoHeThong_BLL
+            Dim clsThamSo As New GarviLin.BLL.Business.ThamSoHeThong_BLL
             URL_API = clsThamSo.Doc_tham_so("URL_API")
             Ma_truong = clsThamSo.Doc_tham_so("Ma_truong_API")
             mFrom_email = clsThamSo.Doc_tham_so("From_email")
