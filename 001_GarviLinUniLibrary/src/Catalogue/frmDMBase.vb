@@ -1,3 +1,4 @@
+Imports GarviLin.Entity.Entity
 Imports GarviLin.Machine
 Imports GarviLin.UniLibrary
 
@@ -58,7 +59,7 @@ Namespace Global.GarviLin.Catalogue
         Protected ReadOnly Tham_chieu As New List(Of String())
 
         Public FunctionID As Integer
-        Public objUser As Object
+        Public objUser As Users
 
         Public dtDanh_muc As DataTable
         Private mDang_sua As Boolean = False
@@ -85,7 +86,7 @@ Namespace Global.GarviLin.Catalogue
             Me.New(mdlCommon.gFunctionID, mdlCommon.gobjUser)
         End Sub
 
-        Public Sub New(ByVal FunctionID As Integer, ByVal objUser As Object)
+        Public Sub New(ByVal FunctionID As Integer, ByVal objUser As Users)
             Me.FunctionID = FunctionID
             Me.objUser = objUser
             InitializeComponent()
@@ -205,22 +206,17 @@ Namespace Global.GarviLin.Catalogue
             End Try
         End Sub
 
-        ''' <summary>Reads the rights of objUser for FunctionID, as SetQuyenTruyCap does: no entry leaves all allowed.</summary>
+        ''' <summary>Reads the rights of objUser for FunctionID, as SetQuyenTruyCap does: no entry (or no user) leaves all allowed.</summary>
         Private Sub Phan_quyen()
             mQuyen_them = True : mQuyen_sua = True : mQuyen_xoa = True
             If objUser Is Nothing Then Exit Sub
             Dim vitri As Integer = objUser.Quyen.Tim_idx(FunctionID)
             If vitri < 0 Then Exit Sub
-            Dim q As Object = objUser.Quyen.Quyen(vitri)
-            mQuyen_them = Co_quyen(q.Them)
-            mQuyen_sua = Co_quyen(q.Sua)
-            mQuyen_xoa = Co_quyen(q.Xoa)
+            Dim q As Quyen = objUser.Quyen.Quyen(vitri)
+            mQuyen_them = q.Them <> 0
+            mQuyen_sua = q.Sua <> 0
+            mQuyen_xoa = q.Xoa <> 0
         End Sub
-
-        Private Shared Function Co_quyen(ByVal Gia_tri As Object) As Boolean
-            If Gia_tri Is Nothing OrElse IsDBNull(Gia_tri) Then Return False
-            Return CBool(Gia_tri)
-        End Function
 
         Public ReadOnly Property Quyen_them() As Boolean
             Get

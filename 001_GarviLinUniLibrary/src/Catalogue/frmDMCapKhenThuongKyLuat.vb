@@ -8,7 +8,7 @@ Namespace Global.GarviLin.Catalogue
             Khai_bao()
         End Sub
 
-        Public Sub New(ByVal FunctionID As Integer, ByVal objUser As Object)
+        Public Sub New(ByVal FunctionID As Integer, ByVal objUser As GarviLin.Entity.Entity.Users)
             MyBase.New(FunctionID, objUser)
             Khai_bao()
         End Sub

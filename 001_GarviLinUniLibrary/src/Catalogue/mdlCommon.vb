@@ -5,7 +5,7 @@ Namespace Global.GarviLin.Catalogue
     ''' </summary>
     Public Module mdlCommon
         ''' <summary>The signed-in user: Quyen.Tim_idx(gFunctionID) gives its rights (Them, Sua, Xoa).</summary>
-        Public gobjUser As Object = Nothing
+        Public gobjUser As GarviLin.Entity.Entity.Users = Nothing
         Public gFunctionID As Integer = 0
         Public gLang_tran As Boolean = False
         Public gDon_vi_su_dung As String = ""
