@@ -4,6 +4,7 @@
 set -euo pipefail
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 OUT=${UNISTUDENT_TEST_DIR:-/tmp/unistudent-test}
+export UNISTUDENT_ROOT="$ROOT"
 
 dotnet build "$ROOT/tests/UniStudent.Tests.vbproj" -v q -nologo -clp:ErrorsOnly
 rm -rf "$OUT"; mkdir -p "$OUT"
