@@ -26,8 +26,8 @@ Public Class MoodleIntegrationCourse
     Public Function core_course_create_categories(urlHost As String, Token As String, shortname As String, fullname As String, categoryid As Integer, startdate As Date, enddate As Date) As DataTable
         Dim Client As New WebClient
         Dim User As New User
-        Dim url As String = String.Format(urlHost & "/webservice/rest/server.php?wsfunction=core_course_create_categories&wstoken={0}&moodlewsrestformat=json&lang=vn&courses[0][shortname]={1}&courses[0][fullname]={2}&courses[0][categoryid]={3}" + _
-                                          "&courses[0][startdate]={4}&courses[0][enddate]={5}", Token, shortname, fullname, categoryid, startdate, enddate)
+        Dim url As String = String.Format(urlHost & "/webservice/rest/server.php?wsfunction=core_course_create_courses&wstoken={0}&moodlewsrestformat=json&lang=vn&courses[0][shortname]={1}&courses[0][fullname]={2}&courses[0][categoryid]={3}" + _
+                                          "&courses[0][startdate]={4}&courses[0][enddate]={5}", Token, shortname, fullname, categoryid, New DateTimeOffset(startdate).ToUnixTimeSeconds(), New DateTimeOffset(enddate).ToUnixTimeSeconds())
         Try
 
             Client.Headers("content-type") = "application/json"
@@ -63,7 +63,7 @@ Public Class MoodleIntegrationCourse
     Public Function core_course_create_courses(urlHost As String, Token As String, name As String, parent As Integer) As DataTable
         Dim Client As New WebClient
         Dim User As New User
-        Dim url As String = String.Format(urlHost & "/webservice/rest/server.php?wsfunction=core_course_create_courses&wstoken={0}&moodlewsrestformat=json&categories[0][name]={1}&categories[0][parent]={2}", Token, name, parent)
+        Dim url As String = String.Format(urlHost & "/webservice/rest/server.php?wsfunction=core_course_create_categories&wstoken={0}&moodlewsrestformat=json&categories[0][name]={1}&categories[0][parent]={2}", Token, name, parent)
         Try
 
             Client.Headers("content-type") = "application/json"
