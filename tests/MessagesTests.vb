@@ -399,3 +399,133 @@ Public Class MoodleTests
         End Using
     End Sub
 End Class
+
+''' <summary>frmSendSMS on students entered in the test database, sending to the stand-ins.</summary>
+Public Class SendSMSTests
+    Private Const Script As String = "stubs/NotificationService/notification_service.py"
+
+    Public Sub New()
+        Db.Connect()
+    End Sub
+
+    Private Shared Sub Tham_so(ByVal ID_tham_so As String, ByVal Gia_tri As String)
+        GarviLin.Machine.UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = @Gia_tri WHERE ID_tham_so = @ID_tham_so", "@Gia_tri", Gia_tri, "@ID_tham_so", ID_tham_so)
+    End Sub
+
+    ''' <summary>The students (Ma_sv, Ho_ten, Email, DeviceID) entered in svHoSoSinhVien, listed as the class screens list them.</summary>
+    Private Shared Function Students(ByVal Prefix As String, ParamArray sv()() As Object) As DataView
+        GarviLin.Machine.UDB.ExecuteSQL("DELETE FROM svHoSoSinhVien WHERE Ma_sv LIKE @Ma_sv", "@Ma_sv", Prefix & "%")
+        For Each s In sv
+            GarviLin.Machine.UDB.ExecuteSQL("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten, Email, Dienthoai_canhan, DeviceID) VALUES (@Ma_sv, @Ho_ten, @Email, @Dienthoai, @DeviceID)",
+                                            "@Ma_sv", s(0), "@Ho_ten", s(1), "@Email", s(2), "@Dienthoai", "0912345678", "@DeviceID", s(3))
+        Next
+        Return GarviLin.Machine.UDB.SelectTable("SELECT ID_sv, Ma_sv, Ho_ten, 'CNTT K15' AS Ten_lop, Dienthoai_canhan, Email FROM svHoSoSinhVien WHERE Ma_sv LIKE @Ma_sv ORDER BY Ma_sv",
+                                                "@Ma_sv", Prefix & "%").DefaultView
+    End Function
+
+    ''' <summary>Opens frmSendSMS on the list and, once it shows, runs Steps on it, then closes it.</summary>
+    Private Shared Sub Open(ByVal dv As DataView, ByVal Steps As Action(Of frmSendSMS))
+        Dim frm As New frmSendSMS With {.UserName = "admin", .Tieu_de_mac_dinh = "Lịch thi học kỳ I"}
+        Dim err As Exception = Nothing
+        AddHandler frm.Shown, Sub()
+                                  Try
+                                      Steps(frm)
+                                  Catch ex As Exception
+                                      err = ex
+                                  End Try
+                                  frm.Close()
+                              End Sub
+        frm.ShowDialog(dv)
+        If err IsNot Nothing Then Throw New Exception(err.Message, err)
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(ByVal frm As Form, ByVal Name As String) As T
+        Return CType(frm.Controls.Find(Name, True)(0), T)
+    End Function
+
+    Private Shared Sub Click(ByVal frm As Form, ByVal Name As String)
+        Find(Of ToolStrip)(frm, "ToolStrip").Items(Name).PerformClick()
+    End Sub
+
+    Private Shared Function Mails(ByVal Address As String) As Integer
+        Dim sFolder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mail")
+        If Not IO.Directory.Exists(sFolder) Then Return 0
+        Return IO.Directory.GetFiles(sFolder, "*.eml").Count(Function(f) IO.File.ReadAllText(f).Contains(Address))
+    End Function
+
+    <Fact>
+    Public Sub Picked_students_get_the_message_by_app_and_by_mail()
+        Using svc As New StandIn(Script), msgs As New Messages("frmXemCacTruongDuLieu")
+            Tham_so("URL_API", svc.Url)
+            Tham_so("Ma_truong_API", "CDTN")
+            Tham_so("From_email", "phongctsv@college.example")
+            Dim dv As DataView = Students("SMSA", New Object() {"SMSA01", "Nguyễn Văn An", "an.smsa@student.example", 1},
+                                          New Object() {"SMSA02", "Trần Thị Bình", "binh.smsa@student.example", DBNull.Value},
+                                          New Object() {"SMSA03", "Lê Văn Cường", "cuong.smsa@student.example", DBNull.Value})
+            Open(dv, Sub(frm)
+                         ' The app users are marked; Cường is ticked and taken off the list.
+                         Assert.Equal(1, dv.Table.Select("DeviceID = 1").Length)
+                         Assert.Equal("SMSA01", dv.Table.Select("DeviceID = 1")(0)("Ma_sv"))
+                         dv.Table.Select("Ma_sv = 'SMSA03'")(0)("Chon") = True
+                         Click(frm, "cmdDelSinhVien")
+                         Assert.Equal(2, dv.Count)
+                         Find(Of TextBox)(frm, "txtNoi_dung").Text = "Chào [Ho_ten], lớp [Ten_lop] thi ngày 20/12."
+                         Find(Of CheckBox)(frm, "chkMessge").Checked = True
+                         Find(Of CheckBox)(frm, "chkEmail").Checked = True
+                         Click(frm, "cmdSMS")
+                         Click(frm, "cmdViewData")
+                     End Sub)
+            Assert.Equal({"Đã xóa dữ liệu thành công !", "Đã gửi đi thành công !"}, msgs.Texts.ToArray())
+            Assert.Equal({"frmXemCacTruongDuLieu"}, msgs.Closed.ToArray())
+            Dim sw = Stopwatch.StartNew()
+            Dim got As JArray
+            Do
+                got = CType(svc.GetJson("/received?path=/TinNhan/SendMany"), JArray)
+                If got.Count > 0 OrElse sw.ElapsedMilliseconds > 10000 Then Exit Do
+                Threading.Thread.Sleep(100)
+            Loop
+            Assert.True(CBool(got(0)("accepted")))
+            Dim body As JArray = CType(got(0)("body"), JArray)
+            Assert.Equal({"SMSA01", "SMSA02"}, body.Select(Function(m) CStr(m("ToUser"))).ToArray())
+            Assert.Equal("Chào Trần Thị Bình, lớp CNTT K15 thi ngày 20/12.", CStr(body(1)("Content")))
+            Assert.Equal("CDTN", CStr(body(0)("Code")))
+            Assert.Equal("Lịch thi học kỳ I", CStr(body(0)("Title")))
+            Assert.Equal(1, Mails("an.smsa@student.example"))
+            Assert.Equal(1, Mails("binh.smsa@student.example"))
+            Assert.Equal(0, Mails("cuong.smsa@student.example"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Without_a_service_address_or_a_mail_address_nothing_is_sent()
+        Using msgs As New Messages()
+            Tham_so("URL_API", "")
+            Dim dv As DataView = Students("SMSB", New Object() {"SMSB01", "Phạm Văn Dũng", "dung.smsb.student.example", DBNull.Value},
+                                          New Object() {"SMSB02", "Hoàng Thị Em", "", DBNull.Value})
+            Open(dv, Sub(frm)
+                         Find(Of TextBox)(frm, "txtNoi_dung").Text = "Chào [Ho_ten]"
+                         Find(Of CheckBox)(frm, "chkMessge").Checked = True
+                         Find(Of CheckBox)(frm, "chkEmail").Checked = True
+                         Click(frm, "cmdSMS")
+                     End Sub)
+            ' The notice shows although nothing went out: the code does not check the address first.
+            Assert.Equal({"Đã gửi đi thành công !"}, msgs.Texts.ToArray())
+            Assert.Equal(0, Mails("dung.smsb.student.example"))
+            Assert.Equal("Chào Phạm Văn Dũng", dv(0)("Noi_dung"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub The_fields_screen_lists_the_students()
+        Dim dv As DataView = Students("SMSC", New Object() {"SMSC01", "Vũ Văn Giang", "giang@student.example", DBNull.Value},
+                                      New Object() {"SMSC02", "Đỗ Thị Hoa", "hoa@student.example", DBNull.Value})
+        Using frm As New frmXemCacTruongDuLieu With {.data = dv}
+            frm.Show()
+            Application.DoEvents()
+            Dim grd As DataGridView = CType(frm.Controls.Find("dgvDanhSach", True)(0), DataGridView)
+            Assert.Equal(2, grd.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            Assert.True(grd.Columns.Contains("Ho_ten"))
+            frm.Close()
+        End Using
+    End Sub
+End Class
