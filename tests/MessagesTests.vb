@@ -359,12 +359,16 @@ Public Class MoodleTests
             Grade(moodle, course, an, "Cuối kỳ", "8")
             Grade(moodle, course, binh, "Giữa kỳ", "6")
             Grade(moodle, course, binh, "Cuối kỳ", "9")
+            ' Cường has no mark yet.
+            Dim cuong As Integer = mu.core_user_create_users(moodle.Url, t, NewUser("SV003", "Lê Văn", "Cường")).id
+            mc.enrol_manual_enrol_users(moodle.Url, t, 5, cuong, course)
 
             Dim dt As New DataTable
             dt.Columns.Add("ID", GetType(Integer))
             dt.Columns.Add("Ho_ten")
             dt.Rows.Add(an, "Nguyễn Văn An")
             dt.Rows.Add(binh, "Trần Thị Bình")
+            dt.Rows.Add(cuong, "Lê Văn Cường")
             Dim items As List(Of Gradeitems) = Nothing
             Dim result As DataTable = New MoodleIntegrationReport().gradereport_user_get_grade_items(moodle.Url, t, course.ToString, dt, items)
             Assert.Same(dt, result)
@@ -374,6 +378,7 @@ Public Class MoodleTests
             Assert.Equal(9.0, CDbl(dt.Rows(1)("DiemTP" & manual(1).id)))
             Assert.Equal(15.5, CDbl(dt.Rows(0)("TongDiem")))
             Assert.Equal(15.0, CDbl(dt.Rows(1)("TongDiem")))
+            Assert.True(IsDBNull(dt.Rows(2)("TongDiem")) AndAlso IsDBNull(dt.Rows(2)("DiemTP" & manual(0).id)))
             Assert.Equal("", dt.DefaultView.RowFilter)
         End Using
     End Sub

@@ -53,11 +53,11 @@ Public Class MoodleIntegrationReport
                     If dtSinhVien.DefaultView.Count > 0 Then
                         For Each objGrt As Gradeitems In objUsergrade.gradeitems
                             If objGrt.itemtype = "manual" Then
-                                dtSinhVien.DefaultView.Item(0)("DiemTP" & objGrt.id.ToString) = objGrt.graderaw
+                                dtSinhVien.DefaultView.Item(0)("DiemTP" & objGrt.id.ToString) = If(CObj(objGrt.graderaw), DBNull.Value)
                             Else
                                 ' Every non-manual item writes here, so the last one in the user's
                                 ' list is the value that stays in TongDiem.
-                                dtSinhVien.DefaultView.Item(0)("TongDiem") = objGrt.graderaw
+                                dtSinhVien.DefaultView.Item(0)("TongDiem") = If(CObj(objGrt.graderaw), DBNull.Value)
                             End If
                         Next
                     End If
