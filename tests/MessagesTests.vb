@@ -156,11 +156,9 @@ Public Class PushNotificationTests
         Dim sFolder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mail")
         Dim before As Integer = If(IO.Directory.Exists(sFolder), IO.Directory.GetFiles(sFolder, "*.eml").Length, 0)
         Call New PushNotification().SendEmailToUser("Lê Văn Cường", "cuong@college.example", "cuong", "Mk@12345")
-        Dim files = IO.Directory.GetFiles(sFolder, "*.eml").OrderBy(Function(f) IO.File.GetLastWriteTimeUtc(f)).ToArray()
+        Dim files = IO.Directory.GetFiles(sFolder, "*.eml")
         Assert.Equal(before + 1, files.Length)
-        Dim eml As String = IO.File.ReadAllText(files.Last())
-        Assert.Contains("cuong@college.example", eml)
-        Assert.Contains("admin@mailer.example", eml)
+        Assert.Contains(files, Function(f) IO.File.ReadAllText(f).Contains("To: cuong@college.example") AndAlso IO.File.ReadAllText(f).Contains("From: admin@mailer.example"))
     End Sub
 
     <Fact>
