@@ -54,6 +54,8 @@ Public Class frmHoSoSinhVien
 
     Private Sub Set_combo(ByVal cmb As ComboBox, ByVal Value As Object)
         If IsDBNull(Value) OrElse Value Is Nothing Then
+            ' A bound combo box may keep its item on the first -1, so it is set twice.
+            cmb.SelectedIndex = -1
             cmb.SelectedIndex = -1
         Else
             cmb.SelectedValue = Value
