@@ -32,6 +32,11 @@ Public Class frmChangePassword
             txtConfirmPass.Focus()
             Return False
         End If
+        If EvreNiaSecurity.ValidatePasswordSafe(txtNewPass.Text) = False Then
+            Thongbao("Mật khẩu mới chưa an toàn: cần ít nhất 8 ký tự, có chữ hoa, chữ thường, chữ số và ký tự đặc biệt !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            txtNewPass.Focus()
+            Return False
+        End If
         If txtNewPass.Text = txtOldPass.Text Then
             Thongbao("Mật khẩu mới phải khác mật khẩu cũ !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             txtNewPass.Focus()
@@ -45,6 +50,8 @@ Public Class frmChangePassword
             If Check_value() = False Then Exit Sub
             Dim objUser As New Users_BLL
             If objUser.ChangePassword(gobjUser.UserID, txtOldPass.Text, txtNewPass.Text) Then
+                ' After sign-in the user carries the plain password, which frmMain judges for safety.
+                gobjUser.PassWord = txtNewPass.Text
                 Thongbao("Đã đổi mật khẩu thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Me.Close()
             Else
