@@ -82,8 +82,7 @@ Public Class frmLopList
                                 .ID_chuyen_nganh = dtLop(iRowId)("ID_chuyen_nganh"), _
                                 .Nien_khoa = dtLop(iRowId)("Nien_khoa"), _
                                 .Ten_lop = dtLop(iRowId)("Ten_lop"), _
-                                .So_sv = dtLop(iRowId)("So_sv"), _
-                                .Ten_lop = dtLop(iRowId)("Ten_lop")}
+                                .So_sv = dtLop(iRowId)("So_sv")}
 
             Dim frmLopEdit As New frmLop(objLop)
             frmLopEdit.Edit = True

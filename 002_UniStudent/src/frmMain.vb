@@ -566,7 +566,7 @@ Public Class frmMain
             lblPhienban.Text = "Phiên bản: " & Version
         End If
         If gautologin <> "" Then
-            If AutoLogin(gautologin) Then
+            If mdlCommon.AutoLogin(gautologin) Then
                 ' Language setup runs only on the auto-login path. It runs before Load_chuc_nang,
                 ' so the permission items added there are not relocalized.
                 ThietLapNgonNgu()

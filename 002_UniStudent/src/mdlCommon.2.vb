@@ -689,7 +689,7 @@ Partial Module mdlCommon
     ''*************************************************************
     '' Mục đích : ham set quyen truy cap cua user
     ''*************************************************************
-    Public Sub SetQuyenTruyCap(Optional ByVal cmdSave = Nothing, Optional ByVal cmdAdd = Nothing, Optional ByVal cmdEdit = Nothing, Optional ByVal cmdDelete = Nothing)
+    Public Sub SetQuyenTruyCap(Optional ByVal cmdSave = Nothing, Optional ByVal cmdAdd = Nothing, Optional ByVal cmdEdit = Nothing, Optional ByVal cmdDelete = Nothing, Optional ByVal cmdPrint = Nothing)
         Dim vitri As Integer
 
         vitri = gobjUser.Quyen.Tim_idx(gFunctionID)
