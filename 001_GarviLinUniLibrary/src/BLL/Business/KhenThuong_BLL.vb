@@ -8,9 +8,11 @@ Namespace Global.GarviLin.BLL.Business
     ''' câu SELECT ID_lop do chương trình dựng sẵn; cả hai đều đặt được vào IN (...).
     ''' </summary>
     Public Class KhenThuong_BLL
+        ' Các ID lấy từ bảng nối (ks): khi lọc theo một quyết định, bảng quyết định chỉ có một dòng và
+        ' khoá chính của nó được báo là khoá của kết quả, DataTable.Load sẽ gộp các dòng sinh viên làm một.
         Private Const SQL_SINH_VIEN_KHEN_THUONG As String = _
-            "SELECT kt.ID_khen_thuong, kt.So_QD, kt.Ngay_QD, kt.Hoc_ky, kt.Nam_hoc, kt.ID_loai_kt, lkt.Loai_khen_thuong, " & _
-            "kt.ID_cap, cap.Ten_cap, kt.Hinh_thuc, a.ID_sv, a.Ma_sv, a.Ho_ten, a.Ngay_sinh, c.ID_lop, c.Ten_lop " & _
+            "SELECT ks.ID_khen_thuong, kt.So_QD, kt.Ngay_QD, kt.Hoc_ky, kt.Nam_hoc, kt.ID_loai_kt, lkt.Loai_khen_thuong, " & _
+            "kt.ID_cap, cap.Ten_cap, kt.Hinh_thuc, ks.ID_sv, a.Ma_sv, a.Ho_ten, a.Ngay_sinh, c.ID_lop, c.Ten_lop " & _
             "FROM svKhenThuong kt INNER JOIN svKhenThuongSinhVien ks ON ks.ID_khen_thuong = kt.ID_khen_thuong " & _
             "INNER JOIN svHoSoSinhVien a ON a.ID_sv = ks.ID_sv " & _
             "INNER JOIN svDanhSach b ON b.ID_sv = a.ID_sv " & _
@@ -24,7 +26,7 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>Các sinh viên của một quyết định khen thưởng (cột Chon để chọn trên lưới).</summary>
         Public Function Load_KhenThuong_SinhVien_QuyetDinh(ByVal ID_khen_thuong As Integer) As DataTable
-            Dim dt As DataTable = UDB.SelectTable(SQL_SINH_VIEN_KHEN_THUONG & " AND kt.ID_khen_thuong = @ID_khen_thuong ORDER BY c.Ten_lop, a.Ma_sv", _
+            Dim dt As DataTable = UDB.SelectTable(SQL_SINH_VIEN_KHEN_THUONG & " AND ks.ID_khen_thuong = @ID_khen_thuong ORDER BY c.Ten_lop, a.Ma_sv", _
                                                   "@ID_khen_thuong", ID_khen_thuong)
             Dim col As New DataColumn("Chon", GetType(Boolean))
             col.DefaultValue = False

@@ -29,11 +29,13 @@ Namespace Global.GarviLin.BLL.Business
             Return " AND " & Cot_ID_lop & " IN (" & mID_lops & ")"
         End Function
 
+        ' Các ID lấy từ bảng nối (ks): khi lọc theo một quyết định, bảng quyết định chỉ có một dòng và
+        ' khoá chính của nó được báo là khoá của kết quả, DataTable.Load sẽ gộp các dòng sinh viên làm một.
         Private Const SQL_SINH_VIEN_KY_LUAT As String = _
-            "SELECT kl.ID_ky_luat, kl.So_QD, kl.Ngay_QD, kl.Hoc_ky, kl.Nam_hoc, kl.ID_hanh_vi, hv.Hanh_vi, " & _
+            "SELECT ks.ID_ky_luat, kl.So_QD, kl.Ngay_QD, kl.Hoc_ky, kl.Nam_hoc, kl.ID_hanh_vi, hv.Hanh_vi, " & _
             "kl.ID_xu_ly, xl.Xu_ly, kl.ID_cap, cap.Ten_cap AS Cap_ky_luat, kl.Noi_dung, " & _
             "ks.Xoa_ky_luat, ks.Ngay_xoa, ks.Lydo_xoa, ks.So_QD_xoa, " & _
-            "a.ID_sv, a.Ma_sv, a.Ho_ten, a.Ngay_sinh, c.ID_lop, c.Ten_lop " & _
+            "ks.ID_sv, a.Ma_sv, a.Ho_ten, a.Ngay_sinh, c.ID_lop, c.Ten_lop " & _
             "FROM svKyLuat kl INNER JOIN svKyLuatSinhVien ks ON ks.ID_ky_luat = kl.ID_ky_luat " & _
             "INNER JOIN svHoSoSinhVien a ON a.ID_sv = ks.ID_sv " & _
             "INNER JOIN svDanhSach b ON b.ID_sv = a.ID_sv " & _
@@ -88,7 +90,7 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>Các sinh viên của một quyết định kỷ luật (cột Chon để chọn trên lưới).</summary>
         Public Function Load_SinhVienKyLuat(ByVal ID_ky_luat As Integer) As DataTable
-            Dim sql As String = SQL_SINH_VIEN_KY_LUAT & " AND kl.ID_ky_luat = @ID_ky_luat" & Dieu_kien_lop("b.ID_lop") & " ORDER BY c.Ten_lop, a.Ma_sv"
+            Dim sql As String = SQL_SINH_VIEN_KY_LUAT & " AND ks.ID_ky_luat = @ID_ky_luat" & Dieu_kien_lop("b.ID_lop") & " ORDER BY c.Ten_lop, a.Ma_sv"
             Dim dt As DataTable = Them_cot_ho_ten(UDB.SelectTable(sql, "@ID_ky_luat", ID_ky_luat))
             Dim col As New DataColumn("Chon", GetType(Boolean))
             col.DefaultValue = False
