@@ -62,17 +62,22 @@ Namespace Global.GarviLin.Machine
             Using cn As MySqlConnection = OpenConnection()
                 Using cmd As MySqlCommand = CreateCommand(cn, sql, args)
                     Dim dt As New DataTable()
+                    ' Rows are copied one by one: DataTable.Load would take the reader's key columns
+                    ' and merge the rows of a join that share a key.
                     Using rd As MySqlDataReader = cmd.ExecuteReader()
-                        dt.Load(rd)
+                        For i As Integer = 0 To rd.FieldCount - 1
+                            Dim sName As String = rd.GetName(i)
+                            While dt.Columns.Contains(sName)
+                                sName &= "1"
+                            End While
+                            dt.Columns.Add(sName, rd.GetFieldType(i))
+                        Next
+                        Dim values(rd.FieldCount - 1) As Object
+                        While rd.Read()
+                            rd.GetValues(values)
+                            dt.Rows.Add(values)
+                        End While
                     End Using
-                    For Each col As DataColumn In dt.Columns
-                        col.ReadOnly = False
-                        col.AllowDBNull = True
-                        col.AutoIncrement = False
-                        col.MaxLength = -1
-                    Next
-                    dt.Constraints.Clear()
-                    dt.PrimaryKey = Nothing
                     Return dt
                 End Using
             End Using
