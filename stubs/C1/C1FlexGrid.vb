@@ -594,6 +594,12 @@ Namespace Global.C1.Win.C1FlexGrid
                 ' Bound: header rows are added or taken away above the data rows.
                 If newFixed > oldFixed Then
                     InsertRows(oldFixed, newFixed - oldFixed)
+                    If oldFixed = 0 Then
+                        ' The first header row shows the column names.
+                        For c As Integer = 0 To _cols.Count - 1
+                            If _cols(c).DataColumn IsNot Nothing Then _cells(0)(c) = _cols(c).DataColumn.ColumnName
+                        Next
+                    End If
                 ElseIf newFixed < oldFixed Then
                     For k As Integer = 1 To oldFixed - newFixed
                         _rows.List.RemoveAt(newFixed)

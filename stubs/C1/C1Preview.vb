@@ -1,6 +1,7 @@
 ' Stand-in for the ComponentOne print preview (C1.Win.C1Preview): a control that shows a
-' PrintDocument (for example C1Report.Document) in the WinForms PrintPreviewControl, with a tool
-' bar to print, page through and zoom. The tool bar items the form designer names are kept.
+' PrintDocument (for example C1Report.Document) as page images laid out by the document itself
+' (no printer is needed to preview), with a tool bar to print, page through and zoom. The tool
+' bar items the form designer names are kept.
 Option Strict Off
 
 Imports System.ComponentModel
@@ -118,52 +119,164 @@ Namespace Global.C1.Win.C1Preview
         Public ReadOnly Property Zoom As New ZoomToolBar
     End Class
 
+    ''' <summary>Prints a document into page images (no printer needed).</summary>
+    Friend Class PageImageController
+        Inherits PrintController
+        Public ReadOnly Pages As New List(Of Bitmap)
+        Private _g As Graphics
+        Public Overrides Sub OnStartPrint(ByVal document As PrintDocument, ByVal e As PrintEventArgs)
+            Pages.Clear()
+        End Sub
+        Public Overrides Function OnStartPage(ByVal document As PrintDocument, ByVal e As PrintPageEventArgs) As Graphics
+            ' One pixel per hundredth of an inch, the unit of the page bounds.
+            Dim b As New Bitmap(Math.Max(1, e.PageBounds.Width), Math.Max(1, e.PageBounds.Height))
+            b.SetResolution(100, 100)
+            Pages.Add(b)
+            _g = Graphics.FromImage(b)
+            _g.Clear(Color.White)
+            _g.PageUnit = GraphicsUnit.Pixel
+            _g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+            _g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+            Return _g
+        End Function
+        Public Overrides Sub OnEndPage(ByVal document As PrintDocument, ByVal e As PrintPageEventArgs)
+            If _g IsNot Nothing Then _g.Dispose() : _g = Nothing
+        End Sub
+        Public Overrides Sub OnEndPrint(ByVal document As PrintDocument, ByVal e As PrintEventArgs)
+        End Sub
+    End Class
+
+    ''' <summary>Shows page images one under the other, scaled by Zoom.</summary>
+    Friend Class PagesView
+        Inherits ScrollableControl
+        Public Pages As New List(Of Bitmap)
+        Private _zoom As Double = 1.0
+        Private Const Gap As Integer = 16
+        Public Sub New()
+            AutoScroll = True
+            BackColor = Color.DimGray
+            SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.UserPaint Or ControlStyles.ResizeRedraw, True)
+        End Sub
+        Public Property Zoom() As Double
+            Get
+                Return _zoom
+            End Get
+            Set(ByVal value As Double)
+                _zoom = Math.Max(0.1, Math.Min(5.0, value))
+                UpdateSize()
+            End Set
+        End Property
+        Public Sub UpdateSize()
+            Dim w As Integer = 0, h As Integer = Gap
+            For Each b As Bitmap In Pages
+                w = Math.Max(w, CInt(b.Width * _zoom) + 2 * Gap)
+                h += CInt(b.Height * _zoom) + Gap
+            Next
+            AutoScrollMinSize = New Size(w, h)
+            Invalidate()
+        End Sub
+        Public Function PageTop(ByVal index As Integer) As Integer
+            Dim y As Integer = Gap
+            For i As Integer = 0 To Math.Min(index, Pages.Count) - 1
+                y += CInt(Pages(i).Height * _zoom) + Gap
+            Next
+            Return y
+        End Function
+        Public Function CurrentPage() As Integer
+            Dim top As Integer = -AutoScrollPosition.Y
+            For i As Integer = Pages.Count - 1 To 0 Step -1
+                If PageTop(i) <= top + Gap Then Return i
+            Next
+            Return 0
+        End Function
+        Protected Overrides Sub OnScroll(ByVal se As ScrollEventArgs)
+            MyBase.OnScroll(se)
+            Invalidate()
+        End Sub
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim y As Integer = Gap + AutoScrollPosition.Y
+            For Each b As Bitmap In Pages
+                Dim w As Integer = CInt(b.Width * _zoom), h As Integer = CInt(b.Height * _zoom)
+                Dim x As Integer = Math.Max(Gap, (ClientSize.Width - w) \ 2) + AutoScrollPosition.X
+                If y + h >= 0 AndAlso y <= ClientSize.Height Then
+                    e.Graphics.FillRectangle(Brushes.Black, x + 3, y + 3, w, h)
+                    e.Graphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+                    e.Graphics.DrawImage(b, New Rectangle(x, y, w, h))
+                End If
+                y += h + Gap
+            Next
+        End Sub
+    End Class
+
     <DesignerCategory("Code")> _
     Public Class C1PrintPreviewControl
         Inherits UserControl
         Implements ISupportInitialize
 
-        Private ReadOnly _preview As New PrintPreviewControl
+        Private ReadOnly _view As New PagesView
         Private ReadOnly _strip As New ToolStrip
         Private ReadOnly _pane As C1PreviewPane
         Private ReadOnly _toolBars As New PreviewToolBars
+        Private _document As PrintDocument
 
         Public Sub New()
             _pane = New C1PreviewPane(Me)
-            _preview.Dock = DockStyle.Fill
-            _preview.UseAntiAlias = True
-            _preview.AutoZoom = True
+            _view.Dock = DockStyle.Fill
             _strip.Dock = DockStyle.Top
             With _toolBars
-                _strip.Items.AddRange(New ToolStripItem() {.File.Print, .File.PageSetup, New ToolStripSeparator(), _
+                .File.Reflow.Text = "Làm mới"
+                _strip.Items.AddRange(New ToolStripItem() {.File.Print, .File.Reflow, New ToolStripSeparator(), _
                     .Navigation.GoFirst, .Navigation.GoPrev, .Navigation.LblPage, .Navigation.LblOfPages, .Navigation.GoNext, .Navigation.GoLast, _
                     New ToolStripSeparator(), .Zoom.ZoomOut, .Zoom.ZoomIn, .Zoom.ZoomTool})
+                .Zoom.ZoomTool.DropDownItems.AddRange(New ToolStripItem() {.Zoom.ZoomInTool, .Zoom.ZoomOutTool})
                 AddHandler .File.Print.Click, AddressOf Print_Click
-                AddHandler .File.PageSetup.Click, AddressOf PageSetup_Click
+                AddHandler .File.Reflow.Click, Sub(s, e) RenderPages()
                 AddHandler .Navigation.GoFirst.Click, Sub(s, e) GoToPage(0)
-                AddHandler .Navigation.GoPrev.Click, Sub(s, e) GoToPage(_preview.StartPage - 1)
-                AddHandler .Navigation.GoNext.Click, Sub(s, e) GoToPage(_preview.StartPage + 1)
-                AddHandler .Navigation.GoLast.Click, Sub(s, e) GoToPage(Integer.MaxValue)
-                AddHandler .Zoom.ZoomIn.Click, Sub(s, e) SetZoom(_preview.Zoom * 1.25)
-                AddHandler .Zoom.ZoomOut.Click, Sub(s, e) SetZoom(_preview.Zoom / 1.25)
-                AddHandler .Zoom.ZoomInTool.Click, Sub(s, e) SetZoom(_preview.Zoom * 1.25)
-                AddHandler .Zoom.ZoomOutTool.Click, Sub(s, e) SetZoom(_preview.Zoom / 1.25)
+                AddHandler .Navigation.GoPrev.Click, Sub(s, e) GoToPage(_view.CurrentPage() - 1)
+                AddHandler .Navigation.GoNext.Click, Sub(s, e) GoToPage(_view.CurrentPage() + 1)
+                AddHandler .Navigation.GoLast.Click, Sub(s, e) GoToPage(_view.Pages.Count - 1)
+                AddHandler .Zoom.ZoomIn.Click, Sub(s, e) _view.Zoom = _view.Zoom * 1.25
+                AddHandler .Zoom.ZoomOut.Click, Sub(s, e) _view.Zoom = _view.Zoom / 1.25
+                AddHandler .Zoom.ZoomInTool.Click, Sub(s, e) _view.Zoom = _view.Zoom * 1.25
+                AddHandler .Zoom.ZoomOutTool.Click, Sub(s, e) _view.Zoom = _view.Zoom / 1.25
             End With
-            Controls.Add(_preview)
+            Controls.Add(_view)
             Controls.Add(_strip)
         End Sub
 
-        ''' <summary>The document shown; Print() on it prints straight to the printer.</summary>
+        ''' <summary>The document shown; its pages are laid out when it is set. Print() on it prints straight to the printer.</summary>
         Public Property Document() As PrintDocument
             Get
-                Return _preview.Document
+                Return _document
             End Get
             Set(ByVal value As PrintDocument)
-                _preview.Document = value
-                GoToPage(0)
-                _preview.InvalidatePreview()
+                _document = value
+                RenderPages()
             End Set
         End Property
+
+        ''' <summary>Lays the document out into page images.</summary>
+        Private Sub RenderPages()
+            _view.Pages = New List(Of Bitmap)
+            If TypeOf _document Is C1.C1Report.C1Report.ReportDocument Then
+                ' A report lays out its own pages, so no printer is needed.
+                _view.Pages = CType(_document, C1.C1Report.C1Report.ReportDocument).Report.RenderPageImages()
+            ElseIf _document IsNot Nothing Then
+                Dim ctl As New PageImageController()
+                Dim old As PrintController = _document.PrintController
+                _document.PrintController = ctl
+                Try
+                    _document.Print()
+                Finally
+                    _document.PrintController = old
+                End Try
+                _view.Pages = ctl.Pages
+            End If
+            _view.AutoScrollPosition = Point.Empty
+            _view.UpdateSize()
+            GoToPage(0)
+        End Sub
 
         Public ReadOnly Property PreviewPane() As C1PreviewPane
             Get
@@ -180,33 +293,24 @@ Namespace Global.C1.Win.C1Preview
         End Property
 
         Private Sub GoToPage(ByVal page As Integer)
-            ' The preview control keeps the page within the document's pages.
-            _preview.StartPage = Math.Max(0, page)
-            _toolBars.Navigation.LblPage.Text = "Trang " & (_preview.StartPage + 1).ToString()
-        End Sub
-
-        Private Sub SetZoom(ByVal z As Double)
-            _preview.AutoZoom = False
-            _preview.Zoom = Math.Max(0.1, Math.Min(5.0, z))
+            page = Math.Max(0, Math.Min(page, _view.Pages.Count - 1))
+            _view.AutoScrollPosition = New Point(-_view.AutoScrollPosition.X, _view.PageTop(page) - 8)
+            _view.Invalidate()
+            _toolBars.Navigation.LblPage.Text = "Trang " & (page + 1).ToString()
+            _toolBars.Navigation.LblOfPages.Text = "/ " & _view.Pages.Count.ToString()
         End Sub
 
         Private Sub Print_Click(ByVal sender As Object, ByVal e As EventArgs)
-            Dim doc As PrintDocument = _preview.Document
-            If doc Is Nothing Then Return
-            Using dlg As New PrintDialog()
-                dlg.Document = doc
-                dlg.UseEXDialog = True
-                If dlg.ShowDialog(Me) = DialogResult.OK Then doc.Print()
-            End Using
-        End Sub
-
-        Private Sub PageSetup_Click(ByVal sender As Object, ByVal e As EventArgs)
-            Dim doc As PrintDocument = _preview.Document
-            If doc Is Nothing Then Return
-            Using dlg As New PageSetupDialog()
-                dlg.Document = doc
-                If dlg.ShowDialog(Me) = DialogResult.OK Then _preview.InvalidatePreview()
-            End Using
+            If _document Is Nothing Then Return
+            Try
+                Using dlg As New PrintDialog()
+                    dlg.Document = _document
+                    dlg.UseEXDialog = True
+                    If dlg.ShowDialog(Me) = DialogResult.OK Then _document.Print()
+                End Using
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End Try
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

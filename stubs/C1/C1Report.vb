@@ -539,7 +539,9 @@ Namespace Global.C1.C1Report
                                 Case Else : sf.Alignment = StringAlignment.Near : sf.LineAlignment = StringAlignment.Near
                             End Select
                             If f.TextDirection = 90 OrElse f.TextDirection = 270 Then sf.FormatFlags = StringFormatFlags.DirectionVertical
-                            g.DrawString(text, fnt, Brushes.Black, r, sf)
+                            Dim tr As RectangleF = r
+                            If f.BorderStyle = BorderStyleEnum.Solid AndAlso tr.Width > 8 Then tr.Inflate(-3, 0)
+                            g.DrawString(text, fnt, Brushes.Black, tr, sf)
                         End Using
                     End If
                 End If
@@ -561,8 +563,36 @@ Namespace Global.C1.C1Report
         End Sub
 #End Region
 
+        ''' <summary>Pages of the report as images (one pixel per hundredth of an inch), without a printer.</summary>
+        Friend Function RenderPageImages() As List(Of Bitmap)
+            Dim w As Integer = 827, h As Integer = 1169
+            Select Case _layout.PaperSize
+                Case PaperKind.A3 : w = 1169 : h = 1654
+                Case PaperKind.A5 : w = 583 : h = 827
+            End Select
+            If _layout.Orientation = OrientationEnum.Landscape Then
+                Dim t As Integer = w : w = h : h = t
+            End If
+            Dim area As New RectangleF(CSng(_layout.MarginLeft / TwipsPerHundredth), CSng(_layout.MarginTop / TwipsPerHundredth), _
+                                       CSng(w - (_layout.MarginLeft + _layout.MarginRight) / TwipsPerHundredth), CSng(h - (_layout.MarginTop + _layout.MarginBottom) / TwipsPerHundredth))
+            Dim pages As List(Of List(Of DrawItem)) = BuildPages(area)
+            Dim result As New List(Of Bitmap)
+            For i As Integer = 0 To pages.Count - 1
+                Dim b As New Bitmap(w, h)
+                b.SetResolution(100, 100)
+                Using g As Graphics = Graphics.FromImage(b)
+                    g.Clear(Color.White)
+                    g.PageUnit = GraphicsUnit.Pixel
+                    g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+                    DrawPage(g, pages(i), i + 1, pages.Count)
+                End Using
+                result.Add(b)
+            Next
+            Return result
+        End Function
+
         ''' <summary>Prints the report: pages are laid out when printing starts.</summary>
-        Private Class ReportDocument
+        Friend Class ReportDocument
             Inherits PrintDocument
             Private ReadOnly _report As C1Report
             Private _pages As List(Of List(Of DrawItem))
@@ -571,6 +601,12 @@ Namespace Global.C1.C1Report
             Public Sub New(ByVal report As C1Report)
                 _report = report
             End Sub
+
+            Friend ReadOnly Property Report() As C1Report
+                Get
+                    Return _report
+                End Get
+            End Property
 
             Private Sub ApplyLayout(ByVal ps As PageSettings)
                 ps.Landscape = (_report.Layout.Orientation = OrientationEnum.Landscape)
