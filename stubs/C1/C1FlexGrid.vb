@@ -833,8 +833,25 @@ Namespace Global.C1.Win.C1FlexGrid
 #End Region
 
 #Region "Display"
+        Private _refreshPending As Boolean
+
+        ''' <summary>Marks the display out of date; it is brought up to date once, after the current code has run.</summary>
         Friend Sub RefreshView()
             If _grid Is Nothing OrElse _cols Is Nothing OrElse _rows Is Nothing Then Return
+            If _initializing > 0 OrElse _refreshing OrElse _refreshPending Then Return
+            If IsHandleCreated Then
+                _refreshPending = True
+                BeginInvoke(New MethodInvoker(AddressOf ApplyView))
+            End If
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            ApplyView()
+        End Sub
+
+        Private Sub ApplyView()
+            _refreshPending = False
             If _initializing > 0 OrElse _refreshing Then Return
             _refreshing = True
             Try
