@@ -143,9 +143,12 @@ Namespace Global.C1.C1Report
             Return False
         End Function
         ''' <summary>Adds a field to this section (positions and sizes in twips).</summary>
-        Public Function Add(ByVal name As String, ByVal text As String, ByVal left As Double, ByVal top As Double, ByVal width As Double, ByVal height As Double) As Field
+        Public Function Add(ByVal name As Object, ByVal text As Object, ByVal left As Double, ByVal top As Double, ByVal width As Double, ByVal height As Double) As Field
             Dim sec As Section = If(_section, _report.Sections(SectionTypeEnum.Detail))
-            Dim f As New Field With {.Name = If(name, ""), .Text = If(text, ""), .Left = left, .Top = top, .Width = width, .Height = height, .Section = sec}
+            ' Names and texts often come straight from data rows: an empty value gives "".
+            Dim f As New Field With {.Name = If(name Is Nothing OrElse name Is DBNull.Value, "", name.ToString()), _
+                                     .Text = If(text Is Nothing OrElse text Is DBNull.Value, "", text.ToString()), _
+                                     .Left = left, .Top = top, .Width = width, .Height = height, .Section = sec}
             sec.Fields.List.Add(f)
             Return f
         End Function
