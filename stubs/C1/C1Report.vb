@@ -11,8 +11,9 @@
 '     </Report>
 '   </Reports>
 ' DataSource.Recordset takes a DataTable or DataView; Document is a PrintDocument that lays out
-' the sections, printing the Detail section once per data row (calculated fields show the
-' column named by their text, expressions joined by &), so a preview control shows it and it prints.
+' the sections, printing the Detail section once per data row (a calculated field's text is an
+' expression: column names, "text" and numbers joined by & or +, IIF(column, a, b), Page, Pages,
+' and Sum(...) over all rows), so a preview control shows it and it prints.
 Option Strict Off
 
 Imports System.ComponentModel
@@ -413,48 +414,87 @@ Namespace Global.C1.C1Report
 
         Private Const TwipsPerHundredth As Double = 14.4
 
-        ''' <summary>Value of a calculated field for one data row: column names, "quoted text" and numbers joined by &amp; or +.</summary>
-        Friend Shared Function Evaluate(ByVal expr As String, ByVal record As Object, ByVal page As Integer, ByVal pages As Integer) As String
+        ''' <summary>
+        ''' Value of a calculated field for one data row: column names, "quoted text" and numbers joined
+        ''' by &amp; or +, IIF(column, a, b), Page and Pages; Sum(...) adds the value up over all rows.
+        ''' </summary>
+        Friend Shared Function Evaluate(ByVal expr As String, ByVal record As Object, ByVal rows As List(Of Object), ByVal page As Integer, ByVal pages As Integer) As String
             If String.IsNullOrEmpty(expr) Then Return ""
+            Dim t As String = expr.Trim()
+            If t.StartsWith("=") Then t = t.Substring(1).Trim()
+            If t.Length > 5 AndAlso t.StartsWith("Sum(", StringComparison.OrdinalIgnoreCase) AndAlso t.EndsWith(")") Then
+                Dim inner As String = t.Substring(4, t.Length - 5)
+                Dim total As Double = 0
+                For Each rec As Object In rows
+                    Dim d As Double
+                    If Double.TryParse(Convert.ToString(ValueOf(inner, rec, page, pages)), d) Then total += d
+                Next
+                Return total.ToString()
+            End If
+            Dim sb As New System.Text.StringBuilder()
+            For Each p As String In SplitTop(t, "&+")
+                Dim v As Object = ValueOf(p, record, page, pages)
+                If v Is Nothing OrElse v Is DBNull.Value Then
+                ElseIf TypeOf v Is Date AndAlso CDate(v).TimeOfDay = TimeSpan.Zero Then
+                    sb.Append(CDate(v).ToString("dd/MM/yyyy"))
+                Else
+                    sb.Append(v.ToString())
+                End If
+            Next
+            Return sb.ToString()
+        End Function
+
+        ''' <summary>Splits at the given characters where they are outside quotes and brackets.</summary>
+        Private Shared Function SplitTop(ByVal s As String, ByVal seps As String) As List(Of String)
             Dim parts As New List(Of String)
             Dim cur As New System.Text.StringBuilder()
             Dim inQuote As Boolean = False
-            For Each ch As Char In expr
+            Dim depth As Integer = 0
+            For Each ch As Char In s
                 If ch = """"c Then inQuote = Not inQuote
-                If Not inQuote AndAlso (ch = "&"c OrElse ch = "+"c) Then
+                If Not inQuote Then
+                    If ch = "("c Then depth += 1
+                    If ch = ")"c Then depth -= 1
+                End If
+                If Not inQuote AndAlso depth = 0 AndAlso seps.IndexOf(ch) >= 0 Then
                     parts.Add(cur.ToString()) : cur.Clear()
                 Else
                     cur.Append(ch)
                 End If
             Next
             parts.Add(cur.ToString())
-            Dim sb As New System.Text.StringBuilder()
-            For Each p As String In parts
-                Dim t As String = p.Trim()
-                If t.StartsWith("[") AndAlso t.EndsWith("]") Then t = t.Substring(1, t.Length - 2)
-                If t.Length >= 2 AndAlso t.StartsWith("""") AndAlso t.EndsWith("""") Then
-                    sb.Append(t.Substring(1, t.Length - 2))
-                ElseIf String.Equals(t, "Page", StringComparison.OrdinalIgnoreCase) Then
-                    sb.Append(page)
-                ElseIf String.Equals(t, "Pages", StringComparison.OrdinalIgnoreCase) Then
-                    sb.Append(pages)
-                Else
-                    Dim drv As DataRowView = TryCast(record, DataRowView)
-                    If drv IsNot Nothing AndAlso drv.Row.Table.Columns.Contains(t) Then
-                        Dim v As Object = drv(t)
-                        If v Is DBNull.Value OrElse v Is Nothing Then
-                        ElseIf TypeOf v Is Date AndAlso CDate(v).TimeOfDay = TimeSpan.Zero Then
-                            sb.Append(CDate(v).ToString("dd/MM/yyyy"))
-                        Else
-                            sb.Append(v.ToString())
-                        End If
-                    ElseIf Double.TryParse(t, Nothing) Then
-                        sb.Append(t)
+            Return parts
+        End Function
+
+        ''' <summary>One term: "text", a number, IIF(cond, a, b), Page, Pages or a column of the row.</summary>
+        Private Shared Function ValueOf(ByVal term As String, ByVal record As Object, ByVal page As Integer, ByVal pages As Integer) As Object
+            Dim t As String = term.Trim()
+            If t.StartsWith("[") AndAlso t.EndsWith("]") Then t = t.Substring(1, t.Length - 2)
+            If t.Length >= 2 AndAlso t.StartsWith("""") AndAlso t.EndsWith("""") Then Return t.Substring(1, t.Length - 2)
+            If t.StartsWith("IIF(", StringComparison.OrdinalIgnoreCase) AndAlso t.EndsWith(")") Then
+                Dim args As List(Of String) = SplitTop(t.Substring(4, t.Length - 5), ",")
+                If args.Count = 3 Then
+                    Dim c As Object = ValueOf(args(0), record, page, pages)
+                    Dim truth As Boolean
+                    If c Is Nothing OrElse c Is DBNull.Value Then
+                        truth = False
+                    ElseIf TypeOf c Is Boolean Then
+                        truth = CBool(c)
+                    Else
+                        Dim d As Double
+                        truth = If(Double.TryParse(c.ToString(), d), d <> 0, c.ToString() <> "")
                     End If
-                    ' A name with no column (or no data row) prints as nothing.
+                    Return ValueOf(If(truth, args(1), args(2)), record, page, pages)
                 End If
-            Next
-            Return sb.ToString()
+            End If
+            If String.Equals(t, "Page", StringComparison.OrdinalIgnoreCase) Then Return page
+            If String.Equals(t, "Pages", StringComparison.OrdinalIgnoreCase) Then Return pages
+            Dim drv As DataRowView = TryCast(record, DataRowView)
+            If drv IsNot Nothing AndAlso drv.Row.Table.Columns.Contains(t) Then Return drv(t)
+            Dim n As Double
+            If Double.TryParse(t, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, n) Then Return t
+            ' A name with no column (or no data row) prints as nothing.
+            Return Nothing
         End Function
 
         Private Shared Sub AddBand(ByVal page As List(Of DrawItem), ByVal sec As Section, ByVal x0 As Single, ByVal y As Single, ByVal record As Object)
@@ -512,6 +552,7 @@ Namespace Global.C1.C1Report
 
         ''' <summary>Draws one page of items.</summary>
         Friend Sub DrawPage(ByVal g As Graphics, ByVal items As List(Of DrawItem), ByVal pageNo As Integer, ByVal pageCount As Integer)
+            Dim allRows As List(Of Object) = _dataSource.Rows()
             For Each it As DrawItem In items
                 Dim f As Field = it.Field
                 Dim r As RectangleF = it.Rect
@@ -532,7 +573,7 @@ Namespace Global.C1.C1Report
                 If f.Subreport IsNot Nothing Then
                     DrawSubreport(g, f.Subreport, r)
                 Else
-                    Dim text As String = If(f.Calculated, Evaluate(f.Text, it.Record, pageNo, pageCount), f.Text)
+                    Dim text As String = If(f.Calculated, Evaluate(f.Text, it.Record, allRows, pageNo, pageCount), f.Text)
                     If Not String.IsNullOrEmpty(text) Then
                         Using fnt As Font = f.Font.ToFont(), sf As New StringFormat()
                             Select Case f.Align
