@@ -749,27 +749,28 @@ Namespace Global.C1.Win.C1FlexGrid
         Public Function GetMergedRange(ByVal row As Integer, ByVal col As Integer) As CellRange
             Dim one As New CellRange(row, col, row, col)
             If row < 0 OrElse col < 0 OrElse row >= _rows.Count OrElse col >= _cols.Count Then Return one
-            If Not CanMerge(row, col) Then Return one
+            If Not CanMerge(row, col) OrElse Not _cols(col).Visible OrElse Not _rows(row).Visible Then Return one
+            ' Blocks are made of shown cells only, so a hidden column or row ends a block.
             Dim text As String = CellText(row, col)
             If text = "" Then Return one
             Dim fixedRow As Boolean = row < _rows.Fixed
             Dim fixedCol As Boolean = col < _cols.Fixed
             If _rows(row).AllowMerging Then
                 Dim c1 As Integer = col, c2 As Integer = col
-                While c1 - 1 >= 0 AndAlso (c1 - 1 < _cols.Fixed) = fixedCol AndAlso CanMerge(row, c1 - 1) AndAlso CellText(row, c1 - 1) = text
+                While c1 - 1 >= 0 AndAlso _cols(c1 - 1).Visible AndAlso (c1 - 1 < _cols.Fixed) = fixedCol AndAlso CanMerge(row, c1 - 1) AndAlso CellText(row, c1 - 1) = text
                     c1 -= 1
                 End While
-                While c2 + 1 < _cols.Count AndAlso (c2 + 1 < _cols.Fixed) = fixedCol AndAlso CanMerge(row, c2 + 1) AndAlso CellText(row, c2 + 1) = text
+                While c2 + 1 < _cols.Count AndAlso _cols(c2 + 1).Visible AndAlso (c2 + 1 < _cols.Fixed) = fixedCol AndAlso CanMerge(row, c2 + 1) AndAlso CellText(row, c2 + 1) = text
                     c2 += 1
                 End While
                 If c2 > c1 Then Return New CellRange(row, c1, row, c2)
             End If
             If _cols(col).AllowMerging Then
                 Dim r1 As Integer = row, r2 As Integer = row
-                While r1 - 1 >= 0 AndAlso (r1 - 1 < _rows.Fixed) = fixedRow AndAlso CanMerge(r1 - 1, col) AndAlso CellText(r1 - 1, col) = text
+                While r1 - 1 >= 0 AndAlso _rows(r1 - 1).Visible AndAlso (r1 - 1 < _rows.Fixed) = fixedRow AndAlso CanMerge(r1 - 1, col) AndAlso CellText(r1 - 1, col) = text
                     r1 -= 1
                 End While
-                While r2 + 1 < _rows.Count AndAlso (r2 + 1 < _rows.Fixed) = fixedRow AndAlso CanMerge(r2 + 1, col) AndAlso CellText(r2 + 1, col) = text
+                While r2 + 1 < _rows.Count AndAlso _rows(r2 + 1).Visible AndAlso (r2 + 1 < _rows.Fixed) = fixedRow AndAlso CanMerge(r2 + 1, col) AndAlso CellText(r2 + 1, col) = text
                     r2 += 1
                 End While
                 If r2 > r1 Then Return New CellRange(r1, col, r2, col)
