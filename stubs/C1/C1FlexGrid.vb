@@ -21,24 +21,14 @@ Namespace Global.C1.Win.C1FlexGrid
 
     Public Enum AllowFreezingEnum
         None = 0
-        Columns = 1
-        Rows = 2
         Both = 3
     End Enum
 
     Public Enum TextAlignEnum
-        LeftTop = 0
         LeftCenter = 1
-        LeftBottom = 2
-        CenterTop = 3
         CenterCenter = 4
-        CenterBottom = 5
-        RightTop = 6
-        RightCenter = 7
-        RightBottom = 8
-        GeneralTop = 9
+        ''' <summary>Default: numbers to the right, text to the left.</summary>
         GeneralCenter = 10
-        GeneralBottom = 11
     End Enum
 
     ''' <summary>
@@ -65,15 +55,12 @@ Namespace Global.C1.Win.C1FlexGrid
     End Enum
 
     Public Enum FileFormatEnum
-        TextComma = 0
-        TextTab = 1
         Excel = 4
     End Enum
 
     <Flags()> _
     Public Enum FileFlags
         None = 0
-        IncludeFixedCells = 1
     End Enum
 
     ''' <summary>A rectangle of cells, as reported by GetMergedRange.</summary>
@@ -433,18 +420,10 @@ Namespace Global.C1.Win.C1FlexGrid
         End Property
         Public Shadows Property BorderStyle() As Util.BaseControls.BorderStyleEnum
             Get
-                Select Case _grid.BorderStyle
-                    Case Windows.Forms.BorderStyle.None : Return Util.BaseControls.BorderStyleEnum.None
-                    Case Windows.Forms.BorderStyle.FixedSingle : Return Util.BaseControls.BorderStyleEnum.FixedSingle
-                    Case Else : Return Util.BaseControls.BorderStyleEnum.Light3D
-                End Select
+                Return If(_grid.BorderStyle = Windows.Forms.BorderStyle.None, Util.BaseControls.BorderStyleEnum.None, Util.BaseControls.BorderStyleEnum.Light3D)
             End Get
             Set(ByVal value As Util.BaseControls.BorderStyleEnum)
-                Select Case value
-                    Case Util.BaseControls.BorderStyleEnum.None : _grid.BorderStyle = Windows.Forms.BorderStyle.None
-                    Case Util.BaseControls.BorderStyleEnum.FixedSingle : _grid.BorderStyle = Windows.Forms.BorderStyle.FixedSingle
-                    Case Else : _grid.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
-                End Select
+                _grid.BorderStyle = If(value = Util.BaseControls.BorderStyleEnum.None, Windows.Forms.BorderStyle.None, Windows.Forms.BorderStyle.Fixed3D)
             End Set
         End Property
         Public Property DropMode As DropModeEnum = DropModeEnum.None
@@ -922,18 +901,13 @@ Namespace Global.C1.Win.C1FlexGrid
         Private Shared Function ToFormat(ByVal a As TextAlignEnum, ByVal value As Object) As StringFormat
             Dim sf As New StringFormat()
             sf.Trimming = StringTrimming.EllipsisCharacter
+            sf.LineAlignment = StringAlignment.Center
             Select Case a
-                Case TextAlignEnum.LeftTop, TextAlignEnum.LeftCenter, TextAlignEnum.LeftBottom : sf.Alignment = StringAlignment.Near
-                Case TextAlignEnum.CenterTop, TextAlignEnum.CenterCenter, TextAlignEnum.CenterBottom : sf.Alignment = StringAlignment.Center
-                Case TextAlignEnum.RightTop, TextAlignEnum.RightCenter, TextAlignEnum.RightBottom : sf.Alignment = StringAlignment.Far
+                Case TextAlignEnum.LeftCenter : sf.Alignment = StringAlignment.Near
+                Case TextAlignEnum.CenterCenter : sf.Alignment = StringAlignment.Center
                 Case Else
                     ' General: numbers to the right, text to the left.
                     sf.Alignment = If(value IsNot Nothing AndAlso (TypeOf value Is Integer OrElse TypeOf value Is Double OrElse TypeOf value Is Decimal OrElse TypeOf value Is Long OrElse TypeOf value Is Single), StringAlignment.Far, StringAlignment.Near)
-            End Select
-            Select Case a
-                Case TextAlignEnum.LeftTop, TextAlignEnum.CenterTop, TextAlignEnum.RightTop, TextAlignEnum.GeneralTop : sf.LineAlignment = StringAlignment.Near
-                Case TextAlignEnum.LeftBottom, TextAlignEnum.CenterBottom, TextAlignEnum.RightBottom, TextAlignEnum.GeneralBottom : sf.LineAlignment = StringAlignment.Far
-                Case Else : sf.LineAlignment = StringAlignment.Center
             End Select
             Return sf
         End Function
@@ -993,7 +967,6 @@ End Namespace
 Namespace Global.C1.Win.C1FlexGrid.Util.BaseControls
     Public Enum BorderStyleEnum
         None = 0
-        FixedSingle = 1
         Light3D = 2
     End Enum
 End Namespace

@@ -33,7 +33,6 @@ Namespace Global.C1.C1Report
 
     Public Enum FieldAlignEnum
         LeftTop = 0
-        LeftMiddle = 3
         CenterMiddle = 4
         CenterCenter = 5
         RightMiddle = 6
@@ -53,7 +52,6 @@ Namespace Global.C1.C1Report
     End Enum
 
     Public Enum OrientationEnum
-        [Auto] = 0
         Portrait = 1
         Landscape = 2
     End Enum
@@ -579,7 +577,6 @@ Namespace Global.C1.C1Report
                             Select Case f.Align
                                 Case FieldAlignEnum.CenterMiddle, FieldAlignEnum.CenterCenter : sf.Alignment = StringAlignment.Center : sf.LineAlignment = StringAlignment.Center
                                 Case FieldAlignEnum.RightMiddle : sf.Alignment = StringAlignment.Far : sf.LineAlignment = StringAlignment.Center
-                                Case FieldAlignEnum.LeftMiddle : sf.Alignment = StringAlignment.Near : sf.LineAlignment = StringAlignment.Center
                                 Case Else : sf.Alignment = StringAlignment.Near : sf.LineAlignment = StringAlignment.Near
                             End Select
                             If f.TextDirection = 90 OrElse f.TextDirection = 270 Then sf.FormatFlags = StringFormatFlags.DirectionVertical
