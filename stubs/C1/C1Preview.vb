@@ -146,17 +146,44 @@ Namespace Global.C1.Win.C1Preview
         End Sub
     End Class
 
-    ''' <summary>Shows page images one under the other, scaled by Zoom.</summary>
+    ''' <summary>Shows pages one under the other, scaled by Zoom; a page is drawn when it comes into view.</summary>
     Friend Class PagesView
         Inherits ScrollableControl
-        Public Pages As New List(Of Bitmap)
+        Private _count As Integer
+        Private _pageSize As Size
+        Private _render As Func(Of Integer, Bitmap)
+        Private ReadOnly _cache As New Dictionary(Of Integer, Bitmap)
+        Private ReadOnly _order As New List(Of Integer)
         Private _zoom As Double = 1.0
         Private Const Gap As Integer = 16
+        Private Const CacheSize As Integer = 8
         Public Sub New()
             AutoScroll = True
             BackColor = Color.DimGray
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.UserPaint Or ControlStyles.ResizeRedraw, True)
         End Sub
+        Public ReadOnly Property PageCount() As Integer
+            Get
+                Return _count
+            End Get
+        End Property
+        Public Sub SetPages(ByVal count As Integer, ByVal pageSize As Size, ByVal render As Func(Of Integer, Bitmap))
+            For Each b As Bitmap In _cache.Values : b.Dispose() : Next
+            _cache.Clear() : _order.Clear()
+            _count = count : _pageSize = pageSize : _render = render
+            AutoScrollPosition = Point.Empty
+            UpdateSize()
+        End Sub
+        Private Function GetPage(ByVal i As Integer) As Bitmap
+            Dim b As Bitmap = Nothing
+            If _cache.TryGetValue(i, b) Then Return b
+            b = _render(i)
+            _cache(i) = b : _order.Add(i)
+            If _order.Count > CacheSize Then
+                _cache(_order(0)).Dispose() : _cache.Remove(_order(0)) : _order.RemoveAt(0)
+            End If
+            Return b
+        End Function
         Public Property Zoom() As Double
             Get
                 Return _zoom
@@ -166,28 +193,17 @@ Namespace Global.C1.Win.C1Preview
                 UpdateSize()
             End Set
         End Property
-        Public Sub UpdateSize()
-            Dim w As Integer = 0, h As Integer = Gap
-            For Each b As Bitmap In Pages
-                w = Math.Max(w, CInt(b.Width * _zoom) + 2 * Gap)
-                h += CInt(b.Height * _zoom) + Gap
-            Next
-            AutoScrollMinSize = New Size(w, h)
+        Private Sub UpdateSize()
+            AutoScrollMinSize = New Size(CInt(_pageSize.Width * _zoom) + 2 * Gap, Gap + _count * (CInt(_pageSize.Height * _zoom) + Gap))
             Invalidate()
         End Sub
         Public Function PageTop(ByVal index As Integer) As Integer
-            Dim y As Integer = Gap
-            For i As Integer = 0 To Math.Min(index, Pages.Count) - 1
-                y += CInt(Pages(i).Height * _zoom) + Gap
-            Next
-            Return y
+            Return Gap + Math.Max(0, index) * (CInt(_pageSize.Height * _zoom) + Gap)
         End Function
         Public Function CurrentPage() As Integer
-            Dim top As Integer = -AutoScrollPosition.Y
-            For i As Integer = Pages.Count - 1 To 0 Step -1
-                If PageTop(i) <= top + Gap Then Return i
-            Next
-            Return 0
+            Dim stepH As Integer = CInt(_pageSize.Height * _zoom) + Gap
+            If stepH <= 0 OrElse _count = 0 Then Return 0
+            Return Math.Min(_count - 1, Math.Max(0, (-AutoScrollPosition.Y + Gap) \ stepH))
         End Function
         Protected Overrides Sub OnScroll(ByVal se As ScrollEventArgs)
             MyBase.OnScroll(se)
@@ -195,16 +211,15 @@ Namespace Global.C1.Win.C1Preview
         End Sub
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
-            Dim y As Integer = Gap + AutoScrollPosition.Y
-            For Each b As Bitmap In Pages
-                Dim w As Integer = CInt(b.Width * _zoom), h As Integer = CInt(b.Height * _zoom)
-                Dim x As Integer = Math.Max(Gap, (ClientSize.Width - w) \ 2) + AutoScrollPosition.X
+            Dim w As Integer = CInt(_pageSize.Width * _zoom), h As Integer = CInt(_pageSize.Height * _zoom)
+            Dim x As Integer = Math.Max(Gap, (ClientSize.Width - w) \ 2) + AutoScrollPosition.X
+            For i As Integer = 0 To _count - 1
+                Dim y As Integer = PageTop(i) + AutoScrollPosition.Y
                 If y + h >= 0 AndAlso y <= ClientSize.Height Then
                     e.Graphics.FillRectangle(Brushes.Black, x + 3, y + 3, w, h)
                     e.Graphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-                    e.Graphics.DrawImage(b, New Rectangle(x, y, w, h))
+                    e.Graphics.DrawImage(GetPage(i), New Rectangle(x, y, w, h))
                 End If
-                y += h + Gap
             Next
         End Sub
     End Class
@@ -235,7 +250,7 @@ Namespace Global.C1.Win.C1Preview
                 AddHandler .Navigation.GoFirst.Click, Sub(s, e) GoToPage(0)
                 AddHandler .Navigation.GoPrev.Click, Sub(s, e) GoToPage(_view.CurrentPage() - 1)
                 AddHandler .Navigation.GoNext.Click, Sub(s, e) GoToPage(_view.CurrentPage() + 1)
-                AddHandler .Navigation.GoLast.Click, Sub(s, e) GoToPage(_view.Pages.Count - 1)
+                AddHandler .Navigation.GoLast.Click, Sub(s, e) GoToPage(_view.PageCount - 1)
                 AddHandler .Zoom.ZoomIn.Click, Sub(s, e) _view.Zoom = _view.Zoom * 1.25
                 AddHandler .Zoom.ZoomOut.Click, Sub(s, e) _view.Zoom = _view.Zoom / 1.25
                 AddHandler .Zoom.ZoomInTool.Click, Sub(s, e) _view.Zoom = _view.Zoom * 1.25
@@ -258,10 +273,10 @@ Namespace Global.C1.Win.C1Preview
 
         ''' <summary>Lays the document out into page images.</summary>
         Private Sub RenderPages()
-            _view.Pages = New List(Of Bitmap)
             If TypeOf _document Is C1.C1Report.C1Report.ReportDocument Then
                 ' A report lays out its own pages, so no printer is needed.
-                _view.Pages = CType(_document, C1.C1Report.C1Report.ReportDocument).Report.RenderPageImages()
+                Dim pp As C1.C1Report.C1Report.PreviewPages = CType(_document, C1.C1Report.C1Report.ReportDocument).Report.PreparePreview()
+                _view.SetPages(pp.Count, pp.Size, pp.Render)
             ElseIf _document IsNot Nothing Then
                 Dim ctl As New PageImageController()
                 Dim old As PrintController = _document.PrintController
@@ -271,10 +286,11 @@ Namespace Global.C1.Win.C1Preview
                 Finally
                     _document.PrintController = old
                 End Try
-                _view.Pages = ctl.Pages
+                Dim images As List(Of Bitmap) = ctl.Pages
+                _view.SetPages(images.Count, If(images.Count > 0, images(0).Size, Size.Empty), Function(i) CType(images(i).Clone(), Bitmap))
+            Else
+                _view.SetPages(0, Size.Empty, Nothing)
             End If
-            _view.AutoScrollPosition = Point.Empty
-            _view.UpdateSize()
             GoToPage(0)
         End Sub
 
@@ -293,11 +309,11 @@ Namespace Global.C1.Win.C1Preview
         End Property
 
         Private Sub GoToPage(ByVal page As Integer)
-            page = Math.Max(0, Math.Min(page, _view.Pages.Count - 1))
+            page = Math.Max(0, Math.Min(page, _view.PageCount - 1))
             _view.AutoScrollPosition = New Point(-_view.AutoScrollPosition.X, _view.PageTop(page) - 8)
             _view.Invalidate()
             _toolBars.Navigation.LblPage.Text = "Trang " & (page + 1).ToString()
-            _toolBars.Navigation.LblOfPages.Text = "/ " & _view.Pages.Count.ToString()
+            _toolBars.Navigation.LblOfPages.Text = "/ " & _view.PageCount.ToString()
         End Sub
 
         Private Sub Print_Click(ByVal sender As Object, ByVal e As EventArgs)

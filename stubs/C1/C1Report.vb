@@ -604,8 +604,15 @@ Namespace Global.C1.C1Report
         End Sub
 #End Region
 
-        ''' <summary>Pages of the report as images (one pixel per hundredth of an inch), without a printer.</summary>
-        Friend Function RenderPageImages() As List(Of Bitmap)
+        ''' <summary>The report's pages for a preview: laid out once, each page drawn when it is shown.</summary>
+        Friend Class PreviewPages
+            Public Count As Integer
+            Public Size As Size
+            Public Render As Func(Of Integer, Bitmap)
+        End Class
+
+        ''' <summary>Lays the report out on its paper (one pixel per hundredth of an inch), without a printer.</summary>
+        Friend Function PreparePreview() As PreviewPages
             Dim w As Integer = 827, h As Integer = 1169
             Select Case _layout.PaperSize
                 Case PaperKind.A3 : w = 1169 : h = 1654
@@ -617,19 +624,19 @@ Namespace Global.C1.C1Report
             Dim area As New RectangleF(CSng(_layout.MarginLeft / TwipsPerHundredth), CSng(_layout.MarginTop / TwipsPerHundredth), _
                                        CSng(w - (_layout.MarginLeft + _layout.MarginRight) / TwipsPerHundredth), CSng(h - (_layout.MarginTop + _layout.MarginBottom) / TwipsPerHundredth))
             Dim pages As List(Of List(Of DrawItem)) = BuildPages(area)
-            Dim result As New List(Of Bitmap)
-            For i As Integer = 0 To pages.Count - 1
-                Dim b As New Bitmap(w, h)
-                b.SetResolution(100, 100)
-                Using g As Graphics = Graphics.FromImage(b)
-                    g.Clear(Color.White)
-                    g.PageUnit = GraphicsUnit.Pixel
-                    g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
-                    DrawPage(g, pages(i), i + 1, pages.Count)
-                End Using
-                result.Add(b)
-            Next
-            Return result
+            Dim pw As Integer = w, ph As Integer = h
+            Return New PreviewPages With {.Count = pages.Count, .Size = New Size(w, h), .Render = _
+                Function(i As Integer) As Bitmap
+                    Dim b As New Bitmap(pw, ph)
+                    b.SetResolution(100, 100)
+                    Using g As Graphics = Graphics.FromImage(b)
+                        g.Clear(Color.White)
+                        g.PageUnit = GraphicsUnit.Pixel
+                        g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+                        DrawPage(g, pages(i), i + 1, pages.Count)
+                    End Using
+                    Return b
+                End Function}
         End Function
 
         ''' <summary>Prints the report: pages are laid out when printing starts.</summary>
