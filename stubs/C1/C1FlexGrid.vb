@@ -21,24 +21,14 @@ Namespace Global.C1.Win.C1FlexGrid
 
     Public Enum AllowFreezingEnum
         None = 0
-        Columns = 1
-        Rows = 2
         Both = 3
     End Enum
 
     Public Enum TextAlignEnum
-        LeftTop = 0
         LeftCenter = 1
-        LeftBottom = 2
-        CenterTop = 3
         CenterCenter = 4
-        CenterBottom = 5
-        RightTop = 6
-        RightCenter = 7
-        RightBottom = 8
-        GeneralTop = 9
+        ''' <summary>Default: numbers to the right, text to the left.</summary>
         GeneralCenter = 10
-        GeneralBottom = 11
     End Enum
 
     ''' <summary>
@@ -65,15 +55,12 @@ Namespace Global.C1.Win.C1FlexGrid
     End Enum
 
     Public Enum FileFormatEnum
-        TextComma = 0
-        TextTab = 1
         Excel = 4
     End Enum
 
     <Flags()> _
     Public Enum FileFlags
         None = 0
-        IncludeFixedCells = 1
     End Enum
 
     ''' <summary>A rectangle of cells, as reported by GetMergedRange.</summary>
@@ -433,18 +420,10 @@ Namespace Global.C1.Win.C1FlexGrid
         End Property
         Public Shadows Property BorderStyle() As Util.BaseControls.BorderStyleEnum
             Get
-                Select Case _grid.BorderStyle
-                    Case Windows.Forms.BorderStyle.None : Return Util.BaseControls.BorderStyleEnum.None
-                    Case Windows.Forms.BorderStyle.FixedSingle : Return Util.BaseControls.BorderStyleEnum.FixedSingle
-                    Case Else : Return Util.BaseControls.BorderStyleEnum.Light3D
-                End Select
+                Return If(_grid.BorderStyle = Windows.Forms.BorderStyle.None, Util.BaseControls.BorderStyleEnum.None, Util.BaseControls.BorderStyleEnum.Light3D)
             End Get
             Set(ByVal value As Util.BaseControls.BorderStyleEnum)
-                Select Case value
-                    Case Util.BaseControls.BorderStyleEnum.None : _grid.BorderStyle = Windows.Forms.BorderStyle.None
-                    Case Util.BaseControls.BorderStyleEnum.FixedSingle : _grid.BorderStyle = Windows.Forms.BorderStyle.FixedSingle
-                    Case Else : _grid.BorderStyle = Windows.Forms.BorderStyle.Fixed3D
-                End Select
+                _grid.BorderStyle = If(value = Util.BaseControls.BorderStyleEnum.None, Windows.Forms.BorderStyle.None, Windows.Forms.BorderStyle.Fixed3D)
             End Set
         End Property
         Public Property DropMode As DropModeEnum = DropModeEnum.None
@@ -594,6 +573,12 @@ Namespace Global.C1.Win.C1FlexGrid
                 ' Bound: header rows are added or taken away above the data rows.
                 If newFixed > oldFixed Then
                     InsertRows(oldFixed, newFixed - oldFixed)
+                    If oldFixed = 0 Then
+                        ' The first header row shows the column names.
+                        For c As Integer = 0 To _cols.Count - 1
+                            If _cols(c).DataColumn IsNot Nothing Then _cells(0)(c) = _cols(c).DataColumn.ColumnName
+                        Next
+                    End If
                 ElseIf newFixed < oldFixed Then
                     For k As Integer = 1 To oldFixed - newFixed
                         _rows.List.RemoveAt(newFixed)
@@ -743,27 +728,28 @@ Namespace Global.C1.Win.C1FlexGrid
         Public Function GetMergedRange(ByVal row As Integer, ByVal col As Integer) As CellRange
             Dim one As New CellRange(row, col, row, col)
             If row < 0 OrElse col < 0 OrElse row >= _rows.Count OrElse col >= _cols.Count Then Return one
-            If Not CanMerge(row, col) Then Return one
+            If Not CanMerge(row, col) OrElse Not _cols(col).Visible OrElse Not _rows(row).Visible Then Return one
+            ' Blocks are made of shown cells only, so a hidden column or row ends a block.
             Dim text As String = CellText(row, col)
             If text = "" Then Return one
             Dim fixedRow As Boolean = row < _rows.Fixed
             Dim fixedCol As Boolean = col < _cols.Fixed
             If _rows(row).AllowMerging Then
                 Dim c1 As Integer = col, c2 As Integer = col
-                While c1 - 1 >= 0 AndAlso (c1 - 1 < _cols.Fixed) = fixedCol AndAlso CanMerge(row, c1 - 1) AndAlso CellText(row, c1 - 1) = text
+                While c1 - 1 >= 0 AndAlso _cols(c1 - 1).Visible AndAlso (c1 - 1 < _cols.Fixed) = fixedCol AndAlso CanMerge(row, c1 - 1) AndAlso CellText(row, c1 - 1) = text
                     c1 -= 1
                 End While
-                While c2 + 1 < _cols.Count AndAlso (c2 + 1 < _cols.Fixed) = fixedCol AndAlso CanMerge(row, c2 + 1) AndAlso CellText(row, c2 + 1) = text
+                While c2 + 1 < _cols.Count AndAlso _cols(c2 + 1).Visible AndAlso (c2 + 1 < _cols.Fixed) = fixedCol AndAlso CanMerge(row, c2 + 1) AndAlso CellText(row, c2 + 1) = text
                     c2 += 1
                 End While
                 If c2 > c1 Then Return New CellRange(row, c1, row, c2)
             End If
             If _cols(col).AllowMerging Then
                 Dim r1 As Integer = row, r2 As Integer = row
-                While r1 - 1 >= 0 AndAlso (r1 - 1 < _rows.Fixed) = fixedRow AndAlso CanMerge(r1 - 1, col) AndAlso CellText(r1 - 1, col) = text
+                While r1 - 1 >= 0 AndAlso _rows(r1 - 1).Visible AndAlso (r1 - 1 < _rows.Fixed) = fixedRow AndAlso CanMerge(r1 - 1, col) AndAlso CellText(r1 - 1, col) = text
                     r1 -= 1
                 End While
-                While r2 + 1 < _rows.Count AndAlso (r2 + 1 < _rows.Fixed) = fixedRow AndAlso CanMerge(r2 + 1, col) AndAlso CellText(r2 + 1, col) = text
+                While r2 + 1 < _rows.Count AndAlso _rows(r2 + 1).Visible AndAlso (r2 + 1 < _rows.Fixed) = fixedRow AndAlso CanMerge(r2 + 1, col) AndAlso CellText(r2 + 1, col) = text
                     r2 += 1
                 End While
                 If r2 > r1 Then Return New CellRange(r1, col, r2, col)
@@ -827,8 +813,25 @@ Namespace Global.C1.Win.C1FlexGrid
 #End Region
 
 #Region "Display"
+        Private _refreshPending As Boolean
+
+        ''' <summary>Marks the display out of date; it is brought up to date once, after the current code has run.</summary>
         Friend Sub RefreshView()
             If _grid Is Nothing OrElse _cols Is Nothing OrElse _rows Is Nothing Then Return
+            If _initializing > 0 OrElse _refreshing OrElse _refreshPending Then Return
+            If IsHandleCreated Then
+                _refreshPending = True
+                BeginInvoke(New MethodInvoker(AddressOf ApplyView))
+            End If
+        End Sub
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            ApplyView()
+        End Sub
+
+        Private Sub ApplyView()
+            _refreshPending = False
             If _initializing > 0 OrElse _refreshing Then Return
             _refreshing = True
             Try
@@ -898,18 +901,13 @@ Namespace Global.C1.Win.C1FlexGrid
         Private Shared Function ToFormat(ByVal a As TextAlignEnum, ByVal value As Object) As StringFormat
             Dim sf As New StringFormat()
             sf.Trimming = StringTrimming.EllipsisCharacter
+            sf.LineAlignment = StringAlignment.Center
             Select Case a
-                Case TextAlignEnum.LeftTop, TextAlignEnum.LeftCenter, TextAlignEnum.LeftBottom : sf.Alignment = StringAlignment.Near
-                Case TextAlignEnum.CenterTop, TextAlignEnum.CenterCenter, TextAlignEnum.CenterBottom : sf.Alignment = StringAlignment.Center
-                Case TextAlignEnum.RightTop, TextAlignEnum.RightCenter, TextAlignEnum.RightBottom : sf.Alignment = StringAlignment.Far
+                Case TextAlignEnum.LeftCenter : sf.Alignment = StringAlignment.Near
+                Case TextAlignEnum.CenterCenter : sf.Alignment = StringAlignment.Center
                 Case Else
                     ' General: numbers to the right, text to the left.
                     sf.Alignment = If(value IsNot Nothing AndAlso (TypeOf value Is Integer OrElse TypeOf value Is Double OrElse TypeOf value Is Decimal OrElse TypeOf value Is Long OrElse TypeOf value Is Single), StringAlignment.Far, StringAlignment.Near)
-            End Select
-            Select Case a
-                Case TextAlignEnum.LeftTop, TextAlignEnum.CenterTop, TextAlignEnum.RightTop, TextAlignEnum.GeneralTop : sf.LineAlignment = StringAlignment.Near
-                Case TextAlignEnum.LeftBottom, TextAlignEnum.CenterBottom, TextAlignEnum.RightBottom, TextAlignEnum.GeneralBottom : sf.LineAlignment = StringAlignment.Far
-                Case Else : sf.LineAlignment = StringAlignment.Center
             End Select
             Return sf
         End Function
@@ -969,7 +967,6 @@ End Namespace
 Namespace Global.C1.Win.C1FlexGrid.Util.BaseControls
     Public Enum BorderStyleEnum
         None = 0
-        FixedSingle = 1
         Light3D = 2
     End Enum
 End Namespace
