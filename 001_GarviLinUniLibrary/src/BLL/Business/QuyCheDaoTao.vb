@@ -1,0 +1,47 @@
+Namespace Global.GarviLin.BLL.Business
+    ''' <summary>Quy chế đào tạo của một hệ và các tham số quy chế (xét học bổng, làm tròn, quy đổi điểm rèn luyện...).</summary>
+    Public Class QuyCheDaoTao
+        Public Property ID_he As Integer
+        Public Property Quy_che As Integer
+        Public Property ThangDiem_XetHocBong As Integer
+        Public Property Xet_theo_nam As Integer
+        Public Property Thu_giay_to_nhap_hoc_theo_khoa As Integer
+        Public Property Diem_hoc_phan_dat_xethocbong As Double
+        Public Property Diem_thi_dat_xethocbong As Double
+        Public Property Diem_kiem_tra_dat_xethocbong As Double
+        Public Property Kiem_tra_diem_thi_duoi5 As Integer
+        Public Property Uu_tien_diem_hoc_tap As Integer = 1
+        Public Property DiemRenluyen_QuyDoi As Double
+        Public Property TBCMR_XetHocBong As Integer
+        Public Property TBCMH_Dat_XetHocBong As Double
+        Public Property TBCHT_lam_tron As Integer
+        Public Property Diem_RL_QD_LamTron As Integer
+        Public Property Muc_xu_ly_ky_luat As Double
+        Public Property TBCRL_lam_tron As Integer
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal ID_he As Integer)
+            Me.ID_he = ID_he
+        End Sub
+
+        ''' <summary>Mã quy chế của hệ ID_he.</summary>
+        Public Function Load_QuyChe(ByVal ID_he As Integer) As Integer
+            Throw New NotImplementedException()
+        End Function
+
+        ''' <summary>Mã quy chế đang dùng ("25", "43"...).</summary>
+        Public Function Check_QuyChe() As String
+            Throw New NotImplementedException()
+        End Function
+
+        Public Function Load_DanhSach_BangQC() As DataTable
+            Throw New NotImplementedException()
+        End Function
+
+        Public Sub Update_ThamSoQuyChe(ByVal ID_tham_so_qc As Integer, ByVal Gia_tri As Double, ByVal Active As Boolean, ByVal UserName As String)
+            Throw New NotImplementedException()
+        End Sub
+    End Class
+End Namespace
