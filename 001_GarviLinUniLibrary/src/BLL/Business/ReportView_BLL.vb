@@ -1,18 +1,29 @@
+Imports GarviLin.Machine
+
 Namespace Global.GarviLin.BLL.Business
-    ''' <summary>Mẫu báo cáo (tệp XML của C1Report) lưu theo tên báo cáo.</summary>
+    ''' <summary>Mẫu báo cáo (nội dung XML của C1Report) lưu theo tên báo cáo, bảng ReportView.</summary>
     Public Class ReportView_BLL
 
         Public Sub New()
         End Sub
 
-        ''' <summary>Nội dung XML của mẫu báo cáo ReportName; chuỗi rỗng nếu chưa có.</summary>
+        ''' <summary>Nội dung XML của mẫu báo cáo ReportName; chuỗi rỗng nếu chưa có mẫu.</summary>
         Public Function LoadReportNote(ByVal ReportName As String) As String
-            Throw New NotImplementedException()
+            Dim obj As Object = UDB.ExecuteScalar("SELECT ReportNote FROM ReportView WHERE ReportName=@ReportName", "@ReportName", ReportName)
+            If obj Is Nothing OrElse IsDBNull(obj) Then Return ""
+            Return obj.ToString
         End Function
 
-        ''' <summary>Lưu (thêm hoặc thay) nội dung XML của mẫu báo cáo ReportName.</summary>
+        ''' <summary>Lưu nội dung XML của mẫu báo cáo ReportName: thay mẫu cũ cùng tên, hoặc thêm mới.</summary>
         Public Sub ImportReportNote(ByVal ReportName As String, ByVal ReportNote As String)
-            Throw New NotImplementedException()
+            Dim so_mau As Integer = CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM ReportView WHERE ReportName=@ReportName", "@ReportName", ReportName))
+            If so_mau > 0 Then
+                UDB.ExecuteSQL("UPDATE ReportView SET ReportNote=@ReportNote, ModifyDate=@ModifyDate WHERE ReportName=@ReportName",
+                               "@ReportNote", ReportNote, "@ModifyDate", Date.Now, "@ReportName", ReportName)
+            Else
+                UDB.ExecuteSQL("INSERT INTO ReportView (ReportName, ReportNote, ModifyDate) VALUES (@ReportName, @ReportNote, @ModifyDate)",
+                               "@ReportName", ReportName, "@ReportNote", ReportNote, "@ModifyDate", Date.Now)
+            End If
         End Sub
     End Class
 End Namespace
