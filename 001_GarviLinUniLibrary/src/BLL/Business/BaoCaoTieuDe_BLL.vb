@@ -68,6 +68,13 @@ Namespace Global.GarviLin.BLL.Business
         End Property
 
         ''' <summary>Tiêu đề thứ index (từ 0).</summary>
+        Default Public ReadOnly Property Item(ByVal index As Integer) As GarviLin.Entity.Entity.BaoCaoTieuDe
+            Get
+                Return DanhSach(index)
+            End Get
+        End Property
+
+        ''' <summary>Tiêu đề thứ index (từ 0).</summary>
         Public Function BaoCaoTieuDe(ByVal index As Integer) As GarviLin.Entity.Entity.BaoCaoTieuDe
             Return DanhSach(index)
         End Function

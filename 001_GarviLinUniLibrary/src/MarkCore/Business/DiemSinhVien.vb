@@ -37,8 +37,9 @@ Namespace Global.GarviLin.MarkCore.Business
             Throw New NotImplementedException()
         End Function
 
-        Public Sub Transfer_From_NamHocCu_To_NamHocMoi_SinhVienHocTiep(ByVal ID_sv As Integer, ByVal UserName As String)
+        ''' <summary>Chuyển điểm của sinh viên học tiếp từ năm học cũ sang năm học mới; trả về số bản ghi đã chuyển.</summary>
+        Public Function Transfer_From_NamHocCu_To_NamHocMoi_SinhVienHocTiep(ByVal ID_sv As Integer, ByVal UserName As String) As Integer
             Throw New NotImplementedException()
-        End Sub
+        End Function
     End Class
 End Namespace
