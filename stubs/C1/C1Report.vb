@@ -252,7 +252,7 @@ Namespace Global.C1.C1Report
             Clear()
         End Sub
 
-        Private Sub Clear()
+        Public Sub Clear()
             _sections = New SectionCollection(Me)
             _fields = New FieldCollection(Me, Nothing)
         End Sub
