@@ -1,0 +1,27 @@
+Imports GarviLin.Machine
+
+Namespace Global.GarviLin.BLL.Business
+    ''' <summary>Biên lai thu tiền của sinh viên.</summary>
+    Public Class BienLaiThu_BLL
+        Public Function ConvertToNumber(ByVal strUnicode As String, ByVal So_phieu As String) As String
+            Throw New NotImplementedException()
+        End Function
+
+        Public Function DanhSachBL_CacKhoanThu(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Loai As Integer, ByVal dsID_sv As String) As DataTable
+            Throw New NotImplementedException()
+        End Function
+
+        Public Function Load_DanhsachKhoanThuNhapHoc_Tuyensinh(ByVal ID_he As Integer, ByVal ID_nganh As Integer, ByVal Nam_hoc As String) As DataTable
+            Throw New NotImplementedException()
+        End Function
+
+        Public Function getID_sv(ByVal Ma_sv As String) As Integer
+            Throw New NotImplementedException()
+        End Function
+
+        Public Function TongHop_No_HocPhi_KinhPhiDT_ToanKhoa(ByVal ID_lops As String, ByVal Hoc_ky As Integer, ByVal Loai As Integer, ByVal Tu_ngay As Date, ByVal Den_ngay As Date) As DataTable
+            Throw New NotImplementedException()
+        End Function
+
+    End Class
+End Namespace
