@@ -52,6 +52,27 @@ Namespace Global.GarviLin.BLL.Business
             Return CDate(UDB.ExecuteScalar("SELECT NOW()"))
         End Function
 
+        ''' <summary>Mã hệ đào tạo (Ma_he) của một hệ.</summary>
+        Public Function getMa_He(ByVal ID_he As Integer) As String
+            Return Gia_tri(UDB.ExecuteScalar("SELECT Ma_he FROM svHe WHERE ID_he = @ID_he", "@ID_he", ID_he))
+        End Function
+
+        ''' <summary>Mã ngành (Ma_nganh) của một ngành.</summary>
+        Public Function getMa_nganh(ByVal ID_nganh As Integer) As String
+            Return Gia_tri(UDB.ExecuteScalar("SELECT Ma_nganh FROM svNganh WHERE ID_nganh = @ID_nganh", "@ID_nganh", ID_nganh))
+        End Function
+
+        ''' <summary>Ngành (ID_nganh) của một chuyên ngành; 0 khi không có.</summary>
+        Public Function getID_nganh(ByVal ID_chuyen_nganh As Integer) As Integer
+            Dim v As String = Gia_tri(UDB.ExecuteScalar("SELECT ID_nganh FROM svChuyenNganh WHERE ID_chuyen_nganh = @ID_chuyen_nganh", "@ID_chuyen_nganh", ID_chuyen_nganh))
+            Return If(v = "", 0, CInt(v))
+        End Function
+
+        Private Shared Function Gia_tri(ByVal v As Object) As String
+            If v Is Nothing OrElse IsDBNull(v) Then Return ""
+            Return v.ToString.Trim
+        End Function
+
         ' Tên bảng/cột do chương trình đặt: chỉ giữ chữ, số, gạch dưới và dấu chấm.
         Protected Shared Function TenCot(ByVal Ten As String) As String
             Return System.Text.RegularExpressions.Regex.Replace(If(Ten, ""), "[^\w.]", "")

@@ -31,6 +31,7 @@ Namespace Global.GarviLin.Entity.Entity
         Public Property Trinh_do_van_hoa As String = ""
         Public Property ID_nhom_doi_tuong As Integer
         Public Property ID_doi_tuong_TC As Integer
+        Public Property ID_doi_tuong_TS As Integer
         Public Property ID_he_nhap_hoc As Integer
         Public Property He_nhap_hoc As String = ""
         Public Property ID_khoa_nhap_hoc As Integer
