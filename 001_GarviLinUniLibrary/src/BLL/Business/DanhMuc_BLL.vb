@@ -30,17 +30,22 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>
         ''' Cập nhật một dòng của bảng TableName có FieldID = ID: các cặp tên cột, giá trị tiếp theo.
-        ''' Chuỗi rỗng được ghi là NULL.
+        ''' Chuỗi rỗng đưa cột về giá trị mặc định (NULL với cột ngày).
         ''' </summary>
         Public Function DanhMuc_Update(ByVal TableName As String, ByVal FieldID As String, ByVal ID As Object, ByVal ParamArray FieldValues() As Object) As Integer
             Dim sets As New List(Of String)
             Dim args As New List(Of Object)
             For i As Integer = 0 To FieldValues.Length - 2 Step 2
-                Dim p As String = "@p" & (i \ 2).ToString
-                sets.Add(TenCot(CStr(FieldValues(i))) & " = " & p)
+                Dim Cot As String = TenCot(CStr(FieldValues(i)))
                 Dim v As Object = FieldValues(i + 1)
-                If v Is Nothing OrElse (TypeOf v Is String AndAlso CStr(v) = "") Then v = DBNull.Value
-                args.Add(p) : args.Add(v)
+                If v Is Nothing OrElse IsDBNull(v) OrElse (TypeOf v Is String AndAlso CStr(v) = "") Then
+                    ' Giá trị rỗng: cột trở về mặc định của nó (NULL với cột ngày).
+                    sets.Add(Cot & " = DEFAULT(" & Cot & ")")
+                Else
+                    Dim p As String = "@p" & (i \ 2).ToString
+                    sets.Add(Cot & " = " & p)
+                    args.Add(p) : args.Add(v)
+                End If
             Next
             If sets.Count = 0 Then Return 0
             args.Add("@ID") : args.Add(ID)
