@@ -1,10 +1,7 @@
 Namespace Global.GarviLin.Entity.Entity
     ''' <summary>Sinh viên hưởng trợ cấp nội trú.</summary>
     Public Class DanhSachHuongTroCapNoiTru
-        ' frmDanhSachHuongTroCapNoiTru writes ID_sv through DirectCast(..., DanhSachSinhVien): once the
-        ' DanhSachSinhVien entity (student records part) is merged, this class inherits it instead of
-        ' declaring ID_sv itself (Inherits DanhSachSinhVien, and this property goes).
-        Public Property ID_sv As Integer
+        Inherits DanhSachSinhVien
         Public Property Hoc_ky As Integer
         Public Property Nam_hoc As String
         Public Property ID_doi_tuong_tro_cap As Integer
