@@ -355,7 +355,7 @@ Partial Module mdlCommon
                 If arrDate.Length = 2 Then sDate = "01/" & sDate.ToString
             End If
             Dim smonth As String = FormatNumber(Month(CDate(sDate)), 0, TriState.True, TriState.UseDefault, TriState.UseDefault)
-            Dim sday As String = FormatNumber(Day(CDate(sDate)), 0, TriState.True, TriState.UseDefault, TriState.UseDefault)
+            Dim sday As String = FormatNumber(DateAndTime.Day(CDate(sDate)), 0, TriState.True, TriState.UseDefault, TriState.UseDefault)
             Dim syear As String = Year(CDate(sDate))
             'Convert To dd/MM/yyyy
             Dim ComDate As Object = Right("0" & sday, 2) & "/" & Right("0" & smonth, 2) & "/" & syear
@@ -377,7 +377,7 @@ Partial Module mdlCommon
                 If arrDate.Length = 2 Then sDate = "01/" & sDate.ToString
             End If
             Dim smonth As String = FormatNumber(Month(CDate(sDate)), 0, TriState.True, TriState.UseDefault, TriState.UseDefault)
-            Dim sday As String = FormatNumber(Day(CDate(sDate)), 0, TriState.True, TriState.UseDefault, TriState.UseDefault)
+            Dim sday As String = FormatNumber(DateAndTime.Day(CDate(sDate)), 0, TriState.True, TriState.UseDefault, TriState.UseDefault)
             Dim syear As String = Year(CDate(sDate))
             'Convert To MM/dd/yyyy
             Dim ComDate As Object = Right("0" & smonth, 2) & "/" & Right("0" & sday, 2) & "/" & syear

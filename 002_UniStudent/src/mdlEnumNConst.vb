@@ -3,6 +3,7 @@ Module mdlEnumNConst
         Them = 0
         Sua = 1
         Xoa = 2
+        Xoa_Tat_ca = 3
     End Enum
     ''' <summary>
     ''' None is 0, so an unset CtrlType variable reads as None.

@@ -40,7 +40,7 @@ Namespace Global.GarviLin.BLL.Business
             Throw New NotImplementedException()
         End Function
 
-        Public Function DanhSachSV_XetHocBong_Lite(ByVal dtDiem As DataTable, ByVal dtKyLuat As DataTable, ByVal dtRenLuyen As DataTable, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal prgBar As ProgressBar, ByVal Muc_HB_XS As Double, ByVal Muc_HB_Gioi As Double, ByVal Muc_HB_Kha As Double, ByVal dsXepLoaiHocTap As Object, ByVal dsXepLoaiHocTap10 As Object, ByVal Diem_kiem_tra_dat As Double, ByVal Diem_hoc_phan_dat As Double, ByVal Diem_thi_dat As Double, ByVal Thang_diem As Integer, ByVal Diem_RL_QD_LamTron As Integer, ByVal TBCMR As Integer, ByVal TBCHT_lam_tron As Integer, ByVal Diem_RL_lam_tron As Integer, ByVal So_tin_chi As Double) As DataTable
+        Public Function DanhSachSV_XetHocBong_Lite(ByVal dtDiem As DataTable, ByVal dtKyLuat As DataTable, ByVal dtRenLuyen As DataTable, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal prgBar As ToolStripProgressBar, ByVal Muc_HB_XS As Double, ByVal Muc_HB_Gioi As Double, ByVal Muc_HB_Kha As Double, ByVal dsXepLoaiHocTap As Object, ByVal dsXepLoaiHocTap10 As Object, ByVal Diem_kiem_tra_dat As Double, ByVal Diem_hoc_phan_dat As Double, ByVal Diem_thi_dat As Double, ByVal Thang_diem As Integer, ByVal Diem_RL_QD_LamTron As Integer, ByVal TBCMR As Integer, ByVal TBCHT_lam_tron As Integer, ByVal Diem_RL_lam_tron As Integer, ByVal So_tin_chi As Double) As DataTable
             Throw New NotImplementedException()
         End Function
 

@@ -210,6 +210,27 @@ Namespace My.Resources
         '''<summary>
         '''  Looks up a localized resource of type System.Byte[].
         '''</summary>
+        Friend ReadOnly Property DanhSachPhanLopMau() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("DanhSachPhanLopMau", resourceCulture)
+                Return CType(obj, Byte())
+            End Get
+        End Property
+
+        Friend ReadOnly Property DanhSachQuyetDinhThoiHocNgungHocMau() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("DanhSachQuyetDinhThoiHocNgungHocMau", resourceCulture)
+                Return CType(obj, Byte())
+            End Get
+        End Property
+
+        Friend ReadOnly Property DanhSachThiSinhTrungTuyenMau() As Byte()
+            Get
+                Dim obj As Object = ResourceManager.GetObject("DanhSachThiSinhTrungTuyenMau", resourceCulture)
+                Return CType(obj, Byte())
+            End Get
+        End Property
+
         Friend ReadOnly Property DanhSachSinhVienMau() As Byte()
             Get
                 Dim obj As Object = ResourceManager.GetObject("DanhSachSinhVienMau", resourceCulture)
