@@ -2,8 +2,8 @@
 # Starts a private MariaDB (standing in for SQL Server) and loads the program's database into it.
 #   scripts/db.sh [--fresh] [DATA_DIR] [PORT]
 # It listens on 127.0.0.1:PORT (3307 by default) with its data in DATA_DIR (.run/db by default),
-# creates the database "unistudent" and its login unistudent/unistudent when missing (all of it
-# again with --fresh), and loads 002_UniStudent/db/*.sql in order into a new database.
+# creates the database "unistudent" and its login unistudent/unistudent when missing (anew with
+# --fresh), and loads 002_UniStudent/db/*.sql in order, which add only the tables and rows missing.
 set -euo pipefail
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 FRESH=0
@@ -28,14 +28,13 @@ if ! mariadb-admin --socket="$SOCK" -uroot ping >/dev/null 2>&1; then
 fi
 
 if [ $FRESH = 1 ]; then $SQL -e "DROP DATABASE IF EXISTS unistudent"; fi
-if [ -z "$($SQL -N -e "SHOW DATABASES LIKE 'unistudent'")" ]; then
-  $SQL -e "CREATE DATABASE unistudent CHARACTER SET utf8mb4 COLLATE utf8mb4_unicode_ci;
-    CREATE USER IF NOT EXISTS 'unistudent'@'127.0.0.1' IDENTIFIED BY 'unistudent';
-    CREATE USER IF NOT EXISTS 'unistudent'@'localhost' IDENTIFIED BY 'unistudent';
-    GRANT ALL ON unistudent.* TO 'unistudent'@'127.0.0.1';
-    GRANT ALL ON unistudent.* TO 'unistudent'@'localhost';"
-  for f in "$ROOT"/002_UniStudent/db/*.sql; do
-    $SQL unistudent < "$f"
-  done
-fi
+$SQL -e "CREATE DATABASE IF NOT EXISTS unistudent CHARACTER SET utf8mb4 COLLATE utf8mb4_unicode_ci;
+  CREATE USER IF NOT EXISTS 'unistudent'@'127.0.0.1' IDENTIFIED BY 'unistudent';
+  CREATE USER IF NOT EXISTS 'unistudent'@'localhost' IDENTIFIED BY 'unistudent';
+  GRANT ALL ON unistudent.* TO 'unistudent'@'127.0.0.1';
+  GRANT ALL ON unistudent.* TO 'unistudent'@'localhost';"
+# The files only add what is missing (CREATE ... IF NOT EXISTS, INSERT IGNORE), so they load every time.
+for f in "$ROOT"/002_UniStudent/db/*.sql; do
+  $SQL unistudent < "$f"
+done
 echo "MariaDB on 127.0.0.1:$PORT, data in $DATA"

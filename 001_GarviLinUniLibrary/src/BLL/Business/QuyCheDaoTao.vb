@@ -28,12 +28,16 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>Mã quy chế của hệ ID_he.</summary>
         Public Function Load_QuyChe(ByVal ID_he As Integer) As Integer
-            Throw New NotImplementedException()
+            Dim v As Object = GarviLin.Machine.UDB.ExecuteScalar("SELECT Quy_che FROM svHe WHERE ID_he = @ID_he", "@ID_he", ID_he)
+            If v Is Nothing OrElse IsDBNull(v) Then Return 0
+            Return CInt(v)
         End Function
 
         ''' <summary>Mã quy chế đang dùng ("25", "43"...).</summary>
         Public Function Check_QuyChe() As String
-            Throw New NotImplementedException()
+            Dim v As Object = GarviLin.Machine.UDB.ExecuteScalar("SELECT Quy_che FROM svHe WHERE Quy_che <> 0 ORDER BY ID_he LIMIT 1")
+            If v Is Nothing OrElse IsDBNull(v) Then Return ""
+            Return v.ToString()
         End Function
 
         Public Function Load_DanhSach_BangQC() As DataTable
