@@ -7,6 +7,7 @@ OUT=${UNISTUDENT_TEST_DIR:-/tmp/unistudent-test}
 export UNISTUDENT_ROOT="$ROOT"
 
 dotnet build "$ROOT/tests/UniStudent.Tests.vbproj" -v q -nologo -clp:ErrorsOnly
+if [ -f "$OUT/db/mysqld.pid" ]; then kill "$(cat "$OUT/db/mysqld.pid")" 2>/dev/null || true; sleep 2; fi
 rm -rf "$OUT"; mkdir -p "$OUT"
 cp -r "$ROOT"/tests/bin/Debug/net48/. "$OUT"/
 RUNNER=$(dirname "$(find "$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: //')/xunit.runner.console/2.9.3" -name xunit.console.exe -path '*net48*' | head -1)")
@@ -16,7 +17,7 @@ sed 's/^ServerName=.*/ServerName=127.0.0.1;Port=3308/' "$ROOT/002_UniStudent/src
 cp "$ROOT/stubs/EvreNia/EvreNiaServer.ini" "$OUT/"
 cd "$OUT"
 set +e
-MONO_IOMAP=all xvfb-run -a mono xunit.console.exe UniStudent.Tests.dll -noshadow -parallel none -nologo -xml results.xml
+MONO_IOMAP=all xvfb-run -a mono xunit.console.exe UniStudent.Tests.dll -noshadow -noappdomain -parallel none -nologo -xml results.xml
 RC=$?
 set -e
 kill "$(cat "$OUT/db/mysqld.pid")" 2>/dev/null || true

@@ -4,7 +4,7 @@ Imports UniStudent
 Imports Xunit
 
 <Collection("UI")>
-Public Class SignInTests
+Public Class LoginTests
     Private ReadOnly mIni As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EvreniaSetup.ini")
 
     Public Sub New()
@@ -12,48 +12,49 @@ Public Class SignInTests
     End Sub
 
     ''' <summary>Signs in through the login form as a user would; returns the form's Tag and the messages shown.</summary>
-    Private Function DangNhap(ByVal user As String, ByVal pass As String, Optional msg As Messages = Nothing) As Object
+    Private Function DangNhap(ByVal user As String, ByVal pass As String, Optional msg As List(Of String) = Nothing) As Object
         Using m As New Messages(), frm As New frmLogin
             frm.Show()
             frm.txtUserName.Text = user
             frm.txtPassWord.Text = pass
             frm.cmdDangNhap.PerformClick()
             Application.DoEvents()
-            If msg IsNot Nothing Then msg.Texts.AddRange(m.Texts)
+            If msg IsNot Nothing Then msg.AddRange(m.Texts)
             Return frm.Tag
         End Using
     End Function
 
     <Fact>
     Public Sub Right_password_closes_the_login_with_tag_1()
-        Dim msg As New Messages
+        Dim msg As New List(Of String)
         Assert.Equal(1, CInt(DangNhap("admin", "Admin@2026", msg)))
-        Assert.Empty(msg.Texts)
+        Assert.Empty(msg)
         Assert.Equal("admin", mdlCommon.gobjUser.UserName)
     End Sub
 
     <Fact>
     Public Sub Wrong_entries_show_the_programs_messages()
-        Dim msg As New Messages
+        Dim msg As New List(Of String)
         Assert.NotEqual(1, CInt(DangNhap("admin", "sai", msg)))
-        Assert.Equal("Mật khẩu không đúng, nhập mật khẩu khác !", msg.Texts.Last)
+        Assert.Equal("Mật khẩu không đúng, nhập mật khẩu khác !", msg.Last)
         ' An unknown name after admin was looked up must not sign in as admin.
         Assert.NotEqual(1, CInt(DangNhap("khongco", "Admin@2026", msg)))
-        Assert.Equal("Không tồn tại tên đăng nhập này, hãy nhập tên đăng nhập khác !", msg.Texts.Last)
+        Assert.Equal("Không tồn tại tên đăng nhập này, hãy nhập tên đăng nhập khác !", msg.Last)
         DangNhap("", "x", msg)
-        Assert.Equal("Bạn phải nhập tên đăng nhập !", msg.Texts.Last)
+        Assert.Equal("Bạn phải nhập tên đăng nhập !", msg.Last)
         DangNhap("admin", "", msg)
-        Assert.Equal("Bạn phải nhập mật khẩu !", msg.Texts.Last)
+        Assert.Equal("Bạn phải nhập mật khẩu !", msg.Last)
     End Sub
 
     <Fact>
     Public Sub Without_the_settings_the_server_message_shows()
-        Dim msg As New Messages
+        Dim msg As New List(Of String)
         File.Move(mIni, mIni & ".bak")
         Try
             DangNhap("admin", "Admin@2026", msg)
         Finally
-            File.Move(mIni & ".bak", mIni)
+            File.Copy(mIni & ".bak", mIni, True)
+            File.Delete(mIni & ".bak")
         End Try
         Environment.SetEnvironmentVariable("EVRENIA_SERVER_SETTINGS", "/khong/co.ini")
         Try
@@ -61,8 +62,8 @@ Public Class SignInTests
         Finally
             Environment.SetEnvironmentVariable("EVRENIA_SERVER_SETTINGS", Nothing)
         End Try
-        Assert.Equal(2, msg.Texts.Count)
-        Assert.All(msg.Texts, Sub(t) Assert.StartsWith("Phần mềm EvreNia Server chưa được cài", t))
+        Assert.Equal(2, msg.Count)
+        Assert.All(msg, Sub(t) Assert.StartsWith("Phần mềm EvreNia Server chưa được cài", t))
     End Sub
 
     <Fact>
