@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
-# Builds everything and runs the tests against a private MariaDB (port 3308), from a lower-case folder
+# Builds everything and runs the tests against a private MariaDB (port 3308, or UNISTUDENT_TEST_PORT), from a lower-case folder
 # (the program lower-cases its folder before it reads EvreniaSetup.ini). Ends with "N passed, N failed".
+# Arguments go to the xunit runner (e.g. -class UniStudent.Tests.LoginTests).
 set -euo pipefail
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 OUT=${UNISTUDENT_TEST_DIR:-/tmp/unistudent-test}
@@ -12,12 +13,13 @@ rm -rf "$OUT"; mkdir -p "$OUT"
 cp -r "$ROOT"/tests/bin/Debug/net48/. "$OUT"/
 RUNNER=$(dirname "$(find "$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: //')/xunit.runner.console/2.9.3" -name xunit.console.exe -path '*net48*' | head -1)")
 cp -r "$RUNNER"/. "$OUT"/
-"$ROOT/scripts/db.sh" --fresh "$OUT/db" 3308 >/dev/null
-sed 's/^ServerName=.*/ServerName=127.0.0.1;Port=3308/' "$ROOT/002_UniStudent/src/EvreniaSetup.ini" > "$OUT/EvreniaSetup.ini"
+PORT=${UNISTUDENT_TEST_PORT:-3308}
+"$ROOT/scripts/db.sh" --fresh "$OUT/db" "$PORT" >/dev/null
+sed "s/^ServerName=.*/ServerName=127.0.0.1;Port=$PORT/" "$ROOT/002_UniStudent/src/EvreniaSetup.ini" > "$OUT/EvreniaSetup.ini"
 cp "$ROOT/stubs/EvreNia/EvreNiaServer.ini" "$OUT/"
 cd "$OUT"
 set +e
-MONO_IOMAP=all xvfb-run -a mono xunit.console.exe UniStudent.Tests.dll -noshadow -noappdomain -parallel none -nologo -xml results.xml
+MONO_IOMAP=all xvfb-run -a mono xunit.console.exe UniStudent.Tests.dll -noshadow -noappdomain -parallel none -nologo -xml results.xml "$@"
 RC=$?
 set -e
 kill "$(cat "$OUT/db/mysqld.pid")" 2>/dev/null || true
