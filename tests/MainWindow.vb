@@ -1,32 +1,37 @@
 Imports UniStudent
 
 ''' <summary>
-''' The program's main window, signed in through its login dialog as the administrator, as a user
-''' starts it; OpenScreen clicks a function's menu item and returns the screen that opened.
+''' The program's main window, signed in through its login dialog as a user starts it; OpenScreen
+''' clicks a function's menu item and returns the screen that opened.
 ''' </summary>
 Public Module MainWindow
     Private mMain As frmMain
 
+    ''' <summary>The main window signed in as the administrator, made once.</summary>
     Public Function Main() As frmMain
-        If mMain Is Nothing OrElse mMain.IsDisposed Then
-            Db.Connect()
-            Dim t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   Dim login = Application.OpenForms.OfType(Of frmLogin).FirstOrDefault()
-                                   If login IsNot Nothing AndAlso login.Visible Then
-                                       t.Stop()
-                                       login.txtUserName.Text = "admin"
-                                       login.txtPassWord.Text = "Admin@2026"
-                                       login.cmdDangNhap.PerformClick()
-                                   End If
-                               End Sub
-            t.Start()
-            mMain = New frmMain
-            mMain.Show()
-            t.Dispose()
-            Application.DoEvents()
-        End If
+        If mMain Is Nothing OrElse mMain.IsDisposed Then mMain = SignIn("admin", "Admin@2026")
         Return mMain
+    End Function
+
+    ''' <summary>A new main window, signed in through its login dialog.</summary>
+    Public Function SignIn(ByVal User As String, ByVal PassWord As String) As frmMain
+        Db.Connect()
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim login = Application.OpenForms.OfType(Of frmLogin).FirstOrDefault()
+                               If login IsNot Nothing AndAlso login.Visible Then
+                                   t.Stop()
+                                   login.txtUserName.Text = User
+                                   login.txtPassWord.Text = PassWord
+                                   login.cmdDangNhap.PerformClick()
+                               End If
+                           End Sub
+        t.Start()
+        Dim frm As New frmMain
+        frm.Show()
+        t.Dispose()
+        Application.DoEvents()
+        Return frm
     End Function
 
     ''' <summary>The menu item of a function, as Load_chuc_nang made it from the user's rights.</summary>
