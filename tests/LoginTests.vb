@@ -67,13 +67,16 @@ Public Class LoginTests
     End Sub
 
     <Fact>
-    Public Sub Language_list_writes_LangDefault()
+    Public Sub Language_list_relabels_the_form_and_writes_LangDefault()
         Using m As New Messages(), frm As New frmLogin
             frm.Show()
             frm.cmbLang.SelectedIndex = 2
             Assert.Equal("fr", mdlCommon.gLanguage)
+            Assert.Equal("Connexion", frm.cmdDangNhap.Text)
+            Assert.Equal("Mot de passe", frm.Label2.Text)
             Assert.Equal("2", New GarviLin.UniLibrary.IniFile(mIni).ReadValue("EVRENIA_LANG", "LangDefault"))
             frm.cmbLang.SelectedIndex = 0
+            Assert.Equal("Đăng nhập", frm.cmdDangNhap.Text)
         End Using
         Assert.Equal("0", New GarviLin.UniLibrary.IniFile(mIni).ReadValue("EVRENIA_LANG", "LangDefault"))
     End Sub
