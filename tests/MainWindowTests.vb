@@ -62,4 +62,16 @@ Public Class MainWindowTests
             frm.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub An_unsafe_password_is_asked_to_be_changed_after_sign_in()
+        UDB.ExecuteSQL("INSERT IGNORE INTO htUsers(UserName, PassWord, FullName, Active) VALUES ('nv3', SHA2('abc12345', 256), 'Nhân viên', 1)")
+        UDB.ExecuteSQL("INSERT IGNORE INTO htUsersQuyen(UserID, ID_quyen, Them, Sua, Xoa) SELECT UserID, 262, 1, 1, 1 FROM htUsers WHERE UserName='nv3'")
+        Using m As New Messages("frmChangePassword")
+            Dim frm = MainWindow.SignIn("nv3", "abc12345")
+            Assert.Equal("Mật khẩu của bạn không an toàn, hãy thay đổi mật khẩu khác !", m.Texts.Single())
+            Assert.Equal({"frmChangePassword"}, m.Closed)
+            frm.Close()
+        End Using
+    End Sub
 End Class
