@@ -48,3 +48,42 @@ CREATE TABLE IF NOT EXISTS ReportView (
     ModifyDate DATETIME NULL,
     UNIQUE KEY UX_ReportView_ReportName (ReportName)
 ) DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_unicode_ci;
+
+-- Training-regulation parameters (function 261, frmThamSoQuyChe; QuyCheDaoTao): one set per
+-- regulation code (svHe.Quy_che), each parameter in a group (Nhom_quy_che: Học tập, Rèn luyện,
+-- Học bổng, Tốt nghiệp); an inactive parameter is kept with the value 0.
+CREATE TABLE IF NOT EXISTS svThamSoQuyChe (
+    ID_tham_so_qc INT AUTO_INCREMENT PRIMARY KEY,
+    Quy_che INT NOT NULL DEFAULT 0,
+    Ma_tham_so VARCHAR(100) NOT NULL,
+    Ten_tham_so VARCHAR(500) NOT NULL DEFAULT '',
+    Gia_tri DOUBLE NOT NULL DEFAULT 0,
+    Active BOOLEAN NOT NULL DEFAULT TRUE,
+    Nhom_quy_che VARCHAR(100) NOT NULL DEFAULT '',
+    UserName VARCHAR(100) NULL,
+    DateModify DATETIME NULL,
+    UNIQUE KEY UX_svThamSoQuyChe (Quy_che, Ma_tham_so)
+) DEFAULT CHARSET=utf8mb4 COLLATE=utf8mb4_unicode_ci;
+
+-- The parameters of each regulation the program knows (0: the training systems' default, 25, 43),
+-- with the values QuyCheDaoTao takes when none is set.
+INSERT IGNORE INTO svThamSoQuyChe (Quy_che, Ma_tham_so, Ten_tham_so, Gia_tri, Active, Nhom_quy_che)
+SELECT q.Quy_che, p.Ma_tham_so, p.Ten_tham_so, p.Gia_tri, 1, p.Nhom_quy_che
+FROM (SELECT 0 AS Quy_che UNION ALL SELECT 25 UNION ALL SELECT 43) q
+CROSS JOIN (
+    SELECT 'TBCHT_lam_tron' AS Ma_tham_so, 'Số chữ số thập phân làm tròn điểm trung bình chung học tập' AS Ten_tham_so, 0 AS Gia_tri, 'Học tập' AS Nhom_quy_che
+    UNION ALL SELECT 'Kiem_tra_diem_thi_duoi5', 'Kiểm tra điểm thi dưới 5 (1: có, 0: không)', 0, 'Học tập'
+    UNION ALL SELECT 'Uu_tien_diem_hoc_tap', 'Ưu tiên điểm học tập khi xếp thứ tự (1: có, 0: không)', 1, 'Học tập'
+    UNION ALL SELECT 'Thu_giay_to_nhap_hoc_theo_khoa', 'Thu giấy tờ nhập học theo khóa học (1: có, 0: không)', 0, 'Học tập'
+    UNION ALL SELECT 'TBCRL_lam_tron', 'Số chữ số thập phân làm tròn điểm rèn luyện', 0, 'Rèn luyện'
+    UNION ALL SELECT 'DiemRenluyen_QuyDoi', 'Điểm rèn luyện quy đổi (1: có, 0: không)', 0, 'Rèn luyện'
+    UNION ALL SELECT 'Diem_RL_QD_LamTron', 'Số chữ số thập phân làm tròn điểm rèn luyện quy đổi', 0, 'Rèn luyện'
+    UNION ALL SELECT 'Muc_xu_ly_ky_luat', 'Mức xử lý kỷ luật không được xét', 0, 'Rèn luyện'
+    UNION ALL SELECT 'ThangDiem_XetHocBong', 'Thang điểm xét học bổng', 0, 'Học bổng'
+    UNION ALL SELECT 'Xet_theo_nam', 'Xét học bổng theo năm học (1: có, 0: theo kỳ)', 0, 'Học bổng'
+    UNION ALL SELECT 'Diem_hoc_phan_dat_xethocbong', 'Điểm học phần tối thiểu để xét học bổng', 0, 'Học bổng'
+    UNION ALL SELECT 'Diem_thi_dat_xethocbong', 'Điểm thi tối thiểu để xét học bổng', 0, 'Học bổng'
+    UNION ALL SELECT 'Diem_kiem_tra_dat_xethocbong', 'Điểm kiểm tra tối thiểu để xét học bổng', 0, 'Học bổng'
+    UNION ALL SELECT 'TBCMR_XetHocBong', 'Xét học bổng theo điểm trung bình chung mở rộng (1: có, 0: không)', 0, 'Học bổng'
+    UNION ALL SELECT 'TBCMH_Dat_XetHocBong', 'Điểm trung bình chung tối thiểu để xét học bổng', 0, 'Học bổng'
+) p;

@@ -92,7 +92,7 @@ Partial Module mdlCommon
                             iSTT = dv1.Count
                         End If
                         For i = iSTT To NhomBaoCao2.DropDownItems.Count - 1
-                            ObjTD.Insert_BaoCaoThietLap(gID_ph, gFunctionID, 2, i + 1, NhomBaoCao1.DropDownItems(i).Text)
+                            ObjTD.Insert_BaoCaoThietLap(gID_ph, gFunctionID, 2, i + 1, NhomBaoCao2.DropDownItems(i).Text)
                         Next
                     End If
                     For i = 0 To dv1.Count - 1

@@ -26,8 +26,9 @@ Namespace Global.GarviLin.BLL.Business
         Private Sub Load_BaoCaoTieuDe()
             Dim dt As DataTable
             If mTheoDonVi Then
-                dt = UDB.SelectTable("SELECT * FROM BaoCaoTieuDe WHERE ID_dv=@ID_dv AND (UserID=@UserID OR UserID=0 OR UserID IS NULL)" &
-                                     " ORDER BY CASE WHEN UserID=@UserID THEN 0 ELSE 1 END, ID_bao_cao_tieu_de",
+                ' Dòng của đơn vị trước; dòng có ID_dv rỗng là tiêu đề chung cho mọi đơn vị.
+                dt = UDB.SelectTable("SELECT * FROM BaoCaoTieuDe WHERE (ID_dv=@ID_dv OR ID_dv='') AND (UserID=@UserID OR UserID=0 OR UserID IS NULL)" &
+                                     " ORDER BY CASE WHEN UserID=@UserID THEN 0 ELSE 1 END, CASE WHEN ID_dv=@ID_dv THEN 0 ELSE 1 END, ID_bao_cao_tieu_de",
                                      "@ID_dv", mID_dv, "@UserID", mUserID)
             Else
                 dt = UDB.SelectTable("SELECT * FROM BaoCaoTieuDe ORDER BY ID_bao_cao_tieu_de")
@@ -112,6 +113,29 @@ Namespace Global.GarviLin.BLL.Business
             Return UDB.ExecuteSQL("UPDATE BaoCaoThietLap SET Nhan_moi=@Nhan_moi, Hide=@Hide, ModifyDate=@ModifyDate WHERE ID_bao_cao_thiet_lap=@ID_bao_cao_thiet_lap",
                                   "@Nhan_moi", Nhan_moi, "@Hide", (Hide <> 0), "@ModifyDate", Date.Now,
                                   "@ID_bao_cao_thiet_lap", ID_bao_cao_thiet_lap)
+        End Function
+
+        ''' <summary>Ghi tiêu đề báo cáo: thêm dòng mới khi ID_bao_cao_tieu_de = 0 (trả về mã mới), nếu không thì sửa dòng đó.</summary>
+        Public Function Update_BaoCaoTieuDe(ByVal obj As GarviLin.Entity.Entity.BaoCaoTieuDe) As Integer
+            Dim args() As Object = {"@ID_dv", obj.ID_dv, "@UserID", obj.UserID, "@Tieu_de_ten_bo", obj.Tieu_de_ten_bo, "@Tieu_de_ten_truong", obj.Tieu_de_Ten_truong,
+                                    "@Tieu_de_chuc_danh1", obj.Tieu_de_chuc_danh1, "@Tieu_de_chuc_danh2", obj.Tieu_de_chuc_danh2,
+                                    "@Tieu_de_chuc_danh3", obj.Tieu_de_chuc_danh3, "@Tieu_de_chuc_danh4", obj.Tieu_de_chuc_danh4,
+                                    "@Tieu_de_nguoi_ky1", obj.Tieu_de_nguoi_ky1, "@Tieu_de_nguoi_ky2", obj.Tieu_de_nguoi_ky2,
+                                    "@Tieu_de_nguoi_ky3", obj.Tieu_de_nguoi_ky3, "@Tieu_de_nguoi_ky4", obj.Tieu_de_nguoi_ky4,
+                                    "@Tieu_de_noi_ky", obj.Tieu_de_noi_ky, "@ID_bao_cao_tieu_de", obj.ID_bao_cao_tieu_de}
+            If obj.ID_bao_cao_tieu_de = 0 Then
+                obj.ID_bao_cao_tieu_de = UDB.InsertIdentity("INSERT INTO BaoCaoTieuDe (ID_dv, UserID, Tieu_de_ten_bo, Tieu_de_ten_truong, Tieu_de_chuc_danh1, Tieu_de_chuc_danh2, Tieu_de_chuc_danh3, Tieu_de_chuc_danh4," &
+                                                            " Tieu_de_nguoi_ky1, Tieu_de_nguoi_ky2, Tieu_de_nguoi_ky3, Tieu_de_nguoi_ky4, Tieu_de_noi_ky)" &
+                                                            " VALUES (@ID_dv, @UserID, @Tieu_de_ten_bo, @Tieu_de_ten_truong, @Tieu_de_chuc_danh1, @Tieu_de_chuc_danh2, @Tieu_de_chuc_danh3, @Tieu_de_chuc_danh4," &
+                                                            " @Tieu_de_nguoi_ky1, @Tieu_de_nguoi_ky2, @Tieu_de_nguoi_ky3, @Tieu_de_nguoi_ky4, @Tieu_de_noi_ky)", args)
+            Else
+                UDB.ExecuteSQL("UPDATE BaoCaoTieuDe SET Tieu_de_ten_bo=@Tieu_de_ten_bo, Tieu_de_ten_truong=@Tieu_de_ten_truong," &
+                               " Tieu_de_chuc_danh1=@Tieu_de_chuc_danh1, Tieu_de_chuc_danh2=@Tieu_de_chuc_danh2, Tieu_de_chuc_danh3=@Tieu_de_chuc_danh3, Tieu_de_chuc_danh4=@Tieu_de_chuc_danh4," &
+                               " Tieu_de_nguoi_ky1=@Tieu_de_nguoi_ky1, Tieu_de_nguoi_ky2=@Tieu_de_nguoi_ky2, Tieu_de_nguoi_ky3=@Tieu_de_nguoi_ky3, Tieu_de_nguoi_ky4=@Tieu_de_nguoi_ky4," &
+                               " Tieu_de_noi_ky=@Tieu_de_noi_ky WHERE ID_bao_cao_tieu_de=@ID_bao_cao_tieu_de", args)
+            End If
+            mBaoCaoTieuDe = Nothing
+            Return obj.ID_bao_cao_tieu_de
         End Function
     End Class
 End Namespace

@@ -22,8 +22,25 @@ Namespace Global.GarviLin.BLL.Business
         Public Sub New()
         End Sub
 
+        ''' <summary>Quy chế của hệ ID_he và các tham số quy chế đang áp dụng của nó (bảng svThamSoQuyChe).</summary>
         Public Sub New(ByVal ID_he As Integer)
             Me.ID_he = ID_he
+            Me.Quy_che = Load_QuyChe(ID_he)
+            Load_ThamSoQuyChe()
+        End Sub
+
+        ''' <summary>Gán các tham số đang áp dụng của quy chế Quy_che vào thuộc tính cùng tên (Ma_tham_so).</summary>
+        Private Sub Load_ThamSoQuyChe()
+            Dim dt As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT Ma_tham_so, Gia_tri FROM svThamSoQuyChe WHERE Quy_che = @Quy_che AND Active = 1", "@Quy_che", Quy_che)
+            For Each dr As DataRow In dt.Rows
+                Dim p As System.Reflection.PropertyInfo = Me.GetType().GetProperty(dr("Ma_tham_so").ToString())
+                If p Is Nothing OrElse Not p.CanWrite OrElse IsDBNull(dr("Gia_tri")) Then Continue For
+                If p.PropertyType Is GetType(Integer) Then
+                    p.SetValue(Me, CInt(Math.Round(CDbl(dr("Gia_tri")))), Nothing)
+                ElseIf p.PropertyType Is GetType(Double) Then
+                    p.SetValue(Me, CDbl(dr("Gia_tri")), Nothing)
+                End If
+            Next
         End Sub
 
         ''' <summary>Mã quy chế của hệ ID_he.</summary>
@@ -40,12 +57,16 @@ Namespace Global.GarviLin.BLL.Business
             Return v.ToString()
         End Function
 
+        ''' <summary>Mọi tham số quy chế (của mọi quy chế), cho lưới tham số quy chế.</summary>
         Public Function Load_DanhSach_BangQC() As DataTable
-            Throw New NotImplementedException()
+            Return GarviLin.Machine.UDB.SelectTable("SELECT ID_tham_so_qc, Quy_che, Ma_tham_so, Ten_tham_so, Gia_tri, Active, Nhom_quy_che, UserName, DateModify" &
+                                                    " FROM svThamSoQuyChe ORDER BY Quy_che DESC, Nhom_quy_che, ID_tham_so_qc")
         End Function
 
+        ''' <summary>Ghi giá trị và trạng thái áp dụng của một tham số quy chế.</summary>
         Public Sub Update_ThamSoQuyChe(ByVal ID_tham_so_qc As Integer, ByVal Gia_tri As Double, ByVal Active As Boolean, ByVal UserName As String)
-            Throw New NotImplementedException()
+            GarviLin.Machine.UDB.ExecuteSQL("UPDATE svThamSoQuyChe SET Gia_tri = @Gia_tri, Active = @Active, UserName = @UserName, DateModify = @DateModify WHERE ID_tham_so_qc = @ID_tham_so_qc",
+                                            "@Gia_tri", Gia_tri, "@Active", Active, "@UserName", UserName, "@DateModify", Date.Now, "@ID_tham_so_qc", ID_tham_so_qc)
         End Sub
     End Class
 End Namespace

@@ -25,5 +25,10 @@ Namespace Global.GarviLin.BLL.Business
                                "@ReportName", ReportName, "@ReportNote", ReportNote, "@ModifyDate", Date.Now)
             End If
         End Sub
+
+        ''' <summary>Các mẫu báo cáo đã lưu (tên, ngày sửa), cho thư viện báo cáo dùng chung.</summary>
+        Public Function Load_ReportView() As DataTable
+            Return UDB.SelectTable("SELECT ReportName, ModifyDate FROM ReportView ORDER BY ReportName")
+        End Function
     End Class
 End Namespace
