@@ -94,10 +94,13 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>Mọi mục báo cáo đã thiết lập của một phân hệ, kèm tên chức năng (Ten_quyen).</summary>
         Public Function Load_BaoCaoThietLap_PhanHe(ByVal ID_ph As Integer) As DataTable
-            Return UDB.SelectTable("SELECT t.ID_bao_cao_thiet_lap, t.ID_ph, t.ID_chuc_nang, q.Ten_quyen, t.Nhom, t.STT, t.Nhan_cu, t.Nhan_moi, t.Hide, t.ModifyUserName, t.ModifyDate" &
+            Dim dt As DataTable = UDB.SelectTable("SELECT t.ID_bao_cao_thiet_lap, t.ID_ph, t.ID_chuc_nang, q.Ten_quyen, t.Nhom, t.STT, t.Nhan_cu, t.Nhan_moi, t.Hide, t.ModifyUserName, t.ModifyDate" &
                                    " FROM BaoCaoThietLap t LEFT JOIN htQuyen q ON q.ID_quyen = t.ID_chuc_nang" &
                                    " WHERE t.ID_ph=@ID_ph ORDER BY q.Ten_quyen, t.ID_chuc_nang, t.Nhom, t.STT",
                                    "@ID_ph", ID_ph)
+            ' Read rows are unchanged, so the screen saves only the rows the user edits (RowState Modified).
+            dt.AcceptChanges()
+            Return dt
         End Function
 
         ''' <summary>Ghi một mục báo cáo mới của chức năng với nhãn gốc; nhãn mới để trống, không ẩn.</summary>

@@ -59,8 +59,11 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>Mọi tham số quy chế (của mọi quy chế), cho lưới tham số quy chế.</summary>
         Public Function Load_DanhSach_BangQC() As DataTable
-            Return GarviLin.Machine.UDB.SelectTable("SELECT ID_tham_so_qc, Quy_che, Ma_tham_so, Ten_tham_so, Gia_tri, Active, Nhom_quy_che, UserName, DateModify" &
+            Dim dt As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT ID_tham_so_qc, Quy_che, Ma_tham_so, Ten_tham_so, Gia_tri, Active, Nhom_quy_che, UserName, DateModify" &
                                                     " FROM svThamSoQuyChe ORDER BY Quy_che DESC, Nhom_quy_che, ID_tham_so_qc")
+            ' Read rows are unchanged, so the screen saves only the rows the user edits (RowState Modified).
+            dt.AcceptChanges()
+            Return dt
         End Function
 
         ''' <summary>Ghi giá trị và trạng thái áp dụng của một tham số quy chế.</summary>

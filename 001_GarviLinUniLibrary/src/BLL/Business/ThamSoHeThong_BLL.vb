@@ -9,9 +9,12 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>Các tham số của một phân hệ, cho lưới tham số và cho Doc_tham_so(dv, ...).</summary>
         Public Function Load_ThamSoHeThong(ByVal ID_phan_he As Integer) As DataTable
-            Return UDB.SelectTable("SELECT ID_tham_so, Ten_tham_so, Gia_tri, Ghi_chu, Nhom_tham_so, Active, UserName, DateModify, ID_phan_he" &
+            Dim dt As DataTable = UDB.SelectTable("SELECT ID_tham_so, Ten_tham_so, Gia_tri, Ghi_chu, Nhom_tham_so, Active, UserName, DateModify, ID_phan_he" &
                                    " FROM htThamSoHeThong WHERE ID_phan_he = @ID_phan_he ORDER BY Nhom_tham_so, ID_tham_so",
                                    "@ID_phan_he", ID_phan_he)
+            ' Read rows are unchanged, so the screen saves only the rows the user edits (RowState Modified).
+            dt.AcceptChanges()
+            Return dt
         End Function
 
         ''' <summary>Các nhóm tham số của một phân hệ (giá trị và tên đều là tên nhóm).</summary>
