@@ -81,6 +81,9 @@ Namespace Global.GarviLin.BLL.Business
         Public Function Load_DanhSachSinhVien_List(ByVal dsID_lop As String, ByVal Ra_truong As Boolean) As DataTable
             Dim sql As String = SELECT_SV & DieuKienLop(dsID_lop)
             If Not Ra_truong Then sql &= " AND V.Dang_hoc = 1"
+            ' Hoten_order: tên rồi họ, để xếp theo tên; Nhan_xet_tot_nghiep: nhận xét cuối khoá.
+            sql = sql.Replace("SELECT V.* FROM v_svHoSoSinhVien V", "SELECT V.*, CONCAT(V.Ten, ' ', V.Ho) AS Hoten_order, NX.Nhan_xet_tot_nghiep " & _
+                              "FROM v_svHoSoSinhVien V LEFT JOIN svNhanXetTotNghiep NX ON NX.ID_sv = V.ID_sv")
             Return ThemCotChon(UDB.SelectTable(sql & ORDER_SV))
         End Function
 
@@ -111,15 +114,15 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function CheckExits_NhanXetTotNghiep(ByVal ID_sv As Integer) As Boolean
-            Throw New NotImplementedException()
+            Return CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svNhanXetTotNghiep WHERE ID_sv = @ID_sv", "@ID_sv", ID_sv)) > 0
         End Function
 
         Public Function Insert_NhanXetTotNghiep(ByVal ID_sv As Integer, ByVal Nhan_xet_tot_nghiep As String) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("INSERT INTO svNhanXetTotNghiep (ID_sv, Nhan_xet_tot_nghiep) VALUES (@ID_sv, @Nhan_xet)", "@ID_sv", ID_sv, "@Nhan_xet", Nhan_xet_tot_nghiep)
         End Function
 
         Public Function Update_NhanXetTotNghiep(ByVal ID_sv As Integer, ByVal Nhan_xet_tot_nghiep As String) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("UPDATE svNhanXetTotNghiep SET Nhan_xet_tot_nghiep = @Nhan_xet WHERE ID_sv = @ID_sv", "@Nhan_xet", Nhan_xet_tot_nghiep, "@ID_sv", ID_sv)
         End Function
 
         Public Function ThongKeBienDongSV_SiSo_Lop_HienTai_Load_List(ByVal ID_he As Integer, ByVal ID_khoa As Integer, ByVal Khoa_hoc As Integer, ByVal ID_nganh As Integer, ByVal ID_chuyen_nganh As Integer) As DataTable
