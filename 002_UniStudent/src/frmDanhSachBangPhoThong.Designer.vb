@@ -22,18 +22,27 @@ Partial Class frmDanhSachBangPhoThong
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.HeKhoaKhoaLop1 = New UniStudent.HeKhoaKhoaLop()
         Me.grdViewDanhSach = New System.Windows.Forms.DataGridView()
         Me.cmdExcel = New System.Windows.Forms.Button()
         Me.cmdClose = New System.Windows.Forms.Button()
         CType(Me.grdViewDanhSach, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
+        'HeKhoaKhoaLop1
+        '
+        Me.HeKhoaKhoaLop1.BackColor = System.Drawing.Color.Transparent
+        Me.HeKhoaKhoaLop1.Location = New System.Drawing.Point(12, 6)
+        Me.HeKhoaKhoaLop1.Name = "HeKhoaKhoaLop1"
+        Me.HeKhoaKhoaLop1.Size = New System.Drawing.Size(644, 56)
+        Me.HeKhoaKhoaLop1.TabIndex = 3
+        '
         'grdViewDanhSach
         '
         Me.grdViewDanhSach.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.grdViewDanhSach.Location = New System.Drawing.Point(12, 12)
+        Me.grdViewDanhSach.Location = New System.Drawing.Point(12, 68)
         Me.grdViewDanhSach.Name = "grdViewDanhSach"
-        Me.grdViewDanhSach.Size = New System.Drawing.Size(876, 456)
+        Me.grdViewDanhSach.Size = New System.Drawing.Size(876, 400)
         Me.grdViewDanhSach.TabIndex = 0
         Me.grdViewDanhSach.AllowUserToAddRows = False
         Me.grdViewDanhSach.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -66,6 +75,7 @@ Partial Class frmDanhSachBangPhoThong
         Me.Controls.Add(Me.cmdClose)
         Me.Controls.Add(Me.cmdExcel)
         Me.Controls.Add(Me.grdViewDanhSach)
+        Me.Controls.Add(Me.HeKhoaKhoaLop1)
         Me.Name = "frmDanhSachBangPhoThong"
         Me.Text = "Danh sách bằng tốt nghiệp phổ thông"
         CType(Me.grdViewDanhSach, System.ComponentModel.ISupportInitialize).EndInit()
@@ -73,6 +83,7 @@ Partial Class frmDanhSachBangPhoThong
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents HeKhoaKhoaLop1 As UniStudent.HeKhoaKhoaLop
     Friend WithEvents grdViewDanhSach As System.Windows.Forms.DataGridView
     Friend WithEvents cmdExcel As System.Windows.Forms.Button
     Friend WithEvents cmdClose As System.Windows.Forms.Button

@@ -1,23 +1,66 @@
+Imports GarviLin.BLL.Business
+
 ''' <summary>
-''' Function 2296: the list of students' upper-secondary diplomas. The screen opens; the list and
-''' its export belong to the policies part (issue 8).
+''' Function 2296: the upper-secondary diplomas (school, graduation year, grade) of the students of
+''' the classes chosen above the list; the list goes to Excel as shown.
 ''' </summary>
 Public Class frmDanhSachBangPhoThong
+    Private mLoaded As Boolean = False
 
     Private Sub frmDanhSachBangPhoThong_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            SetUpDataGridView(grdViewDanhSach)
+            HeKhoaKhoaLop1.Load_HeKhoaKhoa()
+            mLoaded = True
             Load_data()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
+    Private Sub frmDanhSachBangPhoThong_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+        Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
+        Dim br As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+    End Sub
+
+    Private Sub HeKhoaKhoaLop1_Selected() Handles HeKhoaKhoaLop1.HeKhoaKhoaChuyenNganhLop_Selected_
+        Try
+            If mLoaded Then Load_data()
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        End Try
+    End Sub
+
     Private Sub Load_data()
-        Throw New NotImplementedException()
+        If HeKhoaKhoaLop1.ID_lop_list Is Nothing Then
+            grdViewDanhSach.DataSource = Nothing
+            Exit Sub
+        End If
+        Dim objDanhSach As New DanhSachSinhVien_BLL(HeKhoaKhoaLop1.ID_lop_list, False)
+        grdViewDanhSach.DataSource = objDanhSach.DanhSachBangPhoThong().DefaultView
+        Dim tieu_de As New Dictionary(Of String, String) From {
+            {"Ma_sv", "Mã sinh viên"}, {"Ho_ten", "Họ và tên"}, {"Ngay_sinh", "Ngày sinh"}, {"Gioi_tinh", "Giới tính"},
+            {"Ten_lop", "Lớp"}, {"Ten_truong_THPT", "Trường THPT"}, {"Dia_chi_truong_THPT", "Địa chỉ trường"},
+            {"Nam_tot_nghiep", "Năm tốt nghiệp"}, {"Xep_loai_tot_nghiep", "Xếp loại tốt nghiệp"}, {"Trinh_do_van_hoa", "Trình độ văn hoá"}}
+        For Each col As DataGridViewColumn In grdViewDanhSach.Columns
+            If tieu_de.ContainsKey(col.DataPropertyName) Then
+                col.HeaderText = tieu_de(col.DataPropertyName)
+                col.ReadOnly = True
+            Else
+                col.Visible = False
+            End If
+        Next
+        If grdViewDanhSach.Columns.Contains("Ngay_sinh") Then grdViewDanhSach.Columns("Ngay_sinh").DefaultCellStyle.Format = "dd/MM/yyyy"
     End Sub
 
     Private Sub Export_Excel()
-        Throw New NotImplementedException()
+        If grdViewDanhSach.DataSource Is Nothing OrElse grdViewDanhSach.Rows.Count = 0 Then
+            Thongbao("Không có dữ liệu !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Exit Sub
+        End If
+        Dim objExport As New ExportToExcel
+        objExport.ExportFromDataGridViewToExcel(grdViewDanhSach, Nothing, 1, 1, "Times New Roman", 12)
     End Sub
 
     Private Sub cmdExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExcel.Click

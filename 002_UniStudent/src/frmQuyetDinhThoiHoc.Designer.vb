@@ -36,6 +36,10 @@ Partial Class frmQuyetDinhThoiHoc
         Me.cmbID_chuyen_nganh = New System.Windows.Forms.ComboBox()
         Me.lblLop = New System.Windows.Forms.Label()
         Me.cmbID_lop = New System.Windows.Forms.ComboBox()
+        Me.lblHoc_ky = New System.Windows.Forms.Label()
+        Me.cmbHoc_ky = New System.Windows.Forms.ComboBox()
+        Me.lblNam_hoc = New System.Windows.Forms.Label()
+        Me.cmbNam_hoc = New System.Windows.Forms.ComboBox()
         Me.lblNoi_dung = New System.Windows.Forms.Label()
         Me.txtNoi_dung = New System.Windows.Forms.TextBox()
         Me.grdViewSinhVien = New System.Windows.Forms.DataGridView()
@@ -166,9 +170,37 @@ Partial Class frmQuyetDinhThoiHoc
         Me.cmbID_lop.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbID_lop.Visible = False
         '
+        'lblHoc_ky
+        '
+        Me.lblHoc_ky.AutoSize = True
+        Me.lblHoc_ky.Location = New System.Drawing.Point(310, 75)
+        Me.lblHoc_ky.Name = "lblHoc_ky"
+        Me.lblHoc_ky.Text = "Học kỳ:"
+        '
+        'cmbHoc_ky
+        '
+        Me.cmbHoc_ky.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbHoc_ky.Location = New System.Drawing.Point(410, 72)
+        Me.cmbHoc_ky.Name = "cmbHoc_ky"
+        Me.cmbHoc_ky.Size = New System.Drawing.Size(120, 21)
+        '
+        'lblNam_hoc
+        '
+        Me.lblNam_hoc.AutoSize = True
+        Me.lblNam_hoc.Location = New System.Drawing.Point(550, 75)
+        Me.lblNam_hoc.Name = "lblNam_hoc"
+        Me.lblNam_hoc.Text = "Năm học:"
+        '
+        'cmbNam_hoc
+        '
+        Me.cmbNam_hoc.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbNam_hoc.Location = New System.Drawing.Point(650, 72)
+        Me.cmbNam_hoc.Name = "cmbNam_hoc"
+        Me.cmbNam_hoc.Size = New System.Drawing.Size(198, 21)
+        '
         'lblNoi_dung
         '
-        Me.lblNoi_dung.Location = New System.Drawing.Point(310, 75)
+        Me.lblNoi_dung.Location = New System.Drawing.Point(12, 105)
         Me.lblNoi_dung.Name = "lblNoi_dung"
         Me.lblNoi_dung.TabIndex = 14
         Me.lblNoi_dung.Text = "Nội dung:"
@@ -176,17 +208,17 @@ Partial Class frmQuyetDinhThoiHoc
         '
         'txtNoi_dung
         '
-        Me.txtNoi_dung.Location = New System.Drawing.Point(410, 72)
+        Me.txtNoi_dung.Location = New System.Drawing.Point(110, 102)
         Me.txtNoi_dung.Name = "txtNoi_dung"
-        Me.txtNoi_dung.Size = New System.Drawing.Size(438, 20)
+        Me.txtNoi_dung.Size = New System.Drawing.Size(738, 20)
         Me.txtNoi_dung.TabIndex = 15
         '
         'grdViewSinhVien
         '
         Me.grdViewSinhVien.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.grdViewSinhVien.Location = New System.Drawing.Point(12, 104)
+        Me.grdViewSinhVien.Location = New System.Drawing.Point(12, 132)
         Me.grdViewSinhVien.Name = "grdViewSinhVien"
-        Me.grdViewSinhVien.Size = New System.Drawing.Size(836, 402)
+        Me.grdViewSinhVien.Size = New System.Drawing.Size(836, 374)
         Me.grdViewSinhVien.TabIndex = 16
         Me.grdViewSinhVien.AllowUserToAddRows = False
         Me.grdViewSinhVien.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -243,6 +275,10 @@ Partial Class frmQuyetDinhThoiHoc
         Me.Controls.Add(Me.grdViewSinhVien)
         Me.Controls.Add(Me.txtNoi_dung)
         Me.Controls.Add(Me.lblNoi_dung)
+        Me.Controls.Add(Me.cmbNam_hoc)
+        Me.Controls.Add(Me.lblNam_hoc)
+        Me.Controls.Add(Me.cmbHoc_ky)
+        Me.Controls.Add(Me.lblHoc_ky)
         Me.Controls.Add(Me.cmbID_lop)
         Me.Controls.Add(Me.lblLop)
         Me.Controls.Add(Me.cmbID_chuyen_nganh)
@@ -279,6 +315,10 @@ Partial Class frmQuyetDinhThoiHoc
     Friend WithEvents cmbID_chuyen_nganh As System.Windows.Forms.ComboBox
     Friend WithEvents lblLop As System.Windows.Forms.Label
     Friend WithEvents cmbID_lop As System.Windows.Forms.ComboBox
+    Friend WithEvents lblHoc_ky As System.Windows.Forms.Label
+    Friend WithEvents cmbHoc_ky As System.Windows.Forms.ComboBox
+    Friend WithEvents lblNam_hoc As System.Windows.Forms.Label
+    Friend WithEvents cmbNam_hoc As System.Windows.Forms.ComboBox
     Friend WithEvents lblNoi_dung As System.Windows.Forms.Label
     Friend WithEvents txtNoi_dung As System.Windows.Forms.TextBox
     Friend WithEvents grdViewSinhVien As System.Windows.Forms.DataGridView

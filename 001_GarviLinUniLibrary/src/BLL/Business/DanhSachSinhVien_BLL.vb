@@ -142,5 +142,12 @@ Namespace Global.GarviLin.BLL.Business
                                   "@Ngoai_ngan_sach", Ngoai_ngan_sach <> 0, "@ID_sv", ID_sv)
         End Function
 
+        ''' <summary>Bằng tốt nghiệp phổ thông của sinh viên đang học các lớp.</summary>
+        Public Function DanhSachBangPhoThong() As DataTable
+            Return UDB.SelectTable("SELECT V.ID_sv, V.Ma_sv, V.Ho_ten, V.Ngay_sinh, V.Gioi_tinh, V.ID_lop, V.Ten_lop, V.Ten_truong_THPT, V.Dia_chi_truong_THPT, " & _
+                                   "V.Nam_tot_nghiep, V.Xep_loai_tot_nghiep, V.Trinh_do_van_hoa FROM v_svHoSoSinhVien V WHERE V.ID_lop IS NOT NULL AND V.Dang_hoc = 1" & _
+                                   DieuKienLop(mdsID_lop) & ORDER_SV)
+        End Function
+
     End Class
 End Namespace

@@ -101,5 +101,14 @@ Namespace Global.GarviLin.BLL.Business
             End If
         End Sub
 
+        ''' <summary>Các lớp chưa ra trường của hệ (và khoá học, chuyên ngành khi lớn hơn 0), để chọn lớp mới.</summary>
+        Public Function Load_Lop(ByVal ID_he As Integer, ByVal Khoa_hoc As Integer, ByVal ID_chuyen_nganh As Integer) As DataTable
+            Return UDB.SelectTable("SELECT L.ID_lop, L.Ten_lop, L.ID_he, L.Khoa_hoc, L.ID_chuyen_nganh, CN.Chuyen_nganh FROM svLop L " & _
+                                   "LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh = L.ID_chuyen_nganh " & _
+                                   "WHERE L.Ra_truong = 0 AND (@ID_he <= 0 OR L.ID_he = @ID_he) AND (@Khoa_hoc <= 0 OR L.Khoa_hoc = @Khoa_hoc) " & _
+                                   "AND (@ID_chuyen_nganh <= 0 OR L.ID_chuyen_nganh = @ID_chuyen_nganh) ORDER BY L.Khoa_hoc DESC, L.Ten_lop", _
+                                   "@ID_he", ID_he, "@Khoa_hoc", Khoa_hoc, "@ID_chuyen_nganh", ID_chuyen_nganh)
+        End Function
+
     End Class
 End Namespace
