@@ -124,7 +124,3 @@ CREATE TABLE IF NOT EXISTS svDanhSachHuongTroCapNoiTru (
     Tong_tien_huong_trong_ky INT NOT NULL DEFAULT 0,
     PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc)
 );
-
--- frmDanhSachHuongTroCapNoiTru reads the monthly rate of an allowance type as Sotien_trocap: the
--- catalogue's So_tien under that name.
-ALTER TABLE svDoiTuongHocBong ADD COLUMN IF NOT EXISTS Sotien_trocap DOUBLE AS (So_tien) VIRTUAL;
