@@ -42,6 +42,11 @@ Public Module PolicyData
         Application.DoEvents()
     End Sub
 
+    ''' <summary>The test students without allowance types (each test starts from there).</summary>
+    Public Sub Bo_tro_cap()
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET ID_doi_tuong_TC = 0 WHERE Ma_sv LIKE 'CS00%'")
+    End Sub
+
     Public Function Dem(ByVal sql As String, ParamArray args() As Object) As Integer
         Return CInt(UDB.ExecuteScalar(sql, args))
     End Function
@@ -104,6 +109,118 @@ Public Class PolicyTests
             frm.cmbID_doi_tuong.SelectedIndex = -1
             frm.btnAdd1.PerformClick()
             Assert.Equal("Bạn phải chọn đối tượng trợ cấp", m.Last)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub Allowance_groups_are_set_saved_and_removed()
+        PolicyData.Ensure()
+        PolicyData.Bo_tro_cap()
+        Dim frm = CType(MainWindow.OpenScreen(227), frmDoiTuongTroCap)
+        Using m As New Messages("frmReportView")
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.cmdSeach.PerformClick()
+            Dim dvChua As DataView = frm.grdDanhSachSinhVien.DataSource
+            Assert.Equal(5, dvChua.Count)
+            PolicyData.Danh_dau(dvChua, "CS002", "CS005")
+            frm.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb1
+            frm.btnAdd1.PerformClick()
+            Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svHoSoSinhVien WHERE ID_doi_tuong_TC = @hb", "@hb", PolicyData.ID_hb1))
+            frm.cmdSeach.PerformClick()
+            Assert.Equal(2, CType(frm.grdDanhSachSinhVienToiDuong.DataSource, DataView).Count)
+            Assert.Equal(3, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+
+            frm.cmdPrint_DanhSachTheoLop.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+
+            m.Answer = MsgBoxResult.Yes
+            PolicyData.Danh_dau(frm.grdDanhSachSinhVienToiDuong.DataSource, "CS005")
+            frm.btnReMove1.PerformClick()
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svHoSoSinhVien WHERE ID_doi_tuong_TC = @hb", "@hb", PolicyData.ID_hb1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Allowance_lists_by_term_are_added_copied_removed_and_printed()
+        PolicyData.Ensure()
+        ' Students of the allowance type, as the allowance-groups screen (227) sets them.
+        PolicyData.Bo_tro_cap()
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET ID_doi_tuong_TC = @hb WHERE Ma_sv IN ('CS001', 'CS003', 'CS004')", "@hb", PolicyData.ID_hb2)
+        Dim frm = CType(MainWindow.OpenScreen(2295), frmDanhSachTroCap)
+        Using m As New Messages("frmReportView")
+            frm.cmbHoc_ky.SelectedValue = 1
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.cmdSeach.PerformClick()
+            Dim dvChua As DataView = frm.grdDanhSachSinhVien.DataSource
+            Assert.Equal(5, dvChua.Count)
+            frm.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb2
+            Assert.Equal(3, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+            frm.txtSotien_trocap.Text = ""
+            frm.btnAdd1.PerformClick()
+            Assert.Equal("Bạn phải nhập số tiền trợ cấp", m.Last)
+            PolicyData.Danh_dau(frm.grdDanhSachSinhVien.DataSource, "CS001", "CS003", "CS004")
+            frm.txtSotien_trocap.Text = "1490000"
+            frm.txtPhantram_trocap.Text = "100"
+            frm.btnAdd1.PerformClick()
+            Dim nam_hoc As String = frm.cmbNam_hoc.Text
+            Assert.True(3 = PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachTroCap WHERE ID_dt_hb = @hb AND Hoc_ky = 1 AND Nam_hoc = @nh AND Sotien_trocap = 1490000",
+                                           "@hb", PolicyData.ID_hb2, "@nh", nam_hoc), String.Join(" | ", m.Texts))
+            frm.cmdSeach.PerformClick()
+            Assert.Equal(3, CType(frm.grdDanhSachSinhVienTroCap.DataSource, DataView).Count)
+            Assert.Equal(0, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+
+            frm.cmdTong_hop_mau2.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+
+            m.Answer = MsgBoxResult.Yes
+            frm.cmdCopy.PerformClick()
+            Assert.True(3 = PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachTroCap WHERE ID_dt_hb = @hb AND Hoc_ky = 2 AND Nam_hoc = @nh", "@hb", PolicyData.ID_hb2, "@nh", nam_hoc), String.Join(" | ", m.Texts))
+
+            PolicyData.Danh_dau(frm.grdDanhSachSinhVienTroCap.DataSource, "CS003")
+            frm.btnReMove1.PerformClick()
+            Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachTroCap WHERE Hoc_ky = 1 AND Nam_hoc = @nh", "@nh", nam_hoc))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Boarding_allowance_is_worked_out_saved_copied_and_removed()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(2301), frmDanhSachHuongTroCapNoiTru)
+        Using m As New Messages("frmReportView")
+            frm.cmbHoc_ky.SelectedValue = 1
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.cmdSeach.PerformClick()
+            Dim dvChua As DataView = frm.grdDanhSachSinhVien.DataSource
+            Assert.Equal(5, dvChua.Count)
+            frm.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb2
+            Assert.Equal("1490000", frm.txtMuc_huong_tro_cap_thang.Text)
+            frm.txtMuc_huong_tro_cap_thang.Text = ""
+            frm.btnAdd1.PerformClick()
+            Assert.Equal(0, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachHuongTroCapNoiTru"))
+            PolicyData.Danh_dau(frm.grdDanhSachSinhVien.DataSource, "CS002", "CS005")
+            frm.txtMuc_huong_tro_cap_thang.Text = "800000"
+            frm.txtTong_so_thang_huong.Text = "5"
+            frm.txtSo_tin_chi_huong_trong_ky.Text = "15"
+            frm.txtSo_tin_chi_khoa_hoc.Text = "120"
+            frm.txtHo_tro_do_dung_ca_nhan.Text = "100000"
+            frm.txtHo_tro_tien_di_lai.Text = "50000"
+            frm.btnAdd1.PerformClick()
+            Dim nam_hoc As String = frm.cmbNam_hoc.Text
+            Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachHuongTroCapNoiTru WHERE Hoc_ky = 1 AND Nam_hoc = @nh AND Tong_muc_huong_theo_khoa_hoc = 4000000 " &
+                                           "AND So_tien_huong_theo_ky = 500000 AND Tong_tien_huong_trong_ky = 650000", "@nh", nam_hoc))
+            frm.cmdSeach.PerformClick()
+            Assert.Equal(2, CType(frm.grdDanhSachHuongTroCapNoiTru.DataSource, DataView).Count)
+
+            frm.cmdPrint_DanhSachTheoLop.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+
+            m.Answer = MsgBoxResult.Yes
+            frm.cmdCopy.PerformClick()
+            Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachHuongTroCapNoiTru WHERE Hoc_ky = 2 AND Nam_hoc = @nh", "@nh", nam_hoc))
+            frm.cmbHoc_ky.SelectedValue = 1
+            frm.cmdSeach.PerformClick()
+            PolicyData.Danh_dau(frm.grdDanhSachHuongTroCapNoiTru.DataSource, "CS005")
+            frm.btnReMove1.PerformClick()
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachHuongTroCapNoiTru WHERE Hoc_ky = 1 AND Nam_hoc = @nh", "@nh", nam_hoc))
         End Using
     End Sub
 End Class

@@ -124,3 +124,16 @@ CREATE TABLE IF NOT EXISTS svDanhSachHuongTroCapNoiTru (
     Tong_tien_huong_trong_ky INT NOT NULL DEFAULT 0,
     PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc)
 );
+
+-- 227, 2295, 2301 read an allowance type's amount and percentage as Sotien_trocap and Phantram_trocap
+-- (SELECT * FROM svDoiTuongHocBong). The catalogue (70_catalogue.sql, loaded after this file) keeps the
+-- amount in So_tien; Sotien_trocap follows it. The table is declared here as 70_catalogue.sql declares
+-- it, so that the columns can be added in this file.
+CREATE TABLE IF NOT EXISTS svDoiTuongHocBong (
+    ID_dt_hb INT AUTO_INCREMENT PRIMARY KEY,
+    Ma_dt_hb VARCHAR(20) NULL,
+    Ten_dt_hb VARCHAR(200) NULL,
+    So_tien DOUBLE NULL
+);
+ALTER TABLE svDoiTuongHocBong ADD COLUMN IF NOT EXISTS Sotien_trocap DOUBLE AS (So_tien) VIRTUAL;
+ALTER TABLE svDoiTuongHocBong ADD COLUMN IF NOT EXISTS Phantram_trocap DOUBLE NOT NULL DEFAULT 100;

@@ -224,10 +224,10 @@ Public Class frmDanhSachHuongTroCapNoiTru
                 cmdSeach_Click(sender, e)
                 Dim DataView1 As DataView = DirectCast(cmbDoi_tuong_hb.DataSource, DataView)
                 Dim Value As Integer = cmbDoi_tuong_hb.SelectedIndex
-                ' The rate box is filled from the chosen type's So_tien after the search.
+                ' The rate box is filled from the chosen type's Sotien_trocap after the search.
                 ' Indexing the bound view by SelectedIndex relies on the combo listing the view's
                 ' rows in view order.
-                If Value >= 0 Then txtMuc_huong_tro_cap_thang.Text = DataView1(Value)("So_tien").ToString()
+                If Value >= 0 Then txtMuc_huong_tro_cap_thang.Text = DataView1(Value)("Sotien_trocap").ToString()
             End If
         Catch ex As Exception
             Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
