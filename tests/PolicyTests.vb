@@ -7,7 +7,8 @@ Imports Xunit
 ''' faculty and five students, and the catalogue rows the screens choose from.
 ''' </summary>
 Public Module PolicyData
-    Public ID_he, ID_khoa, ID_lop1, ID_lop2 As Integer
+    Public ID_he, ID_khoa, ID_chuyen_nganh, ID_lop1, ID_lop2, ID_lop3 As Integer
+    Public ID_loai_kt, ID_cap, ID_hanh_vi, ID_xu_ly As Integer
     Public ID_sv As New List(Of Integer)
     Public ID_dt1, ID_dt2, ID_hb1, ID_hb2, ID_nha, ID_phong1, ID_phong2, ID_phuong As Integer
 
@@ -16,8 +17,12 @@ Public Module PolicyData
         If ID_he > 0 Then Exit Sub
         ID_he = UDB.InsertIdentity("INSERT INTO svHe (Ma_he, Ten_he) VALUES ('CSP5', 'Cao đẳng chính sách')")
         ID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('KCS', 'Khoa Công tác xã hội')")
+        Dim ID_nganh As Integer = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES ('6760101', 'Công tác xã hội', @khoa)", "@khoa", ID_khoa)
+        ID_chuyen_nganh = UDB.InsertIdentity("INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES ('CTXH', 'Công tác xã hội', @n)", "@n", ID_nganh)
         ID_lop1 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CTXH-K1A', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
         ID_lop2 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CTXH-K1B', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
+        ID_lop3 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CTXH-K1C', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
+        UDB.ExecuteSQL("UPDATE svLop SET ID_nganh = @n, ID_chuyen_nganh = @cn WHERE ID_he = @he", "@n", ID_nganh, "@cn", ID_chuyen_nganh, "@he", ID_he)
         Dim ten As String() = {"Nguyễn Văn An", "Trần Thị Bình", "Lê Văn Cường", "Phạm Thị Dung", "Hoàng Văn Em"}
         For i As Integer = 0 To ten.Length - 1
             Dim id As Integer = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten, Ngay_sinh, ID_gioi_tinh, Ten_truong_THPT, Nam_tot_nghiep, Xep_loai_tot_nghiep) " &
@@ -34,6 +39,10 @@ Public Module PolicyData
         ID_phong1 = UDB.InsertIdentity("INSERT INTO svPhongKyTucXa (ID_nha_ktx, ID_tang, So_phong_ktx, Suc_chua) VALUES (@nha, 1, '101', 8)", "@nha", ID_nha)
         ID_phong2 = UDB.InsertIdentity("INSERT INTO svPhongKyTucXa (ID_nha_ktx, ID_tang, So_phong_ktx, Suc_chua) VALUES (@nha, 2, '201', 8)", "@nha", ID_nha)
         ID_phuong = UDB.InsertIdentity("INSERT INTO svPhuong (Ma_phuong, Ten_phuong) VALUES ('P1', 'Phường Láng Hạ')")
+        ID_loai_kt = UDB.InsertIdentity("INSERT INTO svLoaiKhenThuong (Ma_loai_kt, Loai_khen_thuong) VALUES ('KT1', 'Khen thưởng học tập')")
+        ID_cap = UDB.InsertIdentity("INSERT INTO svCapKhenThuongKyLuat (Ma_cap, Ten_cap) VALUES ('TR', 'Cấp trường')")
+        ID_hanh_vi = UDB.InsertIdentity("INSERT INTO svHanhVi (Ma_hanh_vi, Hanh_vi) VALUES ('HV1', 'Gian lận trong thi cử')")
+        ID_xu_ly = UDB.InsertIdentity("INSERT INTO svXuLy (Ma_xu_ly, Xu_ly) VALUES ('XL1', 'Khiển trách')")
     End Sub
 
     ''' <summary>Chooses the test training system in a screen's class picker (both classes).</summary>
@@ -51,6 +60,29 @@ Public Module PolicyData
         Return CInt(UDB.ExecuteScalar(sql, args))
     End Function
 
+    ''' <summary>Selects a node of a class tree: the course node of the test classes, or one class.</summary>
+    Public Sub ChonCay(ByVal tree As TreeViewLop, Optional ByVal ID_lop As Integer = 0)
+        tree.Load_TreeView()
+        Dim tag As String = ID_he & "#" & ID_khoa & "#2025"
+        Dim node As TreeNode = Tim_nut(tree.trvLop.Nodes, Function(n) If(ID_lop = 0, CStr(n.Tag) = tag, CStr(n.Tag).StartsWith(tag & "#") AndAlso CStr(n.Tag).Split("#"c).Length > 4 AndAlso CStr(n.Tag).Split("#"c)(4) = ID_lop.ToString))
+        tree.trvLop.SelectedNode = node
+        Application.DoEvents()
+    End Sub
+
+    Private Function Tim_nut(ByVal nodes As TreeNodeCollection, ByVal dung As Func(Of TreeNode, Boolean)) As TreeNode
+        For Each n As TreeNode In nodes
+            If n.Tag IsNot Nothing AndAlso dung(n) Then Return n
+            Dim con As TreeNode = Tim_nut(n.Nodes, dung)
+            If con IsNot Nothing Then Return con
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>The students' ids, as the student search dialog returns them.</summary>
+    Public Function Ma(ParamArray so() As Integer) As String
+        Return String.Join(",", so.Select(Function(i) ID_sv(i - 1).ToString))
+    End Function
+
     ''' <summary>Ticks the rows of a view whose Ma_sv is one of the codes.</summary>
     Public Sub Danh_dau(ByVal dv As DataView, ParamArray Ma_sv() As String)
         For Each r As DataRowView In dv
@@ -59,12 +91,64 @@ Public Module PolicyData
     End Sub
 End Module
 
+''' <summary>
+''' Runs an action on a dialog of type T each time one shows, while a test clicks the button that
+''' opens it (the action fills and closes it, as a user would).
+''' </summary>
+Public Class KhiMo(Of T As Form)
+    Implements IDisposable
+    Private ReadOnly mTimer As New Timer With {.Interval = 40}
+    Private ReadOnly mDa As New List(Of Form)
+    Public ReadOnly Loi As New List(Of String)
+
+    Public Sub New(ByVal Lam As Action(Of T))
+        AddHandler mTimer.Tick, Sub()
+                                    For Each f As T In Application.OpenForms.OfType(Of T)().ToList()
+                                        If f.Visible AndAlso Not mDa.Contains(f) Then
+                                            mDa.Add(f)
+                                            Try
+                                                Lam(f)
+                                            Catch ex As Exception
+                                                Loi.Add(ex.Message)
+                                                f.Close()
+                                            End Try
+                                        End If
+                                    Next
+                                End Sub
+        mTimer.Start()
+    End Sub
+
+    Public ReadOnly Property Lan As Integer
+        Get
+            Return mDa.Count
+        End Get
+    End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mTimer.Stop()
+        mTimer.Dispose()
+    End Sub
+End Class
+
+''' <summary>The student search dialog answering with the given students.</summary>
+Public Class TimSinhVien
+    Inherits KhiMo(Of frmSearchSinhVien)
+    Public Sub New(ByVal ID_svs As String)
+        MyBase.New(Sub(f)
+                       f.pID_svs = ID_svs
+                       f.Tag = 1
+                       f.Close()
+                   End Sub)
+    End Sub
+End Class
+
 <Collection("UI")>
 Public Class PolicyTests
     <Fact>
     Public Sub Policy_groups_are_set_numbered_removed_and_printed()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(226), frmDoiTuongChinhSach)
+        UDB.ExecuteSQL("DELETE FROM svDoiTuongChinhSach")
         Using m As New Messages("frmReportView")
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             frm.cmdSeach.PerformClick()
@@ -221,6 +305,365 @@ Public Class PolicyTests
             PolicyData.Danh_dau(frm.grdDanhSachHuongTroCapNoiTru.DataSource, "CS005")
             frm.btnReMove1.PerformClick()
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachHuongTroCapNoiTru WHERE Hoc_ky = 1 AND Nam_hoc = @nh", "@nh", nam_hoc))
+        End Using
+    End Sub
+    <Fact>
+    Public Sub Class_teachers_are_entered_changed_and_printed()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(2293), frmGiaoVienChuNhiemLop)
+        Using m As New Messages("frmReportView")
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            Dim dv As DataView = frm.grdGiaoVienChuNhiem.DataSource
+            Assert.Equal(3, dv.Count)
+            dv.Table.Select("Ten_lop = 'CTXH-K1A'")(0)("Giao_vien_chu_nhiem") = "Nguyễn Thị Hoa"
+            dv.Table.Select("Ten_lop = 'CTXH-K1A'")(0)("So_dien_thoai") = "0912345678"
+            dv.Table.Select("Ten_lop = 'CTXH-K1B'")(0)("Giao_vien_chu_nhiem") = "Trần Văn Nam"
+            frm.cmdUpdateGVChuNhiem.PerformClick()
+            Assert.Equal("Đã cập nhật thành công !", m.Last)
+            Assert.Equal("Nguyễn Thị Hoa", UDB.ExecuteScalar("SELECT Giao_vien_chu_nhiem FROM svGiaoVienChuNhiemLop WHERE ID_lop = @l", "@l", PolicyData.ID_lop1))
+
+            dv = frm.grdGiaoVienChuNhiem.DataSource
+            Assert.Equal("Trần Văn Nam", dv.Table.Select("Ten_lop = 'CTXH-K1B'")(0)("Giao_vien_chu_nhiem"))
+            dv.Table.Select("Ten_lop = 'CTXH-K1A'")(0)("Giao_vien_chu_nhiem") = "Lê Thu Hà"
+            frm.cmdUpdateGVChuNhiem.PerformClick()
+            Assert.Equal("Lê Thu Hà", UDB.ExecuteScalar("SELECT Giao_vien_chu_nhiem FROM svGiaoVienChuNhiemLop WHERE ID_lop = @l", "@l", PolicyData.ID_lop1))
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svGiaoVienChuNhiemLop WHERE ID_lop = @l", "@l", PolicyData.ID_lop1))
+
+            frm.cmdIn_ds.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Party_members_are_added_changed_printed_and_deleted()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(2294), frmDangVienSinhVienList)
+        Using m As New Messages("frmReportView")
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            Using tim As New TimSinhVien(PolicyData.Ma(1, 4)),
+                  them As New KhiMo(Of frmDangVienSinhVienAdd)(Sub(f)
+                                                                     f.cmbLoai_doi_tuong.SelectedIndex = 0
+                                                                     f.dtmNgay_ket_nap.Checked = True
+                                                                     f.dtmNgay_ket_nap.Value = New Date(2025, 11, 3)
+                                                                     f.cmdAdd.PerformClick()
+                                                                     f.cmdSave.PerformClick()
+                                                                 End Sub)
+                frm.cmdAdd.PerformClick()
+                Assert.Equal(1, them.Lan)
+            End Using
+            Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svDangVienSinhVien WHERE Ngay_ket_nap_dang = '2025-11-03'"))
+            Dim dv As DataView = frm.grdViewLop.DataSource
+            Assert.Equal(2, dv.Count)
+
+            Dim loai As String = ""
+            Using sua As New KhiMo(Of frmDangVienSinhVienAdd)(Sub(f)
+                                                                   Assert.Equal(1, CType(f.grdDanhSachSinhVien.DataSource, DataView).Count)
+                                                                   f.cmbLoai_doi_tuong.SelectedIndex = 1
+                                                                   loai = f.cmbLoai_doi_tuong.Text
+                                                                   f.cmdSave.PerformClick()
+                                                               End Sub)
+                frm.grdViewLop.CurrentCell = frm.grdViewLop.Rows(0).Cells("Ma_sv")
+                frm.cmdEdit.PerformClick()
+            End Using
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDangVienSinhVien WHERE Doi_tuong_dang = @l", "@l", loai))
+
+            frm.cmdIn_QD.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+
+            frm.grdViewLop.CurrentCell = frm.grdViewLop.Rows(1).Cells("Ma_sv")
+            frm.cmdDelete.PerformClick()
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDangVienSinhVien"))
+            Assert.Equal(1, CType(frm.grdViewLop.DataSource, DataView).Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Secondary_school_diplomas_are_listed_by_class()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(2296), frmDanhSachBangPhoThong)
+        Using m As New Messages()
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            Dim dv As DataView = frm.grdViewDanhSach.DataSource
+            Assert.Equal(5, dv.Count)
+            Assert.Equal("THPT Chu Văn An", dv(0)("Ten_truong_THPT"))
+            Assert.Equal("Trường THPT", frm.grdViewDanhSach.Columns("Ten_truong_THPT").HeaderText)
+            frm.HeKhoaKhoaLop1.cmbID_chuyen_nganh.SelectedValue = PolicyData.ID_chuyen_nganh
+            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop3
+            Application.DoEvents()
+            Assert.Equal(0, CType(frm.grdViewDanhSach.DataSource, DataView).Count)
+            frm.cmdExcel.PerformClick()
+            Assert.Equal("Không có dữ liệu !", m.Last)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Attendance_is_summed_per_student_and_shown_per_session()
+        PolicyData.Ensure()
+        UDB.ExecuteSQL("DELETE FROM svDiemDanhChiTiet")
+        Dim buoi As Object()() = {New Object() {1, #10/6/2025#, "Tâm lý học", "Sáng", 4, True, False, False, False},
+                                  New Object() {1, #10/7/2025#, "Tâm lý học", "Chiều", 3, False, True, False, False},
+                                  New Object() {1, #10/8/2025#, "Pháp luật", "Sáng", 2, True, False, False, True},
+                                  New Object() {2, #10/6/2025#, "Tâm lý học", "Sáng", 4, False, False, True, False}}
+        For Each b In buoi
+            UDB.ExecuteSQL("INSERT INTO svDiemDanhChiTiet (ID_sv, Ngay_thang, Ten_mon, Ten_ca, So_tiet, Di_hoc, Khong_ly_do, Co_ly_do, Di_muon) VALUES (@sv, @ngay, @mon, @ca, @tiet, @di, @kld, @cld, @muon)",
+                           "@sv", PolicyData.ID_sv(CInt(b(0)) - 1), "@ngay", b(1), "@mon", b(2), "@ca", b(3), "@tiet", b(4), "@di", b(5), "@kld", b(6), "@cld", b(7), "@muon", b(8))
+        Next
+        Dim frm = CType(MainWindow.OpenScreen(2297), frmDanhSachDiemDanh)
+        Using m As New Messages("frmReportView")
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.dtpTu_ngay.Checked = False
+            frm.dtpDen_ngay.Checked = False
+            frm.cmdSeach.PerformClick()
+            Dim dv As DataView = frm.grdDanhSachTongHop.DataSource
+            Assert.Equal(5, dv.Count)
+            dv.RowFilter = "Ma_sv = 'CS001'"
+            Assert.Equal(6L, CLng(dv(0)("So_tiet_di_hoc")))
+            Assert.Equal(3L, CLng(dv(0)("So_tiet_vang")))
+            Assert.Equal(1L, CLng(dv(0)("So_buoi_di_muon")))
+            dv.RowFilter = ""
+            frm.chkNghi_toan_bo.Checked = True
+            frm.txtMaSV_Hoten.Text = "CS002"
+            Assert.Equal("1", frm.txtSo_sv.Text)
+            frm.grdDanhSachTongHop.CurrentCell = frm.grdDanhSachTongHop.Rows(0).Cells("Ma_sv")
+            Assert.Equal(1, CType(frm.grdDanhSachChiTiet.DataSource, DataView).Count)
+
+            frm.txtMaSV_Hoten.Text = "CS001"
+            frm.chkNghi_toan_bo.Checked = False
+            frm.txtMaSV_Hoten.Text = "CS001 "
+            frm.txtMaSV_Hoten.Text = "CS001"
+            frm.grdDanhSachTongHop.CurrentCell = frm.grdDanhSachTongHop.Rows(0).Cells("Ma_sv")
+            Assert.Equal(3, CType(frm.grdDanhSachChiTiet.DataSource, DataView).Count)
+            frm.dtpTu_ngay.Checked = True
+            frm.dtpTu_ngay.Value = #10/7/2025#
+            frm.dtpDen_ngay.Checked = True
+            frm.dtpDen_ngay.Value = #10/7/2025#
+            frm.cmdSeach.PerformClick()
+            frm.grdDanhSachTongHop.CurrentCell = frm.grdDanhSachTongHop.Rows(0).Cells("Ma_sv")
+            Assert.Equal(1, CType(frm.grdDanhSachChiTiet.DataSource, DataView).Count)
+
+            frm.cmdPrint_DanhSachTongHop.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub End_of_course_remarks_are_written_saved_and_cleared()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(2291), frmNhanXetCuoiKhoa)
+        Using m As New Messages()
+            PolicyData.ChonCay(frm.trvLop)
+            Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
+            Assert.Equal(5, dv.Count)
+            frm.txtNhanXet.Text = "Hoàn thành tốt nhiệm vụ học tập"
+            frm.btnCapNhat.PerformClick()
+            dv = frm.grdDanhSachSinhVien.DataSource
+            dv.Table.Select("Ma_sv = 'CS003'")(0)("Nhan_xet_tot_nghiep") = "Tích cực hoạt động Đoàn"
+            frm.cmdSave.PerformClick()
+            Assert.Equal("Bạn đã ghi nhận xét thành công !", m.Last)
+            Assert.Equal(4, PolicyData.Dem("SELECT COUNT(*) FROM svNhanXetTotNghiep WHERE Nhan_xet_tot_nghiep = 'Hoàn thành tốt nhiệm vụ học tập'"))
+            Assert.Equal("Tích cực hoạt động Đoàn", UDB.ExecuteScalar("SELECT Nhan_xet_tot_nghiep FROM svNhanXetTotNghiep WHERE ID_sv = @sv", "@sv", PolicyData.ID_sv(2)))
+
+            PolicyData.Danh_dau(frm.grdDanhSachSinhVien.DataSource, "CS003")
+            frm.cmdDel.PerformClick()
+            Assert.Equal("Bạn đã xóa nhận xét thành công !", m.Last)
+            Assert.Equal("", UDB.ExecuteScalar("SELECT Nhan_xet_tot_nghiep FROM svNhanXetTotNghiep WHERE ID_sv = @sv", "@sv", PolicyData.ID_sv(2)))
+            Assert.Equal("Hoàn thành tốt nhiệm vụ học tập", CType(frm.grdDanhSachSinhVien.DataSource, DataView).Table.Select("Ma_sv = 'CS001'")(0)("Nhan_xet_tot_nghiep"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Residence_moves_from_dormitory_to_lodging_and_back()
+        PolicyData.Ensure()
+        UDB.ExecuteSQL("DELETE FROM svNoiNgoaiTru")
+        Dim frm = CType(MainWindow.OpenScreen(2292), frmNhapSinhVienNoiNgoaiTruList)
+        Using m As New Messages("frmReportView")
+            PolicyData.ChonCay(frm.trvLop, PolicyData.ID_lop1)
+            Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
+            Assert.Equal(3, dv.Count)
+            Dim hang As Integer = dv.Table.Rows.IndexOf(dv.Table.Select("Ma_sv = 'CS002'")(0))
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(hang).Cells("Ma_sv")
+            Using noi_tru As New KhiMo(Of frmNoiTru)(Sub(f)
+                                                          f.dtmTu_ngay.Checked = True
+                                                          f.dtmTu_ngay.Value = #9/5/2025#
+                                                          f.cmbToa_nha.SelectedValue = PolicyData.ID_nha
+                                                          f.cmbTang.SelectedIndex = 0
+                                                          f.cmbSo_phong.SelectedValue = PolicyData.ID_phong1
+                                                          f.cmdSave.PerformClick()
+                                                      End Sub)
+                frm.cmdAddNoiTru.PerformClick()
+                Assert.Equal(1, noi_tru.Lan)
+            End Using
+            dv = frm.grdDanhSachSinhVien.DataSource
+            Assert.Contains("101", dv.Table.Select("Ma_sv = 'CS002'")(0)("Noi_o").ToString)
+
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(hang).Cells("Ma_sv")
+            Using ngoai_tru As New KhiMo(Of frmNgoaiTru)(Sub(f)
+                                                              f.dtmTu_ngay.Checked = True
+                                                              f.dtmTu_ngay.Value = #2/1/2026#
+                                                              f.cmbID_phuong.SelectedValue = PolicyData.ID_phuong
+                                                              f.TxtTen_chu_ho.Text = "Đỗ Văn Hùng"
+                                                              f.cmdSave.PerformClick()
+                                                              Assert.Equal("Bạn nhập địa chỉ !", m.Last)
+                                                              f.txtDia_chi.Text = "12 ngõ 5 Láng Hạ"
+                                                              f.txtDien_thoai.Text = "0987654321"
+                                                              f.cmdSave.PerformClick()
+                                                          End Sub)
+                frm.cmdAdd.PerformClick()
+                Assert.Empty(ngoai_tru.Loi)
+            End Using
+            Dim id_sv As Integer = PolicyData.ID_sv(1)
+            Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svNoiNgoaiTru WHERE ID_sv = @sv", "@sv", id_sv))
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svNoiNgoaiTru WHERE ID_sv = @sv AND ID_phong_ktx > 0 AND Den_ngay = '2026-02-01'", "@sv", id_sv))
+            dv = frm.grdDanhSachSinhVien.DataSource
+            Assert.Equal("Phường Láng Hạ", dv.Table.Select("Ma_sv = 'CS002'")(0)("Ten_phuong"))
+
+            frm.cmdPrintThongKe.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(hang).Cells("Ma_sv")
+            Using qua_trinh As New KhiMo(Of frmNgoaiTruXemQuaTrinh)(Sub(f)
+                                                                         Assert.Equal(1, CType(f.grdThongTinNgoaiTru.DataSource, DataView).Count)
+                                                                         f.cmdDelete.PerformClick()
+                                                                         f.Close()
+                                                                     End Sub)
+                frm.cmdXemChiTiet.PerformClick()
+                Assert.Empty(qua_trinh.Loi)
+            End Using
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svNoiNgoaiTru WHERE ID_sv = @sv AND Den_ngay IS NULL AND ID_phong_ktx = @p", "@sv", id_sv, "@p", PolicyData.ID_phong1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Leave_decisions_are_made_changed_printed_and_deleted()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(2290), frmQuyetDinhThoiHocList)
+        Using m As New Messages("frmReportView")
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop2)
+            frm.cmbLoai_QD.SelectedIndex = 0
+            Using tim As New TimSinhVien(PolicyData.Ma(2, 5)),
+                  qd As New KhiMo(Of frmQuyetDinhThoiHoc)(Sub(f)
+                                                               f.cmdSave.PerformClick()
+                                                               Assert.Equal("Bạn phải nhập số quyết định !", m.Last)
+                                                               f.txtSo_qd.Text = "101/QĐ-CĐ"
+                                                               f.txtNoi_dung.Text = "Tự nguyện xin thôi học"
+                                                               f.cmdSave.PerformClick()
+                                                               Assert.Equal("Bạn phải chọn sinh viên của quyết định !", m.Last)
+                                                               f.cmdAdd.PerformClick()
+                                                               f.cmdSave.PerformClick()
+                                                           End Sub)
+                frm.cmdNgungHoc.PerformClick()
+                Assert.Empty(qd.Loi)
+            End Using
+            Dim id_qd As Integer = CInt(UDB.ExecuteScalar("SELECT ID_qd FROM svQuyetDinhThoiHoc WHERE So_qd = '101/QĐ-CĐ'"))
+            Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd = @qd", "@qd", id_qd))
+            Assert.Equal(2, PolicyData.Dem("SELECT Loai_qd FROM svQuyetDinhThoiHoc WHERE ID_qd = @qd", "@qd", id_qd))
+            Assert.Equal(0, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSach WHERE ID_sv = @sv AND Active = 1", "@sv", PolicyData.ID_sv(4)))
+            Dim dv As DataView = frm.grdViewQuyetDinh.DataSource
+            dv.RowFilter = "So_qd = '101/QĐ-CĐ'"
+            Assert.Equal(2, dv.Count)
+            dv.RowFilter = ""
+
+            Using qd As New KhiMo(Of frmQuyetDinhThoiHoc)(Sub(f)
+                                                               Assert.Equal("Tự nguyện xin thôi học", f.txtNoi_dung.Text)
+                                                               PolicyData.Danh_dau(f.grdViewSinhVien.DataSource, "CS005")
+                                                               f.cmdDelete.PerformClick()
+                                                               f.txtSo_qd.Text = "101b/QĐ-CĐ"
+                                                               f.cmdSave.PerformClick()
+                                                           End Sub)
+                Dim hang As Integer = CType(frm.grdViewQuyetDinh.DataSource, DataView).Table.Rows.IndexOf(CType(frm.grdViewQuyetDinh.DataSource, DataView).Table.Select("So_qd = '101/QĐ-CĐ'")(0))
+                frm.grdViewQuyetDinh.CurrentCell = frm.grdViewQuyetDinh.Rows(hang).Cells("Ma_sv")
+                frm.cmdSua.PerformClick()
+                Assert.Empty(qd.Loi)
+            End Using
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd = @qd", "@qd", id_qd))
+            Assert.Equal("101b/QĐ-CĐ", UDB.ExecuteScalar("SELECT So_qd FROM svQuyetDinhThoiHoc WHERE ID_qd = @qd", "@qd", id_qd))
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSach WHERE ID_sv = @sv AND Active = 1", "@sv", PolicyData.ID_sv(4)))
+
+            frm.cmdPrint_ds_qd.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+
+            m.Answer = MsgBoxResult.Yes
+            dv = frm.grdViewQuyetDinh.DataSource
+            frm.grdViewQuyetDinh.CurrentCell = frm.grdViewQuyetDinh.Rows(0).Cells("Ma_sv")
+            dv.Table.Select("So_qd = '101b/QĐ-CĐ'")(0)("Chon") = True
+            frm.cmdDelete.PerformClick()
+            Assert.Equal(0, PolicyData.Dem("SELECT COUNT(*) FROM svQuyetDinhThoiHoc WHERE ID_qd = @qd", "@qd", id_qd))
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSach WHERE ID_sv = @sv AND Active = 1", "@sv", PolicyData.ID_sv(1)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Reward_decisions_are_made_with_their_students_printed_and_deleted()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(228), frmKhenThuongList)
+        Using m As New Messages("frmReportView")
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            Using tim As New TimSinhVien(PolicyData.Ma(1, 3)),
+                  kt As New KhiMo(Of frmKhenThuong)(Sub(f)
+                                                         f.cmdSave.PerformClick()
+                                                         Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
+                                                         f.cmbHoc_ky.SelectedValue = 1
+                                                         f.txtSo_QD.Text = "55/QĐ-KT"
+                                                         f.dtmNgay_QD.Checked = True
+                                                         f.cmbID_cap.SelectedValue = PolicyData.ID_cap
+                                                         f.cmbID_loai_kt.SelectedValue = PolicyData.ID_loai_kt
+                                                         f.txtHinh_thuc.Text = "Giấy khen"
+                                                         f.cmdAdd.PerformClick()
+                                                         f.cmdSave.PerformClick()
+                                                     End Sub)
+                frm.cmdAdd.PerformClick()
+                Assert.Empty(kt.Loi)
+            End Using
+            Dim id As Integer = CInt(UDB.ExecuteScalar("SELECT ID_khen_thuong FROM svKhenThuong WHERE So_QD = '55/QĐ-KT'"))
+            Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svKhenThuongSinhVien WHERE ID_khen_thuong = @id", "@id", id))
+            Dim dv As DataView = frm.grdViewKhenthuong.DataSource
+            Assert.Equal(2, dv.Count)
+            frm.cmbID_loai_kt.SelectedValue = PolicyData.ID_loai_kt
+            Assert.Equal(2, dv.Count)
+
+            frm.cmdPrintDanhSach.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+
+            m.Answer = MsgBoxResult.Yes
+            frm.cmdDelete.PerformClick()
+            Assert.Equal(0, PolicyData.Dem("SELECT COUNT(*) FROM svKhenThuongSinhVien WHERE ID_khen_thuong = @id", "@id", id))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Discipline_decisions_are_made_with_their_students_printed_and_deleted()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(229), frmKyLuatList)
+        Using m As New Messages("frmReportView")
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            Using tim As New TimSinhVien(PolicyData.Ma(4)),
+                  kl As New KhiMo(Of frmKyLuat)(Sub(f)
+                                                     f.cmdSave.PerformClick()
+                                                     Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
+                                                     f.cmbHoc_ky.SelectedValue = 1
+                                                     f.txtSo_QD.Text = "07/QĐ-KL"
+                                                     f.dtmNgay_QD.Checked = True
+                                                     f.cmbID_cap.SelectedValue = PolicyData.ID_cap
+                                                     f.cmbID_hanh_vi.SelectedValue = PolicyData.ID_hanh_vi
+                                                     f.cmbID_xu_ly.SelectedValue = PolicyData.ID_xu_ly
+                                                     f.txtNoi_dung.Text = "Mang tài liệu vào phòng thi"
+                                                     f.cmdAdd.PerformClick()
+                                                     f.cmdSave.PerformClick()
+                                                 End Sub)
+                frm.cmdAdd.PerformClick()
+                Assert.Empty(kl.Loi)
+            End Using
+            Dim id As Integer = CInt(UDB.ExecuteScalar("SELECT ID_ky_luat FROM svKyLuat WHERE So_QD = '07/QĐ-KL'"))
+            Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svKyLuatSinhVien WHERE ID_ky_luat = @id", "@id", id))
+            Dim dv As DataView = frm.grdViewLop.DataSource
+            Assert.Equal(1, dv.Count)
+
+            frm.cmdIn_QD.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+
+            m.Answer = MsgBoxResult.Ok
+            frm.cmdDelete.PerformClick()
+            Assert.Equal(0, PolicyData.Dem("SELECT COUNT(*) FROM svKyLuat WHERE ID_ky_luat = @id", "@id", id))
         End Using
     End Sub
 End Class

@@ -39,19 +39,6 @@ Public Class frmDanhSachBangPhoThong
         End If
         Dim objDanhSach As New DanhSachSinhVien_BLL(HeKhoaKhoaLop1.ID_lop_list, False)
         grdViewDanhSach.DataSource = objDanhSach.DanhSachBangPhoThong().DefaultView
-        Dim tieu_de As New Dictionary(Of String, String) From {
-            {"Ma_sv", "Mã sinh viên"}, {"Ho_ten", "Họ và tên"}, {"Ngay_sinh", "Ngày sinh"}, {"Gioi_tinh", "Giới tính"},
-            {"Ten_lop", "Lớp"}, {"Ten_truong_THPT", "Trường THPT"}, {"Dia_chi_truong_THPT", "Địa chỉ trường"},
-            {"Nam_tot_nghiep", "Năm tốt nghiệp"}, {"Xep_loai_tot_nghiep", "Xếp loại tốt nghiệp"}, {"Trinh_do_van_hoa", "Trình độ văn hoá"}}
-        For Each col As DataGridViewColumn In grdViewDanhSach.Columns
-            If tieu_de.ContainsKey(col.DataPropertyName) Then
-                col.HeaderText = tieu_de(col.DataPropertyName)
-                col.ReadOnly = True
-            Else
-                col.Visible = False
-            End If
-        Next
-        If grdViewDanhSach.Columns.Contains("Ngay_sinh") Then grdViewDanhSach.Columns("Ngay_sinh").DefaultCellStyle.Format = "dd/MM/yyyy"
     End Sub
 
     Private Sub Export_Excel()

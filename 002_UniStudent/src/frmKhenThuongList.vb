@@ -100,16 +100,11 @@ Public Class frmKhenThuongList
             End If
             'Nếu chọn Loai_kt
             If cmbID_loai_kt.SelectedIndex >= 0 Then
-                ' The filter compares ID_loai_kt with the combo's list position, not with a bound
-                ' value, so the order in which Fillcombo adds the rows decides which id each entry
-                ' matches.
-                filter &= " AND ID_loai_kt=" & cmbID_loai_kt.SelectedIndex.ToString
+                filter &= " AND ID_loai_kt=" & cmbID_loai_kt.SelectedValue.ToString
             End If
             'Nếu chọn Cap_kt
             If cmbID_cap_kt.SelectedIndex >= 0 Then
-                ' As with the reward type, ID_cap is matched against the list position of the
-                ' selected level.
-                filter &= " AND ID_cap=" & cmbID_cap_kt.SelectedIndex.ToString
+                filter &= " AND ID_cap=" & cmbID_cap_kt.SelectedValue.ToString
             End If
 
             ' The grid is bound to this same view, so setting the filter changes the visible rows,
