@@ -24,6 +24,7 @@ Namespace Global.GarviLin.BLL.Business
 
         Public Sub New(ByVal ID_he As Integer)
             Me.ID_he = ID_he
+            Load_ThamSoQuyChe(ID_he)
         End Sub
 
         ''' <summary>Mã quy chế của hệ ID_he.</summary>
@@ -46,6 +47,17 @@ Namespace Global.GarviLin.BLL.Business
 
         Public Sub Update_ThamSoQuyChe(ByVal ID_tham_so_qc As Integer, ByVal Gia_tri As Double, ByVal Active As Boolean, ByVal UserName As String)
             Throw New NotImplementedException()
+        End Sub
+
+        ''' <summary>Đọc mã quy chế của hệ và các tham số quy chế đang dùng (svThamSoQuyChe) vào các thuộc tính cùng tên.</summary>
+        Public Sub Load_ThamSoQuyChe(ByVal ID_he As Integer)
+            Quy_che = Load_QuyChe(ID_he)
+            Dim dt As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT Ma_tham_so, Gia_tri FROM svThamSoQuyChe WHERE Quy_che = @Quy_che AND Active = 1", "@Quy_che", Quy_che)
+            For Each r As DataRow In dt.Rows
+                Dim p As System.Reflection.PropertyInfo = Me.GetType().GetProperty(r("Ma_tham_so").ToString())
+                If p Is Nothing OrElse Not p.CanWrite OrElse p.Name = "ID_he" OrElse p.Name = "Quy_che" OrElse IsDBNull(r("Gia_tri")) Then Continue For
+                p.SetValue(Me, Convert.ChangeType(r("Gia_tri"), p.PropertyType), Nothing)
+            Next
         End Sub
     End Class
 End Namespace
