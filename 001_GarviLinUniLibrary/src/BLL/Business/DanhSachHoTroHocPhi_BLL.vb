@@ -30,7 +30,7 @@ Namespace Global.GarviLin.BLL.Business
             "h.Nguoi_duyet, h.Ngay_duyet " & _
             "FROM svDanhSachHoTroHocPhi h INNER JOIN v_svHoSoSinhVien v ON v.ID_sv = h.ID_sv " & _
             "LEFT JOIN svLoaiChiTieu lct ON lct.ID_loai_chi_tieu = h.ID_loai_chi_tieu " & _
-            "LEFT JOIN svTinh tdt ON CAST(tdt.ID_tinh AS CHAR) = h.ID_tinh_dau_thau " & _
+            "LEFT JOIN svTinh tdt ON tdt.ID_tinh = CAST(h.ID_tinh_dau_thau AS SIGNED) " & _
             "LEFT JOIN svTinh ttt ON ttt.ID_tinh = v.ID_tinh_tt "
 
         ''' <summary>Cột Chọn kiểu Boolean cho lưới.</summary>
@@ -55,7 +55,7 @@ Namespace Global.GarviLin.BLL.Business
         Public Function Load_DanhMucLoaiChiTieuTinh_List(ByVal ID_loai_chi_tieu As Integer) As DataTable
             Dim dt As DataTable = UDB.SelectTable("SELECT CAST(t.ID_tinh AS CHAR) AS ID_tinh, t.Ma_tinh, t.Ten_tinh, " & _
                 "CASE WHEN c.ID_tinh IS NULL THEN 0 ELSE 1 END AS Chon FROM svTinh t " & _
-                "LEFT JOIN svLoaiChiTieuTinh c ON c.ID_tinh = CAST(t.ID_tinh AS CHAR) AND c.ID_loai_chi_tieu = @ID_loai_chi_tieu ORDER BY t.Ten_tinh",
+                "LEFT JOIN svLoaiChiTieuTinh c ON CAST(c.ID_tinh AS SIGNED) = t.ID_tinh AND c.ID_loai_chi_tieu = @ID_loai_chi_tieu ORDER BY t.Ten_tinh",
                 "@ID_loai_chi_tieu", ID_loai_chi_tieu)
             Dim kq As DataTable = dt.Clone()
             kq.Columns("Chon").DataType = GetType(Boolean)

@@ -28,7 +28,7 @@ Namespace Global.GarviLin.BLL.Business
             "INNER JOIN (SELECT ID_sv, MIN(Thu_tu_uu_tien) AS Thu_tu_uu_tien FROM svDanhSachHoTroHocPhi WHERE Trang_thai = 1 GROUP BY ID_sv) ht ON ht.ID_sv = v.ID_sv " & _
             "INNER JOIN svDanhSachHoTroHocPhi h ON h.ID_sv = ht.ID_sv AND h.Thu_tu_uu_tien = ht.Thu_tu_uu_tien " & _
             "LEFT JOIN svLoaiChiTieu lct ON lct.ID_loai_chi_tieu = h.ID_loai_chi_tieu " & _
-            "LEFT JOIN svTinh tdt ON CAST(tdt.ID_tinh AS CHAR) = h.ID_tinh_dau_thau "
+            "LEFT JOIN svTinh tdt ON tdt.ID_tinh = CAST(h.ID_tinh_dau_thau AS SIGNED) "
 
         Private Shared Function ThemCotChon(ByVal dt As DataTable) As DataTable
             Dim kq As DataTable = dt.Clone()

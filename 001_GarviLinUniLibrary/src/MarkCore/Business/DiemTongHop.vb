@@ -141,7 +141,8 @@ Namespace Global.GarviLin.MarkCore.Business
             Dim dtDiem As DataTable = GarviLin.Machine.UDB.SelectTable(sql, "@Nam_hoc", If(Nam_hoc, ""), "@Hoc_ky", Hoc_ky)
             Dim dtXL10 As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT Xep_loai, Tu_diem FROM svXepLoaiHocTap10")
             Dim dtXL4 As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT Xep_loai, Tu_diem FROM svXepLoaiHocTap")
-            Dim lamTron As Integer = If(QuyChe Is Nothing, 2, QuyChe.TBCHT_lam_tron)
+            ' Quy chế chưa đọc (không có hệ): 2 chữ số thập phân.
+            Dim lamTron As Integer = If(QuyChe Is Nothing OrElse QuyChe.ID_he = 0, 2, QuyChe.TBCHT_lam_tron)
 
             Dim kq As New DataTable("DiemTongHop")
             kq.Columns.Add("Chon", GetType(Boolean))

@@ -1,0 +1,467 @@
+Imports GarviLin.Machine
+Imports UniStudent
+Imports Xunit
+
+''' <summary>
+''' Term results of two classes (entered by SQL, as the marks program writes them), conduct marks, one
+''' discipline and the scholarship levels of the training system; used by the P7 screens.
+''' Class A: An 9,3 RL 95 (XS), Bình 8,3 RL 85 (GI), Cường 9,0 RL 92 reprimanded (GI), Dũng 7,0 with a failed course.
+''' Class B: Em 7,5 RL 70 (KH), Giang 6,0 RL 60.
+''' </summary>
+Public Module P7Data
+    Public Const NAM_HOC As String = "2025-2026"
+    Private mDone As Boolean
+
+    Public Sub Seed()
+        If mDone Then Return
+        MainWindow.Main()
+        Dim sql() As String = {
+            "INSERT IGNORE INTO svHe (ID_he, Ma_he, Ten_he) VALUES (7101, 'CDP7', 'Cao đẳng P7')",
+            "INSERT IGNORE INTO svKhoa (ID_khoa, Ma_khoa, Ten_khoa) VALUES (7101, 'KP7', 'Khoa Kinh tế P7')",
+            "INSERT IGNORE INTO svLop (ID_lop, Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES (7101, 'P7A', 7101, 7101, 2025, '2025-2028'), (7102, 'P7B', 7101, 7101, 2025, '2025-2028')",
+            "INSERT IGNORE INTO svHoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (7101, 'P7001', 'Nguyễn Văn An', '2006-01-01'), (7102, 'P7002', 'Trần Thị Bình', '2006-02-02'), " &
+                "(7103, 'P7003', 'Lê Văn Cường', '2006-03-03'), (7104, 'P7004', 'Phạm Văn Dũng', '2006-04-04'), (7105, 'P7005', 'Hoàng Thị Em', '2006-05-05'), (7106, 'P7006', 'Vũ Văn Giang', '2006-06-06')",
+            "INSERT IGNORE INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (7101, 7101, 1), (7102, 7101, 1), (7103, 7101, 1), (7104, 7101, 1), (7105, 7102, 1), (7106, 7102, 1)",
+            "INSERT IGNORE INTO mkMonHoc (ID_mon, Ky_hieu, Ten_mon, So_hoc_trinh) VALUES (7101, 'KT1', 'Kinh tế vi mô', 3), (7102, 'TH1', 'Tin học', 2)",
+            "INSERT IGNORE INTO mkDiem (ID_diem, ID_sv, ID_mon, Hoc_ky, Nam_hoc, TBCHP) VALUES " &
+                "(7101, 7101, 7101, 1, '2025-2026', 9.5), (7102, 7101, 7102, 1, '2025-2026', 9), (7103, 7102, 7101, 1, '2025-2026', 8.5), (7104, 7102, 7102, 1, '2025-2026', 8), " &
+                "(7105, 7103, 7101, 1, '2025-2026', 9), (7106, 7103, 7102, 1, '2025-2026', 9), (7107, 7104, 7101, 1, '2025-2026', 9), (7108, 7104, 7102, 1, '2025-2026', 4), " &
+                "(7109, 7105, 7101, 1, '2025-2026', 7.5), (7110, 7105, 7102, 1, '2025-2026', 7.5), (7111, 7106, 7101, 1, '2025-2026', 6), (7112, 7106, 7102, 1, '2025-2026', 6)",
+            "INSERT IGNORE INTO svDiemRenLuyen (ID_diem_rl, ID_sv, Hoc_ky, Nam_hoc, Diem) VALUES (7101, 7101, 1, '2025-2026', 95), (7102, 7102, 1, '2025-2026', 85), " &
+                "(7103, 7103, 1, '2025-2026', 92), (7104, 7104, 1, '2025-2026', 75), (7105, 7105, 1, '2025-2026', 70), (7106, 7106, 1, '2025-2026', 60)",
+            "INSERT IGNORE INTO svXuLy (ID_xu_ly, Ma_xu_ly, Xu_ly) VALUES (7101, 'KTR', 'Khiển trách')",
+            "INSERT IGNORE INTO svKyLuat (ID_ky_luat, So_QD, Hoc_ky, Nam_hoc, ID_xu_ly) VALUES (7101, 'QĐ-P7', 1, '2025-2026', 7101)",
+            "INSERT IGNORE INTO svKyLuatSinhVien (ID_ky_luat, ID_sv) VALUES (7101, 7103)",
+            "INSERT IGNORE INTO svXepLoaiHocBong (ID_xep_loai_hb, Ma_xep_loai, Xep_loai, ID_he, Tu_diem, Den_diem, Tu_diem_ren_luyen, So_tien) VALUES " &
+                "(7101, 'XS', 'Xuất sắc', 7101, 9, 10, 90, 2000000), (7102, 'GI', 'Giỏi', 7101, 8, 8.99, 80, 1500000), (7103, 'KH', 'Khá', 7101, 7, 7.99, 65, 1000000)",
+            "INSERT IGNORE INTO svTinh (ID_tinh, Ma_tinh, Ten_tinh) VALUES (7101, 'P7T1', 'Tỉnh Một P7'), (7102, 'P7T2', 'Tỉnh Hai P7')",
+            "INSERT IGNORE INTO svCapKhenThuongKyLuat (ID_cap, Ma_cap, Ten_cap) VALUES (7101, 'TRUONG', 'Cấp trường')"}
+        For Each s In sql
+            UDB.ExecuteSQL(s)
+        Next
+        mDone = True
+    End Sub
+
+    ''' <summary>Chooses the P7 training system, faculty and intake in a screen's selector.</summary>
+    Public Sub ChonLop(ByVal h As HeKhoaKhoaLop)
+        h.cmbID_he.SelectedValue = 7101
+        h.cmbID_khoa.SelectedValue = 7101
+        h.cmbKhoa_hoc.SelectedValue = 2025
+        Application.DoEvents()
+    End Sub
+
+    Public Sub ChonKy(ByVal cmbHoc_ky As ComboBox, ByVal cmbNam_hoc As ComboBox)
+        cmbHoc_ky.SelectedIndex = 0
+        cmbNam_hoc.SelectedIndex = cmbNam_hoc.FindStringExact(NAM_HOC)
+    End Sub
+
+    ''' <summary>Opens a function's screen fresh (closing an earlier copy) after seeding.</summary>
+    Public Function Mo(ByVal FunctionID As Integer) As Form
+        Seed()
+        For Each f In MainWindow.Main().MdiChildren
+            If f.Tag IsNot Nothing AndAlso f.Tag.ToString = FunctionID.ToString Then f.Close()
+        Next
+        Return MainWindow.OpenScreen(FunctionID)
+    End Function
+
+    Public Function Dong(ByVal dv As DataView, ByVal Ma_sv As String) As DataRow
+        For Each r As DataRowView In dv
+            If r("Ma_sv").ToString = Ma_sv Then Return r.Row
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Ticks the Chọn box of a student's row in a grid, as a user clicks it.</summary>
+    Public Sub Tick(ByVal grd As DataGridView, ByVal Ma_sv As String)
+        Dim cot = grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "Chon")
+        For Each r As DataGridViewRow In grd.Rows
+            If CType(r.DataBoundItem, DataRowView)("Ma_sv").ToString = Ma_sv Then
+                r.Cells(cot.Index).Value = True
+                KetThucSua(grd)
+                Return
+            End If
+        Next
+        Throw New Exception(Ma_sv & " not in " & grd.Name)
+    End Sub
+
+    Public Sub TickRow(ByVal grd As DataGridView, ByVal Index As Integer)
+        Dim cot = grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "Chon")
+        grd.Rows(Index).Cells(cot.Index).Value = True
+        KetThucSua(grd)
+    End Sub
+
+    ''' <summary>Ends the grid's row edit, as moving on to a button does.</summary>
+    Private Sub KetThucSua(ByVal grd As DataGridView)
+        grd.EndEdit()
+        CType(grd.BindingContext(grd.DataSource), CurrencyManager).EndCurrentEdit()
+    End Sub
+
+    ''' <summary>Runs Drive on the first shown form of type T (a dialog the screen opens modally), then closes it.</summary>
+    Public Sub KhiMo(Of T As Form)(ByVal Drive As Action(Of T))
+        Dim tm As New Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                                If f IsNot Nothing AndAlso f.Visible Then
+                                    tm.Stop()
+                                    Try
+                                        Drive(f)
+                                    Finally
+                                        f.Close()
+                                        tm.Dispose()
+                                    End Try
+                                End If
+                            End Sub
+        tm.Start()
+    End Sub
+End Module
+
+<Collection("UI")>
+Public Class ScholarshipTests
+    Public Sub New()
+        P7Data.Seed()
+    End Sub
+
+    Private Function XetHocBong() As frmXetHocBong
+        Dim frm = CType(P7Data.Mo(241), frmXetHocBong)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        frm.cmbPhuongan.SelectedIndex = 0
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub Scholarship_holders_of_a_term_are_chosen_by_marks_conduct_and_discipline_then_saved()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
+        Dim frm = XetHocBong()
+        Using m As New Messages()
+            frm.optChua_xet.Checked = True
+            frm.cmdSeach.PerformClick()
+            Dim dv As DataView = frm.grdView.DataSource
+            Assert.Equal(6, dv.Count)
+            Assert.Equal("XS", Dong(dv, "P7001")("Ma_xep_loai_HB"))
+            Assert.Equal("GI", Dong(dv, "P7002")("Ma_xep_loai_HB"))
+            Assert.Equal("GI", Dong(dv, "P7003")("Ma_xep_loai_HB"))   ' reprimand lowers XS to GI
+            Assert.Equal("Khiển trách", Dong(dv, "P7003")("Xu_ly_ky_luat"))
+            Assert.True(IsDBNull(Dong(dv, "P7004")("ID_xep_loai_HB")))   ' failed course
+            Assert.Equal("KH", Dong(dv, "P7005")("Ma_xep_loai_HB"))
+            Assert.True(IsDBNull(Dong(dv, "P7006")("ID_xep_loai_HB")))
+            Assert.Equal(2000000.0, CDbl(Dong(dv, "P7001")("HB_HT")))
+            Assert.Equal(9.3, CDbl(Dong(dv, "P7001")("TBCHT10")))
+            Assert.Equal(95.0, CDbl(Dong(dv, "P7001")("Tong_diem_rl")))
+
+            frm.cmdProcess.PerformClick()
+            Assert.Empty(m.Texts)
+        End Using
+        Assert.True(frm.optDa_xet.Checked)
+        Dim saved = UDB.SelectTable("SELECT ID_sv, ID_xep_loai_hb, HB_HT, Phuong_an_xet FROM svDanhSachHocBong WHERE Hoc_ky = 1 AND Nam_hoc = '2025-2026' ORDER BY ID_sv")
+        Assert.Equal({7101, 7102, 7103, 7105}, saved.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID_sv"))).ToArray())
+        Assert.Equal("1", saved.Rows(0)("Phuong_an_xet"))
+        Dim shown As DataView = frm.grdView.DataSource
+        Assert.Equal(4, shown.Count)
+        Assert.Equal("P7001", shown(0)("Ma_sv"))
+        Assert.Equal("4", frm.lblTong_sv.Text)
+
+        ' the printed list of holders
+        Using m As New Messages("frmReportView")
+            frm.cmdPrintDuocCap.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_number_of_places_keeps_the_best_and_ties_decide_with_more_or_fewer()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
+        Dim frm = XetHocBong()
+        Using m As New Messages()
+            frm.optChua_xet.Checked = True
+            frm.cmdSeach.PerformClick()
+            Dim dt As DataTable = frm.grdView.DataSource.Table
+            Dim bll As New GarviLin.BLL.Business.DanhSachHocBong_BLL
+            Assert.Equal(4, bll.XetHocBong_Lite(dt, 0, 0, 0, False, False, 1, 0).Rows.Count)
+            Dim hai = bll.XetHocBong_Lite(dt, 2, 0, 0, False, False, 1, 0)
+            Assert.Equal({7101, 7103}, hai.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID_sv"))).ToArray())
+            ' a fund of 4 000 000 pays An (2 000 000) and Cường (1 500 000); with "more" Bình too
+            Assert.Equal(2, bll.XetHocBong_Lite(dt, 0, 0, 4000000, False, False, 1, 0).Rows.Count)
+            Assert.Equal(3, bll.XetHocBong_Lite(dt, 0, 0, 4000000, True, False, 1, 0).Rows.Count)
+            ' 50 % of 6 students
+            Assert.Equal(3, bll.XetHocBong_Lite(dt, 0, 50, 0, False, False, 1, 0).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Wrong_amounts_and_saving_before_listing_are_refused()
+        Dim frm = XetHocBong()
+        Using m As New Messages()
+            frm.optDa_xet.Checked = True
+            frm.txtSo_xuat_hb.Text = "2"
+            frm.txtSo_tien.Text = "1000"
+            frm.optChua_xet.Checked = True
+            frm.cmdSeach.PerformClick()
+            Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
+            frm.txtSo_tien.Text = ""
+            frm.txtXs.Text = "abc"
+            frm.cmdSeach.PerformClick()
+            Assert.Equal("Số tiền bạn nhập không phải là dạng số", m.Last)
+        End Using
+        Dim frm2 As New frmXetHocBong
+        Using m As New Messages()
+            frm2.MdiParent = MainWindow.Main()
+            frm2.Show()
+            frm2.cmdProcess.PerformClick()
+            Assert.Equal("Bạn phải lựa chọn danh sách chưa xét học bổng và liệt kê danh sách trước khi xét học bổng !", m.Last)
+            frm2.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Removing_a_holder_deletes_the_saved_row()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHocBong (ID_sv, ID_xep_loai_hb, HB_HT, Hoc_ky, Nam_hoc, Phuong_an_xet, Ghi_chu) VALUES " &
+                       "(7101, 7101, 2000000, 1, '2025-2026', '1', 'Phương án xét: 1.'), (7105, 7103, 1000000, 1, '2025-2026', '1', 'Phương án xét: 1.')")
+        Dim frm = XetHocBong()
+        Using m As New Messages() With {.Answer = MsgBoxResult.Yes}
+            frm.optDa_xet.Checked = True
+            frm.cmdSeach.PerformClick()
+            Dim dv As DataView = frm.grdView.DataSource
+            Assert.Equal(2, dv.Count)
+            Assert.Equal("Phương án xét: 1.", frm.txtGhi_chu.Text)
+            P7Data.Tick(frm.grdView, "P7005")
+            frm.cmdDelete.PerformClick()
+        End Using
+        Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")))
+    End Sub
+End Class
+
+<Collection("UI")>
+Public Class TitleTests
+    Public Sub New()
+        P7Data.Seed()
+    End Sub
+
+    <Fact>
+    Public Sub Individual_titles_of_a_year_are_saved_and_make_a_reward()
+        UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaCaNhan WHERE ID_sv BETWEEN 7101 AND 7106")
+        Dim frm = CType(P7Data.Mo(242), frmXetDanhHieuThiDuaCaNhan)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Using m As New Messages("frmKhenThuong")
+            frm.cmdProcess.PerformClick()
+            Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
+            ' Cường is disciplined, Giang too weak: four titles
+            Assert.Equal(4, dv.Count)
+            Assert.Equal("Sinh viên xuất sắc", Dong(dv, "P7001")("Danh_hieu"))
+            Assert.Equal("Sinh viên giỏi", Dong(dv, "P7002")("Danh_hieu"))
+            Assert.Equal("Sinh viên tiên tiến", Dong(dv, "P7005")("Danh_hieu"))
+            Assert.Null(Dong(dv, "P7003"))
+            P7Data.Tick(frm.grdDanhSachSinhVien, "P7001")
+            P7Data.Tick(frm.grdDanhSachSinhVien, "P7002")
+            frm.btnAdd1.PerformClick()
+            Assert.Equal("2", frm.txtSo_sv1.Text)
+            Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaCaNhan WHERE ID_sv BETWEEN 7101 AND 7106 AND Hoc_ky = 0 AND Nam_hoc = '2025-2026'")))
+
+            Dim xet As DataView = frm.grdDanhSachXet.DataSource
+            P7Data.Tick(frm.grdDanhSachXet, "P7001")
+            frm.ToolStripButton1.PerformClick()
+            Assert.Contains("frmKhenThuong", m.Closed)
+        End Using
+        ' listed again: saved students are on the right only
+        Using m As New Messages()
+            frm.cmdProcess.PerformClick()
+            Assert.Equal(2, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+            Assert.Equal(2, CType(frm.grdDanhSachXet.DataSource, DataView).Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Whole_course_titles_are_listed_and_removed()
+        UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaCaNhan WHERE ID_sv BETWEEN 7101 AND 7106")
+        Dim frm = CType(P7Data.Mo(243), frmDanhHieuThiDuaCaNhanToanKhoa)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        Using m As New Messages()
+            frm.cmdProcess.PerformClick()
+            Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
+            Assert.Equal(4, dv.Count)
+            P7Data.Tick(frm.grdDanhSachSinhVien, "P7005")
+            frm.btnAdd1.PerformClick()
+            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaCaNhan WHERE ID_sv = 7105 AND Nam_hoc = ''")))
+            Dim xet As DataView = frm.grdDanhSachXet.DataSource
+            P7Data.Tick(frm.grdDanhSachXet, "P7005")
+            frm.btnReMove1.PerformClick()
+            Assert.Equal("Bạn đã xóa thành công danh hiệu thi đua cá nhân !", m.Last)
+        End Using
+        Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaCaNhan WHERE ID_sv = 7105")))
+    End Sub
+
+    <Fact>
+    Public Sub Class_titles_follow_the_class_average_and_are_saved()
+        UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102)")
+        Dim frm = CType(P7Data.Mo(244), frmDanhHieuThiDuaTapThe)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Using m As New Messages()
+            frm.cmdSeach.PerformClick()
+            Dim dv As DataView = frm.grdDanhSachLop.DataSource
+            Assert.Equal(2, dv.Count)
+            Assert.Equal("Tập thể lớp xuất sắc", dv(0)("Danh_hieu"))   ' P7A: 8,4
+            Assert.Equal("Tập thể lớp tiên tiến", dv(1)("Danh_hieu"))  ' P7B: 6,75
+            frm.cmbID_cap.SelectedValue = 7101
+            frm.txtLy_do.Text = "Thành tích học tập tốt"
+            P7Data.TickRow(frm.grdDanhSachLop, 0)
+            P7Data.TickRow(frm.grdDanhSachLop, 1)
+            frm.btnAdd1.PerformClick()
+            frm.cmdSave.PerformClick()
+            Assert.Equal("Đã cập nhật thành công danh sách lớp xét danh hiệu thi đua !", m.Last)
+        End Using
+        Dim saved = UDB.SelectTable("SELECT ID_lop, ID_danh_hieu, ID_cap, Ly_do FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102) ORDER BY ID_lop")
+        Assert.Equal(2, saved.Rows.Count)
+        Assert.Equal(3, CInt(saved.Rows(0)("ID_danh_hieu")))
+        Assert.Equal(7101, CInt(saved.Rows(1)("ID_cap")))
+        Assert.Equal("Thành tích học tập tốt", saved.Rows(1)("Ly_do"))
+    End Sub
+End Class
+
+<Collection("UI")>
+Public Class SupportTests
+    Public Sub New()
+        P7Data.Seed()
+    End Sub
+
+    Private Sub DangKy(ByVal Ma_svs As String())
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
+        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        Using m As New Messages()
+            P7Data.KhiMo(Of frmDanhSachHoTroHocPhiAdd)(
+                Sub(dlg)
+                    P7Data.ChonLop(dlg.HeKhoaKhoaLop1)
+                    dlg.cmdList.PerformClick()
+                    Dim dv As DataView = dlg.grdDanhSachSinhVien.DataSource
+                    For Each ma In Ma_svs
+                        P7Data.Tick(dlg.grdDanhSachSinhVien, ma)
+                    Next
+                    dlg.cmbID_loai_chi_tieu.SelectedValue = 2
+                    dlg.cmbID_tinh_dau_thau.SelectedValue = 7101
+                    dlg.cmdAdd.PerformClick()
+                End Sub)
+            frm.cmdDangKy.PerformClick()
+            Assert.Equal("Đã thêm danh sách đăng ký hỗ trợ học phí thành công !", m.Last)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tuition_support_applications_are_added_and_approved()
+        DangKy({"P7001", "P7002", "P7005"})
+        Dim rows = UDB.SelectTable("SELECT ID_sv, ID_loai_chi_tieu, ID_tinh_dau_thau, Trang_thai FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106 ORDER BY ID_sv")
+        Assert.Equal(3, rows.Rows.Count)
+        Assert.Equal("7101", rows.Rows(0)("ID_tinh_dau_thau"))
+
+        Dim frm = CType(MainWindow.Main().ActiveMdiChild, frmDanhSachHoTroHocPhiOnline)
+        Using m As New Messages()
+            frm.cmdSearchDK.PerformClick()
+            Dim dv As DataView = frm.grdViewSinhVienHoTroHPDangKy.DataSource
+            Assert.Equal(3, dv.Count)
+            Assert.Equal("Chưa duyệt", dv(0)("Ten_trang_thai"))
+            Assert.Equal("Tỉnh Một P7", dv(0)("Ten_tinh_dau_thau"))
+            P7Data.Tick(frm.grdViewSinhVienHoTroHPDangKy, "P7001")
+            P7Data.Tick(frm.grdViewSinhVienHoTroHPDangKy, "P7005")
+            ' no decision number: refused
+            frm.txtSo_QD.Text = ""
+            frm.cmdDuyet_dang_ky.PerformClick()
+            Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
+            frm.txtSo_QD.Text = "15/QĐ-P7"
+            frm.dtmNgay_qd.Checked = True
+            P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+            frm.radDuDK.Checked = True
+            frm.cmdDuyet_dang_ky.PerformClick()
+            Assert.Equal("Đã xét duyệt 2 sinh viên đủ điều kiện hỗ trợ học phí thành công !", m.Last)
+            Dim dv2 As DataView = frm.grdViewSinhVienHoTroHPDangKy.DataSource
+            Assert.Equal("Đủ điều kiện", Dong(dv2, "P7001")("Ten_trang_thai"))
+            Assert.Equal("15/QĐ-P7", Dong(dv2, "P7005")("So_quyet_dinh"))
+        End Using
+        Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106 AND Trang_thai = 1 AND Nguoi_duyet = 'admin'")))
+        Using m As New Messages("frmReportView")
+            frm.cmdPrintTongHop.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Quota_types_get_their_provinces_and_registration_periods_are_kept()
+        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        Using m As New Messages()
+            P7Data.KhiMo(Of frmLoaiChiTieuTinh)(
+                Sub(dlg)
+                    Dim dv As DataView = dlg.grdViewTinh.DataSource
+                    For i = 0 To dv.Count - 1
+                        If dv(i)("Ten_tinh").ToString = "Tỉnh Hai P7" Then P7Data.TickRow(dlg.grdViewTinh, i)
+                    Next
+                    dlg.cmdSave.PerformClick()
+                End Sub)
+            frm.cmdLoaiChiTieuTinh.PerformClick()
+            Assert.Equal("Đã cập nhật thành công !", m.Last)
+            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svLoaiChiTieuTinh WHERE ID_loai_chi_tieu = 1 AND ID_tinh = '7102'")))
+            Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svLoaiChiTieuTinh WHERE ID_loai_chi_tieu = 1 AND ID_tinh = '7101'")))
+
+            P7Data.KhiMo(Of frmDanhSachHoTroHocPhiThoiGianDangKy)(
+                Sub(dlg)
+                    P7Data.ChonKy(dlg.cmbHoc_ky, dlg.cmbNam_hoc)
+                    dlg.dtpTu_ngay1.Checked = False
+                    dlg.cmdSave.PerformClick()
+                    dlg.dtpTu_ngay1.Checked = True
+                    dlg.dtpDen_ngay1.Checked = True
+                    dlg.dtpTu_ngay1.Value = New Date(2025, 9, 1)
+                    dlg.dtpDen_ngay1.Value = New Date(2025, 9, 30)
+                    dlg.chkCho_dang_ky.Checked = True
+                    dlg.cmbTu_khoa_hoc.SelectedValue = 2025
+                    dlg.cmbDen_khoa_hoc.SelectedValue = 2025
+                    dlg.cmdSave.PerformClick()
+                End Sub)
+            frm.cmdLich_dang_ky.PerformClick()
+            Assert.Contains("Bạn phải chọn từ ngày, đến ngày !", m.Texts)
+            Assert.Equal("Đã thêm thành công !", m.Last)
+        End Using
+        Dim lich = UDB.SelectTable("SELECT Tu_ngay, Cho_dang_ky, Tu_khoa_hoc FROM svNganh2QuyDinhDangKy WHERE Hoc_ky = 1 AND Nam_hoc = '2025-2026'")
+        Assert.Equal(New Date(2025, 9, 1), CDate(lich.Rows(0)("Tu_ngay")).Date)
+        Assert.True(CBool(lich.Rows(0)("Cho_dang_ky")))
+        Assert.Equal(2025, CInt(lich.Rows(0)("Tu_khoa_hoc")))
+    End Sub
+
+    <Fact>
+    Public Sub Living_cost_support_is_approved_by_month_for_supported_students()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroSinhHoatPhi WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 1), (7105, 1, 4, 1), (7106, 1, 4, 2)")
+        Dim frm = CType(P7Data.Mo(246), frmDanhSachDuyetHoTroSinhHoatPhi)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Using m As New Messages()
+            frm.cmbTu_thang.SelectedValue = CByte(9)
+            frm.cmbDen_thang.SelectedValue = CByte(11)
+            frm.cmdList.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim dv As DataView = frm.grdViewDanhSachDangKyChiTieu.DataSource
+            Assert.Equal(2, dv.Count)   ' Giang was not approved for tuition support
+            Assert.Equal(5.0, CDbl(Dong(dv, "P7001")("So_tin_chi_dk")))
+            P7Data.Tick(frm.grdViewDanhSachDangKyChiTieu, "P7001")
+            P7Data.Tick(frm.grdViewDanhSachDangKyChiTieu, "P7005")
+            frm.cmdAdd.PerformClick()
+            Assert.Equal("Đã thêm danh sách hỗ trợ sinh hoạt phí thành công !", m.Last)
+            Dim da As DataView = frm.grdViewDanhSachHoTroSHP.DataSource
+            Assert.Equal(2, da.Count)
+            Assert.Equal(3, CInt(Dong(da, "P7001")("So_thang_huong")))
+            Assert.True(CBool(Dong(da, "P7005")("Thang10")))
+        End Using
+        Assert.Equal(6, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroSinhHoatPhi WHERE ID_sv BETWEEN 7101 AND 7106")))
+        Using m As New Messages("frmReportView")
+            frm.cmdBaoCaoTongHopTheoLop.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+        End Using
+        Using m As New Messages()
+            frm.cmbTu_thang.SelectedValue = CByte(11)
+            frm.cmbDen_thang.SelectedValue = CByte(9)
+            frm.cmdList.PerformClick()
+            Assert.Equal("Bạn phải chọn từ tháng, đến tháng !", m.Last)
+        End Using
+    End Sub
+End Class
