@@ -76,8 +76,11 @@ Public Module P7Data
         Dim cot = grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "Chon")
         For Each r As DataGridViewRow In grd.Rows
             If CType(r.DataBoundItem, DataRowView)("Ma_sv").ToString = Ma_sv Then
+                grd.CurrentCell = Nothing
                 r.Cells(cot.Index).Value = True
                 KetThucSua(grd)
+                Dim khac = grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible AndAlso c.Index <> cot.Index)
+                grd.CurrentCell = r.Cells(khac.Index)
                 Return
             End If
         Next
@@ -86,6 +89,7 @@ Public Module P7Data
 
     Public Sub TickRow(ByVal grd As DataGridView, ByVal Index As Integer)
         Dim cot = grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "Chon")
+        grd.CurrentCell = Nothing
         grd.Rows(Index).Cells(cot.Index).Value = True
         KetThucSua(grd)
     End Sub

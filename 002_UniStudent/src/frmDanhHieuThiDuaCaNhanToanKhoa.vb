@@ -460,6 +460,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem10()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
             Dim cCheck As New DataGridViewCheckBoxColumn
             With cCheck
@@ -603,6 +605,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem4()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
             Dim cCheck As New DataGridViewCheckBoxColumn
             With cCheck
@@ -745,6 +749,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem10()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            grdDanhSachXet.CurrentCell = Nothing
             grdDanhSachXet.Columns.Clear()
             Dim cCheck As New DataGridViewCheckBoxColumn
             With cCheck
@@ -888,6 +894,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem4()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            grdDanhSachXet.CurrentCell = Nothing
             grdDanhSachXet.Columns.Clear()
             Dim cCheck As New DataGridViewCheckBoxColumn
             With cCheck

@@ -541,6 +541,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem10()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            Me.grdDanhSachSinhVien.CurrentCell = Nothing
             Me.grdDanhSachSinhVien.Columns.Clear()
             Dim colCheck As New DataGridViewCheckBoxColumn
             With colCheck
@@ -694,6 +696,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem4()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            Me.grdDanhSachSinhVien.CurrentCell = Nothing
             Me.grdDanhSachSinhVien.Columns.Clear()
             Dim colCheck As New DataGridViewCheckBoxColumn
             With colCheck
@@ -844,6 +848,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem10()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            Me.grdDanhSachXet.CurrentCell = Nothing
             Me.grdDanhSachXet.Columns.Clear()
             Dim colCheck As New DataGridViewCheckBoxColumn
             With colCheck
@@ -993,6 +999,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem4()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            Me.grdDanhSachXet.CurrentCell = Nothing
             Me.grdDanhSachXet.Columns.Clear()
             Dim colCheck As New DataGridViewCheckBoxColumn
             With colCheck

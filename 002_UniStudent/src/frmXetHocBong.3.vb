@@ -264,6 +264,8 @@ Partial Public Class frmXetHocBong
     Private Sub FormatDataViewThangDiem10()
         Try
             ' Columns are cleared first so that calling this again does not add duplicates.
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            grdView.CurrentCell = Nothing
             grdView.Columns.Clear()
 
             '___Chon

@@ -14,6 +14,8 @@ Partial Public Class frmXetHocBong
     ''' </summary>
     Private Sub FormatDataViewThangDiem4()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            grdView.CurrentCell = Nothing
             grdView.Columns.Clear()
             Dim cotChon As New DataGridViewCheckBoxColumn
             With cotChon
