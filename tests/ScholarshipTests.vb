@@ -170,6 +170,21 @@ Public Class ScholarshipTests
             frm.cmdPrintDuocCap.PerformClick()
             Assert.Contains("frmReportView", m.Closed)
         End Using
+        ' the term summary of the holders' marks
+        Dim so As String = ""
+        Using m As New Messages()
+            P7Data.KhiMo(Of frmTongHopHocKy)(
+                Sub(dlg)
+                    P7Data.ChonLop(dlg.HeKhoaKhoaLop1)
+                    P7Data.ChonKy(dlg.cmbHoc_ky, dlg.cmbNam_hoc)
+                    dlg.cmbPA_xet_hoc_bong.SelectedIndex = 0
+                    dlg.cmdTongHop.PerformClick()
+                    so = dlg.labSo_ban_ghi.Text
+                End Sub)
+            frm.cmdTongHopDiemKy.PerformClick()
+            Assert.Empty(m.Texts)
+        End Using
+        Assert.Equal("4", so)
     End Sub
 
     <Fact>

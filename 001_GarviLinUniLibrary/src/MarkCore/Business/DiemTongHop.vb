@@ -130,7 +130,7 @@ Namespace Global.GarviLin.MarkCore.Business
         ''' </summary>
         Private Function TinhTongHop(ByVal objLop As Lop, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Xet_hoc_bong As Boolean) As DataTable
             Dim dsLop As String = DanhSachLop(objLop)
-            Dim dtSV As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT ID_sv, Ma_sv, Ho_ten, Ho, Ten, Ngay_sinh, Gioi_tinh, ID_lop, Ten_lop, ID_dt_lop AS ID_dt, Ten_khoa, Khoa_hoc " &
+            Dim dtSV As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT ID_sv, Ma_sv, Ho_ten, Ho, Ten, Ngay_sinh, Noi_sinh, Gioi_tinh, ID_lop, Ten_lop, ID_dt_lop AS ID_dt, Ten_khoa, Khoa_hoc " &
                 "FROM v_svHoSoSinhVien WHERE ID_lop IN (" & dsLop & ") AND Dang_hoc = 1 ORDER BY Ten_lop, Ten, Ho")
             Dim sql As String = "SELECT d.ID_sv, d.ID_mon, d.Hoc_ky, d.Nam_hoc, d.Lan_hoc, d.Diem_kiem_tra, d.Diem_thi, d.Diem_thi_lai, d.TBCHP, d.Khong_tinh_TBC, " &
                 "m.Ky_hieu, m.Ten_mon, m.So_hoc_trinh FROM mkDiem d INNER JOIN mkMonHoc m ON m.ID_mon = d.ID_mon " &
@@ -162,19 +162,30 @@ Namespace Global.GarviLin.MarkCore.Business
             kq.Columns.Add("So_mon_hoc_lai", GetType(Integer))
             kq.Columns.Add("So_mon_diem_thi_duoi_5", GetType(Integer))
             kq.Columns.Add("Diem_thuong_hoc_bong", GetType(Double))
+            kq.Columns.Add("So_mon_no", GetType(Integer))
+            kq.Columns.Add("So_tin_chi_no", GetType(Double))
 
             ' Lần học sau cùng của mỗi học phần, theo sinh viên
             Dim cuoi As New Dictionary(Of Integer, Dictionary(Of Integer, DataRow))
-            Dim monHoc As New DataTable("MonHoc")
-            monHoc.Columns.Add("ID_mon", GetType(Integer)) : monHoc.Columns.Add("Ky_hieu", GetType(String))
-            monHoc.Columns.Add("Ten_mon", GetType(String)) : monHoc.Columns.Add("So_hoc_trinh", GetType(Double))
+            Dim dtMon As New DataTable("MonHoc")
+            dtMon.Columns.Add("ID_mon", GetType(Integer)) : dtMon.Columns.Add("Ky_hieu", GetType(String))
+            dtMon.Columns.Add("Ten_mon", GetType(String)) : dtMon.Columns.Add("So_hoc_trinh", GetType(Double))
             For Each r As DataRow In dtDiem.Rows
                 Dim idSv As Integer = CInt(r("ID_sv"))
                 If Not cuoi.ContainsKey(idSv) Then cuoi(idSv) = New Dictionary(Of Integer, DataRow)
                 cuoi(idSv)(CInt(r("ID_mon"))) = r
-                If monHoc.Select("ID_mon = " & r("ID_mon").ToString()).Length = 0 Then monHoc.Rows.Add(r("ID_mon"), r("Ky_hieu"), r("Ten_mon"), r("So_hoc_trinh"))
+                If dtMon.Select("ID_mon = " & r("ID_mon").ToString()).Length = 0 Then dtMon.Rows.Add(r("ID_mon"), r("Ky_hieu"), r("Ten_mon"), r("So_hoc_trinh"))
             Next
-            DanhSachMonHoc = monHoc
+            DanhSachMonHoc = dtMon
+            ' Mỗi học phần một cột điểm "M<ID_mon>_<số tín chỉ>"
+            Me.MonHoc = New ChuongTrinhDaoTaoCollection
+            For Each m As DataRow In dtMon.Rows
+                Dim ct As New ChuongTrinhDaoTaoChiTiet With {.ID_mon = CInt(m("ID_mon")), .Ky_hieu = m("Ky_hieu").ToString(), .Ten_mon = m("Ten_mon").ToString(), .So_hoc_trinh = CDbl(m("So_hoc_trinh"))}
+                Me.MonHoc.Add(ct)
+                If Not kq.Columns.Contains(CotMon(ct)) Then kq.Columns.Add(CotMon(ct), GetType(Double))
+            Next
+            kq.Columns.Add("Ngay_tong_hop", GetType(Date))
+            kq.Columns.Add("Nguoi_tong_hop", GetType(String))
 
             For Each sv As DataRow In dtSV.Rows
                 Dim nr As DataRow = kq.NewRow()
@@ -183,6 +194,7 @@ Namespace Global.GarviLin.MarkCore.Business
                     nr(c.ColumnName) = sv(c.ColumnName)
                 Next
                 Dim tong10 As Double = 0, tong4 As Double = 0, tongTC As Double = 0
+                Dim soNo As Integer = 0, tcNo As Double = 0
                 Dim soMon As Integer = 0, kdKT As Integer = 0, kdThi As Integer = 0, kdHP As Integer = 0, thiLai As Integer = 0, hocLai As Integer = 0, thiDuoi5 As Integer = 0
                 If cuoi.ContainsKey(CInt(sv("ID_sv"))) Then
                     For Each d As DataRow In cuoi(CInt(sv("ID_sv"))).Values
@@ -208,8 +220,14 @@ Namespace Global.GarviLin.MarkCore.Business
                             If hp < QuyChe.Diem_hoc_phan_dat_xethocbong Then kdHP += 1
                         End If
                         If thi >= 0 AndAlso thi < 5 Then thiDuoi5 += 1
-                        If CBool(d("Khong_tinh_TBC")) Then Continue For
                         Dim tc As Double = CDbl(d("So_hoc_trinh"))
+                        Dim cotMon As String = "M" & d("ID_mon").ToString() & "_" & tc.ToString().Replace(",", "_").Replace(".", "_")
+                        If kq.Columns.Contains(cotMon) Then nr(cotMon) = hp
+                        If hp < 4 Then
+                            soNo += 1
+                            tcNo += tc
+                        End If
+                        If CBool(d("Khong_tinh_TBC")) Then Continue For
                         tong10 += hp * tc
                         tong4 += QuyDoiThang4(hp) * tc
                         tongTC += tc
@@ -230,10 +248,19 @@ Namespace Global.GarviLin.MarkCore.Business
                 nr("So_mon_hoc_lai") = hocLai
                 nr("So_mon_diem_thi_duoi_5") = thiDuoi5
                 nr("Diem_thuong_hoc_bong") = 0
+                nr("So_mon_no") = soNo
+                nr("So_tin_chi_no") = tcNo
+                nr("Ngay_tong_hop") = Now
+                nr("Nguoi_tong_hop") = mUserName
                 kq.Rows.Add(nr)
             Next
             kq.AcceptChanges()
             Return kq
+        End Function
+
+        ''' <summary>Tên cột điểm của học phần trong bảng tổng hợp.</summary>
+        Private Shared Function CotMon(ByVal ct As ChuongTrinhDaoTaoChiTiet) As String
+            Return "M" & ct.ID_mon.ToString() & "_" & ct.So_hoc_trinh.ToString().Replace(",", "_").Replace(".", "_")
         End Function
 
         Private Shared Function TomTatXepLoai(ByVal Dv As DataView, ByVal Cot As String) As String
