@@ -25,22 +25,7 @@ Namespace Global.GarviLin.BLL.Business
         ''' <summary>Quy chế của hệ ID_he và các tham số quy chế đang áp dụng của nó (bảng svThamSoQuyChe).</summary>
         Public Sub New(ByVal ID_he As Integer)
             Me.ID_he = ID_he
-            Me.Quy_che = Load_QuyChe(ID_he)
-            Load_ThamSoQuyChe()
-        End Sub
-
-        ''' <summary>Gán các tham số đang áp dụng của quy chế Quy_che vào thuộc tính cùng tên (Ma_tham_so).</summary>
-        Private Sub Load_ThamSoQuyChe()
-            Dim dt As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT Ma_tham_so, Gia_tri FROM svThamSoQuyChe WHERE Quy_che = @Quy_che AND Active = 1", "@Quy_che", Quy_che)
-            For Each dr As DataRow In dt.Rows
-                Dim p As System.Reflection.PropertyInfo = Me.GetType().GetProperty(dr("Ma_tham_so").ToString())
-                If p Is Nothing OrElse Not p.CanWrite OrElse IsDBNull(dr("Gia_tri")) Then Continue For
-                If p.PropertyType Is GetType(Integer) Then
-                    p.SetValue(Me, CInt(Math.Round(CDbl(dr("Gia_tri")))), Nothing)
-                ElseIf p.PropertyType Is GetType(Double) Then
-                    p.SetValue(Me, CDbl(dr("Gia_tri")), Nothing)
-                End If
-            Next
+            Load_ThamSoQuyChe(ID_he)
         End Sub
 
         ''' <summary>Mã quy chế của hệ ID_he.</summary>
@@ -70,6 +55,17 @@ Namespace Global.GarviLin.BLL.Business
         Public Sub Update_ThamSoQuyChe(ByVal ID_tham_so_qc As Integer, ByVal Gia_tri As Double, ByVal Active As Boolean, ByVal UserName As String)
             GarviLin.Machine.UDB.ExecuteSQL("UPDATE svThamSoQuyChe SET Gia_tri = @Gia_tri, Active = @Active, UserName = @UserName, DateModify = @DateModify WHERE ID_tham_so_qc = @ID_tham_so_qc",
                                             "@Gia_tri", Gia_tri, "@Active", Active, "@UserName", UserName, "@DateModify", Date.Now, "@ID_tham_so_qc", ID_tham_so_qc)
+        End Sub
+
+        ''' <summary>Đọc mã quy chế của hệ và các tham số quy chế đang dùng (svThamSoQuyChe) vào các thuộc tính cùng tên.</summary>
+        Public Sub Load_ThamSoQuyChe(ByVal ID_he As Integer)
+            Quy_che = Load_QuyChe(ID_he)
+            Dim dt As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT Ma_tham_so, Gia_tri FROM svThamSoQuyChe WHERE Quy_che = @Quy_che AND Active = 1", "@Quy_che", Quy_che)
+            For Each r As DataRow In dt.Rows
+                Dim p As System.Reflection.PropertyInfo = Me.GetType().GetProperty(r("Ma_tham_so").ToString())
+                If p Is Nothing OrElse Not p.CanWrite OrElse p.Name = "ID_he" OrElse p.Name = "Quy_che" OrElse IsDBNull(r("Gia_tri")) Then Continue For
+                p.SetValue(Me, Convert.ChangeType(r("Gia_tri"), p.PropertyType), Nothing)
+            Next
         End Sub
     End Class
 End Namespace
