@@ -8,3 +8,26 @@ CREATE TABLE IF NOT EXISTS svTonGiao (
     Ma_ton_giao VARCHAR(20) NULL,
     Ton_giao VARCHAR(200) NULL
 );
+
+-- Quyết định thôi học / chuyển lớp (written by frmDanhSachLopXoaSinhVien through DanhSachXetLenLop_BLL, part P4;
+-- the same definition there). 258 counts the students who left each class per month by Ngay_qd.
+CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHoc (
+    ID_qd INT AUTO_INCREMENT PRIMARY KEY,
+    So_qd VARCHAR(50) NULL,
+    Ngay_qd DATETIME NULL,
+    Loai_qd INT NOT NULL DEFAULT 0,
+    Hoc_ky INT NULL,
+    Nam_hoc VARCHAR(20) NULL,
+    Ly_do VARCHAR(500) NULL,
+    UserName VARCHAR(50) NULL,
+    Ngay_tao DATETIME NULL
+);
+
+CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHocChiTiet (
+    ID_qd INT NOT NULL,
+    ID_sv INT NOT NULL,
+    ID_lop_cu INT NOT NULL DEFAULT 0,
+    ID_lop_moi INT NOT NULL DEFAULT 0,
+    Loai_qd INT NOT NULL DEFAULT 0,
+    KEY IX_svQuyetDinhThoiHocChiTiet_Lop (ID_lop_cu)
+);

@@ -122,12 +122,55 @@ Namespace Global.GarviLin.BLL.Business
             Throw New NotImplementedException()
         End Function
 
+        ''' <summary>
+        ''' Sĩ số hiện tại (sinh viên đang học) của từng lớp chưa ra trường theo hệ, khoa, khóa học, ngành, chuyên ngành
+        ''' (0: mọi giá trị), kèm tháng và năm hiện tại (Thang, Nam).
+        ''' </summary>
         Public Function ThongKeBienDongSV_SiSo_Lop_HienTai_Load_List(ByVal ID_he As Integer, ByVal ID_khoa As Integer, ByVal Khoa_hoc As Integer, ByVal ID_nganh As Integer, ByVal ID_chuyen_nganh As Integer) As DataTable
-            Throw New NotImplementedException()
+            Dim args As New List(Of Object)
+            Dim sql As String = "SELECT L.ID_lop, H.Ten_he, K.Ten_khoa, L.Khoa_hoc, N.Ten_nganh, CN.Chuyen_nganh, L.Ten_lop, L.Nien_khoa," &
+                " @Thang AS Thang, @Nam AS Nam, (SELECT COUNT(*) FROM svDanhSach D WHERE D.ID_lop=L.ID_lop AND D.Active=1) AS So_sv" &
+                " FROM svLop L LEFT JOIN svHe H ON H.ID_he=L.ID_he LEFT JOIN svKhoa K ON K.ID_khoa=L.ID_khoa" &
+                " LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh=L.ID_chuyen_nganh" &
+                " LEFT JOIN svNganh N ON N.ID_nganh=CASE WHEN L.ID_nganh>0 THEN L.ID_nganh ELSE CN.ID_nganh END" &
+                " WHERE L.Ra_truong=0" & DieuKienLopBienDong(ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, args) &
+                " ORDER BY H.Ten_he, K.Ten_khoa, L.Khoa_hoc, L.Ten_lop"
+            args.Add("@Thang") : args.Add(Date.Today.Month)
+            args.Add("@Nam") : args.Add(Date.Today.Year)
+            Return UDB.SelectTable(sql, args.ToArray)
         End Function
 
+        ''' <summary>
+        ''' Số sinh viên tăng / giảm của từng lớp theo tháng (ID_lop, Nam, Thang, Tang, Giam): tăng là sinh viên vào lớp
+        ''' (svDanhSach.Ngay_vao_lop), giảm là sinh viên thôi học, ngừng học hay chuyển đi theo quyết định (ngày quyết định).
+        ''' </summary>
         Public Function ThongKeBienDongSV_QuyetDinh_ThoiHoc_Load_List(ByVal ID_he As Integer, ByVal ID_khoa As Integer, ByVal Khoa_hoc As Integer, ByVal ID_nganh As Integer, ByVal ID_chuyen_nganh As Integer) As DataTable
-            Throw New NotImplementedException()
+            Dim args As New List(Of Object)
+            Dim dk As String = DieuKienLopBienDong(ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, args)
+            Dim sql As String = "SELECT X.ID_lop, X.Nam, X.Thang, SUM(X.Tang) AS Tang, SUM(X.Giam) AS Giam FROM (" &
+                " SELECT D.ID_lop, YEAR(D.Ngay_vao_lop) AS Nam, MONTH(D.Ngay_vao_lop) AS Thang, 1 AS Tang, 0 AS Giam" &
+                "  FROM svDanhSach D INNER JOIN svLop L ON L.ID_lop=D.ID_lop LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh=L.ID_chuyen_nganh" &
+                "  WHERE D.Ngay_vao_lop IS NOT NULL AND L.Ra_truong=0" & dk &
+                " UNION ALL" &
+                " SELECT C.ID_lop_cu AS ID_lop, YEAR(Q.Ngay_qd) AS Nam, MONTH(Q.Ngay_qd) AS Thang, 0 AS Tang, 1 AS Giam" &
+                "  FROM svQuyetDinhThoiHocChiTiet C INNER JOIN svQuyetDinhThoiHoc Q ON Q.ID_qd=C.ID_qd" &
+                "  INNER JOIN svLop L ON L.ID_lop=C.ID_lop_cu LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh=L.ID_chuyen_nganh" &
+                "  WHERE Q.Ngay_qd IS NOT NULL AND L.Ra_truong=0" & dk &
+                " ) X GROUP BY X.ID_lop, X.Nam, X.Thang"
+            Return UDB.SelectTable(sql, args.ToArray)
+        End Function
+
+        Private Shared Function DieuKienLopBienDong(ByVal ID_he As Integer, ByVal ID_khoa As Integer, ByVal Khoa_hoc As Integer, ByVal ID_nganh As Integer, ByVal ID_chuyen_nganh As Integer, ByVal args As List(Of Object)) As String
+            Dim s As String = ""
+            If ID_he > 0 Then s &= " AND L.ID_he=@ID_he"
+            If ID_khoa > 0 Then s &= " AND L.ID_khoa=@ID_khoa"
+            If Khoa_hoc > 0 Then s &= " AND L.Khoa_hoc=@Khoa_hoc"
+            If ID_nganh > 0 Then s &= " AND (L.ID_nganh=@ID_nganh OR CN.ID_nganh=@ID_nganh)"
+            If ID_chuyen_nganh > 0 Then s &= " AND L.ID_chuyen_nganh=@ID_chuyen_nganh"
+            If args.Count = 0 Then
+                args.AddRange(New Object() {"@ID_he", ID_he, "@ID_khoa", ID_khoa, "@Khoa_hoc", Khoa_hoc, "@ID_nganh", ID_nganh, "@ID_chuyen_nganh", ID_chuyen_nganh})
+            End If
+            Return s
         End Function
 
         Public Function UpdateImage(ByVal ID_sv As Integer, ByVal Anh As Byte()) As Integer
