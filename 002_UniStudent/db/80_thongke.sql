@@ -31,3 +31,17 @@ CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHocChiTiet (
     Loai_qd INT NOT NULL DEFAULT 0,
     KEY IX_svQuyetDinhThoiHocChiTiet_Lop (ID_lop_cu)
 );
+
+-- Điểm rèn luyện từng loại (entered by frmDiemRenLuyen through DiemRenLuyen_BLL, part P6; the same columns as the
+-- entity DiemRenLuyen). 256 sums a student's marks per semester (a Diem_tru type subtracts) and grades the sum.
+CREATE TABLE IF NOT EXISTS svDiemRenLuyen (
+    ID_diem_rl INT AUTO_INCREMENT PRIMARY KEY,
+    ID_sv INT NOT NULL,
+    Hoc_ky INT NOT NULL DEFAULT 0,
+    Nam_hoc VARCHAR(20) NOT NULL DEFAULT '',
+    ID_loai_rl INT NOT NULL DEFAULT 0,
+    Diem DOUBLE NULL,
+    Ghi_chu VARCHAR(500) NULL,
+    `Lock` BOOLEAN NOT NULL DEFAULT FALSE,
+    KEY IX_svDiemRenLuyen_SV (ID_sv, Hoc_ky, Nam_hoc)
+);

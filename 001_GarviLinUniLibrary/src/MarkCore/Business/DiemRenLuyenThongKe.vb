@@ -37,8 +37,67 @@ Namespace Global.GarviLin.MarkCore.Business
         Public Property TotalSeconds_Database As Double
         Public Property TotalSeconds_Process As Double
 
+        ''' <summary>
+        ''' Xếp loại rèn luyện của sinh viên đang học theo nhóm. Loai_thong_ke: 0 học kỳ (Hoc_ky, Nam_hoc), 1 năm học
+        ''' (trung bình các học kỳ của Nam_hoc), 2 toàn khóa (trung bình mọi học kỳ). Điểm một học kỳ là tổng điểm các
+        ''' loại rèn luyện (loại trừ điểm thì trừ đi); mức xếp loại theo svXepLoaiRenLuyen (Tu_diem..Den_diem).
+        ''' </summary>
         Public Function ThongKeXepLoaiRenLuyen(ByVal Loai_thong_ke As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal objLop As Object, ByVal Nhom_theo As Integer) As DataView
-            Throw New NotImplementedException()
+            Dim t0 As Date = Date.Now
+            mdtXepLoaiRenLuyen = Global.GarviLin.Machine.UDB.SelectTable("SELECT ID_xep_loai, Ma_xep_loai, Xep_loai, Tu_diem, Den_diem FROM svXepLoaiRenLuyen ORDER BY Tu_diem DESC")
+            mXepLoaiRenLuyen.Clear()
+            For Each r As DataRow In mdtXepLoaiRenLuyen.Rows
+                mXepLoaiRenLuyen.Add(New XepLoaiRenLuyenMuc With {.ID_xep_loai = CInt(r("ID_xep_loai")), .Xep_loai = r("Xep_loai").ToString,
+                                     .Tu_diem = If(IsDBNull(r("Tu_diem")), 0, CDbl(r("Tu_diem"))), .Den_diem = If(IsDBNull(r("Den_diem")), 0, CDbl(r("Den_diem")))})
+            Next
+            Dim dtSV As DataTable = ThongKeNhom.SinhVienCuaLop(CStr(objLop.dsID_lop), True)
+            Dim args As New List(Of Object)
+            Dim sql As String = "SELECT R.ID_sv, R.Hoc_ky, R.Nam_hoc, SUM(CASE WHEN T.Diem_tru=1 THEN -R.Diem ELSE R.Diem END) AS Diem" &
+                " FROM svDiemRenLuyen R LEFT JOIN svLoaiRenLuyen T ON T.ID_loai_rl=R.ID_loai_rl WHERE 1=1"
+            If Loai_thong_ke = 0 Then
+                sql &= " AND R.Hoc_ky=@Hoc_ky AND R.Nam_hoc=@Nam_hoc"
+                args.AddRange(New Object() {"@Hoc_ky", Hoc_ky, "@Nam_hoc", (Nam_hoc & "").Trim})
+            ElseIf Loai_thong_ke = 1 Then
+                sql &= " AND R.Nam_hoc=@Nam_hoc"
+                args.AddRange(New Object() {"@Nam_hoc", (Nam_hoc & "").Trim})
+            End If
+            sql &= " GROUP BY R.ID_sv, R.Hoc_ky, R.Nam_hoc"
+            Dim dtDiem As DataTable = Global.GarviLin.Machine.UDB.SelectTable(sql, args.ToArray)
+            Dim t1 As Date = Date.Now
+            ' Điểm của sinh viên: trung bình điểm các học kỳ đã lấy (một học kỳ: chính điểm đó), làm tròn.
+            Dim tong As New Dictionary(Of Integer, Double), so As New Dictionary(Of Integer, Integer)
+            For Each r As DataRow In dtDiem.Rows
+                If IsDBNull(r("Diem")) Then Continue For
+                Dim id As Integer = CInt(r("ID_sv"))
+                If Not tong.ContainsKey(id) Then tong(id) = 0 : so(id) = 0
+                tong(id) += CDbl(r("Diem"))
+                so(id) += 1
+            Next
+            Dim dtDM As New DataTable
+            dtDM.Columns.Add("ID_loai", GetType(Integer))
+            For i As Integer = 0 To mXepLoaiRenLuyen.Count - 1
+                dtDM.Rows.Add(i)
+            Next
+            Dim kq As DataTable = ThongKeNhom.DungBang(dtSV, Nhom_theo, dtDM, "ID_loai",
+                Function(r As DataRow)
+                    Dim lst As New List(Of Integer)
+                    Dim id As Integer = CInt(r("ID_sv"))
+                    If tong.ContainsKey(id) Then
+                        Dim d As Double = Math.Round(tong(id) / so(id), 0, MidpointRounding.AwayFromZero)
+                        For i As Integer = 0 To mXepLoaiRenLuyen.Count - 1
+                            Dim m As XepLoaiRenLuyenMuc = mXepLoaiRenLuyen.XepLoaiRenLuyenChiTiet(i)
+                            If d >= m.Tu_diem And d <= m.Den_diem Then
+                                lst.Add(i)
+                                Exit For
+                            End If
+                        Next
+                    End If
+                    Return lst
+                End Function, "Tong_so_sv_XL", "Tong_pt_sv_XL", mxNameChart)
+            TotalSeconds_Database = (t1 - t0).TotalSeconds
+            TotalSeconds_Process = (Date.Now - t1).TotalSeconds
+            TotalSeconds = (Date.Now - t0).TotalSeconds
+            Return kq.DefaultView
         End Function
 
         ''' <summary>Danh sách các mức xếp loại rèn luyện.</summary>
