@@ -1,0 +1,273 @@
+Imports GarviLin.Machine
+Imports UniStudent
+Imports Xunit
+
+''' <summary>
+''' Search and statistics (group 5, functions 251 to 259): the screens run on students, classes, rewards,
+''' discipline and conduct marks put in by SQL under a training system of the test's own.
+''' </summary>
+<Collection("UI")>
+Public Class SearchStatsTests
+
+    ''' <summary>Hệ, two classes (L1: An, Bình; L2: Chi, Dũng who left), a discipline of An, rewards of Bình and Chi.</summary>
+    Private Class DuLieu
+        Public ID_he, ID_lop1, ID_lop2, ID_an, ID_binh, ID_chi, ID_dung, ID_hv1, ID_hv2, ID_loai_kt As Integer
+        Public Ten_lop1, Ten_lop2, Ma As String
+    End Class
+
+    Private Shared mDuLieu As DuLieu
+
+    Private Shared Function TaoDuLieu() As DuLieu
+        If mDuLieu IsNot Nothing Then Return mDuLieu
+        MainWindow.Main()
+        Dim d As New DuLieu
+        d.Ma = "P8" & Date.Now.ToString("HHmmssfff")
+        d.ID_he = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @t)", "@m", d.Ma, "@t", "Cao đẳng chính quy " & d.Ma)
+        Dim idKhoa = UDB.InsertIdentity("INSERT INTO svKhoa(Ma_khoa, Ten_khoa) VALUES (@m, 'Khoa Công nghệ')", "@m", d.Ma)
+        Dim idNganh = UDB.InsertIdentity("INSERT INTO svNganh(Ma_nganh, Ten_nganh, ID_khoa) VALUES (@m, @t, @k)", "@m", d.Ma, "@t", "Tin học " & d.Ma, "@k", idKhoa)
+        Dim idCN = UDB.InsertIdentity("INSERT INTO svChuyenNganh(Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (@m, 'Lập trình', @n)", "@m", d.Ma, "@n", idNganh)
+        d.Ten_lop1 = d.Ma & "A" : d.Ten_lop2 = d.Ma & "B"
+        Dim sqlLop = "INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) VALUES (@t, @h, @k, 81, @n, @c, '2024-2027')"
+        d.ID_lop1 = UDB.InsertIdentity(sqlLop, "@t", d.Ten_lop1, "@h", d.ID_he, "@k", idKhoa, "@n", idNganh, "@c", idCN)
+        d.ID_lop2 = UDB.InsertIdentity(sqlLop, "@t", d.Ten_lop2, "@h", d.ID_he, "@k", idKhoa, "@n", idNganh, "@c", idCN)
+        Dim sv = Function(ten As String, gt As Integer, ngay As Date, lop As Integer, active As Boolean) As Integer
+                     Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, Ngay_sinh, ID_gioi_tinh) VALUES (@m, @t, @n, @g)",
+                                                 "@m", d.Ma & ten, "@t", ten, "@n", ngay, "@g", gt)
+                     UDB.ExecuteSQL("INSERT INTO svDanhSach(ID_sv, ID_lop, Active, Ngay_vao_lop) VALUES (@s, @l, @a, @n)", "@s", id, "@l", lop, "@a", active, "@n", New Date(2024, 9, 5))
+                     Return id
+                 End Function
+        d.ID_an = sv("Nguyễn Văn An", 0, New Date(2006, 3, 1), d.ID_lop1, True)
+        d.ID_binh = sv("Trần Thị Bình", 1, New Date(2005, 7, 2), d.ID_lop1, True)
+        d.ID_chi = sv("Lê Thị Chi", 1, New Date(2006, 1, 3), d.ID_lop2, True)
+        d.ID_dung = sv("Phạm Văn Dũng", 0, New Date(2006, 5, 4), d.ID_lop2, False)
+        d.ID_hv1 = UDB.InsertIdentity("INSERT INTO svHanhVi(Ma_hanh_vi, Hanh_vi) VALUES (@m, 'Vắng học không phép')", "@m", d.Ma)
+        d.ID_hv2 = UDB.InsertIdentity("INSERT INTO svHanhVi(Ma_hanh_vi, Hanh_vi) VALUES (@m, 'Gian lận thi cử')", "@m", d.Ma)
+        Dim idKL = UDB.InsertIdentity("INSERT INTO svKyLuat(So_QD, Hoc_ky, Nam_hoc, ID_hanh_vi) VALUES ('KL1', 1, '2025-2026', @h)", "@h", d.ID_hv1)
+        UDB.ExecuteSQL("INSERT INTO svKyLuatSinhVien(ID_ky_luat, ID_sv) VALUES (@k, @s)", "@k", idKL, "@s", d.ID_an)
+        d.ID_loai_kt = UDB.InsertIdentity("INSERT INTO svLoaiKhenThuong(Ma_loai_kt, Loai_khen_thuong) VALUES (@m, 'Sinh viên 5 tốt')", "@m", d.Ma)
+        Dim idKT = UDB.InsertIdentity("INSERT INTO svKhenThuong(So_QD, Hoc_ky, Nam_hoc, ID_loai_kt) VALUES ('KT1', 1, '2025-2026', @l)", "@l", d.ID_loai_kt)
+        UDB.ExecuteSQL("INSERT INTO svKhenThuongSinhVien(ID_khen_thuong, ID_sv) VALUES (@k, @s), (@k, @s2)", "@k", idKT, "@s", d.ID_binh, "@s2", d.ID_chi)
+        mDuLieu = d
+        Return d
+    End Function
+
+    ''' <summary>Opens a statistics screen from the menu with the test's training system chosen.</summary>
+    Private Shared Function MoTheoHe(Of T As Form)(ByVal FunctionID As Integer, ByVal ID_he As Integer) As T
+        Dim frm As T = CType(MainWindow.OpenScreen(FunctionID), T)
+        Dim hk As HeKhoaKhoaLop = CType(frm.Controls.Find("HeKhoaKhoaLop1", True)(0), HeKhoaKhoaLop)
+        hk.cmbID_he.SelectedValue = ID_he
+        hk.cmbID_khoa.SelectedIndex = -1
+        hk.cmbKhoa_hoc.SelectedIndex = -1
+        Return frm
+    End Function
+
+    Private Shared Function Dong(ByVal dv As DataView, ByVal Ten As String) As DataRowView
+        For Each r As DataRowView In dv
+            If r("Ten_lop").ToString = Ten Then Return r
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Function ViTri(ByVal dt As DataTable, ByVal Cot As String, ByVal ID As Integer) As Integer
+        For i As Integer = 0 To dt.Rows.Count - 1
+            If CInt(dt.Rows(i)(Cot)) = ID Then Return i + 1
+        Next
+        Return -1
+    End Function
+
+    <Fact>
+    Public Sub Discipline_statistic_counts_students_of_each_class_by_behaviour_in_grid_and_chart()
+        Dim d = TaoDuLieu()
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmThongKeKyLuatTheoNhom)(253, d.ID_he)
+            frm.cmbLoaiThongKe.SelectedIndex = 0
+            frm.cmbNhomTheo.SelectedIndex = 0
+            frm.cmdThongKe.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim dv = CType(frm.fgKetQuaThongKe.DataSource, DataView)
+            Dim dm = CType(GetType(frmThongKeKyLuatTheoNhom).GetField("clsDiemCore", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), GarviLin.MarkCore.Business.KyLuatThongke).DMHanhVi
+            Dim k = ViTri(dm, "ID_hanh_vi", d.ID_hv1)
+            Dim l1 = Dong(dv, d.Ten_lop1), l2 = Dong(dv, d.Ten_lop2)
+            Assert.Equal(2, CInt(l1("Tong_so_sv")))
+            Assert.Equal(1, CInt(l1("Tong_so_sv_XL" & k)))
+            Assert.Equal(50.0, CDbl(l1("Tong_pt_sv_XL" & k)))
+            Assert.Equal(0, CInt(l1("Tong_so_sv_XL" & ViTri(dm, "ID_hanh_vi", d.ID_hv2))))
+            Assert.Equal(1, CInt(l2("Tong_so_sv")))
+            Assert.Equal(dm.Rows.Count, frm.C1Chart1.ChartGroups(0).ChartData.SeriesList.Count)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_statistic_without_a_training_system_asks_for_one()
+        TaoDuLieu()
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmThongKeKhenThuongTheoNhom)(254, 0)
+            frm.HeKhoaKhoaLop1.cmbID_he.SelectedIndex = -1
+            frm.cmdThongKe.PerformClick()
+            Assert.Equal("Bạn phải chọn hệ đào tạo !", m.Last)
+            Assert.Null(frm.fgKetQuaThongKe.DataSource)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Reward_statistic_by_course_counts_rewarded_students_of_the_semester()
+        Dim d = TaoDuLieu()
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmThongKeKhenThuongTheoNhom)(254, d.ID_he)
+            frm.cmbLoaiThongKe.SelectedIndex = 0
+            frm.cmbNhomTheo.SelectedIndex = 1
+            frm.cmbHoc_ky.SelectedIndex = 0
+            frm.cmbNam_hoc.Text = "2025-2026"
+            frm.cmdThongKe.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim dv = CType(frm.fgKetQuaThongKe.DataSource, DataView)
+            Dim dm = CType(GetType(frmThongKeKhenThuongTheoNhom).GetField("clsDiemCore", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), GarviLin.MarkCore.Business.KhenThuongThongke).DMLoaiKhenThuong
+            Dim r = Dong(dv, "Khóa 81")
+            Assert.Equal(3, CInt(r("Tong_so_sv")))
+            Assert.Equal(2, CInt(r("Tong_so_sv_XL" & ViTri(dm, "ID_loai_kt", d.ID_loai_kt))))
+            ' Another semester has no reward.
+            frm.cmbHoc_ky.SelectedIndex = 1
+            frm.cmdThongKe.PerformClick()
+            r = Dong(CType(frm.fgKetQuaThongKe.DataSource, DataView), "Khóa 81")
+            Assert.Equal(0, CInt(r("Tong_so_sv_XL" & ViTri(dm, "ID_loai_kt", d.ID_loai_kt))))
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Profile_statistic_by_gender_and_by_status_per_class()
+        Dim d = TaoDuLieu()
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmThongKeHoSoSinhVienTheoNhom)(255, d.ID_he)
+            frm.cmbNhomTheo.SelectedIndex = 0
+            frm.cmbLoaiThongKe.SelectedIndex = 0
+            frm.cmdThongKe.PerformClick()
+            Dim l1 = Dong(CType(frm.fgKetQuaThongKe.DataSource, DataView), d.Ten_lop1)
+            ' svGioiTinh: Nam (0) first, Nữ (1) second.
+            Assert.Equal(1, CInt(l1("Tong_so_sv1")))
+            Assert.Equal(1, CInt(l1("Tong_so_sv2")))
+            Assert.Equal(50.0, CDbl(l1("Tong_pt_sv2")))
+            frm.cmbLoaiThongKe.SelectedIndex = 9
+            frm.cmdThongKe.PerformClick()
+            Dim l2 = Dong(CType(frm.fgKetQuaThongKe.DataSource, DataView), d.Ten_lop2)
+            Assert.Equal(2, CInt(l2("Tong_so_sv")))
+            Assert.Equal(1, CInt(l2("Tong_so_sv2")))
+            Assert.Empty(m.Texts)
+            ' Counting by policy object needs a semester and a year.
+            frm.cmbLoaiThongKe.SelectedIndex = 7
+            frm.cmbHoc_ky.SelectedIndex = -1
+            frm.cmdThongKe.PerformClick()
+            Assert.Equal("Bạn phải chọn học kỳ, năm học để thống kê đối tượng !", m.Last)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Conduct_grades_of_a_semester_are_counted_per_class()
+        Dim d = TaoDuLieu()
+        ' Grades far above other tests' ranges, so they are the only ones these marks fall in.
+        UDB.ExecuteSQL("INSERT INTO svXepLoaiRenLuyen(Ma_xep_loai, Xep_loai, Tu_diem, Den_diem) VALUES ('P8T', 'Tốt P8', 2000, 2099), ('P8K', 'Khá P8', 1000, 1099)")
+        Dim idLoai = UDB.InsertIdentity("INSERT INTO svLoaiRenLuyen(Ky_hieu, Ten_loai, Diem_toi_da) VALUES ('I', 'Ý thức học tập', 3000)")
+        Dim idTru = UDB.InsertIdentity("INSERT INTO svLoaiRenLuyen(Ky_hieu, Ten_loai, Diem_tru) VALUES ('T', 'Vi phạm', TRUE)")
+        Dim sql = "INSERT INTO svDiemRenLuyen(ID_sv, Hoc_ky, Nam_hoc, ID_loai_rl, Diem) VALUES (@s, 1, '2025-2026', @l, @d)"
+        UDB.ExecuteSQL(sql, "@s", d.ID_an, "@l", idLoai, "@d", 2060)
+        UDB.ExecuteSQL(sql, "@s", d.ID_an, "@l", idTru, "@d", 5)
+        UDB.ExecuteSQL(sql, "@s", d.ID_binh, "@l", idLoai, "@d", 1050)
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmThongKeXepLoaiRenLuyen)(256, d.ID_he)
+            frm.cmbKyThongKe.SelectedIndex = 0
+            frm.cmbNhomTheo.SelectedIndex = 0
+            frm.cmbHoc_ky.SelectedIndex = 0
+            frm.cmbNam_hoc.Text = "2025-2026"
+            frm.cmdThongKe.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim l1 = Dong(CType(frm.fgKetQuaThongKe.DataSource, DataView), d.Ten_lop1)
+            Dim xl = CType(GetType(frmThongKeXepLoaiRenLuyen).GetField("clsDiemCore", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), GarviLin.MarkCore.Business.DiemRenLuyenThongKe).XepLoaiRenLuyen
+            Dim cot = Function(ten As String) As String
+                          For i As Integer = 0 To xl.Count - 1
+                              If xl.XepLoaiRenLuyenChiTiet(i).Xep_loai = ten Then Return "Tong_so_sv_XL" & (i + 1)
+                          Next
+                          Return ""
+                      End Function
+            ' An: 2060 - 5 = 2055 (Tốt P8); Bình: 1050 (Khá P8).
+            Assert.Equal(1, CInt(l1(cot("Tốt P8"))))
+            Assert.Equal(1, CInt(l1(cot("Khá P8"))))
+            Assert.Equal(xl.Count, frm.C1Chart1.ChartGroups(0).ChartData.SeriesList.Count)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Class_sizes_are_counted_and_printed()
+        Dim d = TaoDuLieu()
+        Dim dt = New GarviLin.BLL.Business.TongHopThongKe_BLL().ThongKe_Siso(d.ID_lop1 & "," & d.ID_lop2, "2025-2026", 0, 0)
+        Dim r2 = dt.Select("ID_lop=" & d.ID_lop2)(0)
+        Assert.Equal(1, CInt(r2("Si_so")))
+        Assert.Equal(1, CInt(r2("So_sv_thoi_hoc")))
+        Dim bd = New GarviLin.BLL.Business.TongHopThongKe_BLL().ThongKe_BienDong_SinhVien_NEW(d.ID_lop1.ToString, 1, "2025-2026", 81, 81)
+        Assert.Equal(1, CInt(bd.Rows(0)("So_sv_ky_luat")))
+        Assert.Equal(1, CInt(bd.Rows(0)("So_sv_khen_thuong")))
+        UDB.ExecuteSQL("DELETE FROM ReportView WHERE ReportName='ThongKeSisoSinhVienTheoHe'")
+        UDB.ExecuteSQL("INSERT INTO ReportView(ReportName, ReportNote) VALUES ('ThongKeSisoSinhVienTheoHe', @x)", "@x",
+                       "<Reports><Report Name=""ThongKeSisoSinhVienTheoHe""><Section Type=""Detail"" Height=""300"">" &
+                       "<Field Name=""Ten_he"" Text=""Ten_he"" Calculated=""True"" Left=""0"" Top=""0"" Width=""4000"" Height=""300"" />" &
+                       "<Field Name=""Si_so"" Text=""Si_so"" Calculated=""True"" Left=""4000"" Top=""0"" Width=""1000"" Height=""300"" /></Section></Report></Reports>")
+        Using m As New Messages("frmReportView")
+            Dim frm = MoTheoHe(Of frmThongKeBDSinhVien)(257, d.ID_he)
+            frm.cmdPrint_he.PerformClick()
+            Assert.Empty(m.Texts)
+            Assert.Contains("frmReportView", m.Closed)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Monthly_student_numbers_go_back_from_today_through_the_leaving_decisions()
+        Dim d = TaoDuLieu()
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmThongKeBienDongSinhVien)(258, d.ID_he)
+            frm.cmbTuNam.SelectedIndex = -1
+            frm.cmbTuNam.SelectedIndex = -1
+            frm.cmbTongHopThu.PerformClick()
+            Assert.Equal("Bạn phải chọn từ năm nào đến năm nào để thống kê !", m.Last)
+            m.Texts.Clear()
+            Dim idQD = UDB.InsertIdentity("INSERT INTO svQuyetDinhThoiHoc(So_qd, Ngay_qd) VALUES ('TH1', @n)", "@n", Date.Today)
+            UDB.ExecuteSQL("INSERT INTO svQuyetDinhThoiHocChiTiet(ID_qd, ID_sv, ID_lop_cu) VALUES (@q, @s, @l)", "@q", idQD, "@s", d.ID_dung, "@l", d.ID_lop2)
+            frm.cmbTuNam.Text = Date.Today.Year.ToString
+            frm.cmbDenNam.Text = Date.Today.Year.ToString
+            frm.cmbTongHopThu.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim dv = CType(frm.dg.DataSource, DataView)
+            dv.RowFilter = "ID_lop=" & d.ID_lop2
+            Assert.Equal("1", dv(0)("So_sv_thang_" & Date.Today.Month & "_nam_" & Date.Today.Year).ToString)
+            Assert.True(frm.dg.Columns.Contains("So_sv_thang_1_nam_" & Date.Today.Year))
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Ministry_forms_count_students_by_system_age_and_branch()
+        Dim d = TaoDuLieu()
+        Dim bgd As New GarviLin.BLL.Business.ThongKeBieuMauTheoQDBGDDT_BLL
+        Dim r = bgd.ThongKe_BieuMauSo02DH_Load_List("2025-2026", 81, 81).Select("Ten_he='Cao đẳng chính quy " & d.Ma & "'")(0)
+        Assert.Equal(3, CInt(r("Tong_so_sv")))
+        Assert.Equal(2, CInt(r("Tong_so_sv_nu")))
+        r = bgd.ThongKe_BieuMauSo02ADH_Load_List("2025-2026", 81, 81).Select("Ten_he='Cao đẳng chính quy " & d.Ma & "'")(0)
+        Assert.Equal(2, CInt(r("Tong_so_sv_19")))
+        Assert.Equal(1, CInt(r("Tong_so_sv_20")))
+        r = bgd.ThongKe_BieuMauSo02_1DH_Load_List("2025-2026", 81, 81).Select("Ten_nganh='Tin học " & d.Ma & "'")(0)
+        Assert.Equal(3, CInt(r("Tong_so_sv_nam2")))
+        Using m As New Messages()
+            Dim frm = MainWindow.OpenScreen(259)
+            Dim cmb = CType(frm.Controls.Find("cmbBieu_mau", True)(0), ComboBox)
+            cmb.SelectedIndex = 0
+            Dim nam = frm.Controls.Find("cmbNam", True)
+            If nam.Length > 0 Then nam(0).Text = Date.Today.Year.ToString
+            CType(frm.Controls.Find("ToolStrip1", True)(0), ToolStrip).Items("cmdThongKe").PerformClick()
+            Assert.Empty(m.Texts)
+            frm.Close()
+        End Using
+    End Sub
+End Class
