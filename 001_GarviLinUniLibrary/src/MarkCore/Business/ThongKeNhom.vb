@@ -60,10 +60,9 @@ Namespace Global.GarviLin.MarkCore.Business
             Dim kq As New DataTable("ThongKe")
             kq.Columns.Add("Ten_lop", GetType(String))
             kq.Columns.Add("Tong_so_sv", GetType(Integer))
+            ' Mỗi mục một cặp cột liền nhau (số lượng, %), để tiêu đề tên mục gộp trên cả hai.
             For i As Integer = 1 To dtDM.Rows.Count
                 kq.Columns.Add(TienToSo & i.ToString, GetType(Integer))
-            Next
-            For i As Integer = 1 To dtDM.Rows.Count
                 kq.Columns.Add(TienToPt & i.ToString, GetType(Double))
             Next
             kq.Columns.Add("Ngay_tong_hop", GetType(String))
