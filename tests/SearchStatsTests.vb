@@ -167,14 +167,14 @@ Public Class SearchStatsTests
     <Fact>
     Public Sub Conduct_grades_of_a_semester_are_counted_per_class()
         Dim d = TaoDuLieu()
-        ' Grades far above other tests' ranges, so they are the only ones these marks fall in.
-        UDB.ExecuteSQL("INSERT INTO svXepLoaiRenLuyen(Ma_xep_loai, Xep_loai, Tu_diem, Den_diem) VALUES ('P8T', 'Tốt P8', 2000, 2099), ('P8K', 'Khá P8', 1000, 1099)")
-        Dim idLoai = UDB.InsertIdentity("INSERT INTO svLoaiRenLuyen(Ky_hieu, Ten_loai, Diem_toi_da) VALUES ('I', 'Ý thức học tập', 3000)")
-        Dim idTru = UDB.InsertIdentity("INSERT INTO svLoaiRenLuyen(Ky_hieu, Ten_loai, Diem_tru) VALUES ('T', 'Vi phạm', TRUE)")
+        ' Grade thresholds of the test's own, just under the marks, so no other grade lies between.
+        UDB.ExecuteSQL("INSERT INTO svXepLoaiRenLuyen(Ma_xep_loai, Xep_loai, Tu_diem, Den_diem) VALUES ('P8T', 'Tốt P8', 86.5, 89), ('P8K', 'Khá P8', 65.5, 79)")
+        Dim idLoai = UDB.InsertIdentity("INSERT INTO svLoaiRenLuyen(Ky_hieu, Ten_loai, Diem_toi_da) VALUES ('I', 'Ý thức học tập', 100)")
         Dim sql = "INSERT INTO svDiemRenLuyen(ID_sv, Hoc_ky, Nam_hoc, ID_loai_rl, Diem) VALUES (@s, 1, '2025-2026', @l, @d)"
-        UDB.ExecuteSQL(sql, "@s", d.ID_an, "@l", idLoai, "@d", 2060)
-        UDB.ExecuteSQL(sql, "@s", d.ID_an, "@l", idTru, "@d", 5)
-        UDB.ExecuteSQL(sql, "@s", d.ID_binh, "@l", idLoai, "@d", 1050)
+        UDB.ExecuteSQL(sql, "@s", d.ID_an, "@l", idLoai, "@d", 90)
+        UDB.ExecuteSQL(sql, "@s", d.ID_an, "@l", idLoai, "@d", -5)
+        UDB.ExecuteSQL(sql, "@s", d.ID_binh, "@l", idLoai, "@d", 64)
+        UDB.ExecuteSQL("INSERT INTO svDiemThuongRenLuyen(ID_sv, Hoc_ky, Nam_hoc, Diem) VALUES (@s, 1, '2025-2026', 2), (@s2, 1, '2025-2026', 2)", "@s", d.ID_an, "@s2", d.ID_binh)
         Using m As New Messages()
             Dim frm = MoTheoHe(Of frmThongKeXepLoaiRenLuyen)(256, d.ID_he)
             frm.cmbKyThongKe.SelectedIndex = 0
@@ -191,7 +191,7 @@ Public Class SearchStatsTests
                           Next
                           Return ""
                       End Function
-            ' An: 2060 - 5 = 2055 (Tốt P8); Bình: 1050 (Khá P8).
+            ' An: 90 - 5 + 2 = 87 (Tốt P8); Bình: 64 + 2 = 66 (Khá P8).
             Assert.Equal(1, CInt(l1(cot("Tốt P8"))))
             Assert.Equal(1, CInt(l1(cot("Khá P8"))))
             Assert.Equal(xl.Count, frm.C1Chart1.ChartGroups(0).ChartData.SeriesList.Count)

@@ -33,7 +33,7 @@ CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHocChiTiet (
 );
 
 -- Điểm rèn luyện từng loại (entered by frmDiemRenLuyen through DiemRenLuyen_BLL, part P6; the same columns as the
--- entity DiemRenLuyen). 256 sums a student's marks per semester (a Diem_tru type subtracts) and grades the sum.
+-- entity DiemRenLuyen). 256 sums a student's marks per semester (deductions are stored negative) and grades the sum.
 CREATE TABLE IF NOT EXISTS svDiemRenLuyen (
     ID_diem_rl INT AUTO_INCREMENT PRIMARY KEY,
     ID_sv INT NOT NULL,
@@ -42,8 +42,20 @@ CREATE TABLE IF NOT EXISTS svDiemRenLuyen (
     ID_loai_rl INT NOT NULL DEFAULT 0,
     Diem DOUBLE NULL,
     Ghi_chu VARCHAR(500) NULL,
-    `Lock` BOOLEAN NOT NULL DEFAULT FALSE,
+    Locked INT NOT NULL DEFAULT 0,
     KEY IX_svDiemRenLuyen_SV (ID_sv, Hoc_ky, Nam_hoc)
+);
+
+-- Điểm thưởng rèn luyện của một học kỳ (frmDiemThuongRenLuyen, part P6, the same definition there), added to the term's total.
+CREATE TABLE IF NOT EXISTS svDiemThuongRenLuyen (
+    ID_diem_thuong INT AUTO_INCREMENT PRIMARY KEY,
+    ID_sv INT NOT NULL,
+    Hoc_ky INT NOT NULL DEFAULT 0,
+    Nam_hoc VARCHAR(20) NOT NULL DEFAULT '',
+    Diem DOUBLE NULL,
+    Ly_do VARCHAR(500) NULL,
+    Locked INT NOT NULL DEFAULT 0,
+    UNIQUE KEY UX_svDiemThuongRenLuyen (ID_sv, Hoc_ky, Nam_hoc)
 );
 
 -- P8 default layouts (C1Report stand-in XML) of the reports printed by the search and statistics screens

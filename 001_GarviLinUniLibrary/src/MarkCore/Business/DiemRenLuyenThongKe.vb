@@ -40,7 +40,8 @@ Namespace Global.GarviLin.MarkCore.Business
         ''' <summary>
         ''' Xếp loại rèn luyện của sinh viên đang học theo nhóm. Loai_thong_ke: 0 học kỳ (Hoc_ky, Nam_hoc), 1 năm học
         ''' (trung bình các học kỳ của Nam_hoc), 2 toàn khóa (trung bình mọi học kỳ). Điểm một học kỳ là tổng điểm các
-        ''' loại rèn luyện (loại trừ điểm thì trừ đi); mức xếp loại theo svXepLoaiRenLuyen (Tu_diem..Den_diem).
+        ''' tiêu chí (tiêu chí trừ điểm lưu số âm) cộng điểm thưởng, trong khoảng 0 đến 100; mức xếp loại là mức có Tu_diem
+        ''' lớn nhất không vượt quá điểm (svXepLoaiRenLuyen).
         ''' </summary>
         Public Function ThongKeXepLoaiRenLuyen(ByVal Loai_thong_ke As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal objLop As Object, ByVal Nhom_theo As Integer) As DataView
             Dim t0 As Date = Date.Now
@@ -52,8 +53,9 @@ Namespace Global.GarviLin.MarkCore.Business
             Next
             Dim dtSV As DataTable = ThongKeNhom.SinhVienCuaLop(CStr(objLop.dsID_lop), True)
             Dim args As New List(Of Object)
-            Dim sql As String = "SELECT R.ID_sv, R.Hoc_ky, R.Nam_hoc, SUM(CASE WHEN T.Diem_tru=1 THEN -R.Diem ELSE R.Diem END) AS Diem" &
-                " FROM svDiemRenLuyen R LEFT JOIN svLoaiRenLuyen T ON T.ID_loai_rl=R.ID_loai_rl WHERE 1=1"
+            Dim sql As String = "SELECT R.ID_sv, R.Hoc_ky, R.Nam_hoc, SUM(R.Diem) AS Diem FROM (" &
+                "SELECT ID_sv, Hoc_ky, Nam_hoc, Diem FROM svDiemRenLuyen WHERE Diem IS NOT NULL" &
+                " UNION ALL SELECT ID_sv, Hoc_ky, Nam_hoc, Diem FROM svDiemThuongRenLuyen WHERE Diem IS NOT NULL) R WHERE 1=1"
             If Loai_thong_ke = 0 Then
                 sql &= " AND R.Hoc_ky=@Hoc_ky AND R.Nam_hoc=@Nam_hoc"
                 args.AddRange(New Object() {"@Hoc_ky", Hoc_ky, "@Nam_hoc", (Nam_hoc & "").Trim})
@@ -64,13 +66,13 @@ Namespace Global.GarviLin.MarkCore.Business
             sql &= " GROUP BY R.ID_sv, R.Hoc_ky, R.Nam_hoc"
             Dim dtDiem As DataTable = Global.GarviLin.Machine.UDB.SelectTable(sql, args.ToArray)
             Dim t1 As Date = Date.Now
-            ' Điểm của sinh viên: trung bình điểm các học kỳ đã lấy (một học kỳ: chính điểm đó), làm tròn.
+            ' Điểm của sinh viên: trung bình điểm các học kỳ đã lấy (một học kỳ: chính điểm đó).
             Dim tong As New Dictionary(Of Integer, Double), so As New Dictionary(Of Integer, Integer)
             For Each r As DataRow In dtDiem.Rows
                 If IsDBNull(r("Diem")) Then Continue For
                 Dim id As Integer = CInt(r("ID_sv"))
                 If Not tong.ContainsKey(id) Then tong(id) = 0 : so(id) = 0
-                tong(id) += CDbl(r("Diem"))
+                tong(id) += Math.Max(0, Math.Min(100, CDbl(r("Diem"))))
                 so(id) += 1
             Next
             Dim dtDM As New DataTable
@@ -83,10 +85,9 @@ Namespace Global.GarviLin.MarkCore.Business
                     Dim lst As New List(Of Integer)
                     Dim id As Integer = CInt(r("ID_sv"))
                     If tong.ContainsKey(id) Then
-                        Dim d As Double = Math.Round(tong(id) / so(id), 0, MidpointRounding.AwayFromZero)
+                        Dim d As Double = tong(id) / so(id)
                         For i As Integer = 0 To mXepLoaiRenLuyen.Count - 1
-                            Dim m As XepLoaiRenLuyenMuc = mXepLoaiRenLuyen.XepLoaiRenLuyenChiTiet(i)
-                            If d >= m.Tu_diem And d <= m.Den_diem Then
+                            If d >= mXepLoaiRenLuyen.XepLoaiRenLuyenChiTiet(i).Tu_diem Then
                                 lst.Add(i)
                                 Exit For
                             End If
