@@ -45,7 +45,7 @@ Public Class frmTimKiemDonGian
         End If
 
     End Sub
-    Private Sub TruongHienThi_Select()
+    Private Sub TruongHienThi_Select() Handles TruongHienThi.TreeNodeTruongHienThiSelected_
         Try
             FormatGridView(clsSearch, cmbID_hien_thi.SelectedValue, grdViewKetQua, False)
         Catch ex As Exception
