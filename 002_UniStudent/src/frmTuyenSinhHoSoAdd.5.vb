@@ -447,4 +447,8 @@ Partial Public Class frmTuyenSinhHoSoAdd
 
     End Sub
 
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+        Me.Close()
+    End Sub
+
 End Class

@@ -12,7 +12,9 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Load_DanhsachKhoanThuNhapHoc_Tuyensinh(ByVal ID_he As Integer, ByVal ID_nganh As Integer, ByVal Nam_hoc As String) As DataTable
-            Throw New NotImplementedException()
+            ' Các khoản thu nhập học của hệ và ngành trúng tuyển trong năm học ("2026-2027"), in trên giấy báo.
+            Return UDB.SelectTable("SELECT STT, Ten_khoan_thu, So_tien FROM svKhoanThuNhapHoc WHERE ID_he = @ID_he AND ID_nganh = @ID_nganh AND Nam_hoc = @Nam_hoc" &
+                                   " ORDER BY STT, ID_khoan_thu", "@ID_he", ID_he, "@ID_nganh", ID_nganh, "@Nam_hoc", Nam_hoc)
         End Function
 
         Public Function getID_sv(ByVal Ma_sv As String) As Integer
