@@ -14,7 +14,7 @@ Partial Public Class frmTuyenSinhHoSoAdd
         txtMa_ho_so.Text = Ho_so(0)("Ma_ho_so")
         cmbNam_tuyen_sinh.Text = Ho_so(0)("Nam_tuyen_sinh")
         If Not Ho_so(0)("ID_nguon_tuyen_sinh") Is Nothing Then
-            cmbNguon_tuyen_sinh.SelectedValue = Ho_so(0)("ID_nguon_tuyen_sinh").ToString
+            cmbNguon_tuyen_sinh.SelectedValue = Ho_so(0)("ID_nguon_tuyen_sinh")
         Else
             cmbNguon_tuyen_sinh.SelectedValue = Nothing
         End If
@@ -61,23 +61,23 @@ Partial Public Class frmTuyenSinhHoSoAdd
         End If
 
         If Not Ho_so(0)("ID_hanh_kiem_lop12") Is Nothing Then
-            cmbID_hanh_kiem_lop12.SelectedValue = Ho_so(0)("ID_hanh_kiem_lop12").ToString
+            cmbID_hanh_kiem_lop12.SelectedValue = Ho_so(0)("ID_hanh_kiem_lop12")
         Else
             cmbID_hanh_kiem_lop12.SelectedValue = Nothing
         End If
 
         If Not Ho_so(0)("ID_he_nhap_hoc") Is Nothing Then
-            cmbID_he.SelectedValue = Ho_so(0)("ID_he_nhap_hoc").ToString
+            cmbID_he.SelectedValue = Ho_so(0)("ID_he_nhap_hoc")
         Else
             cmbID_he.SelectedValue = Nothing
         End If
         If Not Ho_so(0)("ID_nganh_nhap_hoc") Is Nothing Then
-            cmbID_chuyen_nganh.SelectedValue = Ho_so(0)("ID_nganh_nhap_hoc").ToString
+            cmbID_chuyen_nganh.SelectedValue = Ho_so(0)("ID_nganh_nhap_hoc")
         Else
             cmbID_chuyen_nganh.SelectedValue = Nothing
         End If
         If Not Ho_so(0)("ID_nganh_nhap_hoc2") Is Nothing Then
-            cmbID_chuyen_nganh1.SelectedValue = Ho_so(0)("ID_nganh_nhap_hoc2").ToString
+            cmbID_chuyen_nganh1.SelectedValue = Ho_so(0)("ID_nganh_nhap_hoc2")
         Else
             cmbID_chuyen_nganh1.SelectedValue = Nothing
         End If

@@ -185,10 +185,10 @@ Namespace Global.GarviLin.BLL.Business
                 " CASE T.Trung_tuyen WHEN 1 THEN 'Đủ điều kiện' WHEN 2 THEN 'Xin ý kiến hội đồng' ELSE 'Không đủ điều kiện' END AS Ten_trang_thai" &
                 " FROM svHoSoTuyenSinh T" &
                 " LEFT JOIN svGioiTinh G ON G.ID_gioi_tinh = T.ID_gioi_tinh" &
-                " LEFT JOIN svTinh NS ON CAST(NS.ID_tinh AS CHAR) = T.ID_tinh_ns" &
-                " LEFT JOIN svTinh TT ON CAST(TT.ID_tinh AS CHAR) = T.ID_tinh_tt" &
-                " LEFT JOIN svHuyen HU ON CAST(HU.ID_huyen AS CHAR) = T.ID_huyen_tt" &
-                " LEFT JOIN svXa XA ON CAST(XA.ID_xa AS CHAR) = T.Xa_phuong_tt" &
+                " LEFT JOIN svTinh NS ON NS.ID_tinh = T.ID_tinh_ns" &
+                " LEFT JOIN svTinh TT ON TT.ID_tinh = T.ID_tinh_tt" &
+                " LEFT JOIN svHuyen HU ON HU.ID_huyen = T.ID_huyen_tt" &
+                " LEFT JOIN svXa XA ON XA.ID_xa = T.Xa_phuong_tt" &
                 " LEFT JOIN svDanToc DT ON DT.ID_dan_toc = T.ID_dan_toc" &
                 " LEFT JOIN svHe H ON H.ID_he = T.ID_he_nhap_hoc" &
                 " LEFT JOIN svNganh N1 ON N1.ID_nganh = T.ID_nganh_nhap_hoc" &
@@ -226,9 +226,9 @@ Namespace Global.GarviLin.BLL.Business
                     " Dia_chi_truong_THPT, Nam_tot_nghiep, Hoc_van_hoa_THPT, Trinh_do_van_hoa, Diem1, Diem2, Diem3, Diem4, Diem_UT_KV, Diem_UT_DT, Tong_diem," &
                     " ID_kv, ID_doi_tuong_TS, ID_nhom_doi_tuong, ID_he_nhap_hoc, He_nhap_hoc, ID_nganh_nhap_hoc, Nganh_tuyen_sinh, Nam_nhap_hoc," &
                     " UserName_tiep_nhan, CreateDate, CreateUserName)" &
-                    " SELECT T.Ma_ho_so, T.Ho_ten, T.Ngay_sinh, IFNULL(T.ID_gioi_tinh, 0), IFNULL(T.ID_dan_toc, 0), IFNULL(CAST(NULLIF(T.ID_tinh_ns, '') AS SIGNED), 0), T.Que_quan," &
-                    " T.CMND, T.Ngay_cap_CMND, T.ID_noi_cap_CMND, T.Dia_chi_tt, IFNULL(CAST(NULLIF(T.ID_tinh_tt, '') AS SIGNED), 0)," &
-                    " IFNULL(CAST(NULLIF(T.ID_huyen_tt, '') AS SIGNED), 0), T.Xa_phuong_tt, T.Dia_chi_bao_tin, T.Dienthoai_canhan, T.Dien_thoai_NR," &
+                    " SELECT T.Ma_ho_so, T.Ho_ten, T.Ngay_sinh, IFNULL(T.ID_gioi_tinh, 0), IFNULL(T.ID_dan_toc, 0), IFNULL(T.ID_tinh_ns, 0), T.Que_quan," &
+                    " T.CMND, T.Ngay_cap_CMND, T.ID_noi_cap_CMND, T.Dia_chi_tt, IFNULL(T.ID_tinh_tt, 0)," &
+                    " IFNULL(T.ID_huyen_tt, 0), T.Xa_phuong_tt, T.Dia_chi_bao_tin, T.Dienthoai_canhan, T.Dien_thoai_NR," &
                     " T.Email, T.Ho_ten_cha, T.Nghe_nghiep_cha, T.So_dien_thoai_bo, T.Ho_ten_me, T.Nghe_nghiep_me, T.So_dien_thoai_me, T.Ma_truong_THPT, T.Ten_truongTHPT," &
                     " T.Dia_chi_truong_PTTH, T.Nam_tot_nghiep, T.Hoc_van_hoa_THPT, T.Trinh_do_van_hoa, T.Diem1, T.Diem2, T.Diem3, T.Diem4, T.Diem_UT_KV, T.Diem_UT_DT, T.Tong_diem," &
                     " IFNULL(T.ID_khu_vuc_tuyen_sinh, 0), IFNULL(T.ID_doi_tuong_TS, 0), IFNULL(T.ID_doi_tuong_TS, 0), T.ID_he_nhap_hoc, H.Ten_he," &

@@ -1,0 +1,238 @@
+Imports GarviLin.Machine
+Imports UniStudent
+Imports Xunit
+
+''' <summary>
+''' Admissions (group 8): function 281 lists, adds, edits and deletes the applicants' files;
+''' function 282 reviews and admits them and moves the admitted ones to enrolment.
+''' </summary>
+<Collection("UI")>
+Public Class AdmissionsTests
+    Private ReadOnly mNam As Integer = Now.Year
+    Private ReadOnly mID_he, mID_nganh, mID_giay_to As Integer
+
+    ''' <summary>A training system with a class (the lists show the systems of classes), a branch and one document type.</summary>
+    Public Sub New()
+        For Each f In MainWindow.Main().MdiChildren
+            f.Close()
+        Next
+        Dim sTen As String = "TS" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        mID_he = UDB.InsertIdentity("INSERT INTO svHe (Ma_he, Ten_he) VALUES (@Ma, @Ten)", "@Ma", sTen, "@Ten", "Hệ " & sTen)
+        UDB.ExecuteSQL("INSERT INTO svLop (Ten_lop, ID_he) VALUES (@Ten, @ID_he)", "@Ten", "Lớp " & sTen, "@ID_he", mID_he)
+        mID_nganh = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh) VALUES (@Ma, @Ten)", "@Ma", sTen, "@Ten", "Ngành " & sTen)
+        mID_giay_to = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo (Ten_giay_to, ID_he, STT) VALUES ('Học bạ', @ID_he, 1)", "@ID_he", mID_he)
+    End Sub
+
+    ''' <summary>Runs Action once on the dialog named Name when it shows (the caller then opens it modally).</summary>
+    Private Shared Function OnDialog(ByVal Name As String, ByVal Action As Action(Of Form)) As Timer
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Name = Name AndAlso x.Visible)
+                               If f Is Nothing Then Exit Sub
+                               t.Stop()
+                               Action(f)
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    Private Sub FillFile(ByVal f As frmTuyenSinhHoSoAdd, ByVal Ho_ten As String, ByVal Tong As String)
+        f.txtHo_ten.Text = Ho_ten
+        f.dtmNgay_sinh.Checked = True
+        f.dtmNgay_sinh.Value = New Date(2008, 5, 1)
+        f.cmbID_gioi_tinh.SelectedValue = 1
+        f.txtDia_chi_Bao_tin.Text = "Hà Nội"
+        f.cmbID_he.SelectedValue = mID_he
+        f.cmbID_chuyen_nganh.SelectedValue = mID_nganh
+        f.txtmon_1.Text = Tong
+        CType(f.grdViewGiayTo.DataSource, DataView)(0)("Chon") = True
+    End Sub
+
+    Private Function Files() As DataTable
+        Return UDB.SelectTable("SELECT * FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he ORDER BY ID_ho_so", "@ID_he", mID_he)
+    End Function
+
+    ''' <summary>Two files added through the add form, with their documents.</summary>
+    Private Sub AddTwoFiles(ByVal m As Messages)
+        Dim list = CType(MainWindow.OpenScreen(281), frmTuyenSinhHoSoList)
+        Using t = OnDialog("frmTuyenSinhHoSoAdd", Sub(f)
+                                                      Dim frm = CType(f, frmTuyenSinhHoSoAdd)
+                                                      frm.cmbNam_tuyen_sinh.Text = mNam.ToString
+                                                      FillFile(frm, "trần thị bình", "18")
+                                                      frm.cmdSave.PerformClick()
+                                                      frm.cmbNam_tuyen_sinh.Text = mNam.ToString
+                                                      FillFile(frm, "lê văn cường", "12")
+                                                      frm.cmdSave.PerformClick()
+                                                      frm.cmdExit.PerformClick()
+                                                  End Sub)
+            list.cmdAdd.PerformClick()
+        End Using
+        list.Close()
+    End Sub
+
+    Private Function OpenList() As frmTuyenSinhHoSoList
+        Dim list = CType(MainWindow.OpenScreen(281), frmTuyenSinhHoSoList)
+        list.cmbNam_tuyen_sinh.SelectedValue = mNam
+        Application.DoEvents()
+        Return list
+    End Function
+
+    <Fact>
+    Public Sub List_adds_edits_and_deletes_files_with_their_documents()
+        Using m As New Messages()
+            AddTwoFiles(m)
+            Assert.Equal(2, m.Texts.Where(Function(s) s = "Đã cập nhật thành công hồ sơ thí sinh!").Count)
+            Dim dt = Files()
+            Assert.Equal({"Trần Thị Bình", "Lê Văn Cường"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("Ho_ten").ToString).ToArray)
+            Assert.Equal(CInt(dt.Rows(0)("Ma_ho_so")) + 1, CInt(dt.Rows(1)("Ma_ho_so")))
+            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNopTuyenSinh WHERE ID_ho_so = @ID AND ID_giay_to = @GT", "@ID", dt.Rows(0)("ID_ho_so"), "@GT", mID_giay_to)))
+
+            ' The list of the year shows both; edit the second one.
+            Dim list = OpenList()
+            Dim dv = CType(list.grdDanhSachThiSinh.DataSource, DataView)
+            Assert.True(dv IsNot Nothing, String.Join("|", m.Texts) & list.cmbNam_tuyen_sinh.Items.Count & "/" & list.cmbNam_tuyen_sinh.Text)
+            dv.RowFilter = "id_he_nhap_hoc = " & mID_he
+            Assert.Equal(2, dv.Count)
+            Assert.Equal("Hệ " & UDB.ExecuteScalar("SELECT Ma_he FROM svHe WHERE ID_he = @ID", "@ID", mID_he).ToString, dv(1)("Ten_he"))
+            list.grdDanhSachThiSinh.CurrentCell = list.grdDanhSachThiSinh.Rows(1).Cells("Ho_ten")
+            Dim shown As String = ""
+            Dim gt As Boolean
+            Using t = OnDialog("frmTuyenSinhHoSoAdd", Sub(f)
+                                                          Dim frm = CType(f, frmTuyenSinhHoSoAdd)
+                                                          shown = frm.txtHo_ten.Text
+                                                          gt = CBool(CType(frm.grdViewGiayTo.DataSource, DataView)(0)("Chon"))
+                                                          frm.txtHo_ten.Text = "lê văn cường anh"
+                                                          frm.cmdSave.PerformClick()
+                                                          frm.cmdExit.PerformClick()
+                                                      End Sub)
+                list.cmdView.PerformClick()
+            End Using
+            Assert.Equal("Lê Văn Cường", shown)
+            Assert.True(gt)
+            Assert.Contains("Hồ sơ đã được cập nhật!", m.Texts)
+            Assert.Equal("Lê Văn Cường Anh", Files().Rows(1)("Ho_ten"))
+
+            ' Delete the first one, ticked in the list filtered by its system.
+            list.cmbID_he.SelectedValue = mID_he
+            Assert.Equal("2", list.lblSo_ho_so.Text)
+            list.grdDanhSachThiSinh.CurrentCell = list.grdDanhSachThiSinh.Rows(1).Cells("Ho_ten")
+            list.grdDanhSachThiSinh.Item(0, 0).Value = True
+            m.Answer = MsgBoxResult.Yes
+            list.cmdDel.PerformClick()
+            Assert.Contains("Đã xóa thành công 1 hồ sơ", m.Texts)
+            Assert.Equal(1, Files().Rows.Count)
+            Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNopTuyenSinh WHERE ID_ho_so = @ID", "@ID", dt.Rows(0)("ID_ho_so"))))
+            list.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Add_form_refuses_a_file_without_the_required_fields()
+        Using m As New Messages()
+            Dim list = CType(MainWindow.OpenScreen(281), frmTuyenSinhHoSoList)
+            Using t = OnDialog("frmTuyenSinhHoSoAdd", Sub(f)
+                                                          Dim frm = CType(f, frmTuyenSinhHoSoAdd)
+                                                          frm.cmbID_he.SelectedValue = mID_he
+                                                          frm.txtHo_ten.Text = ""
+                                                          frm.cmdSave.PerformClick()
+                                                          frm.cmdExit.PerformClick()
+                                                      End Sub)
+                list.cmdAdd.PerformClick()
+            End Using
+            list.Close()
+            Assert.StartsWith("Để thêm thí sinh vào hệ thống, bạn cần điền đầy đủ các thông tin bắt buộc!", m.Last)
+            Assert.Equal(0, Files().Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub List_asks_for_a_year_before_printing_and_searching()
+        Using m As New Messages()
+            frmTuyenSinhHoSoList._dataview = Nothing
+            Dim list = CType(MainWindow.OpenScreen(281), frmTuyenSinhHoSoList)
+            list.cmdPrint_HSTuyenSinh.PerformClick()
+            Assert.Equal("Bảng chưa có dữ liệu để xuất! Bạn cần chọn năm tuyển sinh để lấy dữ liệu!", m.Last)
+            list.cmdSeach.PerformClick()
+            Assert.Equal("Bạn cần phải  chọn năm tuyển sinh trước!", m.Last)
+            list.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Review_admits_files_records_the_cut_off_and_moves_them_to_enrolment()
+        Using m As New Messages()
+            AddTwoFiles(m)
+            Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyet)
+            frm.cmbNam_tuyen_sinh.SelectedValue = mNam
+            frm.cmbID_he.SelectedValue = mID_he
+            frm.cmbID_chuyen_nganh.SelectedValue = mID_nganh
+            frm.cmbPhuong_an_xet.SelectedIndex = 1
+            frm.txtTong_diem.Text = "15"
+            Application.DoEvents()
+            ' Only the file scoring 15 or more is listed; admit it.
+            Dim dv = CType(frm.grdDanhSachThiSinh.DataSource, DataView)
+            Assert.True(dv IsNot Nothing, String.Join("|", m.Texts) & frm.cmbNam_tuyen_sinh.Items.Count & "/" & frm.cmbNam_tuyen_sinh.Text)
+            Assert.Equal(1, dv.Count)
+            Assert.Equal("Trần Thị Bình", dv(0)("Ho_ten"))
+            dv(0)("Chon") = True
+            m.Answer = MsgBoxResult.Yes
+            frm.cmdAdd.PerformClick()
+            Assert.Contains("Đã phê duyệt thành công 1 hồ sơ!", m.Texts)
+            Dim dt = Files()
+            Assert.True(CBool(dt.Rows(0)("Trung_tuyen")))
+            Assert.Equal(mID_nganh, CInt(dt.Rows(0)("ID_Nganh_Trung_Tuyen")))
+            Assert.False(CBool(dt.Rows(1)("Trung_tuyen")))
+            Assert.Equal(1, CType(frm.grdDanhSachTrungTuyen.DataSource, DataView).Count)
+            Dim xt = UDB.SelectTable("SELECT * FROM svXetTuyenSinh WHERE ID_he = @ID_he", "@ID_he", mID_he)
+            Assert.Equal("Xét theo tổng điểm", xt.Rows(0)("Hinh_thuc_xet_tuyen"))
+            Assert.Equal(15.0, CDbl(xt.Rows(0)("Tong_diem")))
+
+            ' The admission details dialog lists the cut-off.
+            Dim rows As Integer = -1
+            Using t = OnDialog("frmThongTinXetTuyen", Sub(f)
+                                                          rows = CType(CType(f, frmThongTinXetTuyen).grdThongTinXetTuyen.DataSource, DataView).Cast(Of DataRowView).Count(Function(r) CInt(r("ID_he")) = mID_he)
+                                                          f.Close()
+                                                      End Sub)
+                frm.cmdViewXetTuyen.PerformClick()
+            End Using
+            Assert.Equal(1, rows)
+
+            ' Moving the admitted files makes one student record, once.
+            frm.cmdChuyenDuLieuTrungTuyen.PerformClick()
+            frm.cmdChuyenDuLieuTrungTuyen.PerformClick()
+            Assert.Equal("Đã chuyển dữ liệu thành công !", m.Last)
+            Dim sv = UDB.SelectTable("SELECT * FROM svHoSoSinhVien WHERE ID_he_nhap_hoc = @ID_he", "@ID_he", mID_he)
+            Assert.Equal(1, sv.Rows.Count)
+            Assert.Equal("Trần Thị Bình", sv.Rows(0)("Ho_ten"))
+            Assert.Equal(mID_nganh, CInt(sv.Rows(0)("ID_nganh_nhap_hoc")))
+
+            ' Cancelling the admission puts it back on the applicants' list.
+            CType(frm.grdDanhSachTrungTuyen.DataSource, DataView)(0)("Chon") = True
+            frm.cmdDel.PerformClick()
+            Assert.Contains("Đã hủy trúng tuyến thành công 1 hồ sơ!", m.Texts)
+            Assert.False(CBool(Files().Rows(0)("Trung_tuyen")))
+            Assert.Equal(0, CInt(Files().Rows(0)("ID_Nganh_Trung_Tuyen")))
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Review_asks_for_the_system_branch_and_notice_details()
+        Using m As New Messages()
+            AddTwoFiles(m)
+            Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyet)
+            frm.cmbNam_tuyen_sinh.SelectedValue = mNam
+            frm.cmbID_he.SelectedIndex = -1
+            frm.cmdAdd.PerformClick()
+            Assert.Equal("Bạn phải chọn hệ!", m.Last)
+            frm.cmbID_he.SelectedValue = mID_he
+            frm.cmbID_chuyen_nganh.SelectedIndex = -1
+            frm.cmdAdd.PerformClick()
+            Assert.Equal("Bạn phải chọn chuyên ngành!", m.Last)
+            frm.cmdInGiayBao.PerformClick()
+            Assert.Equal("Bạn cần nhập khóa học!" & vbNewLine & "Bạn cần nhập địa điểm!" & vbNewLine & "Bạn cần nhập thời gian!" & vbNewLine & "Bạn cần chọn ngày nhập!" & vbNewLine, m.Last)
+            Assert.Equal(0, Files().Rows.Cast(Of DataRow).Count(Function(r) CBool(r("Trung_tuyen"))))
+            frm.Close()
+        End Using
+    End Sub
+End Class
