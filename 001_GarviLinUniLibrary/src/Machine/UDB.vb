@@ -63,7 +63,8 @@ Namespace Global.GarviLin.Machine
                 Using cmd As MySqlCommand = CreateCommand(cn, sql, args)
                     Dim dt As New DataTable()
                     ' Rows are copied one by one: DataTable.Load would take the reader's key columns
-                    ' and merge the rows of a join that share a key.
+                    ' and merge the rows of a join that share a key. They come back unchanged, so a
+                    ' screen that saves only the rows the user edits finds those.
                     Using rd As MySqlDataReader = cmd.ExecuteReader()
                         For i As Integer = 0 To rd.FieldCount - 1
                             Dim sName As String = rd.GetName(i)
@@ -78,6 +79,7 @@ Namespace Global.GarviLin.Machine
                             dt.Rows.Add(values)
                         End While
                     End Using
+                    dt.AcceptChanges()
                     Return dt
                 End Using
             End Using
