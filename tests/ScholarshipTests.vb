@@ -355,8 +355,8 @@ Public Class SupportTests
                     P7Data.ChonLop(dlg.HeKhoaKhoaLop1)
                     dlg.cmdList.PerformClick()
                     Dim dv As DataView = dlg.grdDanhSachSinhVien.DataSource
-                    For Each ma In Ma_svs
-                        P7Data.Tick(dlg.grdDanhSachSinhVien, ma)
+                    For Each ma_sv In Ma_svs
+                        P7Data.Tick(dlg.grdDanhSachSinhVien, ma_sv)
                     Next
                     dlg.cmbID_loai_chi_tieu.SelectedValue = 2
                     dlg.cmbID_tinh_dau_thau.SelectedValue = 7101
