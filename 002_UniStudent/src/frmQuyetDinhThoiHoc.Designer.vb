@@ -57,6 +57,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblSo_qd.TabIndex = 0
         Me.lblSo_qd.Text = "Số quyết định:"
         Me.lblSo_qd.AutoSize = True
+        Me.lblSo_qd.BackColor = System.Drawing.Color.Transparent
         '
         'txtSo_qd
         '
@@ -72,6 +73,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblNgay_qd.TabIndex = 2
         Me.lblNgay_qd.Text = "Ngày quyết định:"
         Me.lblNgay_qd.AutoSize = True
+        Me.lblNgay_qd.BackColor = System.Drawing.Color.Transparent
         '
         'dtpNgay_qd
         '
@@ -89,6 +91,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblLoai_qd.TabIndex = 4
         Me.lblLoai_qd.Text = "Loại quyết định:"
         Me.lblLoai_qd.AutoSize = True
+        Me.lblLoai_qd.BackColor = System.Drawing.Color.Transparent
         '
         'cmbLoai_qd
         '
@@ -105,6 +108,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblHe.TabIndex = 6
         Me.lblHe.Text = "Hệ đào tạo:"
         Me.lblHe.AutoSize = True
+        Me.lblHe.BackColor = System.Drawing.Color.Transparent
         Me.lblHe.Visible = False
         '
         'cmbHe
@@ -123,6 +127,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblKhoaHoc.TabIndex = 8
         Me.lblKhoaHoc.Text = "Khoá học:"
         Me.lblKhoaHoc.AutoSize = True
+        Me.lblKhoaHoc.BackColor = System.Drawing.Color.Transparent
         Me.lblKhoaHoc.Visible = False
         '
         'cmbKhoa_hoc
@@ -141,6 +146,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblChuyenNganh.TabIndex = 10
         Me.lblChuyenNganh.Text = "Chuyên ngành:"
         Me.lblChuyenNganh.AutoSize = True
+        Me.lblChuyenNganh.BackColor = System.Drawing.Color.Transparent
         Me.lblChuyenNganh.Visible = False
         '
         'cmbID_chuyen_nganh
@@ -159,6 +165,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblLop.TabIndex = 12
         Me.lblLop.Text = "Lớp mới:"
         Me.lblLop.AutoSize = True
+        Me.lblLop.BackColor = System.Drawing.Color.Transparent
         Me.lblLop.Visible = False
         '
         'cmbID_lop
@@ -173,6 +180,7 @@ Partial Class frmQuyetDinhThoiHoc
         'lblHoc_ky
         '
         Me.lblHoc_ky.AutoSize = True
+        Me.lblHoc_ky.BackColor = System.Drawing.Color.Transparent
         Me.lblHoc_ky.Location = New System.Drawing.Point(310, 75)
         Me.lblHoc_ky.Name = "lblHoc_ky"
         Me.lblHoc_ky.Text = "Học kỳ:"
@@ -187,6 +195,7 @@ Partial Class frmQuyetDinhThoiHoc
         'lblNam_hoc
         '
         Me.lblNam_hoc.AutoSize = True
+        Me.lblNam_hoc.BackColor = System.Drawing.Color.Transparent
         Me.lblNam_hoc.Location = New System.Drawing.Point(550, 75)
         Me.lblNam_hoc.Name = "lblNam_hoc"
         Me.lblNam_hoc.Text = "Năm học:"
@@ -205,6 +214,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblNoi_dung.TabIndex = 14
         Me.lblNoi_dung.Text = "Nội dung:"
         Me.lblNoi_dung.AutoSize = True
+        Me.lblNoi_dung.BackColor = System.Drawing.Color.Transparent
         '
         'txtNoi_dung
         '
