@@ -45,6 +45,34 @@ Public Module PolicyData
         ID_xu_ly = UDB.InsertIdentity("INSERT INTO svXuLy (Ma_xu_ly, Xu_ly) VALUES ('XL1', 'Khiển trách')")
     End Sub
 
+    ''' <summary>Removes the rows the policy tests entered, so that other tests' counts do not see them.</summary>
+    Public Sub Xoa()
+        If ID_he = 0 Then Exit Sub
+        Dim sv As String = String.Join(",", ID_sv)
+        For Each bang As String In New String() {"svDoiTuongChinhSach", "svNoiNgoaiTru", "svNhanXetTotNghiep", "svDangVienSinhVien", "svDanhSachTroCap",
+                                                  "svDanhSachHuongTroCapNoiTru", "svDiemDanhChiTiet", "svQuyetDinhThoiHocChiTiet", "svKhenThuongSinhVien", "svKyLuatSinhVien", "svDanhSach"}
+            UDB.ExecuteSQL("DELETE FROM " & bang & " WHERE ID_sv IN (" & sv & ")")
+        Next
+        UDB.ExecuteSQL("DELETE FROM svHoSoSinhVien WHERE ID_sv IN (" & sv & ")")
+        UDB.ExecuteSQL("DELETE FROM svGiaoVienChuNhiemLop WHERE ID_lop IN (@l1, @l2, @l3)", "@l1", ID_lop1, "@l2", ID_lop2, "@l3", ID_lop3)
+        UDB.ExecuteSQL("DELETE FROM svLop WHERE ID_he = @he", "@he", ID_he)
+        UDB.ExecuteSQL("DELETE FROM svHe WHERE ID_he = @he", "@he", ID_he)
+        UDB.ExecuteSQL("DELETE FROM svKhoa WHERE ID_khoa = @k", "@k", ID_khoa)
+        UDB.ExecuteSQL("DELETE FROM svNganh WHERE ID_nganh = (SELECT ID_nganh FROM svChuyenNganh WHERE ID_chuyen_nganh = @cn)", "@cn", ID_chuyen_nganh)
+        UDB.ExecuteSQL("DELETE FROM svChuyenNganh WHERE ID_chuyen_nganh = @cn", "@cn", ID_chuyen_nganh)
+        UDB.ExecuteSQL("DELETE FROM svDoiTuong WHERE ID_dt IN (@a, @b)", "@a", ID_dt1, "@b", ID_dt2)
+        UDB.ExecuteSQL("DELETE FROM svDoiTuongHocBong WHERE ID_dt_hb IN (@a, @b)", "@a", ID_hb1, "@b", ID_hb2)
+        UDB.ExecuteSQL("DELETE FROM svPhongKyTucXa WHERE ID_nha_ktx = @n", "@n", ID_nha)
+        UDB.ExecuteSQL("DELETE FROM svToaNhaKyTucXa WHERE ID_nha_ktx = @n", "@n", ID_nha)
+        UDB.ExecuteSQL("DELETE FROM svPhuong WHERE ID_phuong = @p", "@p", ID_phuong)
+        UDB.ExecuteSQL("DELETE FROM svLoaiKhenThuong WHERE ID_loai_kt = @a", "@a", ID_loai_kt)
+        UDB.ExecuteSQL("DELETE FROM svCapKhenThuongKyLuat WHERE ID_cap = @a", "@a", ID_cap)
+        UDB.ExecuteSQL("DELETE FROM svHanhVi WHERE ID_hanh_vi = @a", "@a", ID_hanh_vi)
+        UDB.ExecuteSQL("DELETE FROM svXuLy WHERE ID_xu_ly = @a", "@a", ID_xu_ly)
+        ID_sv.Clear()
+        ID_he = 0
+    End Sub
+
     ''' <summary>Chooses the test training system in a screen's class picker (both classes).</summary>
     Public Sub ChonHe(ByVal picker As HeKhoaKhoaLop)
         picker.cmbID_he.SelectedValue = ID_he
@@ -142,8 +170,17 @@ Public Class TimSinhVien
     End Sub
 End Class
 
+''' <summary>Removes the policy tests' rows once the class's tests have run.</summary>
+Public Class PolicyCleanup
+    Implements IDisposable
+    Public Sub Dispose() Implements IDisposable.Dispose
+        PolicyData.Xoa()
+    End Sub
+End Class
+
 <Collection("UI")>
 Public Class PolicyTests
+    Implements IClassFixture(Of PolicyCleanup)
     <Fact>
     Public Sub Policy_groups_are_set_numbered_removed_and_printed()
         PolicyData.Ensure()
