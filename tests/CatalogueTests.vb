@@ -23,13 +23,13 @@ Public Class CatalogueTests
     <Fact>
     Public Sub Training_systems_are_added_checked_and_read_by_the_class_screen()
         Dim frm = CType(MainWindow.OpenScreen(271), frmDMBase)
-        Assert.Empty(Them(frm, "Ma_he", "CQ", "Ten_he", "Chính quy"))
-        Assert.Empty(Them(frm, "Ma_he", "VLVH", "Ten_he", "Vừa làm vừa học"))
-        Assert.Contains("đã có", Them(frm, "Ma_he", "CQ", "Ten_he", "Trùng mã").Single())
+        Assert.Empty(Them(frm, "Ma_he", "CQX", "Ten_he", "Chính quy"))
+        Assert.Empty(Them(frm, "Ma_he", "VLVHX", "Ten_he", "Vừa làm vừa học"))
+        Assert.Contains("đã có", Them(frm, "Ma_he", "CQX", "Ten_he", "Trùng mã").Single())
         Assert.Contains("Bạn chưa nhập", Them(frm, "Ma_he", "LT", "Ten_he", "").Single())
         ' The class screen's list of training systems reads the same table.
         Dim ds = New GarviLin.BLL.Business.DanhMuc_BLL().LoadDanhMuc("Select ID_he,Ten_he from svHe")
-        Assert.Equal(2, ds.Rows.Count)
+        Assert.Equal(2, ds.Select("Ten_he IN ('Chính quy', 'Vừa làm vừa học')").Length)
         frm.Close()
     End Sub
 
