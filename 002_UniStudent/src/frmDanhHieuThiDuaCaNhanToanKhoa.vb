@@ -427,6 +427,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachXet.EndEdit()
             Dim dv As DataView = CType(grdDanhSachXet.DataSource, DataView)
             If dv Is Nothing Then Exit Sub
             If dv.Count = 0 Then Exit Sub

@@ -241,6 +241,8 @@ Public Class frmDanhSachHoTroHocPhiOnline
     End Sub
     Private Sub cmdDuyet_Click(sender As System.Object, e As System.EventArgs) Handles cmdDuyet_dang_ky.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdViewSinhVienHoTroHPDangKy.EndEdit()
             If CheckValidate() = True Then
                 ' No current row means the grid is empty or no search has run yet.
                 If grdViewSinhVienHoTroHPDangKy.CurrentRow Is Nothing Then Exit Sub
@@ -307,6 +309,8 @@ Public Class frmDanhSachHoTroHocPhiOnline
     End Sub
     Private Sub cmdXoaXetDuyet_Click(sender As Object, e As System.EventArgs) Handles cmdXoaXetDuyet.Click
         Try
+' A ticked box is still in the grid's editor when a toolbar button is clicked.
+grdViewSinhVienHoTroHPDangKy.EndEdit()
 
             If grdViewSinhVienHoTroHPDangKy.CurrentRow Is Nothing Then Exit Sub
 

@@ -199,6 +199,8 @@ Partial Public Class frmXetHocBong
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdView.EndEdit()
             ' Deletion applies only to the processed list, since only that list exists in the
             ' database.
             If Not optDa_xet.Checked Then Return
