@@ -25,18 +25,6 @@ CREATE TABLE IF NOT EXISTS mkDiem (
     KEY IX_mkDiem_sv (ID_sv, Nam_hoc, Hoc_ky)
 );
 
--- Điểm rèn luyện từng mục (nhập ở màn hình điểm rèn luyện)
-CREATE TABLE IF NOT EXISTS svDiemRenLuyen (
-    ID_diem_rl INT AUTO_INCREMENT PRIMARY KEY,
-    ID_sv INT NOT NULL,
-    Hoc_ky INT NOT NULL,
-    Nam_hoc VARCHAR(20) NOT NULL,
-    ID_loai_rl INT NOT NULL DEFAULT 0,
-    Diem DOUBLE NOT NULL DEFAULT 0,
-    Ghi_chu VARCHAR(500) NULL,
-    Lock_diem INT NOT NULL DEFAULT 0,
-    KEY IX_svDiemRenLuyen_sv (ID_sv, Nam_hoc, Hoc_ky)
-);
 
 -- Tham số quy chế đào tạo (theo mã quy chế của hệ: svHe.Quy_che)
 CREATE TABLE IF NOT EXISTS svThamSoQuyChe (

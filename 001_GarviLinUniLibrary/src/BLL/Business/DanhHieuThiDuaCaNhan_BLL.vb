@@ -52,7 +52,7 @@ Namespace Global.GarviLin.BLL.Business
                     Dim a() As DataRow = dtRenLuyen.Select("ID_sv = " & id.ToString())
                     If a.Length > 0 Then
                         If Not IsDBNull(a(0)("Tong_diem_rl")) Then rl = CDbl(a(0)("Tong_diem_rl"))
-                        If dtRenLuyen.Columns.Contains("Xep_loai_rl") Then xlRL = a(0)("Xep_loai_rl")
+                        xlRL = XepLoaiRenLuyen(a(0))
                     End If
                 End If
                 Dim diem As Double = CDbl(d(cot))
@@ -180,5 +180,12 @@ Namespace Global.GarviLin.BLL.Business
                 If sv.Table.Columns.Contains(c) Then nr(c) = sv(c)
             Next
         End Sub
+
+        ''' <summary>Xếp loại rèn luyện của dòng tổng hợp điểm rèn luyện (cột Xep_loai_rl, hoặc Xep_loai).</summary>
+        Private Shared Function XepLoaiRenLuyen(ByVal r As DataRow) As Object
+            If r.Table.Columns.Contains("Xep_loai_rl") Then Return r("Xep_loai_rl")
+            If r.Table.Columns.Contains("Xep_loai") Then Return r("Xep_loai")
+            Return DBNull.Value
+        End Function
     End Class
 End Namespace

@@ -121,7 +121,7 @@ Namespace Global.GarviLin.BLL.Business
                     Dim a() As DataRow = dtRenLuyen.Select("ID_sv = " & id)
                     If a.Length > 0 Then
                         If Not IsDBNull(a(0)("Tong_diem_rl")) Then rl = CDbl(a(0)("Tong_diem_rl"))
-                        If dtRenLuyen.Columns.Contains("Xep_loai_rl") Then r("Xep_loai_rl") = a(0)("Xep_loai_rl")
+                        r("Xep_loai_rl") = XepLoaiRenLuyen(a(0))
                     End If
                 End If
                 r("Tong_diem_rl") = rl
@@ -326,6 +326,13 @@ Namespace Global.GarviLin.BLL.Business
                 If a.Table.Columns.Contains("Tong_diem_rl") AndAlso a("Tong_diem_rl").ToString() <> b("Tong_diem_rl").ToString() Then Return False
             End If
             Return True
+        End Function
+
+        ''' <summary>Xếp loại rèn luyện của dòng tổng hợp điểm rèn luyện (cột Xep_loai_rl, hoặc Xep_loai).</summary>
+        Private Shared Function XepLoaiRenLuyen(ByVal r As DataRow) As Object
+            If r.Table.Columns.Contains("Xep_loai_rl") Then Return r("Xep_loai_rl")
+            If r.Table.Columns.Contains("Xep_loai") Then Return r("Xep_loai")
+            Return DBNull.Value
         End Function
     End Class
 End Namespace
