@@ -4,7 +4,7 @@ Imports Xunit
 
 ''' <summary>
 ''' Term results of two classes (entered by SQL, as the marks program writes them), conduct marks, one
-''' discipline and the scholarship levels of the training system; used by the P7 screens.
+''' discipline, the scholarship levels and the regulation parameters (code 71) of the training system; used by the P7 screens.
 ''' Class A: An 9,3 RL 95 (XS), Bình 8,3 RL 85 (GI), Cường 9,0 RL 92 reprimanded (GI), Dũng 7,0 with a failed course.
 ''' Class B: Em 7,5 RL 70 (KH), Giang 6,0 RL 60.
 ''' </summary>
@@ -16,7 +16,9 @@ Public Module P7Data
         If mDone Then Return
         MainWindow.Main()
         Dim sql() As String = {
-            "INSERT IGNORE INTO svHe (ID_he, Ma_he, Ten_he) VALUES (7101, 'CDP7', 'Cao đẳng P7')",
+            "INSERT IGNORE INTO svHe (ID_he, Ma_he, Ten_he, Quy_che) VALUES (7101, 'CDP7', 'Cao đẳng P7', 71)",
+            "INSERT IGNORE INTO svThamSoQuyChe (Quy_che, Ma_tham_so, Gia_tri) VALUES (71, 'TBCHT_lam_tron', 2), (71, 'Diem_RL_QD_LamTron', 2), " &
+                "(71, 'Diem_hoc_phan_dat_xethocbong', 5), (71, 'Uu_tien_diem_hoc_tap', 1), (71, 'ThangDiem_XetHocBong', 0), (71, 'Xet_theo_nam', 0)",
             "INSERT IGNORE INTO svKhoa (ID_khoa, Ma_khoa, Ten_khoa) VALUES (7101, 'KP7', 'Khoa Kinh tế P7')",
             "INSERT IGNORE INTO svLop (ID_lop, Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES (7101, 'P7A', 7101, 7101, 2025, '2025-2028'), (7102, 'P7B', 7101, 7101, 2025, '2025-2028')",
             "INSERT IGNORE INTO svHoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (7101, 'P7001', 'Nguyễn Văn An', '2006-01-01'), (7102, 'P7002', 'Trần Thị Bình', '2006-02-02'), " &

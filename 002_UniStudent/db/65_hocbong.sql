@@ -26,34 +26,6 @@ CREATE TABLE IF NOT EXISTS mkDiem (
 );
 
 
--- Tham số quy chế đào tạo (theo mã quy chế của hệ: svHe.Quy_che)
-CREATE TABLE IF NOT EXISTS svThamSoQuyChe (
-    ID_tham_so_qc INT AUTO_INCREMENT PRIMARY KEY,
-    Quy_che INT NOT NULL DEFAULT 0,
-    Ma_tham_so VARCHAR(100) NOT NULL,
-    Ten_tham_so VARCHAR(500) NULL,
-    Gia_tri DOUBLE NOT NULL DEFAULT 0,
-    Active BOOLEAN NOT NULL DEFAULT TRUE,
-    DateModify DATETIME NULL,
-    UserName VARCHAR(100) NULL,
-    UNIQUE KEY UX_svThamSoQuyChe (Quy_che, Ma_tham_so)
-);
-INSERT IGNORE INTO svThamSoQuyChe (Quy_che, Ma_tham_so, Ten_tham_so, Gia_tri) VALUES
- (0, 'ThangDiem_XetHocBong', 'Thang điểm xét học bổng (0: thang 10, 1: thang 4)', 0),
- (0, 'Xet_theo_nam', 'Xét danh hiệu theo năm học (0: không, 1: có)', 0),
- (0, 'Diem_hoc_phan_dat_xethocbong', 'Điểm học phần tối thiểu để xét học bổng', 5),
- (0, 'Diem_thi_dat_xethocbong', 'Điểm thi tối thiểu để xét học bổng (0: không xét)', 0),
- (0, 'Diem_kiem_tra_dat_xethocbong', 'Điểm kiểm tra tối thiểu để xét học bổng (0: không xét)', 0),
- (0, 'Kiem_tra_diem_thi_duoi5', 'Kiểm tra điểm thi dưới 5 với loại giỏi (0: không, 1: có)', 0),
- (0, 'Uu_tien_diem_hoc_tap', 'Ưu tiên điểm học tập khi xếp hạng (1: học tập, 0: rèn luyện)', 1),
- (0, 'DiemRenluyen_QuyDoi', 'Quy đổi điểm rèn luyện theo công thức (0) hay theo bảng (1)', 0),
- (0, 'TBCMR_XetHocBong', 'Xét học bổng theo TBC mở rộng có điểm rèn luyện (0: không, 1: có)', 0),
- (0, 'TBCMH_Dat_XetHocBong', 'Điểm TBC học tập tối thiểu để xét học bổng, danh hiệu', 7),
- (0, 'TBCHT_lam_tron', 'Số chữ số thập phân của TBCHT', 2),
- (0, 'Diem_RL_QD_LamTron', 'Số chữ số thập phân của điểm rèn luyện quy đổi', 2),
- (0, 'Muc_xu_ly_ky_luat', 'Mức xử lý kỷ luật (0: hạ 1 loại; 1: khiển trách hạ 1 loại, cảnh cáo loại yếu)', 0),
- (0, 'TBCRL_lam_tron', 'Số chữ số thập phân của điểm rèn luyện', 0),
- (0, 'Thu_giay_to_nhap_hoc_theo_khoa', 'Thu giấy tờ nhập học theo khóa', 0);
 
 -- Xếp loại học tập thang điểm 10 và thang điểm 4
 CREATE TABLE IF NOT EXISTS svXepLoaiHocTap10 (
