@@ -20,7 +20,9 @@ Public Module P7Data
             "INSERT IGNORE INTO svThamSoQuyChe (Quy_che, Ma_tham_so, Gia_tri) VALUES (71, 'TBCHT_lam_tron', 2), (71, 'Diem_RL_QD_LamTron', 2), " &
                 "(71, 'Diem_hoc_phan_dat_xethocbong', 5), (71, 'Uu_tien_diem_hoc_tap', 1), (71, 'ThangDiem_XetHocBong', 0), (71, 'Xet_theo_nam', 0)",
             "INSERT IGNORE INTO svKhoa (ID_khoa, Ma_khoa, Ten_khoa) VALUES (7101, 'KP7', 'Khoa Kinh tế P7')",
-            "INSERT IGNORE INTO svLop (ID_lop, Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES (7101, 'P7A', 7101, 7101, 2025, '2025-2028'), (7102, 'P7B', 7101, 7101, 2025, '2025-2028')",
+            "INSERT IGNORE INTO svNganh (ID_nganh, Ma_nganh, Ten_nganh, ID_khoa) VALUES (7101, 'KTP7', 'Kế toán P7', 7101)",
+            "INSERT IGNORE INTO svChuyenNganh (ID_chuyen_nganh, Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (7101, 'KTDN', 'Kế toán doanh nghiệp P7', 7101)",
+            "INSERT IGNORE INTO svLop (ID_lop, Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) VALUES (7101, 'P7A', 7101, 7101, 2025, 7101, 7101, '2025-2028'), (7102, 'P7B', 7101, 7101, 2025, 7101, 7101, '2025-2028')",
             "INSERT IGNORE INTO svHoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (7101, 'P7001', 'Nguyễn Văn An', '2006-01-01'), (7102, 'P7002', 'Trần Thị Bình', '2006-02-02'), " &
                 "(7103, 'P7003', 'Lê Văn Cường', '2006-03-03'), (7104, 'P7004', 'Phạm Văn Dũng', '2006-04-04'), (7105, 'P7005', 'Hoàng Thị Em', '2006-05-05'), (7106, 'P7006', 'Vũ Văn Giang', '2006-06-06')",
             "INSERT IGNORE INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (7101, 7101, 1), (7102, 7101, 1), (7103, 7101, 1), (7104, 7101, 1), (7105, 7102, 1), (7106, 7102, 1)",
