@@ -63,7 +63,7 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Danh_sach_sinh_vien_can_bo(ByVal arrID_sv As IEnumerable, ByVal dsID_lop As String) As DataTable
-            Throw New NotImplementedException()
+            Return ThemCotChon(UDB.SelectTable(SELECT_CAN_BO & " WHERE V.ID_sv IN (" & DanhSachID(arrID_sv) & ")" & DieuKienLop(dsID_lop) & " AND V.Dang_hoc = 1" & ORDER_SV))
         End Function
 
         Public Function Danh_sach_sinh_vien_Phan_lop() As DataTable
@@ -75,11 +75,11 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Danh_sach_sinh_vien_ngung_thoi_hoc(ByVal dsID_lop As String) As DataTable
-            Return ThemCotChon(UDB.SelectTable(SELECT_SV & DieuKienLop(dsID_lop) & " AND V.Dang_hoc = 0" & ORDER_SV))
+            Return ThemCotChon(UDB.SelectTable(SELECT_SV_LOP & DieuKienLop(dsID_lop) & " AND V.Dang_hoc = 0" & ORDER_SV))
         End Function
 
         Public Function Load_DanhSachSinhVien_List(ByVal dsID_lop As String, ByVal Ra_truong As Boolean) As DataTable
-            Dim sql As String = SELECT_SV & DieuKienLop(dsID_lop)
+            Dim sql As String = SELECT_SV_LOP & DieuKienLop(dsID_lop)
             If Not Ra_truong Then sql &= " AND V.Dang_hoc = 1"
             Return ThemCotChon(UDB.SelectTable(sql & ORDER_SV))
         End Function
@@ -103,11 +103,20 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function DanhSachSinhVien_LamThe(ByVal dsID_lop As String, ByVal objUser As Object) As DataTable
-            Throw New NotImplementedException()
+            Return UDB.SelectTable("SELECT V.ID_sv, V.Ma_sv, V.Ho_ten, V.Ngay_sinh, V.Dia_chi_tt, @Truong AS Truong, '' AS Noi_tru, '' AS Ngoai_tru," &
+                                   " V.Khoa_hoc, V.Ten_lop, IFNULL(V.Chuyen_nganh, V.Ten_nganh) AS Nganh_hoc, V.So_the_thu_vien" &
+                                   " FROM v_svHoSoSinhVien V WHERE V.Dang_hoc = 1" & DieuKienLop(dsID_lop) & ORDER_SV,
+                                   "@Truong", Ten_truong())
         End Function
 
         Public Function DanhSachSinhVien_DuyetTuyen(ByVal dsID_lop As String) As DataTable
-            Throw New NotImplementedException()
+            Return UDB.SelectTable("SELECT V.ID_sv, V.SBD, V.Ma_sv, V.Ho_ten, V.Ngay_sinh, V.Gioi_tinh, V.Ten_lop, DT.Dan_toc, QT.Quoc_tich, V.CMND," &
+                                   " V.Noi_cap_CMND AS Noi_cap, V.Nganh_tuyen_sinh, T.Ten_tinh, T.Ma_tinh, H.Ten_huyen, H.Ma_huyen, D.Ten_dt, KV.Ten_kv," &
+                                   " V.Khoi_thi, V.Diem1, V.Diem2, V.Diem3, IFNULL(V.Diem_UT_KV, 0) + IFNULL(V.Diem_UT_DT, 0) AS Diem_thuong, V.Tong_diem, V.Nam_tot_nghiep" &
+                                   " FROM v_svHoSoSinhVien V LEFT JOIN svDanToc DT ON DT.ID_dan_toc = V.ID_dan_toc" &
+                                   " LEFT JOIN svQuocTich QT ON QT.ID_quoc_tich = V.ID_quoc_tich LEFT JOIN svTinh T ON T.ID_tinh = V.ID_tinh_tt" &
+                                   " LEFT JOIN svHuyen H ON H.ID_huyen = V.ID_huyen_tt LEFT JOIN svDoiTuong D ON D.ID_dt = V.ID_dt" &
+                                   " LEFT JOIN svKhuVuc KV ON KV.ID_kv = V.ID_kv WHERE V.Dang_hoc = 1" & DieuKienLop(dsID_lop) & ORDER_SV)
         End Function
 
         Public Function CheckExits_NhanXetTotNghiep(ByVal ID_sv As Integer) As Boolean
@@ -137,6 +146,30 @@ Namespace Global.GarviLin.BLL.Business
         Public Function UpdateNgoaiNganSachArr(ByVal ID_sv As Integer, ByVal Ngoai_ngan_sach As Integer) As Integer
             Return UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ngoai_ngan_sach = @Ngoai_ngan_sach WHERE ID_sv = @ID_sv",
                                   "@Ngoai_ngan_sach", Ngoai_ngan_sach <> 0, "@ID_sv", ID_sv)
+        End Function
+
+        ' Danh sách lớp kèm các cột màn hình danh sách lớp đọc: dân tộc, tỉnh/huyện, thứ tự theo tên,
+        ' đã tốt nghiệp (lớp đã ra trường), xử lý kỷ luật gần nhất và lớp cũ (lớp của sinh viên đã thôi học).
+        Private Const SELECT_SV_LOP As String = "SELECT V.*, DT.Dan_toc, T.Ten_tinh, T.Ma_tinh, H.Ten_huyen, H.Ma_huyen," &
+            " CONCAT(IFNULL(V.Ten, ''), ' ', IFNULL(V.Ho, '')) AS Hoten_order, IFNULL(LP.Ra_truong, 0) + 0 AS Da_tot_nghiep," &
+            " IFNULL((SELECT K.ID_xu_ly FROM svKyLuat K INNER JOIN svKyLuatSinhVien KS ON KS.ID_ky_luat = K.ID_ky_luat" &
+            " WHERE KS.ID_sv = V.ID_sv ORDER BY K.Ngay_QD DESC, K.ID_ky_luat DESC LIMIT 1), 0) AS ID_xu_ly," &
+            " IF(V.Dang_hoc = 0, V.Ten_lop, '') AS Ten_lop_cu" &
+            " FROM v_svHoSoSinhVien V LEFT JOIN svDanToc DT ON DT.ID_dan_toc = V.ID_dan_toc" &
+            " LEFT JOIN svTinh T ON T.ID_tinh = V.ID_tinh_ns LEFT JOIN svHuyen H ON H.ID_huyen = V.ID_huyen_tt" &
+            " LEFT JOIN svLop LP ON LP.ID_lop = V.ID_lop WHERE V.ID_lop IS NOT NULL"
+
+        ' Sinh viên kèm chức danh cán bộ lớp (chưa có chức danh: ID_chuc_danh 0); cùng các cột, cùng thứ tự
+        ' với CanBoLop_BLL.Load_CanBoLop_List, vì frmCanBoLop chép dòng của bảng này sang bảng kia.
+        Friend Const SELECT_CAN_BO As String = "SELECT V.ID_sv, V.Ma_sv, V.Ho_ten, V.Ngay_sinh, V.ID_lop, V.Ten_lop," &
+            " 0 AS ID_chuc_danh, CAST('' AS CHAR(200)) AS Chuc_danh, CAST('' AS CHAR(200)) AS Chuc_danh_kiem," &
+            " CAST(NULL AS SIGNED) AS Nam_bat_dau, CAST(NULL AS SIGNED) AS Nam_ket_thuc, CAST('' AS CHAR(500)) AS Ghi_chu_can_bo_lop," &
+            " V.Dienthoai_canhan AS DienThoai_CaNhan FROM v_svHoSoSinhVien V"
+
+        Private Shared Function Ten_truong() As String
+            Dim v As Object = UDB.ExecuteScalar("SELECT Gia_tri FROM htThamSoHeThong WHERE ID_tham_so = @ID", "@ID", "Ten_truong")
+            If v Is Nothing OrElse IsDBNull(v) Then Return ""
+            Return v.ToString
         End Function
 
     End Class

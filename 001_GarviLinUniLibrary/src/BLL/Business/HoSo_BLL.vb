@@ -117,7 +117,11 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Update_HoSo_ImportDanhSach(ByVal obj As Global.GarviLin.Entity.Entity.HoSo, ByVal ID_sv As Integer) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ma_sv = @Ma_sv, Ho_ten = @Ho_ten, Ngay_sinh = @Ngay_sinh, ID_gioi_tinh = @ID_gioi_tinh," &
+                                  " ID_tinh_ns = @ID_tinh_ns, Dienthoai_canhan = @Dienthoai_canhan, Email = @Email, Ghi_chu = @Ghi_chu, ModifyDate = @ModifyDate WHERE ID_sv = @ID_sv",
+                                  "@Ma_sv", obj.Ma_sv, "@Ho_ten", obj.Ho_ten, "@Ngay_sinh", Ngay(obj.Ngay_sinh), "@ID_gioi_tinh", obj.ID_gioi_tinh,
+                                  "@ID_tinh_ns", obj.ID_tinh_ns, "@Dienthoai_canhan", obj.Dienthoai_canhan, "@Email", obj.Email, "@Ghi_chu", obj.Ghi_chu,
+                                  "@ModifyDate", Date.Now, "@ID_sv", ID_sv)
         End Function
 
         Public Function Update_HoSo_QuanSu(ByVal obj As Global.GarviLin.Entity.Entity.HoSo, ByVal ID_sv As Integer) As Integer
@@ -161,7 +165,7 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function CapNhatToThucHanh(ByVal ID_sv As Integer, ByVal Ten_to As String) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ten_to = @Ten_to WHERE ID_sv = @ID_sv", "@Ten_to", If(Ten_to, ""), "@ID_sv", ID_sv)
         End Function
 
         Public Sub LoadHocTap_RenLuyen(ByVal ID_sv As Integer, ByVal Ma_sv As String, ByVal dtSv As DataTable, ByVal ID_he As Integer, ByVal ID_dt As Integer, ByVal clsRL As Object, ByVal clsKT As Object, ByVal clsKL As Object, ByRef dtHoctap As DataTable, ByRef dtRenluyen As DataTable, ByRef dtKyluat As DataTable, ByVal dtDiem As DataTable, ByVal TBCHT4 As Double, ByVal TBCHT10 As Double, ByVal TBCHT4_tich_luy As Double, ByVal Xep_loai10 As String, ByVal Xep_loai4 As String, ByVal TBCHT_lam_tron As Object)
