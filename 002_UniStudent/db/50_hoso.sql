@@ -47,3 +47,6 @@ CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHocChiTiet (
   Loai_qd INT NOT NULL DEFAULT 0,
   PRIMARY KEY (ID_qd, ID_sv, ID_lop_cu)
 );
+
+-- Số quyết định trúng tuyển: the class list's name box also finds a student by it.
+ALTER TABLE svHoSoSinhVien ADD COLUMN IF NOT EXISTS SoQD_tuyen_sinh VARCHAR(50) NULL;

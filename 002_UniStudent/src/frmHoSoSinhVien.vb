@@ -121,7 +121,8 @@ Public Class frmHoSoSinhVien
     End Function
 
     Private Function Combo_value(ByVal cmb As ComboBox) As Object
-        If cmb.SelectedIndex < 0 OrElse cmb.SelectedValue Is Nothing Then Return DBNull.Value
+        ' The ID columns of svHoSoSinhVien are NOT NULL, 0 when not chosen.
+        If cmb.SelectedIndex < 0 OrElse cmb.SelectedValue Is Nothing Then Return 0
         Return cmb.SelectedValue
     End Function
 

@@ -154,10 +154,10 @@ Namespace Global.GarviLin.BLL.Business
             " CONCAT(IFNULL(V.Ten, ''), ' ', IFNULL(V.Ho, '')) AS Hoten_order, IFNULL(LP.Ra_truong, 0) + 0 AS Da_tot_nghiep," &
             " IFNULL((SELECT K.ID_xu_ly FROM svKyLuat K INNER JOIN svKyLuatSinhVien KS ON KS.ID_ky_luat = K.ID_ky_luat" &
             " WHERE KS.ID_sv = V.ID_sv ORDER BY K.Ngay_QD DESC, K.ID_ky_luat DESC LIMIT 1), 0) AS ID_xu_ly," &
-            " IF(V.Dang_hoc = 0, V.Ten_lop, '') AS Ten_lop_cu" &
+            " IF(V.Dang_hoc = 0, V.Ten_lop, '') AS Ten_lop_cu, HS.SoQD_tuyen_sinh" &
             " FROM v_svHoSoSinhVien V LEFT JOIN svDanToc DT ON DT.ID_dan_toc = V.ID_dan_toc" &
             " LEFT JOIN svTinh T ON T.ID_tinh = V.ID_tinh_ns LEFT JOIN svHuyen H ON H.ID_huyen = V.ID_huyen_tt" &
-            " LEFT JOIN svLop LP ON LP.ID_lop = V.ID_lop WHERE V.ID_lop IS NOT NULL"
+            " LEFT JOIN svLop LP ON LP.ID_lop = V.ID_lop LEFT JOIN svHoSoSinhVien HS ON HS.ID_sv = V.ID_sv WHERE V.ID_lop IS NOT NULL"
 
         ' Sinh viên kèm chức danh cán bộ lớp (chưa có chức danh: ID_chuc_danh 0); cùng các cột, cùng thứ tự
         ' với CanBoLop_BLL.Load_CanBoLop_List, vì frmCanBoLop chép dòng của bảng này sang bảng kia.

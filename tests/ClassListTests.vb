@@ -1,0 +1,268 @@
+Imports GarviLin.Machine
+Imports UniStudent
+Imports Xunit
+
+''' <summary>
+''' Part P4 (issue 7): class lists (221), off-budget students (222), documents handed in (223) and
+''' given back (224), class officers (225), driven through the program's screens.
+''' </summary>
+<Collection("UI")>
+Public Class ClassListTests
+    Private Shared mID_he, mID_khoa, mID_cn, mLopA, mLopB As Integer
+    Private Shared mDem As Integer = 0
+
+    ' A training system, faculty, specialisation and two classes of one cohort, made once.
+    Private Shared Sub Seed()
+        Db.Connect()
+        If mLopA > 0 Then Exit Sub
+        mID_he = UDB.InsertIdentity("INSERT INTO svHe (Ma_he, Ten_he, STT) VALUES ('P4CD', 'Cao đẳng P4', 1)")
+        mID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('P4K', 'Khoa Kinh tế P4')")
+        Dim ID_nganh As Integer = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES ('P4N', 'Kế toán', @K)", "@K", mID_khoa)
+        mID_cn = UDB.InsertIdentity("INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES ('P4CN', 'Kế toán doanh nghiệp', @N)", "@N", ID_nganh)
+        mLopA = Lop("P4-KT1")
+        mLopB = Lop("P4-KT2")
+    End Sub
+
+    Private Shared Function Lop(ByVal Ten_lop As String) As Integer
+        Return UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, Nien_khoa) VALUES (@T, @H, @K, 2026, @CN, '2026-2029')",
+                                  "@T", Ten_lop, "@H", mID_he, "@K", mID_khoa, "@CN", mID_cn)
+    End Function
+
+    ' A student in a class (0 Nam, 1 Nữ); the code is unique in the run.
+    Private Shared Function SinhVien(ByVal ID_lop As Integer, ByVal Ho_ten As String, ByVal ID_gioi_tinh As Integer) As Integer
+        mDem += 1
+        Dim ID_sv As Integer = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten, Ngay_sinh, ID_gioi_tinh) VALUES (@M, @T, @N, @G)",
+                                                  "@M", "P4SV" & mDem.ToString("000"), "@T", Ho_ten, "@N", New Date(2007, 3, mDem Mod 28 + 1), "@G", ID_gioi_tinh)
+        UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (@S, @L, 1)", "@S", ID_sv, "@L", ID_lop)
+        Return ID_sv
+    End Function
+
+    Private Shared Function Lop_cua(ByVal ID_sv As Integer) As String
+        Dim dt As DataTable = UDB.SelectTable("SELECT ID_lop FROM svDanhSach WHERE ID_sv = @S AND Active = 1 ORDER BY ID_lop", "@S", ID_sv)
+        Return String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+    End Function
+
+    ' Picks a class node of a screen's class tree, as a click does.
+    Private Shared Sub Chon_lop(ByVal trv As TreeViewLop, ByVal ID_lop As Integer)
+        Dim node As TreeNode = Tat_ca(trv.trvLop.Nodes).First(Function(n) n.Level = 4 AndAlso n.Tag.ToString.Split("#"c)(4) = ID_lop.ToString)
+        trv.trvLop.SelectedNode = Nothing
+        trv.trvLop.SelectedNode = node
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Tat_ca(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        Dim ds As New List(Of TreeNode)
+        For Each n As TreeNode In nodes
+            ds.Add(n)
+            ds.AddRange(Tat_ca(n.Nodes))
+        Next
+        Return ds
+    End Function
+
+    ' Runs act on the first dialog of type T that shows (modal dialogs block the test's call).
+    Private Shared Function Khi_mo(Of T As Form)(ByVal act As Action(Of T)) As Timer
+        Dim tm As New Timer With {.Interval = 40}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If f IsNot Nothing Then
+                                    tm.Stop()
+                                    Try
+                                        act(f)
+                                    Catch ex As Exception
+                                        f.Close()
+                                    End Try
+                                End If
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
+    Private Shared Sub Tick(ByVal grd As DataGridView, ByVal Ma_sv As String)
+        Dim dv As DataView = CType(grd.DataSource, DataView)
+        For i As Integer = 0 To dv.Count - 1
+            If dv(i)("Ma_sv").ToString = Ma_sv Then dv(i)("Chon") = True
+        Next
+    End Sub
+
+    Private Shared Function Ma(ByVal ID_sv As Integer) As String
+        Return UDB.ExecuteScalar("SELECT Ma_sv FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", ID_sv).ToString
+    End Function
+
+    <Fact>
+    Public Sub Class_list_shows_the_students_of_the_class_picked_in_the_tree()
+        Seed()
+        Dim a1 = SinhVien(mLopA, "Nguyễn Văn An", 0)
+        Dim a2 = SinhVien(mLopA, "Trần Thị Bình", 1)
+        SinhVien(mLopB, "Lê Văn Cường", 0)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Using m As New Messages()
+            Chon_lop(frm.trvLop, mLopA)
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Dim names = dv.Cast(Of DataRowView).Select(Function(r) r("Ho_ten").ToString).ToList
+            Assert.Contains("Nguyễn Văn An", names)
+            Assert.Contains("Trần Thị Bình", names)
+            Assert.DoesNotContain("Lê Văn Cường", names)
+            Assert.Equal(dv.Count.ToString, frm.txtSo_sv.Text)
+            Assert.Equal(CInt(frm.txtNam.Text) + CInt(frm.txtNu.Text), dv.Count)
+            ' Sorted by name (Ten, then Ho): An before Bình.
+            Assert.True(names.IndexOf("Nguyễn Văn An") < names.IndexOf("Trần Thị Bình"))
+            ' The name box filters the list.
+            frm.txtHo_ten.Text = "Bình"
+            Assert.Equal(1, dv.Count)
+            frm.txtHo_ten.Text = ""
+            Assert.Empty(m.Texts)
+            End Using
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Adding_a_student_puts_a_new_record_in_the_class_with_its_documents()
+        Seed()
+        UDB.ExecuteSQL("INSERT INTO svLoaiGiayTo (Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('P4HB', 'Học bạ THPT', @H, 1, 1, 1)", "@H", mID_he)
+        SinhVien(mLopA, "Phạm Văn Dũng", 0)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, mLopA)
+            Dim before = CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count
+            Using m As New Messages()
+                ' First an empty name: the dialog stays and says what is missing; then the full entry.
+                Dim tm = Khi_mo(Of frmDanhsachLopThemSinhVien)(
+                    Sub(d)
+                        d.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = mLopA
+                        d.txtMa_sv.Text = "P4MOI01"
+                        d.cmdSave.PerformClick()
+                        Application.DoEvents()
+                        Assert.True(d.Visible)
+                        d.txtHo_Ten.Text = "Võ Thị Em"
+                        d.dtmNgay_sinh.Checked = True
+                        d.dtmNgay_sinh.Value = New Date(2007, 5, 6)
+                        d.cmbID_gioi_tinh.SelectedValue = 1
+                        Dim gt = CType(d.grdViewGiayTo.DataSource, DataView)
+                        For i As Integer = 0 To gt.Count - 1
+                            If gt(i)("Ten_giay_to").ToString = "Học bạ THPT" Then gt(i)("Chon") = True
+                        Next
+                        d.cmdSave.PerformClick()
+                    End Sub)
+                frm.cmdAdd.PerformClick()
+                tm.Dispose()
+                Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Texts(0))
+                Assert.StartsWith("Đã bổ sung thành công sinh viên :Võ Thị Em", m.Last)
+            End Using
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Assert.Equal(before + 1, dv.Count)
+            Dim ID_sv = CInt(UDB.ExecuteScalar("SELECT ID_sv FROM svHoSoSinhVien WHERE Ma_sv = 'P4MOI01'"))
+            Assert.Equal(mLopA.ToString, Lop_cua(ID_sv))
+            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNop N INNER JOIN svLoaiGiayTo G ON G.ID_giay_to = N.ID_giay_to WHERE N.ID_sv = @S AND G.Ma_giay_to = 'P4HB'", "@S", ID_sv)))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Removing_ticked_students_records_the_decision_and_takes_them_off_the_class()
+        Seed()
+        Dim s1 = SinhVien(mLopB, "Đỗ Văn Giang", 0)
+        Dim s2 = SinhVien(mLopB, "Hồ Thị Hoa", 1)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, mLopB)
+            Using m As New Messages()
+                ' Nothing ticked: the screen says so.
+                frm.cmdDel.PerformClick()
+                Assert.Equal("Bạn hãy chọn sinh viên để xóa khỏi lớp !", m.Last)
+                Tick(frm.grdDanhSachSinhVien, Ma(s1))
+                Tick(frm.grdDanhSachSinhVien, Ma(s2))
+                m.Answer = MsgBoxResult.Yes
+                Dim tm = Khi_mo(Of frmDanhSachLopXoaSinhVien)(
+                    Sub(d)
+                        d.txtSo_QD.Text = "P4-QD-01"
+                        d.dtmNgay_qd.Checked = True
+                        d.txtLy_do.Text = "Xóa tên theo đơn"
+                        d.cmdSave.PerformClick()
+                    End Sub)
+                frm.cmdDel.PerformClick()
+                tm.Dispose()
+                Assert.Equal("Bạn đã xóa thành công sinh viên khỏi danh sách lớp !", m.Last)
+            End Using
+            Assert.Equal("", Lop_cua(s1))
+            Assert.Equal("", Lop_cua(s2))
+            Dim ID_qd = CInt(UDB.ExecuteScalar("SELECT ID_qd FROM svQuyetDinhThoiHoc WHERE So_qd = 'P4-QD-01'"))
+            Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd = @Q AND Loai_qd = 6 AND ID_lop_cu = @L", "@Q", ID_qd, "@L", mLopB)))
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Assert.DoesNotContain(dv.Cast(Of DataRowView), Function(r) CInt(r("ID_sv")) = s1)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Moving_ticked_students_puts_them_in_the_chosen_class()
+        Seed()
+        Dim s1 = SinhVien(mLopA, "Kiều Văn Khánh", 0)
+        Dim s2 = SinhVien(mLopA, "Lý Thị Lan", 1)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, mLopA)
+            Tick(frm.grdDanhSachSinhVien, Ma(s1))
+            Tick(frm.grdDanhSachSinhVien, Ma(s2))
+            Using m As New Messages()
+                m.Answer = MsgBoxResult.Yes
+                Dim tm = Khi_mo(Of frmDanhSachLopChuyenLop)(
+                    Sub(d)
+                        ' No class chosen first: the dialog asks for one.
+                        d.cmdSave.PerformClick()
+                        d.cmbID_lop.SelectedValue = mLopB
+                        d.cmdSave.PerformClick()
+                    End Sub)
+                frm.cmdRemove.PerformClick()
+                tm.Dispose()
+                Assert.Contains("Bạn hãy chọn lớp chuyển đến !", m.Texts)
+                Assert.Equal("Bạn đã chuyển lớp thành công !", m.Last)
+            End Using
+            Assert.Equal(mLopB.ToString, Lop_cua(s1))
+            Assert.Equal(mLopB.ToString, Lop_cua(s2))
+            Assert.Equal(CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSach WHERE ID_lop = @L AND Active = 1", "@L", mLopB)),
+                         CInt(UDB.ExecuteScalar("SELECT So_sv FROM svLop WHERE ID_lop = @L", "@L", mLopB)))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub The_record_opened_from_the_list_saves_its_changes()
+        Seed()
+        Dim s1 = SinhVien(mLopA, "Mai Văn Minh", 0)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, mLopA)
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Dim row = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = s1)
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(row).Cells("Ma_sv")
+            frm.cmdView.PerformClick()
+            Dim hs = Application.OpenForms.OfType(Of frmHoSoSinhVien)().Last
+            Try
+                Assert.Equal("Mai Văn Minh", hs.txtHo_ten.Text)
+                Assert.Equal("P4-KT1", hs.lblTen_lop.Text)
+                Using m As New Messages()
+                    hs.txtHo_ten.Text = ""
+                    hs.cmdSave.PerformClick()
+                    Assert.Equal("Bạn phải nhập họ tên sinh viên !", m.Last)
+                    hs.txtHo_ten.Text = "Mai Văn Mạnh"
+                    hs.txtDienthoai_canhan.Text = "0912345678"
+                    hs.cmdSave.PerformClick()
+                    Assert.Equal("Đã cập nhật hồ sơ sinh viên thành công !", m.Last)
+                End Using
+            Finally
+                hs.Close()
+            End Try
+            Dim dr = UDB.SelectTable("SELECT Ho_ten, Dienthoai_canhan FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s1).Rows(0)
+            Assert.Equal("Mai Văn Mạnh", dr("Ho_ten"))
+            Assert.Equal("0912345678", dr("Dienthoai_canhan"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+End Class
