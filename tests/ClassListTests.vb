@@ -77,10 +77,25 @@ Public Class ClassListTests
         Return tm
     End Function
 
+    ' Ticks a student's row through the grid's cell, as a click does (the screens end the grid's
+    ' edit before they read Chon).
     Private Shared Sub Tick(ByVal grd As DataGridView, ByVal Ma_sv As String)
+        O(grd, "Ma_sv", Ma_sv, "Chon", True)
+    End Sub
+
+    ' Sets the cell of column Cot (by its DataPropertyName) in the row whose Khoa column holds Gia_tri.
+    Private Shared Sub O(ByVal grd As DataGridView, ByVal Khoa As String, ByVal Gia_tri As Object, ByVal Cot As String, ByVal Value As Object)
+        Dim col = grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = Cot)
         Dim dv As DataView = CType(grd.DataSource, DataView)
         For i As Integer = 0 To dv.Count - 1
-            If dv(i)("Ma_sv").ToString = Ma_sv Then dv(i)("Chon") = True
+            If dv(i)(Khoa).ToString = Gia_tri.ToString Then
+                ' The current cell is moved to a text cell of the row first: ending the grid's edit
+                ' (as the screens do) writes the current cell's shown value back.
+                Dim txt = grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible AndAlso TypeOf c Is DataGridViewTextBoxColumn AndAlso c.DataPropertyName <> Cot)
+                grd.CurrentCell = grd.Rows(i).Cells(txt.Index)
+                grd.Rows(i).Cells(col.Index).Value = Value
+                dv(i).EndEdit()
+            End If
         Next
     End Sub
 
@@ -242,7 +257,13 @@ Public Class ClassListTests
             Dim row = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = s1)
             frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(row).Cells("Ma_sv")
             frm.cmdView.PerformClick()
-            Dim hs = Application.OpenForms.OfType(Of frmHoSoSinhVien)().Last
+            ' The list opens the record in the program's default main window (frmMain).
+            ' The list opens the record in the program's default main window (frmMain), which the
+            ' tests never show; the record is shown in the test's main window instead.
+            Dim hs = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmHoSoSinhVien)().Last
+            hs.MdiParent = MainWindow.Main()
+            hs.Show()
+            Application.DoEvents()
             Try
                 Assert.Equal("Mai Văn Minh", hs.txtHo_ten.Text)
                 Assert.Equal("P4-KT1", hs.lblTen_lop.Text)
@@ -261,6 +282,150 @@ Public Class ClassListTests
             Dim dr = UDB.SelectTable("SELECT Ho_ten, Dienthoai_canhan FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s1).Rows(0)
             Assert.Equal("Mai Văn Mạnh", dr("Ho_ten"))
             Assert.Equal("0912345678", dr("Dienthoai_canhan"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub Off_budget_students_move_between_the_two_lists()
+        Seed()
+        Dim s1 = SinhVien(mLopB, "Ngô Văn Nam", 0)
+        Dim s2 = SinhVien(mLopB, "Ôn Thị Oanh", 1)
+        Dim frm = CType(MainWindow.OpenScreen(222), frmDanhSachSinhVienNgoaiNganSach)
+        Try
+            Using m As New Messages()
+                frm.HeKhoaKhoaLop1.cmbID_he.SelectedValue = mID_he
+                frm.HeKhoaKhoaLop1.cmbKhoa_hoc.SelectedValue = 2026
+                frm.HeKhoaKhoaLop1.cmbID_chuyen_nganh.SelectedValue = mID_cn
+                frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = mLopB
+                frm.cmdSeach.PerformClick()
+                Tick(frm.grdViewDanhSach, Ma(s1))
+                Tick(frm.grdViewDanhSach, Ma(s2))
+                frm.btnAdd.PerformClick()
+                Assert.Empty(m.Texts)
+            End Using
+            Dim chon = CType(frm.grdViewSinhVienDaChon.DataSource, DataView)
+            Assert.Equal(2, chon.Count)
+            Assert.True(CBool(UDB.ExecuteScalar("SELECT Ngoai_ngan_sach FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s2)))
+            ' Taking one back off the list.
+            Tick(frm.grdViewSinhVienDaChon, Ma(s2))
+            frm.btnDel.PerformClick()
+            Assert.False(CBool(UDB.ExecuteScalar("SELECT Ngoai_ngan_sach FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s2)))
+            Assert.Equal(1, CType(frm.grdViewSinhVienDaChon.DataSource, DataView).Count)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    Private Shared Function Giay_to(ByVal Ma_giay_to As String, ByVal Ten_giay_to As String) As Integer
+        Dim v = UDB.ExecuteScalar("SELECT ID_giay_to FROM svLoaiGiayTo WHERE Ma_giay_to = @M", "@M", Ma_giay_to)
+        If v IsNot Nothing Then Return CInt(v)
+        Return UDB.InsertIdentity("INSERT INTO svLoaiGiayTo (Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES (@M, @T, @H, 2, 1, 2)",
+                                  "@M", Ma_giay_to, "@T", Ten_giay_to, "@H", mID_he)
+    End Function
+
+    <Fact>
+    Public Sub Documents_handed_in_are_saved_for_the_ticked_students()
+        Seed()
+        Dim ID_gks = Giay_to("P4GKS", "Giấy khai sinh")
+        Dim ID_lop = Lop("P4-GT1")
+        Dim s1 = SinhVien(ID_lop, "Phan Văn Phúc", 0)
+        Dim s2 = SinhVien(ID_lop, "Quách Thị Quyên", 1)
+        Dim frm = CType(MainWindow.OpenScreen(223), frmGiayToNhan)
+        Try
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, ID_lop)
+                Assert.Equal("2", frm.lblSo_sv.Text)
+                ' Nobody ticked: the screen says so.
+                frm.btnAdd1.PerformClick()
+                Assert.Equal("Bạn chưa chọn sinh viên nào !", m.Last)
+                O(frm.grdGiayToConThieu, "ID_giay_to", ID_gks, "Chon", True)
+                Tick(frm.grdDanhSachSinhVien, Ma(s1))
+                Tick(frm.grdDanhSachSinhVien, Ma(s2))
+                frm.btnAdd1.PerformClick()
+                Assert.Equal("Bạn đã nộp thành công !", m.Last)
+            End Using
+            Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_giay_to = @G AND ID_sv IN (@A, @B)", "@G", ID_gks, "@A", s1, "@B", s2)))
+            ' The current student's handed-in list shows it, and it is no longer missing.
+            Dim nop = CType(frm.grdGiayToNop.DataSource, DataView)
+            Assert.Contains(nop.Cast(Of DataRowView), Function(r) CInt(r("ID_giay_to")) = ID_gks)
+            Assert.DoesNotContain(CType(frm.grdGiayToConThieu.DataSource, DataView).Cast(Of DataRowView), Function(r) CInt(r("ID_giay_to")) = ID_gks)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Documents_given_back_are_saved_with_their_date()
+        Seed()
+        Dim ID_gks = Giay_to("P4GKS", "Giấy khai sinh")
+        Dim ID_lop = Lop("P4-GT2")
+        Dim s1 = SinhVien(ID_lop, "Rơ Mah Ruy", 0)
+        UDB.ExecuteSQL("INSERT INTO svHoSoNop (ID_sv, ID_giay_to, Ghi_chu_nop) VALUES (@S, @G, 'Bản chính')", "@S", s1, "@G", ID_gks)
+        Dim frm = CType(MainWindow.OpenScreen(224), frmGiayToTra)
+        Try
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, ID_lop)
+                Dim dv = CType(frm.grdHoSoNop.DataSource, DataView)
+                Assert.Equal(1, dv.Count)
+                O(frm.grdHoSoNop, "ID_giay_to", ID_gks, "Da_tra", True)
+                O(frm.grdHoSoNop, "ID_giay_to", ID_gks, "Ghi_chu_tra", "Trả khi thôi học")
+                frm.cmdSave.PerformClick()
+                Assert.Equal("Bạn đã lưu trả thành công !", m.Last)
+            End Using
+            Dim dr = UDB.SelectTable("SELECT Da_tra, Ngay_tra, Ghi_chu_tra, Ghi_chu_nop FROM svHoSoNop WHERE ID_sv = @S", "@S", s1).Rows(0)
+            Assert.True(CBool(dr("Da_tra")))
+            Assert.Equal(frm.dtpNgay_tra.Value.Date, CDate(dr("Ngay_tra")).Date)
+            Assert.Equal("Trả khi thôi học", dr("Ghi_chu_tra"))
+            Assert.Equal("Bản chính", dr("Ghi_chu_nop"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Class_officers_are_added_and_deleted()
+        Seed()
+        Dim ID_cd = UDB.InsertIdentity("INSERT INTO svChucDanh (Ma_chuc_danh, Chuc_danh) VALUES ('P4LT', 'Lớp trưởng')")
+        Dim ID_lop = Lop("P4-CB1")
+        Dim s1 = SinhVien(ID_lop, "Sầm Văn Sơn", 0)
+        Dim s2 = SinhVien(ID_lop, "Tạ Thị Tâm", 1)
+        Dim frm = CType(MainWindow.OpenScreen(225), frmCanBoLopList)
+        Try
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, ID_lop)
+                Assert.Equal("2", frm.txtTong_so.Text)
+                Tick(frm.grdDanhSachSinhVien, Ma(s1))
+                Tick(frm.grdDanhSachSinhVien, Ma(s2))
+                Dim tm = Khi_mo(Of frmCanBoLop)(
+                    Sub(d)
+                        ' No title chosen: the dialog marks it.
+                        d.cmbChucDanh.SelectedIndex = -1
+                        d.cmdSave.PerformClick()
+                        d.cmbChucDanh.SelectedValue = ID_cd
+                        d.cmbTu_nam.SelectedValue = 2026
+                        d.cmbDen_nam.SelectedValue = 2027
+                        d.cmdSave.PerformClick()
+                        d.Close()
+                    End Sub)
+                frm.cmdAdd.PerformClick()
+                tm.Dispose()
+                Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Texts(0))
+                Assert.Equal("Bạn đã cập nhật chức danh thành công !", m.Last)
+            End Using
+            Dim cb = CType(frm.grdViewLop.DataSource, DataView)
+            Assert.Equal(2, cb.Count)
+            Assert.Equal("Lớp trưởng", cb(0)("Chuc_danh"))
+            Assert.Equal(2026, CInt(cb(0)("Nam_bat_dau")))
+            ' Deleting the first one.
+            Using m As New Messages()
+                m.Answer = MsgBoxResult.Yes
+                O(frm.grdViewLop, "ID_sv", cb(0)("ID_sv"), "Chon", True)
+                frm.cmdDelete.PerformClick()
+                Assert.Equal("Bạn đã xóa chức danh của các sinh viên đã chọn !", m.Last)
+            End Using
+            Assert.Equal(1, CType(frm.grdViewLop.DataSource, DataView).Count)
+            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svCanBoLop WHERE ID_sv IN (@A, @B)", "@A", s1, "@B", s2)))
         Finally
             frm.Close()
         End Try
