@@ -339,9 +339,10 @@ Public Class ClassListTests
                 ' Nobody ticked: the screen says so.
                 frm.btnAdd1.PerformClick()
                 Assert.Equal("Bạn chưa chọn sinh viên nào !", m.Last)
-                O(frm.grdGiayToConThieu, "ID_giay_to", ID_gks, "Chon", True)
+                ' Moving in the student grid reloads the document lists, so the document comes last.
                 Tick(frm.grdDanhSachSinhVien, Ma(s1))
                 Tick(frm.grdDanhSachSinhVien, Ma(s2))
+                O(frm.grdGiayToConThieu, "ID_giay_to", ID_gks, "Chon", True)
                 frm.btnAdd1.PerformClick()
                 Assert.Equal("Bạn đã nộp thành công !", m.Last)
             End Using
