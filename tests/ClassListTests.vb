@@ -431,4 +431,29 @@ Public Class ClassListTests
             frm.Close()
         End Try
     End Sub
+    <Fact>
+    Public Sub With_custom_fields_the_class_list_shows_the_fields_chosen_for_it()
+        Seed()
+        SinhVien(mLopA, "Uông Văn Út", 0)
+        UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = '1' WHERE ID_tham_so = 'Hien_thi_truong_thong_tin_tuy_bien'")
+        Dim frm As frmDanhSachLop = Nothing
+        Try
+            frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, mLopA)
+                Assert.Empty(m.Texts)
+            End Using
+            Dim cols = frm.grdDanhSachSinhVien.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.DataPropertyName).ToList
+            Assert.Equal({"Chon", "Ma_sv", "Ho_ten", "Ngay_sinh", "Gioi_tinh", "Ten_lop", "Noi_sinh", "Dienthoai_canhan"}, cols)
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Assert.Contains(dv.Cast(Of DataRowView), Function(r) r("Ho_ten").ToString = "Uông Văn Út")
+            ' The side panel lists the groups' fields with the shown ones ticked.
+            Dim nodes = Tat_ca(frm.TruongHienThi.trvFields.Nodes).ToList
+            Assert.True(nodes.First(Function(n) n.Text = "Mã sinh viên").Checked)
+            Assert.False(nodes.First(Function(n) n.Text = "Email").Checked)
+        Finally
+            UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = '0' WHERE ID_tham_so = 'Hien_thi_truong_thong_tin_tuy_bien'")
+            If frm IsNot Nothing Then frm.Close()
+        End Try
+    End Sub
 End Class
