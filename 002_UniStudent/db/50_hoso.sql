@@ -192,3 +192,39 @@ INSERT IGNORE INTO svTruongHienThiMacDinh (FieldGroup, FieldID, STT)
 SELECT G.FieldGroup, T.ID, T.STT + 2 FROM svTimKiemNhomTruong G INNER JOIN svTimKiemTruong T ON T.FieldGroup = G.FieldGroup WHERE G.FieldGroup > 201;
 INSERT IGNORE INTO svTruongHienThiMacDinh (FieldGroup, FieldID, STT)
 SELECT G.FieldGroup, T.ID, T.STT FROM svTimKiemNhomTruong G INNER JOIN svTimKiemTruong T ON T.ID IN (1, 2) WHERE G.FieldGroup > 201;
+
+-- Nhật ký điểm danh lớp (frmNhatKyDiemDanhLop and its Excel import).
+CREATE TABLE IF NOT EXISTS svNhatKyDiemDanhLop (
+  ID_nhat_ky_diem_danh INT AUTO_INCREMENT PRIMARY KEY,
+  ID_lop INT NOT NULL DEFAULT 0,
+  ID_lop_tc INT NOT NULL DEFAULT 0,
+  ID_mon INT NOT NULL DEFAULT 0,
+  ID_cb INT NOT NULL DEFAULT 0,
+  Hoc_ky INT NOT NULL DEFAULT 0,
+  Nam_hoc VARCHAR(20) NULL,
+  Ngay_diem_danh DATETIME NULL,
+  Thu_diem_danh INT NOT NULL DEFAULT 0,
+  Ca_hoc VARCHAR(20) NULL,
+  Nhom_thu INT NOT NULL DEFAULT 0,
+  Phong_hoc VARCHAR(50) NULL,
+  So_tiet_day INT NOT NULL DEFAULT 0,
+  Tong_so_tiet INT NOT NULL DEFAULT 0,
+  Si_so_lop INT NOT NULL DEFAULT 0,
+  Si_so_di_hoc INT NOT NULL DEFAULT 0,
+  Si_so_lop_dd INT NOT NULL DEFAULT 0,
+  Si_so_di_hoc_dd INT NOT NULL DEFAULT 0,
+  So_phut_that_thoat INT NOT NULL DEFAULT 0,
+  Hoc_bu BOOLEAN NOT NULL DEFAULT 0,
+  Nghi_hoc BOOLEAN NOT NULL DEFAULT 0,
+  Lop_ghep BOOLEAN NOT NULL DEFAULT 0,
+  Ten_lop_ghep VARCHAR(200) NULL,
+  Khong_bat_cam BOOLEAN NOT NULL DEFAULT 0,
+  Khong_ghi_hinh BOOLEAN NOT NULL DEFAULT 0,
+  Khong_thoat_lop BOOLEAN NOT NULL DEFAULT 0,
+  Ghi_chu VARCHAR(500) NULL,
+  CreateDate DATETIME NULL,
+  CreateUserName VARCHAR(50) NULL,
+  ModifyDate DATETIME NULL,
+  ModifyUserName VARCHAR(50) NULL,
+  KEY IX_svNhatKyDiemDanhLop_Lop (ID_lop, Ngay_diem_danh)
+);

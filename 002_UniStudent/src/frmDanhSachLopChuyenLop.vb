@@ -1,7 +1,6 @@
 ''' <summary>
 ''' Moves the students ticked in frmDanhsachlop (ID_sv list "12,15") to another class of the same
-''' system and cohort. Noi_dung is the log text the caller built. Loading the classes and the
-''' move belong to the class-list part (issue 7).
+''' system and cohort. Noi_dung is the log text the caller built.
 ''' </summary>
 Public Class frmDanhSachLopChuyenLop
     Private mKhoa_hoc As Integer = 0

@@ -3,8 +3,7 @@ Imports GarviLin.Entity.Entity
 ''' <summary>
 ''' Edit box of one residence room for frmPhongHocList, which shows the same instance again after
 ''' a duplicate number. setValueToUI is called before ShowDialog; Thoat is True unless the user
-''' saved; getValueFromUI returns the room with the values entered. Filling the campus, building
-''' and floor lists belongs to the class-list part (issue 7).
+''' saved; getValueFromUI returns the room with the values entered.
 ''' </summary>
 Public Class frmPhongHoc
     Public Thoat As Boolean = True
@@ -31,7 +30,19 @@ Public Class frmPhongHoc
     End Sub
 
     Private Sub Load_DanhMuc()
-        Throw New NotImplementedException()
+        ' Campuses are those of the residence buildings; the floors run from 1 to the most floors of a building.
+        Dim cls As New GarviLin.BLL.Business.DanhMuc_BLL
+        Dim dtCoSo As DataTable = cls.DanhMuc_Load("SELECT DISTINCT ID_co_so, CONCAT('Cơ sở ', ID_co_so) AS Ten_co_so FROM svToaNhaKyTucXa ORDER BY ID_co_so")
+        FillCombo(cmbID_co_so, dtCoSo)
+        FillCombo(cmbID_nha_ktx, cls.DanhMuc_Load("SELECT ID_nha_ktx, Ten_nha FROM svToaNhaKyTucXa ORDER BY Ten_nha"))
+        Dim dtTang As New DataTable
+        dtTang.Columns.Add("ID_tang", GetType(Integer))
+        dtTang.Columns.Add("Ten_tang", GetType(String))
+        Dim So_tang As Object = cls.DanhMuc_Load("SELECT IFNULL(MAX(So_tang), 0) AS So_tang FROM svToaNhaKyTucXa").Rows(0)(0)
+        For i As Integer = 1 To Math.Max(1, CInt(So_tang))
+            dtTang.Rows.Add(i, "Tầng " & i.ToString)
+        Next
+        FillCombo(cmbID_tang, dtTang)
     End Sub
 
     Private Sub frmPhongHoc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
