@@ -456,4 +456,48 @@ Public Class ClassListTests
             If frm IsNot Nothing Then frm.Close()
         End Try
     End Sub
+    <Fact>
+    Public Sub Importing_an_Excel_list_adds_new_students_and_updates_known_ones()
+        Seed()
+        Dim ID_lop = Lop("P4-EX1")
+        Dim s1 = SinhVien(ID_lop, "Vũ Văn Vinh", 0)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "p4_import_" & Guid.NewGuid.ToString("N") & ".xlsx")
+        Using p As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            Dim ws = p.Workbook.Worksheets.Add("DanhSach")
+            Dim rows = {New String() {"Ma_sv", "Ho_ten", "Ngay_sinh", "Gioi_tinh", "Noi_sinh", "Dienthoai_canhan", "Email", "Ghi_chu_hoso"},
+                        New String() {Ma(s1), "Vũ Văn Vĩnh", "2007-04-05", "Nam", "", "0988000111", "vinh@example.com", ""},
+                        New String() {"P4EX02", "Xa Thị Xuân", "2007-06-07", "Nữ", "", "", "", "Chuyển đến"}}
+            For r As Integer = 0 To rows.Length - 1
+                For c As Integer = 0 To rows(r).Length - 1
+                    ws.Cells(r + 1, c + 1).Value = rows(r)(c)
+                Next
+            Next
+            p.Save()
+        End Using
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            Using m As New Messages()
+                ' The file dialog is skipped: the file name is set as the dialog would set it.
+                Dim tm = Khi_mo(Of frmDanhSachLopImportExcel)(
+                    Sub(d)
+                        GetType(frmDanhSachLopImportExcel).GetField("xlsFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(d, file)
+                        FillCombo(d.cmbChonFile, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(file).DefaultView, "SheetName", "SheetName1")
+                        d.cmbChonFile.SelectedIndex = 0
+                        d.cmdSave.PerformClick()
+                    End Sub)
+                frm.cmdImportExcel.PerformClick()
+                tm.Dispose()
+                Assert.Equal("Đã thêm mới 1 sinh viên và cập nhật 1 sinh viên thành công !", m.Last)
+            End Using
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Dim names = dv.Cast(Of DataRowView).Select(Function(r) r("Ho_ten").ToString).ToList
+            Assert.Contains("Vũ Văn Vĩnh", names)
+            Assert.Contains("Xa Thị Xuân", names)
+            Assert.Equal("0988000111", UDB.ExecuteScalar("SELECT Dienthoai_canhan FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s1).ToString)
+        Finally
+            frm.Close()
+            IO.File.Delete(file)
+        End Try
+    End Sub
 End Class
