@@ -500,4 +500,37 @@ Public Class ClassListTests
             IO.File.Delete(file)
         End Try
     End Sub
+    <Fact>
+    Public Sub Messages_and_student_cards_take_the_class_list()
+        Seed()
+        Dim ID_lop = Lop("P4-TN1")
+        Dim s1 = SinhVien(ID_lop, "Yên Văn Yên", 0)
+        SinhVien(ID_lop, "Âu Thị Ánh", 1)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            ' The message window opens on the class's students.
+            Using m As New Messages("frmSendSMS")
+                frm.cmdSMS.PerformClick()
+                Assert.Equal({"frmSendSMS"}, m.Closed)
+                Assert.Empty(m.Texts)
+            End Using
+            ' Student cards: only the ticked students go to the card screen.
+            Tick(frm.grdDanhSachSinhVien, Ma(s1))
+            frm.cmdPrintThe.PerformClick()
+            Dim the = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmInTheSinhVien)().Last
+            Try
+                the.MdiParent = MainWindow.Main()
+                the.Show()
+                Application.DoEvents()
+                Dim dv = CType(the.grdDanhSachSinhVien.DataSource, DataView)
+                Assert.Equal(1, dv.Count)
+                Assert.Equal("Yên Văn Yên", dv(0)("Ho_ten"))
+            Finally
+                the.Close()
+            End Try
+        Finally
+            frm.Close()
+        End Try
+    End Sub
 End Class
