@@ -204,8 +204,8 @@ Public Class ClassListTests
             End Using
             Assert.Equal("", Lop_cua(s1))
             Assert.Equal("", Lop_cua(s2))
-            Dim ID_qd = CInt(UDB.ExecuteScalar("SELECT ID_qd FROM svQuyetDinhThoiHoc WHERE So_qd = 'P4-QD-01'"))
-            Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd = @Q AND Loai_qd = 6 AND ID_lop_cu = @L", "@Q", ID_qd, "@L", mLopB)))
+            Dim ID_qd = CInt(UDB.ExecuteScalar("SELECT ID_qd FROM svQuyetDinhThoiHoc WHERE So_qd = 'P4-QD-01' AND Loai_qd = 6"))
+            Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd = @Q AND ID_lop_cu = @L", "@Q", ID_qd, "@L", mLopB)))
             Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
             Assert.DoesNotContain(dv.Cast(Of DataRowView), Function(r) CInt(r("ID_sv")) = s1)
         Finally

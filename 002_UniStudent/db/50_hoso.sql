@@ -25,28 +25,7 @@ CREATE TABLE IF NOT EXISTS svCanBoLop (
   PRIMARY KEY (ID_sv, Nam_bat_dau, ID_chuc_danh)
 );
 
--- Quyết định thôi học / xóa tên khỏi lớp / chuyển lớp (Loai_qd 1..6 of frmDanhSachLopXoaSinhVien) and
--- the students of each decision.
-CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHoc (
-  ID_qd INT AUTO_INCREMENT PRIMARY KEY,
-  So_qd VARCHAR(50) NOT NULL DEFAULT '',
-  Ngay_qd DATETIME NULL,
-  Loai_qd INT NOT NULL DEFAULT 0,
-  Hoc_ky INT NOT NULL DEFAULT 0,
-  Nam_hoc VARCHAR(20) NULL,
-  Ly_do VARCHAR(1000) NULL,
-  UserName VARCHAR(50) NULL,
-  Ngay_tao DATETIME NULL
-);
-
-CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHocChiTiet (
-  ID_qd INT NOT NULL,
-  ID_sv INT NOT NULL,
-  ID_lop_cu INT NOT NULL DEFAULT 0,
-  ID_lop_moi INT NOT NULL DEFAULT 0,
-  Loai_qd INT NOT NULL DEFAULT 0,
-  PRIMARY KEY (ID_qd, ID_sv, ID_lop_cu)
-);
+-- Quyết định thôi học / xóa tên khỏi lớp (svQuyetDinhThoiHoc, svQuyetDinhThoiHocChiTiet) are in 55_chinhsach.sql.
 
 -- Số quyết định trúng tuyển: the class list's name box also finds a student by it.
 ALTER TABLE svHoSoSinhVien ADD COLUMN IF NOT EXISTS SoQD_tuyen_sinh VARCHAR(50) NULL;

@@ -120,23 +120,66 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function CheckExits_NhanXetTotNghiep(ByVal ID_sv As Integer) As Boolean
-            Throw New NotImplementedException()
+            Return CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svNhanXetTotNghiep WHERE ID_sv = @ID_sv", "@ID_sv", ID_sv)) > 0
         End Function
 
         Public Function Insert_NhanXetTotNghiep(ByVal ID_sv As Integer, ByVal Nhan_xet_tot_nghiep As String) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("INSERT INTO svNhanXetTotNghiep (ID_sv, Nhan_xet_tot_nghiep) VALUES (@ID_sv, @Nhan_xet)", "@ID_sv", ID_sv, "@Nhan_xet", Nhan_xet_tot_nghiep)
         End Function
 
         Public Function Update_NhanXetTotNghiep(ByVal ID_sv As Integer, ByVal Nhan_xet_tot_nghiep As String) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("UPDATE svNhanXetTotNghiep SET Nhan_xet_tot_nghiep = @Nhan_xet WHERE ID_sv = @ID_sv", "@Nhan_xet", Nhan_xet_tot_nghiep, "@ID_sv", ID_sv)
         End Function
 
+        ''' <summary>
+        ''' Sĩ số hiện tại (sinh viên đang học) của từng lớp chưa ra trường theo hệ, khoa, khóa học, ngành, chuyên ngành
+        ''' (0: mọi giá trị), kèm tháng và năm hiện tại (Thang, Nam).
+        ''' </summary>
         Public Function ThongKeBienDongSV_SiSo_Lop_HienTai_Load_List(ByVal ID_he As Integer, ByVal ID_khoa As Integer, ByVal Khoa_hoc As Integer, ByVal ID_nganh As Integer, ByVal ID_chuyen_nganh As Integer) As DataTable
-            Throw New NotImplementedException()
+            Dim args As New List(Of Object)
+            Dim sql As String = "SELECT L.ID_lop, H.Ten_he, K.Ten_khoa, L.Khoa_hoc, N.Ten_nganh, CN.Chuyen_nganh, L.Ten_lop, L.Nien_khoa," &
+                " @Thang AS Thang, @Nam AS Nam, (SELECT COUNT(*) FROM svDanhSach D WHERE D.ID_lop=L.ID_lop AND D.Active=1) AS So_sv" &
+                " FROM svLop L LEFT JOIN svHe H ON H.ID_he=L.ID_he LEFT JOIN svKhoa K ON K.ID_khoa=L.ID_khoa" &
+                " LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh=L.ID_chuyen_nganh" &
+                " LEFT JOIN svNganh N ON N.ID_nganh=CASE WHEN L.ID_nganh>0 THEN L.ID_nganh ELSE CN.ID_nganh END" &
+                " WHERE L.Ra_truong=0" & DieuKienLopBienDong(ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, args) &
+                " ORDER BY H.Ten_he, K.Ten_khoa, L.Khoa_hoc, L.Ten_lop"
+            args.Add("@Thang") : args.Add(Date.Today.Month)
+            args.Add("@Nam") : args.Add(Date.Today.Year)
+            Return UDB.SelectTable(sql, args.ToArray)
         End Function
 
+        ''' <summary>
+        ''' Số sinh viên tăng / giảm của từng lớp theo tháng (ID_lop, Nam, Thang, Tang, Giam): tăng là sinh viên vào lớp
+        ''' (svDanhSach.Ngay_vao_lop), giảm là sinh viên thôi học, ngừng học hay chuyển đi theo quyết định (ngày quyết định).
+        ''' </summary>
         Public Function ThongKeBienDongSV_QuyetDinh_ThoiHoc_Load_List(ByVal ID_he As Integer, ByVal ID_khoa As Integer, ByVal Khoa_hoc As Integer, ByVal ID_nganh As Integer, ByVal ID_chuyen_nganh As Integer) As DataTable
-            Throw New NotImplementedException()
+            Dim args As New List(Of Object)
+            Dim dk As String = DieuKienLopBienDong(ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, args)
+            Dim sql As String = "SELECT X.ID_lop, X.Nam, X.Thang, SUM(X.Tang) AS Tang, SUM(X.Giam) AS Giam FROM (" &
+                " SELECT D.ID_lop, YEAR(D.Ngay_vao_lop) AS Nam, MONTH(D.Ngay_vao_lop) AS Thang, 1 AS Tang, 0 AS Giam" &
+                "  FROM svDanhSach D INNER JOIN svLop L ON L.ID_lop=D.ID_lop LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh=L.ID_chuyen_nganh" &
+                "  WHERE D.Ngay_vao_lop IS NOT NULL AND L.Ra_truong=0" & dk &
+                " UNION ALL" &
+                " SELECT C.ID_lop_cu AS ID_lop, YEAR(Q.Ngay_qd) AS Nam, MONTH(Q.Ngay_qd) AS Thang, 0 AS Tang, 1 AS Giam" &
+                "  FROM svQuyetDinhThoiHocChiTiet C INNER JOIN svQuyetDinhThoiHoc Q ON Q.ID_qd=C.ID_qd" &
+                "  INNER JOIN svLop L ON L.ID_lop=C.ID_lop_cu LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh=L.ID_chuyen_nganh" &
+                "  WHERE Q.Ngay_qd IS NOT NULL AND L.Ra_truong=0" & dk &
+                " ) X GROUP BY X.ID_lop, X.Nam, X.Thang"
+            Return UDB.SelectTable(sql, args.ToArray)
+        End Function
+
+        Private Shared Function DieuKienLopBienDong(ByVal ID_he As Integer, ByVal ID_khoa As Integer, ByVal Khoa_hoc As Integer, ByVal ID_nganh As Integer, ByVal ID_chuyen_nganh As Integer, ByVal args As List(Of Object)) As String
+            Dim s As String = ""
+            If ID_he > 0 Then s &= " AND L.ID_he=@ID_he"
+            If ID_khoa > 0 Then s &= " AND L.ID_khoa=@ID_khoa"
+            If Khoa_hoc > 0 Then s &= " AND L.Khoa_hoc=@Khoa_hoc"
+            If ID_nganh > 0 Then s &= " AND (L.ID_nganh=@ID_nganh OR CN.ID_nganh=@ID_nganh)"
+            If ID_chuyen_nganh > 0 Then s &= " AND L.ID_chuyen_nganh=@ID_chuyen_nganh"
+            If args.Count = 0 Then
+                args.AddRange(New Object() {"@ID_he", ID_he, "@ID_khoa", ID_khoa, "@Khoa_hoc", Khoa_hoc, "@ID_nganh", ID_nganh, "@ID_chuyen_nganh", ID_chuyen_nganh})
+            End If
+            Return s
         End Function
 
         Public Function UpdateImage(ByVal ID_sv As Integer, ByVal Anh As Byte()) As Integer
@@ -148,16 +191,25 @@ Namespace Global.GarviLin.BLL.Business
                                   "@Ngoai_ngan_sach", Ngoai_ngan_sach <> 0, "@ID_sv", ID_sv)
         End Function
 
+        ''' <summary>Bằng tốt nghiệp phổ thông của sinh viên đang học các lớp.</summary>
+        Public Function DanhSachBangPhoThong() As DataTable
+            Return UDB.SelectTable("SELECT V.ID_sv, V.Ma_sv, V.Ho_ten, V.Ngay_sinh, V.Gioi_tinh, V.ID_lop, V.Ten_lop, V.Ten_truong_THPT, V.Dia_chi_truong_THPT, " & _
+                                   "V.Nam_tot_nghiep, V.Xep_loai_tot_nghiep, V.Trinh_do_van_hoa FROM v_svHoSoSinhVien V WHERE V.ID_lop IS NOT NULL AND V.Dang_hoc = 1" & _
+                                   DieuKienLop(mdsID_lop) & ORDER_SV)
+        End Function
+
         ' Danh sách lớp kèm các cột màn hình danh sách lớp đọc: dân tộc, tỉnh/huyện, thứ tự theo tên,
-        ' đã tốt nghiệp (lớp đã ra trường), xử lý kỷ luật gần nhất và lớp cũ (lớp của sinh viên đã thôi học).
+        ' đã tốt nghiệp (lớp đã ra trường), xử lý kỷ luật gần nhất, lớp cũ (lớp của sinh viên đã thôi học) và
+        ' nhận xét cuối khoá (Nhan_xet_tot_nghiep).
         Private Const SELECT_SV_LOP As String = "SELECT V.*, DT.Dan_toc, T.Ten_tinh, T.Ma_tinh, H.Ten_huyen, H.Ma_huyen," &
             " CONCAT(IFNULL(V.Ten, ''), ' ', IFNULL(V.Ho, '')) AS Hoten_order, IFNULL(LP.Ra_truong, 0) + 0 AS Da_tot_nghiep," &
             " IFNULL((SELECT K.ID_xu_ly FROM svKyLuat K INNER JOIN svKyLuatSinhVien KS ON KS.ID_ky_luat = K.ID_ky_luat" &
             " WHERE KS.ID_sv = V.ID_sv ORDER BY K.Ngay_QD DESC, K.ID_ky_luat DESC LIMIT 1), 0) AS ID_xu_ly," &
-            " IF(V.Dang_hoc = 0, V.Ten_lop, '') AS Ten_lop_cu, HS.SoQD_tuyen_sinh" &
+            " IF(V.Dang_hoc = 0, V.Ten_lop, '') AS Ten_lop_cu, HS.SoQD_tuyen_sinh, NX.Nhan_xet_tot_nghiep" &
             " FROM v_svHoSoSinhVien V LEFT JOIN svDanToc DT ON DT.ID_dan_toc = V.ID_dan_toc" &
             " LEFT JOIN svTinh T ON T.ID_tinh = V.ID_tinh_ns LEFT JOIN svHuyen H ON H.ID_huyen = V.ID_huyen_tt" &
-            " LEFT JOIN svLop LP ON LP.ID_lop = V.ID_lop LEFT JOIN svHoSoSinhVien HS ON HS.ID_sv = V.ID_sv WHERE V.ID_lop IS NOT NULL"
+            " LEFT JOIN svLop LP ON LP.ID_lop = V.ID_lop LEFT JOIN svHoSoSinhVien HS ON HS.ID_sv = V.ID_sv" &
+            " LEFT JOIN svNhanXetTotNghiep NX ON NX.ID_sv = V.ID_sv WHERE V.ID_lop IS NOT NULL"
 
         ' Sinh viên kèm chức danh cán bộ lớp (chưa có chức danh: ID_chuc_danh 0); cùng các cột, cùng thứ tự
         ' với CanBoLop_BLL.Load_CanBoLop_List, vì frmCanBoLop chép dòng của bảng này sang bảng kia.
