@@ -18,7 +18,8 @@ Public Class AdmissionsTests
         Next
         Dim sTen As String = "TS" & Guid.NewGuid().ToString("N").Substring(0, 6)
         mID_he = UDB.InsertIdentity("INSERT INTO svHe (Ma_he, Ten_he) VALUES (@Ma, @Ten)", "@Ma", sTen, "@Ten", "Hệ " & sTen)
-        UDB.ExecuteSQL("INSERT INTO svLop (Ten_lop, ID_he, ID_chuyen_nganh) VALUES (@Ten, @ID_he, @cn)", "@Ten", "Lớp " & sTen, "@ID_he", mID_he,
+        UDB.ExecuteSQL("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh) VALUES (@Ten, @ID_he, @k, 2026, @cn)", "@Ten", "Lớp " & sTen, "@ID_he", mID_he,
+                       "@k", UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES (@Ma, @Ma)", "@Ma", sTen),
                        "@cn", UDB.InsertIdentity("INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (@Ma, @Ma)", "@Ma", sTen))
         mID_nganh = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh) VALUES (@Ma, @Ten)", "@Ma", sTen, "@Ten", "Ngành " & sTen)
         mID_giay_to = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo (Ten_giay_to, ID_he, STT) VALUES ('Học bạ', @ID_he, 1)", "@ID_he", mID_he)
