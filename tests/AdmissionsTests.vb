@@ -109,7 +109,7 @@ Public Class AdmissionsTests
             End Using
             Assert.Equal("Lê Văn Cường", shown)
             Assert.True(gt)
-            Assert.Contains("Hồ sơ đã được cập nhật!", m.Texts)
+            Assert.Equal("Hồ sơ đã được cập nhật!", m.Last)
             Assert.Equal("Lê Văn Cường Anh", Files().Rows(1)("Ho_ten"))
 
             ' Delete the first one, ticked in the list filtered by its system.
@@ -174,10 +174,14 @@ Public Class AdmissionsTests
             Assert.True(dv IsNot Nothing, String.Join("|", m.Texts) & frm.cmbNam_tuyen_sinh.Items.Count & "/" & frm.cmbNam_tuyen_sinh.Text)
             Assert.Equal(1, dv.Count)
             Assert.Equal("Trần Thị Bình", dv(0)("Ho_ten"))
-            dv(0)("Chon") = True
+            frm.grdDanhSachThiSinh.CurrentCell = frm.grdDanhSachThiSinh.Item("Ho_ten", 0)
+            frm.grdDanhSachThiSinh.Item("Chon", 0).Value = True
             m.Answer = MsgBoxResult.Yes
             frm.cmdAdd.PerformClick()
             Assert.Contains("Đã phê duyệt thành công 1 hồ sơ!", m.Texts)
+            ' Searching again rebinds both grids (a filtered grid keeps no cell of a hidden row).
+            frm.cmdSeach.PerformClick()
+            Assert.DoesNotContain("Index was out of range", String.Join("|", m.Texts))
             Dim dt = Files()
             Assert.True(CBool(dt.Rows(0)("Trung_tuyen")))
             Assert.Equal(mID_nganh, CInt(dt.Rows(0)("ID_Nganh_Trung_Tuyen")))

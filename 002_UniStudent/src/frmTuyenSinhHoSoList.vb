@@ -145,6 +145,7 @@ Public Class frmTuyenSinhHoSoList
                     rowFilter += " AND Rut_ho_so = 'False'"
                 End If
 
+                grdDanhSachThiSinh.CurrentCell = Nothing
                 dv.RowFilter = rowFilter
                 ' Shows the count after filtering, not the total loaded.
                 lblSo_ho_so.Text = dv.Count.ToString
@@ -296,6 +297,7 @@ Public Class frmTuyenSinhHoSoList
                 ' Narrows the grid's own view to the current record so it can be handed to the
                 ' edit form. This replaces the user's filter. The cmdSeach_Click call after the
                 ' dialog reloads the list and restores the filter.
+                grdDanhSachThiSinh.CurrentCell = Nothing
                 dv.RowFilter = "ID_ho_so =" & dv(i)("ID_ho_so")
                 ' After the filter above, index 0 is the selected record.
                 frmTuyenSinhHoSoAdd.ID_ho_so = dv(0)("ID_ho_so")

@@ -162,6 +162,8 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             End If
 
             'loc theo nganh hoc nguyen vong 2
+            grdDanhSachThiSinh.CurrentCell = Nothing
+            grdDanhSachTrungTuyen.CurrentCell = Nothing
             If chkNV2.Checked = True Then
                 If cmbID_chuyen_nganh.SelectedValue > 0 Then
                     strRowFilter += " AND Id_nganh_nhap_hoc2 =" & cmbID_chuyen_nganh.SelectedValue
@@ -225,6 +227,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             End If
 
             ' A student admitted on either the first or the second choice is listed for notices.
+            grdViewGiayBaoNhaohoc.CurrentCell = Nothing
             grdData.RowFilter = filterData & " AND  (Trung_tuyen = " & True.ToString & " OR Trung_tuyen_nv2 = " & True.ToString & ")"
 
             grdViewGiayBaoNhaohoc.DataSource = grdData

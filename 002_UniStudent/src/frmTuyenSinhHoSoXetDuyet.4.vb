@@ -26,6 +26,8 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             End If
             ' With the second-choice box ticked, the programme filter matches the second-choice
             ' programme, and the approved grid shows only second-choice approvals.
+            Me.grdDanhSachThiSinh.CurrentCell = Nothing
+            Me.grdDanhSachTrungTuyen.CurrentCell = Nothing
             If chkNV2.Checked Then
                 If Me.cmbID_chuyen_nganh.SelectedValue > 0 Then
                     sFilter += " AND Id_nganh_nhap_hoc2 =" & Me.cmbID_chuyen_nganh.SelectedValue

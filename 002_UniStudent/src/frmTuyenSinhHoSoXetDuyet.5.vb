@@ -19,6 +19,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
                     ' the grid bound to it. The loop's vw.Item(i) therefore walks only the
                     ' selected rows, and the grid keeps showing only those rows after printing.
                     Dim vwT As DataView = vw
+                    grdViewGiayBaoNhaohoc.CurrentCell = Nothing
                     vwT.RowFilter = " Chon = " & True.ToString
                     If vwT.Count = 0 Then
                         Call Thongbao("Bạn cần chọn sinh viên để in giấy báo nhập học!", MsgBoxStyle.Information, "Không có bản ghi nào được chọn", ContentAlignment.MiddleCenter)
@@ -100,6 +101,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             ' This replaces any earlier filter on the grid's view and stays in place afterwards.
             ' The grid, and any later detailed print, then show only candidates admitted in either
             ' round.
+            grdDanhSachTrungTuyen.CurrentCell = Nothing
             vwSource.RowFilter = " Trung_tuyen = " & True.ToString & " OR Trung_tuyen_nv2 = " & (True).ToString
             If vwSource.Count = 0 Then Exit Sub
             Cursor = Cursors.WaitCursor

@@ -136,6 +136,7 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
                     ' handlers write.
                     If cmbTrang_thai_xet.SelectedIndex >= 0 Then mstrFilter &= " AND Trung_tuyen=" & cmbTrang_thai_xet.SelectedIndex.ToString
 
+                    grdDanhSachThiSinh.CurrentCell = Nothing
                     mdtbTable.RowFilter = mstrFilter
                     lblSo_ho_so.Text = CStr(mdtbTable.Count)
                 End If
@@ -307,6 +308,7 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
             ' True.ToString gives "True", so this filter reads "Trung_tuyen = True OR
             ' Trung_tuyen_nv2 = True". It replaces the combo filter on the grid's own view, so
             ' after printing the grid shows these rows and lblSo_ho_so keeps the old count.
+            grdDanhSachThiSinh.CurrentCell = Nothing
             mdtbTable.RowFilter = " Trung_tuyen = " & True.ToString & " OR Trung_tuyen_nv2 = " & True.ToString
             If mdtbTable.Count = 0 Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
