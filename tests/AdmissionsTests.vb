@@ -146,6 +146,19 @@ Public Class AdmissionsTests
     End Sub
 
     <Fact>
+    Public Sub List_prints_the_files_of_the_year()
+        Using m As New Messages("frmReportView")
+            AddTwoFiles(m)
+            Dim list = OpenList()
+            list.cmdPrint_HSTuyenSinh.PerformClick()
+            list.cmdPrint_TongHopHoSo.PerformClick()
+            list.Close()
+            Assert.Equal(2, m.Closed.Count)
+            Assert.DoesNotContain(m.Texts, Function(t) t.StartsWith("Không có nội dung báo cáo"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub List_asks_for_a_year_before_printing_and_searching()
         Using m As New Messages()
             frmTuyenSinhHoSoList._dataview = Nothing
@@ -211,11 +224,33 @@ Public Class AdmissionsTests
             Assert.Equal(mID_nganh, CInt(sv.Rows(0)("ID_nganh_nhap_hoc")))
 
             ' Cancelling the admission puts it back on the applicants' list.
-            CType(frm.grdDanhSachTrungTuyen.DataSource, DataView)(0)("Chon") = True
+            frm.grdDanhSachTrungTuyen.CurrentCell = frm.grdDanhSachTrungTuyen.Item("Ho_ten", 0)
+            frm.grdDanhSachTrungTuyen.Item("Chon", 0).Value = True
             frm.cmdDel.PerformClick()
             Assert.Contains("Đã hủy trúng tuyến thành công 1 hồ sơ!", m.Texts)
             Assert.False(CBool(Files().Rows(0)("Trung_tuyen")))
             Assert.Equal(0, CInt(Files().Rows(0)("ID_Nganh_Trung_Tuyen")))
+
+            ' Admitted again, the notice tab prints its admission notice with the fees of the branch.
+            UDB.ExecuteSQL("INSERT INTO svKhoanThuNhapHoc (ID_he, ID_nganh, Nam_hoc, STT, Ten_khoan_thu, So_tien) VALUES (@ID_he, @ID_nganh, @Nam_hoc, 1, 'Học phí học kỳ 1', 4500000)",
+                           "@ID_he", mID_he, "@ID_nganh", mID_nganh, "@Nam_hoc", mNam & "-" & (mNam + 1))
+            Dim bll As New GarviLin.BLL.Business.HoSoTuyenSinh_BLL
+            bll.Update_Approved_HoSoTuyenSinh(CInt(Files().Rows(0)("ID_ho_so")), 1, 1)
+            frm.TabControl1.SelectedIndex = 1
+            frm.cmbNam_tuyen_sinh1.SelectedValue = mNam
+            frm.cmbID_he1.SelectedValue = mID_he
+            frm.txtKhoa_hoc.Text = "K" & mNam
+            frm.txtDia_diem.Text = "Cơ sở 1"
+            frm.txtThoi_gian.Text = "8 giờ"
+            frm.dtmNgay_nhap.Checked = True
+            Dim dn = CType(frm.grdViewGiayBaoNhaohoc.DataSource, DataView)
+            Assert.Equal(1, dn.Count)
+            frm.grdViewGiayBaoNhaohoc.CurrentCell = frm.grdViewGiayBaoNhaohoc.Item("Ho_ten", 0)
+            frm.grdViewGiayBaoNhaohoc.Item("Chon", 0).Value = True
+            m.Close_forms = {"frmReportView"}
+            frm.cmdInGiayBao.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+            Assert.Equal(1, New GarviLin.BLL.Business.BienLaiThu_BLL().Load_DanhsachKhoanThuNhapHoc_Tuyensinh(mID_he, mID_nganh, mNam & "-" & (mNam + 1)).Rows.Count)
             frm.Close()
         End Using
     End Sub
