@@ -274,4 +274,37 @@ Public Class AdmissionsTests
             frm.Close()
         End Using
     End Sub
+    ''' <summary>The staged rows (svHoSoSinhVienTemp, filled by the enrolment import screen) become applicants' files.</summary>
+    <Fact>
+    Public Sub Import_moves_the_staged_rows_into_files_of_the_chosen_system_and_year()
+        Dim uid As Integer = mdlCommon.gobjUser.UserID
+        UDB.ExecuteSQL("DELETE FROM svHoSoSinhVienTemp WHERE UserID = @U", "@U", uid)
+        For Each ten In {"Phạm Minh Đức", "Vũ Thị Lan"}
+            UDB.ExecuteSQL("INSERT INTO svHoSoSinhVienTemp (UserID, Ho_ten, Ngay_sinh, ID_gioi_tinh, ID_nganh_nhap_hoc, Tong_diem) VALUES (@U, @Ten, @Ns, 1, @Nganh, 20)",
+                           "@U", uid, "@Ten", ten, "@Ns", New Date(2008, 1, 2), "@Nganh", mID_nganh)
+        Next
+        Using m As New Messages()
+            Dim list = CType(MainWindow.OpenScreen(281), frmTuyenSinhHoSoList)
+            Dim shown As Integer = -1
+            Using t = OnDialog("frmTuyenSinhHoSoImport", Sub(f)
+                                                             Dim frm = CType(f, frmTuyenSinhHoSoImport)
+                                                             shown = CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count
+                                                             frm.cmdSave.PerformClick()
+                                                             frm.cmbID_he.SelectedValue = mID_he
+                                                             frm.cmbNam_tuyen_sinh.Text = mNam.ToString
+                                                             frm.cmdSave.PerformClick()
+                                                             frm.cmdClose.PerformClick()
+                                                         End Sub)
+                list.cmdImportExcel.PerformClick()
+            End Using
+            list.Close()
+            Assert.Equal(2, shown)
+            Assert.Contains("Bạn phải chọn hệ đào tạo, năm tuyển sinh  !", m.Texts)
+            Assert.Equal("Bạn đã chuyển dữ liệu 2 thí sinh thành công !", m.Last)
+        End Using
+        Dim dt = Files()
+        Assert.Equal({"Phạm Minh Đức", "Vũ Thị Lan"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("Ho_ten").ToString).ToArray)
+        Assert.True(dt.Rows.Cast(Of DataRow).All(Function(r) CInt(r("Nam_tuyen_sinh")) = mNam AndAlso CInt(r("ID_nganh_nhap_hoc")) = mID_nganh AndAlso CDbl(r("Tong_diem")) = 20))
+        Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoSinhVienTemp WHERE UserID = @U", "@U", uid)))
+    End Sub
 End Class
