@@ -307,4 +307,52 @@ Public Class AdmissionsTests
         Assert.True(dt.Rows.Cast(Of DataRow).All(Function(r) CInt(r("Nam_tuyen_sinh")) = mNam AndAlso CInt(r("ID_nganh_nhap_hoc")) = mID_nganh AndAlso CDbl(r("Tong_diem")) = 20))
         Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoSinhVienTemp WHERE UserID = @U", "@U", uid)))
     End Sub
+    ''' <summary>With the unit code ZENNONIX, 282 opens the review by status: eligible, not eligible, to the council.</summary>
+    <Fact>
+    Public Sub Zennonix_review_sets_the_status_and_moves_the_eligible()
+        Dim bll As New GarviLin.BLL.Business.HoSoTuyenSinh_BLL
+        For Each ten In {"Đỗ Văn Hùng", "Ngô Thị Mai", "Lý Văn Nam"}
+            bll.Insert_HoSoTuyenSinh_Import_HVCTKQHCM(New GarviLin.Entity.Entity.HoSoTuyenSinh With {.Ho_ten = ten, .Nam_tuyen_sinh = mNam, .id_he_nhap_hoc = mID_he, .Don_vi = "Sở Nội vụ", .Nguoi_tiep_nhan = "admin"})
+        Next
+        Dim don_vi As String = mdlCommon.gDon_vi_su_dung
+        mdlCommon.gDon_vi_su_dung = "ZENNONIX"
+        Try
+            Using m As New Messages("frmReportView")
+                Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyetZENNONIX)
+                frm.cmbNam_tuyen_sinh.SelectedValue = mNam
+                frm.cmdSeach.PerformClick()
+                frm.cmbID_he.SelectedValue = mID_he
+                Dim dv = CType(frm.grdDanhSachThiSinh.DataSource, DataView)
+                Assert.Equal(3, dv.Count)
+                frm.cmdPheDuyetHSDuDK.PerformClick()
+                Assert.Equal("Bạn hãy chọn thí sinh để phê duyệt !", m.Last)
+                Dim grd = frm.grdDanhSachThiSinh
+                grd.CurrentCell = grd.Item("Ho_ten", 2)
+                grd.Item("Chon", 0).Value = True
+                frm.cmdPheDuyetHSDuDK.PerformClick()
+                Assert.Equal("Đã phê duyệt 1 thí sinh đủ điều kiện thành công !", m.Last)
+                grd.CurrentCell = grd.Item("Ho_ten", 2)
+                grd.Item("Chon", 1).Value = True
+                frm.cmdPheDuyetHSXinHoiDong.PerformClick()
+                Assert.Equal("Đã phê duyệt 1 thí sinh xin ý kiến hội đồng thành công !", m.Last)
+                Assert.Equal({1, 2, 0}, UDB.SelectTable("SELECT Trung_tuyen + 0 FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he ORDER BY ID_ho_so", "@ID_he", mID_he).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray)
+
+                ' Only the eligible are listed under that status and moved to enrolment.
+                frm.cmbTrang_thai_xet.SelectedIndex = 1
+                dv = CType(frm.grdDanhSachThiSinh.DataSource, DataView)
+                Assert.Equal("Đỗ Văn Hùng", dv.Cast(Of DataRowView).Single()("Ho_ten"))
+                Assert.Equal("Đủ điều kiện", dv(0)("Ten_trang_thai"))
+                m.Answer = MsgBoxResult.Yes
+                frm.cmdChuyenDuLieuTrungTuyen.PerformClick()
+                Assert.Equal("Đã chuyển dữ liệu thành công !", m.Last)
+                Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoSinhVien WHERE ID_he_nhap_hoc = @ID_he", "@ID_he", mID_he)))
+                frm.cmdPrint_HSTuyenSinh.PerformClick()
+                frm.cmdPrint_TongHopHoSo.PerformClick()
+                Assert.Equal(2, m.Closed.Count)
+                frm.Close()
+            End Using
+        Finally
+            mdlCommon.gDon_vi_su_dung = don_vi
+        End Try
+    End Sub
 End Class
