@@ -184,7 +184,6 @@ Public Class AdmissionsTests
             Application.DoEvents()
             ' Only the file scoring 15 or more is listed; admit it.
             Dim dv = CType(frm.grdDanhSachThiSinh.DataSource, DataView)
-            Assert.True(dv IsNot Nothing, String.Join("|", m.Texts) & frm.cmbNam_tuyen_sinh.Items.Count & "/" & frm.cmbNam_tuyen_sinh.Text)
             Assert.Equal(1, dv.Count)
             Assert.Equal("Trần Thị Bình", dv(0)("Ho_ten"))
             frm.grdDanhSachThiSinh.CurrentCell = frm.grdDanhSachThiSinh.Item("Ho_ten", 0)

@@ -17,6 +17,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             ' of every column. It also drops any columns set up beforehand.
             With GridView
                 ' Xoa cac cot da tao truoc do
+                .CurrentCell = Nothing
                 .Columns.Clear()
 
                 ' Cot chon
