@@ -152,8 +152,11 @@ Public Class AdmissionsTests
             Dim list = OpenList()
             list.cmdPrint_HSTuyenSinh.PerformClick()
             list.cmdPrint_TongHopHoSo.PerformClick()
+            ' The documents handed in, per file of the chosen system.
+            list.cmbID_he.SelectedValue = mID_he
+            list.cmdTongHopGiayTo.PerformClick()
             list.Close()
-            Assert.Equal(2, m.Closed.Count)
+            Assert.Equal(3, m.Closed.Count)
             Assert.DoesNotContain(m.Texts, Function(t) t.StartsWith("Không có nội dung báo cáo"))
         End Using
     End Sub
