@@ -167,7 +167,8 @@ Namespace Global.GarviLin.BLL.Business
             For Each c As String In mCot
                 Dim p = GetType(HoSoTuyenSinh).GetProperty(c, Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.IgnoreCase)
                 Dim v As Object = p.GetValue(HoSo, Nothing)
-                If TypeOf v Is Date Then v = Ngay(CDate(v))
+                ' Ngày sinh, ngày cấp, ngày nhận hồ sơ: chỉ phần ngày.
+                If TypeOf v Is Date Then v = Ngay(CDate(v).Date)
                 ' Mã tỉnh, huyện, xã giữ dạng chuỗi trong thực thể; chưa chọn ("") là NULL.
                 If TypeOf v Is String AndAlso CStr(v) = "" AndAlso (c.StartsWith("ID_") OrElse c = "Xa_phuong_tt") Then v = DBNull.Value
                 args.Add("@" & c)
