@@ -8,6 +8,7 @@ Imports Xunit
 ''' </summary>
 <Collection("UI")>
 Public Class AdmissionsTests
+    Implements IDisposable
     Private ReadOnly mNam As Integer = Now.Year
     Private ReadOnly mID_he, mID_nganh, mID_giay_to As Integer
 
@@ -21,6 +22,17 @@ Public Class AdmissionsTests
         UDB.ExecuteSQL("INSERT INTO svLop (Ten_lop, ID_he) VALUES (@Ten, @ID_he)", "@Ten", "Lớp " & sTen, "@ID_he", mID_he)
         mID_nganh = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh) VALUES (@Ma, @Ten)", "@Ma", sTen, "@Ten", "Ngành " & sTen)
         mID_giay_to = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo (Ten_giay_to, ID_he, STT) VALUES ('Học bạ', @ID_he, 1)", "@ID_he", mID_he)
+    End Sub
+
+    ''' <summary>Takes out what the test put in, so that other tests find the catalogues as they left them.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UDB.ExecuteSQL("DELETE FROM svHoSoNopTuyenSinh WHERE ID_ho_so IN (SELECT ID_ho_so FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he)", "@ID_he", mID_he)
+        For Each sLenh As String In {"DELETE FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he", "DELETE FROM svHoSoSinhVien WHERE ID_he_nhap_hoc = @ID_he",
+                         "DELETE FROM svXetTuyenSinh WHERE ID_he = @ID_he", "DELETE FROM svKhoanThuNhapHoc WHERE ID_he = @ID_he",
+                         "DELETE FROM svLoaiGiayTo WHERE ID_he = @ID_he", "DELETE FROM svLop WHERE ID_he = @ID_he", "DELETE FROM svHe WHERE ID_he = @ID_he"}
+            UDB.ExecuteSQL(sLenh, "@ID_he", mID_he)
+        Next
+        UDB.ExecuteSQL("DELETE FROM svNganh WHERE ID_nganh = @ID_nganh", "@ID_nganh", mID_nganh)
     End Sub
 
     ''' <summary>Runs Action once on the dialog named Name when it shows (the caller then opens it modally).</summary>
