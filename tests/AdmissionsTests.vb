@@ -8,6 +8,7 @@ Imports Xunit
 ''' </summary>
 <Collection("UI")>
 Public Class AdmissionsTests
+    Implements IDisposable
     Private ReadOnly mNam As Integer = Now.Year
     Private ReadOnly mID_he, mID_nganh, mID_giay_to As Integer
 
@@ -23,6 +24,17 @@ Public Class AdmissionsTests
                        "@cn", UDB.InsertIdentity("INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh) VALUES (@Ma, @Ma)", "@Ma", sTen))
         mID_nganh = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh) VALUES (@Ma, @Ten)", "@Ma", sTen, "@Ten", "Ngành " & sTen)
         mID_giay_to = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo (Ten_giay_to, ID_he, STT) VALUES ('Học bạ', @ID_he, 1)", "@ID_he", mID_he)
+    End Sub
+
+    ''' <summary>Takes out what the test put in, so that other tests find the catalogues as they left them.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UDB.ExecuteSQL("DELETE FROM svHoSoNopTuyenSinh WHERE ID_ho_so IN (SELECT ID_ho_so FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he)", "@ID_he", mID_he)
+        For Each sLenh As String In {"DELETE FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he", "DELETE FROM svHoSoSinhVien WHERE ID_he_nhap_hoc = @ID_he",
+                         "DELETE FROM svXetTuyenSinh WHERE ID_he = @ID_he", "DELETE FROM svKhoanThuNhapHoc WHERE ID_he = @ID_he",
+                         "DELETE FROM svLoaiGiayTo WHERE ID_he = @ID_he", "DELETE FROM svLop WHERE ID_he = @ID_he", "DELETE FROM svHe WHERE ID_he = @ID_he"}
+            UDB.ExecuteSQL(sLenh, "@ID_he", mID_he)
+        Next
+        UDB.ExecuteSQL("DELETE FROM svNganh WHERE ID_nganh = @ID_nganh", "@ID_nganh", mID_nganh)
     End Sub
 
     ''' <summary>Runs Action once on the dialog named Name when it shows (the caller then opens it modally).</summary>
@@ -111,7 +123,7 @@ Public Class AdmissionsTests
             End Using
             Assert.Equal("Lê Văn Cường", shown)
             Assert.True(gt)
-            Assert.Contains("Hồ sơ đã được cập nhật!", m.Texts)
+            Assert.Equal("Hồ sơ đã được cập nhật!", m.Last)
             Assert.Equal("Lê Văn Cường Anh", Files().Rows(1)("Ho_ten"))
 
             ' Delete the first one, ticked in the list filtered by its system.
@@ -148,6 +160,22 @@ Public Class AdmissionsTests
     End Sub
 
     <Fact>
+    Public Sub List_prints_the_files_of_the_year()
+        Using m As New Messages("frmReportView")
+            AddTwoFiles(m)
+            Dim list = OpenList()
+            list.cmdPrint_HSTuyenSinh.PerformClick()
+            list.cmdPrint_TongHopHoSo.PerformClick()
+            ' The documents handed in, per file of the chosen system.
+            list.cmbID_he.SelectedValue = mID_he
+            list.cmdTongHopGiayTo.PerformClick()
+            list.Close()
+            Assert.Equal(3, m.Closed.Count)
+            Assert.DoesNotContain(m.Texts, Function(t) t.StartsWith("Không có nội dung báo cáo"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub List_asks_for_a_year_before_printing_and_searching()
         Using m As New Messages()
             frmTuyenSinhHoSoList._dataview = Nothing
@@ -173,13 +201,16 @@ Public Class AdmissionsTests
             Application.DoEvents()
             ' Only the file scoring 15 or more is listed; admit it.
             Dim dv = CType(frm.grdDanhSachThiSinh.DataSource, DataView)
-            Assert.True(dv IsNot Nothing, String.Join("|", m.Texts) & frm.cmbNam_tuyen_sinh.Items.Count & "/" & frm.cmbNam_tuyen_sinh.Text)
             Assert.Equal(1, dv.Count)
             Assert.Equal("Trần Thị Bình", dv(0)("Ho_ten"))
-            dv(0)("Chon") = True
+            frm.grdDanhSachThiSinh.CurrentCell = frm.grdDanhSachThiSinh.Item("Ho_ten", 0)
+            frm.grdDanhSachThiSinh.Item("Chon", 0).Value = True
             m.Answer = MsgBoxResult.Yes
             frm.cmdAdd.PerformClick()
             Assert.Contains("Đã phê duyệt thành công 1 hồ sơ!", m.Texts)
+            ' Searching again rebinds both grids (a filtered grid keeps no cell of a hidden row).
+            frm.cmdSeach.PerformClick()
+            Assert.DoesNotContain("Index was out of range", String.Join("|", m.Texts))
             Dim dt = Files()
             Assert.True(CBool(dt.Rows(0)("Trung_tuyen")))
             Assert.Equal(mID_nganh, CInt(dt.Rows(0)("ID_Nganh_Trung_Tuyen")))
@@ -209,11 +240,33 @@ Public Class AdmissionsTests
             Assert.Equal(mID_nganh, CInt(sv.Rows(0)("ID_nganh_nhap_hoc")))
 
             ' Cancelling the admission puts it back on the applicants' list.
-            CType(frm.grdDanhSachTrungTuyen.DataSource, DataView)(0)("Chon") = True
+            frm.grdDanhSachTrungTuyen.CurrentCell = frm.grdDanhSachTrungTuyen.Item("Ho_ten", 0)
+            frm.grdDanhSachTrungTuyen.Item("Chon", 0).Value = True
             frm.cmdDel.PerformClick()
             Assert.Contains("Đã hủy trúng tuyến thành công 1 hồ sơ!", m.Texts)
             Assert.False(CBool(Files().Rows(0)("Trung_tuyen")))
             Assert.Equal(0, CInt(Files().Rows(0)("ID_Nganh_Trung_Tuyen")))
+
+            ' Admitted again, the notice tab prints its admission notice with the fees of the branch.
+            UDB.ExecuteSQL("INSERT INTO svKhoanThuNhapHoc (ID_he, ID_nganh, Nam_hoc, STT, Ten_khoan_thu, So_tien) VALUES (@ID_he, @ID_nganh, @Nam_hoc, 1, 'Học phí học kỳ 1', 4500000)",
+                           "@ID_he", mID_he, "@ID_nganh", mID_nganh, "@Nam_hoc", mNam & "-" & (mNam + 1))
+            Dim bll As New GarviLin.BLL.Business.HoSoTuyenSinh_BLL
+            bll.Update_Approved_HoSoTuyenSinh(CInt(Files().Rows(0)("ID_ho_so")), 1, 1)
+            frm.TabControl1.SelectedIndex = 1
+            frm.cmbNam_tuyen_sinh1.SelectedValue = mNam
+            frm.cmbID_he1.SelectedValue = mID_he
+            frm.txtKhoa_hoc.Text = "K" & mNam
+            frm.txtDia_diem.Text = "Cơ sở 1"
+            frm.txtThoi_gian.Text = "8 giờ"
+            frm.dtmNgay_nhap.Checked = True
+            Dim dn = CType(frm.grdViewGiayBaoNhaohoc.DataSource, DataView)
+            Assert.Equal(1, dn.Count)
+            frm.grdViewGiayBaoNhaohoc.CurrentCell = frm.grdViewGiayBaoNhaohoc.Item("Ho_ten", 0)
+            frm.grdViewGiayBaoNhaohoc.Item("Chon", 0).Value = True
+            m.Close_forms = {"frmReportView"}
+            frm.cmdInGiayBao.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+            Assert.Equal(1, New GarviLin.BLL.Business.BienLaiThu_BLL().Load_DanhsachKhoanThuNhapHoc_Tuyensinh(mID_he, mID_nganh, mNam & "-" & (mNam + 1)).Rows.Count)
             frm.Close()
         End Using
     End Sub
@@ -236,5 +289,86 @@ Public Class AdmissionsTests
             Assert.Equal(0, Files().Rows.Cast(Of DataRow).Count(Function(r) CBool(r("Trung_tuyen"))))
             frm.Close()
         End Using
+    End Sub
+    ''' <summary>The staged rows (svHoSoSinhVienTemp, filled by the enrolment import screen) become applicants' files.</summary>
+    <Fact>
+    Public Sub Import_moves_the_staged_rows_into_files_of_the_chosen_system_and_year()
+        Dim uid As Integer = mdlCommon.gobjUser.UserID
+        UDB.ExecuteSQL("DELETE FROM svHoSoSinhVienTemp WHERE UserID = @U", "@U", uid)
+        For Each ten In {"Phạm Minh Đức", "Vũ Thị Lan"}
+            UDB.ExecuteSQL("INSERT INTO svHoSoSinhVienTemp (UserID, Ho_ten, Ngay_sinh, ID_gioi_tinh, ID_nganh_nhap_hoc, Tong_diem) VALUES (@U, @Ten, @Ns, 1, @Nganh, 20)",
+                           "@U", uid, "@Ten", ten, "@Ns", New Date(2008, 1, 2), "@Nganh", mID_nganh)
+        Next
+        Using m As New Messages()
+            Dim list = CType(MainWindow.OpenScreen(281), frmTuyenSinhHoSoList)
+            Dim shown As Integer = -1
+            Using t = OnDialog("frmTuyenSinhHoSoImport", Sub(f)
+                                                             Dim frm = CType(f, frmTuyenSinhHoSoImport)
+                                                             shown = CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count
+                                                             frm.cmdSave.PerformClick()
+                                                             frm.cmbID_he.SelectedValue = mID_he
+                                                             frm.cmbNam_tuyen_sinh.Text = mNam.ToString
+                                                             frm.cmdSave.PerformClick()
+                                                             frm.cmdClose.PerformClick()
+                                                         End Sub)
+                list.cmdImportExcel.PerformClick()
+            End Using
+            list.Close()
+            Assert.Equal(2, shown)
+            Assert.Contains("Bạn phải chọn hệ đào tạo, năm tuyển sinh  !", m.Texts)
+            Assert.Equal("Bạn đã chuyển dữ liệu 2 thí sinh thành công !", m.Last)
+        End Using
+        Dim dt = Files()
+        Assert.Equal({"Phạm Minh Đức", "Vũ Thị Lan"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("Ho_ten").ToString).ToArray)
+        Assert.True(dt.Rows.Cast(Of DataRow).All(Function(r) CInt(r("Nam_tuyen_sinh")) = mNam AndAlso CInt(r("ID_nganh_nhap_hoc")) = mID_nganh AndAlso CDbl(r("Tong_diem")) = 20))
+        Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoSinhVienTemp WHERE UserID = @U", "@U", uid)))
+    End Sub
+    ''' <summary>With the unit code ZENNONIX, 282 opens the review by status: eligible, not eligible, to the council.</summary>
+    <Fact>
+    Public Sub Zennonix_review_sets_the_status_and_moves_the_eligible()
+        Dim bll As New GarviLin.BLL.Business.HoSoTuyenSinh_BLL
+        For Each ten In {"Đỗ Văn Hùng", "Ngô Thị Mai", "Lý Văn Nam"}
+            bll.Insert_HoSoTuyenSinh_Import_HVCTKQHCM(New GarviLin.Entity.Entity.HoSoTuyenSinh With {.Ho_ten = ten, .Nam_tuyen_sinh = mNam, .id_he_nhap_hoc = mID_he, .Don_vi = "Sở Nội vụ", .Nguoi_tiep_nhan = "admin"})
+        Next
+        Dim don_vi As String = mdlCommon.gDon_vi_su_dung
+        mdlCommon.gDon_vi_su_dung = "ZENNONIX"
+        Try
+            Using m As New Messages("frmReportView")
+                Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyetZENNONIX)
+                frm.cmbNam_tuyen_sinh.SelectedValue = mNam
+                frm.cmdSeach.PerformClick()
+                frm.cmbID_he.SelectedValue = mID_he
+                Dim dv = CType(frm.grdDanhSachThiSinh.DataSource, DataView)
+                Assert.Equal(3, dv.Count)
+                frm.cmdPheDuyetHSDuDK.PerformClick()
+                Assert.Equal("Bạn hãy chọn thí sinh để phê duyệt !", m.Last)
+                Dim grd = frm.grdDanhSachThiSinh
+                grd.CurrentCell = grd.Item("Ho_ten", 2)
+                grd.Item("Chon", 0).Value = True
+                frm.cmdPheDuyetHSDuDK.PerformClick()
+                Assert.Equal("Đã phê duyệt 1 thí sinh đủ điều kiện thành công !", m.Last)
+                grd.CurrentCell = grd.Item("Ho_ten", 2)
+                grd.Item("Chon", 1).Value = True
+                frm.cmdPheDuyetHSXinHoiDong.PerformClick()
+                Assert.Equal("Đã phê duyệt 1 thí sinh xin ý kiến hội đồng thành công !", m.Last)
+                Assert.Equal({1, 2, 0}, UDB.SelectTable("SELECT Trung_tuyen + 0 FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he ORDER BY ID_ho_so", "@ID_he", mID_he).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray)
+
+                ' Only the eligible are listed under that status and moved to enrolment.
+                frm.cmbTrang_thai_xet.SelectedIndex = 1
+                dv = CType(frm.grdDanhSachThiSinh.DataSource, DataView)
+                Assert.Equal("Đỗ Văn Hùng", dv.Cast(Of DataRowView).Single()("Ho_ten"))
+                Assert.Equal("Đủ điều kiện", dv(0)("Ten_trang_thai"))
+                m.Answer = MsgBoxResult.Yes
+                frm.cmdChuyenDuLieuTrungTuyen.PerformClick()
+                Assert.Equal("Đã chuyển dữ liệu thành công !", m.Last)
+                Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoSinhVien WHERE ID_he_nhap_hoc = @ID_he", "@ID_he", mID_he)))
+                frm.cmdPrint_HSTuyenSinh.PerformClick()
+                frm.cmdPrint_TongHopHoSo.PerformClick()
+                Assert.Equal(2, m.Closed.Count)
+                frm.Close()
+            End Using
+        Finally
+            mdlCommon.gDon_vi_su_dung = don_vi
+        End Try
     End Sub
 End Class
