@@ -270,4 +270,64 @@ Public Class SearchStatsTests
             frm.Close()
         End Using
     End Sub
+    <Fact>
+    Public Sub Simple_search_finds_students_by_name_in_the_chosen_system_and_opens_a_record()
+        Dim d = TaoDuLieu()
+        Using m As New Messages("frmSendSMS", "frmReportView")
+            Dim frm = MoTheoHe(Of frmTimKiemDonGian)(251, d.ID_he)
+            frm.txtHo_ten.Text = "Thị"
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim dv = CType(frm.grdViewKetQua.DataSource, DataView)
+            Assert.Equal(2, dv.Count)
+            Assert.Equal("2", frm.lblSo_sv.Text)
+            Assert.Equal(New Integer() {d.ID_binh, d.ID_chi}.OrderBy(Function(x) x), dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).OrderBy(Function(x) x))
+            ' A code matches exactly.
+            frm.txtHo_ten.Text = ""
+            frm.txtMa_sinh_vien.Text = d.Ma & "Nguyễn Văn An"
+            frm.cmdSearch.PerformClick()
+            dv = CType(frm.grdViewKetQua.DataSource, DataView)
+            Assert.Equal(1, dv.Count)
+            frm.grdViewKetQua.CurrentCell = frm.grdViewKetQua.Rows(0).Cells(0)
+            frm.cmdView.PerformClick()
+            Assert.Empty(m.Texts)
+            ' The screen opens the record in the program's main form (My.Forms.frmMain).
+            Dim hs = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmHoSoSinhVien)().ToList()
+            Assert.Single(hs)
+            Assert.Equal(d.ID_an, CInt(hs(0).marrID_sv(0)))
+            frm.cmdSMS.PerformClick()
+            Assert.Contains("frmSendSMS", m.Closed)
+            frm.cmdPrint_giay_xn_sv.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+            Assert.Empty(m.Texts)
+            hs(0).Close()
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Advanced_search_needs_a_condition_then_finds_by_the_chosen_field()
+        Dim d = TaoDuLieu()
+        Using m As New Messages("frmReportView")
+            Dim frm = MoTheoHe(Of frmTimKiemNangCao)(252, d.ID_he)
+            frm.cmdSearch.PerformClick()
+            Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
+            m.Texts.Clear()
+            Dim dt = CType(frm.cmbField1.DataSource, DataTable)
+            Dim r = dt.Select("FieldID='Ho_ten'")(0)
+            frm.cmbField1.SelectedValue = r("ID")
+            frm.cmbOperator1.SelectedValue = "LIKE"
+            frm.cmbValue1.Text = "Văn"
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim dv = CType(frm.grdViewKetQua.DataSource, DataView)
+            ' Dũng has left his class; An is the one studying.
+            Assert.Equal(1, dv.Count)
+            Assert.Equal(d.ID_an, CInt(dv(0)("ID_sv")))
+            frm.cmdPrintDSMau1.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+            Assert.Empty(m.Texts)
+            frm.Close()
+        End Using
+    End Sub
 End Class
