@@ -350,11 +350,11 @@ Public Class frmThongKeKhenThuongTheoNhom
                     ' a semester is chosen. For example, the second semester item with year text Y
                     ' gives "...HỌC KỲ 2 NĂM HỌC Y".
                     If cmbHoc_ky.SelectedIndex + 1 > 0 And cmbNam_hoc.Text <> "" Then
-                        Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KỶ LUẬT HỌC KỲ " & (cmbHoc_ky.SelectedIndex + 1).ToString & " NĂM HỌC " & cmbNam_hoc.Text
+                        Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KHEN THƯỞNG HỌC KỲ " & (cmbHoc_ky.SelectedIndex + 1).ToString & " NĂM HỌC " & cmbNam_hoc.Text
                     ElseIf cmbNam_hoc.Text <> "" Then
-                        Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KỶ LUẬT NĂM HỌC " & cmbNam_hoc.Text
+                        Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KHEN THƯỞNG NĂM HỌC " & cmbNam_hoc.Text
                     Else
-                        Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KỶ LUẬT TOÀN KHÓA"
+                        Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KHEN THƯỞNG TOÀN KHÓA"
                     End If
                     Dim Tieu_de_he_khoa_lop As String
                     Tieu_de_he_khoa_lop = HeKhoaKhoaLop1.Tieu_de
@@ -392,11 +392,11 @@ Public Class frmThongKeKhenThuongTheoNhom
             Dim Tieu_de_bao_cao_ky_luat_hoc_ky As String
             ' These title rules match the print handler; change both together.
             If cmbHoc_ky.SelectedIndex + 1 > 0 And cmbNam_hoc.Text <> "" Then
-                Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KỶ LUẬT HỌC KỲ " & (cmbHoc_ky.SelectedIndex + 1).ToString & " NĂM HỌC " & cmbNam_hoc.Text
+                Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KHEN THƯỞNG HỌC KỲ " & (cmbHoc_ky.SelectedIndex + 1).ToString & " NĂM HỌC " & cmbNam_hoc.Text
             ElseIf cmbNam_hoc.Text <> "" Then
-                Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KỶ LUẬT NĂM HỌC " & cmbNam_hoc.Text
+                Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KHEN THƯỞNG NĂM HỌC " & cmbNam_hoc.Text
             Else
-                Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KỶ LUẬT TOÀN KHÓA"
+                Tieu_de_bao_cao_ky_luat_hoc_ky = "THỐNG KÊ KHEN THƯỞNG TOÀN KHÓA"
             End If
             ' The main titles span columns A to N.
             arrTieu_de.Add(New Xls_title("A3", "N3", Tieu_de_bao_cao_ky_luat_hoc_ky, New Font("Times New Roman", 16, FontStyle.Bold), Color.Black))
