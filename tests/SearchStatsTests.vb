@@ -78,7 +78,7 @@ Public Class SearchStatsTests
     <Fact>
     Public Sub Discipline_statistic_counts_students_of_each_class_by_behaviour_in_grid_and_chart()
         Dim d = TaoDuLieu()
-        Using m As New Messages()
+        Using m As New Messages("frmReportView")
             Dim frm = MoTheoHe(Of frmThongKeKyLuatTheoNhom)(253, d.ID_he)
             frm.cmbLoaiThongKe.SelectedIndex = 0
             frm.cmbNhomTheo.SelectedIndex = 0
@@ -94,6 +94,9 @@ Public Class SearchStatsTests
             Assert.Equal(0, CInt(l1("Tong_so_sv_XL" & ViTri(dm, "ID_hanh_vi", d.ID_hv2))))
             Assert.Equal(1, CInt(l2("Tong_so_sv")))
             Assert.Equal(dm.Rows.Count, frm.C1Chart1.ChartGroups(0).ChartData.SeriesList.Count)
+            frm.cmdPrintMau1.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+            Assert.Empty(m.Texts)
             frm.Close()
         End Using
     End Sub
@@ -175,7 +178,7 @@ Public Class SearchStatsTests
         UDB.ExecuteSQL(sql, "@s", d.ID_an, "@l", idLoai, "@d", -5)
         UDB.ExecuteSQL(sql, "@s", d.ID_binh, "@l", idLoai, "@d", 64)
         UDB.ExecuteSQL("INSERT INTO svDiemThuongRenLuyen(ID_sv, Hoc_ky, Nam_hoc, Diem) VALUES (@s, 1, '2025-2026', 2), (@s2, 1, '2025-2026', 2)", "@s", d.ID_an, "@s2", d.ID_binh)
-        Using m As New Messages()
+        Using m As New Messages("frmReportView")
             Dim frm = MoTheoHe(Of frmThongKeXepLoaiRenLuyen)(256, d.ID_he)
             frm.cmbKyThongKe.SelectedIndex = 0
             frm.cmbNhomTheo.SelectedIndex = 0
@@ -195,6 +198,9 @@ Public Class SearchStatsTests
             Assert.Equal(1, CInt(l1(cot("Tốt P8"))))
             Assert.Equal(1, CInt(l1(cot("Khá P8"))))
             Assert.Equal(xl.Count, frm.C1Chart1.ChartGroups(0).ChartData.SeriesList.Count)
+            frm.cmdPrintMau1.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+            Assert.Empty(m.Texts)
             frm.Close()
         End Using
     End Sub
