@@ -10,26 +10,26 @@ CREATE TABLE IF NOT EXISTS svTonGiao (
 );
 
 -- Quyết định thôi học / chuyển lớp (written by frmDanhSachLopXoaSinhVien through DanhSachXetLenLop_BLL, part P4;
--- the same definition there). 258 counts the students who left each class per month by Ngay_qd.
+-- the same definition there, in 50_hoso.sql). 258 counts the students who left each class per month by Ngay_qd.
 CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHoc (
-    ID_qd INT AUTO_INCREMENT PRIMARY KEY,
-    So_qd VARCHAR(50) NULL,
-    Ngay_qd DATETIME NULL,
-    Loai_qd INT NOT NULL DEFAULT 0,
-    Hoc_ky INT NULL,
-    Nam_hoc VARCHAR(20) NULL,
-    Ly_do VARCHAR(500) NULL,
-    UserName VARCHAR(50) NULL,
-    Ngay_tao DATETIME NULL
+  ID_qd INT AUTO_INCREMENT PRIMARY KEY,
+  So_qd VARCHAR(50) NOT NULL DEFAULT '',
+  Ngay_qd DATETIME NULL,
+  Loai_qd INT NOT NULL DEFAULT 0,
+  Hoc_ky INT NOT NULL DEFAULT 0,
+  Nam_hoc VARCHAR(20) NULL,
+  Ly_do VARCHAR(1000) NULL,
+  UserName VARCHAR(50) NULL,
+  Ngay_tao DATETIME NULL
 );
 
 CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHocChiTiet (
-    ID_qd INT NOT NULL,
-    ID_sv INT NOT NULL,
-    ID_lop_cu INT NOT NULL DEFAULT 0,
-    ID_lop_moi INT NOT NULL DEFAULT 0,
-    Loai_qd INT NOT NULL DEFAULT 0,
-    KEY IX_svQuyetDinhThoiHocChiTiet_Lop (ID_lop_cu)
+  ID_qd INT NOT NULL,
+  ID_sv INT NOT NULL,
+  ID_lop_cu INT NOT NULL DEFAULT 0,
+  ID_lop_moi INT NOT NULL DEFAULT 0,
+  Loai_qd INT NOT NULL DEFAULT 0,
+  PRIMARY KEY (ID_qd, ID_sv, ID_lop_cu)
 );
 
 -- Điểm rèn luyện từng loại (entered by frmDiemRenLuyen through DiemRenLuyen_BLL, part P6; the same columns as the
