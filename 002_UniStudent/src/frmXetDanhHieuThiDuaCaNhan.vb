@@ -502,6 +502,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachXet.EndEdit()
             Dim dv As DataView = CType(grdDanhSachXet.DataSource, DataView)
             If dv Is Nothing Then Exit Sub
             If dv.Count = 0 Then Exit Sub
@@ -541,6 +543,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem10()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            Me.grdDanhSachSinhVien.CurrentCell = Nothing
             Me.grdDanhSachSinhVien.Columns.Clear()
             Dim colCheck As New DataGridViewCheckBoxColumn
             With colCheck
@@ -694,6 +698,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem4()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            Me.grdDanhSachSinhVien.CurrentCell = Nothing
             Me.grdDanhSachSinhVien.Columns.Clear()
             Dim colCheck As New DataGridViewCheckBoxColumn
             With colCheck
@@ -844,6 +850,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem10()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            Me.grdDanhSachXet.CurrentCell = Nothing
             Me.grdDanhSachXet.Columns.Clear()
             Dim colCheck As New DataGridViewCheckBoxColumn
             With colCheck
@@ -993,6 +1001,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem4()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            Me.grdDanhSachXet.CurrentCell = Nothing
             Me.grdDanhSachXet.Columns.Clear()
             Dim colCheck As New DataGridViewCheckBoxColumn
             With colCheck

@@ -1,0 +1,536 @@
+Imports GarviLin.Machine
+Imports UniStudent
+Imports Xunit
+
+''' <summary>
+''' Part P4 (issue 7): class lists (221), off-budget students (222), documents handed in (223) and
+''' given back (224), class officers (225), driven through the program's screens.
+''' </summary>
+<Collection("UI")>
+Public Class ClassListTests
+    Private Shared mID_he, mID_khoa, mID_cn, mLopA, mLopB As Integer
+    Private Shared mDem As Integer = 0
+
+    ' A training system, faculty, specialisation and two classes of one cohort, made once.
+    Private Shared Sub Seed()
+        Db.Connect()
+        If mLopA > 0 Then Exit Sub
+        mID_he = UDB.InsertIdentity("INSERT INTO svHe (Ma_he, Ten_he, STT) VALUES ('P4CD', 'Cao đẳng P4', 1)")
+        mID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('P4K', 'Khoa Kinh tế P4')")
+        Dim ID_nganh As Integer = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES ('P4N', 'Kế toán', @K)", "@K", mID_khoa)
+        mID_cn = UDB.InsertIdentity("INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES ('P4CN', 'Kế toán doanh nghiệp', @N)", "@N", ID_nganh)
+        mLopA = Lop("P4-KT1")
+        mLopB = Lop("P4-KT2")
+    End Sub
+
+    Private Shared Function Lop(ByVal Ten_lop As String) As Integer
+        Return UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, Nien_khoa) VALUES (@T, @H, @K, 2026, @CN, '2026-2029')",
+                                  "@T", Ten_lop, "@H", mID_he, "@K", mID_khoa, "@CN", mID_cn)
+    End Function
+
+    ' A student in a class (0 Nam, 1 Nữ); the code is unique in the run.
+    Private Shared Function SinhVien(ByVal ID_lop As Integer, ByVal Ho_ten As String, ByVal ID_gioi_tinh As Integer) As Integer
+        mDem += 1
+        Dim ID_sv As Integer = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten, Ngay_sinh, ID_gioi_tinh) VALUES (@M, @T, @N, @G)",
+                                                  "@M", "P4SV" & mDem.ToString("000"), "@T", Ho_ten, "@N", New Date(2007, 3, mDem Mod 28 + 1), "@G", ID_gioi_tinh)
+        UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (@S, @L, 1)", "@S", ID_sv, "@L", ID_lop)
+        Return ID_sv
+    End Function
+
+    Private Shared Function Lop_cua(ByVal ID_sv As Integer) As String
+        Dim dt As DataTable = UDB.SelectTable("SELECT ID_lop FROM svDanhSach WHERE ID_sv = @S AND Active = 1 ORDER BY ID_lop", "@S", ID_sv)
+        Return String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+    End Function
+
+    ' Picks a class node of a screen's class tree, as a click does.
+    Private Shared Sub Chon_lop(ByVal trv As TreeViewLop, ByVal ID_lop As Integer)
+        Dim node As TreeNode = Tat_ca(trv.trvLop.Nodes).First(Function(n) n.Level = 4 AndAlso n.Tag.ToString.Split("#"c)(4) = ID_lop.ToString)
+        trv.trvLop.SelectedNode = Nothing
+        trv.trvLop.SelectedNode = node
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Tat_ca(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        Dim ds As New List(Of TreeNode)
+        For Each n As TreeNode In nodes
+            ds.Add(n)
+            ds.AddRange(Tat_ca(n.Nodes))
+        Next
+        Return ds
+    End Function
+
+    ' Runs act on the first dialog of type T that shows (modal dialogs block the test's call).
+    Private Shared Function Khi_mo(Of T As Form)(ByVal act As Action(Of T)) As Timer
+        Dim tm As New Timer With {.Interval = 40}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                If f IsNot Nothing Then
+                                    tm.Stop()
+                                    Try
+                                        act(f)
+                                    Catch ex As Exception
+                                        f.Close()
+                                    End Try
+                                End If
+                            End Sub
+        tm.Start()
+        Return tm
+    End Function
+
+    ' Ticks a student's row through the grid's cell, as a click does (the screens end the grid's
+    ' edit before they read Chon).
+    Private Shared Sub Tick(ByVal grd As DataGridView, ByVal Ma_sv As String)
+        O(grd, "Ma_sv", Ma_sv, "Chon", True)
+    End Sub
+
+    ' Sets the cell of column Cot (by its DataPropertyName) in the row whose Khoa column holds Gia_tri.
+    Private Shared Sub O(ByVal grd As DataGridView, ByVal Khoa As String, ByVal Gia_tri As Object, ByVal Cot As String, ByVal Value As Object)
+        Dim col = grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = Cot)
+        Dim dv As DataView = CType(grd.DataSource, DataView)
+        For i As Integer = 0 To dv.Count - 1
+            If dv(i)(Khoa).ToString = Gia_tri.ToString Then
+                ' The current cell is moved to a text cell of the row first: ending the grid's edit
+                ' (as the screens do) writes the current cell's shown value back.
+                Dim txt = grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible AndAlso TypeOf c Is DataGridViewTextBoxColumn AndAlso c.DataPropertyName <> Cot)
+                grd.CurrentCell = grd.Rows(i).Cells(txt.Index)
+                grd.Rows(i).Cells(col.Index).Value = Value
+                dv(i).EndEdit()
+            End If
+        Next
+    End Sub
+
+    Private Shared Function Ma(ByVal ID_sv As Integer) As String
+        Return UDB.ExecuteScalar("SELECT Ma_sv FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", ID_sv).ToString
+    End Function
+
+    <Fact>
+    Public Sub Class_list_shows_the_students_of_the_class_picked_in_the_tree()
+        Seed()
+        Dim a1 = SinhVien(mLopA, "Nguyễn Văn An", 0)
+        Dim a2 = SinhVien(mLopA, "Trần Thị Bình", 1)
+        SinhVien(mLopB, "Lê Văn Cường", 0)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Using m As New Messages()
+            Chon_lop(frm.trvLop, mLopA)
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Dim names = dv.Cast(Of DataRowView).Select(Function(r) r("Ho_ten").ToString).ToList
+            Assert.Contains("Nguyễn Văn An", names)
+            Assert.Contains("Trần Thị Bình", names)
+            Assert.DoesNotContain("Lê Văn Cường", names)
+            Assert.Equal(dv.Count.ToString, frm.txtSo_sv.Text)
+            Assert.Equal(CInt(frm.txtNam.Text) + CInt(frm.txtNu.Text), dv.Count)
+            ' Sorted by name (Ten, then Ho): An before Bình.
+            Assert.True(names.IndexOf("Nguyễn Văn An") < names.IndexOf("Trần Thị Bình"))
+            ' The name box filters the list.
+            frm.txtHo_ten.Text = "Bình"
+            Assert.Equal(1, dv.Count)
+            frm.txtHo_ten.Text = ""
+            Assert.Empty(m.Texts)
+            End Using
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Adding_a_student_puts_a_new_record_in_the_class_with_its_documents()
+        Seed()
+        UDB.ExecuteSQL("INSERT INTO svLoaiGiayTo (Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('P4HB', 'Học bạ THPT', @H, 1, 1, 1)", "@H", mID_he)
+        SinhVien(mLopA, "Phạm Văn Dũng", 0)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, mLopA)
+            Dim before = CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count
+            Using m As New Messages()
+                ' First an empty name: the dialog stays and says what is missing; then the full entry.
+                Dim tm = Khi_mo(Of frmDanhsachLopThemSinhVien)(
+                    Sub(d)
+                        d.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = mLopA
+                        d.txtMa_sv.Text = "P4MOI01"
+                        d.cmdSave.PerformClick()
+                        Application.DoEvents()
+                        Assert.True(d.Visible)
+                        d.txtHo_Ten.Text = "Võ Thị Em"
+                        d.dtmNgay_sinh.Checked = True
+                        d.dtmNgay_sinh.Value = New Date(2007, 5, 6)
+                        d.cmbID_gioi_tinh.SelectedValue = 1
+                        Dim gt = CType(d.grdViewGiayTo.DataSource, DataView)
+                        For i As Integer = 0 To gt.Count - 1
+                            If gt(i)("Ten_giay_to").ToString = "Học bạ THPT" Then gt(i)("Chon") = True
+                        Next
+                        d.cmdSave.PerformClick()
+                    End Sub)
+                frm.cmdAdd.PerformClick()
+                tm.Dispose()
+                Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Texts(0))
+                Assert.StartsWith("Đã bổ sung thành công sinh viên :Võ Thị Em", m.Last)
+            End Using
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Assert.Equal(before + 1, dv.Count)
+            Dim ID_sv = CInt(UDB.ExecuteScalar("SELECT ID_sv FROM svHoSoSinhVien WHERE Ma_sv = 'P4MOI01'"))
+            Assert.Equal(mLopA.ToString, Lop_cua(ID_sv))
+            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNop N INNER JOIN svLoaiGiayTo G ON G.ID_giay_to = N.ID_giay_to WHERE N.ID_sv = @S AND G.Ma_giay_to = 'P4HB'", "@S", ID_sv)))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Removing_ticked_students_records_the_decision_and_takes_them_off_the_class()
+        Seed()
+        Dim s1 = SinhVien(mLopB, "Đỗ Văn Giang", 0)
+        Dim s2 = SinhVien(mLopB, "Hồ Thị Hoa", 1)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, mLopB)
+            Using m As New Messages()
+                ' Nothing ticked: the screen says so.
+                frm.cmdDel.PerformClick()
+                Assert.Equal("Bạn hãy chọn sinh viên để xóa khỏi lớp !", m.Last)
+                Tick(frm.grdDanhSachSinhVien, Ma(s1))
+                Tick(frm.grdDanhSachSinhVien, Ma(s2))
+                m.Answer = MsgBoxResult.Yes
+                Dim tm = Khi_mo(Of frmDanhSachLopXoaSinhVien)(
+                    Sub(d)
+                        d.txtSo_QD.Text = "P4-QD-01"
+                        d.dtmNgay_qd.Checked = True
+                        d.txtLy_do.Text = "Xóa tên theo đơn"
+                        d.cmdSave.PerformClick()
+                    End Sub)
+                frm.cmdDel.PerformClick()
+                tm.Dispose()
+                Assert.Equal("Bạn đã xóa thành công sinh viên khỏi danh sách lớp !", m.Last)
+            End Using
+            Assert.Equal("", Lop_cua(s1))
+            Assert.Equal("", Lop_cua(s2))
+            Dim ID_qd = CInt(UDB.ExecuteScalar("SELECT ID_qd FROM svQuyetDinhThoiHoc WHERE So_qd = 'P4-QD-01' AND Loai_qd = 6"))
+            Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd = @Q AND ID_lop_cu = @L", "@Q", ID_qd, "@L", mLopB)))
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Assert.DoesNotContain(dv.Cast(Of DataRowView), Function(r) CInt(r("ID_sv")) = s1)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Moving_ticked_students_puts_them_in_the_chosen_class()
+        Seed()
+        Dim s1 = SinhVien(mLopA, "Kiều Văn Khánh", 0)
+        Dim s2 = SinhVien(mLopA, "Lý Thị Lan", 1)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, mLopA)
+            Tick(frm.grdDanhSachSinhVien, Ma(s1))
+            Tick(frm.grdDanhSachSinhVien, Ma(s2))
+            Using m As New Messages()
+                m.Answer = MsgBoxResult.Yes
+                Dim tm = Khi_mo(Of frmDanhSachLopChuyenLop)(
+                    Sub(d)
+                        ' No class chosen first: the dialog asks for one.
+                        d.cmdSave.PerformClick()
+                        d.cmbID_lop.SelectedValue = mLopB
+                        d.cmdSave.PerformClick()
+                    End Sub)
+                frm.cmdRemove.PerformClick()
+                tm.Dispose()
+                Assert.Contains("Bạn hãy chọn lớp chuyển đến !", m.Texts)
+                Assert.Equal("Bạn đã chuyển lớp thành công !", m.Last)
+            End Using
+            Assert.Equal(mLopB.ToString, Lop_cua(s1))
+            Assert.Equal(mLopB.ToString, Lop_cua(s2))
+            Assert.Equal(CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSach WHERE ID_lop = @L AND Active = 1", "@L", mLopB)),
+                         CInt(UDB.ExecuteScalar("SELECT So_sv FROM svLop WHERE ID_lop = @L", "@L", mLopB)))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub The_record_opened_from_the_list_saves_its_changes()
+        Seed()
+        Dim s1 = SinhVien(mLopA, "Mai Văn Minh", 0)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, mLopA)
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Dim row = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = s1)
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(row).Cells("Ma_sv")
+            frm.cmdView.PerformClick()
+            ' The list opens the record in the program's default main window (frmMain).
+            ' The list opens the record in the program's default main window (frmMain), which the
+            ' tests never show; the record is shown in the test's main window instead.
+            Dim hs = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmHoSoSinhVien)().Last
+            hs.MdiParent = MainWindow.Main()
+            hs.Show()
+            Application.DoEvents()
+            Try
+                Assert.Equal("Mai Văn Minh", hs.txtHo_ten.Text)
+                Assert.Equal("P4-KT1", hs.lblTen_lop.Text)
+                Using m As New Messages()
+                    hs.txtHo_ten.Text = ""
+                    hs.cmdSave.PerformClick()
+                    Assert.Equal("Bạn phải nhập họ tên sinh viên !", m.Last)
+                    hs.txtHo_ten.Text = "Mai Văn Mạnh"
+                    hs.txtDienthoai_canhan.Text = "0912345678"
+                    hs.cmdSave.PerformClick()
+                    Assert.Equal("Đã cập nhật hồ sơ sinh viên thành công !", m.Last)
+                End Using
+            Finally
+                hs.Close()
+            End Try
+            Dim dr = UDB.SelectTable("SELECT Ho_ten, Dienthoai_canhan FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s1).Rows(0)
+            Assert.Equal("Mai Văn Mạnh", dr("Ho_ten"))
+            Assert.Equal("0912345678", dr("Dienthoai_canhan"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub Off_budget_students_move_between_the_two_lists()
+        Seed()
+        Dim s1 = SinhVien(mLopB, "Ngô Văn Nam", 0)
+        Dim s2 = SinhVien(mLopB, "Ôn Thị Oanh", 1)
+        Dim frm = CType(MainWindow.OpenScreen(222), frmDanhSachSinhVienNgoaiNganSach)
+        Try
+            Using m As New Messages()
+                frm.HeKhoaKhoaLop1.cmbID_he.SelectedValue = mID_he
+                frm.HeKhoaKhoaLop1.cmbKhoa_hoc.SelectedValue = 2026
+                frm.HeKhoaKhoaLop1.cmbID_chuyen_nganh.SelectedValue = mID_cn
+                frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = mLopB
+                frm.cmdSeach.PerformClick()
+                Tick(frm.grdViewDanhSach, Ma(s1))
+                Tick(frm.grdViewDanhSach, Ma(s2))
+                frm.btnAdd.PerformClick()
+                Assert.Empty(m.Texts)
+            End Using
+            Dim chon = CType(frm.grdViewSinhVienDaChon.DataSource, DataView)
+            Assert.Equal(2, chon.Count)
+            Assert.True(CBool(UDB.ExecuteScalar("SELECT Ngoai_ngan_sach FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s2)))
+            ' Taking one back off the list.
+            Tick(frm.grdViewSinhVienDaChon, Ma(s2))
+            frm.btnDel.PerformClick()
+            Assert.False(CBool(UDB.ExecuteScalar("SELECT Ngoai_ngan_sach FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s2)))
+            Assert.Equal(1, CType(frm.grdViewSinhVienDaChon.DataSource, DataView).Count)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    Private Shared Function Giay_to(ByVal Ma_giay_to As String, ByVal Ten_giay_to As String) As Integer
+        Dim v = UDB.ExecuteScalar("SELECT ID_giay_to FROM svLoaiGiayTo WHERE Ma_giay_to = @M", "@M", Ma_giay_to)
+        If v IsNot Nothing Then Return CInt(v)
+        Return UDB.InsertIdentity("INSERT INTO svLoaiGiayTo (Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES (@M, @T, @H, 2, 1, 2)",
+                                  "@M", Ma_giay_to, "@T", Ten_giay_to, "@H", mID_he)
+    End Function
+
+    <Fact>
+    Public Sub Documents_handed_in_are_saved_for_the_ticked_students()
+        Seed()
+        Dim ID_gks = Giay_to("P4GKS", "Giấy khai sinh")
+        Dim ID_lop = Lop("P4-GT1")
+        Dim s1 = SinhVien(ID_lop, "Phan Văn Phúc", 0)
+        Dim s2 = SinhVien(ID_lop, "Quách Thị Quyên", 1)
+        Dim frm = CType(MainWindow.OpenScreen(223), frmGiayToNhan)
+        Try
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, ID_lop)
+                Assert.Equal("2", frm.lblSo_sv.Text)
+                ' Nobody ticked: the screen says so.
+                frm.btnAdd1.PerformClick()
+                Assert.Equal("Bạn chưa chọn sinh viên nào !", m.Last)
+                ' Moving in the student grid reloads the document lists, so the document comes last.
+                Tick(frm.grdDanhSachSinhVien, Ma(s1))
+                Tick(frm.grdDanhSachSinhVien, Ma(s2))
+                O(frm.grdGiayToConThieu, "ID_giay_to", ID_gks, "Chon", True)
+                frm.btnAdd1.PerformClick()
+                Assert.Equal("Bạn đã nộp thành công !", m.Last)
+            End Using
+            Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_giay_to = @G AND ID_sv IN (@A, @B)", "@G", ID_gks, "@A", s1, "@B", s2)))
+            ' The current student's handed-in list shows it, and it is no longer missing.
+            Dim nop = CType(frm.grdGiayToNop.DataSource, DataView)
+            Assert.Contains(nop.Cast(Of DataRowView), Function(r) CInt(r("ID_giay_to")) = ID_gks)
+            Assert.DoesNotContain(CType(frm.grdGiayToConThieu.DataSource, DataView).Cast(Of DataRowView), Function(r) CInt(r("ID_giay_to")) = ID_gks)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Documents_given_back_are_saved_with_their_date()
+        Seed()
+        Dim ID_gks = Giay_to("P4GKS", "Giấy khai sinh")
+        Dim ID_lop = Lop("P4-GT2")
+        Dim s1 = SinhVien(ID_lop, "Rơ Mah Ruy", 0)
+        UDB.ExecuteSQL("INSERT INTO svHoSoNop (ID_sv, ID_giay_to, Ghi_chu_nop) VALUES (@S, @G, 'Bản chính')", "@S", s1, "@G", ID_gks)
+        Dim frm = CType(MainWindow.OpenScreen(224), frmGiayToTra)
+        Try
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, ID_lop)
+                Dim dv = CType(frm.grdHoSoNop.DataSource, DataView)
+                Assert.Equal(1, dv.Count)
+                O(frm.grdHoSoNop, "ID_giay_to", ID_gks, "Da_tra", True)
+                O(frm.grdHoSoNop, "ID_giay_to", ID_gks, "Ghi_chu_tra", "Trả khi thôi học")
+                frm.cmdSave.PerformClick()
+                Assert.Equal("Bạn đã lưu trả thành công !", m.Last)
+            End Using
+            Dim dr = UDB.SelectTable("SELECT Da_tra, Ngay_tra, Ghi_chu_tra, Ghi_chu_nop FROM svHoSoNop WHERE ID_sv = @S", "@S", s1).Rows(0)
+            Assert.True(CBool(dr("Da_tra")))
+            Assert.Equal(frm.dtpNgay_tra.Value.Date, CDate(dr("Ngay_tra")).Date)
+            Assert.Equal("Trả khi thôi học", dr("Ghi_chu_tra"))
+            Assert.Equal("Bản chính", dr("Ghi_chu_nop"))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Class_officers_are_added_and_deleted()
+        Seed()
+        Dim ID_cd = UDB.InsertIdentity("INSERT INTO svChucDanh (Ma_chuc_danh, Chuc_danh) VALUES ('P4LT', 'Lớp trưởng')")
+        Dim ID_lop = Lop("P4-CB1")
+        Dim s1 = SinhVien(ID_lop, "Sầm Văn Sơn", 0)
+        Dim s2 = SinhVien(ID_lop, "Tạ Thị Tâm", 1)
+        Dim frm = CType(MainWindow.OpenScreen(225), frmCanBoLopList)
+        Try
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, ID_lop)
+                Assert.Equal("2", frm.txtTong_so.Text)
+                Tick(frm.grdDanhSachSinhVien, Ma(s1))
+                Tick(frm.grdDanhSachSinhVien, Ma(s2))
+                Dim tm = Khi_mo(Of frmCanBoLop)(
+                    Sub(d)
+                        ' No title chosen: the dialog marks it.
+                        d.cmbChucDanh.SelectedIndex = -1
+                        d.cmdSave.PerformClick()
+                        d.cmbChucDanh.SelectedValue = ID_cd
+                        d.cmbTu_nam.SelectedValue = 2026
+                        d.cmbDen_nam.SelectedValue = 2027
+                        d.cmdSave.PerformClick()
+                        d.Close()
+                    End Sub)
+                frm.cmdAdd.PerformClick()
+                tm.Dispose()
+                Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Texts(0))
+                Assert.Equal("Bạn đã cập nhật chức danh thành công !", m.Last)
+            End Using
+            Dim cb = CType(frm.grdViewLop.DataSource, DataView)
+            Assert.Equal(2, cb.Count)
+            Assert.Equal("Lớp trưởng", cb(0)("Chuc_danh"))
+            Assert.Equal(2026, CInt(cb(0)("Nam_bat_dau")))
+            ' Deleting the first one.
+            Using m As New Messages()
+                m.Answer = MsgBoxResult.Yes
+                O(frm.grdViewLop, "ID_sv", cb(0)("ID_sv"), "Chon", True)
+                frm.cmdDelete.PerformClick()
+                Assert.Equal("Bạn đã xóa chức danh của các sinh viên đã chọn !", m.Last)
+            End Using
+            Assert.Equal(1, CType(frm.grdViewLop.DataSource, DataView).Count)
+            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svCanBoLop WHERE ID_sv IN (@A, @B)", "@A", s1, "@B", s2)))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub With_custom_fields_the_class_list_shows_the_fields_chosen_for_it()
+        Seed()
+        SinhVien(mLopA, "Uông Văn Út", 0)
+        UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = '1' WHERE ID_tham_so = 'Hien_thi_truong_thong_tin_tuy_bien'")
+        Dim frm As frmDanhSachLop = Nothing
+        Try
+            frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, mLopA)
+                Assert.Empty(m.Texts)
+            End Using
+            Dim cols = frm.grdDanhSachSinhVien.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.DataPropertyName).ToList
+            Assert.Equal({"Chon", "Ma_sv", "Ho_ten", "Ngay_sinh", "Gioi_tinh", "Ten_lop", "Noi_sinh", "Dienthoai_canhan"}, cols)
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Assert.Contains(dv.Cast(Of DataRowView), Function(r) r("Ho_ten").ToString = "Uông Văn Út")
+            ' The side panel lists the groups' fields with the shown ones ticked.
+            Dim nodes = Tat_ca(frm.TruongHienThi.trvFields.Nodes).ToList
+            Assert.True(nodes.First(Function(n) n.Text = "Mã sinh viên").Checked)
+            Assert.False(nodes.First(Function(n) n.Text = "Email").Checked)
+        Finally
+            UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = '0' WHERE ID_tham_so = 'Hien_thi_truong_thong_tin_tuy_bien'")
+            If frm IsNot Nothing Then frm.Close()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub Importing_an_Excel_list_adds_new_students_and_updates_known_ones()
+        Seed()
+        Dim ID_lop = Lop("P4-EX1")
+        Dim s1 = SinhVien(ID_lop, "Vũ Văn Vinh", 0)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "p4_import_" & Guid.NewGuid.ToString("N") & ".xlsx")
+        Using p As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            Dim ws = p.Workbook.Worksheets.Add("DanhSach")
+            Dim rows = {New String() {"Ma_sv", "Ho_ten", "Ngay_sinh", "Gioi_tinh", "Noi_sinh", "Dienthoai_canhan", "Email", "Ghi_chu_hoso"},
+                        New String() {Ma(s1), "Vũ Văn Vĩnh", "2007-04-05", "Nam", "", "0988000111", "vinh@example.com", ""},
+                        New String() {"P4EX02", "Xa Thị Xuân", "2007-06-07", "Nữ", "", "", "", "Chuyển đến"}}
+            For r As Integer = 0 To rows.Length - 1
+                For c As Integer = 0 To rows(r).Length - 1
+                    ws.Cells(r + 1, c + 1).Value = rows(r)(c)
+                Next
+            Next
+            p.Save()
+        End Using
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            Using m As New Messages()
+                ' The file dialog is skipped: the file name is set as the dialog would set it.
+                Dim tm = Khi_mo(Of frmDanhSachLopImportExcel)(
+                    Sub(d)
+                        GetType(frmDanhSachLopImportExcel).GetField("xlsFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(d, file)
+                        FillCombo(d.cmbChonFile, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(file).DefaultView, "SheetName", "SheetName1")
+                        d.cmbChonFile.SelectedIndex = 0
+                        d.cmdSave.PerformClick()
+                    End Sub)
+                frm.cmdImportExcel.PerformClick()
+                tm.Dispose()
+                Assert.Equal("Đã thêm mới 1 sinh viên và cập nhật 1 sinh viên thành công !", m.Last)
+            End Using
+            Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Dim names = dv.Cast(Of DataRowView).Select(Function(r) r("Ho_ten").ToString).ToList
+            Assert.Contains("Vũ Văn Vĩnh", names)
+            Assert.Contains("Xa Thị Xuân", names)
+            Assert.Equal("0988000111", UDB.ExecuteScalar("SELECT Dienthoai_canhan FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s1).ToString)
+        Finally
+            frm.Close()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub Messages_and_student_cards_take_the_class_list()
+        Seed()
+        Dim ID_lop = Lop("P4-TN1")
+        Dim s1 = SinhVien(ID_lop, "Yên Văn Yên", 0)
+        SinhVien(ID_lop, "Âu Thị Ánh", 1)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            ' The message window opens on the class's students.
+            Using m As New Messages("frmSendSMS")
+                frm.cmdSMS.PerformClick()
+                Assert.Equal({"frmSendSMS"}, m.Closed)
+                Assert.Empty(m.Texts)
+            End Using
+            ' Student cards: only the ticked students go to the card screen.
+            Tick(frm.grdDanhSachSinhVien, Ma(s1))
+            frm.cmdPrintThe.PerformClick()
+            Dim the = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmInTheSinhVien)().Last
+            Try
+                the.MdiParent = MainWindow.Main()
+                the.Show()
+                Application.DoEvents()
+                Dim dv = CType(the.grdDanhSachSinhVien.DataSource, DataView)
+                Assert.Equal(1, dv.Count)
+                Assert.Equal("Yên Văn Yên", dv(0)("Ho_ten"))
+            Finally
+                the.Close()
+            End Try
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+End Class
