@@ -322,7 +322,9 @@ Public Class SearchStatsTests
             Dim dt = CType(frm.cmbField1.DataSource, DataTable)
             Dim r = dt.Select("FieldID='Ho_ten'")(0)
             frm.cmbField1.SelectedValue = r("ID")
-            frm.cmbOperator1.SelectedValue = "LIKE"
+            ' The field box shows the field's name; a text field starts with "contains".
+            Assert.Equal(r("FieldName").ToString, frm.cmbField1.Text)
+            Assert.Equal("LIKE", CStr(frm.cmbOperator1.SelectedValue))
             frm.cmbValue1.Text = "Văn"
             frm.cmdSearch.PerformClick()
             Assert.Empty(m.Texts)

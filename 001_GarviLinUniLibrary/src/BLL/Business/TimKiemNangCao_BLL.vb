@@ -25,7 +25,9 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function getFieldSeach_Group(ByVal FieldGroup As Integer) As DataTable
-            Return UDB.SelectTable(SELECT_TRUONG & " WHERE FieldGroup = @FieldGroup ORDER BY STT, ID", "@FieldGroup", FieldGroup)
+            ' Tên trường là cột thứ hai: ô chọn trường hiển thị cột này (FillCombo).
+            Return UDB.SelectTable("SELECT ID, FieldName, FieldNameEn, FieldID, FieldType, FieldGroup, TableName, DTable, DFieldID, DFieldName, STT FROM svTimKiemTruong" &
+                                   " WHERE FieldGroup = @FieldGroup ORDER BY STT, ID", "@FieldGroup", FieldGroup)
         End Function
 
         Public Function getFieldSearchID(ByVal FieldID As String, ByVal TableName As String, ByVal FieldGroup As Integer) As Integer
@@ -36,26 +38,27 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function getOperator(ByVal Kieu_truong As Integer) As DataTable
-            ' Các phép so sánh theo kiểu trường (1 chữ, 2 ngày, 3 số, 4 danh mục, 5 đúng/sai).
+            ' Các phép so sánh theo kiểu trường (1 chữ, 2 ngày, 3 số, 4 danh mục, 5 đúng/sai). Màn hình chọn sẵn phép
+            ' thứ hai: "Có chứa" cho chữ, "Bằng" cho các kiểu khác.
             Dim dt As New DataTable
             dt.Columns.Add("Toan_tu", GetType(String))
             dt.Columns.Add("Ten_toan_tu", GetType(String))
             Select Case Kieu_truong
                 Case 1
+                    dt.Rows.Add("=", "Bằng")
                     dt.Rows.Add("LIKE", "Có chứa")
                     dt.Rows.Add("NOT LIKE", "Không chứa")
-                    dt.Rows.Add("=", "Bằng")
                     dt.Rows.Add("<>", "Khác")
                 Case 2, 3
-                    dt.Rows.Add("=", "Bằng")
                     dt.Rows.Add("<>", "Khác")
+                    dt.Rows.Add("=", "Bằng")
                     dt.Rows.Add(">", "Lớn hơn")
                     dt.Rows.Add(">=", "Lớn hơn hoặc bằng")
                     dt.Rows.Add("<", "Nhỏ hơn")
                     dt.Rows.Add("<=", "Nhỏ hơn hoặc bằng")
                 Case Else
-                    dt.Rows.Add("=", "Bằng")
                     dt.Rows.Add("<>", "Khác")
+                    dt.Rows.Add("=", "Bằng")
             End Select
             Return dt
         End Function
