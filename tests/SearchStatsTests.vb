@@ -78,7 +78,7 @@ Public Class SearchStatsTests
     <Fact>
     Public Sub Discipline_statistic_counts_students_of_each_class_by_behaviour_in_grid_and_chart()
         Dim d = TaoDuLieu()
-        Using m As New Messages()
+        Using m As New Messages("frmReportView")
             Dim frm = MoTheoHe(Of frmThongKeKyLuatTheoNhom)(253, d.ID_he)
             frm.cmbLoaiThongKe.SelectedIndex = 0
             frm.cmbNhomTheo.SelectedIndex = 0
@@ -94,6 +94,9 @@ Public Class SearchStatsTests
             Assert.Equal(0, CInt(l1("Tong_so_sv_XL" & ViTri(dm, "ID_hanh_vi", d.ID_hv2))))
             Assert.Equal(1, CInt(l2("Tong_so_sv")))
             Assert.Equal(dm.Rows.Count, frm.C1Chart1.ChartGroups(0).ChartData.SeriesList.Count)
+            frm.cmdPrintMau1.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+            Assert.Empty(m.Texts)
             frm.Close()
         End Using
     End Sub
@@ -175,7 +178,7 @@ Public Class SearchStatsTests
         UDB.ExecuteSQL(sql, "@s", d.ID_an, "@l", idLoai, "@d", -5)
         UDB.ExecuteSQL(sql, "@s", d.ID_binh, "@l", idLoai, "@d", 64)
         UDB.ExecuteSQL("INSERT INTO svDiemThuongRenLuyen(ID_sv, Hoc_ky, Nam_hoc, Diem) VALUES (@s, 1, '2025-2026', 2), (@s2, 1, '2025-2026', 2)", "@s", d.ID_an, "@s2", d.ID_binh)
-        Using m As New Messages()
+        Using m As New Messages("frmReportView")
             Dim frm = MoTheoHe(Of frmThongKeXepLoaiRenLuyen)(256, d.ID_he)
             frm.cmbKyThongKe.SelectedIndex = 0
             frm.cmbNhomTheo.SelectedIndex = 0
@@ -195,6 +198,9 @@ Public Class SearchStatsTests
             Assert.Equal(1, CInt(l1(cot("Tốt P8"))))
             Assert.Equal(1, CInt(l1(cot("Khá P8"))))
             Assert.Equal(xl.Count, frm.C1Chart1.ChartGroups(0).ChartData.SeriesList.Count)
+            frm.cmdPrintMau1.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+            Assert.Empty(m.Texts)
             frm.Close()
         End Using
     End Sub
@@ -266,6 +272,68 @@ Public Class SearchStatsTests
             Dim nam = frm.Controls.Find("cmbNam", True)
             If nam.Length > 0 Then nam(0).Text = Date.Today.Year.ToString
             CType(frm.Controls.Find("ToolStrip1", True)(0), ToolStrip).Items("cmdThongKe").PerformClick()
+            Assert.Empty(m.Texts)
+            frm.Close()
+        End Using
+    End Sub
+    <Fact>
+    Public Sub Simple_search_finds_students_by_name_in_the_chosen_system_and_opens_a_record()
+        Dim d = TaoDuLieu()
+        Using m As New Messages("frmSendSMS", "frmReportView")
+            Dim frm = MoTheoHe(Of frmTimKiemDonGian)(251, d.ID_he)
+            frm.txtHo_ten.Text = "Thị"
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim dv = CType(frm.grdViewKetQua.DataSource, DataView)
+            Assert.Equal(2, dv.Count)
+            Assert.Equal("2", frm.lblSo_sv.Text)
+            Assert.Equal(New Integer() {d.ID_binh, d.ID_chi}.OrderBy(Function(x) x), dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).OrderBy(Function(x) x))
+            ' A code matches exactly.
+            frm.txtHo_ten.Text = ""
+            frm.txtMa_sinh_vien.Text = d.Ma & "Nguyễn Văn An"
+            frm.cmdSearch.PerformClick()
+            dv = CType(frm.grdViewKetQua.DataSource, DataView)
+            Assert.Equal(1, dv.Count)
+            frm.grdViewKetQua.CurrentCell = frm.grdViewKetQua.Rows(0).Cells(0)
+            frm.cmdView.PerformClick()
+            Assert.Empty(m.Texts)
+            ' The screen opens the record in the program's main form (My.Forms.frmMain).
+            Dim hs = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmHoSoSinhVien)().ToList()
+            Assert.Single(hs)
+            Assert.Equal(d.ID_an, CInt(hs(0).marrID_sv(0)))
+            frm.cmdSMS.PerformClick()
+            Assert.Contains("frmSendSMS", m.Closed)
+            frm.cmdPrint_giay_xn_sv.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
+            Assert.Empty(m.Texts)
+            hs(0).Close()
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Advanced_search_needs_a_condition_then_finds_by_the_chosen_field()
+        Dim d = TaoDuLieu()
+        Using m As New Messages("frmReportView")
+            Dim frm = MoTheoHe(Of frmTimKiemNangCao)(252, d.ID_he)
+            frm.cmdSearch.PerformClick()
+            Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
+            m.Texts.Clear()
+            Dim dt = CType(frm.cmbField1.DataSource, DataTable)
+            Dim r = dt.Select("FieldID='Ho_ten'")(0)
+            frm.cmbField1.SelectedValue = r("ID")
+            ' The field box shows the field's name; a text field starts with "contains".
+            Assert.Equal(r("FieldName").ToString, frm.cmbField1.Text)
+            Assert.Equal("LIKE", CStr(frm.cmbOperator1.SelectedValue))
+            frm.cmbValue1.Text = "Văn"
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim dv = CType(frm.grdViewKetQua.DataSource, DataView)
+            ' Dũng has left his class; An is the one studying.
+            Assert.Equal(1, dv.Count)
+            Assert.Equal(d.ID_an, CInt(dv(0)("ID_sv")))
+            frm.cmdPrintDSMau1.PerformClick()
+            Assert.Contains("frmReportView", m.Closed)
             Assert.Empty(m.Texts)
             frm.Close()
         End Using
