@@ -158,8 +158,8 @@ Namespace Global.GarviLin.BLL.Business
         ' Nguồn tìm kiếm: hồ sơ sinh viên kèm lớp (v_svHoSoSinhVien) và tên các danh mục; các trường
         ' (svTimKiemTruong.FieldID) là cột của nguồn này.
         Private Const NGUON As String = "(SELECT V.*, DT.Dan_toc, QT.Quoc_tich, TNS.Ten_tinh AS Tinh_ns, TTT.Ten_tinh AS Tinh_tt, HTT.Ten_huyen AS Huyen_tt," &
-            " D.Ten_dt, KV.Ten_kv, HS.SoQD_tuyen_sinh, CONCAT(IFNULL(V.Ten, ''), ' ', IFNULL(V.Ho, '')) AS Hoten_order" &
-            " FROM v_svHoSoSinhVien V LEFT JOIN svHoSoSinhVien HS ON HS.ID_sv = V.ID_sv" &
+            " D.Ten_dt, KV.Ten_kv, CONCAT(IFNULL(V.Ten, ''), ' ', IFNULL(V.Ho, '')) AS Hoten_order" &
+            " FROM v_svHoSoSinhVien V" &
             " LEFT JOIN svDanToc DT ON DT.ID_dan_toc = V.ID_dan_toc LEFT JOIN svQuocTich QT ON QT.ID_quoc_tich = V.ID_quoc_tich" &
             " LEFT JOIN svTinh TNS ON TNS.ID_tinh = V.ID_tinh_ns LEFT JOIN svTinh TTT ON TTT.ID_tinh = V.ID_tinh_tt" &
             " LEFT JOIN svHuyen HTT ON HTT.ID_huyen = V.ID_huyen_tt LEFT JOIN svDoiTuong D ON D.ID_dt = V.ID_dt" &
