@@ -47,6 +47,13 @@ Namespace Global.GarviLin.BLL.Business
                 Next
                 c.SetOrdinal(0)
             End If
+            ' Hoten_Order: tên rồi họ đệm, để xếp theo tên (màn hình lập mã sắp theo cột này).
+            If dt.Columns.Contains("Ten") AndAlso Not dt.Columns.Contains("Hoten_Order") Then
+                dt.Columns.Add("Hoten_Order", GetType(String))
+                For Each dr As DataRow In dt.Rows
+                    dr("Hoten_Order") = (dr("Ten").ToString & " " & dr("Ho").ToString).Trim
+                Next
+            End If
             Return dt
         End Function
 
@@ -66,8 +73,9 @@ Namespace Global.GarviLin.BLL.Business
             Throw New NotImplementedException()
         End Function
 
+        ''' <summary>Sinh viên đang ở các lớp (màn hình phân lớp), cột Chon kiểu số 0/1.</summary>
         Public Function Danh_sach_sinh_vien_Phan_lop() As DataTable
-            Throw New NotImplementedException()
+            Return PhanLop_BLL.ThemCotChon(UDB.SelectTable(SELECT_SV & DieuKienLop(mdsID_lop) & ORDER_SV))
         End Function
 
         Public Function Danh_sach_sinh_vien_bang_diem(ByVal dsID_lop As String, ByVal Hoc_ky As Integer) As DataTable

@@ -14,15 +14,18 @@ Namespace Global.GarviLin.BLL.Business
         End Sub
 
         Public Function CheckExist_svHoSoNop(ByVal ID_sv As Integer, ByVal ID_giay_to As Integer) As Boolean
-            Throw New NotImplementedException()
+            Return CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_sv = @ID_sv AND ID_giay_to = @ID_giay_to",
+                                          "@ID_sv", ID_sv, "@ID_giay_to", ID_giay_to)) > 0
         End Function
 
         Public Function Insert_HoSoNop(ByVal obj As Global.GarviLin.Entity.Entity.HoSoNop) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("INSERT INTO svHoSoNop (ID_sv, ID_giay_to, Ngay_nop, Ghi_chu_nop) VALUES (@ID_sv, @ID_giay_to, @Ngay_nop, @Ghi_chu_nop)",
+                                  "@ID_sv", obj.ID_sv, "@ID_giay_to", obj.ID_giay_to, "@Ngay_nop", Date.Now, "@Ghi_chu_nop", obj.Ghi_chu_nop)
         End Function
 
         Public Function Update_HoSoNop(ByVal obj As Global.GarviLin.Entity.Entity.HoSoNop) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("UPDATE svHoSoNop SET Ghi_chu_nop = @Ghi_chu_nop WHERE ID_sv = @ID_sv AND ID_giay_to = @ID_giay_to",
+                                  "@Ghi_chu_nop", obj.Ghi_chu_nop, "@ID_sv", obj.ID_sv, "@ID_giay_to", obj.ID_giay_to)
         End Function
 
         Public Function Update_HoSoTraGiayTo(ByVal obj As Global.GarviLin.Entity.Entity.HoSoNop) As Integer
@@ -30,7 +33,9 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Delete_HoSoNop(ByVal ID_sv As Integer, Optional ByVal ID_giay_to As Integer = 0) As Integer
-            Throw New NotImplementedException()
+            ' ID_giay_to 0: mọi giấy tờ của sinh viên.
+            Return UDB.ExecuteSQL("DELETE FROM svHoSoNop WHERE ID_sv = @ID_sv AND (@ID_giay_to = 0 OR ID_giay_to = @ID_giay_to)",
+                                  "@ID_sv", ID_sv, "@ID_giay_to", ID_giay_to)
         End Function
 
         Public Function Load_HoSoNop(ByVal ID_sv As Integer) As DataTable

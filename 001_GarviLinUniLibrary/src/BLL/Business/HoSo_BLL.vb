@@ -121,15 +121,22 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Update_HoSo_QuanSu(ByVal obj As Global.GarviLin.Entity.Entity.HoSo, ByVal ID_sv As Integer) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ngay_nhap_ngu = @Ngay_nhap_ngu, Ngay_xuat_ngu = @Ngay_xuat_ngu, Quan_ham = @Quan_ham WHERE ID_sv = @ID_sv",
+                                  "@Ngay_nhap_ngu", Ngay(obj.Ngay_nhap_ngu), "@Ngay_xuat_ngu", Ngay(obj.Ngay_xuat_ngu), "@Quan_ham", obj.Quan_ham, "@ID_sv", ID_sv)
         End Function
 
         Public Function Update_HoSo_LaiXe(ByVal obj As Global.GarviLin.Entity.Entity.HoSo, ByVal ID_sv As Integer) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Hang_GPLX = @Hang_GPLX, So_GPLX = @So_GPLX WHERE ID_sv = @ID_sv",
+                                  "@Hang_GPLX", obj.Hang_GPLX, "@So_GPLX", obj.So_GPLX, "@ID_sv", ID_sv)
         End Function
 
         Public Function Update_HoSo_TuyenSinhBoSung(ByVal obj As Global.GarviLin.Entity.Entity.HoSo, ByVal ID_sv As Integer) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Noi_sinh = @Noi_sinh, Co_quan_cong_tac = @Co_quan_cong_tac, Khoi_thi = @Khoi_thi," &
+                                  " Nam_tot_nghiep = @Nam_tot_nghiep, Xep_loai_tot_nghiep = @Xep_loai_tot_nghiep, Chuyen_nganh_dang_ky = @Chuyen_nganh_dang_ky," &
+                                  " Tu_van_tuyen_sinh = @Tu_van_tuyen_sinh WHERE ID_sv = @ID_sv",
+                                  "@Noi_sinh", obj.Noi_sinh, "@Co_quan_cong_tac", obj.Co_quan_cong_tac, "@Khoi_thi", obj.Khoi_thi, "@Nam_tot_nghiep", obj.Nam_tot_nghiep,
+                                  "@Xep_loai_tot_nghiep", obj.Xep_loai_tot_nghiep, "@Chuyen_nganh_dang_ky", obj.Chuyen_nganh_dang_ky,
+                                  "@Tu_van_tuyen_sinh", obj.Tu_van_tuyen_sinh, "@ID_sv", ID_sv)
         End Function
 
         Public Function Insert_HoSo_TuyenSinh(ByVal obj As Global.GarviLin.Entity.Entity.HoSo) As Integer
@@ -149,11 +156,11 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Delete_HoSoTemp(ByVal ID_sv As Integer) As Integer
-            Throw New NotImplementedException()
+            Return UDB.ExecuteSQL("DELETE FROM svHoSoSinhVienTemp WHERE ID_sv = @ID_sv", "@ID_sv", ID_sv)
         End Function
 
         Public Function Converting(ByVal dr As DataRow) As Global.GarviLin.Entity.Entity.HoSo
-            Throw New NotImplementedException()
+            Return ChuyenDuLieu_BLL.Doc_ho_so(dr)
         End Function
 
         Public Function CapNhatThiSinhTrungTuyen(ByVal Ma_sv As String) As Integer

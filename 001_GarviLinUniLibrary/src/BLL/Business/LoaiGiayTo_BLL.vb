@@ -27,7 +27,24 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function LoadGiayTo(ByVal ID_sv As Integer, ByVal ID_gioi_tinh As Object, ByVal ID_he As Integer) As DataTable
-            Throw New NotImplementedException()
+            ' Giấy tờ của hệ (và của khóa học khi lớp được tạo với khóa học, theo svLoaiGiayToKhoaHoc), với Chon (đã nộp),
+            ' Ghi_chu_nop, Bat_buoc "Y"/"" của sinh viên ID_sv. Nhóm 0 là giấy tờ chỉ nam sinh phải nộp: nữ sinh không phải nộp.
+            Dim He As Integer = If(ID_he > 0, ID_he, mID_he)
+            Dim Nu As Boolean = ID_gioi_tinh IsNot Nothing AndAlso Not IsDBNull(ID_gioi_tinh) AndAlso IsNumeric(ID_gioi_tinh) AndAlso CInt(ID_gioi_tinh) = 1
+            Dim dt As DataTable = UDB.SelectTable("SELECT G.ID_giay_to, G.Ma_giay_to, G.Ten_giay_to, IFNULL(G.STT, 0) AS STT, IFNULL(G.Nhom, 0) AS Nhom," &
+                                                  " IF(G.Bat_buoc AND NOT (@Nu = 1 AND IFNULL(G.Nhom, 0) = 0), 'Y', '') AS Bat_buoc," &
+                                                  " IFNULL(N.Ghi_chu_nop, '') AS Ghi_chu_nop, N.ID_sv AS ID_sv_nop" &
+                                                  " FROM svLoaiGiayTo G LEFT JOIN svHoSoNop N ON N.ID_giay_to = G.ID_giay_to AND N.ID_sv = @ID_sv" &
+                                                  " WHERE G.ID_he = @ID_he AND (@Khoa_hoc = 0 OR G.ID_giay_to IN (SELECT K.ID_giay_to FROM svLoaiGiayToKhoaHoc K WHERE K.Khoa_hoc = @Khoa_hoc))" &
+                                                  " ORDER BY G.STT, G.ID_giay_to",
+                                                  "@ID_sv", ID_sv, "@ID_he", He, "@Khoa_hoc", mKhoa_hoc, "@Nu", If(Nu, 1, 0))
+            Dim c As DataColumn = dt.Columns.Add("Chon", GetType(Boolean))
+            c.SetOrdinal(0)
+            For Each dr As DataRow In dt.Rows
+                dr("Chon") = Not IsDBNull(dr("ID_sv_nop"))
+            Next
+            dt.AcceptChanges()
+            Return dt
         End Function
 
         Public Function Load_LoaiGiayTo_ConThieu(ByVal ID_sv As Integer) As DataTable

@@ -21,40 +21,113 @@ Namespace Global.GarviLin.BLL.Business
             mDang_ky_hoc = Dang_ky_hoc
         End Sub
 
+        ' Các trường được tìm (FieldID, FieldName) và được sắp xếp; chỉ các tên này vào câu SQL.
+        Private Shared ReadOnly TRUONG_TIM() As String = {"Ho_ten", "SBD", "ID_gioi_tinh", "Ngay_sinh", "He_nhap_hoc", "Nganh_tuyen_sinh", "Chuyen_nganh_dang_ky",
+                                                          "Nganh_nhap_hoc", "Chuyen_nganh_nhap_hoc", "Lop", "Tong_diem", "Nam_nhap_hoc", "Khoa_hoc_nhap_hoc", "Dang_ky_hoc"}
+        Private Shared ReadOnly TEN_TRUONG_TIM() As String = {"Họ và tên", "Số báo danh", "Giới tính", "Ngày sinh", "Hệ nhập học", "Ngành tuyển sinh", "Chuyên ngành đăng ký",
+                                                              "Ngành nhập học", "Chuyên ngành nhập học", "Lớp (hồ sơ)", "Tổng điểm", "Năm nhập học", "Khóa học nhập học", "Đăng ký học"}
+        Private Shared ReadOnly TEN_TRUONG_TIM_EN() As String = {"Full name", "Candidate number", "Gender", "Date of birth", "Training level", "Admission major", "Registered specialization",
+                                                                 "Enrolment major", "Enrolment specialization", "Class (record)", "Total score", "Enrolment year", "Enrolment course", "Registered to study"}
+        Private Shared ReadOnly TRUONG_SAP_XEP() As String = {"Ten", "Ho", "Ho_ten", "Ngay_sinh", "ID_gioi_tinh", "SBD", "Tong_diem", "Nganh_tuyen_sinh", "Chuyen_nganh_dang_ky"}
+        Private Shared ReadOnly TEN_TRUONG_SAP_XEP() As String = {"Tên", "Họ đệm", "Họ và tên", "Ngày sinh", "Giới tính", "Số báo danh", "Tổng điểm", "Ngành tuyển sinh", "Chuyên ngành đăng ký"}
+        Private Shared ReadOnly TEN_TRUONG_SAP_XEP_EN() As String = {"Given name", "Family name", "Full name", "Date of birth", "Gender", "Candidate number", "Total score", "Admission major", "Registered specialization"}
+        Private Shared ReadOnly TOAN_TU() As String = {"=", "<>", ">", ">=", "<", "<=", "like"}
+
+        ' Thí sinh trúng tuyển chưa vào lớp nào, với tên ngành/chuyên ngành nhập học để lọc.
+        Private Const SELECT_CHUA_PHAN_LOP As String = "SELECT * FROM (SELECT V.*, N.Ten_nganh AS Nganh_nhap_hoc, CN.Chuyen_nganh AS Chuyen_nganh_nhap_hoc" &
+            " FROM v_svHoSoSinhVien V LEFT JOIN svNganh N ON N.ID_nganh = V.ID_nganh_nhap_hoc" &
+            " LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh = V.ID_chuyen_nganh_nhap_hoc" &
+            " WHERE V.ID_lop IS NULL AND IFNULL(V.Rut_ho_so, 0) = 0) T WHERE 1 = 1"
+
+        ''' <summary>Thí sinh chưa phân lớp theo điều kiện (trường, toán tử, giá trị), kèm cột Chon.</summary>
         Public Function DanhSachSinhVienLoc() As DataView
-            Throw New NotImplementedException()
+            Dim sql As String = SELECT_CHUA_PHAN_LOP
+            Dim args As New List(Of Object)
+            If mField <> "" AndAlso Array.IndexOf(TRUONG_TIM, mField) >= 0 AndAlso Array.IndexOf(TOAN_TU, mToan_tu.ToLower) >= 0 Then
+                If mToan_tu.ToLower = "like" Then
+                    sql &= " AND T." & mField & " LIKE @Gia_tri"
+                    args.Add("@Gia_tri") : args.Add("%" & If(mGia_tri, "").ToString & "%")
+                Else
+                    sql &= " AND T." & mField & " " & mToan_tu & " @Gia_tri"
+                    args.Add("@Gia_tri") : args.Add(If(mGia_tri Is Nothing, DBNull.Value, mGia_tri))
+                End If
+            End If
+            sql &= " ORDER BY T.Ten, T.Ho, T.Ngay_sinh"
+            Return ThemCotChon(UDB.SelectTable(sql, args.ToArray)).DefaultView
         End Function
 
+        ''' <summary>Danh sách xếp theo các trường đã chọn (FieldID cách nhau bởi dấu phẩy); trường không có thì bỏ qua.</summary>
         Public Function DanhSachSV_SapXep(ByVal dv As DataView, ByVal Chon As String) As DataView
-            Throw New NotImplementedException()
+            Dim cot As New List(Of String)
+            For Each f As String In If(Chon, "").Split(","c)
+                If f.Trim <> "" AndAlso dv.Table.Columns.Contains(f.Trim) Then cot.Add(f.Trim)
+            Next
+            dv.Sort = String.Join(", ", cot)
+            Return dv
         End Function
 
         Public Function TableOperator() As DataView
-            Throw New NotImplementedException()
+            Dim dt As New DataTable
+            dt.Columns.Add("ID", GetType(Integer))
+            dt.Columns.Add("Toan_tu", GetType(String))
+            For i As Integer = 0 To TOAN_TU.Length - 1
+                dt.Rows.Add(i + 1, TOAN_TU(i))
+            Next
+            Return dt.DefaultView
         End Function
 
         Public Function TableNhapHoc() As DataTable
-            Throw New NotImplementedException()
+            Dim dt As New DataTable
+            dt.Columns.Add("ID", GetType(Integer))
+            dt.Columns.Add("Dang_ky_hoc", GetType(String))
+            dt.Rows.Add(1, "Đã đăng ký học")
+            dt.Rows.Add(0, "Chưa đăng ký học")
+            Return dt
         End Function
 
         Public Function TableGioiTinh() As DataTable
-            Throw New NotImplementedException()
+            Return UDB.SelectTable("SELECT ID_gioi_tinh, Gioi_tinh FROM svGioiTinh ORDER BY ID_gioi_tinh")
         End Function
 
         Public Function TableHoSoTimKiem() As DataTable
-            Throw New NotImplementedException()
+            Return BangTruong(TRUONG_TIM, TEN_TRUONG_TIM, False)
         End Function
 
         Public Function TableHoSoTimKiemEn() As DataTable
-            Throw New NotImplementedException()
+            Return BangTruong(TRUONG_TIM, TEN_TRUONG_TIM_EN, False)
         End Function
 
         Public Function TableHoSoSapXep() As DataTable
-            Throw New NotImplementedException()
+            Return BangTruong(TRUONG_SAP_XEP, TEN_TRUONG_SAP_XEP, True)
         End Function
 
         Public Function TableHoSoSapXepEn() As DataTable
-            Throw New NotImplementedException()
+            Return BangTruong(TRUONG_SAP_XEP, TEN_TRUONG_SAP_XEP_EN, True)
+        End Function
+
+        ' Bảng (FieldID, FieldName) cho combo tìm kiếm, thêm cột Chon cho lưới chọn trường sắp xếp.
+        Private Shared Function BangTruong(ByVal ID() As String, ByVal Ten() As String, ByVal Chon As Boolean) As DataTable
+            Dim dt As New DataTable
+            dt.Columns.Add("FieldID", GetType(String))
+            dt.Columns.Add("FieldName", GetType(String))
+            For i As Integer = 0 To ID.Length - 1
+                dt.Rows.Add(ID(i), Ten(i))
+            Next
+            If Chon Then ThemCotChon(dt)
+            Return dt
+        End Function
+
+        ' Cột Chon kiểu số (0/1): màn hình phân lớp so sánh Chon = 1.
+        Friend Shared Function ThemCotChon(ByVal dt As DataTable) As DataTable
+            If Not dt.Columns.Contains("Chon") Then
+                Dim c As DataColumn = dt.Columns.Add("Chon", GetType(Integer))
+                c.DefaultValue = 0
+                For Each dr As DataRow In dt.Rows
+                    dr("Chon") = 0
+                Next
+                c.SetOrdinal(0)
+            End If
+            Return dt
         End Function
 
     End Class

@@ -46,5 +46,21 @@ Namespace Global.GarviLin.Entity.Entity
         Public Property Lop As String = ""
         Public Property Ghi_chu As String = ""
         Public Property Anh As Byte()
+        ' Các trường chuyển dữ liệu nhập trường mang thêm (svHoSoSinhVienTemp, HoSo_BLL.Update_HoSo_TuyenSinhBoSung/_QuanSu/_LaiXe).
+        Public Property Noi_sinh As String = ""
+        Public Property Co_quan_cong_tac As String = ""
+        Public Property Khoi_thi As String = ""
+        Public Property Nam_tot_nghiep As String = ""
+        Public Property Xep_loai_tot_nghiep As String = ""
+        Public Property Chuyen_nganh_dang_ky As String = ""
+        Public Property Tu_van_tuyen_sinh As String = ""
+        Public Property Khoa_nhap_hoc As String = ""
+        Public Property Nganh_nhap_hoc As String = ""
+        Public Property Chuyen_nganh_nhap_hoc As String = ""
+        Public Property Ngay_nhap_ngu As Date
+        Public Property Ngay_xuat_ngu As Date
+        Public Property Quan_ham As String = ""
+        Public Property Hang_GPLX As String = ""
+        Public Property So_GPLX As String = ""
     End Class
 End Namespace
