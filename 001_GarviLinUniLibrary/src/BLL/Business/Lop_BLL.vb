@@ -34,8 +34,15 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>Các lớp đang học (chưa ra trường), xếp theo hệ, khoa, khóa học, chuyên ngành, tên lớp.</summary>
         Public Function Danh_sach_lop_dang_hoc() As DataTable
-            Return UDB.SelectTable(COT_LOP & FROM_LOP & " WHERE IFNULL(L.Ra_truong, 0) = 0" & DieuKienLop() &
-                                   " ORDER BY L.ID_he, L.ID_khoa, L.Khoa_hoc, L.ID_chuyen_nganh, L.Ten_lop")
+            Dim dt As DataTable = UDB.SelectTable(COT_LOP & FROM_LOP & " WHERE IFNULL(L.Ra_truong, 0) = 0" & DieuKienLop() &
+                                                  " ORDER BY L.ID_he, L.ID_khoa, L.Khoa_hoc, L.ID_chuyen_nganh, L.Ten_lop")
+            ' Chon: lớp được đánh dấu trên lưới chọn lớp (màn hình phân lớp).
+            dt.Columns.Add("Chon", GetType(Boolean)).DefaultValue = False
+            For Each dr As DataRow In dt.Rows
+                dr("Chon") = False
+            Next
+            dt.AcceptChanges()
+            Return dt
         End Function
 
         ''' <summary>Mọi lớp được xem, cả lớp đã ra trường.</summary>

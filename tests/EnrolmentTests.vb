@@ -1,0 +1,364 @@
+Imports System.IO
+Imports System.Reflection
+Imports GarviLin.Machine
+Imports OfficeOpenXml
+Imports UniStudent
+Imports Xunit
+
+''' <summary>
+''' Enrolment (group 1, functions 211 to 218): import of students from Excel through the staging list, the
+''' enrolment call with the documents handed in, classes, class assignment, student codes and photos,
+''' on a training system, faculty, major and classes of the test's own put in by SQL.
+''' </summary>
+<Collection("UI")>
+Public Class EnrolmentTests
+
+    Private Class DuLieu
+        Public Ma As String
+        Public ID_he, ID_khoa, ID_nganh, ID_cn, ID_lop1, ID_lop2, Khoa_hoc As Integer
+        Public Ten_he, Ten_lop1, Ten_lop2 As String
+    End Class
+
+    Private Shared mDuLieu As DuLieu
+
+    Private Shared Function TaoDuLieu() As DuLieu
+        If mDuLieu IsNot Nothing Then Return mDuLieu
+        MainWindow.Main()
+        Dim d As New DuLieu
+        d.Ma = "P3" & Date.Now.ToString("HHmmssfff")
+        d.Khoa_hoc = 60 + Date.Now.Second Mod 30
+        d.Ten_he = "Cao đẳng " & d.Ma
+        d.ID_he = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @t)", "@m", d.Ma, "@t", d.Ten_he)
+        d.ID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa(Ma_khoa, Ten_khoa) VALUES (@m, @t)", "@m", d.Ma, "@t", "Khoa CNTT " & d.Ma)
+        d.ID_nganh = UDB.InsertIdentity("INSERT INTO svNganh(Ma_nganh, Ten_nganh, ID_khoa) VALUES (@m, @t, @k)", "@m", d.Ma, "@t", "Tin học " & d.Ma, "@k", d.ID_khoa)
+        d.ID_cn = UDB.InsertIdentity("INSERT INTO svChuyenNganh(Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (@m, @t, @n)", "@m", d.Ma, "@t", "Lập trình " & d.Ma, "@n", d.ID_nganh)
+        d.Ten_lop1 = d.Ma & "A" : d.Ten_lop2 = d.Ma & "B"
+        Dim sqlLop = "INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa, So_sv) VALUES (@t, @h, @k, @kh, @n, @c, '2026-2029', 40)"
+        d.ID_lop1 = UDB.InsertIdentity(sqlLop, "@t", d.Ten_lop1, "@h", d.ID_he, "@k", d.ID_khoa, "@kh", d.Khoa_hoc, "@n", d.ID_nganh, "@c", d.ID_cn)
+        d.ID_lop2 = UDB.InsertIdentity(sqlLop, "@t", d.Ten_lop2, "@h", d.ID_he, "@k", d.ID_khoa, "@kh", d.Khoa_hoc, "@n", d.ID_nganh, "@c", d.ID_cn)
+        mDuLieu = d
+        Return d
+    End Function
+
+    ' A student of the test's training system, not yet in a class (Nam_nhap_hoc: admission year).
+    Private Shared Function ThemSinhVien(ByVal d As DuLieu, ByVal Ho_ten As String, ByVal Gioi_tinh As Integer, Optional ByVal Ma_sv As String = "", Optional ByVal Nam As Integer = 0) As Integer
+        Return UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, SBD, Ho_ten, Ngay_sinh, ID_gioi_tinh, ID_he_nhap_hoc, He_nhap_hoc, ID_nganh_nhap_hoc, Nganh_tuyen_sinh, Nam_nhap_hoc, Tong_diem)" &
+                                  " VALUES (@m, @s, @t, @n, @g, @h, @th, @ng, @tn, @nam, 21.5)",
+                                  "@m", Ma_sv, "@s", d.Ma & Ho_ten.Length & Gioi_tinh, "@t", Ho_ten, "@n", New Date(2007, 5, 9), "@g", Gioi_tinh,
+                                  "@h", d.ID_he, "@th", d.Ten_he, "@ng", d.ID_nganh, "@tn", "Tin học " & d.Ma, "@nam", Nam)
+    End Function
+
+    Private Shared Sub VaoLop(ByVal ID_sv As Integer, ByVal ID_lop As Integer)
+        UDB.ExecuteSQL("INSERT INTO svDanhSach(ID_sv, ID_lop, Active) VALUES (@s, @l, 1)", "@s", ID_sv, "@l", ID_lop)
+    End Sub
+
+    ' Runs act, while a timer drives the modal dialog T once it shows.
+    Private Shared Sub KhiHien(Of T As Form)(ByVal drive As Action(Of T), ByVal act As Action)
+        Dim done As Boolean = False
+        Dim tm As New Timer With {.Interval = 40}
+        AddHandler tm.Tick, Sub()
+                                Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault()
+                                If Not done AndAlso f IsNot Nothing AndAlso f.Visible Then
+                                    done = True
+                                    tm.Stop()
+                                    drive(f)
+                                End If
+                            End Sub
+        tm.Start()
+        Try
+            act()
+        Finally
+            tm.Stop()
+            tm.Dispose()
+        End Try
+        Assert.True(done, GetType(T).Name & " did not show")
+    End Sub
+
+    Private Shared Function Scalar(ByVal sql As String, ParamArray args() As Object) As String
+        Return If(UDB.ExecuteScalar(sql, args), "").ToString
+    End Function
+
+    ' ---------------------------------------------------------------- 211
+
+    Private Shared Function TaoExcel(ByVal rows As Object()()) As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "p3import" & Date.Now.Ticks & ".xlsx")
+        Using p As New ExcelPackage()
+            Dim ws = p.Workbook.Worksheets.Add("DanhSach")
+            For r As Integer = 0 To rows.Length - 1
+                For c As Integer = 0 To rows(r).Length - 1
+                    ws.Cells(r + 1, c + 1).Value = rows(r)(c)
+                Next
+            Next
+            p.SaveAs(New FileInfo(path))
+        End Using
+        Return path
+    End Function
+
+    ' Opens the file in the import screen as its Open button does after the file dialog, then imports.
+    Private Shared Sub NhapFile(ByVal frm As frmChuyenDuLieu, ByVal path As String, ByVal Font As String)
+        GetType(frmChuyenDuLieu).GetField("xlsFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, path)
+        frm.cmbFont.Text = Font
+        Dim sheets = New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(path)
+        FillCombo(frm.cmbChonSheet, sheets.DefaultView, "SheetName", "SheetName1")
+        frm.cmbChonSheet.SelectedIndex = 0
+        frm.cmdImportData.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Import_brings_Excel_rows_through_the_staging_list_into_student_records_and_lists_the_failed_rows()
+        Dim d = TaoDuLieu()
+        Dim path = TaoExcel({New Object() {"Ma_sv", "Ho_ten", "Ngay_sinh", "ID_gioi_tinh", "SBD", "Lop", "Email"},
+                             New Object() {"", "Nguyễn Văn Nhập " & d.Ma, "05/09/2007", "0", d.Ma & "N1", "K60", "an@x.vn"},
+                             New Object() {"", "Trần Thị Học " & d.Ma, "12/01/2007", "1", d.Ma & "N2", "K60", ""},
+                             New Object() {"", "Lê Sai Ngày " & d.Ma, "31/02/2007", "0", d.Ma & "N3", "K60", ""}})
+        Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
+        Using m As New Messages("frmChuyenDuLieuErr")
+            m.Answer = MsgBoxResult.Yes
+            KhiHien(Of frmChuyenDuLieu)(Sub(f) NhapFile(f, path, "Unicode"), Sub() list.cmdImport.PerformClick())
+            Assert.Contains("frmChuyenDuLieuErr", m.Closed)
+            Assert.Contains("Bạn đã nhập khẩu dữ liệu tạm !", m.Texts)
+        End Using
+        Dim dv As DataView = CType(list.grdDanhSachSinhVien.DataSource, DataView)
+        Dim ten = dv.Cast(Of DataRowView).Select(Function(r) r("Ho_ten").ToString).ToList
+        Assert.Contains("Nguyễn Văn Nhập " & d.Ma, ten)
+        Assert.Contains("Trần Thị Học " & d.Ma, ten)
+        Assert.DoesNotContain("Lê Sai Ngày " & d.Ma, ten)
+
+        ' With no training system chosen nothing moves; with it (and the year) the rows become students.
+        Using m As New Messages()
+            list.cmbNam_nhap_hoc.Text = "2026"
+            list.HeKhoaKhoaLop1.cmbID_he.SelectedIndex = -1
+            list.cmdSave.PerformClick()
+            Assert.Equal("Bạn phải chọn trình độ đào tạo !", m.Last)
+            list.HeKhoaKhoaLop1.cmbID_he.SelectedValue = d.ID_he
+            list.cmdSave.PerformClick()
+            Assert.Equal("Bạn đã chuyển dữ liệu thành công !", m.Last)
+        End Using
+        Dim dt = UDB.SelectTable("SELECT * FROM svHoSoSinhVien WHERE Ho_ten LIKE @t ORDER BY SBD", "@t", "%" & d.Ma)
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal(New Date(2007, 9, 5), CDate(dt.Rows(0)("Ngay_sinh")))
+        Assert.Equal(d.ID_he, CInt(dt.Rows(0)("ID_he_nhap_hoc")))
+        Assert.Equal(2026, CInt(dt.Rows(1)("Nam_nhap_hoc")))
+        Assert.Equal(1, CInt(dt.Rows(1)("ID_gioi_tinh")))
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM svHoSoSinhVienTemp WHERE Ho_ten LIKE @t", "@t", "%" & d.Ma))
+        list.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Import_turns_TCVN3_and_VNI_text_into_Unicode()
+        Dim dt As New DataTable
+        dt.Columns.Add("Ho_ten", GetType(String))
+        dt.Columns.Add("So", GetType(Integer))
+        ' "Nguyễn Văn Đức" in TCVN3 (bytes shown as Windows-1252) and "Trường Hà Nội" in VNI Windows.
+        dt.Rows.Add("Nguy" & ChrW(&HD4) & "n V" & ChrW(&HA8) & "n " & ChrW(&HA7) & ChrW(&HF8) & "c", 1)
+        Assert.True(GarviLin.UniLibrary.Convert_font("TCVN3 (ABC)", dt))
+        Assert.Equal("Nguyễn Văn Đức", dt.Rows(0)("Ho_ten"))
+        dt.Rows(0)("Ho_ten") = "Tr" & ChrW(&HF6) & ChrW(&HF4) & ChrW(&HF8) & "ng Ha" & ChrW(&HF8) & " No" & ChrW(&HE4) & "i QUYE" & ChrW(&HC1) & "T"
+        Assert.True(GarviLin.UniLibrary.Convert_font("VNI Windows", dt))
+        Assert.Equal("Trường Hà Nội QUYẾT", dt.Rows(0)("Ho_ten"))
+        Assert.False(GarviLin.UniLibrary.Convert_font("Wingdings", dt))
+    End Sub
+
+    ' ---------------------------------------------------------------- 212, 213
+
+    <Fact>
+    Public Sub Enrolment_call_records_the_registration_and_the_documents_handed_in()
+        Dim d = TaoDuLieu()
+        Dim Nam As Integer = 2020
+        Dim idA = ThemSinhVien(d, "Phạm Gọi An", 0, "", Nam)
+        ThemSinhVien(d, "Vũ Gọi Bình", 1, "", Nam)
+        Dim idGT1 = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('HB', 'Học bạ THPT', @h, 1, 1, 1)", "@h", d.ID_he)
+        Dim idGT2 = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('KS', 'Giấy khai sinh', @h, 2, 1, 2)", "@h", d.ID_he)
+        Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+        Using m As New Messages()
+            frm.cmbNam_nhap_hoc.Text = Nam.ToString
+            frm.cmdRefresh.PerformClick()
+            Dim dv As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Assert.Equal(2, dv.Count)
+            Dim i = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = idA)
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(i).Cells("Ho_ten")
+            ' The record's training system picks the documents to hand in.
+            Dim gt As DataView = CType(frm.grdViewGiayTo.DataSource, DataView)
+            Assert.Equal(2, gt.Count)
+            ' With no level of education the call is refused.
+            frm.cmbTrinhDo.SelectedIndex = -1
+            frm.cmbTrinhDo.Text = ""
+            frm.cmdSave.PerformClick()
+            Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
+            frm.cmbTrinhDo.SelectedIndex = 0
+            frm.cmbNganh.SelectedValue = d.Ma
+            frm.chkIn_phieu.Checked = False
+            gt = CType(frm.grdViewGiayTo.DataSource, DataView)
+            gt.Cast(Of DataRowView).First(Function(r) CInt(r("ID_giay_to")) = idGT1).Row("Chon") = True
+            frm.cmdSave.PerformClick()
+            Assert.Equal("Thu giấy tờ thành công!", m.Last)
+        End Using
+        Assert.Equal("1", Scalar("SELECT Dang_ky_hoc FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", idA))
+        Assert.Equal("1", Scalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_sv = @s AND ID_giay_to = @g", "@s", idA, "@g", idGT1))
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_sv = @s AND ID_giay_to = @g", "@s", idA, "@g", idGT2))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Fees_function_says_fees_are_taken_in_UniFees()
+        MainWindow.Main()
+        Using m As New Messages()
+            MainWindow.MenuItem(213).PerformClick()
+            Application.DoEvents()
+            Assert.Equal("Chức năng này thu ở phần quản lý học phí UniFees", m.Last)
+        End Using
+    End Sub
+
+    ' ---------------------------------------------------------------- 214
+
+    <Fact>
+    Public Sub Classes_are_added_changed_and_deleted_and_a_class_with_students_is_kept()
+        Dim d = TaoDuLieu()
+        Dim list As frmLopList = CType(MainWindow.OpenScreen(214), frmLopList)
+        Dim Ten As String = d.Ma & "C"
+        Using m As New Messages()
+            KhiHien(Of frmLop)(Sub(f)
+                                   f.cmbID_he.SelectedValue = d.ID_he
+                                   f.cmbID_khoa.SelectedValue = d.ID_khoa
+                                   f.cmbID_nganh.SelectedValue = d.ID_nganh
+                                   f.cmbID_chuyen_nganh.SelectedValue = d.ID_cn
+                                   f.txtKhoa_hoc.Text = d.Khoa_hoc.ToString
+                                   f.txtTen_lop.Text = Ten
+                                   f.txtSo_SV.Text = "35"
+                                   f.cmdSave.PerformClick()
+                                   f.Close()
+                               End Sub, Sub() list.cmdAdd.PerformClick())
+            Assert.Contains("Bạn đã thêm thành công một lớp !", m.Texts)
+        End Using
+        Dim ID_lop = CInt(Scalar("SELECT ID_lop FROM svLop WHERE Ten_lop = @t", "@t", Ten))
+        Assert.Equal(d.ID_cn.ToString, Scalar("SELECT ID_chuyen_nganh FROM svLop WHERE ID_lop = @l", "@l", ID_lop))
+        Dim dv As DataView = CType(list.grdViewLop.DataSource, DataView)
+        Dim Chon = Sub(id As Integer)
+                       dv = CType(list.grdViewLop.DataSource, DataView)
+                       Dim i = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_lop")) = id)
+                       list.grdViewLop.CurrentCell = list.grdViewLop.Rows(i).Cells(list.grdViewLop.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+                   End Sub
+        Chon(ID_lop)
+        Using m As New Messages()
+            KhiHien(Of frmLop)(Sub(f)
+                                   f.txtTen_lop.Text = Ten & "X"
+                                   f.cmdSave.PerformClick()
+                                   f.Close()
+                               End Sub, Sub() list.cmdEdit.PerformClick())
+            Assert.Contains("Đã cập nhật thành công !", m.Texts)
+        End Using
+        Assert.Equal(Ten & "X", Scalar("SELECT Ten_lop FROM svLop WHERE ID_lop = @l", "@l", ID_lop))
+        ' A class with a student is not deleted; an empty one is.
+        VaoLop(ThemSinhVien(d, "Đỗ Có Lớp", 0), ID_lop)
+        Chon(ID_lop)
+        Using m As New Messages()
+            m.Answer = MsgBoxResult.Yes
+            list.cmdDelete.PerformClick()
+            Assert.Equal("Lớp đã có sinh viên. Bạn không thể xóa !", m.Last)
+            UDB.ExecuteSQL("DELETE FROM svDanhSach WHERE ID_lop = @l", "@l", ID_lop)
+            list.cmdDelete.PerformClick()
+            Assert.Equal("Đã xóa thành công !", m.Last)
+        End Using
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM svLop WHERE ID_lop = @l", "@l", ID_lop))
+        list.Close()
+    End Sub
+
+    ' ---------------------------------------------------------------- 215
+
+    <Fact>
+    Public Sub Class_assignment_puts_the_chosen_students_into_the_chosen_classes_in_turn()
+        Dim d = TaoDuLieu()
+        Dim ids = {ThemSinhVien(d, "Hồ Phân Một " & d.Ma & "PL", 0), ThemSinhVien(d, "Hồ Phân Hai " & d.Ma & "PL", 1), ThemSinhVien(d, "Hồ Phân Ba " & d.Ma & "PL", 0)}
+        Dim frm As frmPhanLop = CType(MainWindow.OpenScreen(215), frmPhanLop)
+        Using m As New Messages()
+            frm.cmbF1.SelectedValue = "Ho_ten"
+            frm.cmbOpera.Text = "like"
+            frm.cmbOpera.SelectedIndex = frm.cmbOpera.FindStringExact("like")
+            frm.cmbValue.Text = d.Ma & "PL"
+            frm.cmdSearch.PerformClick()
+            Dim dv As DataView = CType(frm.grdViewDanhSach.DataSource, DataView)
+            Assert.Equal(3, dv.Count)
+            For Each r As DataRowView In dv
+                r.Row("Chon") = 1
+            Next
+            frm.btnAdd1.PerformClick()
+            Assert.Equal("3", frm.lblSo_sv_chon.Text)
+            ' No class chosen: nothing is assigned.
+            frm.cmdProcess.PerformClick()
+            Assert.Equal("Bạn phải chọn ít nhất một lớp trên danh sách để phân !", m.Last)
+            Dim lop As DataView = CType(frm.grdDsLopChon.DataSource, DataView)
+            For Each r As DataRowView In lop
+                If CInt(r("ID_lop")) = d.ID_lop1 OrElse CInt(r("ID_lop")) = d.ID_lop2 Then r.Row("Chon") = True
+            Next
+            frm.cmdProcess.PerformClick()
+            Assert.Equal("Đã cập nhật thành công danh sách sinh viên !", m.Last)
+        End Using
+        Dim dt = UDB.SelectTable("SELECT ID_lop, COUNT(*) AS n FROM svDanhSach WHERE ID_sv IN (@a, @b, @c) GROUP BY ID_lop ORDER BY n DESC", "@a", ids(0), "@b", ids(1), "@c", ids(2))
+        Assert.Equal(2, dt.Rows.Count)
+        Assert.Equal(2, CInt(dt.Rows(0)("n")))
+        Assert.Equal(1, CInt(dt.Rows(1)("n")))
+        frm.Close()
+    End Sub
+
+    ' ---------------------------------------------------------------- 216
+
+    <Fact>
+    Public Sub Student_codes_are_given_in_name_order_by_the_rule_and_a_list_with_codes_is_refused()
+        Dim d = TaoDuLieu()
+        Dim lop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) VALUES (@t, @h, @k, @kh, @n, @c, '2026-2029')",
+                                     "@t", d.Ma & "M", "@h", d.ID_he, "@k", d.ID_khoa, "@kh", d.Khoa_hoc + 1, "@n", d.ID_nganh, "@c", d.ID_cn)
+        Dim idB = ThemSinhVien(d, "Ngô Bảo", 0) : VaoLop(idB, lop)
+        Dim idA = ThemSinhVien(d, "Lý An", 1) : VaoLop(idA, lop)
+        Dim frm As frmLapMaSinhVien = CType(MainWindow.OpenScreen(216), frmLapMaSinhVien)
+        Using m As New Messages()
+            frm.HeKhoaKhoaLop1.cmbID_he.SelectedValue = d.ID_he
+            frm.HeKhoaKhoaLop1.cmbID_khoa.SelectedValue = d.ID_khoa
+            frm.HeKhoaKhoaLop1.cmbKhoa_hoc.SelectedValue = d.Khoa_hoc + 1
+            frm.cmdSearch.PerformClick()
+            Assert.Equal("2", frm.lblNum.Text)
+            frm.txtPhan_dau.Text = d.Ma
+            frm.txtDo_dai_ma.Text = "3"
+            frm.txtBat_dau.Text = "1"
+            frm.cmdProcess.PerformClick()
+            Assert.Equal("Đã cập nhật, phân mã sinh viên thành công", m.Last)
+            Assert.Equal(d.Ma & "001", Scalar("SELECT Ma_sv FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", idA))
+            Assert.Equal(d.Ma & "002", Scalar("SELECT Ma_sv FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", idB))
+            frm.cmdProcess.PerformClick()
+            Assert.Equal("Bạn phải xóa mã sv trước khi lập mã !", m.Last)
+        End Using
+        frm.Close()
+    End Sub
+
+    ' ---------------------------------------------------------------- 218
+
+    <Fact>
+    Public Sub Photos_are_read_from_image_files_named_by_student_code()
+        Dim d = TaoDuLieu()
+        Dim lop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) VALUES (@t, @h, @k, @kh, @n, @c, '2026-2029')",
+                                     "@t", d.Ma & "P", "@h", d.ID_he, "@k", d.ID_khoa, "@kh", d.Khoa_hoc + 2, "@n", d.ID_nganh, "@c", d.ID_cn)
+        Dim idCo = ThemSinhVien(d, "Mai Có Ảnh", 1, d.Ma & "IMG1") : VaoLop(idCo, lop)
+        Dim idKhong = ThemSinhVien(d, "Mai Không Ảnh", 0, d.Ma & "IMG2") : VaoLop(idKhong, lop)
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "p3anh" & d.Ma)
+        IO.Directory.CreateDirectory(dir)
+        Using b As New Bitmap(4, 6)
+            b.Save(IO.Path.Combine(dir, "SV" & d.Ma & "IMG1.jpg"), Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim frm As frmCapNhatAnh = CType(MainWindow.OpenScreen(218), frmCapNhatAnh)
+        Using m As New Messages()
+            frm.cmbID_he.SelectedValue = d.ID_he
+            frm.cmbID_khoa.SelectedValue = d.ID_khoa
+            frm.cmbKhoa_hoc.SelectedValue = d.Khoa_hoc + 2
+            frm.txtKy_tu_dau.Text = "SV"
+            frm.txtPathName.Text = ""
+            frm.cmdProcess.PerformClick()
+            Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
+            frm.txtPathName.Text = dir & IO.Path.DirectorySeparatorChar
+            frm.cmdProcess.PerformClick()
+            Assert.Equal("Đã cập nhật xong thư mục ảnh !", m.Last)
+        End Using
+        Assert.Equal("1", frm.labTong1.Text)
+        Assert.NotEqual("", Scalar("SELECT LENGTH(Anh) FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", idCo))
+        Assert.Equal("", Scalar("SELECT LENGTH(Anh) FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", idKhong))
+        frm.Close()
+    End Sub
+End Class
