@@ -200,6 +200,34 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
+    Public Sub Enrolment_call_adds_an_applicant_who_then_shows_in_its_list()
+        Dim d = TaoDuLieu()
+        Dim Ten As String = "Đinh Thêm Mới " & d.Ma
+        Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+        Using m As New Messages()
+            KhiHien(Of frmThemSinhVienDangKyTuyenSinh)(Sub(f)
+                                                           f.cmdSave.PerformClick()
+                                                           Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
+                                                           f.txtHo_Ten.Text = Ten
+                                                           f.dtmNgay_sinh.Checked = True
+                                                           f.dtmNgay_sinh.Value = New Date(2008, 2, 3)
+                                                           f.txtTongDiem.Text = "20"
+                                                           f.cmbHe.SelectedValue = d.ID_he
+                                                           f.cmbChuyenNganh.SelectedValue = d.ID_cn
+                                                           f.cmdSave.PerformClick()
+                                                       End Sub, Sub() frm.cmdThemSinhVien.PerformClick())
+            Assert.Contains("Đã bổ xung thành công sinh viên :" & Ten, m.Texts)
+        End Using
+        Dim dt = UDB.SelectTable("SELECT ID_he_nhap_hoc, ID_nganh_nhap_hoc, Nam_nhap_hoc FROM svHoSoSinhVien WHERE Ho_ten = @t", "@t", Ten)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal(d.ID_he, CInt(dt.Rows(0)("ID_he_nhap_hoc")))
+        Assert.Equal(d.ID_nganh, CInt(dt.Rows(0)("ID_nganh_nhap_hoc")))
+        Dim dv As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+        Assert.Contains(Ten, dv.Table.Rows.Cast(Of DataRow).Select(Function(r) r("Ho_ten").ToString))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub Fees_function_says_fees_are_taken_in_UniFees()
         MainWindow.Main()
         Using m As New Messages()
