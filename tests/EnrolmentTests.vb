@@ -145,6 +145,29 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
+    Public Sub Update_from_Excel_changes_the_records_found_by_student_code_and_keeps_blank_cells()
+        Dim d = TaoDuLieu()
+        Dim id = ThemSinhVien(d, "Tạ Cập Nhật", 0, d.Ma & "U1")
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Email = 'cu@x.vn', Dienthoai_canhan = '0900' WHERE ID_sv = @s", "@s", id)
+        Dim path = TaoExcel({New Object() {"Ma_sv", "Email", "Dienthoai_canhan"},
+                             New Object() {d.Ma & "U1", "moi@x.vn", ""}})
+        Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
+        Using m As New Messages()
+            KhiHien(Of frmChuyenDuLieu)(Sub(f)
+                                            GetType(frmChuyenDuLieu).GetField("xlsFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, path)
+                                            FillCombo(f.cmbChonSheet, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(path).DefaultView, "SheetName", "SheetName1")
+                                            f.cmbChonSheet.SelectedIndex = 0
+                                            f.cmdUpdate.PerformClick()
+                                            f.Close()
+                                        End Sub, Sub() list.cmdImport.PerformClick())
+            Assert.Equal("Bạn đã cập nhật dữ liệu thành công !", m.Last)
+        End Using
+        Assert.Equal("moi@x.vn", Scalar("SELECT Email FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
+        Assert.Equal("0900", Scalar("SELECT Dienthoai_canhan FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
+        list.Close()
+    End Sub
+
+    <Fact>
     Public Sub Import_turns_TCVN3_and_VNI_text_into_Unicode()
         Dim dt As New DataTable
         dt.Columns.Add("Ho_ten", GetType(String))
