@@ -32,20 +32,24 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function LoadGiayTo(ByVal ID_sv As Integer, ByVal ID_gioi_tinh As Object, ByVal ID_he As Integer) As DataTable
-            ' Các giấy tờ phải nộp (theo hệ/khóa học của đối tượng), đánh dấu những giấy tờ sinh viên đã nộp.
+            ' Giấy tờ của hệ (và của khóa học khi lớp được tạo với khóa học, theo svLoaiGiayToKhoaHoc), với Chon (đã nộp),
+            ' Ghi_chu_nop, Bat_buoc "Y"/"" của sinh viên ID_sv. Nhóm 0 là giấy tờ chỉ nam sinh phải nộp: nữ sinh không phải nộp.
+            Dim He As Integer = If(ID_he > 0, ID_he, mID_he)
+            Dim Nu As Boolean = ID_gioi_tinh IsNot Nothing AndAlso Not IsDBNull(ID_gioi_tinh) AndAlso IsNumeric(ID_gioi_tinh) AndAlso CInt(ID_gioi_tinh) = 1
             Dim dt As DataTable = UDB.SelectTable("SELECT G.ID_giay_to, G.Ma_giay_to, G.Ten_giay_to, IFNULL(G.STT, 0) AS STT, IFNULL(G.Nhom, 0) AS Nhom," &
-                                                  " IF(G.Bat_buoc, 'Y', 'N') AS Bat_buoc, N.ID_sv IS NOT NULL AS Da_nop_so, IFNULL(N.Ghi_chu_nop, '') AS Ghi_chu_nop" &
+                                                  " IF(G.Bat_buoc AND NOT (@Nu = 1 AND IFNULL(G.Nhom, 0) = 0), 'Y', '') AS Bat_buoc," &
+                                                  " IFNULL(N.Ghi_chu_nop, '') AS Ghi_chu_nop, N.ID_sv AS ID_sv_nop" &
                                                   " FROM svLoaiGiayTo G LEFT JOIN svHoSoNop N ON N.ID_giay_to = G.ID_giay_to AND N.ID_sv = @ID_sv" &
-                                                  DieuKien(mID_he, mKhoa_hoc) & " ORDER BY G.STT, G.ID_giay_to",
-                                                  "@ID_sv", ID_sv, "@ID_he", mID_he, "@Khoa_hoc", mKhoa_hoc)
-            dt.Columns.Add("Chon", GetType(Boolean))
+                                                  " WHERE G.ID_he = @ID_he AND (@Khoa_hoc = 0 OR G.ID_giay_to IN (SELECT K.ID_giay_to FROM svLoaiGiayToKhoaHoc K WHERE K.Khoa_hoc = @Khoa_hoc))" &
+                                                  " ORDER BY G.STT, G.ID_giay_to",
+                                                  "@ID_sv", ID_sv, "@ID_he", He, "@Khoa_hoc", mKhoa_hoc, "@Nu", If(Nu, 1, 0))
+            Dim c As DataColumn = dt.Columns.Add("Chon", GetType(Boolean))
+            c.SetOrdinal(0)
             dt.Columns.Add("Da_nop", GetType(Boolean))
             For Each dr As DataRow In dt.Rows
-                dr("Da_nop") = CInt(dr("Da_nop_so")) = 1
-                dr("Chon") = dr("Da_nop")
+                dr("Chon") = Not IsDBNull(dr("ID_sv_nop"))
+                dr("Da_nop") = dr("Chon")
             Next
-            dt.Columns.Remove("Da_nop_so")
-            dt.Columns("Chon").SetOrdinal(0)
             dt.AcceptChanges()
             Return dt
         End Function
