@@ -16,7 +16,10 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function getID_sv(ByVal Ma_sv As String) As Integer
-            Throw New NotImplementedException()
+            ' ID_sv của sinh viên có mã Ma_sv; 0 khi không có.
+            Dim v As Object = GarviLin.Machine.UDB.ExecuteScalar("SELECT ID_sv FROM svHoSoSinhVien WHERE Ma_sv = @Ma_sv", "@Ma_sv", If(Ma_sv, "").Trim)
+            If v Is Nothing OrElse IsDBNull(v) Then Return 0
+            Return CInt(v)
         End Function
 
         Public Function TongHop_No_HocPhi_KinhPhiDT_ToanKhoa(ByVal ID_lops As String, ByVal Hoc_ky As Integer, ByVal Loai As Integer, ByVal Tu_ngay As Date, ByVal Den_ngay As Date) As DataTable
