@@ -79,28 +79,59 @@ Public Module ConductData
         Application.DoEvents()
     End Sub
 
-    ''' <summary>The grid's row of a student (by student code).</summary>
-    Public Function Row(ByVal grd As DataGridView, ByVal Ma_sv As String) As DataRowView
-        For Each r As DataRowView In CType(grd.DataSource, DataView)
-            If r("Ma_sv").ToString = Ma_sv Then Return r
-        Next
-        Return Nothing
+    ''' <summary>The row of a student (by student code) in the table the grid shows.</summary>
+    Public Function Row(ByVal grd As DataGridView, ByVal Ma_sv As String) As DataRow
+        Return CType(grd.DataSource, DataView).Table.Select("Ma_sv = '" & Ma_sv & "'")(0)
     End Function
+
+    ''' <summary>A report layout named ReportName with one detail field per expression, as a user imports it.</summary>
+    Public Sub Layout(ByVal ReportName As String, ParamArray Fields() As String)
+        Dim x As String = "<Reports><Report Name=""" & ReportName & """><Section Type=""Detail"" Height=""300"">"
+        For k As Integer = 0 To Fields.Length - 1
+            x &= "<Field Name=""f" & k & """ Text=""" & Fields(k) & """ Calculated=""True"" Left=""" & (k * 1500) & """ Top=""0"" Width=""1500"" Height=""300"" />"
+        Next
+        x &= "</Section><Section Type=""Footer"" Height=""600""><Field Name=""GhiChuTenRenLuyen"" Text="""" Left=""0"" Top=""0"" Width=""6000"" Height=""300"" />" &
+             "<Field Name=""PhanLoaiKetQuaHocTap"" Text="""" Left=""0"" Top=""300"" Width=""6000"" Height=""300"" /></Section></Report></Reports>"
+        UDB.ExecuteSQL("DELETE FROM ReportView WHERE ReportName = @N", "@N", ReportName)
+        UDB.ExecuteSQL("INSERT INTO ReportView (ReportName, ReportNote) VALUES (@N, @X)", "@N", ReportName, "@X", x)
+    End Sub
+
+    Public Sub Bonus(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Diem As Double)
+        UDB.ExecuteSQL("INSERT INTO svDiemThuongRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Diem, Ly_do) VALUES (@S, @H, @N, @D, 'Thưởng')",
+                       "@S", ID_sv, "@H", Hoc_ky, "@N", Nam_hoc, "@D", Diem)
+    End Sub
+
+    ''' <summary>Types Text into a grid cell as a user does (edit, type, leave the cell).</summary>
+    Public Sub TypeInto(ByVal grd As DataGridView, ByVal Ma_sv As String, ByVal Column As String, ByVal Text As String)
+        For Each r As DataGridViewRow In grd.Rows
+            If r.Cells("Ma_sv").Value.ToString = Ma_sv Then grd.CurrentCell = r.Cells(Column)
+        Next
+        grd.BeginEdit(True)
+        grd.EditingControl.Text = Text
+        grd.NotifyCurrentCellDirty(True)
+        grd.EndEdit()
+        Application.DoEvents()
+    End Sub
 End Module
 
 <Collection("UI")>
 Public Class ConductTests
 
+    Private Shared Function Open231(ByVal ID_lop As Integer, ByVal ID_loai_rl As Integer) As frmDiemRenLuyen
+        Dim f = CType(OpenScreen(231), frmDiemRenLuyen)
+        f.cmbHoc_ky.SelectedValue = 1
+        f.cmbNam_hoc.SelectedValue = 2024
+        PickClass(f.trvLop, ID_lop)
+        f.cmbID_loai_rl.SelectedValue = ID_loai_rl
+        Return f
+    End Function
+
     ' 231: a class's marks for a criterion, typed in the grid and saved; a deducting criterion stores them negative.
     <Fact>
     Public Sub MarksEnteredForACriterionAreSaved()
         Dim c() As Integer = NewClass("P6L231")
-        Dim f = CType(OpenScreen(231), frmDiemRenLuyen)
+        Dim f = Open231(c(0), YT)
         Try
-            f.cmbHoc_ky.SelectedValue = 1
-            f.cmbNam_hoc.SelectedValue = 2024
-            PickClass(f.trvLop, c(0))
-            f.cmbID_loai_rl.SelectedValue = YT
             Assert.Equal("60", f.lblDiem.Text)
             Row(f.grdDanhSachSinhVien, "P6L231A")("Diem") = 55
             Row(f.grdDanhSachSinhVien, "P6L231B")("Diem") = 48
@@ -120,5 +151,297 @@ Public Class ConductTests
         Assert.Equal(48.0, CDbl(Diem(c(2), YT)))
         Assert.Equal(-5.0, CDbl(Diem(c(2), VP)))
         Assert.Null(Diem(c(1), VP))
+    End Sub
+
+    ' 231: a mark typed as text or above the criterion's maximum is refused, and nothing is saved meanwhile.
+    <Fact>
+    Public Sub MarksThatAreNotNumbersOrAboveTheMaximumAreRefused()
+        Dim c() As Integer = NewClass("P6L231E")
+        Using m As New Messages()
+            Dim f = Open231(c(0), KL)
+            Try
+                TypeInto(f.grdDanhSachSinhVien, "P6L231EA", "Diem", "45")
+                Assert.Equal("Bạn phải nhập điểm rèn luyện nhỏ hơn 40 !", m.Last)
+                TypeInto(f.grdDanhSachSinhVien, "P6L231EB", "Diem", "abc")
+                Assert.Equal("Bạn phải nhập điểm rèn luyện là chữ số !", m.Last)
+                m.Texts.Clear()
+                f.cmdSave.PerformClick()
+                Assert.DoesNotContain("Đã cập nhập điểm rèn luyện ", m.Texts)
+            Finally
+                f.grdDanhSachSinhVien.CancelEdit()
+                f.Close()
+                Application.DoEvents()
+            End Try
+        End Using
+        Assert.Null(Diem(c(2), KL))
+    End Sub
+
+    ' 231: locking keeps the class's marks from being deleted; unlocked, they are deleted.
+    <Fact>
+    Public Sub LockedMarksAreKeptWhenTheClassIsDeleted()
+        Dim c() As Integer = NewClass("P6L231K")
+        Mark(c(1), 1, "2024-2025", YT, 50)
+        Mark(c(2), 1, "2024-2025", YT, 45)
+        Dim f = Open231(c(0), YT)
+        Try
+            Using m As New Messages() With {.Answer = MsgBoxResult.Yes}
+                f.cmdKhoa_diem.PerformClick()
+                Assert.Equal("Đã khoá điểm thành công !", m.Last)
+                Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT SUM(Locked) FROM svDiemRenLuyen WHERE ID_sv IN (@A, @B)", "@A", c(1), "@B", c(2))))
+                f.cmdDelete.PerformClick()
+                Assert.Equal("Không có dữ liệu sinh viên nào được xóa !", m.Last)
+                Assert.Equal(50.0, CDbl(Diem(c(1), YT)))
+                f.cmdMoKhoa.PerformClick()
+                f.cmdDelete.PerformClick()
+                Assert.Equal("Đã xoá điểm thành công", m.Last)
+            End Using
+        Finally
+            f.Close()
+        End Try
+        Assert.Null(Diem(c(1), YT))
+        Assert.Null(Diem(c(2), YT))
+    End Sub
+
+    ' 231: marks imported from an Excel sheet (code, mark, note columns); a mark above the maximum and an unknown code are skipped.
+    <Fact>
+    Public Sub MarksAreImportedFromExcel()
+        Dim c() As Integer = NewClass("P6L231X")
+        Mark(c(2), 1, "2024-2025", YT, 30)
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "p6-diem-ren-luyen.xlsx")
+        Using p As New OfficeOpenXml.ExcelPackage()
+            Dim ws = p.Workbook.Worksheets.Add("Diem")
+            ws.Cells(1, 1).Value = "Mã SV" : ws.Cells(1, 2).Value = "Điểm" : ws.Cells(1, 3).Value = "Ghi chú"
+            ws.Cells(2, 1).Value = "P6L231XA" : ws.Cells(2, 2).Value = 52 : ws.Cells(2, 3).Value = "Tích cực"
+            ws.Cells(3, 1).Value = "P6L231XB" : ws.Cells(3, 2).Value = 58
+            ws.Cells(4, 1).Value = "P6KHONGCO" : ws.Cells(4, 2).Value = 40
+            p.SaveAs(New IO.FileInfo(file))
+        End Using
+        Dim f = Open231(c(0), YT)
+        Dim texts As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        Dim done As Boolean = False
+        AddHandler t.Tick, Sub()
+                               Dim x = Application.OpenForms.OfType(Of frmDiemRenLuyen_Excel)().FirstOrDefault()
+                               If done OrElse x Is Nothing OrElse Not x.Visible Then Exit Sub
+                               done = True
+                               Using m As New Messages()
+                                   x.GetType().GetField("xlsFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(x, file)
+                                   x.cmbChonFile.DataSource = New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(file)
+                                   x.cmbChonFile.DisplayMember = "SheetName"
+                                   x.cmbChonFile.SelectedIndex = 0
+                                   x.cmdSave.PerformClick()
+                                   texts.Add(m.Last)
+                                   x.cmbCot_ma.SelectedIndex = 0
+                                   x.cmbCot_diem.SelectedIndex = 1
+                                   x.cmbCot_ghichu.SelectedIndex = 2
+                                   x.cmdSave.PerformClick()
+                                   texts.Add(m.Last)
+                               End Using
+                               x.Close()
+                           End Sub
+        t.Start()
+        Try
+            f.cmdImportExcel.PerformClick()
+        Finally
+            t.Dispose()
+            f.Close()
+        End Try
+        Assert.Equal({"Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", "Đã cập nhập điểm rèn luyện "}, texts)
+        Assert.Equal(52.0, CDbl(Diem(c(1), YT)))
+        Assert.Equal("Tích cực", UDB.ExecuteScalar("SELECT Ghi_chu FROM svDiemRenLuyen WHERE ID_sv = @S", "@S", c(1)).ToString)
+        Assert.Equal(58.0, CDbl(Diem(c(2), YT)))
+    End Sub
+
+    ' 231: the class's marks for the criterion are printed.
+    <Fact>
+    Public Sub ClassMarksArePrinted()
+        Dim c() As Integer = NewClass("P6L231P")
+        Mark(c(1), 1, "2024-2025", YT, 50)
+        Layout("DiemRenLuyenNhap", "Ma_sv", "Ho_ten", "Diem")
+        Dim f = Open231(c(0), YT)
+        Try
+            Using m As New Messages("frmReportView")
+                f.cmdInDiemRenLuyen.PerformClick()
+                Assert.Empty(m.Texts)
+                Assert.Contains("frmReportView", m.Closed)
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    Private Shared Function OpenSummary(Of T As Form)(ByVal FunctionID As Integer, ByVal ID_lop As Integer) As T
+        Dim f = CType(OpenScreen(FunctionID), T)
+        PickClass(CType(f.Controls.Find("HeKhoaKhoaLop1", True)(0), HeKhoaKhoaLop), ID_lop)
+        Return f
+    End Function
+
+    ' 232: the term's results: each criterion, the bonus, the total (at most 100), the grade and the discipline.
+    <Fact>
+    Public Sub TermResultsAreTotalledAndGraded()
+        Dim c() As Integer = NewClass("P6L232")
+        Mark(c(1), 1, "2024-2025", YT, 55) : Mark(c(1), 1, "2024-2025", KL, 35) : Mark(c(1), 1, "2024-2025", VP, -5)
+        Mark(c(2), 1, "2024-2025", YT, 40) : Mark(c(2), 1, "2024-2025", KL, 26)
+        Mark(c(1), 2, "2024-2025", YT, 10)
+        Bonus(c(2), 1, "2024-2025", 50)
+        Dim f = OpenSummary(Of frmDiemRenLuyenKy)(232, c(0))
+        Try
+            f.cmbHoc_ky.SelectedIndex = 0
+            f.cmbNam_hoc.SelectedValue = 2024
+            f.chkHienThiTieuChi.Checked = True
+            Using m As New Messages()
+                f.cmdTongHop.PerformClick()
+                Assert.Empty(m.Texts)
+            End Using
+            Dim a = Row(f.grdDanhSachSinhVien, "P6L232A"), b = Row(f.grdDanhSachSinhVien, "P6L232B")
+            Assert.Equal(55.0, CDbl(a("T" & YT)))
+            Assert.Equal(85.0, CDbl(a("Tong_diem_rl")))
+            Assert.Equal("Tốt", a("Xep_loai"))
+            Assert.Equal(50.0, CDbl(b("Diem_thuong_RL")))
+            Assert.Equal(100.0, CDbl(b("Tong_diem_rl")))
+            Assert.Equal("Xuất sắc", b("Xep_loai"))
+            Assert.Equal("2", f.lblSo_sv.Text)
+            Assert.True(f.grdDanhSachSinhVien.Columns.Contains("T" & VP))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' 232: the term's results are printed, and its statistics screen opens on the same term.
+    <Fact>
+    Public Sub TermResultsArePrintedAndTheStatisticsOpen()
+        Dim c() As Integer = NewClass("P6L232P")
+        Mark(c(1), 2, "2024-2025", YT, 55)
+        Layout("TongHopDiemRenLuyenA4Ngang", "Ma_sv", "Ho_ten", "Tong_diem_rl", "Xep_loai")
+        Dim f = OpenSummary(Of frmDiemRenLuyenKy)(232, c(0))
+        Try
+            f.cmbHoc_ky.SelectedIndex = 1
+            f.cmbNam_hoc.SelectedValue = 2024
+            Using m As New Messages("frmReportView")
+                f.cmdTongHop.PerformClick()
+                f.cmdPrintDiemRenLuyenA4Ngang.PerformClick()
+                Assert.Empty(m.Texts)
+                Assert.Contains("frmReportView", m.Closed)
+            End Using
+            f.cmdPhanLoai.PerformClick()
+            Dim s = Main().MdiChildren.OfType(Of frmThongKeXepLoaiRenLuyen)().Single()
+            Assert.Equal(1, s.cmbHoc_ky.SelectedIndex)
+            Assert.Equal("2024-2025", s.cmbNam_hoc.Text)
+            s.Close()
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' 232: totalling with no term chosen asks for it.
+    <Fact>
+    Public Sub TermResultsNeedATerm()
+        Dim c() As Integer = NewClass("P6L232E")
+        Dim f = OpenSummary(Of frmDiemRenLuyenKy)(232, c(0))
+        Try
+            f.cmbHoc_ky.SelectedIndex = -1
+            Using m As New Messages()
+                f.cmdTongHop.PerformClick()
+                Assert.Equal("Bạn phải chọn học kỳ, năm học để tổng hợp !", m.Last)
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' 233: the year's result is the average of its terms, graded; the summary prints with the grade counts.
+    <Fact>
+    Public Sub YearResultsAverageTheTerms()
+        Dim c() As Integer = NewClass("P6L233")
+        Mark(c(1), 1, "2024-2025", YT, 80) : Mark(c(1), 2, "2024-2025", YT, 91)
+        Mark(c(2), 1, "2024-2025", YT, 60)
+        Layout("TongHopDiemRenLuyenNam", "Ma_sv", "Tong_diem_rl", "PhanLoaiKetQuaRenLuyen")
+        Dim f = OpenSummary(Of frmDiemRenLuyenNam)(233, c(0))
+        Try
+            f.cmbNam_hoc.SelectedValue = 2024
+            Using m As New Messages("frmReportView")
+                f.cmdTongHop.PerformClick()
+                Dim a = Row(f.grdDanhSachSinhVien, "P6L233A"), b = Row(f.grdDanhSachSinhVien, "P6L233B")
+                Assert.Equal(80.0, CDbl(a("Tong_diem_ky1")))
+                Assert.Equal(91.0, CDbl(a("Tong_diem_ky2")))
+                Assert.Equal(86.0, CDbl(a("Tong_diem_rl")))
+                Assert.Equal("Tốt", a("Xep_loai"))
+                Assert.Equal(60.0, CDbl(b("Tong_diem_rl")))
+                f.cmdBangDiemRenLuyen.PerformClick()
+                Assert.Empty(m.Texts)
+                Assert.Contains("frmReportView", m.Closed)
+                Assert.Equal("Tổng số: 2. Xuất sắc: 0 (0%); Tốt: 1 (50%); Khá: 0 (0%); Trung bình: 1 (50%); Yếu: 0 (0%)",
+                             CType(f.grdDanhSachSinhVien.DataSource, DataView)(0)("PhanLoaiKetQuaRenLuyen"))
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' 234: the course's result is the average of the years; one column per year; a student's sheet prints.
+    <Fact>
+    Public Sub CourseResultsAverageTheYears()
+        Dim c() As Integer = NewClass("P6L234")
+        Mark(c(1), 1, "2024-2025", YT, 80) : Mark(c(1), 2, "2024-2025", YT, 90) : Mark(c(1), 1, "2025-2026", YT, 70)
+        Mark(c(2), 1, "2025-2026", YT, 50)
+        Layout("BangDiemRenLuyenToanKhoaSinhVien", "Nam_hoc", "Tong_diem_rl", "Xep_loai")
+        Dim f = OpenSummary(Of frmDiemRenLuyenToanKhoa)(234, c(0))
+        Try
+            Using m As New Messages("frmReportView")
+                f.cmdTongHop.PerformClick()
+                Dim a = Row(f.grdDanhSachSinhVien, "P6L234A"), b = Row(f.grdDanhSachSinhVien, "P6L234B")
+                Assert.Equal(85.0, CDbl(a("Tong_diem_nam1")))
+                Assert.Equal(70.0, CDbl(a("Tong_diem_nam2")))
+                Assert.Equal(78.0, CDbl(a("Tong_diem_rl")))
+                Assert.Equal("Khá", a("Xep_loai"))
+                Assert.Equal(50.0, CDbl(b("Tong_diem_nam1")))
+                Assert.True(f.grdDanhSachSinhVien.Columns.Contains("N2"), String.Join("|", m.Texts))
+                f.chkAll.Checked = True
+                f.cmdPrintNhieuSinhVien.PerformClick()
+                Assert.Equal("Đã in bảng điểm 2 sinh viên thành công !", m.Last)
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' 235: bonus points typed for the term are saved, and cleared ones deleted.
+    <Fact>
+    Public Sub BonusPointsAreSaved()
+        Dim c() As Integer = NewClass("P6L235")
+        Bonus(c(2), 1, "2024-2025", 4)
+        Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
+        Try
+            f.cmbHoc_ky.SelectedValue = 1
+            f.cmbNam_hoc.SelectedValue = 2024
+            PickClass(f.trvLop, c(0))
+            Row(f.grdDanhSachSinhVien, "P6L235A")("Diem") = 6
+            Row(f.grdDanhSachSinhVien, "P6L235A")("Ly_do") = "Hiến máu"
+            Row(f.grdDanhSachSinhVien, "P6L235B")("Diem") = DBNull.Value
+            Using m As New Messages()
+                f.cmdSave.PerformClick()
+                Assert.Equal("Đã cập nhập điểm thưởng rèn luyện ", m.Last)
+            End Using
+        Finally
+            f.Close()
+        End Try
+        Dim d = UDB.SelectTable("SELECT ID_sv, Diem, Ly_do FROM svDiemThuongRenLuyen WHERE ID_sv IN (@A, @B)", "@A", c(1), "@B", c(2))
+        Assert.Equal(1, d.Rows.Count)
+        Assert.Equal(6.0, CDbl(d.Rows(0)("Diem")))
+        Assert.Equal("Hiến máu", d.Rows(0)("Ly_do"))
+    End Sub
+
+    ' 235: saving before a class is chosen says there is nothing to save.
+    <Fact>
+    Public Sub BonusPointsNeedAClass()
+        Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
+        Try
+            Using m As New Messages()
+                f.cmdSave.PerformClick()
+                Assert.Equal(" Không có dữ liệu để lưu ! ", m.Last)
+            End Using
+        Finally
+            f.Close()
+        End Try
     End Sub
 End Class

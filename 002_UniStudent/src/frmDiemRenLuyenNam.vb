@@ -23,6 +23,8 @@ Public Class frmDiemRenLuyenNam
         Try
             Dim col As DataGridViewTextBoxColumn
 
+            ' Leave the current cell first: Mono's grid leaves it while clearing the columns and then reads a row it no longer has.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
 
             '1
@@ -219,6 +221,8 @@ Public Class frmDiemRenLuyenNam
     Private Sub FormatDataView()
         Try
             Dim col As DataGridViewTextBoxColumn
+            ' Leave the current cell first: Mono's grid leaves it while clearing the columns and then reads a row it no longer has.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
 
             '1

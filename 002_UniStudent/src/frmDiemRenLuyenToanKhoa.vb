@@ -34,6 +34,8 @@ Public Class frmDiemRenLuyenToanKhoa
     ''' </summary>
     Private Sub FormatDataView(ByVal dtNam As DataTable)
         Try
+            ' Leave the current cell first: Mono's grid leaves it while clearing the columns and then reads a row it no longer has.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
 
             ' The only editable column. It holds the ticks that cmdPrintNhieuSinhVien_Click reads.

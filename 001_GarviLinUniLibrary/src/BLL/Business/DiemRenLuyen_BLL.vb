@@ -26,7 +26,10 @@ Namespace Global.GarviLin.BLL.Business
                 " WHERE V.ID_lop IN (" & If(If(mID_lops, "").Trim = "", "0", mID_lops) & ")"
             If Not mTong_hop Then sql &= " AND V.Dang_hoc = 1"
             sql &= " ORDER BY V.Ten_lop, V.Ten, V.Ho, V.Ngay_sinh"
-            Return GarviLin.Machine.UDB.SelectTable(sql, "@Hoc_ky", mHoc_ky, "@Nam_hoc", If(mNam_hoc, "").Trim)
+            Dim dt As DataTable = GarviLin.Machine.UDB.SelectTable(sql, "@Hoc_ky", mHoc_ky, "@Nam_hoc", If(mNam_hoc, "").Trim)
+            ' Các dòng như đã đọc (Unchanged): màn hình chỉ ghi tên các dòng người dùng sửa.
+            dt.AcceptChanges()
+            Return dt
         End Function
 
         Public Function Load_DiemRenLuyen(ByVal dv As DataView, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal ID_loai_rl As Integer, ByVal ID_cap_rl As Integer) As DataView
