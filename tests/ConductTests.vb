@@ -218,26 +218,32 @@ Public Class ConductTests
         End Using
         Dim f = Open231(c(0), YT)
         Dim texts As New List(Of String)
+        Dim failure As Exception = Nothing
         Dim t As New Timer With {.Interval = 50}
         Dim done As Boolean = False
         AddHandler t.Tick, Sub()
                                Dim x = Application.OpenForms.OfType(Of frmDiemRenLuyen_Excel)().FirstOrDefault()
                                If done OrElse x Is Nothing OrElse Not x.Visible Then Exit Sub
                                done = True
-                               Using m As New Messages()
-                                   x.GetType().GetField("xlsFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(x, file)
-                                   x.cmbChonFile.DataSource = New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(file)
-                                   x.cmbChonFile.DisplayMember = "SheetName"
-                                   x.cmbChonFile.SelectedIndex = 0
-                                   x.cmdSave.PerformClick()
-                                   texts.Add(m.Last)
-                                   x.cmbCot_ma.SelectedIndex = 0
-                                   x.cmbCot_diem.SelectedIndex = 1
-                                   x.cmbCot_ghichu.SelectedIndex = 2
-                                   x.cmdSave.PerformClick()
-                                   texts.Add(m.Last)
-                               End Using
-                               x.Close()
+                               Try
+                                   Using m As New Messages()
+                                       ' What the open button does once the file is picked.
+                                       x.GetType().GetField("xlsFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(x, file)
+                                       mdlCommon.FillCombo(x.cmbChonFile, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(file).DefaultView, "SheetName", "SheetName1")
+                                       x.cmbChonFile.SelectedIndex = 0
+                                       x.cmdSave.PerformClick()
+                                       texts.Add(m.Last)
+                                       x.cmbCot_ma.SelectedIndex = 0
+                                       x.cmbCot_diem.SelectedIndex = 1
+                                       x.cmbCot_ghichu.SelectedIndex = 2
+                                       x.cmdSave.PerformClick()
+                                       texts.Add(m.Last)
+                                   End Using
+                               Catch ex As Exception
+                                   failure = ex
+                               Finally
+                                   x.Close()
+                               End Try
                            End Sub
         t.Start()
         Try
@@ -246,6 +252,7 @@ Public Class ConductTests
             t.Dispose()
             f.Close()
         End Try
+        Assert.Null(failure)
         Assert.Equal({"Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", "Đã cập nhập điểm rèn luyện "}, texts)
         Assert.Equal(52.0, CDbl(Diem(c(1), YT)))
         Assert.Equal("Tích cực", UDB.ExecuteScalar("SELECT Ghi_chu FROM svDiemRenLuyen WHERE ID_sv = @S", "@S", c(1)).ToString)
@@ -323,8 +330,11 @@ Public Class ConductTests
                 Assert.Empty(m.Texts)
                 Assert.Contains("frmReportView", m.Closed)
             End Using
-            f.cmdPhanLoai.PerformClick()
-            Dim s = Main().MdiChildren.OfType(Of frmThongKeXepLoaiRenLuyen)().Single()
+            Using m As New Messages()
+                f.cmdPhanLoai.PerformClick()
+                Assert.Empty(m.Texts)
+            End Using
+            Dim s = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmThongKeXepLoaiRenLuyen)().Single()
             Assert.Equal(1, s.cmbHoc_ky.SelectedIndex)
             Assert.Equal("2024-2025", s.cmbNam_hoc.Text)
             s.Close()
