@@ -441,14 +441,19 @@ Public Class ConductTests
         Assert.Equal("Hiến máu", d.Rows(0)("Ly_do"))
     End Sub
 
-    ' 235: saving before a class is chosen says there is nothing to save.
+    ' 235: a bonus typed as text is refused and set back to 0.
     <Fact>
-    Public Sub BonusPointsNeedAClass()
+    Public Sub BonusPointsMustBeNumbers()
+        Dim c() As Integer = NewClass("P6L235E")
         Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
         Try
+            f.cmbHoc_ky.SelectedValue = 1
+            f.cmbNam_hoc.SelectedValue = 2024
+            PickClass(f.trvLop, c(0))
             Using m As New Messages()
-                f.cmdSave.PerformClick()
-                Assert.Equal(" Không có dữ liệu để lưu ! ", m.Last)
+                TypeInto(f.grdDanhSachSinhVien, "P6L235EA", "Diem", "năm")
+                Assert.Equal("Bạn phải nhập điểm rèn luyện là chữ số !", m.Last)
+                Assert.Equal("0", Row(f.grdDanhSachSinhVien, "P6L235EA")("Diem").ToString)
             End Using
         Finally
             f.Close()
