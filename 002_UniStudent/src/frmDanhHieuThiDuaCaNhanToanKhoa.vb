@@ -427,6 +427,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachXet.EndEdit()
             Dim dv As DataView = CType(grdDanhSachXet.DataSource, DataView)
             If dv Is Nothing Then Exit Sub
             If dv.Count = 0 Then Exit Sub
@@ -460,6 +462,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem10()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
             Dim cCheck As New DataGridViewCheckBoxColumn
             With cCheck
@@ -603,6 +607,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem4()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
             Dim cCheck As New DataGridViewCheckBoxColumn
             With cCheck
@@ -745,6 +751,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem10()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            grdDanhSachXet.CurrentCell = Nothing
             grdDanhSachXet.Columns.Clear()
             Dim cCheck As New DataGridViewCheckBoxColumn
             With cCheck
@@ -888,6 +896,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem4()
         Try
+            ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
+            grdDanhSachXet.CurrentCell = Nothing
             grdDanhSachXet.Columns.Clear()
             Dim cCheck As New DataGridViewCheckBoxColumn
             With cCheck

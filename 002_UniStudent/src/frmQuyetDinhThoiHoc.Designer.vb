@@ -36,6 +36,10 @@ Partial Class frmQuyetDinhThoiHoc
         Me.cmbID_chuyen_nganh = New System.Windows.Forms.ComboBox()
         Me.lblLop = New System.Windows.Forms.Label()
         Me.cmbID_lop = New System.Windows.Forms.ComboBox()
+        Me.lblHoc_ky = New System.Windows.Forms.Label()
+        Me.cmbHoc_ky = New System.Windows.Forms.ComboBox()
+        Me.lblNam_hoc = New System.Windows.Forms.Label()
+        Me.cmbNam_hoc = New System.Windows.Forms.ComboBox()
         Me.lblNoi_dung = New System.Windows.Forms.Label()
         Me.txtNoi_dung = New System.Windows.Forms.TextBox()
         Me.grdViewSinhVien = New System.Windows.Forms.DataGridView()
@@ -53,6 +57,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblSo_qd.TabIndex = 0
         Me.lblSo_qd.Text = "Số quyết định:"
         Me.lblSo_qd.AutoSize = True
+        Me.lblSo_qd.BackColor = System.Drawing.Color.Transparent
         '
         'txtSo_qd
         '
@@ -68,6 +73,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblNgay_qd.TabIndex = 2
         Me.lblNgay_qd.Text = "Ngày quyết định:"
         Me.lblNgay_qd.AutoSize = True
+        Me.lblNgay_qd.BackColor = System.Drawing.Color.Transparent
         '
         'dtpNgay_qd
         '
@@ -85,6 +91,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblLoai_qd.TabIndex = 4
         Me.lblLoai_qd.Text = "Loại quyết định:"
         Me.lblLoai_qd.AutoSize = True
+        Me.lblLoai_qd.BackColor = System.Drawing.Color.Transparent
         '
         'cmbLoai_qd
         '
@@ -101,6 +108,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblHe.TabIndex = 6
         Me.lblHe.Text = "Hệ đào tạo:"
         Me.lblHe.AutoSize = True
+        Me.lblHe.BackColor = System.Drawing.Color.Transparent
         Me.lblHe.Visible = False
         '
         'cmbHe
@@ -119,6 +127,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblKhoaHoc.TabIndex = 8
         Me.lblKhoaHoc.Text = "Khoá học:"
         Me.lblKhoaHoc.AutoSize = True
+        Me.lblKhoaHoc.BackColor = System.Drawing.Color.Transparent
         Me.lblKhoaHoc.Visible = False
         '
         'cmbKhoa_hoc
@@ -137,6 +146,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblChuyenNganh.TabIndex = 10
         Me.lblChuyenNganh.Text = "Chuyên ngành:"
         Me.lblChuyenNganh.AutoSize = True
+        Me.lblChuyenNganh.BackColor = System.Drawing.Color.Transparent
         Me.lblChuyenNganh.Visible = False
         '
         'cmbID_chuyen_nganh
@@ -155,6 +165,7 @@ Partial Class frmQuyetDinhThoiHoc
         Me.lblLop.TabIndex = 12
         Me.lblLop.Text = "Lớp mới:"
         Me.lblLop.AutoSize = True
+        Me.lblLop.BackColor = System.Drawing.Color.Transparent
         Me.lblLop.Visible = False
         '
         'cmbID_lop
@@ -166,27 +177,58 @@ Partial Class frmQuyetDinhThoiHoc
         Me.cmbID_lop.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbID_lop.Visible = False
         '
+        'lblHoc_ky
+        '
+        Me.lblHoc_ky.AutoSize = True
+        Me.lblHoc_ky.BackColor = System.Drawing.Color.Transparent
+        Me.lblHoc_ky.Location = New System.Drawing.Point(310, 75)
+        Me.lblHoc_ky.Name = "lblHoc_ky"
+        Me.lblHoc_ky.Text = "Học kỳ:"
+        '
+        'cmbHoc_ky
+        '
+        Me.cmbHoc_ky.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbHoc_ky.Location = New System.Drawing.Point(410, 72)
+        Me.cmbHoc_ky.Name = "cmbHoc_ky"
+        Me.cmbHoc_ky.Size = New System.Drawing.Size(120, 21)
+        '
+        'lblNam_hoc
+        '
+        Me.lblNam_hoc.AutoSize = True
+        Me.lblNam_hoc.BackColor = System.Drawing.Color.Transparent
+        Me.lblNam_hoc.Location = New System.Drawing.Point(550, 75)
+        Me.lblNam_hoc.Name = "lblNam_hoc"
+        Me.lblNam_hoc.Text = "Năm học:"
+        '
+        'cmbNam_hoc
+        '
+        Me.cmbNam_hoc.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbNam_hoc.Location = New System.Drawing.Point(650, 72)
+        Me.cmbNam_hoc.Name = "cmbNam_hoc"
+        Me.cmbNam_hoc.Size = New System.Drawing.Size(198, 21)
+        '
         'lblNoi_dung
         '
-        Me.lblNoi_dung.Location = New System.Drawing.Point(310, 75)
+        Me.lblNoi_dung.Location = New System.Drawing.Point(12, 105)
         Me.lblNoi_dung.Name = "lblNoi_dung"
         Me.lblNoi_dung.TabIndex = 14
         Me.lblNoi_dung.Text = "Nội dung:"
         Me.lblNoi_dung.AutoSize = True
+        Me.lblNoi_dung.BackColor = System.Drawing.Color.Transparent
         '
         'txtNoi_dung
         '
-        Me.txtNoi_dung.Location = New System.Drawing.Point(410, 72)
+        Me.txtNoi_dung.Location = New System.Drawing.Point(110, 102)
         Me.txtNoi_dung.Name = "txtNoi_dung"
-        Me.txtNoi_dung.Size = New System.Drawing.Size(438, 20)
+        Me.txtNoi_dung.Size = New System.Drawing.Size(738, 20)
         Me.txtNoi_dung.TabIndex = 15
         '
         'grdViewSinhVien
         '
         Me.grdViewSinhVien.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.grdViewSinhVien.Location = New System.Drawing.Point(12, 104)
+        Me.grdViewSinhVien.Location = New System.Drawing.Point(12, 132)
         Me.grdViewSinhVien.Name = "grdViewSinhVien"
-        Me.grdViewSinhVien.Size = New System.Drawing.Size(836, 402)
+        Me.grdViewSinhVien.Size = New System.Drawing.Size(836, 374)
         Me.grdViewSinhVien.TabIndex = 16
         Me.grdViewSinhVien.AllowUserToAddRows = False
         Me.grdViewSinhVien.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
@@ -243,6 +285,10 @@ Partial Class frmQuyetDinhThoiHoc
         Me.Controls.Add(Me.grdViewSinhVien)
         Me.Controls.Add(Me.txtNoi_dung)
         Me.Controls.Add(Me.lblNoi_dung)
+        Me.Controls.Add(Me.cmbNam_hoc)
+        Me.Controls.Add(Me.lblNam_hoc)
+        Me.Controls.Add(Me.cmbHoc_ky)
+        Me.Controls.Add(Me.lblHoc_ky)
         Me.Controls.Add(Me.cmbID_lop)
         Me.Controls.Add(Me.lblLop)
         Me.Controls.Add(Me.cmbID_chuyen_nganh)
@@ -279,6 +325,10 @@ Partial Class frmQuyetDinhThoiHoc
     Friend WithEvents cmbID_chuyen_nganh As System.Windows.Forms.ComboBox
     Friend WithEvents lblLop As System.Windows.Forms.Label
     Friend WithEvents cmbID_lop As System.Windows.Forms.ComboBox
+    Friend WithEvents lblHoc_ky As System.Windows.Forms.Label
+    Friend WithEvents cmbHoc_ky As System.Windows.Forms.ComboBox
+    Friend WithEvents lblNam_hoc As System.Windows.Forms.Label
+    Friend WithEvents cmbNam_hoc As System.Windows.Forms.ComboBox
     Friend WithEvents lblNoi_dung As System.Windows.Forms.Label
     Friend WithEvents txtNoi_dung As System.Windows.Forms.TextBox
     Friend WithEvents grdViewSinhVien As System.Windows.Forms.DataGridView
