@@ -283,6 +283,9 @@ Public Class EnrolmentTests
         End Using
         Dim ID_lop = CInt(Scalar("SELECT ID_lop FROM svLop WHERE Ten_lop = @t", "@t", Ten))
         Assert.Equal(d.ID_cn.ToString, Scalar("SELECT ID_chuyen_nganh FROM svLop WHERE ID_lop = @l", "@l", ID_lop))
+        ' The list shows the classes of the node picked in the tree: pick this training system's.
+        list.trvLop.trvLop.SelectedNode = Nothing
+        list.trvLop.trvLop.SelectedNode = list.trvLop.trvLop.Nodes.Cast(Of TreeNode).First(Function(n) CStr(n.Tag) = d.ID_he.ToString)
         Dim dv As DataView = CType(list.grdViewLop.DataSource, DataView)
         Dim Chon = Sub(id As Integer)
                        dv = CType(list.grdViewLop.DataSource, DataView)

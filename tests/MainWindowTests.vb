@@ -23,6 +23,8 @@ Public Class MainWindowTests
     <Fact>
     Public Sub Every_function_opens_its_screen_from_the_menu_and_the_side_tree()
         Dim frm = MainWindow.Main()
+        ' 244 needs a level of award in its catalogue before it opens.
+        UDB.ExecuteSQL("INSERT INTO svCapKhenThuongKyLuat (Ma_cap, Ten_cap) SELECT 'TR', 'Cấp trường' FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM svCapKhenThuongKyLuat)")
         Dim failed As New List(Of String)
         For Each dr As DataRow In UDB.SelectTable("SELECT ID_quyen FROM htQuyen WHERE ID_quyen NOT IN (213, 262) ORDER BY ID_quyen").Rows
             Dim id As Integer = CInt(dr("ID_quyen"))
