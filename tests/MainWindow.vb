@@ -10,6 +10,9 @@ Public Module MainWindow
     ''' <summary>The main window signed in as the administrator, made once.</summary>
     Public Function Main() As frmMain
         If mMain Is Nothing OrElse mMain.IsDisposed Then mMain = SignIn("admin", "Admin@2026")
+        ' A test that signed in as another user leaves that user in the globals: the screens opened
+        ' from this window work for the administrator.
+        If mdlCommon.gobjUser.UserName <> "admin" Then mdlCommon.gobjUser = New GarviLin.BLL.Business.Users_BLL(2, "admin", False).Users(0)
         Return mMain
     End Function
 
