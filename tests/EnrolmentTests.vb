@@ -283,11 +283,11 @@ Public Class EnrolmentTests
         End Using
         Dim ID_lop = CInt(Scalar("SELECT ID_lop FROM svLop WHERE Ten_lop = @t", "@t", Ten))
         Assert.Equal(d.ID_cn.ToString, Scalar("SELECT ID_chuyen_nganh FROM svLop WHERE ID_lop = @l", "@l", ID_lop))
-        ' The list shows the classes of the node picked in the tree: pick this training system's.
-        list.trvLop.trvLop.SelectedNode = Nothing
-        list.trvLop.trvLop.SelectedNode = list.trvLop.trvLop.Nodes.Cast(Of TreeNode).First(Function(n) CStr(n.Tag) = d.ID_he.ToString)
         Dim dv As DataView = CType(list.grdViewLop.DataSource, DataView)
         Dim Chon = Sub(id As Integer)
+                       ' The list shows the classes of the node picked in the tree: pick this training system's.
+                       list.trvLop.trvLop.SelectedNode = Nothing
+                       list.trvLop.trvLop.SelectedNode = list.trvLop.trvLop.Nodes.Cast(Of TreeNode).First(Function(n) CStr(n.Tag) = d.ID_he.ToString)
                        dv = CType(list.grdViewLop.DataSource, DataView)
                        Dim i = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_lop")) = id)
                        list.grdViewLop.CurrentCell = list.grdViewLop.Rows(i).Cells(list.grdViewLop.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
