@@ -23,12 +23,15 @@ MONO_IOMAP=all timeout 2400 xvfb-run -a mono xunit.console.exe UniStudent.Tests.
 RC=$?
 set -e
 kill "$(cat "$OUT/db/mysqld.pid")" 2>/dev/null || true
-python3 - "$OUT/results.xml" <<'PY'
+# The results file decides: Mono may still raise an error while the runner shuts its windows down.
+python3 - "$OUT/results.xml" "$RC" <<'PY'
 import sys, xml.etree.ElementTree as ET
 try:
     r = ET.parse(sys.argv[1]).getroot().find('assembly')
-    print(f"{r.get('passed')} passed, {r.get('failed')} failed")
+    passed, failed, errors = int(r.get('passed')), int(r.get('failed')), int(r.get('errors') or 0)
 except Exception:
-    print("0 passed, 1 failed")
+    print(f"0 passed, 1 failed")
+    sys.exit(int(sys.argv[2]) or 1)
+print(f"{passed} passed, {failed + errors} failed")
+sys.exit(1 if failed + errors > 0 or passed == 0 else 0)
 PY
-exit $RC
