@@ -137,6 +137,77 @@ CREATE TABLE IF NOT EXISTS svDoiTuongHocBong (
 );
 ALTER TABLE svDoiTuongHocBong ADD COLUMN IF NOT EXISTS Sotien_trocap DOUBLE AS (So_tien) VIRTUAL;
 ALTER TABLE svDoiTuongHocBong ADD COLUMN IF NOT EXISTS Phantram_trocap DOUBLE NOT NULL DEFAULT 100;
+-- Sinh viên vay vốn ngân hàng theo học kỳ (frmDanhSachVayVonNganHang, frmVayVonNganHang) và các ngân hàng
+CREATE TABLE IF NOT EXISTS svNganHang (
+    ID_ngan_hang INT AUTO_INCREMENT PRIMARY KEY,
+    Ten_ngan_hang VARCHAR(200) NOT NULL DEFAULT ''
+);
+INSERT IGNORE INTO svNganHang (ID_ngan_hang, Ten_ngan_hang) VALUES (1, 'Ngân hàng Chính sách xã hội');
+CREATE TABLE IF NOT EXISTS svVayVonNganHang (
+    ID_vay_von INT AUTO_INCREMENT PRIMARY KEY,
+    ID_sv INT NOT NULL,
+    Hoc_ky INT NOT NULL DEFAULT 0,
+    Nam_hoc VARCHAR(20) NOT NULL DEFAULT '',
+    Ngay_vay DATETIME NULL,
+    ID_ngan_hang INT NOT NULL DEFAULT 0,
+    So_tien INT NOT NULL DEFAULT 0,
+    KEY IX_svVayVonNganHang_ID_sv (ID_sv, Nam_hoc, Hoc_ky)
+);
+
+-- Hoạt động đoàn thể của sinh viên: một nội dung mỗi học kỳ (frmDanhSachHoatDongDoanThe)
+CREATE TABLE IF NOT EXISTS svHoatDongDoanThe (
+    ID_hoat_dong_doan_the INT AUTO_INCREMENT PRIMARY KEY,
+    ID_sv INT NOT NULL,
+    Hoc_ky INT NOT NULL DEFAULT 0,
+    Nam_hoc VARCHAR(20) NOT NULL DEFAULT '',
+    Noi_dung_hoat_dong VARCHAR(2000) NULL,
+    UNIQUE KEY UX_svHoatDongDoanThe (ID_sv, Hoc_ky, Nam_hoc)
+);
+
+-- Quá trình hoạt động đoàn thể xã hội: một mỗi học kỳ, với kết quả và điểm thưởng
+-- (frmHoatDongDoanTheXaHoiList, frmHoatDongDoanTheXaHoi)
+CREATE TABLE IF NOT EXISTS svHoatDongXaHoi (
+    ID_hd_xh INT AUTO_INCREMENT PRIMARY KEY,
+    ID_sv INT NOT NULL,
+    Hoc_ky INT NOT NULL DEFAULT 0,
+    Nam_hoc VARCHAR(20) NOT NULL DEFAULT '',
+    Ngay_thang DATETIME NOT NULL,
+    Noi_dung VARCHAR(2000) NULL,
+    Ket_qua VARCHAR(500) NULL,
+    Diem_thuong INT NOT NULL DEFAULT 0,
+    KEY IX_svHoatDongXaHoi_ID_sv (ID_sv, Nam_hoc, Hoc_ky)
+);
+
+-- Học phần của các chương trình đào tạo (svLop.ID_dt): bộ môn phụ trách, loại (1 bắt buộc, 2 tự chọn),
+-- học kỳ trong chương trình. ChuongTrinhDaoTao_BLL.Load_MonHocTrongCTDT đọc nó cùng mkMonHoc (65_hocbong.sql).
+CREATE TABLE IF NOT EXISTS mkChuongTrinhDaoTaoChiTiet (
+    ID_dt INT NOT NULL,
+    ID_mon INT NOT NULL,
+    ID_bm INT NOT NULL DEFAULT 0,
+    Loai INT NOT NULL DEFAULT 1,
+    Hoc_ky INT NOT NULL DEFAULT 0,
+    PRIMARY KEY (ID_dt, ID_mon)
+);
+
+-- Quyết định xét học tiếp (frmQuyetDinhThoiHocImportExcel) chuyển điểm học phần của sinh viên sang lớp mới:
+-- mkDiem.ID_lop là lớp của điểm (0: chưa ghi lớp). mkDiem is declared here as 65_hocbong.sql (loaded after
+-- this file) declares it, so that the column can be added in this file.
+CREATE TABLE IF NOT EXISTS mkDiem (
+    ID_diem INT AUTO_INCREMENT PRIMARY KEY,
+    ID_sv INT NOT NULL,
+    ID_mon INT NOT NULL,
+    Hoc_ky INT NOT NULL,
+    Nam_hoc VARCHAR(20) NOT NULL,
+    Lan_hoc INT NOT NULL DEFAULT 1,
+    Diem_kiem_tra DOUBLE NULL,
+    Diem_thi DOUBLE NULL,
+    Diem_thi_lai DOUBLE NULL,
+    TBCHP DOUBLE NULL,
+    Khong_tinh_TBC BOOLEAN NOT NULL DEFAULT FALSE,
+    KEY IX_mkDiem_sv (ID_sv, Nam_hoc, Hoc_ky)
+);
+ALTER TABLE mkDiem ADD COLUMN IF NOT EXISTS ID_lop INT NOT NULL DEFAULT 0;
+
 -- Report layouts (ReportView, read by frmReportView through ReportView_BLL) of the P5 screens' print buttons:
 -- a header with the school and the titles the screen passes, one bordered line per row, the signer at the foot.
 -- Users may replace them with frmReportImport.

@@ -143,7 +143,7 @@ Public Class frmVayVonNganHang
                 ' success message still shows.
                 For i As Integer = 0 To DV.Count - 1
                     VVNH.ID_sv = DV(i)("ID_sv")
-                    If bl.CheckExist_SinhVienVayVonNganHang(DV(i)("ID_sv"), mHoc_ky, mNam_hoc) = False Then
+                    If bl.CheckExist_SinhVienVayVonNganHang(DV(i)("ID_sv"), VVNH.Hoc_ky, VVNH.Nam_hoc) = False Then
                         bl.Insert_SinhVienVayVonNganHang(VVNH)
                     End If
                 Next

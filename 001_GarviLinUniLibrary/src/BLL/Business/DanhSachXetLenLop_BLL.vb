@@ -74,8 +74,11 @@ Namespace Global.GarviLin.BLL.Business
             Return UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHoc WHERE ID_qd = @ID_qd", "@ID_qd", ID_qd)
         End Function
 
+        ''' <summary>Xét học tiếp: các điểm học phần của sinh viên ghi ở lớp cũ (hay chưa ghi lớp) chuyển sang lớp mới.</summary>
         Public Function Update_Diem_XetHocTiep(ByVal ID_lop_cu As Integer, ByVal ID_lop_moi As Integer, ByVal ID_sv As Integer) As Integer
-            Throw New NotImplementedException()
+            If ID_lop_moi <= 0 OrElse ID_lop_moi = ID_lop_cu Then Return 0
+            Return UDB.ExecuteSQL("UPDATE mkDiem SET ID_lop = @ID_lop_moi WHERE ID_sv = @ID_sv AND (ID_lop = @ID_lop_cu OR ID_lop = 0)", _
+                                  "@ID_lop_moi", ID_lop_moi, "@ID_sv", ID_sv, "@ID_lop_cu", ID_lop_cu)
         End Function
 
         ''' <summary>Sửa một quyết định (số, ngày, loại, học kỳ, lý do).</summary>
