@@ -209,3 +209,120 @@ CREATE TABLE IF NOT EXISTS svChiTieuTuyenSinh (
     Chi_tieu_tuyen_sinh1 INT NOT NULL DEFAULT 0,
     Diem_san_xet_tuyen DOUBLE NOT NULL DEFAULT 0
 );
+
+-- Tổ hợp xét tuyển of the admission branches per year (frmToHopXetTuyen); Diem_chenh_to_hop is the offset
+-- entered on frmChiTieuTuyenSinhEVRIMEX.
+CREATE TABLE IF NOT EXISTS svTuyenSinhToHopXetTuyen (
+    ID_to_hop_xet_tuyen INT AUTO_INCREMENT PRIMARY KEY,
+    ID_nganh_tuyen_sinh INT NOT NULL DEFAULT 0,
+    Nam_tuyen_sinh INT NOT NULL DEFAULT 0,
+    Ma_to_hop VARCHAR(20) NOT NULL DEFAULT '',
+    Ten_to_hop_xet_tuyen VARCHAR(200) NOT NULL DEFAULT '',
+    M1 VARCHAR(100) NOT NULL DEFAULT '',
+    M2 VARCHAR(100) NOT NULL DEFAULT '',
+    M3 VARCHAR(100) NOT NULL DEFAULT '',
+    HS1 DOUBLE NOT NULL DEFAULT 1,
+    HS2 DOUBLE NOT NULL DEFAULT 1,
+    HS3 DOUBLE NOT NULL DEFAULT 1,
+    Diem_xet_tuyen_THPT DOUBLE NOT NULL DEFAULT 0,
+    Diem_xet_tuyen_HB DOUBLE NOT NULL DEFAULT 0,
+    Diem_chenh_to_hop DOUBLE NOT NULL DEFAULT 0
+);
+
+-- Nguyện vọng of an applicant (frmTuyenSinhHoSoXetTuyenEVRIMEX): branch, combination, way of admission
+-- (1 THPT marks, 2 school record), round; the applicant's file keeps the combination and round admitted.
+CREATE TABLE IF NOT EXISTS svTuyenSinhDangKyXetTuyen (
+    ID_dang_ky INT AUTO_INCREMENT PRIMARY KEY,
+    ID_ho_so INT NOT NULL,
+    Thu_tu_xet INT NOT NULL DEFAULT 1,
+    ID_nganh INT NOT NULL DEFAULT 0,
+    ID_to_hop_xet_tuyen INT NOT NULL DEFAULT 0,
+    ID_phuong_thuc_xet_tuyen INT NOT NULL DEFAULT 1,
+    Dot_xet INT NOT NULL DEFAULT 1,
+    Tong_diem_xet_tuyen DOUBLE NOT NULL DEFAULT 0,
+    Trung_tuyen BOOLEAN NOT NULL DEFAULT 0,
+    KEY IX_svTuyenSinhDangKyXetTuyen_HoSo (ID_ho_so)
+);
+ALTER TABLE svHoSoTuyenSinh ADD COLUMN IF NOT EXISTS ID_to_hop_xet_tuyen INT NOT NULL DEFAULT 0;
+ALTER TABLE svHoSoTuyenSinh ADD COLUMN IF NOT EXISTS ID_to_hop_xet_tuyen1 INT NOT NULL DEFAULT 0;
+ALTER TABLE svHoSoTuyenSinh ADD COLUMN IF NOT EXISTS Dot_xet INT NOT NULL DEFAULT 1;
+
+-- Hồ sơ tuyển sinh read from a file (KDCN version, frmImportHoSoTuyenSinhKDCN) and the enrolment places
+-- (frmDiaDiemNhapHoc).
+CREATE TABLE IF NOT EXISTS svHoSoTuyenSinhKDCN (
+    ID_ho_so INT AUTO_INCREMENT PRIMARY KEY,
+    Ma_ho_so INT NOT NULL DEFAULT 0,
+    So_ho_so VARCHAR(30) NOT NULL DEFAULT '',
+    Ma_sinh_vien VARCHAR(30) NOT NULL DEFAULT '',
+    Ma_vach VARCHAR(50) NOT NULL DEFAULT '',
+    SBD VARCHAR(30) NOT NULL DEFAULT '',
+    Ho_ten VARCHAR(200) NOT NULL DEFAULT '',
+    Ngay_sinh DATETIME NULL,
+    ID_gioi_tinh INT NOT NULL DEFAULT 0,
+    CMND VARCHAR(30) NOT NULL DEFAULT '',
+    Dienthoai_canhan VARCHAR(30) NOT NULL DEFAULT '',
+    Email VARCHAR(100) NOT NULL DEFAULT '',
+    Dia_chi_bao_tin VARCHAR(300) NOT NULL DEFAULT '',
+    Doi_tuong VARCHAR(50) NOT NULL DEFAULT '',
+    ID_khu_vuc_tuyen_sinh INT NOT NULL DEFAULT 0,
+    ID_nganh_nhap_hoc INT NOT NULL DEFAULT 0,
+    ID_to_hop_xet_tuyen INT NOT NULL DEFAULT 0,
+    ID_truong_THPT INT NOT NULL DEFAULT 0,
+    Ma_tinh_THPT VARCHAR(20) NOT NULL DEFAULT '',
+    Ma_huyen_THPT VARCHAR(20) NOT NULL DEFAULT '',
+    Diem1 DOUBLE NOT NULL DEFAULT 0,
+    Diem2 DOUBLE NOT NULL DEFAULT 0,
+    Diem3 DOUBLE NOT NULL DEFAULT 0,
+    Diem_UT_DT DOUBLE NOT NULL DEFAULT 0,
+    Diem_UT_KV DOUBLE NOT NULL DEFAULT 0,
+    Tong_diem DOUBLE NOT NULL DEFAULT 0,
+    Nam_tot_nghiep INT NOT NULL DEFAULT 0,
+    Nam_tuyen_sinh INT NOT NULL DEFAULT 0,
+    Dot_thi_tuyen_sinh VARCHAR(20) NOT NULL DEFAULT '',
+    Khoa_nhap_hoc VARCHAR(20) NOT NULL DEFAULT '',
+    So_ban_nhap_hoc INT NOT NULL DEFAULT 0,
+    Xep_hang_hanh_kiem VARCHAR(50) NOT NULL DEFAULT '',
+    Xep_hang_hoc_luc VARCHAR(50) NOT NULL DEFAULT '',
+    TTTT BOOLEAN NOT NULL DEFAULT 0,
+    Xet_diem_hoc_ba BOOLEAN NOT NULL DEFAULT 0,
+    Dang_xet_tuyen VARCHAR(20) NOT NULL DEFAULT '',
+    Dia_diem_nhap_hoc VARCHAR(300) NOT NULL DEFAULT '',
+    Dia_chi_nhap_hoc VARCHAR(300) NOT NULL DEFAULT '',
+    Thoi_gian_nhap_hoc VARCHAR(200) NOT NULL DEFAULT '',
+    CreateDate DATETIME NULL,
+    ModifyDate DATETIME NULL,
+    ModifyUserName VARCHAR(50) NULL,
+    KEY IX_svHoSoTuyenSinhKDCN_CMND (CMND)
+);
+
+CREATE TABLE IF NOT EXISTS svDiaDiemNhapHocKDCN (
+    ID_dia_diem_nhap_hoc INT AUTO_INCREMENT PRIMARY KEY,
+    Dia_diem_nhap_hoc VARCHAR(300) NOT NULL DEFAULT '',
+    Dia_chi_nhap_hoc VARCHAR(300) NOT NULL DEFAULT '',
+    Thoi_gian_nhap_hoc VARCHAR(200) NOT NULL DEFAULT ''
+);
+
+-- Biên lai thu (Loai 1: phiếu thu, 0: phiếu chi trả lại), one row per fee type (ID_thu_chi) of a receipt; and the
+-- amounts each student owes (Loai_khoan 1: học phí, 2: kinh phí đào tạo) that the debt summary sets them against.
+CREATE TABLE IF NOT EXISTS svBienLaiThu (
+    ID_bien_lai INT AUTO_INCREMENT PRIMARY KEY,
+    So_phieu VARCHAR(30) NOT NULL DEFAULT '',
+    ID_sv INT NOT NULL,
+    Hoc_ky INT NOT NULL DEFAULT 1,
+    Nam_hoc VARCHAR(20) NOT NULL DEFAULT '',
+    Loai INT NOT NULL DEFAULT 1,
+    ID_thu_chi INT NOT NULL DEFAULT 0,
+    So_tien_thu_chi DOUBLE NOT NULL DEFAULT 0,
+    Ngay_thu DATETIME NULL,
+    Huy_phieu BOOLEAN NOT NULL DEFAULT 0,
+    KEY IX_svBienLaiThu_sv (ID_sv)
+);
+
+CREATE TABLE IF NOT EXISTS svHocPhiPhaiNop (
+    ID_sv INT NOT NULL,
+    Hoc_ky INT NOT NULL,
+    Nam_hoc VARCHAR(20) NOT NULL,
+    Loai_khoan INT NOT NULL DEFAULT 1,
+    So_tien DOUBLE NOT NULL DEFAULT 0,
+    PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc, Loai_khoan)
+);

@@ -384,8 +384,8 @@ Public Class frmToHopXetTuyen
     Private Sub cmdCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopy.Click
         Try
             If Thongbao("Bạn có muốn sao chép Tổ hợp xét tuyển sang năm sau không ?", MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.No Then Exit Sub
-            ' The check is keyed on the selected year, but the message below reports the following
-            ' year. For example, selecting 2024 reports "Năm 2025".
+            ' The selected year is passed; the check looks at the following year, the one the copy
+            ' goes to and the message below reports. For example, selecting 2024 reports "Năm 2025".
             If Not clsToHopXetTuyen.CheckExist_ToHopXetTuyen_SaoChep(CInt(cmbNam_tuyen_sinh.Text)) Then
                 Dim dt As DataTable = clsToHopXetTuyen.Load_TuyenSinhToHopXetTuyen_List(CInt(cmbNam_tuyen_sinh.SelectedValue))
                 For i As Integer = 0 To dt.Rows.Count - 1
@@ -401,6 +401,7 @@ Public Class frmToHopXetTuyen
                     objToHopXetTuyen.HS3 = CDbl(dt.Rows(i).Item("HS3"))
                     objToHopXetTuyen.Diem_xet_tuyen_HB = CDbl(dt.Rows(i).Item("Diem_xet_tuyen_HB"))
                     objToHopXetTuyen.Diem_xet_tuyen_THPT = CDbl(dt.Rows(i).Item("Diem_xet_tuyen_THPT"))
+                    objToHopXetTuyen.Nam_tuyen_sinh = CInt(cmbNam_tuyen_sinh.SelectedValue) + 1
                     clsToHopXetTuyen.Insert_TuyenSinhToHopXetTuyen(objToHopXetTuyen)
                 Next
                 Thongbao("Sao chép thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

@@ -26,7 +26,31 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Load_TuyenSinhDangKyXetTuyen_List(ByVal Nam_tuyen_sinh As Integer) As DataTable
-            Throw New NotImplementedException()
+            ' Các nguyện vọng của thí sinh trong năm, mỗi nguyện vọng một dòng: ngành và tổ hợp đăng ký
+            ' (ID_nganh_nhap_hoc, ID_to_hop_xet_tuyen), điểm xét, Trung_tuyen (0, 1) của nguyện vọng và tổ hợp
+            ' thí sinh đã trúng tuyển (ID_to_hop_xet_tuyen1).
+            Dim dt As DataTable = UDB.SelectTable("SELECT D.ID_dang_ky, T.ID_ho_so, T.Ma_ho_so, T.Ho_ten, G.Gioi_tinh, T.Ngay_sinh, NS.Ten_tinh AS Noi_sinh," &
+                " T.Dienthoai_canhan, T.Email, T.ID_he_nhap_hoc, H.Ten_he, D.ID_nganh AS ID_nganh_nhap_hoc, N.Ten_nganh, D.ID_to_hop_xet_tuyen, C.Ma_to_hop," &
+                " T.ID_to_hop_xet_tuyen1, D.Thu_tu_xet, D.ID_phuong_thuc_xet_tuyen, D.Dot_xet, D.Tong_diem_xet_tuyen, (D.Trung_tuyen + 0) AS Trung_tuyen," &
+                " T.Trung_tuyen_nv2, T.ID_Nganh_Trung_Tuyen, N3.Ten_nganh AS Nganh_Trung_tuyen, T.Tong_diem, T.Diem1, T.Diem2, T.Diem3, T.Diem4," &
+                " T.Diem_UT_DT, T.Diem_UT_DT AS Diem_UT_DT1, T.Diem_UT_KV, KV.Ma_kv AS Ma_KV, T.Nguoi_tiep_nhan, T.Ngay_tiep_nhan" &
+                " FROM svTuyenSinhDangKyXetTuyen D INNER JOIN svHoSoTuyenSinh T ON T.ID_ho_so = D.ID_ho_so" &
+                " LEFT JOIN svGioiTinh G ON G.ID_gioi_tinh = T.ID_gioi_tinh" &
+                " LEFT JOIN svTinh NS ON NS.ID_tinh = T.ID_tinh_ns" &
+                " LEFT JOIN svHe H ON H.ID_he = T.ID_he_nhap_hoc" &
+                " LEFT JOIN svNganh N ON N.ID_nganh = D.ID_nganh" &
+                " LEFT JOIN svNganh N3 ON N3.ID_nganh = T.ID_Nganh_Trung_Tuyen" &
+                " LEFT JOIN svTuyenSinhToHopXetTuyen C ON C.ID_to_hop_xet_tuyen = D.ID_to_hop_xet_tuyen" &
+                " LEFT JOIN svKhuVuc KV ON KV.ID_kv = T.ID_khu_vuc_tuyen_sinh" &
+                " WHERE T.Nam_tuyen_sinh = @Nam ORDER BY CAST(T.Ma_ho_so AS SIGNED), T.ID_ho_so, D.Thu_tu_xet", "@Nam", Nam_tuyen_sinh)
+            Dim colChon As New DataColumn("Chon", GetType(Boolean))
+            colChon.DefaultValue = False
+            dt.Columns.Add(colChon)
+            For Each r As DataRow In dt.Rows
+                r("Chon") = False
+            Next
+            dt.AcceptChanges()
+            Return dt
         End Function
 
         Public Function Load_XetTuyenSinh_List() As DataTable
@@ -126,13 +150,91 @@ Namespace Global.GarviLin.BLL.Business
         End Sub
 
         Public Sub TinhDiemToHop_HoSoTuyenSinh_HocBa_EVRIMEX(ByVal ID_he As Integer, ByVal Nam_tuyen_sinh As Integer)
-            Throw New NotImplementedException()
+            ' Điểm xét của mỗi nguyện vọng: ba điểm môn nhân hệ số của tổ hợp đăng ký (hệ số 1 khi chưa có tổ
+            ' hợp), cộng điểm ưu tiên khu vực, đối tượng và điểm chênh của tổ hợp.
+            Dim dt As DataTable = UDB.SelectTable("SELECT D.ID_dang_ky, IFNULL(T.Diem1, 0) AS Diem1, IFNULL(T.Diem2, 0) AS Diem2, IFNULL(T.Diem3, 0) AS Diem3," &
+                " IFNULL(T.Diem_UT_KV, 0) + IFNULL(T.Diem_UT_DT, 0) AS Diem_UT, IFNULL(C.HS1, 1) AS HS1, IFNULL(C.HS2, 1) AS HS2, IFNULL(C.HS3, 1) AS HS3," &
+                " IFNULL(C.Diem_chenh_to_hop, 0) AS Diem_chenh" &
+                " FROM svTuyenSinhDangKyXetTuyen D INNER JOIN svHoSoTuyenSinh T ON T.ID_ho_so = D.ID_ho_so" &
+                " LEFT JOIN svTuyenSinhToHopXetTuyen C ON C.ID_to_hop_xet_tuyen = D.ID_to_hop_xet_tuyen" &
+                " WHERE T.ID_he_nhap_hoc = @ID_he AND T.Nam_tuyen_sinh = @Nam", "@ID_he", ID_he, "@Nam", Nam_tuyen_sinh)
+            For Each r As DataRow In dt.Rows
+                Dim diem As Double = CDbl(r("Diem1")) * CDbl(r("HS1")) + CDbl(r("Diem2")) * CDbl(r("HS2")) + CDbl(r("Diem3")) * CDbl(r("HS3")) +
+                                     CDbl(r("Diem_UT")) + CDbl(r("Diem_chenh"))
+                UDB.ExecuteSQL("UPDATE svTuyenSinhDangKyXetTuyen SET Tong_diem_xet_tuyen = @Diem WHERE ID_dang_ky = @ID", "@Diem", Math.Round(diem, 2), "@ID", r("ID_dang_ky"))
+            Next
         End Sub
 
         Public Function XetTuyen_HoSoTuyenSinh_HocBa_EVRIMEX_PA1(ByVal ID_he As Integer, ByVal Nam_tuyen_sinh As Integer, ByVal Phuong_an As Integer,
                                                                 ByVal So_chi_tieu_vuot_can_tren As Integer, ByVal So_chi_tieu_vuot_can_duoi As Integer,
                                                                 ByVal Diem_thay_doi As Double, ByVal So_nguyen_vong As Integer, ByVal Dot_xet As Integer) As DataView
-            Throw New NotImplementedException()
+            ' Xét theo nguyện vọng: mỗi thí sinh lần lượt vào nguyện vọng cao nhất (Thu_tu_xet nhỏ nhất, tới
+            ' So_nguyen_vong) còn giữ được; mỗi ngành giữ những thí sinh điểm cao nhất trong số chỉ tiêu của
+            ' phương án (1: Chi_tieu_tuyen_sinh, 2: Chi_tieu_tuyen_sinh1) cộng phần trăm vượt cận trên, thí sinh
+            ' bị đẩy ra xét tiếp nguyện vọng sau. Điểm trúng tuyển của ngành là điểm thấp nhất được giữ, làm tròn
+            ' xuống theo bước Diem_thay_doi. So_chi_tieu_vuot_can_duoi không dùng trong cách xét này.
+            Dim dtCT As DataTable = UDB.SelectTable("SELECT ID_nganh, Chi_tieu_tuyen_sinh, Chi_tieu_tuyen_sinh1 FROM svChiTieuTuyenSinh WHERE ID_he = @ID_he AND Nam_tuyen_sinh = @Nam",
+                                                    "@ID_he", ID_he, "@Nam", Nam_tuyen_sinh)
+            Dim chiTieu As New Dictionary(Of Integer, Integer)
+            For Each r As DataRow In dtCT.Rows
+                Dim ct As Integer = CInt(If(Phuong_an = 2, r("Chi_tieu_tuyen_sinh1"), r("Chi_tieu_tuyen_sinh")))
+                chiTieu(CInt(r("ID_nganh"))) = CInt(Math.Floor(ct * (100 + So_chi_tieu_vuot_can_tren) / 100.0))
+            Next
+            Dim dtDK As DataTable = UDB.SelectTable("SELECT D.ID_dang_ky, D.ID_ho_so, D.ID_nganh, D.ID_to_hop_xet_tuyen, D.Tong_diem_xet_tuyen" &
+                " FROM svTuyenSinhDangKyXetTuyen D INNER JOIN svHoSoTuyenSinh T ON T.ID_ho_so = D.ID_ho_so" &
+                " WHERE T.ID_he_nhap_hoc = @ID_he AND T.Nam_tuyen_sinh = @Nam AND T.Rut_ho_so = 0 AND D.ID_phuong_thuc_xet_tuyen = @PA" &
+                " AND (@Dot = 0 OR D.Dot_xet = @Dot) AND D.Thu_tu_xet <= @So_nv ORDER BY D.ID_ho_so, D.Thu_tu_xet, D.ID_dang_ky",
+                "@ID_he", ID_he, "@Nam", Nam_tuyen_sinh, "@PA", Phuong_an, "@Dot", Dot_xet, "@So_nv", So_nguyen_vong)
+            ' Nguyện vọng của từng thí sinh theo thứ tự.
+            Dim nv As New Dictionary(Of Integer, List(Of DataRow))
+            For Each r As DataRow In dtDK.Rows
+                Dim id As Integer = CInt(r("ID_ho_so"))
+                If Not nv.ContainsKey(id) Then nv(id) = New List(Of DataRow)
+                nv(id).Add(r)
+            Next
+            Dim tiep As New Dictionary(Of Integer, Integer)
+            Dim giu As New Dictionary(Of Integer, List(Of DataRow))
+            Dim cho As New Queue(Of Integer)(nv.Keys)
+            While cho.Count > 0
+                Dim id As Integer = cho.Dequeue()
+                Dim k As Integer = If(tiep.ContainsKey(id), tiep(id), 0)
+                If k >= nv(id).Count Then Continue While
+                tiep(id) = k + 1
+                Dim r As DataRow = nv(id)(k)
+                Dim nganh As Integer = CInt(r("ID_nganh"))
+                If Not chiTieu.ContainsKey(nganh) OrElse chiTieu(nganh) <= 0 Then
+                    cho.Enqueue(id)
+                    Continue While
+                End If
+                If Not giu.ContainsKey(nganh) Then giu(nganh) = New List(Of DataRow)
+                giu(nganh).Add(r)
+                giu(nganh).Sort(Function(a, b) CDbl(b("Tong_diem_xet_tuyen")).CompareTo(CDbl(a("Tong_diem_xet_tuyen"))))
+                If giu(nganh).Count > chiTieu(nganh) Then
+                    Dim ra As DataRow = giu(nganh)(giu(nganh).Count - 1)
+                    giu(nganh).RemoveAt(giu(nganh).Count - 1)
+                    cho.Enqueue(CInt(ra("ID_ho_so")))
+                End If
+            End While
+            ' Ghi kết quả: bỏ kết quả cũ của các nguyện vọng đã xét, rồi ghi nguyện vọng trúng và hồ sơ trúng tuyển.
+            For Each r As DataRow In dtDK.Rows
+                UDB.ExecuteSQL("UPDATE svTuyenSinhDangKyXetTuyen SET Trung_tuyen = 0 WHERE ID_dang_ky = @ID", "@ID", r("ID_dang_ky"))
+            Next
+            For Each id As Integer In nv.Keys
+                UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Trung_tuyen = 0, ID_Nganh_Trung_Tuyen = 0, ID_to_hop_xet_tuyen1 = 0 WHERE ID_ho_so = @ID", "@ID", id)
+            Next
+            Dim buoc As Double = If(Diem_thay_doi > 0, Diem_thay_doi, 0.01)
+            For Each nganh As Integer In giu.Keys
+                If giu(nganh).Count = 0 Then Continue For
+                For Each r As DataRow In giu(nganh)
+                    UDB.ExecuteSQL("UPDATE svTuyenSinhDangKyXetTuyen SET Trung_tuyen = 1 WHERE ID_dang_ky = @ID", "@ID", r("ID_dang_ky"))
+                    UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Trung_tuyen = 1, ID_Nganh_Trung_Tuyen = @Nganh, ID_to_hop_xet_tuyen1 = @ToHop, Dot_xet = @Dot WHERE ID_ho_so = @ID",
+                                   "@Nganh", nganh, "@ToHop", r("ID_to_hop_xet_tuyen"), "@Dot", If(Dot_xet > 0, Dot_xet, 1), "@ID", r("ID_ho_so"))
+                Next
+                Dim diemSan As Double = Math.Round(Math.Floor(Math.Round(CDbl(giu(nganh)(giu(nganh).Count - 1)("Tong_diem_xet_tuyen")) / buoc, 6)) * buoc, 2)
+                UDB.ExecuteSQL("UPDATE svChiTieuTuyenSinh SET Diem_san_xet_tuyen = @Diem WHERE ID_he = @ID_he AND ID_nganh = @Nganh AND Nam_tuyen_sinh = @Nam",
+                               "@Diem", diemSan, "@ID_he", ID_he, "@Nganh", nganh, "@Nam", Nam_tuyen_sinh)
+            Next
+            Return Load_TuyenSinhDangKyXetTuyen_List(Nam_tuyen_sinh).DefaultView
         End Function
 
         Public Sub Transfer_HoSoTuyenSinh(ByVal Nam_tuyen_sinh As Integer)
