@@ -207,3 +207,47 @@ CREATE TABLE IF NOT EXISTS svNhatKyDiemDanhLop (
   ModifyUserName VARCHAR(50) NULL,
   KEY IX_svNhatKyDiemDanhLop_Lop (ID_lop, Ngay_diem_danh)
 );
+
+-- Họp lớp sinh viên (frmQuanLyHopLop); ID_gv is svGiaoVienChuNhiemLop.ID_gvcn.
+CREATE TABLE IF NOT EXISTS svHopLopSinhVien (
+  ID_hop_lop INT AUTO_INCREMENT PRIMARY KEY,
+  ID_lop INT NOT NULL DEFAULT 0,
+  ID_gv INT NOT NULL DEFAULT 0,
+  Hoc_ky INT NOT NULL DEFAULT 0,
+  Nam_hoc VARCHAR(20) NULL,
+  Ngay_hop_lop DATETIME NULL,
+  Thu INT NOT NULL DEFAULT 0,
+  Ca_hoc VARCHAR(20) NULL,
+  Phong_hoc VARCHAR(50) NULL,
+  Noi_dung VARCHAR(1000) NULL,
+  Ghi_chu VARCHAR(500) NULL,
+  So_sv_lop INT NOT NULL DEFAULT 0,
+  So_sv_tham_gia INT NOT NULL DEFAULT 0,
+  CreateDate DATETIME NULL,
+  CreateUserName VARCHAR(50) NULL,
+  ModifyDate DATETIME NULL,
+  ModifyUserName VARCHAR(50) NULL,
+  KEY IX_svHopLopSinhVien_Lop (ID_lop, Nam_hoc, Hoc_ky)
+);
+
+-- Bộ môn and lecturers' departments, titles and degrees, read by frmNhatKyDiemDanhLop's lecturer boxes
+-- (lecturers themselves are tkbGiaoVien, 30_tuyensinh.sql).
+CREATE TABLE IF NOT EXISTS tkbBoMon (
+  ID_bm INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_bo_mon VARCHAR(20) NULL,
+  Bo_mon VARCHAR(200) NULL,
+  ID_khoa INT NULL
+);
+CREATE TABLE IF NOT EXISTS tkbBoMonGiangVien (
+  ID_bm INT NOT NULL,
+  ID_cb INT NOT NULL,
+  PRIMARY KEY (ID_bm, ID_cb)
+);
+CREATE TABLE IF NOT EXISTS tkbChucDanh (
+  ID_chuc_danh INT AUTO_INCREMENT PRIMARY KEY,
+  Chuc_danh VARCHAR(100) NULL
+);
+CREATE TABLE IF NOT EXISTS tkbHocVi (
+  ID_hoc_vi INT AUTO_INCREMENT PRIMARY KEY,
+  Hoc_vi VARCHAR(100) NULL
+);
