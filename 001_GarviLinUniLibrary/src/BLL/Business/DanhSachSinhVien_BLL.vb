@@ -79,7 +79,33 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Danh_sach_sinh_vien_bang_diem(ByVal dsID_lop As String, ByVal Hoc_ky As Integer) As DataTable
-            Throw New NotImplementedException()
+            ' Sinh viên đang học của các lớp, kèm điểm tổng kết học tập (Hoc_ky 0: toàn khóa; một học kỳ: học kỳ đó các năm).
+            Dim dt As DataTable = ThemCotChon(UDB.SelectTable(SELECT_SV_LOP & DieuKienLop(dsID_lop) & " AND V.Dang_hoc = 1" & ORDER_SV))
+            For Each Cot As String In New String() {"TBCHT10", "TBCHT4", "Tong_so_hoc_trinh"}
+                If Not dt.Columns.Contains(Cot) Then dt.Columns.Add(Cot, GetType(Double))
+            Next
+            For Each Cot As String In New String() {"Xep_loai10", "Xep_loai4"}
+                If Not dt.Columns.Contains(Cot) Then dt.Columns.Add(Cot, GetType(String))
+            Next
+            If If(dsID_lop, "").Trim = "" OrElse dt.Rows.Count = 0 Then Return dt
+            Dim objLop As New GarviLin.MarkCore.Entity.Lop
+            objLop.dsID_lop = dsID_lop
+            Dim clsDiem As New GarviLin.MarkCore.Business.DiemTongHop
+            Dim dtDiem As DataTable
+            If Hoc_ky > 0 Then
+                dtDiem = clsDiem.Load_DiemTongHopHocKy(Hoc_ky, "", objLop, 0)
+            Else
+                dtDiem = clsDiem.Load_DiemTongHopToanKhoa(objLop, 0, False, False, False)
+            End If
+            For Each dr As DataRow In dt.Rows
+                For Each d As DataRow In dtDiem.Select("ID_sv = " & dr("ID_sv").ToString)
+                    For Each Cot As String In New String() {"TBCHT10", "TBCHT4", "Tong_so_hoc_trinh", "Xep_loai10", "Xep_loai4"}
+                        dr(Cot) = d(Cot)
+                    Next
+                Next
+            Next
+            dt.AcceptChanges()
+            Return dt
         End Function
 
         Public Function Danh_sach_sinh_vien_ngung_thoi_hoc(ByVal dsID_lop As String) As DataTable

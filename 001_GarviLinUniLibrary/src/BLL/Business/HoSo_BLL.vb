@@ -144,11 +144,29 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Insert_HoSo_TuyenSinh(ByVal obj As Global.GarviLin.Entity.Entity.HoSo) As Integer
-            Throw New NotImplementedException()
+            Return Insert_HoSo(obj)
         End Function
 
         Public Function Update_HoSo_TuyenSinh(ByVal obj As Global.GarviLin.Entity.Entity.HoSo) As Integer
-            Throw New NotImplementedException()
+            ' Hồ sơ tuyển sinh nhận ra theo mã hồ sơ; chỉ ghi các trường màn hình tuyển sinh mang, trả về ID_sv (chưa có thì thêm mới).
+            Dim v As Object = UDB.ExecuteScalar("SELECT ID_sv FROM svHoSoSinhVien WHERE Ma_ho_so = @Ma_ho_so ORDER BY ID_sv DESC LIMIT 1", "@Ma_ho_so", If(obj.Ma_ho_so, ""))
+            If v Is Nothing OrElse IsDBNull(v) Then Return Insert_HoSo_TuyenSinh(obj)
+            Dim ID_sv As Integer = CInt(v)
+            Dim Cot() As String = {"Nam_nhap_hoc", "Ho_ten", "Ngay_sinh", "ID_gioi_tinh", "ID_dan_toc", "Trinh_do_van_hoa", "Dienthoai_canhan", "Email", "Dia_chi_tt", "ID_tinh_tt",
+                                   "ID_huyen_tt", "Xa_phuong_tt", "Ma_truong_THPT", "Ten_truong_THPT", "Dia_chi_truong_THPT", "ID_nhom_doi_tuong", "CMND", "Ngay_cap_CMND",
+                                   "Ho_ten_cha", "Hoat_dong_XH_CT_cha", "Ho_ten_me", "Hoat_dong_XH_CT_me", "Dien_thoai_bo", "Dien_thoai_me", "ID_he_nhap_hoc", "ID_nganh_nhap_hoc",
+                                   "Hoc_van_hoa_THPT", "He_nhap_hoc", "Nganh_tuyen_sinh", "Rut_ho_so"}
+            Dim tatCa As List(Of Object) = ThamSo(obj)
+            Dim sets As New List(Of String)
+            Dim args As New List(Of Object)
+            For Each c As String In Cot
+                sets.Add(c & " = @" & c)
+                Dim i As Integer = tatCa.IndexOf("@" & c)
+                args.Add(tatCa(i)) : args.Add(tatCa(i + 1))
+            Next
+            args.Add("@ID_sv") : args.Add(ID_sv)
+            UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET " & String.Join(", ", sets) & " WHERE ID_sv = @ID_sv", args.ToArray)
+            Return ID_sv
         End Function
 
         Public Function Update_HoSoDTTroCap(ByVal ID_dt_hb As Integer, ByVal ID_sv As Integer) As Integer
@@ -168,7 +186,9 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function CapNhatThiSinhTrungTuyen(ByVal Ma_sv As String) As Integer
-            Throw New NotImplementedException()
+            ' Thí sinh trúng tuyển theo mã (mã sinh viên của hồ sơ đã chuyển hoặc mã hồ sơ tuyển sinh).
+            Return UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Trung_tuyen = 1 WHERE Ma_ho_so = @Ma OR ID_sv IN (SELECT S.ID_sv FROM svHoSoSinhVien S WHERE S.Ma_sv = @Ma AND S.Ma_sv <> '')",
+                                  "@Ma", If(Ma_sv, "").Trim)
         End Function
 
         Public Function CapNhatToThucHanh(ByVal ID_sv As Integer, ByVal Ten_to As String) As Integer
@@ -176,7 +196,40 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Sub LoadHocTap_RenLuyen(ByVal ID_sv As Integer, ByVal Ma_sv As String, ByVal dtSv As DataTable, ByVal ID_he As Integer, ByVal ID_dt As Integer, ByVal clsRL As Object, ByVal clsKT As Object, ByVal clsKL As Object, ByRef dtHoctap As DataTable, ByRef dtRenluyen As DataTable, ByRef dtKyluat As DataTable, ByVal dtDiem As DataTable, ByVal TBCHT4 As Double, ByVal TBCHT10 As Double, ByVal TBCHT4_tich_luy As Double, ByVal Xep_loai10 As String, ByVal Xep_loai4 As String, ByVal TBCHT_lam_tron As Object)
-            Throw New NotImplementedException()
+            ' Hồ sơ tốt nghiệp của một sinh viên: dtHoctap là bảng điểm toàn khóa kèm thông tin sinh viên (dòng của dtSv) và điểm
+            ' tổng kết; dtRenluyen là kết quả rèn luyện từng năm; dtKyluat là các kỷ luật chưa xóa.
+            Dim So_chu_so As Integer = If(IsNumeric(TBCHT_lam_tron), CInt(TBCHT_lam_tron), 2)
+            dtHoctap = If(dtDiem IsNot Nothing, dtDiem.Copy(), New DataTable)
+            Dim drSv() As DataRow = If(dtSv IsNot Nothing AndAlso dtSv.Columns.Contains("ID_sv"), dtSv.Select("ID_sv = " & ID_sv), New DataRow() {})
+            If drSv.Length > 0 Then
+                For Each c As DataColumn In dtSv.Columns
+                    If Not dtHoctap.Columns.Contains(c.ColumnName) Then dtHoctap.Columns.Add(c.ColumnName, c.DataType)
+                Next
+            End If
+            For Each Cot As String In New String() {"TBCHT4", "TBCHT10", "TBCHT4_tich_luy"}
+                If Not dtHoctap.Columns.Contains(Cot) Then dtHoctap.Columns.Add(Cot, GetType(Double))
+            Next
+            For Each Cot As String In New String() {"Ma_sv", "Xep_loai10", "Xep_loai4"}
+                If Not dtHoctap.Columns.Contains(Cot) Then dtHoctap.Columns.Add(Cot, GetType(String))
+            Next
+            For Each r As DataRow In dtHoctap.Rows
+                If drSv.Length > 0 Then
+                    For Each c As DataColumn In dtSv.Columns
+                        If dtDiem Is Nothing OrElse Not dtDiem.Columns.Contains(c.ColumnName) Then r(c.ColumnName) = drSv(0)(c.ColumnName)
+                    Next
+                End If
+                r("Ma_sv") = Ma_sv
+                r("TBCHT4") = Math.Round(TBCHT4, So_chu_so)
+                r("TBCHT10") = Math.Round(TBCHT10, So_chu_so)
+                r("TBCHT4_tich_luy") = Math.Round(TBCHT4_tich_luy, So_chu_so)
+                r("Xep_loai10") = Xep_loai10
+                r("Xep_loai4") = Xep_loai4
+            Next
+            dtHoctap.AcceptChanges()
+            dtRenluyen = New GarviLin.MarkCore.Business.DiemSinhVien(ID_he, ID_sv, ID_dt).Load_BangDiemRenLuyenToanKhoaTungNam(ID_sv).Table
+            dtKyluat = UDB.SelectTable("SELECT KS.ID_sv, K.ID_ky_luat, K.So_QD, K.Ngay_QD, K.Hoc_ky, K.Nam_hoc, K.Noi_dung, K.ID_xu_ly, IFNULL(X.Xu_ly, '') AS Xu_ly" &
+                                       " FROM svKyLuatSinhVien KS INNER JOIN svKyLuat K ON K.ID_ky_luat = KS.ID_ky_luat LEFT JOIN svXuLy X ON X.ID_xu_ly = K.ID_xu_ly" &
+                                       " WHERE KS.ID_sv = @ID_sv AND KS.Xoa_ky_luat = 0 ORDER BY K.Ngay_QD", "@ID_sv", ID_sv)
         End Sub
 
     End Class
