@@ -33,7 +33,10 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Update_HoSoTraGiayTo(ByVal obj As Global.GarviLin.Entity.Entity.HoSoNop) As Integer
-            Throw New NotImplementedException()
+            ' Trả lại giấy tờ khi thí sinh rút hồ sơ: ngày trả là hôm nay (Ngay_tra chưa gán).
+            Return UDB.ExecuteSQL("UPDATE svHoSoNop SET Da_tra = @Da_tra, Ngay_tra = @Ngay_tra, Nguoi_tra = @Nguoi_tra, Ghi_chu_tra = @Ghi_chu_tra WHERE ID_sv = @ID_sv AND ID_giay_to = @ID_giay_to",
+                                  "@Da_tra", obj.Da_tra, "@Ngay_tra", If(Not obj.Da_tra, CType(DBNull.Value, Object), If(obj.Ngay_tra = Date.MinValue, Date.Now, obj.Ngay_tra)),
+                                  "@Nguoi_tra", If(obj.Nguoi_tra, ""), "@Ghi_chu_tra", If(obj.Ghi_chu_tra, ""), "@ID_sv", obj.ID_sv, "@ID_giay_to", obj.ID_giay_to)
         End Function
 
         Public Function Delete_HoSoNop(ByVal ID_sv As Integer, Optional ByVal ID_giay_to As Integer = 0) As Integer
@@ -48,7 +51,10 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Load_HoSoNop_SinhVien_List(ByVal ID_sv As Integer) As DataTable
-            Throw New NotImplementedException()
+            ' Giấy tờ sinh viên đã nộp, để trả lại: Nguoi_tra rỗng là chưa trả.
+            Return UDB.SelectTable("SELECT N.ID_sv, N.ID_giay_to, G.Ten_giay_to, N.Ghi_chu_nop, N.Ngay_nop, N.Da_tra, N.Ngay_tra, IFNULL(N.Nguoi_tra, '') AS Nguoi_tra," &
+                                   " IFNULL(N.Ghi_chu_tra, '') AS Ghi_chu_tra FROM svHoSoNop N INNER JOIN svLoaiGiayTo G ON G.ID_giay_to = N.ID_giay_to" &
+                                   " WHERE N.ID_sv = @ID_sv ORDER BY G.STT, N.ID_giay_to", "@ID_sv", ID_sv)
         End Function
 
         Public Function Load_DSSV_HoSoNop(ByVal dtSV As DataTable) As DataTable
