@@ -251,3 +251,26 @@ CREATE TABLE IF NOT EXISTS tkbHocVi (
   ID_hoc_vi INT AUTO_INCREMENT PRIMARY KEY,
   Hoc_vi VARCHAR(100) NULL
 );
+
+-- Lớp tín chỉ (frmDanhSachSinhVienLopTinChi, TreeViewLopTinChi), written by the scheduling program like the marks:
+-- a course (plMonTinChi: a subject of mkMonHoc taught in a semester), its credit classes and their students.
+CREATE TABLE IF NOT EXISTS plMonTinChi (
+  ID_mon_tc INT AUTO_INCREMENT PRIMARY KEY,
+  ID_mon INT NOT NULL DEFAULT 0,
+  Hoc_ky INT NOT NULL DEFAULT 0,
+  Nam_hoc VARCHAR(20) NOT NULL DEFAULT '',
+  KEY IX_plMonTinChi_Ky (Nam_hoc, Hoc_ky)
+);
+CREATE TABLE IF NOT EXISTS plLopTinChi (
+  ID_lop_tc INT AUTO_INCREMENT PRIMARY KEY,
+  ID_mon_tc INT NOT NULL DEFAULT 0,
+  Ten_lop_tc VARCHAR(100) NOT NULL DEFAULT '',
+  Phong_hoc VARCHAR(50) NULL,
+  KEY IX_plLopTinChi_Mon (ID_mon_tc)
+);
+CREATE TABLE IF NOT EXISTS plDanhSachLopTinChi (
+  ID_lop_tc INT NOT NULL,
+  ID_sv INT NOT NULL,
+  Hoc_lai BOOLEAN NOT NULL DEFAULT 0,
+  PRIMARY KEY (ID_lop_tc, ID_sv)
+);

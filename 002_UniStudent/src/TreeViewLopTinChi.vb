@@ -29,11 +29,48 @@ Public Class TreeViewLopTinChi
     End Sub
 
     Private Sub Load_NamHoc()
-        Throw New NotImplementedException()
+        ' Học kỳ 1..3; năm học: các năm có môn tín chỉ, mới nhất trước, rồi các năm quanh năm nay.
+        Add_Hocky(cmbHoc_ky)
+        Dim arrNam As New ArrayList
+        Dim dt As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT DISTINCT Nam_hoc FROM plMonTinChi WHERE Nam_hoc <> '' ORDER BY Nam_hoc DESC")
+        For Each dr As DataRow In dt.Rows
+            arrNam.Add(dr("Nam_hoc").ToString)
+        Next
+        For i As Integer = Today.Year + 1 To Today.Year - 5 Step -1
+            Dim Nam As String = i.ToString & "-" & (i + 1).ToString
+            If Not arrNam.Contains(Nam) Then arrNam.Add(Nam)
+        Next
+        cmbNam_hoc.DataSource = Nothing
+        cmbNam_hoc.Items.Clear()
+        For Each Nam As String In arrNam
+            cmbNam_hoc.Items.Add(Nam)
+        Next
+        If cmbNam_hoc.Items.Count > 0 Then cmbNam_hoc.SelectedIndex = 0
+        If cmbHoc_ky.Items.Count > 0 AndAlso cmbHoc_ky.SelectedIndex < 0 Then cmbHoc_ky.SelectedIndex = 0
+        mHoc_ky = CInt(Val(cmbHoc_ky.Text))
+        mNam_hoc = cmbNam_hoc.Text
+        Load_TreeView()
     End Sub
 
     Public Sub Load_TreeView()
-        Throw New NotImplementedException()
+        ' One node per course of the semester, under it one node per credit class.
+        trvLop.Nodes.Clear()
+        Dim dtMon As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT MT.ID_mon_tc, MT.ID_mon, M.Ky_hieu, M.Ten_mon, M.So_hoc_trinh AS So_tin_chi" &
+                                                                  " FROM plMonTinChi MT INNER JOIN mkMonHoc M ON M.ID_mon = MT.ID_mon" &
+                                                                  " WHERE MT.Hoc_ky = @Hoc_ky AND MT.Nam_hoc = @Nam_hoc ORDER BY M.Ten_mon",
+                                                                  "@Hoc_ky", mHoc_ky, "@Nam_hoc", mNam_hoc)
+        Dim dtLop As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT MT.ID_mon_tc, M.Ten_mon, M.So_hoc_trinh AS So_tin_chi, L.ID_lop_tc, L.Ten_lop_tc, IFNULL(L.Phong_hoc, '') AS Phong_hoc" &
+                                                                  " FROM plLopTinChi L INNER JOIN plMonTinChi MT ON MT.ID_mon_tc = L.ID_mon_tc INNER JOIN mkMonHoc M ON M.ID_mon = MT.ID_mon" &
+                                                                  " WHERE MT.Hoc_ky = @Hoc_ky AND MT.Nam_hoc = @Nam_hoc ORDER BY L.Ten_lop_tc",
+                                                                  "@Hoc_ky", mHoc_ky, "@Nam_hoc", mNam_hoc)
+        For Each drMon As DataRow In dtMon.Rows
+            Dim nodeMon As TreeNode = trvLop.Nodes.Add(drMon("Ten_mon").ToString & " (" & drMon("So_tin_chi").ToString & " TC)")
+            nodeMon.Tag = drMon
+            For Each drLop As DataRow In dtLop.Select("ID_mon_tc = " & drMon("ID_mon_tc").ToString)
+                nodeMon.Nodes.Add(drLop("Ten_lop_tc").ToString).Tag = drLop
+            Next
+        Next
+        trvLop.ExpandAll()
     End Sub
 
     Private Sub cmbHoc_ky_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbHoc_ky.SelectedIndexChanged, cmbNam_hoc.SelectedIndexChanged

@@ -20,7 +20,14 @@ Namespace Global.GarviLin.BLL.Business
         End Sub
 
         Public Function Danh_sach_sinh_vien() As DataTable
-            Throw New NotImplementedException()
+            ' Sinh viên của lớp tín chỉ (ID_lop_tc > 0) hoặc của mọi lớp của môn tín chỉ; Hoc_lai chỉ lấy sinh viên học lại.
+            Dim sql As String = "SELECT D.ID_sv, V.Ma_sv, V.Ho_ten, V.Ngay_sinh, V.Ten_lop, V.Ten_khoa, V.Noi_sinh, L.ID_lop_tc, L.Ten_lop_tc, D.Hoc_lai" &
+                                " FROM plDanhSachLopTinChi D INNER JOIN plLopTinChi L ON L.ID_lop_tc = D.ID_lop_tc" &
+                                " INNER JOIN v_svHoSoSinhVien V ON V.ID_sv = D.ID_sv AND V.Dang_hoc = 1 WHERE L.ID_mon_tc = @ID_mon_tc"
+            If mID_lop_tc > 0 Then sql &= " AND D.ID_lop_tc = @ID_lop_tc"
+            If mHoc_lai Then sql &= " AND D.Hoc_lai = 1"
+            sql &= " ORDER BY L.Ten_lop_tc, V.Ten, V.Ho, V.Ngay_sinh"
+            Return GarviLin.Machine.UDB.SelectTable(sql, "@ID_mon_tc", mID_mon_tc, "@ID_lop_tc", mID_lop_tc)
         End Function
     End Class
 End Namespace
