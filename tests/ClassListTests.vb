@@ -1,4 +1,4 @@
-Imports GarviLin.Machine
+﻿Imports GarviLin.Machine
 Imports UniStudent
 Imports Xunit
 
@@ -529,6 +529,31 @@ Public Class ClassListTests
             Finally
                 the.Close()
             End Try
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Graduation_records_take_the_marks_of_the_ticked_students()
+        Seed()
+        Dim ID_lop = Lop("P4-HT1")
+        Dim s1 = SinhVien(ID_lop, "Hà Văn Hải", 0)
+        SinhVien(ID_lop, "Đinh Thị Hoa", 1)
+        Dim ID_mon = UDB.InsertIdentity("INSERT INTO mkMonHoc (Ky_hieu, Ten_mon, So_hoc_trinh) VALUES ('P4HT', 'Kinh tế vi mô', 3)")
+        UDB.ExecuteSQL("INSERT INTO mkDiem (ID_sv, ID_mon, Hoc_ky, Nam_hoc, Lan_hoc, Diem_kiem_tra, Diem_thi) VALUES (@S, @M, 1, '2026-2027', 1, 8, 9)", "@S", s1, "@M", ID_mon)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            Tick(frm.grdDanhSachSinhVien, Ma(s1))
+            Using m As New Messages()
+                frm.cmdPrint_DSHoSoTotNghiep.PerformClick()
+                Assert.Empty(m.Texts)
+            End Using
+            ' The mark sheet it reads: 30% test and 70% exam.
+            Dim d As New GarviLin.MarkCore.Business.DiemSinhVien(mID_he, s1, 0)
+            Assert.Equal(8.7, CDbl(d.Load_BangDiemToanKhoa()(0)("TBCMH_max")))
+            Assert.Equal(8.7, d.DiemTongKet.TBCHT10)
         Finally
             frm.Close()
         End Try

@@ -117,7 +117,7 @@ Namespace Global.GarviLin.MarkCore.Business
             If Hoc_ky > 0 Then sql &= " AND d.Hoc_ky = @Hoc_ky"
             sql &= " ORDER BY d.Nam_hoc, d.Hoc_ky, m.Ky_hieu, d.Lan_hoc"
             Dim dtDiem As DataTable = GarviLin.Machine.UDB.SelectTable(sql, "@ID_sv", mID_sv, "@Nam_hoc", If(Nam_hoc, ""), "@Hoc_ky", Hoc_ky)
-            Dim lamTron As Integer = If(QuyChe Is Nothing OrElse QuyChe.ID_he = 0, 2, QuyChe.TBCHT_lam_tron)
+            Dim lamTron As Integer = If(QuyChe Is Nothing OrElse QuyChe.TBCHT_lam_tron <= 0, 2, QuyChe.TBCHT_lam_tron)
 
             Dim kq As New DataTable("BangDiem")
             kq.Columns.Add("ID_mon", GetType(Integer))
