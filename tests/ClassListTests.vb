@@ -1,4 +1,4 @@
-﻿Imports GarviLin.Machine
+Imports GarviLin.Machine
 Imports UniStudent
 Imports Xunit
 
