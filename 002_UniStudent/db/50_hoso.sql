@@ -1,18 +1,6 @@
 -- Part P4 (issue 7): class lists, the student record and documents. Every statement re-runnable.
 
--- Giấy tờ sinh viên đã nộp (frmGiayToNhan) và đã trả lại (frmGiayToTra).
-CREATE TABLE IF NOT EXISTS svHoSoNop (
-  ID_sv INT NOT NULL,
-  ID_giay_to INT NOT NULL,
-  Ghi_chu_nop VARCHAR(500) NULL,
-  Ngay_nop DATETIME NULL,
-  Da_tra BOOLEAN NOT NULL DEFAULT 0,
-  Ngay_tra DATETIME NULL,
-  Nguoi_tra VARCHAR(100) NULL,
-  Ghi_chu_tra VARCHAR(500) NULL,
-  PRIMARY KEY (ID_sv, ID_giay_to),
-  KEY IX_svHoSoNop_ID_giay_to (ID_giay_to)
-);
+-- svHoSoNop: defined in 40_nhaphoc.sql, which loads first.
 
 -- Cán bộ lớp: chức danh (svChucDanh) của sinh viên từ năm Nam_bat_dau.
 CREATE TABLE IF NOT EXISTS svCanBoLop (

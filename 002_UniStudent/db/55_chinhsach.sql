@@ -1,6 +1,6 @@
 -- P5 Chính sách, trợ cấp, nội ngoại trú, chủ nhiệm, đảng viên, quyết định thôi học, nhận xét cuối khoá,
 -- điểm danh (functions 226, 227, 2290 to 2297, 2301). Khen thưởng and kỷ luật are in 20_khenthuong_kyluat.sql;
--- the catalogues svDoiTuong, svDoiTuongHocBong, svToaNhaKyTucXa, svPhongKyTucXa, svPhuong are in 70_catalogue.sql.
+-- the catalogues svDoiTuong, svToaNhaKyTucXa, svPhongKyTucXa, svPhuong are in 70_catalogue.sql.
 
 -- 226 Đối tượng chính sách của sinh viên theo học kỳ (một đối tượng mỗi học kỳ)
 CREATE TABLE IF NOT EXISTS svDoiTuongChinhSach (
@@ -127,8 +127,8 @@ CREATE TABLE IF NOT EXISTS svDanhSachHuongTroCapNoiTru (
 
 -- 227, 2295, 2301 read an allowance type's amount and percentage as Sotien_trocap and Phantram_trocap
 -- (SELECT * FROM svDoiTuongHocBong). The catalogue (70_catalogue.sql, loaded after this file) keeps the
--- amount in So_tien; Sotien_trocap follows it. The table is declared here as 70_catalogue.sql declares
--- it, so that the columns can be added in this file.
+-- amount in So_tien; Sotien_trocap follows it. The table is defined here, with those columns, because
+-- this file loads first.
 CREATE TABLE IF NOT EXISTS svDoiTuongHocBong (
     ID_dt_hb INT AUTO_INCREMENT PRIMARY KEY,
     Ma_dt_hb VARCHAR(20) NULL,
@@ -190,8 +190,8 @@ CREATE TABLE IF NOT EXISTS mkChuongTrinhDaoTaoChiTiet (
 );
 
 -- Quyết định xét học tiếp (frmQuyetDinhThoiHocImportExcel) chuyển điểm học phần của sinh viên sang lớp mới:
--- mkDiem.ID_lop là lớp của điểm (0: chưa ghi lớp). mkDiem is declared here as 65_hocbong.sql (loaded after
--- this file) declares it, so that the column can be added in this file.
+-- mkDiem.ID_lop là lớp của điểm (0: chưa ghi lớp). mkDiem, the marks table 65_hocbong.sql reads, is
+-- defined here because this file loads first.
 CREATE TABLE IF NOT EXISTS mkDiem (
     ID_diem INT AUTO_INCREMENT PRIMARY KEY,
     ID_sv INT NOT NULL,

@@ -9,21 +9,7 @@ CREATE TABLE IF NOT EXISTS mkMonHoc (
     So_hoc_trinh DOUBLE NOT NULL DEFAULT 0
 );
 
--- Điểm học phần của sinh viên theo học kỳ; Lan_hoc > 1: học lại; Diem_thi_lai: điểm thi lần 2
-CREATE TABLE IF NOT EXISTS mkDiem (
-    ID_diem INT AUTO_INCREMENT PRIMARY KEY,
-    ID_sv INT NOT NULL,
-    ID_mon INT NOT NULL,
-    Hoc_ky INT NOT NULL,
-    Nam_hoc VARCHAR(20) NOT NULL,
-    Lan_hoc INT NOT NULL DEFAULT 1,
-    Diem_kiem_tra DOUBLE NULL,
-    Diem_thi DOUBLE NULL,
-    Diem_thi_lai DOUBLE NULL,
-    TBCHP DOUBLE NULL,
-    Khong_tinh_TBC BOOLEAN NOT NULL DEFAULT FALSE,
-    KEY IX_mkDiem_sv (ID_sv, Nam_hoc, Hoc_ky)
-);
+-- mkDiem: defined in 55_chinhsach.sql, which loads first.
 
 
 

@@ -53,13 +53,7 @@ CREATE TABLE IF NOT EXISTS svDoiTuong (
     Phan_tram_mien_giam DOUBLE NULL
 );
 
--- 2792 Đối tượng học bổng, trợ cấp
-CREATE TABLE IF NOT EXISTS svDoiTuongHocBong (
-    ID_dt_hb INT AUTO_INCREMENT PRIMARY KEY,
-    Ma_dt_hb VARCHAR(20) NULL,
-    Ten_dt_hb VARCHAR(200) NULL,
-    So_tien DOUBLE NULL
-);
+-- svDoiTuongHocBong: defined in 55_chinhsach.sql, which loads first.
 
 -- 2793 Cấp khen thưởng, kỷ luật
 CREATE TABLE IF NOT EXISTS svCapKhenThuongKyLuat (

@@ -9,54 +9,13 @@ CREATE TABLE IF NOT EXISTS svTonGiao (
     Ton_giao VARCHAR(200) NULL
 );
 
--- Quyết định thôi học / chuyển lớp (written by frmDanhSachLopXoaSinhVien through DanhSachXetLenLop_BLL, part P4;
--- the same definition there, in 50_hoso.sql). 258 counts the students who left each class per month by Ngay_qd.
-CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHoc (
-  ID_qd INT AUTO_INCREMENT PRIMARY KEY,
-  So_qd VARCHAR(50) NOT NULL DEFAULT '',
-  Ngay_qd DATETIME NULL,
-  Loai_qd INT NOT NULL DEFAULT 0,
-  Hoc_ky INT NOT NULL DEFAULT 0,
-  Nam_hoc VARCHAR(20) NULL,
-  Ly_do VARCHAR(1000) NULL,
-  UserName VARCHAR(50) NULL,
-  Ngay_tao DATETIME NULL
-);
+-- svQuyetDinhThoiHoc: defined in 55_chinhsach.sql, which loads first.
 
-CREATE TABLE IF NOT EXISTS svQuyetDinhThoiHocChiTiet (
-  ID_qd INT NOT NULL,
-  ID_sv INT NOT NULL,
-  ID_lop_cu INT NOT NULL DEFAULT 0,
-  ID_lop_moi INT NOT NULL DEFAULT 0,
-  Loai_qd INT NOT NULL DEFAULT 0,
-  PRIMARY KEY (ID_qd, ID_sv, ID_lop_cu)
-);
+-- svQuyetDinhThoiHocChiTiet: defined in 55_chinhsach.sql, which loads first.
 
--- Điểm rèn luyện từng loại (entered by frmDiemRenLuyen through DiemRenLuyen_BLL, part P6; the same columns as the
--- entity DiemRenLuyen). 256 sums a student's marks per semester (deductions are stored negative) and grades the sum.
-CREATE TABLE IF NOT EXISTS svDiemRenLuyen (
-    ID_diem_rl INT AUTO_INCREMENT PRIMARY KEY,
-    ID_sv INT NOT NULL,
-    Hoc_ky INT NOT NULL DEFAULT 0,
-    Nam_hoc VARCHAR(20) NOT NULL DEFAULT '',
-    ID_loai_rl INT NOT NULL DEFAULT 0,
-    Diem DOUBLE NULL,
-    Ghi_chu VARCHAR(500) NULL,
-    Locked INT NOT NULL DEFAULT 0,
-    KEY IX_svDiemRenLuyen_SV (ID_sv, Hoc_ky, Nam_hoc)
-);
+-- svDiemRenLuyen: defined in 60_renluyen.sql, which loads first.
 
--- Điểm thưởng rèn luyện của một học kỳ (frmDiemThuongRenLuyen, part P6, the same definition there), added to the term's total.
-CREATE TABLE IF NOT EXISTS svDiemThuongRenLuyen (
-    ID_diem_thuong INT AUTO_INCREMENT PRIMARY KEY,
-    ID_sv INT NOT NULL,
-    Hoc_ky INT NOT NULL DEFAULT 0,
-    Nam_hoc VARCHAR(20) NOT NULL DEFAULT '',
-    Diem DOUBLE NULL,
-    Ly_do VARCHAR(500) NULL,
-    Locked INT NOT NULL DEFAULT 0,
-    UNIQUE KEY UX_svDiemThuongRenLuyen (ID_sv, Hoc_ky, Nam_hoc)
-);
+-- svDiemThuongRenLuyen: defined in 60_renluyen.sql, which loads first.
 
 -- P8 default layouts (C1Report stand-in XML) of the reports printed by the search and statistics screens
 -- (group 5). INSERT IGNORE keeps a layout the user imported or edited under the same name.
