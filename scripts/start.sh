@@ -14,4 +14,4 @@ sed -i "s/^ServerName=.*/ServerName=127.0.0.1;Port=$PORT/" "$APP/EvreniaSetup.in
 cd "$APP"
 RUN=(mono UniStudent.exe "$@")
 if [ -z "${DISPLAY:-}" ]; then RUN=(xvfb-run -a -s "-screen 0 1366x768x24" "${RUN[@]}"); fi
-MONO_IOMAP=all exec "${RUN[@]}"
+LANG=vi_VN.UTF-8 MONO_IOMAP=all exec "${RUN[@]}"

@@ -19,7 +19,7 @@ sed "s/^ServerName=.*/ServerName=127.0.0.1;Port=$PORT/" "$ROOT/002_UniStudent/sr
 cp "$ROOT/stubs/EvreNia/EvreNiaServer.ini" "$OUT/"
 cd "$OUT"
 set +e
-MONO_IOMAP=all timeout 2400 xvfb-run -a mono xunit.console.exe UniStudent.Tests.dll -noshadow -noappdomain -parallel none -nologo -xml results.xml "$@"
+LANG=vi_VN.UTF-8 MONO_IOMAP=all timeout 2400 xvfb-run -a mono xunit.console.exe UniStudent.Tests.dll -noshadow -noappdomain -parallel none -nologo -xml results.xml "$@"
 RC=$?
 set -e
 kill "$(cat "$OUT/db/mysqld.pid")" 2>/dev/null || true

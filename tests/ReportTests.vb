@@ -239,7 +239,7 @@ Public Class ReportTests
             frm.cmdSave.PerformClick()
             Assert.Equal("Không có tham số quy chế nào được thay đổi !", m.Last)
             Go_o(frm.grdThamSoQC, hang, "Gia_tri", "10")
-            Go_o(frm.grdThamSoQC, If(hang = 0, 1, 0), "Gia_tri", "6.5")
+            Go_o(frm.grdThamSoQC, If(hang = 0, 1, 0), "Gia_tri", "6,5")
             frm.cmdSave.PerformClick()
             Assert.Equal("Đã thay đổi 2 tham số quy chế thành công ", m.Last)
         End Using

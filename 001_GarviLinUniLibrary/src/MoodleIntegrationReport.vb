@@ -98,7 +98,7 @@ Public Class Gradeitems
     Public Property idnumber As String
     Public Property categoryid As String
     Public Property weightraw As String
-    Public Property graderaw As String
+    Public Property graderaw As Double?
     Public Property feedback As String
 
 End Class
