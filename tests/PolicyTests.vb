@@ -117,6 +117,31 @@ Public Module PolicyData
             r("Chon") = Ma_sv.Contains(r("Ma_sv").ToString)
         Next
     End Sub
+    ''' <summary>
+    ''' Clicks a print button with the report titles of 263 entered and reads the preview as a user does: the named
+    ''' layout with the rows and the signer, each printed column in the rows. Returns the title. bc: the report the
+    ''' screen builds itself, which the preview shows as it is.
+    ''' </summary>
+    Public Function In_ra(ByVal Ten As String, ByVal So_dong As Integer, ByVal Bam As Action, Optional ByVal bc As C1.C1Report.C1Report = Nothing) As String
+        UDB.ExecuteSQL("DELETE FROM BaoCaoTieuDe")
+        UDB.ExecuteSQL("INSERT INTO BaoCaoTieuDe (ID_dv, UserID, Tieu_de_ten_truong, Tieu_de_chuc_danh1, Tieu_de_nguoi_ky1) VALUES ('', 0, 'Trường Cao đẳng Cộng đồng', 'HIỆU TRƯỞNG', 'Nguyễn Văn Ký')")
+        Dim xem As New List(Of String)
+        Using k As New KhiMo(Of frmReportView)(Sub(f)
+                                                   Dim r = If(bc, f.C1Report1)
+                                                   Dim dv As DataView = If(TypeOf r.DataSource.Recordset Is DataTable, CType(r.DataSource.Recordset, DataTable).DefaultView, r.DataSource.Recordset)
+                                                   xem.AddRange({r.ReportName, dv.Count.ToString, r.Fields("Tieu_de_nguoi_ky1").Text, If(r.Fields.Contains("Tieu_de1"), r.Fields("Tieu_de1").Text, "")})
+                                                   For Each fd As C1.C1Report.Field In r.Sections(C1.C1Report.SectionTypeEnum.Detail).Fields
+                                                       If fd.Calculated AndAlso Not fd.Text.Split("&"c).Any(Function(t) dv.Table.Columns.Contains(t.Trim)) Then xem.Add("thiếu " & fd.Text)
+                                                   Next
+                                                   f.Close()
+                                               End Sub)
+            Bam()
+            Assert.Empty(k.Loi)
+        End Using
+        Assert.Equal({Ten, So_dong.ToString, "Nguyễn Văn Ký"}, xem.Take(3).ToArray)
+        Assert.True(xem.Count = 4, String.Join(" | ", xem))
+        Return xem(3)
+    End Function
 End Module
 
 ''' <summary>
@@ -186,7 +211,7 @@ Public Class PolicyTests
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(226), frmDoiTuongChinhSach)
         UDB.ExecuteSQL("DELETE FROM svDoiTuongChinhSach")
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             frm.cmdSeach.PerformClick()
             Dim dvChua As DataView = frm.grdDanhSachSinhVien.DataSource
@@ -203,8 +228,10 @@ Public Class PolicyTests
             frm.cmdUpdate_So_QD.PerformClick()
             Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svDoiTuongChinhSach WHERE So_QD = '15/QĐ-CĐ'"))
 
-            frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            Assert.Equal("DANH SÁCH SINH VIÊN CHÍNH SÁCH", PolicyData.In_ra("DanhsachSinhVienDoiTuong", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick()))
+            PolicyData.In_ra("DanhsachSinhVienDoiTuongTongHop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLopMau2", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuongMau2.PerformClick())
 
             dvCo = frm.grdDanhSachSinhVienToiDuong.DataSource
             PolicyData.Danh_dau(dvCo, "CS004")
@@ -237,7 +264,7 @@ Public Class PolicyTests
         PolicyData.Ensure()
         PolicyData.Bo_tro_cap()
         Dim frm = CType(MainWindow.OpenScreen(227), frmDoiTuongTroCap)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             frm.cmdSeach.PerformClick()
             Dim dvChua As DataView = frm.grdDanhSachSinhVien.DataSource
@@ -250,13 +277,18 @@ Public Class PolicyTests
             Assert.Equal(2, CType(frm.grdDanhSachSinhVienToiDuong.DataSource, DataView).Count)
             Assert.Equal(3, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
 
-            frm.cmdPrint_DanhSachTheoLop.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            PolicyData.In_ra("DanhsachSinhVienDoiTuongTroCapNhieuLop", 5, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienDoiTuongTroCapNhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuongTroCap_NhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick())
 
             m.Answer = MsgBoxResult.Yes
             PolicyData.Danh_dau(frm.grdDanhSachSinhVienToiDuong.DataSource, "CS005")
             frm.btnReMove1.PerformClick()
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svHoSoSinhVien WHERE ID_doi_tuong_TC = @hb", "@hb", PolicyData.ID_hb1))
+            ' One class: the group-by-type list of the policy screen (226) prints the allowance types.
+            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop1
+            frm.cmdSeach.PerformClick()
+            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLop", 1, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick())
         End Using
     End Sub
 
@@ -267,7 +299,7 @@ Public Class PolicyTests
         PolicyData.Bo_tro_cap()
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET ID_doi_tuong_TC = @hb WHERE Ma_sv IN ('CS001', 'CS003', 'CS004')", "@hb", PolicyData.ID_hb2)
         Dim frm = CType(MainWindow.OpenScreen(2295), frmDanhSachTroCap)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             frm.cmbHoc_ky.SelectedValue = 1
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             frm.cmdSeach.PerformClick()
@@ -289,8 +321,9 @@ Public Class PolicyTests
             Assert.Equal(3, CType(frm.grdDanhSachSinhVienTroCap.DataSource, DataView).Count)
             Assert.Equal(0, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
 
-            frm.cmdTong_hop_mau2.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            PolicyData.In_ra("DanhsachSinhVienTroCapSoTien", 3, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick())
+            PolicyData.In_ra("Tong_hop_huong_tro_cap", 2, Sub() frm.cmdTong_hop.PerformClick(), frm.C1Report1)
+            PolicyData.In_ra("DanhsachSinhVienTroCapTongHop", 3, Sub() frm.cmdTong_hop_mau2.PerformClick())
 
             m.Answer = MsgBoxResult.Yes
             frm.cmdCopy.PerformClick()
@@ -306,7 +339,7 @@ Public Class PolicyTests
     Public Sub Boarding_allowance_is_worked_out_saved_copied_and_removed()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(2301), frmDanhSachHuongTroCapNoiTru)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             frm.cmbHoc_ky.SelectedValue = 1
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             frm.cmdSeach.PerformClick()
@@ -331,8 +364,8 @@ Public Class PolicyTests
             frm.cmdSeach.PerformClick()
             Assert.Equal(2, CType(frm.grdDanhSachHuongTroCapNoiTru.DataSource, DataView).Count)
 
-            frm.cmdPrint_DanhSachTheoLop.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTru", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTruTongHop", 2, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick())
 
             m.Answer = MsgBoxResult.Yes
             frm.cmdCopy.PerformClick()
@@ -348,7 +381,7 @@ Public Class PolicyTests
     Public Sub Class_teachers_are_entered_changed_and_printed()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(2293), frmGiaoVienChuNhiemLop)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             Dim dv As DataView = frm.grdGiaoVienChuNhiem.DataSource
             Assert.Equal(3, dv.Count)
@@ -366,8 +399,7 @@ Public Class PolicyTests
             Assert.Equal("Lê Thu Hà", UDB.ExecuteScalar("SELECT Giao_vien_chu_nhiem FROM svGiaoVienChuNhiemLop WHERE ID_lop = @l", "@l", PolicyData.ID_lop1))
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svGiaoVienChuNhiemLop WHERE ID_lop = @l", "@l", PolicyData.ID_lop1))
 
-            frm.cmdIn_ds.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            PolicyData.In_ra("DanhSachGiaoVienChuNhiemLop", 3, Sub() frm.cmdIn_ds.PerformClick())
         End Using
     End Sub
 
@@ -375,7 +407,7 @@ Public Class PolicyTests
     Public Sub Party_members_are_added_changed_printed_and_deleted()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(2294), frmDangVienSinhVienList)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             Using tim As New TimSinhVien(PolicyData.Ma(1, 4)),
                   them As New KhiMo(Of frmDangVienSinhVienAdd)(Sub(f)
@@ -404,8 +436,7 @@ Public Class PolicyTests
             End Using
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDangVienSinhVien WHERE Doi_tuong_dang = @l", "@l", loai))
 
-            frm.cmdIn_QD.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            PolicyData.In_ra("DanhSachSinhVienDangVien", 2, Sub() frm.cmdIn_QD.PerformClick())
 
             frm.grdViewLop.CurrentCell = frm.grdViewLop.Rows(1).Cells("Ma_sv")
             frm.cmdDelete.PerformClick()
@@ -446,7 +477,7 @@ Public Class PolicyTests
                            "@sv", PolicyData.ID_sv(CInt(b(0)) - 1), "@ngay", b(1), "@mon", b(2), "@ca", b(3), "@tiet", b(4), "@di", b(5), "@kld", b(6), "@cld", b(7), "@muon", b(8))
         Next
         Dim frm = CType(MainWindow.OpenScreen(2297), frmDanhSachDiemDanh)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             frm.dtpTu_ngay.Checked = False
             frm.dtpDen_ngay.Checked = False
@@ -478,8 +509,8 @@ Public Class PolicyTests
             frm.grdDanhSachTongHop.CurrentCell = frm.grdDanhSachTongHop.Rows(0).Cells("Ma_sv")
             Assert.Equal(1, CType(frm.grdDanhSachChiTiet.DataSource, DataView).Count)
 
-            frm.cmdPrint_DanhSachTongHop.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            PolicyData.In_ra("DanhsachSinhVienTongHopDiemDanh", 1, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienChiTietDiemDanh", 1, Sub() frm.cmdPrint_DanhSachChiTietSV.PerformClick())
         End Using
     End Sub
 
@@ -513,7 +544,7 @@ Public Class PolicyTests
         PolicyData.Ensure()
         UDB.ExecuteSQL("DELETE FROM svNoiNgoaiTru")
         Dim frm = CType(MainWindow.OpenScreen(2292), frmNhapSinhVienNoiNgoaiTruList)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             PolicyData.ChonCay(frm.trvLop, PolicyData.ID_lop1)
             Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
             Assert.Equal(3, dv.Count)
@@ -532,6 +563,7 @@ Public Class PolicyTests
             End Using
             dv = frm.grdDanhSachSinhVien.DataSource
             Assert.Contains("101", dv.Table.Select("Ma_sv = 'CS002'")(0)("Noi_o").ToString)
+            Assert.Equal("DANH SÁCH SINH VIÊN NỘI TRÚ", PolicyData.In_ra("rpDanhSachSinhVienNoiTru", 1, Sub() frm.cmdIndanhsachnoitru.PerformClick()))
 
             frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(hang).Cells("Ma_sv")
             Using ngoai_tru As New KhiMo(Of frmNgoaiTru)(Sub(f)
@@ -554,8 +586,8 @@ Public Class PolicyTests
             dv = frm.grdDanhSachSinhVien.DataSource
             Assert.Equal("Phường Láng Hạ", dv.Table.Select("Ma_sv = 'CS002'")(0)("Ten_phuong"))
 
-            frm.cmdPrintThongKe.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            Assert.Equal("THỐNG KÊ SINH VIÊN NỘI TRÚ, NGOẠI TRÚ THEO LỚP", PolicyData.In_ra("RpDSSVNoiNgoaiTru_New", 1, Sub() frm.cmdPrintThongKe.PerformClick()))
+            PolicyData.In_ra("RpDSSVNoiNgoaiTru", 3, Sub() frm.cmdInDanhSach.PerformClick())
 
             frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(hang).Cells("Ma_sv")
             Using qua_trinh As New KhiMo(Of frmNgoaiTruXemQuaTrinh)(Sub(f)
@@ -574,7 +606,7 @@ Public Class PolicyTests
     Public Sub Leave_decisions_are_made_changed_printed_and_deleted()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(2290), frmQuyetDinhThoiHocList)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop2)
             frm.cmbLoai_QD.SelectedIndex = 0
             Using tim As New TimSinhVien(PolicyData.Ma(2, 5)),
@@ -616,8 +648,9 @@ Public Class PolicyTests
             Assert.Equal("101b/QĐ-CĐ", UDB.ExecuteScalar("SELECT So_qd FROM svQuyetDinhThoiHoc WHERE ID_qd = @qd", "@qd", id_qd))
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSach WHERE ID_sv = @sv AND Active = 1", "@sv", PolicyData.ID_sv(4)))
 
-            frm.cmdPrint_ds_qd.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            PolicyData.In_ra("DanhSachThoiHocNgungHoc", 1, Sub() frm.cmdPrint_ds_qd.PerformClick())
+            PolicyData.In_ra("DanhSachThoiHocNgungHocTheoLoaiQD", 1, Sub() frm.cmdDanhSachTheoLoaiQuyetDinh.PerformClick())
+            PolicyData.In_ra("DanhSachQuyetDinhXetHocTiep", 1, Sub() frm.cmdDanhSachTheoXetHocTiep.PerformClick())
 
             m.Answer = MsgBoxResult.Yes
             dv = frm.grdViewQuyetDinh.DataSource
@@ -633,7 +666,7 @@ Public Class PolicyTests
     Public Sub Reward_decisions_are_made_with_their_students_printed_and_deleted()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(228), frmKhenThuongList)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             Using tim As New TimSinhVien(PolicyData.Ma(1, 3)),
                   kt As New KhiMo(Of frmKhenThuong)(Sub(f)
@@ -658,8 +691,8 @@ Public Class PolicyTests
             frm.cmbID_loai_kt.SelectedValue = PolicyData.ID_loai_kt
             Assert.Equal(2, dv.Count)
 
-            frm.cmdPrintDanhSach.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKhenThuong", 2, Sub() frm.cmdPrintDanhSach.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKhenThuong", 2, Sub() frm.cmdPrintQD.PerformClick())
 
             m.Answer = MsgBoxResult.Yes
             frm.cmdDelete.PerformClick()
@@ -671,7 +704,7 @@ Public Class PolicyTests
     Public Sub Discipline_decisions_are_made_with_their_students_printed_and_deleted()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(229), frmKyLuatList)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             Using tim As New TimSinhVien(PolicyData.Ma(4)),
                   kl As New KhiMo(Of frmKyLuat)(Sub(f)
@@ -695,8 +728,8 @@ Public Class PolicyTests
             Dim dv As DataView = frm.grdViewLop.DataSource
             Assert.Equal(1, dv.Count)
 
-            frm.cmdIn_QD.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKyLuat", 1, Sub() frm.cmdIn_ds.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKyLuat", 1, Sub() frm.cmdIn_QD.PerformClick())
 
             m.Answer = MsgBoxResult.Ok
             frm.cmdDelete.PerformClick()
