@@ -648,9 +648,10 @@ Public Class PolicyTests
             Assert.Equal("101b/QĐ-CĐ", UDB.ExecuteScalar("SELECT So_qd FROM svQuyetDinhThoiHoc WHERE ID_qd = @qd", "@qd", id_qd))
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSach WHERE ID_sv = @sv AND Active = 1", "@sv", PolicyData.ID_sv(4)))
 
-            PolicyData.In_ra("DanhSachThoiHocNgungHoc", 1, Sub() frm.cmdPrint_ds_qd.PerformClick())
-            PolicyData.In_ra("DanhSachThoiHocNgungHocTheoLoaiQD", 1, Sub() frm.cmdDanhSachTheoLoaiQuyetDinh.PerformClick())
-            PolicyData.In_ra("DanhSachQuyetDinhXetHocTiep", 1, Sub() frm.cmdDanhSachTheoXetHocTiep.PerformClick())
+            Dim so_dong As Integer = CType(frm.grdViewQuyetDinh.DataSource, DataView).Count
+            PolicyData.In_ra("DanhSachThoiHocNgungHoc", so_dong, Sub() frm.cmdPrint_ds_qd.PerformClick())
+            PolicyData.In_ra("DanhSachThoiHocNgungHocTheoLoaiQD", so_dong, Sub() frm.cmdDanhSachTheoLoaiQuyetDinh.PerformClick())
+            PolicyData.In_ra("DanhSachQuyetDinhXetHocTiep", so_dong, Sub() frm.cmdDanhSachTheoXetHocTiep.PerformClick())
 
             m.Answer = MsgBoxResult.Yes
             dv = frm.grdViewQuyetDinh.DataSource
