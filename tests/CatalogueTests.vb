@@ -33,6 +33,42 @@ Public Class CatalogueTests
         frm.Close()
     End Sub
 
+    ''' <summary>
+    ''' Adds a row through a fresh catalogue screen, points a record of another table at it (Sql_dung, @ID), and
+    ''' deletes it: refused. A second row that nothing uses is deleted.
+    ''' </summary>
+    Private Sub Dong_dang_dung_khong_xoa_duoc(ByVal FunctionID As Integer, ByVal Sql_dung As String, ByVal Dung() As Object, ByVal Khong_dung() As Object)
+        For Each f In MainWindow.Main().MdiChildren
+            If f.Tag IsNot Nothing AndAlso f.Tag.ToString = FunctionID.ToString Then f.Close()
+        Next
+        Dim frm = CType(MainWindow.OpenScreen(FunctionID), frmDMBase)
+        Assert.Empty(Them(frm, Dung))
+        UDB.ExecuteSQL(Sql_dung, "@ID", frm.Dong_hien_tai(frm.Cot_khoa))
+        Using m As New Messages() With {.Answer = MsgBoxResult.Yes}
+            frm.cmdDelete.PerformClick()
+            Assert.Contains("vì đang được sử dụng", m.Texts.Single())
+        End Using
+        Assert.Empty(Them(frm, Khong_dung))
+        Dim id = frm.Dong_hien_tai(frm.Cot_khoa)
+        Using m As New Messages() With {.Answer = MsgBoxResult.Yes}
+            frm.cmdDelete.PerformClick()
+        End Using
+        Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM " & frm.Bang & " WHERE " & frm.Cot_khoa & " = @ID", "@ID", id)))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Wards_reward_types_and_dorm_rooms_in_use_are_kept_and_unused_ones_deleted()
+        MainWindow.Main()
+        Dim nha = UDB.InsertIdentity("INSERT INTO svToaNhaKyTucXa(Ma_nha, Ten_nha) VALUES ('P9N', 'Nhà P9')")
+        Dong_dang_dung_khong_xoa_duoc(27995, "INSERT INTO svNoiNgoaiTru(ID_sv, Tu_ngay, ID_phuong) VALUES (0, NOW(), @ID)",
+                                      {"Ma_phuong", "P9A", "Ten_phuong", "Phường Một"}, {"Ma_phuong", "P9B", "Ten_phuong", "Phường Hai"})
+        Dong_dang_dung_khong_xoa_duoc(2794, "INSERT INTO svKhenThuong(So_QD, Hoc_ky, Nam_hoc, ID_loai_kt) VALUES ('P9KT', 1, '2025-2026', @ID)",
+                                      {"Ma_loai_kt", "P9A", "Loai_khen_thuong", "Giấy khen P9"}, {"Ma_loai_kt", "P9B", "Loai_khen_thuong", "Bằng khen P9"})
+        Dong_dang_dung_khong_xoa_duoc(27994, "INSERT INTO svNoiNgoaiTru(ID_sv, Tu_ngay, ID_phong_ktx) VALUES (0, NOW(), @ID)",
+                                      {"So_phong_ktx", "101", "ID_nha_ktx", nha, "ID_tang", "1"}, {"So_phong_ktx", "102", "ID_nha_ktx", nha, "ID_tang", "1"})
+    End Sub
+
     <Fact>
     Public Sub A_province_with_districts_is_not_deleted_and_rights_limit_the_buttons()
         Dim tinh = CType(MainWindow.OpenScreen(276), frmDMBase)

@@ -23,6 +23,9 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_cap"
             Them_cot("Ma_cap", "Mã cấp", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_cap", "Tên cấp", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svKhenThuong", "ID_cap")
+            Them_tham_chieu("svKyLuat", "ID_cap")
+            Them_tham_chieu("svDanhHieuThiDuaTapThe", "ID_cap")
         End Sub
     End Class
 End Namespace

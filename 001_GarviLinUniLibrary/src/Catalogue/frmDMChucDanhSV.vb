@@ -23,6 +23,7 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_chuc_danh"
             Them_cot("Ma_chuc_danh", "Mã chức danh", KieuCot.Chuoi, True, 100)
             Them_cot("Chuc_danh", "Chức danh", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svCanBoLop", "ID_chuc_danh")
         End Sub
     End Class
 End Namespace

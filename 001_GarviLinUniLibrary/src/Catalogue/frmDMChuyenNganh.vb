@@ -26,6 +26,9 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Chuyen_nganh", "Tên chuyên ngành", KieuCot.Chuoi, True, 300)
             Them_cot("ID_nganh", "Ngành", KieuCot.Danh_muc, True, 250, "SELECT ID_nganh, Ten_nganh FROM svNganh ORDER BY Ten_nganh")
             Them_tham_chieu("svLop", "ID_chuyen_nganh")
+            Them_tham_chieu("svXetTuyenSinh", "ID_chuyen_nganh")
+            Them_tham_chieu("svHoSoSinhVien", "ID_chuyen_nganh_nhap_hoc")
+            Them_tham_chieu("htUsersAccessHe", "ID_chuyen_nganh")
         End Sub
     End Class
 End Namespace

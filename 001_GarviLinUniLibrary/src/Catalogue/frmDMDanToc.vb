@@ -24,6 +24,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Ma_dan_toc", "Mã dân tộc", KieuCot.Chuoi, True, 100)
             Them_cot("Dan_toc", "Dân tộc", KieuCot.Chuoi, True, 300)
             Them_tham_chieu("svHoSoSinhVien", "ID_dan_toc")
+            Them_tham_chieu("svHoSoTuyenSinh", "ID_dan_toc")
         End Sub
     End Class
 End Namespace

@@ -25,6 +25,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Ten_dt", "Tên đối tượng", KieuCot.Chuoi, True, 300)
             Them_cot("Phan_tram_mien_giam", "Phần trăm miễn giảm", KieuCot.So_thuc, False, 150)
             Them_tham_chieu("svHoSoSinhVien", "ID_dt")
+            Them_tham_chieu("svDoiTuongChinhSach", "ID_dt")
         End Sub
     End Class
 End Namespace

@@ -26,6 +26,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("So_tien", "Số tiền trợ cấp", KieuCot.So_thuc, False, 150)
             Them_tham_chieu("svHoSoSinhVien", "ID_doi_tuong_TC")
             Them_tham_chieu("svDanhSachTroCap", "ID_dt_hb")
+            Them_tham_chieu("svDanhSachHuongTroCapNoiTru", "ID_doi_tuong_tro_cap")
         End Sub
     End Class
 End Namespace

@@ -23,6 +23,7 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_hanh_vi"
             Them_cot("Ma_hanh_vi", "Mã hành vi", KieuCot.Chuoi, True, 100)
             Them_cot("Hanh_vi", "Hành vi vi phạm", KieuCot.Chuoi, True, 400)
+            Them_tham_chieu("svKyLuat", "ID_hanh_vi")
         End Sub
     End Class
 End Namespace

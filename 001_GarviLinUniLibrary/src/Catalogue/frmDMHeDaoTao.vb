@@ -26,6 +26,12 @@ Namespace Global.GarviLin.Catalogue
             Them_tham_chieu("svLop", "ID_he")
             Them_tham_chieu("svLoaiGiayTo", "ID_he")
             Them_tham_chieu("svXepLoaiHocBong", "ID_he")
+            Them_tham_chieu("svChiTieuTuyenSinh", "ID_he")
+            Them_tham_chieu("svKhoanThuNhapHoc", "ID_he")
+            Them_tham_chieu("svXetTuyenSinh", "ID_he")
+            Them_tham_chieu("htUsersAccessHe", "ID_he")
+            Them_tham_chieu("svHoSoSinhVien", "ID_he_nhap_hoc")
+            Them_tham_chieu("svHoSoTuyenSinh", "ID_he_nhap_hoc")
         End Sub
     End Class
 End Namespace

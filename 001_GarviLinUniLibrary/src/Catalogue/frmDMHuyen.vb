@@ -28,6 +28,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("ID_tinh", "Tỉnh thành", KieuCot.Danh_muc, True, 250, "SELECT ID_tinh, Ten_tinh FROM svTinh ORDER BY Ten_tinh")
             Them_tham_chieu("svXa", "ID_huyen")
             Them_tham_chieu("svHoSoSinhVien", "ID_huyen_tt")
+            Them_tham_chieu("svHoSoTuyenSinh", "ID_huyen_tt")
         End Sub
     End Class
 End Namespace

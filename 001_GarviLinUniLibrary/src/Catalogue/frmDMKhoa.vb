@@ -24,6 +24,11 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Ma_khoa", "Mã khoa", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_khoa", "Tên khoa", KieuCot.Chuoi, True, 300)
             Them_tham_chieu("svLop", "ID_khoa")
+            Them_tham_chieu("svNganh", "ID_khoa")
+            Them_tham_chieu("htUsers", "ID_khoa")
+            Them_tham_chieu("htUsersAccessHe", "ID_khoa")
+            Them_tham_chieu("svHoSoSinhVien", "ID_khoa_nhap_hoc")
+            Them_tham_chieu("svHoSoTuyenSinh", "ID_khoa_nhap_hoc")
         End Sub
     End Class
 End Namespace

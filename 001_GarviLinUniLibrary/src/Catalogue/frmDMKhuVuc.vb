@@ -24,6 +24,9 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Ma_kv", "Mã khu vực", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_kv", "Tên khu vực", KieuCot.Chuoi, True, 300)
             Them_tham_chieu("svHoSoTuyenSinh", "ID_khu_vuc_tuyen_sinh")
+            Them_tham_chieu("svHoSoSinhVien", "ID_kv")
+            Them_tham_chieu("svTruongTHPT", "ID_kv_THPT")
+            Them_tham_chieu("svHoSoTuyenSinhKDCN", "ID_khu_vuc_tuyen_sinh")
         End Sub
     End Class
 End Namespace

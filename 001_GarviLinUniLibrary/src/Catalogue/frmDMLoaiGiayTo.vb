@@ -31,6 +31,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Nhom", "Nhóm", KieuCot.So_nguyen, False, 80)
             Them_tham_chieu("svHoSoNop", "ID_giay_to")
             Them_tham_chieu("svLoaiGiayToKhoaHoc", "ID_giay_to")
+            Them_tham_chieu("svHoSoNopTuyenSinh", "ID_giay_to")
         End Sub
     End Class
 End Namespace

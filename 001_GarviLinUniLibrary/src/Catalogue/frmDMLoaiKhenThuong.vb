@@ -23,6 +23,7 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_loai_kt"
             Them_cot("Ma_loai_kt", "Mã loại", KieuCot.Chuoi, True, 100)
             Them_cot("Loai_khen_thuong", "Loại khen thưởng", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svKhenThuong", "ID_loai_kt")
         End Sub
     End Class
 End Namespace

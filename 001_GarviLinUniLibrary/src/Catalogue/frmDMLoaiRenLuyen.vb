@@ -27,6 +27,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Diem_tru", "Điểm trừ", KieuCot.Logic, False, 80)
             Them_cot("Hoc_tap", "Học tập", KieuCot.Logic, False, 80)
             Them_cot("Do_rong", "Độ rộng cột báo cáo", KieuCot.So_nguyen, False, 130)
+            Them_tham_chieu("svDiemRenLuyen", "ID_loai_rl")
         End Sub
     End Class
 End Namespace

@@ -24,6 +24,17 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Ma_nganh", "Mã ngành", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_nganh", "Tên ngành", KieuCot.Chuoi, True, 300)
             Them_tham_chieu("svChuyenNganh", "ID_nganh")
+            Them_tham_chieu("svLop", "ID_nganh")
+            Them_tham_chieu("svChiTieuTuyenSinh", "ID_nganh")
+            Them_tham_chieu("svKhoanThuNhapHoc", "ID_nganh")
+            Them_tham_chieu("svTuyenSinhDangKyXetTuyen", "ID_nganh")
+            Them_tham_chieu("svTuyenSinhToHopXetTuyen", "ID_nganh_tuyen_sinh")
+            Them_tham_chieu("htUsersAccessHe", "ID_nganh")
+            Them_tham_chieu("svHoSoSinhVien", "ID_nganh_nhap_hoc")
+            Them_tham_chieu("svHoSoTuyenSinh", "ID_nganh_nhap_hoc")
+            Them_tham_chieu("svHoSoTuyenSinh", "ID_nganh_nhap_hoc2")
+            Them_tham_chieu("svHoSoTuyenSinh", "ID_Nganh_Trung_Tuyen")
+            Them_tham_chieu("svHoSoTuyenSinhKDCN", "ID_nganh_nhap_hoc")
         End Sub
     End Class
 End Namespace

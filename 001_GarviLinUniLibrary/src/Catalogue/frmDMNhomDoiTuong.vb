@@ -23,6 +23,7 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_nhom"
             Them_cot("Ma_nhom", "Mã nhóm", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_nhom", "Tên nhóm đối tượng", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svHoSoSinhVien", "ID_nhom_doi_tuong")
         End Sub
     End Class
 End Namespace

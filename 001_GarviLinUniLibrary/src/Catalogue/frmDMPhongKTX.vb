@@ -28,6 +28,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("ID_tang", "Tầng", KieuCot.So_nguyen, True, 80)
             Them_cot("Suc_chua", "Sức chứa", KieuCot.So_nguyen, False, 80)
             Them_cot("Thiet_bi", "Thiết bị", KieuCot.Chuoi, False, 250)
+            Them_tham_chieu("svNoiNgoaiTru", "ID_phong_ktx")
         End Sub
     End Class
 End Namespace

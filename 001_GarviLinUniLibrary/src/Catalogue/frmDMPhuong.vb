@@ -23,6 +23,7 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_phuong"
             Them_cot("Ma_phuong", "Mã phường", KieuCot.Chuoi, True, 100)
             Them_cot("Ten_phuong", "Tên phường xã", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svNoiNgoaiTru", "ID_phuong")
         End Sub
     End Class
 End Namespace

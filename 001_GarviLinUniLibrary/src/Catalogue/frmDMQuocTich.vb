@@ -23,6 +23,7 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Quoc_tich"
             Them_cot("Ma_quoc_tich", "Mã quốc tịch", KieuCot.Chuoi, True, 100)
             Them_cot("Quoc_tich", "Quốc tịch", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svHoSoSinhVien", "ID_quoc_tich")
         End Sub
     End Class
 End Namespace

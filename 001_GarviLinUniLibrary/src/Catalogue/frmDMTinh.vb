@@ -26,6 +26,10 @@ Namespace Global.GarviLin.Catalogue
             Them_tham_chieu("svHuyen", "ID_tinh")
             Them_tham_chieu("svHoSoSinhVien", "ID_tinh_ns")
             Them_tham_chieu("svHoSoSinhVien", "ID_tinh_tt")
+            Them_tham_chieu("svHoSoTuyenSinh", "ID_tinh_ns")
+            Them_tham_chieu("svHoSoTuyenSinh", "ID_tinh_tt")
+            Them_tham_chieu("svLoaiChiTieuTinh", "ID_tinh")
+            Them_tham_chieu("svDanhSachHoTroHocPhi", "ID_tinh_dau_thau")
         End Sub
     End Class
 End Namespace

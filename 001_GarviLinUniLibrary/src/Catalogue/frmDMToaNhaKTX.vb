@@ -25,6 +25,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Ten_nha", "Tên nhà", KieuCot.Chuoi, True, 300)
             Them_cot("So_tang", "Số tầng", KieuCot.So_nguyen, False, 80)
             Them_tham_chieu("svPhongKyTucXa", "ID_nha_ktx")
+            Them_tham_chieu("svNoiNgoaiTru", "ID_nha_ktx")
         End Sub
     End Class
 End Namespace

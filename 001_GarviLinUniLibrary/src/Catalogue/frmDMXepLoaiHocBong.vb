@@ -30,6 +30,7 @@ Namespace Global.GarviLin.Catalogue
             Them_cot("Den_diem", "Điểm học tập đến", KieuCot.So_thuc, True, 120)
             Them_cot("Tu_diem_ren_luyen", "Điểm rèn luyện từ", KieuCot.So_thuc, False, 120)
             Them_cot("So_tien", "Mức học bổng", KieuCot.So_thuc, False, 120)
+            Them_tham_chieu("svDanhSachHocBong", "ID_xep_loai_hb")
         End Sub
     End Class
 End Namespace

@@ -23,6 +23,7 @@ Namespace Global.GarviLin.Catalogue
             Sap_xep = "Ma_xu_ly"
             Them_cot("Ma_xu_ly", "Mã xử lý", KieuCot.Chuoi, True, 100)
             Them_cot("Xu_ly", "Hình thức xử lý", KieuCot.Chuoi, True, 300)
+            Them_tham_chieu("svKyLuat", "ID_xu_ly")
         End Sub
     End Class
 End Namespace
