@@ -184,18 +184,19 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         ''' <summary>
-        ''' Số sinh viên tăng / giảm của từng lớp theo tháng (ID_lop, Nam, Thang, Tang, Giam): tăng là sinh viên vào lớp
-        ''' (svDanhSach.Ngay_vao_lop), giảm là sinh viên thôi học, ngừng học hay chuyển đi theo quyết định (ngày quyết định).
+        ''' Thay đổi sĩ số của từng lớp (ID_lop, Nam, Thang, Tang, Giam) khi màn hình lùi từ tháng sau về tháng Thang
+        ''' (số tháng Thang = số tháng sau - Giam + Tang): Giam là sinh viên vào lớp (svDanhSach.Ngay_vao_lop) trong tháng sau,
+        ''' Tang là sinh viên thôi học, ngừng học hay chuyển đi theo quyết định (ngày quyết định) trong tháng sau.
         ''' </summary>
         Public Function ThongKeBienDongSV_QuyetDinh_ThoiHoc_Load_List(ByVal ID_he As Integer, ByVal ID_khoa As Integer, ByVal Khoa_hoc As Integer, ByVal ID_nganh As Integer, ByVal ID_chuyen_nganh As Integer) As DataTable
             Dim args As New List(Of Object)
             Dim dk As String = DieuKienLopBienDong(ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, args)
             Dim sql As String = "SELECT X.ID_lop, X.Nam, X.Thang, SUM(X.Tang) AS Tang, SUM(X.Giam) AS Giam FROM (" &
-                " SELECT D.ID_lop, YEAR(D.Ngay_vao_lop) AS Nam, MONTH(D.Ngay_vao_lop) AS Thang, 1 AS Tang, 0 AS Giam" &
+                " SELECT D.ID_lop, YEAR(D.Ngay_vao_lop - INTERVAL 1 MONTH) AS Nam, MONTH(D.Ngay_vao_lop - INTERVAL 1 MONTH) AS Thang, 0 AS Tang, 1 AS Giam" &
                 "  FROM svDanhSach D INNER JOIN svLop L ON L.ID_lop=D.ID_lop LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh=L.ID_chuyen_nganh" &
                 "  WHERE D.Ngay_vao_lop IS NOT NULL AND L.Ra_truong=0" & dk &
                 " UNION ALL" &
-                " SELECT C.ID_lop_cu AS ID_lop, YEAR(Q.Ngay_qd) AS Nam, MONTH(Q.Ngay_qd) AS Thang, 0 AS Tang, 1 AS Giam" &
+                " SELECT C.ID_lop_cu AS ID_lop, YEAR(Q.Ngay_qd - INTERVAL 1 MONTH) AS Nam, MONTH(Q.Ngay_qd - INTERVAL 1 MONTH) AS Thang, 1 AS Tang, 0 AS Giam" &
                 "  FROM svQuyetDinhThoiHocChiTiet C INNER JOIN svQuyetDinhThoiHoc Q ON Q.ID_qd=C.ID_qd" &
                 "  INNER JOIN svLop L ON L.ID_lop=C.ID_lop_cu LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh=L.ID_chuyen_nganh" &
                 "  WHERE Q.Ngay_qd IS NOT NULL AND L.Ra_truong=0" & dk &
