@@ -29,7 +29,7 @@ Namespace Global.GarviLin.BLL.Business
                         Cong(dr, If(r("Ten_he").ToString.ToLower.Contains("liên thông"), "Tong_CDLT_TS_KQ", "Tong_CDTM_TS_KQ"), 1)
                     Case "TC"
                         Cong(dr, "Tong_TC_TS_KQ", 1)
-                        Dim thpt As Boolean = (Not IsDBNull(r("Hoc_van_hoa_THPT")) AndAlso CBool(r("Hoc_van_hoa_THPT"))) OrElse r("Trinh_do_van_hoa").ToString.Contains("12")
+                        Dim thpt As Boolean = (Not IsDBNull(r("Hoc_van_hoa_THPT")) AndAlso CBool(r("Hoc_van_hoa_THPT"))) OrElse r("Trinh_do_van_hoa").ToString.Split("/"c)(0).Contains("12")
                         Cong(dr, If(thpt, "Tong_TCTHPT_TS_KQ", "Tong_TCTHCS_TS_KQ"), 1)
                     Case "SC"
                         Cong(dr, "Tong_SC_TS_KQ", 1)
