@@ -254,6 +254,62 @@ Public Class SearchStatsTests
     End Sub
 
     <Fact>
+    Public Sub Monthly_student_numbers_follow_the_students_joining_and_leaving()
+        TaoDuLieu()
+        Dim ma = "P9" & Date.Now.ToString("HHmmssfff")
+        Dim idHe = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @m)", "@m", ma)
+        Dim idLop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, Khoa_hoc, Nien_khoa) VALUES (@m, @h, 82, '2025-2028')", "@m", ma, "@h", idHe)
+        Dim thang = Function(lui As Integer) New Date(Date.Today.Year, Date.Today.Month, 5).AddMonths(-lui)
+        Dim vao = Function(ten As String, lui As Integer, active As Boolean) As Integer
+                      Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten) VALUES (@m, @t)", "@m", ma & ten, "@t", ten)
+                      UDB.ExecuteSQL("INSERT INTO svDanhSach(ID_sv, ID_lop, Active, Ngay_vao_lop) VALUES (@s, @l, @a, @n)", "@s", id, "@l", idLop, "@a", active, "@n", thang(lui))
+                      Return id
+                  End Function
+        ' An and Chi join three months ago and stay; Bình joins two months ago and leaves last month.
+        vao("An", 3, True) : vao("Chi", 3, True)
+        Dim binh = vao("Bình", 2, False)
+        Dim idQD = UDB.InsertIdentity("INSERT INTO svQuyetDinhThoiHoc(So_qd, Ngay_qd) VALUES (@m, @n)", "@m", ma, "@n", thang(1).AddDays(5))
+        UDB.ExecuteSQL("INSERT INTO svQuyetDinhThoiHocChiTiet(ID_qd, ID_sv, ID_lop_cu) VALUES (@q, @s, @l)", "@q", idQD, "@s", binh, "@l", idLop)
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmThongKeBienDongSinhVien)(258, idHe)
+            frm.cmbTuNam.Text = thang(4).Year.ToString
+            frm.cmbDenNam.Text = Date.Today.Year.ToString
+            frm.cmbTongHopThu.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim r = CType(frm.dg.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) CInt(x("ID_lop")) = idLop)
+            ' Four months ago to this month: none, An and Chi, Bình too, Bình gone, the same.
+            Assert.Equal({"0", "2", "3", "2", "2"}, {4, 3, 2, 1, 0}.Select(Function(lui) r("So_sv_thang_" & thang(lui).Month & "_nam_" & thang(lui).Year).ToString).ToArray)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Ministry_form_01_counts_9_of_12_as_lower_and_12_of_12_as_upper_secondary()
+        TaoDuLieu()
+        Dim ma = "P9" & Date.Now.ToString("HHmmssfff")
+        Dim idHe = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @t)", "@m", ma, "@t", "Trung cấp " & ma)
+        Dim idNganh = UDB.InsertIdentity("INSERT INTO svNganh(Ma_nganh, Ten_nganh) VALUES (@m, @m)", "@m", ma)
+        Dim ngay As New Date(2001, 8, 20)
+        For Each td In {"9/12", "12/12"}
+            UDB.ExecuteSQL("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, Trinh_do_van_hoa, Ngay_nhap_hoc, ID_he_nhap_hoc, ID_nganh_nhap_hoc) VALUES (@m, 'Lê Minh', @td, @n, @h, @g)",
+                           "@m", ma & td, "@td", td, "@n", ngay, "@h", idHe, "@g", idNganh)
+        Next
+        Using m As New Messages()
+            Dim frm = CType(MainWindow.OpenScreen(259), frmThongKeBieuMauTheoBLDTBXH)
+            frm.cmbBieu_mau.SelectedIndex = 0
+            frm.cmbNam.Text = "2001"
+            frm.dtpTu_ngay.Value = ngay
+            frm.dtpDen_ngay.Value = ngay
+            frm.cmdThongKe.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim r = CType(frm.fgKetQuaThongKe.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) x("Ten_nganh").ToString = ma)
+            Assert.Equal(1, CInt(r("Tong_TCTHCS_TS_KQ")))
+            Assert.Equal(1, CInt(r("Tong_TCTHPT_TS_KQ")))
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Ministry_forms_count_students_by_system_age_and_branch()
         Dim d = TaoDuLieu()
         Dim bgd As New GarviLin.BLL.Business.ThongKeBieuMauTheoQDBGDDT_BLL
@@ -309,6 +365,17 @@ Public Class SearchStatsTests
             hs(0).Close()
             frm.Close()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Advanced_search_with_no_class_chosen_finds_the_students_of_every_class()
+        Dim d = TaoDuLieu()
+        ' The search as the screen runs it with no class chosen: the class picker's list is then "0".
+        Dim tk As New GarviLin.BLL.Business.TimKiemNangCao_BLL
+        tk.AddFieldSearch(CInt(UDB.ExecuteScalar("SELECT ID FROM svTimKiemTruong WHERE FieldID = 'Ma_sv'")), "LIKE", "AND", d.Ma, d.Ma)
+        Dim dv = tk.KetQuaTimKiem(0, "0", False)
+        ' An and Bình of one class, Chi of the other; Dũng has left.
+        Assert.Equal({d.ID_an, d.ID_binh, d.ID_chi}, dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).OrderBy(Function(x) x).ToArray)
     End Sub
 
     <Fact>
