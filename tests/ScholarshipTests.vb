@@ -15,6 +15,7 @@ Public Module P7Data
     Public Sub Seed()
         If mDone Then Return
         MainWindow.Main()
+        ConductData.Ensure()   ' the conduct grades
         Dim sql() As String = {
             "INSERT IGNORE INTO svHe (ID_he, Ma_he, Ten_he, Quy_che) VALUES (7101, 'CDP7', 'Cao đẳng P7', 71)",
             "INSERT IGNORE INTO svThamSoQuyChe (Quy_che, Ma_tham_so, Gia_tri) VALUES (71, 'TBCHT_lam_tron', 2), (71, 'Diem_RL_QD_LamTron', 2), " &
@@ -66,6 +67,11 @@ Public Module P7Data
             If f.Tag IsNot Nothing AndAlso f.Tag.ToString = FunctionID.ToString Then f.Close()
         Next
         Return MainWindow.OpenScreen(FunctionID)
+    End Function
+
+    ''' <summary>The conduct grade of a total, read from the grade catalogue (the conduct tests' grades).</summary>
+    Public Function XepLoaiRL(ByVal Diem As Double) As String
+        Return UDB.ExecuteScalar("SELECT Xep_loai FROM svXepLoaiRenLuyen WHERE Tu_diem <= @d ORDER BY Tu_diem DESC LIMIT 1", "@d", Diem).ToString
     End Function
 
     Public Function Dong(ByVal dv As DataView, ByVal Ma_sv As String) As DataRow
@@ -168,6 +174,7 @@ Public Class ScholarshipTests
         Assert.Equal(4, shown.Count)
         Assert.Equal("P7001", shown(0)("Ma_sv"))
         Assert.Equal("4", frm.lblTong_sv.Text)
+        Assert.Equal(P7Data.XepLoaiRL(95), frm.grdView.Rows(0).Cells("Xep_loai_rl").Value.ToString)   ' An's conduct grade, as printed
 
         ' the printed list of holders
         Using m As New Messages("frmReportView")
@@ -287,11 +294,15 @@ Public Class TitleTests
             frm.ToolStripButton1.PerformClick()
             Assert.Contains("frmKhenThuong", m.Closed)
         End Using
-        ' listed again: saved students are on the right only
+        ' saved and listed again: saved students are on the right only, with the conduct total of their marks
         Using m As New Messages()
+            frm.cmdSave.PerformClick()
             frm.cmdProcess.PerformClick()
             Assert.Equal(2, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
             Assert.Equal(2, CType(frm.grdDanhSachXet.DataSource, DataView).Count)
+            Dim an = Dong(frm.grdDanhSachXet.DataSource, "P7001")
+            Assert.Equal(95.0, CDbl(an("Tong_diem_rl")))
+            Assert.Equal(P7Data.XepLoaiRL(95), an("Xep_loai_rl").ToString)
         End Using
     End Sub
 
@@ -307,6 +318,11 @@ Public Class TitleTests
             P7Data.Tick(frm.grdDanhSachSinhVien, "P7005")
             frm.btnAdd1.PerformClick()
             Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaCaNhan WHERE ID_sv = 7105 AND Nam_hoc = ''")))
+            frm.cmdSave.PerformClick()
+            frm.cmdProcess.PerformClick()
+            Dim em = Dong(frm.grdDanhSachXet.DataSource, "P7005")
+            Assert.Equal(70.0, CDbl(em("Tong_diem_rl")))
+            Assert.Equal(P7Data.XepLoaiRL(70), em("Xep_loai_rl").ToString)
             Dim xet As DataView = frm.grdDanhSachXet.DataSource
             P7Data.Tick(frm.grdDanhSachXet, "P7005")
             frm.btnReMove1.PerformClick()

@@ -84,7 +84,10 @@ Namespace Global.GarviLin.BLL.Business
             Return kq.DefaultView
         End Function
 
-        ''' <summary>Danh hiệu đã lưu của các sinh viên dtSinhVien trong kỳ xét (học kỳ, năm học hoặc toàn khóa).</summary>
+        ''' <summary>
+        ''' Danh hiệu đã lưu của các sinh viên dtSinhVien trong kỳ xét (học kỳ, năm học hoặc toàn khóa). Màn hình lưu không ghi
+        ''' Tong_diem_rl: tổng điểm rèn luyện lấy từ điểm rèn luyện đã tổng hợp vào dtSinhVien (cột Tong_diem_rl), khi có.
+        ''' </summary>
         Public Function DanhSach_DaXet(ByVal dtSinhVien As DataTable, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Xet_theo_nam As Integer, ByVal Xet_toan_khoa As Boolean) As DataTable
             Dim hk As Integer = KyXet(Hoc_ky, Xet_theo_nam, Xet_toan_khoa)
             Dim nh As String = If(Xet_toan_khoa, "", Nam_hoc)
@@ -105,10 +108,10 @@ Namespace Global.GarviLin.BLL.Business
                 nr("TBCHT4") = a(0)("TBCHT4")
                 nr("TBCMR") = a(0)("TBCMR")
                 nr("DiemRLQD") = a(0)("DRL")
-                nr("Tong_diem_rl") = a(0)("Tong_diem_rl")
+                nr("Tong_diem_rl") = If(sv.Table.Columns.Contains("Tong_diem_rl"), sv("Tong_diem_rl"), a(0)("Tong_diem_rl"))
                 If Not IsDBNull(a(0)("TBCHT10")) Then nr("Xep_loai10") = GarviLin.MarkCore.Business.DiemTongHop.XepLoai(dtXL10, CDbl(a(0)("TBCHT10")))
                 If Not IsDBNull(a(0)("TBCHT4")) Then nr("Xep_loai4") = GarviLin.MarkCore.Business.DiemTongHop.XepLoai(dtXL4, CDbl(a(0)("TBCHT4")))
-                If Not IsDBNull(a(0)("Tong_diem_rl")) AndAlso dtXLRL.Rows.Count > 0 Then nr("Xep_loai_rl") = GarviLin.MarkCore.Business.DiemTongHop.XepLoai(dtXLRL, CDbl(a(0)("Tong_diem_rl")))
+                If Not IsDBNull(nr("Tong_diem_rl")) AndAlso dtXLRL.Rows.Count > 0 Then nr("Xep_loai_rl") = GarviLin.MarkCore.Business.DiemTongHop.XepLoai(dtXLRL, CDbl(nr("Tong_diem_rl")))
                 nr("ID_danh_hieu") = a(0)("ID_danh_hieu")
                 nr("Ma_danh_hieu") = a(0)("Ma_danh_hieu")
                 nr("Danh_hieu") = a(0)("Danh_hieu")

@@ -67,6 +67,9 @@ Namespace Global.GarviLin.BLL.Business
             ThemCotHocBong(kq)
             kq.Columns.Add("Ghi_chu", GetType(String))
             kq.Columns.Add("Phuong_an_xet", GetType(String))
+            ' Xếp loại rèn luyện: màn hình tổng hợp điểm rèn luyện vào cột Xep_loai; lưới và mẫu in đọc Xep_loai_rl.
+            If Not kq.Columns.Contains("Xep_loai") Then kq.Columns.Add("Xep_loai", GetType(String))
+            kq.Columns.Add("Xep_loai_rl", GetType(String), "Xep_loai")
             For Each hb As DataRow In dtHB.Rows
                 Dim sv() As DataRow = dtDiem.Select("ID_sv = " & hb("ID_sv").ToString())
                 If sv.Length = 0 Then Continue For
