@@ -694,6 +694,17 @@ Public Class PolicyTests
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svKyLuatSinhVien WHERE ID_ky_luat = @id", "@id", id))
             Dim dv As DataView = frm.grdViewLop.DataSource
             Assert.Equal(1, dv.Count)
+            ' Sửa: the decision, not lifted, opens and saves its change.
+            Using kl As New KhiMo(Of frmKyLuat)(Sub(f)
+                                                     f.txtNoi_dung.Text = "Sử dụng điện thoại trong phòng thi"
+                                                     f.cmdSave.PerformClick()
+                                                     f.Close()
+                                                 End Sub)
+                frm.cmdEdit.PerformClick()
+                Assert.Equal(1, kl.Lan)
+                Assert.Empty(kl.Loi)
+            End Using
+            Assert.Equal("Sử dụng điện thoại trong phòng thi", UDB.ExecuteScalar("SELECT Noi_dung FROM svKyLuat WHERE ID_ky_luat = @id", "@id", id))
 
             frm.cmdIn_QD.PerformClick()
             Assert.Contains("frmReportView", m.Closed)

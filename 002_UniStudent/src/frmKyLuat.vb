@@ -46,6 +46,8 @@ Public Class frmKyLuat
             cmbNam_hoc.Text = obQD.Nam_hoc
             txtSo_QD.Text = obQD.So_qd
             dtmNgay_QD.Value = obQD.Ngay_qd
+            ' Setting Value ticks the date's box under .NET; Mono leaves it as it was.
+            dtmNgay_QD.Checked = True
             cmbID_cap.SelectedValue = obQD.ID_cap_ky_luat
             cmbID_hanh_vi.SelectedValue = obQD.ID_hanh_vi
             cmbID_xu_ly.SelectedValue = obQD.ID_xu_ly
