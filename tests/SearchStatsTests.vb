@@ -255,10 +255,11 @@ Public Class SearchStatsTests
 
     <Fact>
     Public Sub Monthly_student_numbers_follow_the_students_joining_and_leaving()
-        TaoDuLieu()
+        Dim d = TaoDuLieu()
         Dim ma = "P9" & Date.Now.ToString("HHmmssfff")
         Dim idHe = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @m)", "@m", ma)
-        Dim idLop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, Khoa_hoc, Nien_khoa) VALUES (@m, @h, 82, '2025-2028')", "@m", ma, "@h", idHe)
+        Dim idLop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) SELECT @m, @h, ID_khoa, 82, ID_nganh, ID_chuyen_nganh, '2025-2028' FROM svLop WHERE ID_lop = @l",
+                                       "@m", ma, "@h", idHe, "@l", d.ID_lop1)
         Dim thang = Function(lui As Integer) New Date(Date.Today.Year, Date.Today.Month, 5).AddMonths(-lui)
         Dim vao = Function(ten As String, lui As Integer, active As Boolean) As Integer
                       Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten) VALUES (@m, @t)", "@m", ma & ten, "@t", ten)
