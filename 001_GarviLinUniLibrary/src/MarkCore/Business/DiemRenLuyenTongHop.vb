@@ -106,7 +106,8 @@ Namespace Global.GarviLin.MarkCore.Business
         ''' <summary>
         ''' Điểm rèn luyện toàn khóa: theo từng năm học của sinh viên (Tong_diem_nam1, 2...) hoặc, khi Ky, theo từng học kỳ
         ''' (Tong_diem_ky1, 2...), theo thứ tự thời gian; Tong_diem_rl là trung bình các năm (các kỳ). dtNam nhận một cột cho
-        ''' mỗi năm ("N1", "N2"...) hoặc mỗi kỳ ("K1", "K2"...) để màn hình dựng cột.
+        ''' mỗi năm ("N1", "N2"...) hoặc mỗi kỳ ("K1", "K2"...) để màn hình dựng cột, và một dòng ghi năm học (học kỳ) của
+        ''' từng cột, dòng thứ hai của tiêu đề cột trên bản in.
         ''' </summary>
         Public Function TongHopDiemRenLuyenToanKhoa(ByVal dtDanhSach As DataTable, ByVal objLop As Lop, ByVal Ky As Boolean, ByRef dtNam As DataTable) As DataTable
             Dim dsID_lop As String = objLop.dsID_lop
@@ -119,12 +120,14 @@ Namespace Global.GarviLin.MarkCore.Business
             ' Điểm từng giai đoạn (năm, hoặc kỳ) của mỗi sinh viên, theo thứ tự thời gian.
             Dim dicGiaiDoan As New Dictionary(Of Integer, List(Of Double))
             Dim So_giai_doan As Integer = 0
+            Dim Ten_giai_doan As New List(Of String)
             For Each dr As DataRow In dtDanhSach.Rows
                 Dim ID_sv As Integer = CInt(dr("ID_sv"))
                 Dim lst As New List(Of Double)
                 If Ky Then
                     For Each t As DataRow In dtTong.Select("ID_sv = " & ID_sv, "Nam_hoc, Hoc_ky")
                         lst.Add(LamTron(CDbl(t("Tong"))))
+                        If lst.Count > Ten_giai_doan.Count Then Ten_giai_doan.Add("HK" & t("Hoc_ky").ToString & " " & t("Nam_hoc").ToString)
                     Next
                 Else
                     Dim Nam As String = Nothing, Tong As Double = 0, So_ky As Integer = 0
@@ -133,6 +136,7 @@ Namespace Global.GarviLin.MarkCore.Business
                             lst.Add(LamTron(Tong / So_ky))
                             Tong = 0 : So_ky = 0
                         End If
+                        If Nam <> t("Nam_hoc").ToString AndAlso lst.Count = Ten_giai_doan.Count Then Ten_giai_doan.Add(t("Nam_hoc").ToString)
                         Nam = t("Nam_hoc").ToString
                         Tong += LamTron(CDbl(t("Tong")))
                         So_ky += 1
@@ -145,9 +149,10 @@ Namespace Global.GarviLin.MarkCore.Business
 
             dtNam = New DataTable
             For i As Integer = 1 To So_giai_doan
-                dtNam.Columns.Add(If(Ky, "K", "N") & i.ToString, GetType(Double))
+                dtNam.Columns.Add(If(Ky, "K", "N") & i.ToString, GetType(String))
                 ThemCot(dtDanhSach, Ten_cot & i.ToString, GetType(Double))
             Next
+            dtNam.Rows.Add(Ten_giai_doan.ToArray())
             ThemCot(dtDanhSach, "Tong_diem_rl", GetType(Double))
             ThemCot(dtDanhSach, "Xep_loai", GetType(String))
             ThemCot(dtDanhSach, "Ky_luat", GetType(String))

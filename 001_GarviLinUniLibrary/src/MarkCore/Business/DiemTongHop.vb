@@ -177,12 +177,12 @@ Namespace Global.GarviLin.MarkCore.Business
                 If dtMon.Select("ID_mon = " & r("ID_mon").ToString()).Length = 0 Then dtMon.Rows.Add(r("ID_mon"), r("Ky_hieu"), r("Ten_mon"), r("So_hoc_trinh"))
             Next
             DanhSachMonHoc = dtMon
-            ' Mỗi học phần một cột điểm "M<ID_mon>_<số tín chỉ>"
+            ' Mỗi học phần một cột điểm "M<ID_mon>_<số tín chỉ>", kiểu chuỗi: các bản in lọc học phần có điểm bằng [M...] <> ''
             Me.MonHoc = New ChuongTrinhDaoTaoCollection
             For Each m As DataRow In dtMon.Rows
                 Dim ct As New ChuongTrinhDaoTaoChiTiet With {.ID_mon = CInt(m("ID_mon")), .Ky_hieu = m("Ky_hieu").ToString(), .Ten_mon = m("Ten_mon").ToString(), .So_hoc_trinh = CDbl(m("So_hoc_trinh"))}
                 Me.MonHoc.Add(ct)
-                If Not kq.Columns.Contains(CotMon(ct)) Then kq.Columns.Add(CotMon(ct), GetType(Double))
+                If Not kq.Columns.Contains(CotMon(ct)) Then kq.Columns.Add(CotMon(ct), GetType(String))
             Next
             kq.Columns.Add("Ngay_tong_hop", GetType(Date))
             kq.Columns.Add("Nguoi_tong_hop", GetType(String))
