@@ -84,18 +84,6 @@ Public Module ConductData
         Return CType(grd.DataSource, DataView).Table.Select("Ma_sv = '" & Ma_sv & "'")(0)
     End Function
 
-    ''' <summary>A report layout named ReportName with one detail field per expression, as a user imports it.</summary>
-    Public Sub Layout(ByVal ReportName As String, ParamArray Fields() As String)
-        Dim x As String = "<Reports><Report Name=""" & ReportName & """><Section Type=""Detail"" Height=""300"">"
-        For k As Integer = 0 To Fields.Length - 1
-            x &= "<Field Name=""f" & k & """ Text=""" & Fields(k) & """ Calculated=""True"" Left=""" & (k * 1500) & """ Top=""0"" Width=""1500"" Height=""300"" />"
-        Next
-        x &= "</Section><Section Type=""Footer"" Height=""600""><Field Name=""GhiChuTenRenLuyen"" Text="""" Left=""0"" Top=""0"" Width=""6000"" Height=""300"" />" &
-             "<Field Name=""PhanLoaiKetQuaHocTap"" Text="""" Left=""0"" Top=""300"" Width=""6000"" Height=""300"" /></Section></Report></Reports>"
-        UDB.ExecuteSQL("DELETE FROM ReportView WHERE ReportName = @N", "@N", ReportName)
-        UDB.ExecuteSQL("INSERT INTO ReportView (ReportName, ReportNote) VALUES (@N, @X)", "@N", ReportName, "@X", x)
-    End Sub
-
     Public Sub Bonus(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Diem As Double)
         UDB.ExecuteSQL("INSERT INTO svDiemThuongRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Diem, Ly_do) VALUES (@S, @H, @N, @D, 'Thưởng')",
                        "@S", ID_sv, "@H", Hoc_ky, "@N", Nam_hoc, "@D", Diem)
@@ -264,7 +252,6 @@ Public Class ConductTests
     Public Sub ClassMarksArePrinted()
         Dim c() As Integer = NewClass("P6L231P")
         Mark(c(1), 1, "2024-2025", YT, 50)
-        Layout("DiemRenLuyenNhap", "Ma_sv", "Ho_ten", "Diem")
         Dim f = Open231(c(0), YT)
         Try
             Using m As New Messages("frmReportView")
@@ -319,7 +306,6 @@ Public Class ConductTests
     Public Sub TermResultsArePrintedAndTheStatisticsOpen()
         Dim c() As Integer = NewClass("P6L232P")
         Mark(c(1), 2, "2024-2025", YT, 55)
-        Layout("TongHopDiemRenLuyenA4Ngang", "Ma_sv", "Ho_ten", "Tong_diem_rl", "Xep_loai")
         Dim f = OpenSummary(Of frmDiemRenLuyenKy)(232, c(0))
         Try
             f.cmbHoc_ky.SelectedIndex = 1
@@ -365,7 +351,6 @@ Public Class ConductTests
         Dim c() As Integer = NewClass("P6L233")
         Mark(c(1), 1, "2024-2025", YT, 80) : Mark(c(1), 2, "2024-2025", YT, 91)
         Mark(c(2), 1, "2024-2025", YT, 60)
-        Layout("TongHopDiemRenLuyenNam", "Ma_sv", "Tong_diem_rl", "PhanLoaiKetQuaRenLuyen")
         Dim f = OpenSummary(Of frmDiemRenLuyenNam)(233, c(0))
         Try
             f.cmbNam_hoc.SelectedValue = 2024
@@ -394,7 +379,6 @@ Public Class ConductTests
         Dim c() As Integer = NewClass("P6L234")
         Mark(c(1), 1, "2024-2025", YT, 80) : Mark(c(1), 2, "2024-2025", YT, 90) : Mark(c(1), 1, "2025-2026", YT, 70)
         Mark(c(2), 1, "2025-2026", YT, 50)
-        Layout("BangDiemRenLuyenToanKhoaSinhVien", "Nam_hoc", "Tong_diem_rl", "Xep_loai")
         Dim f = OpenSummary(Of frmDiemRenLuyenToanKhoa)(234, c(0))
         Try
             Using m As New Messages("frmReportView")
@@ -410,6 +394,25 @@ Public Class ConductTests
                 f.cmdPrintNhieuSinhVien.PerformClick()
                 Assert.Equal("Đã in bảng điểm 2 sinh viên thành công !", m.Last)
             End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' 234: the course summary prints each year's column headed by its school year.
+    <Fact>
+    Public Sub CourseSummaryHeadsTheYearsWithTheirSchoolYears()
+        Dim c() As Integer = NewClass("P6L234P")
+        Mark(c(1), 1, "2024-2025", YT, 80) : Mark(c(1), 1, "2025-2026", YT, 70)
+        Dim f = OpenSummary(Of frmDiemRenLuyenToanKhoa)(234, c(0))
+        Try
+            Using m As New Messages("frmReportView")
+                f.cmdTongHop.PerformClick()
+                f.cmdBangDiemRenLuyen.PerformClick()
+                Assert.Empty(m.Texts)
+                Assert.Contains("frmReportView", m.Closed)
+            End Using
+            Assert.Equal("2025-2026", f.C1Report1.Fields("3Tong_diem_nam2").Text)
         Finally
             f.Close()
         End Try

@@ -176,7 +176,7 @@ Public Class ScholarshipTests
         End Using
         ' the term summary of the holders' marks
         Dim so As String = ""
-        Using m As New Messages()
+        Using m As New Messages("frmReportView")
             P7Data.KhiMo(Of frmTongHopHocKy)(
                 Sub(dlg)
                     P7Data.ChonLop(dlg.HeKhoaKhoaLop1)
@@ -184,9 +184,11 @@ Public Class ScholarshipTests
                     dlg.cmbPA_xet_hoc_bong.SelectedIndex = 0
                     dlg.cmdTongHop.PerformClick()
                     so = dlg.labSo_ban_ghi.Text
+                    dlg.cmdInBangDiemChiTiet.PerformClick()
                 End Sub)
             frm.cmdTongHopDiemKy.PerformClick()
             Assert.Empty(m.Texts)
+            Assert.Contains("frmReportView", m.Closed)
         End Using
         Assert.Equal("4", so)
     End Sub
@@ -479,6 +481,13 @@ Public Class SupportTests
         Using m As New Messages("frmReportView")
             frm.cmdBaoCaoTongHopTheoLop.PerformClick()
             Assert.Contains("frmReportView", m.Closed)
+            ' The two detail prints tick each student's months.
+            frm.cmdBaoCaoChiTietSinhVien.PerformClick()
+            frm.cmdBaoCaoChiTietSinhVienMau2.PerformClick()
+            Assert.Empty(m.Texts)
+            Assert.Equal(3, m.Closed.Count)
+            Assert.Equal(2, CType(frm.C1Report1.DataSource.Recordset, DataView).Count)
+            Assert.Equal("=IIF(Thang10,""x"","""")", frm.C1Report1.Fields("1Thang10").Text)
         End Using
         Using m As New Messages()
             frm.cmbTu_thang.SelectedValue = CByte(11)

@@ -201,6 +201,8 @@ Public Class SearchStatsTests
             frm.cmdPrintMau1.PerformClick()
             Assert.Contains("frmReportView", m.Closed)
             Assert.Empty(m.Texts)
+            ' The grade captions end where the caption row does, above the rows.
+            Assert.Equal(1335.0, frm.C1Report1.Sections(C1.C1Report.SectionTypeEnum.PageHeader).Height)
             frm.Close()
         End Using
     End Sub
@@ -215,11 +217,6 @@ Public Class SearchStatsTests
         Dim bd = New GarviLin.BLL.Business.TongHopThongKe_BLL().ThongKe_BienDong_SinhVien_NEW(d.ID_lop1.ToString, 1, "2025-2026", 81, 81)
         Assert.Equal(1, CInt(bd.Rows(0)("So_sv_ky_luat")))
         Assert.Equal(1, CInt(bd.Rows(0)("So_sv_khen_thuong")))
-        UDB.ExecuteSQL("DELETE FROM ReportView WHERE ReportName='ThongKeSisoSinhVienTheoHe'")
-        UDB.ExecuteSQL("INSERT INTO ReportView(ReportName, ReportNote) VALUES ('ThongKeSisoSinhVienTheoHe', @x)", "@x",
-                       "<Reports><Report Name=""ThongKeSisoSinhVienTheoHe""><Section Type=""Detail"" Height=""300"">" &
-                       "<Field Name=""Ten_he"" Text=""Ten_he"" Calculated=""True"" Left=""0"" Top=""0"" Width=""4000"" Height=""300"" />" &
-                       "<Field Name=""Si_so"" Text=""Si_so"" Calculated=""True"" Left=""4000"" Top=""0"" Width=""1000"" Height=""300"" /></Section></Report></Reports>")
         Using m As New Messages("frmReportView")
             Dim frm = MoTheoHe(Of frmThongKeBDSinhVien)(257, d.ID_he)
             frm.cmdPrint_he.PerformClick()
