@@ -330,7 +330,8 @@ Public Class SearchStatsTests
             Assert.Equal(1, dv.Count)
             Assert.Equal(d.ID_an, CInt(dv(0)("ID_sv")))
             frm.cmdPrintDSMau1.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            frm.cmdPrint_mau2.PerformClick()
+            Assert.Equal(2, m.Closed.Count)
             Assert.Empty(m.Texts)
             frm.Close()
         End Using
