@@ -17,3 +17,8 @@ LEFT JOIN svHe H ON H.ID_he = L.ID_he
 LEFT JOIN svKhoa K ON K.ID_khoa = L.ID_khoa
 LEFT JOIN svChuyenNganh CN ON CN.ID_chuyen_nganh = L.ID_chuyen_nganh
 LEFT JOIN svNganh N ON N.ID_nganh = IFNULL(NULLIF(L.ID_nganh, 0), CN.ID_nganh);
+
+-- Giấy tờ yêu cầu của một khóa học của hệ (svLoaiGiayToKhoaHoc): frmGiayToNhan dùng danh sách theo khóa học khi có dòng.
+CREATE OR REPLACE VIEW svHosoyeucau AS
+SELECT G.ID_he, K.Khoa_hoc, K.ID_giay_to
+FROM svLoaiGiayToKhoaHoc K INNER JOIN svLoaiGiayTo G ON G.ID_giay_to = K.ID_giay_to;

@@ -6,7 +6,7 @@
 '       <Section Type="Header|PageHeader|Detail|Footer|PageFooter" Height="1200">
 '         <Field Name="Tieu_de1" Text="..." Left="0" Top="0" Width="9000" Height="400"
 '                Calculated="False" FontName="Times New Roman" FontSize="12" FontBold="True"
-'                Align="CenterMiddle" BorderStyle="Solid" LineSlant="NoSlant" />
+'                Align="CenterMiddle" BorderStyle="Solid" LineSlant="NoSlant" Format="dd/MM/yyyy" />
 '       </Section>
 '     </Report>
 '   </Reports>
@@ -95,6 +95,8 @@ Namespace Global.C1.C1Report
         Public Property BorderStyle As BorderStyleEnum = BorderStyleEnum.Transparent
         Public Property BorderColor As Color = Color.Black
         Public Property Visible As Boolean = True
+        ''' <summary>Format of a calculated field's value ("dd/MM/yyyy", "#,##0"...); empty prints it as it is.</summary>
+        Public Property Format As String = ""
         ''' <summary>A report drawn inside this field's box.</summary>
         Public Property Subreport As C1Report
     End Class
@@ -392,6 +394,7 @@ Namespace Global.C1.C1Report
                     f.LineWidth = Num(fe, "LineWidth")
                     f.TextDirection = CInt(Num(fe, "TextDirection"))
                     If fe.HasAttribute("Visible") Then f.Visible = Flag(fe, "Visible")
+                    f.Format = Attr(fe, "Format", "")
                 Next
             Next
         End Sub
@@ -572,6 +575,8 @@ Namespace Global.C1.C1Report
                     DrawSubreport(g, f.Subreport, r)
                 Else
                     Dim text As String = If(f.Calculated, Evaluate(f.Text, it.Record, allRows, pageNo, pageCount), f.Text)
+                    Dim v As Object = If(f.Calculated AndAlso f.Format <> "", ValueOf(f.Text, it.Record, pageNo, pageCount), Nothing)
+                    If TypeOf v Is IFormattable Then text = CType(v, IFormattable).ToString(f.Format, Nothing)
                     If Not String.IsNullOrEmpty(text) Then
                         Using fnt As Font = f.Font.ToFont(), sf As New StringFormat()
                             Select Case f.Align
