@@ -139,7 +139,8 @@ Namespace Global.GarviLin.BLL.Business
             Dim cls As New GarviLin.MarkCore.Business.DiemRenLuyenTongHop(ID_he, "")
             Dim dtNam As DataTable = Nothing
             cls.TongHopDiemRenLuyenToanKhoa(dtSinhVien, LopCuaDanhSach(), Ky, dtNam)
-            Return DienDiemTrong(dtSinhVien)
+            ' Một bảng riêng: người gọi lọc bảng này theo từng sinh viên mà danh sách của mình vẫn đủ.
+            Return DienDiemTrong(dtSinhVien).Copy
         End Function
 
         Public Function get_TongHopPhanLoaiKetQuaDiem(ByVal dv As DataView) As String
