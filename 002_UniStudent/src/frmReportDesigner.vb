@@ -115,6 +115,16 @@ Public Class frmReportDesigner
                 report.Fields("Tieu_de" & (i + 1).ToString).Text = tieu_de(i)
             End If
         Next
+        ' The titles and signers of the report titles screen (263), as the viewer puts them in.
+        Dim obj As New BaoCaoTieuDe_BLL(gobjUser.ID_dv, gobjUser.UserID)
+        If obj.Count = 0 Then Exit Sub
+        For Each ten As String In New String() {"Tieu_de_ten_bo", "Tieu_de_Ten_truong", "Tieu_de_chuc_danh1", "Tieu_de_chuc_danh2", "Tieu_de_chuc_danh3", "Tieu_de_chuc_danh4", _
+                                                "Tieu_de_nguoi_ky1", "Tieu_de_nguoi_ky2", "Tieu_de_nguoi_ky3", "Tieu_de_nguoi_ky4"}
+            If report.Fields.Contains(ten) Then report.Fields(ten).Text = CallByName(obj.BaoCaoTieuDe(0), ten, CallType.Get).ToString
+        Next
+        If report.Fields.Contains("Tieu_de_noi_ky") Then
+            report.Fields("Tieu_de_noi_ky").Text = obj.BaoCaoTieuDe(0).Tieu_de_noi_ky & ", ngày " & Now.Day.ToString & " tháng " & Now.Month.ToString & " năm " & Now.Year.ToString
+        End If
     End Sub
 
     Private Shared Function So(ByVal d As Double) As String
@@ -160,6 +170,7 @@ Public Class frmReportDesigner
                 el.SetAttribute("LineWidth", So(f.LineWidth))
                 el.SetAttribute("TextDirection", f.TextDirection.ToString)
                 el.SetAttribute("Visible", CBool(drv("Hien_thi")).ToString)
+                If f.Format <> "" Then el.SetAttribute("Format", f.Format)
                 elSec.AppendChild(el)
             Next
         Next
