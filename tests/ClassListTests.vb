@@ -2,6 +2,47 @@ Imports GarviLin.Machine
 Imports UniStudent
 Imports Xunit
 
+''' <summary>Prints of a screen as the user starts them: the preview each one opens, with the titles of 263.</summary>
+Public Module Ban_in_man_hinh
+    Public Sub Tieu_de_263()
+        UDB.ExecuteSQL("DELETE FROM BaoCaoTieuDe")
+        UDB.ExecuteSQL("INSERT INTO BaoCaoTieuDe (ID_dv, UserID, Tieu_de_ten_bo, Tieu_de_ten_truong, Tieu_de_chuc_danh1, Tieu_de_nguoi_ky1, Tieu_de_noi_ky)" &
+                       " VALUES ('', 0, 'Bộ Lao động', 'Trường Cao đẳng P4', 'HIỆU TRƯỞNG', 'Lê Văn Ký', 'Hà Nội')")
+    End Sub
+
+    ''' <summary>
+    ''' Runs a print and reads its preview while it shows (Mau, or doc), then closes it; fails on any message but
+    ''' the one allowed.
+    ''' </summary>
+    Public Function Ban_in(ByVal act As Action, Optional ByVal Cho_phep As String = "", Optional ByVal doc As Func(Of frmReportView, String) = Nothing) As String
+        Dim kq As String = Nothing
+        Dim tm As New Timer With {.Interval = 40}
+        AddHandler tm.Tick, Sub()
+                                Dim xem = Application.OpenForms.OfType(Of frmReportView)().FirstOrDefault(Function(x) x.Visible)
+                                If xem Is Nothing Then Return
+                                tm.Stop()
+                                kq = If(doc, AddressOf Mau)(xem)
+                                xem.Close()
+                            End Sub
+        Using m As New Messages()
+            tm.Start()
+            act()
+            tm.Dispose()
+            Assert.Empty(m.Texts.Where(Function(t) t <> Cho_phep))
+        End Using
+        Assert.NotNull(kq)
+        Return kq
+    End Function
+
+    ''' <summary>The layout the preview shows, its number of rows and the school's title on it.</summary>
+    Public Function Mau(ByVal xem As frmReportView) As String
+        Dim rs As Object = xem.C1Report1.DataSource.Recordset
+        If TypeOf rs Is DataTable Then rs = CType(rs, DataTable).DefaultView
+        Dim f = xem.C1Report1.Fields
+        Return xem.C1Prev.Document.DocumentName & ":" & If(rs Is Nothing, 0, CType(rs, DataView).Count) & ":" & If(f.Contains("Tieu_de_Ten_truong"), f("Tieu_de_Ten_truong").Text, "")
+    End Function
+End Module
+
 ''' <summary>
 ''' Part P4 (issue 7): class lists (221), off-budget students (222), documents handed in (223) and
 ''' given back (224), class officers (225), driven through the program's screens.
@@ -128,6 +169,29 @@ Public Class ClassListTests
             frm.txtHo_ten.Text = ""
             Assert.Empty(m.Texts)
             End Using
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ' 221: each list of the print menu shows the class's students with the school's title; the cards show the ticked one.
+    <Fact>
+    Public Sub Class_list_prints_each_list_of_its_menu_and_the_cards_of_the_ticked_students()
+        Seed()
+        Tieu_de_263()
+        Dim ID_lop = Lop("P4-IN1")
+        Dim s1 = SinhVien(ID_lop, "Uông Văn Út", 0)
+        SinhVien(ID_lop, "Vi Thị Vân", 1)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            Dim ds = {frm.cmdPrint_DSSV, frm.cmdPrint_DSNoiSinh, frm.cmdPrint_DSSoBD, frm.cmdPrint_DSTongDiem, frm.cmdPrint_DSNhanHoSo, frm.cmdPrint_DSSo_dang_ba}
+            Assert.Equal({"DanhSachSinhVien:2:Trường Cao đẳng P4", "Danhsachsinhviennoisinh:2:Trường Cao đẳng P4", "DanhsachSinhVienSBD:2:Trường Cao đẳng P4",
+                          "DanhsachSinhVienTongDiem:2:Trường Cao đẳng P4", "DanhSachSinhVienNhanHoSo:2:Trường Cao đẳng P4", "SoDangBa:2:Trường Cao đẳng P4"},
+                         ds.Select(Function(b) Ban_in(AddressOf b.PerformClick)).ToArray)
+            Tick(frm.grdDanhSachSinhVien, Ma(s1))
+            Assert.Equal("TheSinhVien:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint_InTheSV_Mattruoc.PerformClick))
+            Assert.Equal("TheSinhVienMatSau:1:", Ban_in(AddressOf frm.cmdPrint_InTheSV_MatSau.PerformClick))
         Finally
             frm.Close()
         End Try
@@ -287,8 +351,9 @@ Public Class ClassListTests
         End Try
     End Sub
     <Fact>
-    Public Sub Off_budget_students_move_between_the_two_lists()
+    Public Sub Off_budget_students_move_between_the_two_lists_and_are_printed()
         Seed()
+        Tieu_de_263()
         Dim s1 = SinhVien(mLopB, "Ngô Văn Nam", 0)
         Dim s2 = SinhVien(mLopB, "Ôn Thị Oanh", 1)
         Dim frm = CType(MainWindow.OpenScreen(222), frmDanhSachSinhVienNgoaiNganSach)
@@ -306,6 +371,7 @@ Public Class ClassListTests
             End Using
             Dim chon = CType(frm.grdViewSinhVienDaChon.DataSource, DataView)
             Assert.Equal(2, chon.Count)
+            Assert.Equal("DanhSachSinhVienNgoaiNganSach:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint.PerformClick))
             Assert.True(CBool(UDB.ExecuteScalar("SELECT Ngoai_ngan_sach FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s2)))
             ' Taking one back off the list.
             Tick(frm.grdViewSinhVienDaChon, Ma(s2))
@@ -325,8 +391,9 @@ Public Class ClassListTests
     End Function
 
     <Fact>
-    Public Sub Documents_handed_in_are_saved_for_the_ticked_students()
+    Public Sub Documents_handed_in_are_saved_for_the_ticked_students_and_printed()
         Seed()
+        Tieu_de_263()
         Dim ID_gks = Giay_to("P4GKS", "Giấy khai sinh")
         Dim ID_lop = Lop("P4-GT1")
         Dim s1 = SinhVien(ID_lop, "Phan Văn Phúc", 0)
@@ -351,14 +418,20 @@ Public Class ClassListTests
             Dim nop = CType(frm.grdGiayToNop.DataSource, DataView)
             Assert.Contains(nop.Cast(Of DataRowView), Function(r) CInt(r("ID_giay_to")) = ID_gks)
             Assert.DoesNotContain(CType(frm.grdGiayToConThieu.DataSource, DataView).Cast(Of DataRowView), Function(r) CInt(r("ID_giay_to")) = ID_gks)
+            ' The current student's receipt, the list of what is missing and the summary.
+            Assert.Equal("PhieuNopHoSo:1:Trường Cao đẳng P4:Giấy khai sinh", Ban_in(AddressOf frm.cmdNop.PerformClick, "",
+                         Function(x) Mau(x) & ":" & CType(x.C1Report1.Fields("rptSub1").Subreport.DataSource.Recordset, DataTable).Rows(0)("Ten_giay_to").ToString))
+            Assert.StartsWith("RpGiayToThieu:", Ban_in(AddressOf frm.cmdPrint_gt_tra.PerformClick))
+            Ban_in(AddressOf frm.PrintTH.PerformClick)
         Finally
             frm.Close()
         End Try
     End Sub
 
     <Fact>
-    Public Sub Documents_given_back_are_saved_with_their_date()
+    Public Sub Documents_given_back_are_saved_with_their_date_and_the_slip_printed()
         Seed()
+        Tieu_de_263()
         Dim ID_gks = Giay_to("P4GKS", "Giấy khai sinh")
         Dim ID_lop = Lop("P4-GT2")
         Dim s1 = SinhVien(ID_lop, "Rơ Mah Ruy", 0)
@@ -379,14 +452,16 @@ Public Class ClassListTests
             Assert.Equal(frm.dtpNgay_tra.Value.Date, CDate(dr("Ngay_tra")).Date)
             Assert.Equal("Trả khi thôi học", dr("Ghi_chu_tra"))
             Assert.Equal("Bản chính", dr("Ghi_chu_nop"))
+            Assert.Equal("PhieuTraHoSo:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint.PerformClick))
         Finally
             frm.Close()
         End Try
     End Sub
 
     <Fact>
-    Public Sub Class_officers_are_added_and_deleted()
+    Public Sub Class_officers_are_added_printed_and_deleted()
         Seed()
+        Tieu_de_263()
         Dim ID_cd = UDB.InsertIdentity("INSERT INTO svChucDanh (Ma_chuc_danh, Chuc_danh) VALUES ('P4LT', 'Lớp trưởng')")
         Dim ID_lop = Lop("P4-CB1")
         Dim s1 = SinhVien(ID_lop, "Sầm Văn Sơn", 0)
@@ -418,6 +493,7 @@ Public Class ClassListTests
             Assert.Equal(2, cb.Count)
             Assert.Equal("Lớp trưởng", cb(0)("Chuc_danh"))
             Assert.Equal(2026, CInt(cb(0)("Nam_bat_dau")))
+            Assert.Equal("DanhsachSinhVienCanBoLop:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintList.PerformClick))
             ' Deleting the first one.
             Using m As New Messages()
                 m.Answer = MsgBoxResult.Yes
@@ -501,8 +577,9 @@ Public Class ClassListTests
         End Try
     End Sub
     <Fact>
-    Public Sub Messages_and_student_cards_take_the_class_list()
+    Public Sub Messages_and_student_cards_take_the_class_list_and_the_cards_are_printed()
         Seed()
+        Tieu_de_263()
         Dim ID_lop = Lop("P4-TN1")
         Dim s1 = SinhVien(ID_lop, "Yên Văn Yên", 0)
         SinhVien(ID_lop, "Âu Thị Ánh", 1)
@@ -526,6 +603,13 @@ Public Class ClassListTests
                 Dim dv = CType(the.grdDanhSachSinhVien.DataSource, DataView)
                 Assert.Equal(1, dv.Count)
                 Assert.Equal("Yên Văn Yên", dv(0)("Ho_ten"))
+                ' A sheet of cards: the ticked student's card, with the school's title of 263 on it.
+                Dim the1 As Func(Of frmReportView, String) =
+                    Function(x)
+                        Dim r = CType(x.C1Report1.Fields("Subreport1").Subreport.DataSource.Recordset, DataTable).Rows(0)
+                        Return x.C1Prev.Document.DocumentName & ":" & r("Ho_ten").ToString & ":" & r("Tieu_de_ten_truong").ToString
+                    End Function
+                Assert.Equal("TheSinhVienMain:YÊN VĂN YÊN:TRƯỜNG CAO ĐẲNG P4", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", the1))
             Finally
                 the.Close()
             End Try

@@ -185,7 +185,7 @@ Public Class EnrolmentTests
     ' ---------------------------------------------------------------- 212, 213
 
     <Fact>
-    Public Sub Enrolment_call_records_the_registration_and_the_documents_handed_in()
+    Public Sub Enrolment_call_records_the_registration_and_the_documents_handed_in_and_prints_them()
         Dim d = TaoDuLieu()
         Dim Nam As Integer = 2020
         Dim idA = ThemSinhVien(d, "Phạm Gọi An", 0, "", Nam)
@@ -219,6 +219,16 @@ Public Class EnrolmentTests
         Assert.Equal("1", Scalar("SELECT Dang_ky_hoc FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", idA))
         Assert.Equal("1", Scalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_sv = @s AND ID_giay_to = @g", "@s", idA, "@g", idGT1))
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_sv = @s AND ID_giay_to = @g", "@s", idA, "@g", idGT2))
+        ' The student's receipt, the two lists and the summary of documents, with the school's title of 263.
+        Tieu_de_263()
+        frm.optAll.Checked = True
+        Dim ds As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+        frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(ds.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = idA)).Cells("Ho_ten")
+        Assert.Equal("PhieuGoiNhapHoc:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintPhieu.PerformClick))
+        Assert.Equal("PhieuGoiNhapHocDanhSach:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintDanSachMau1.PerformClick))
+        Assert.Equal("PhieuGoiNhapHocDanhSachMau2:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintDanSachMau2.PerformClick))
+        frm.cmbID_he_search.SelectedValue = d.ID_he
+        Assert.Equal("TongHopNopGiayTo", Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) x.C1Prev.Document.DocumentName))
         frm.Close()
     End Sub
 

@@ -109,6 +109,7 @@ Public Class ReportTests
     <Fact>
     Public Sub Designer_saves_the_edited_layout_and_the_viewer_shows_it()
         Dim ten As String = "rptTest_Design"
+        Tieu_de_263()
         Call New ReportView_BLL().ImportReportNote(ten, String.Format(Mau_xml, ten))
         Dim dlg As New frmReportDesigner
         Using m As New Messages()
@@ -136,6 +137,8 @@ Public Class ReportTests
         Assert.Equal(6000, c1r.Fields("Ho_ten").Width)
         Assert.True(c1r.Fields("Ma_sv").Calculated)
         Assert.Equal("TIÊU ĐỀ", dlg.report.Fields("Tieu_de1").Text)
+        ' The preview shows the designer's report after it closes: with the titles of 263 too.
+        Assert.Equal("Bộ Lao động", dlg.report.Fields("Tieu_de_ten_bo").Text)
         Assert.True(dlg.report.Fields.Contains("Ma_sv"))
     End Sub
 
