@@ -136,17 +136,19 @@ Public Class ClassListTests
     <Fact>
     Public Sub Adding_a_student_puts_a_new_record_in_the_class_with_its_documents()
         Seed()
-        UDB.ExecuteSQL("INSERT INTO svLoaiGiayTo (Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('P4HB', 'Học bạ THPT', @H, 1, 1, 1)", "@H", mID_he)
-        SinhVien(mLopA, "Phạm Văn Dũng", 0)
+        ' A document of the system, asked of the class's cohort.
+        Dim ID_giay_to = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo (Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('P4HB', 'Học bạ THPT', @H, 1, 1, 1)", "@H", mID_he)
+        UDB.ExecuteSQL("INSERT INTO svLoaiGiayToKhoaHoc (Khoa_hoc, ID_giay_to) VALUES (2026, @G)", "@G", ID_giay_to)
+        SinhVien(mLopB, "Phạm Văn Dũng", 0)
         Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
         Try
-            Chon_lop(frm.trvLop, mLopA)
+            ' The second class of the tree: the dialog keeps it.
+            Chon_lop(frm.trvLop, mLopB)
             Dim before = CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count
             Using m As New Messages()
                 ' First an empty name: the dialog stays and says what is missing; then the full entry.
                 Dim tm = Khi_mo(Of frmDanhsachLopThemSinhVien)(
                     Sub(d)
-                        d.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = mLopA
                         d.txtMa_sv.Text = "P4MOI01"
                         d.cmdSave.PerformClick()
                         Application.DoEvents()
@@ -169,7 +171,7 @@ Public Class ClassListTests
             Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
             Assert.Equal(before + 1, dv.Count)
             Dim ID_sv = CInt(UDB.ExecuteScalar("SELECT ID_sv FROM svHoSoSinhVien WHERE Ma_sv = 'P4MOI01'"))
-            Assert.Equal(mLopA.ToString, Lop_cua(ID_sv))
+            Assert.Equal(mLopB.ToString, Lop_cua(ID_sv))
             Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNop N INNER JOIN svLoaiGiayTo G ON G.ID_giay_to = N.ID_giay_to WHERE N.ID_sv = @S AND G.Ma_giay_to = 'P4HB'", "@S", ID_sv)))
         Finally
             frm.Close()

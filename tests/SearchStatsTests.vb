@@ -9,7 +9,7 @@ Imports Xunit
 <Collection("UI")>
 Public Class SearchStatsTests
 
-    ''' <summary>Hệ, two classes (L1: An, Bình; L2: Chi, Dũng who left), a discipline of An, rewards of Bình and Chi.</summary>
+    ''' <summary>Hệ, two classes of two specialisations (L1: An, Bình; L2: Chi, Dũng who left), a discipline of An, rewards of Bình and Chi.</summary>
     Private Class DuLieu
         Public ID_he, ID_lop1, ID_lop2, ID_an, ID_binh, ID_chi, ID_dung, ID_hv1, ID_hv2, ID_loai_kt As Integer
         Public Ten_lop1, Ten_lop2, Ma As String
@@ -26,10 +26,11 @@ Public Class SearchStatsTests
         Dim idKhoa = UDB.InsertIdentity("INSERT INTO svKhoa(Ma_khoa, Ten_khoa) VALUES (@m, 'Khoa Công nghệ')", "@m", d.Ma)
         Dim idNganh = UDB.InsertIdentity("INSERT INTO svNganh(Ma_nganh, Ten_nganh, ID_khoa) VALUES (@m, @t, @k)", "@m", d.Ma, "@t", "Tin học " & d.Ma, "@k", idKhoa)
         Dim idCN = UDB.InsertIdentity("INSERT INTO svChuyenNganh(Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (@m, 'Lập trình', @n)", "@m", d.Ma, "@n", idNganh)
+        Dim idCN2 = UDB.InsertIdentity("INSERT INTO svChuyenNganh(Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (@m, 'Mạng máy tính', @n)", "@m", d.Ma & "M", "@n", idNganh)
         d.Ten_lop1 = d.Ma & "A" : d.Ten_lop2 = d.Ma & "B"
         Dim sqlLop = "INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) VALUES (@t, @h, @k, 81, @n, @c, '2024-2027')"
         d.ID_lop1 = UDB.InsertIdentity(sqlLop, "@t", d.Ten_lop1, "@h", d.ID_he, "@k", idKhoa, "@n", idNganh, "@c", idCN)
-        d.ID_lop2 = UDB.InsertIdentity(sqlLop, "@t", d.Ten_lop2, "@h", d.ID_he, "@k", idKhoa, "@n", idNganh, "@c", idCN)
+        d.ID_lop2 = UDB.InsertIdentity(sqlLop, "@t", d.Ten_lop2, "@h", d.ID_he, "@k", idKhoa, "@n", idNganh, "@c", idCN2)
         Dim sv = Function(ten As String, gt As Integer, ngay As Date, lop As Integer, active As Boolean) As Integer
                      Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, Ngay_sinh, ID_gioi_tinh) VALUES (@m, @t, @n, @g)",
                                                  "@m", d.Ma & ten, "@t", ten, "@n", ngay, "@g", gt)

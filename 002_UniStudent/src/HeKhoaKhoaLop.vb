@@ -173,6 +173,9 @@ Public Class HeKhoaKhoaLop
             If mID_he > 0 Then sFilter += " AND ID_he=" + mID_he.ToString
             If mID_khoa > 0 Then sFilter += " AND ID_khoa=" + mID_khoa.ToString
             cmbID_chuyen_nganh.DataSource.RowFilter = sFilter
+            ' Mono leaves the box at -1 after the RowFilter without raising the event (the setting
+            ' below then raises none either), so the classes are refilled for no major here.
+            If cmbID_chuyen_nganh.SelectedIndex = -1 Then cmbID_chuyen_nganh_SelectedIndexChanged(Nothing, Nothing)
             ' Clears the major after a refill, so a major from the previous combination is never
             ' kept.
             cmbID_chuyen_nganh.SelectedIndex = -1

@@ -95,6 +95,10 @@ Public Class frmDanhsachLopThemSinhVien
         gID_khoa = ID_khoa
         gID_chuyen_nganh = ID_chuyen_nganh
         gID_lop = ID_lop
+        mID_he = ID_he
+        mID_khoa = ID_khoa
+        mKhoa_hoc = Khoa_hoc
+        mID_lop = ID_lop
         InitializeComponent()
     End Sub
 
@@ -114,6 +118,13 @@ Public Class frmDanhsachLopThemSinhVien
     Private Sub frmDanhsach_lop_add_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         SetQuyenTruyCap(cmdSave, Nothing, Nothing, Nothing) '---Kiểm tra truy cập
         HeKhoaKhoaLop1.Load_HeKhoaKhoa()
+        ' Under Mono the selector's refills overwrite the choices passed in: the tree's class is picked again.
+        If mID_lop > 0 Then
+            HeKhoaKhoaLop1.cmbID_he.SelectedValue = mID_he
+            HeKhoaKhoaLop1.cmbID_khoa.SelectedValue = mID_khoa
+            HeKhoaKhoaLop1.cmbKhoa_hoc.SelectedValue = mKhoa_hoc
+            HeKhoaKhoaLop1.cmbID_lop.SelectedValue = mID_lop
+        End If
         LoadCombos()
         Don_vi_su_dung = clsTS.Doc_tham_so("Don_vi_su_dung")
         Goi_nhap_hoc_giay_to_theo_khoa_hoc = clsTS.Doc_tham_so("Goi_nhap_hoc_giay_to_theo_khoa_hoc")
