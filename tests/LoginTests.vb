@@ -77,6 +77,8 @@ Public Class LoginTests
             Assert.Equal("2", New GarviLin.UniLibrary.IniFile(mIni).ReadValue("EVRENIA_LANG", "LangDefault"))
             frm.cmbLang.SelectedIndex = 0
             Assert.Equal("Đăng nhập", frm.cmdDangNhap.Text)
+            ' The row stays to pick a language again.
+            Assert.True(frm.cmbLang.Visible AndAlso frm.lblLang.Visible)
         End Using
         Assert.Equal("0", New GarviLin.UniLibrary.IniFile(mIni).ReadValue("EVRENIA_LANG", "LangDefault"))
     End Sub
