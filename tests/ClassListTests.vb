@@ -453,6 +453,18 @@ Public Class ClassListTests
             Dim nodes = Tat_ca(frm.TruongHienThi.trvFields.Nodes).ToList
             Assert.True(nodes.First(Function(n) n.Text = "Mã sinh viên").Checked)
             Assert.False(nodes.First(Function(n) n.Text = "Email").Checked)
+            ' "Chọn trường hiển thị": Email ticked with the mouse and saved shows in the class's list.
+            Dim tm = Khi_mo(Of frmHienThiTruong)(
+                Sub(d)
+                    Dim email = Tat_ca(d.trvFields.Nodes).First(Function(n) n.Text = "Email")
+                    email.Checked = True
+                    GetType(TreeView).GetMethod("OnAfterCheck", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.trvFields, {New TreeViewEventArgs(email, TreeViewAction.ByMouse)})
+                    d.cmdSave.PerformClick()
+                End Sub)
+            frm.TruongHienThi.cmdTruongSTT.PerformClick()
+            tm.Dispose()
+            Chon_lop(frm.trvLop, mLopA)
+            Assert.Contains("Email", frm.grdDanhSachSinhVien.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.DataPropertyName))
         Finally
             UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = '0' WHERE ID_tham_so = 'Hien_thi_truong_thong_tin_tuy_bien'")
             If frm IsNot Nothing Then frm.Close()

@@ -144,6 +144,8 @@ Partial Module mdlCommon
     Public Sub FormatGridView(ByVal clsSearch As GarviLin.BLL.Business.TimKiemNangCao_BLL, ByVal FieldGroup As String, ByVal grdView As DataGridView, Optional ByVal Chon As Boolean = False)
         clsSearch.AddFieldShow(CInt(FieldGroup), gobjUser.UserID, 2, gTruong_he_thong, gobjUser.UserID)
         SetUpDataGridView(grdView)
+        ' Mono's grid leaves the current cell of rows it drops when its columns are cleared.
+        grdView.CurrentCell = Nothing
         grdView.Columns.Clear()
         If grdView.Columns.Contains("Chon") = True Or Chon = True Then
             Dim colCo As New DataGridViewCheckBoxColumn
