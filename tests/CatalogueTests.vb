@@ -46,6 +46,13 @@ Public Class CatalogueTests
             Assert.StartsWith("Không xóa được 'Hà Nội'", m.Texts.Single())
         End Using
         huyen.Close() : tinh.Close()
+        ' A branch added in 273 is in the branch list of 274, brought forward from the menu.
+        Dim cn = CType(MainWindow.OpenScreen(274), frmDMBase)
+        Assert.Empty(Them(CType(MainWindow.OpenScreen(273), frmDMBase), "Ma_nganh", "CNTTX", "Ten_nganh", "Công nghệ thông tin"))
+        Assert.Same(cn, MainWindow.OpenScreen(274))
+        Dim nganh = CType(cn.O_nhap("ID_nganh"), ComboBox)
+        Assert.Contains("Công nghệ thông tin", nganh.Items.Cast(Of Object).Select(Function(r) nganh.GetItemText(r)))
+        For Each f In MainWindow.Main().MdiChildren.OfType(Of frmDMBase)() : f.Close() : Next
         Dim user As New GarviLin.Entity.Entity.Users
         user.Quyen.Add(New GarviLin.Entity.Entity.Quyen With {.ID_quyen = 276, .Them = 1})
         Using chi_them As New frmDMTinh(276, user)

@@ -327,11 +327,21 @@ Namespace Global.GarviLin.Catalogue
 
         Protected Overrides Sub OnActivated(ByVal e As EventArgs)
             MyBase.OnActivated(e)
+            mKich_hoat = True
             Try
                 Nap_lai()
             Catch ex As Exception
                 Thongbao(ex.Message)
             End Try
+        End Sub
+
+        Private mKich_hoat As Boolean = False
+
+        ' frmMain brings an open screen forward with Select(), which under Mono raises no Activated.
+        Protected Overrides Sub [Select](ByVal directed As Boolean, ByVal forward As Boolean)
+            mKich_hoat = False
+            MyBase.Select(directed, forward)
+            If IsMdiChild AndAlso Not mKich_hoat Then OnActivated(EventArgs.Empty)
         End Sub
 
         Private Sub Tao_cot_luoi()
