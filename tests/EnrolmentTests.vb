@@ -390,13 +390,17 @@ Public Class EnrolmentTests
         Dim d = TaoDuLieu()
         Dim lop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) VALUES (@t, @h, @k, @kh, @n, @c, '2026-2029')",
                                      "@t", d.Ma & "P", "@h", d.ID_he, "@k", d.ID_khoa, "@kh", d.Khoa_hoc + 2, "@n", d.ID_nganh, "@c", d.ID_cn)
-        Dim idCo = ThemSinhVien(d, "Mai Có Ảnh", 1, d.Ma & "IMG1") : VaoLop(idCo, lop)
-        Dim idKhong = ThemSinhVien(d, "Mai Không Ảnh", 0, d.Ma & "IMG2") : VaoLop(idKhong, lop)
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "p3anh" & d.Ma)
         IO.Directory.CreateDirectory(dir)
-        Using b As New Bitmap(4, 6)
-            b.Save(IO.Path.Combine(dir, "SV" & d.Ma & "IMG1.jpg"), Imaging.ImageFormat.Jpeg)
-        End Using
+        ' Three students with a photo in the folder, one without.
+        Dim idCo As New List(Of Integer)
+        For i As Integer = 1 To 3
+            idCo.Add(ThemSinhVien(d, "Mai Có Ảnh " & i, 1, d.Ma & "IMG" & i)) : VaoLop(idCo.Last, lop)
+            Using b As New Bitmap(4, 6)
+                b.Save(IO.Path.Combine(dir, "SV" & d.Ma & "IMG" & i & If(i = 3, ".bmp", ".jpg")), If(i = 3, Imaging.ImageFormat.Bmp, Imaging.ImageFormat.Jpeg))
+            End Using
+        Next
+        Dim idKhong = ThemSinhVien(d, "Mai Không Ảnh", 0, d.Ma & "IMG9") : VaoLop(idKhong, lop)
         Dim frm As frmCapNhatAnh = CType(MainWindow.OpenScreen(218), frmCapNhatAnh)
         Using m As New Messages()
             frm.cmbID_he.SelectedValue = d.ID_he
@@ -406,12 +410,25 @@ Public Class EnrolmentTests
             frm.txtPathName.Text = ""
             frm.cmdProcess.PerformClick()
             Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
-            frm.txtPathName.Text = dir & IO.Path.DirectorySeparatorChar
+            ' The folder is picked in the folder dialog, as the "..." button opens it.
+            frm.FolderBrowser.SelectedPath = dir
+            Dim tm As New Timer With {.Interval = 40}
+            AddHandler tm.Tick, Sub()
+                                    For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.GetType.Namespace = "System.Windows.Forms").ToList()
+                                        tm.Stop()
+                                        f.AcceptButton.PerformClick()
+                                    Next
+                                End Sub
+            tm.Start()
+            frm.btnFile.PerformClick()
+            tm.Dispose()
             frm.cmdProcess.PerformClick()
             Assert.Equal("Đã cập nhật xong thư mục ảnh !", m.Last)
         End Using
-        Assert.Equal("1", frm.labTong1.Text)
-        Assert.NotEqual("", Scalar("SELECT LENGTH(Anh) FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", idCo))
+        Assert.Equal("3", frm.labTong1.Text)
+        For Each id In idCo
+            Assert.NotEqual("", Scalar("SELECT LENGTH(Anh) FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
+        Next
         Assert.Equal("", Scalar("SELECT LENGTH(Anh) FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", idKhong))
         frm.Close()
     End Sub

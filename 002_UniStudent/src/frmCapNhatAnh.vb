@@ -43,8 +43,9 @@ Public Class frmCapNhatAnh
         End With
         If FolderBrowser.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Try
-                ' The trailing backslash lets file names be appended to the folder directly.
-                txtPathName.Text = FolderBrowser.SelectedPath & "\"
+                ' The trailing separator lets file names be appended to the folder directly ("\" on
+                ' Windows; under Mono the photo reader takes only "/").
+                txtPathName.Text = FolderBrowser.SelectedPath & IO.Path.DirectorySeparatorChar
             Catch ex As Exception
             End Try
         End If
