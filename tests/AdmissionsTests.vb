@@ -272,6 +272,38 @@ Public Class AdmissionsTests
     End Sub
 
     <Fact>
+    Public Sub Notices_are_printed_for_the_admitted_with_the_course_typed_in_its_box()
+        Using m As New Messages("frmReportView")
+            AddTwoFiles(m)
+            For Each r As DataRow In Files().Rows
+                Call New GarviLin.BLL.Business.HoSoTuyenSinh_BLL().Update_Approved_HoSoTuyenSinh(CInt(r("ID_ho_so")), 1, 1)
+            Next
+            Dim size = MainWindow.Main().Size
+            MainWindow.Main().Size = New Size(1366, 768)
+            Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyet)
+            frm.TabControl1.SelectedIndex = 1
+            Application.DoEvents()
+            ' The course box is not under the entry date's label or box.
+            Assert.False(frm.txtKhoa_hoc.Bounds.IntersectsWith(frm.Label11.Bounds) OrElse frm.txtKhoa_hoc.Bounds.IntersectsWith(frm.dtmNgay_nhap.Bounds))
+            frm.cmbNam_tuyen_sinh1.SelectedValue = mNam
+            frm.cmbID_he1.SelectedValue = mID_he
+            frm.txtKhoa_hoc.Text = "K" & mNam
+            frm.txtDia_diem.Text = "Cơ sở 1"
+            frm.txtThoi_gian.Text = "8 giờ"
+            frm.dtmNgay_nhap.Checked = True
+            For i As Integer = 0 To 1
+                frm.grdViewGiayBaoNhaohoc.CurrentCell = frm.grdViewGiayBaoNhaohoc.Item("Ho_ten", i)
+                frm.grdViewGiayBaoNhaohoc.Item("Chon", i).Value = True
+            Next
+            frm.cmdInGiayBao.PerformClick()
+            ' One notice for each of the two.
+            Assert.Equal(2, m.Closed.FindAll(Function(n) n = "frmReportView").Count)
+            frm.Close()
+            MainWindow.Main().Size = size
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Review_asks_for_the_system_branch_and_notice_details()
         Using m As New Messages()
             AddTwoFiles(m)

@@ -252,6 +252,9 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             Me.cmdPrint.Visible = True
 
         End If
+        ' Mono leaves the items that come back from the overflow where the overflow drew them
+        ' (over the first buttons); a second layout puts them in their places.
+        Me.ToolStrip1.PerformLayout()
     End Sub
     ''' <summary>
     ''' With AutoGenerateColumns False, only columns defined on the grid are shown. Each one needs a

@@ -1650,7 +1650,9 @@ Partial Class frmTuyenSinhHoSoXetDuyet
         'frmTuyenSinhHoSoXetDuyet
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' Not scaled by font: Mono measures Arial 10 as 8x17, not 7x16, and the scaled notice row
+        ' put the right-anchored "Ngày nhập học:" over the course box of the maximised screen.
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1134, 749)
         Me.Controls.Add(Me.TabControl1)
         Me.Controls.Add(Me.ToolStrip1)
