@@ -200,17 +200,19 @@ Public Class ClassListTests
     <Fact>
     Public Sub Adding_a_student_puts_a_new_record_in_the_class_with_its_documents()
         Seed()
-        UDB.ExecuteSQL("INSERT INTO svLoaiGiayTo (Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('P4HB', 'Học bạ THPT', @H, 1, 1, 1)", "@H", mID_he)
-        SinhVien(mLopA, "Phạm Văn Dũng", 0)
+        ' A document of the system, asked of the class's cohort.
+        Dim ID_giay_to = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo (Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('P4HB', 'Học bạ THPT', @H, 1, 1, 1)", "@H", mID_he)
+        UDB.ExecuteSQL("INSERT INTO svLoaiGiayToKhoaHoc (Khoa_hoc, ID_giay_to) VALUES (2026, @G)", "@G", ID_giay_to)
+        SinhVien(mLopB, "Phạm Văn Dũng", 0)
         Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
         Try
-            Chon_lop(frm.trvLop, mLopA)
+            ' The second class of the tree: the dialog keeps it.
+            Chon_lop(frm.trvLop, mLopB)
             Dim before = CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count
             Using m As New Messages()
                 ' First an empty name: the dialog stays and says what is missing; then the full entry.
                 Dim tm = Khi_mo(Of frmDanhsachLopThemSinhVien)(
                     Sub(d)
-                        d.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = mLopA
                         d.txtMa_sv.Text = "P4MOI01"
                         d.cmdSave.PerformClick()
                         Application.DoEvents()
@@ -233,7 +235,7 @@ Public Class ClassListTests
             Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
             Assert.Equal(before + 1, dv.Count)
             Dim ID_sv = CInt(UDB.ExecuteScalar("SELECT ID_sv FROM svHoSoSinhVien WHERE Ma_sv = 'P4MOI01'"))
-            Assert.Equal(mLopA.ToString, Lop_cua(ID_sv))
+            Assert.Equal(mLopB.ToString, Lop_cua(ID_sv))
             Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNop N INNER JOIN svLoaiGiayTo G ON G.ID_giay_to = N.ID_giay_to WHERE N.ID_sv = @S AND G.Ma_giay_to = 'P4HB'", "@S", ID_sv)))
         Finally
             frm.Close()
@@ -527,6 +529,18 @@ Public Class ClassListTests
             Dim nodes = Tat_ca(frm.TruongHienThi.trvFields.Nodes).ToList
             Assert.True(nodes.First(Function(n) n.Text = "Mã sinh viên").Checked)
             Assert.False(nodes.First(Function(n) n.Text = "Email").Checked)
+            ' "Chọn trường hiển thị": Email ticked with the mouse and saved shows in the class's list.
+            Dim tm = Khi_mo(Of frmHienThiTruong)(
+                Sub(d)
+                    Dim email = Tat_ca(d.trvFields.Nodes).First(Function(n) n.Text = "Email")
+                    email.Checked = True
+                    GetType(TreeView).GetMethod("OnAfterCheck", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d.trvFields, {New TreeViewEventArgs(email, TreeViewAction.ByMouse)})
+                    d.cmdSave.PerformClick()
+                End Sub)
+            frm.TruongHienThi.cmdTruongSTT.PerformClick()
+            tm.Dispose()
+            Chon_lop(frm.trvLop, mLopA)
+            Assert.Contains("Email", frm.grdDanhSachSinhVien.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.DataPropertyName))
         Finally
             UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = '0' WHERE ID_tham_so = 'Hien_thi_truong_thong_tin_tuy_bien'")
             If frm IsNot Nothing Then frm.Close()
