@@ -117,6 +117,15 @@ Public Module PolicyData
             r("Chon") = Ma_sv.Contains(r("Ma_sv").ToString)
         Next
     End Sub
+
+    ''' <summary>Ticks the students' rows of a grid as a user clicks their boxes: the last row clicked keeps the current cell.</summary>
+    Public Sub Bam(ByVal grd As DataGridView, ParamArray Ma_sv() As String)
+        grd.CurrentCell = Nothing
+        Danh_dau(grd.DataSource, Ma_sv)
+        For Each r As DataGridViewRow In grd.Rows
+            If r.DataBoundItem IsNot Nothing AndAlso Ma_sv.Contains(CType(r.DataBoundItem, DataRowView)("Ma_sv").ToString) Then grd.CurrentCell = r.Cells(grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index)
+        Next
+    End Sub
 End Module
 
 ''' <summary>
@@ -216,6 +225,27 @@ Public Class PolicyTests
     End Sub
 
     <Fact>
+    Public Sub Policy_groups_of_two_kinds_in_one_class_are_listed_after_a_search()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(226), frmDoiTuongChinhSach)
+        UDB.ExecuteSQL("DELETE FROM svDoiTuongChinhSach")
+        Using m As New Messages()
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.cmdSeach.PerformClick()
+            frm.cmbID_doi_tuong.SelectedValue = PolicyData.ID_dt1
+            PolicyData.Bam(frm.grdDanhSachSinhVien, "CS001")
+            frm.btnAdd1.PerformClick()
+            frm.cmbID_doi_tuong.SelectedValue = PolicyData.ID_dt2
+            PolicyData.Bam(frm.grdDanhSachSinhVien, "CS002", "CS003")
+            frm.btnAdd1.PerformClick()
+            frm.cmdSeach.PerformClick()
+            Assert.Empty(m.Texts)
+            Assert.Equal(3, CType(frm.grdDanhSachSinhVienToiDuong.DataSource, DataView).Count)
+            Assert.Equal(2, frm.grdDanhSachSinhVien.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.DataBoundItem IsNot Nothing))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Policy_groups_refuse_an_empty_choice()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(226), frmDoiTuongChinhSach)
@@ -261,6 +291,27 @@ Public Class PolicyTests
     End Sub
 
     <Fact>
+    Public Sub Allowance_groups_of_two_kinds_in_one_class_are_listed_after_a_search()
+        PolicyData.Ensure()
+        PolicyData.Bo_tro_cap()
+        Dim frm = CType(MainWindow.OpenScreen(227), frmDoiTuongTroCap)
+        Using m As New Messages()
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.cmdSeach.PerformClick()
+            frm.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb1
+            PolicyData.Bam(frm.grdDanhSachSinhVien, "CS001")
+            frm.btnAdd1.PerformClick()
+            frm.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb2
+            PolicyData.Bam(frm.grdDanhSachSinhVien, "CS002", "CS003")
+            frm.btnAdd1.PerformClick()
+            frm.cmdSeach.PerformClick()
+            Assert.Empty(m.Texts)
+            Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svHoSoSinhVien WHERE ID_doi_tuong_TC = @hb", "@hb", PolicyData.ID_hb2))
+            Assert.Equal(3, CType(frm.grdDanhSachSinhVienToiDuong.DataSource, DataView).Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Allowance_lists_by_term_are_added_copied_removed_and_printed()
         PolicyData.Ensure()
         ' Students of the allowance type, as the allowance-groups screen (227) sets them.
@@ -278,7 +329,7 @@ Public Class PolicyTests
             frm.txtSotien_trocap.Text = ""
             frm.btnAdd1.PerformClick()
             Assert.Equal("Bạn phải nhập số tiền trợ cấp", m.Last)
-            PolicyData.Danh_dau(frm.grdDanhSachSinhVien.DataSource, "CS001", "CS003", "CS004")
+            PolicyData.Bam(frm.grdDanhSachSinhVien, "CS001", "CS003", "CS004")
             frm.txtSotien_trocap.Text = "1490000"
             frm.txtPhantram_trocap.Text = "100"
             frm.btnAdd1.PerformClick()
@@ -299,6 +350,28 @@ Public Class PolicyTests
             PolicyData.Danh_dau(frm.grdDanhSachSinhVienTroCap.DataSource, "CS003")
             frm.btnReMove1.PerformClick()
             Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachTroCap WHERE Hoc_ky = 1 AND Nam_hoc = @nh", "@nh", nam_hoc))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Boarding_allowance_for_every_listed_student_then_a_search()
+        PolicyData.Ensure()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHuongTroCapNoiTru")
+        Dim frm = CType(MainWindow.OpenScreen(2301), frmDanhSachHuongTroCapNoiTru)
+        Using m As New Messages()
+            frm.cmbHoc_ky.SelectedValue = 1
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.cmdSeach.PerformClick()
+            frm.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb2
+            frm.txtTong_so_thang_huong.Text = "5"
+            frm.txtSo_tin_chi_huong_trong_ky.Text = "15"
+            frm.txtSo_tin_chi_khoa_hoc.Text = "120"
+            PolicyData.Bam(frm.grdDanhSachSinhVien, "CS001", "CS002", "CS003", "CS004", "CS005")
+            frm.btnAdd1.PerformClick()
+            frm.cmdSeach.PerformClick()
+            Assert.Empty(m.Texts)
+            Assert.Equal(5, CType(frm.grdDanhSachHuongTroCapNoiTru.DataSource, DataView).Count)
+            UDB.ExecuteSQL("DELETE FROM svDanhSachHuongTroCapNoiTru")
         End Using
     End Sub
 

@@ -237,6 +237,7 @@ Public Class frmDanhSachHuongTroCapNoiTru
     Private Sub btnAdd1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd1.Click
         Try
             grdDanhSachSinhVien.EndEdit()
+            grdDanhSachSinhVien.CurrentCell = Nothing
             Dim Check As Boolean = CheckInputData()
             If Check = False Then
                 Exit Sub

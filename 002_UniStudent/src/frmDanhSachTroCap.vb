@@ -171,6 +171,7 @@ Public Class frmDanhSachTroCap
             ' Commits the checkbox edit still open in the grid. Without it, the last box ticked
             ' would not yet be in Chon.
             grdDanhSachSinhVien.EndEdit()
+            grdDanhSachSinhVien.CurrentCell = Nothing
             If cmbDoi_tuong_hb.Text = "" Then
                 Thongbao("Bạn phải chọn đối tượng trợ cấp", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub

@@ -688,6 +688,7 @@ Public Class frmDoiTuongChinhSach
             If dv Is Nothing Then
                 Exit Sub
             End If
+            grdDanhSachSinhVienToiDuong.CurrentCell = Nothing
             If cmbID_doi_tuong.Text <> "" Then
                 ' Narrows the right grid, and with it the rows that the copy and the
                 ' decision-number update act on.

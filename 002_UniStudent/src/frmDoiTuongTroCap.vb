@@ -410,6 +410,7 @@ Public Class frmDoiTuongTroCap
         Try
             Dim dtView As DataView = grdDanhSachSinhVienToiDuong.DataSource
             If dtView Is Nothing Then Exit Sub
+            grdDanhSachSinhVienToiDuong.CurrentCell = Nothing
             If cmbDoi_tuong_hb.Text <> "" Then
                 ' The filter compares numerically with the selected key. For example, a
                 ' SelectedValue of 3 gives "ID_dt_hb=3". "1=1" shows every assigned row.
