@@ -188,6 +188,36 @@ Public Class AdmissionsTests
         End Using
     End Sub
 
+    ''' <summary>Types the text into the box key by key, each key going to the box only while it keeps the focus.</summary>
+    Private Shared Sub Go(ByVal box As TextBox, ByVal grd As DataGridView, ByVal Ho_ten As String, ByVal text As String)
+        grd.CurrentCell = grd.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Ho_ten").Value.ToString = Ho_ten).Cells("Ho_ten")
+        box.Focus()
+        For Each c As Char In text
+            Assert.True(box.Focused, "focus lost before " & c)
+            box.AppendText(c)
+            Application.DoEvents()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub List_and_review_filter_as_a_name_and_a_score_are_typed()
+        Using m As New Messages()
+            AddTwoFiles(m)
+            Dim list = OpenList()
+            list.cmbID_he.SelectedValue = mID_he
+            Go(list.txtHo_ten, list.grdDanhSachThiSinh, "Trần Thị Bình", "Cường")
+            Assert.Equal("1", list.lblSo_ho_so.Text)
+            list.Close()
+            Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyet)
+            frm.cmbNam_tuyen_sinh.SelectedValue = mNam
+            frm.cmbID_he.SelectedValue = mID_he
+            frm.cmbID_chuyen_nganh.SelectedValue = mID_nganh
+            Go(frm.txtTong_diem, frm.grdDanhSachThiSinh, "Lê Văn Cường", "15")
+            Assert.Equal(1, CType(frm.grdDanhSachThiSinh.DataSource, DataView).Count)
+            frm.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Review_admits_files_records_the_cut_off_and_moves_them_to_enrolment()
         Using m As New Messages()

@@ -149,6 +149,8 @@ Public Class frmTuyenSinhHoSoList
                 dv.RowFilter = rowFilter
                 ' Shows the count after filtering, not the total loaded.
                 lblSo_ho_so.Text = dv.Count.ToString
+                ' Mono's grid takes the focus when its current row moves: the box being typed in gets it back.
+                If TypeOf sender Is TextBox Then sender.Focus()
 
             End If
         Catch ex As Exception

@@ -24,6 +24,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             If Val(Me.txtTong_diem.Text) > 0 Then
                 sFilter += "AND Tong_diem >=" & Val(Me.txtTong_diem.Text)
             End If
+            Dim bDang_go As Boolean = txtTong_diem.Focused
             ' With the second-choice box ticked, the programme filter matches the second-choice
             ' programme, and the approved grid shows only second-choice approvals.
             Me.grdDanhSachThiSinh.CurrentCell = Nothing
@@ -47,6 +48,8 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
 
             Me.grdDanhSachTrungTuyen.DataSource = dvTrungtuyen
             Me.lblSo_ho_so_trung_tuyen.Text = dvTrungtuyen.Count.ToString
+            ' Mono's grids take the focus when their current row moves: the score box gets it back.
+            If bDang_go Then txtTong_diem.Focus()
         Catch ex As Exception
 
         End Try
