@@ -385,6 +385,29 @@ Public Class ClassListTests
     End Sub
 
     <Fact>
+    Public Sub Returning_every_document_returns_the_current_row_too()
+        Seed()
+        Dim ID_lop = Lop("P4-GT3")
+        Dim s1 = SinhVien(ID_lop, "Y Bih Niê", 1)
+        For Each g In {Giay_to("P4HB", "Học bạ"), Giay_to("P4BTN", "Bằng tốt nghiệp")}
+            UDB.ExecuteSQL("INSERT INTO svHoSoNop (ID_sv, ID_giay_to) VALUES (@S, @G)", "@S", s1, "@G", g)
+        Next
+        Dim frm = CType(MainWindow.OpenScreen(224), frmGiayToTra)
+        Try
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, ID_lop)
+                frm.grdHoSoNop.CurrentCell = frm.grdHoSoNop.Rows(0).Cells(frm.grdHoSoNop.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "Da_tra").Index)
+                frm.optAll.Checked = True
+                frm.cmdSave.PerformClick()
+                Assert.Equal("Bạn đã lưu trả thành công !", m.Last)
+            End Using
+            Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_sv = @S AND Da_tra = 1", "@S", s1)))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Class_officers_are_added_and_deleted()
         Seed()
         Dim ID_cd = UDB.InsertIdentity("INSERT INTO svChucDanh (Ma_chuc_danh, Chuc_danh) VALUES ('P4LT', 'Lớp trưởng')")

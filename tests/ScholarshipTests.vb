@@ -341,6 +341,24 @@ Public Class TitleTests
         Assert.Equal(7101, CInt(saved.Rows(1)("ID_cap")))
         Assert.Equal("Thành tích học tập tốt", saved.Rows(1)("Ly_do"))
     End Sub
+
+    <Fact>
+    Public Sub Class_titles_of_every_class_ticked_at_once_are_saved()
+        UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102)")
+        Dim frm = CType(P7Data.Mo(244), frmDanhHieuThiDuaTapThe)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Using m As New Messages()
+            frm.cmdSeach.PerformClick()
+            frm.cmbID_cap.SelectedValue = 7101
+            frm.txtLy_do.Text = "Thành tích học tập tốt"
+            frm.grdDanhSachLop.CurrentCell = frm.grdDanhSachLop.Rows(0).Cells(frm.grdDanhSachLop.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "Chon").Index)
+            frm.optAll.Checked = True
+            frm.btnAdd1.PerformClick()
+            frm.cmdSave.PerformClick()
+        End Using
+        Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102)")))
+    End Sub
 End Class
 
 <Collection("UI")>

@@ -163,6 +163,8 @@ Public Class frmDanhHieuThiDuaTapThe
       Dim dv As New DataView
       dv = CType(grdDanhSachLop.DataSource, DataView)
       If dv.Count <= 0 Then Exit Sub
+      ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+      grdDanhSachLop.EndEdit()
       For i = 0 To dv.Count - 1
         dv(i)("Chon") = optAll.Checked
       Next
@@ -179,6 +181,7 @@ Public Class frmDanhHieuThiDuaTapThe
       Dim dv As New DataView
       dv = CType(grdViewDSDanhHieu.DataSource, DataView)
       If dv.Count <= 0 Then Exit Sub
+      grdViewDSDanhHieu.EndEdit()
       For i = 0 To dv.Count - 1
         dv(i)("Chon") = optAll1.Checked
       Next

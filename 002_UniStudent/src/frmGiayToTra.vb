@@ -186,6 +186,8 @@ Public Class frmGiayToTra
         Dim dv_giaytotra As New DataView
         dv_giaytotra = grdHoSoNop.DataSource
         Dim _row As Integer
+        ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+        grdHoSoNop.EndEdit()
 
         If dv_giaytotra.Count > 0 Then
             For _row = 0 To dv_giaytotra.Count - 1
