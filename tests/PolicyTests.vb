@@ -231,6 +231,7 @@ Public Class PolicyTests
         UDB.ExecuteSQL("DELETE FROM svDoiTuongChinhSach")
         Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop1
             frm.cmdSeach.PerformClick()
             frm.cmbID_doi_tuong.SelectedValue = PolicyData.ID_dt1
             PolicyData.Bam(frm.grdDanhSachSinhVien, "CS001")
@@ -241,8 +242,9 @@ Public Class PolicyTests
             frm.cmdSeach.PerformClick()
             Assert.Empty(m.Texts)
             Assert.Equal(3, CType(frm.grdDanhSachSinhVienToiDuong.DataSource, DataView).Count)
-            Assert.Equal(2, frm.grdDanhSachSinhVien.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.DataBoundItem IsNot Nothing))
+            Assert.Equal(0, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
         End Using
+        frm.Close()
     End Sub
 
     <Fact>
@@ -297,6 +299,7 @@ Public Class PolicyTests
         Dim frm = CType(MainWindow.OpenScreen(227), frmDoiTuongTroCap)
         Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop1
             frm.cmdSeach.PerformClick()
             frm.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb1
             PolicyData.Bam(frm.grdDanhSachSinhVien, "CS001")
@@ -309,6 +312,7 @@ Public Class PolicyTests
             Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svHoSoSinhVien WHERE ID_doi_tuong_TC = @hb", "@hb", PolicyData.ID_hb2))
             Assert.Equal(3, CType(frm.grdDanhSachSinhVienToiDuong.DataSource, DataView).Count)
         End Using
+        frm.Close()
     End Sub
 
     <Fact>

@@ -238,6 +238,7 @@ Public Class frmDoiTuongTroCap
     Private Sub btnAdd1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd1.Click
         Try
             grdDanhSachSinhVien.EndEdit()
+            grdDanhSachSinhVien.CurrentCell = Nothing
             If cmbDoi_tuong_hb.Text = "" Then
                 Thongbao("Bạn phải chọn đối tượng trợ cấp", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
