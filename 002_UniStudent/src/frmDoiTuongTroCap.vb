@@ -238,6 +238,7 @@ Public Class frmDoiTuongTroCap
     Private Sub btnAdd1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd1.Click
         Try
             grdDanhSachSinhVien.EndEdit()
+            grdDanhSachSinhVien.CurrentCell = Nothing
             If cmbDoi_tuong_hb.Text = "" Then
                 Thongbao("Bạn phải chọn đối tượng trợ cấp", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
@@ -410,6 +411,7 @@ Public Class frmDoiTuongTroCap
         Try
             Dim dtView As DataView = grdDanhSachSinhVienToiDuong.DataSource
             If dtView Is Nothing Then Exit Sub
+            grdDanhSachSinhVienToiDuong.CurrentCell = Nothing
             If cmbDoi_tuong_hb.Text <> "" Then
                 ' The filter compares numerically with the selected key. For example, a
                 ' SelectedValue of 3 gives "ID_dt_hb=3". "1=1" shows every assigned row.
