@@ -37,7 +37,9 @@ Public Class frmDanhSachHoTroHocPhiThoiGianDangKy
                 Dim dt As DataView = grdViewThoiGianDangKy.DataSource
                 Me.cmbHoc_ky.SelectedValue = dt(i).Item("Hoc_ky")
                 Me.cmbNam_hoc.Text = dt(i).Item("Nam_hoc").ToString
+                Me.dtpTu_ngay1.Checked = True
                 Me.dtpTu_ngay1.Value = dt(i).Item("Tu_ngay")
+                Me.dtpDen_ngay1.Checked = True
                 Me.dtpDen_ngay1.Value = dt(i).Item("Den_ngay")
                 Me.chkCho_dang_ky.Checked = dt(i).Item("Cho_dang_ky")
                 Me.cmbTu_khoa_hoc.SelectedValue = dt(i).Item("Tu_khoa_hoc")

@@ -241,6 +241,7 @@ Partial Class frmDotDangKyTuyenSinh
         Me.dtmTu_ngay.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtmTu_ngay.Location = New System.Drawing.Point(120, 60)
         Me.dtmTu_ngay.Name = "dtmTu_ngay"
+        Me.dtmTu_ngay.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtmTu_ngay.ShowCheckBox = True
         Me.dtmTu_ngay.Size = New System.Drawing.Size(138, 23)
         Me.dtmTu_ngay.TabIndex = 206
@@ -266,6 +267,7 @@ Partial Class frmDotDangKyTuyenSinh
         Me.dtmDen_ngay.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtmDen_ngay.Location = New System.Drawing.Point(556, 62)
         Me.dtmDen_ngay.Name = "dtmDen_ngay"
+        Me.dtmDen_ngay.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtmDen_ngay.ShowCheckBox = True
         Me.dtmDen_ngay.Size = New System.Drawing.Size(138, 23)
         Me.dtmDen_ngay.TabIndex = 208

@@ -118,6 +118,7 @@ Partial Class frmHoSoSinhVien
         '
         Me.dtpNgay_sinh.Location = New System.Drawing.Point(460, 47)
         Me.dtpNgay_sinh.Name = "dtpNgay_sinh"
+        Me.dtpNgay_sinh.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtpNgay_sinh.Size = New System.Drawing.Size(200, 20)
         Me.dtpNgay_sinh.TabIndex = 7
         Me.dtpNgay_sinh.Format = System.Windows.Forms.DateTimePickerFormat.Custom

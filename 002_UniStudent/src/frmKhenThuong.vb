@@ -33,6 +33,7 @@ Public Class frmKhenThuong
             cmbHoc_ky.SelectedValue = objKhenThuong_BLL.Hoc_ky
             cmbNam_hoc.Text = objKhenThuong_BLL.Nam_hoc
             txtSo_QD.Text = objKhenThuong_BLL.So_QD
+            dtmNgay_QD.Checked = True
             dtmNgay_QD.Value = objKhenThuong_BLL.Ngay_QD
             cmbID_cap.SelectedValue = objKhenThuong_BLL.ID_cap
             cmbID_loai_kt.SelectedValue = objKhenThuong_BLL.ID_loai_kt

@@ -45,6 +45,7 @@ Public Class frmKyLuat
             cmbHoc_ky.SelectedValue = obQD.Hoc_ky
             cmbNam_hoc.Text = obQD.Nam_hoc
             txtSo_QD.Text = obQD.So_qd
+            dtmNgay_QD.Checked = True
             dtmNgay_QD.Value = obQD.Ngay_qd
             cmbID_cap.SelectedValue = obQD.ID_cap_ky_luat
             cmbID_hanh_vi.SelectedValue = obQD.ID_hanh_vi

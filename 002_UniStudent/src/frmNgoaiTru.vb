@@ -42,6 +42,7 @@ Public Class frmNgoaiTru
                     Me.txtDia_chi.Text = .Dia_chi
                     Me.txtDien_thoai.Text = .Dien_thoai
                     Me.txtGhi_chu.Text = .Ghi_chu
+                    Me.dtmTu_ngay.Checked = True
                     Me.dtmTu_ngay.Value = .Tu_ngay
                 End With
             End If

@@ -109,11 +109,13 @@ Public Class frmNgoaiTruSua
 
     Private Sub setValua()
 
+        dtmTu_ngay.Checked = True
         dtmTu_ngay.Value = mNoiNgoaiTru.Tu_ngay
         ' An empty end date means an open-ended stay, shown as an unchecked picker.
         If mNoiNgoaiTru.Den_ngay.ToString = "" Then
             dtmDen_ngay.Checked = False
         Else
+            dtmDen_ngay.Checked = True
             dtmDen_ngay.Value = CDate(mNoiNgoaiTru.Den_ngay)
         End If
         cmbID_phuong.SelectedValue = mNoiNgoaiTru.ID_phuong

@@ -138,6 +138,7 @@ Partial Class frmNhatKyDiemDanhTongHopCongGV
         Me.dtpTu_ngay.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpTu_ngay.Location = New System.Drawing.Point(479, 69)
         Me.dtpTu_ngay.Name = "dtpTu_ngay"
+        Me.dtpTu_ngay.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtpTu_ngay.ShowCheckBox = True
         Me.dtpTu_ngay.Size = New System.Drawing.Size(107, 23)
         Me.dtpTu_ngay.TabIndex = 224
@@ -218,6 +219,7 @@ Partial Class frmNhatKyDiemDanhTongHopCongGV
         Me.dtpDen_ngay.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpDen_ngay.Location = New System.Drawing.Point(739, 69)
         Me.dtpDen_ngay.Name = "dtpDen_ngay"
+        Me.dtpDen_ngay.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtpDen_ngay.ShowCheckBox = True
         Me.dtpDen_ngay.Size = New System.Drawing.Size(107, 23)
         Me.dtpDen_ngay.TabIndex = 224

@@ -36,6 +36,7 @@ Public Class frmNoiTru
             If Edit Then
                 cmbSo_phong.SelectedValue = mNoiNgoaiTru.ID_phong_ktx
                 txtGhi_chu.Text = mNoiNgoaiTru.Ghi_chu
+                dtmTu_ngay.Checked = True
                 dtmTu_ngay.Value = mNoiNgoaiTru.Tu_ngay
                 cmbToa_nha.SelectedValue = mNoiNgoaiTru.ID_nha_KTX
 

@@ -481,6 +481,7 @@ Partial Class frmQuanLyDichVuOnline
         Me.dtpNgay_xu_ly.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         Me.dtpNgay_xu_ly.Location = New System.Drawing.Point(212, 303)
         Me.dtpNgay_xu_ly.Name = "dtpNgay_xu_ly"
+        Me.dtpNgay_xu_ly.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtpNgay_xu_ly.Size = New System.Drawing.Size(98, 23)
         Me.dtpNgay_xu_ly.TabIndex = 218
         '

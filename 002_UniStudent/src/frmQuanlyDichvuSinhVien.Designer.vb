@@ -428,6 +428,7 @@ Partial Class frmQuanlyDichvuSinhVien
         Me.dtmNgay_QD.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtmNgay_QD.Location = New System.Drawing.Point(156, 56)
         Me.dtmNgay_QD.Name = "dtmNgay_QD"
+        Me.dtmNgay_QD.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtmNgay_QD.ShowCheckBox = True
         Me.dtmNgay_QD.Size = New System.Drawing.Size(112, 23)
         Me.dtmNgay_QD.TabIndex = 417
@@ -450,6 +451,7 @@ Partial Class frmQuanlyDichvuSinhVien
         Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DateTimePicker1.Location = New System.Drawing.Point(365, 56)
         Me.DateTimePicker1.Name = "DateTimePicker1"
+        Me.DateTimePicker1.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.DateTimePicker1.ShowCheckBox = True
         Me.DateTimePicker1.Size = New System.Drawing.Size(112, 23)
         Me.DateTimePicker1.TabIndex = 419

@@ -79,6 +79,7 @@ Partial Class frmQuyetDinhThoiHoc
         '
         Me.dtpNgay_qd.Location = New System.Drawing.Point(410, 12)
         Me.dtpNgay_qd.Name = "dtpNgay_qd"
+        Me.dtpNgay_qd.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtpNgay_qd.Size = New System.Drawing.Size(120, 20)
         Me.dtpNgay_qd.TabIndex = 3
         Me.dtpNgay_qd.Format = System.Windows.Forms.DateTimePickerFormat.Custom

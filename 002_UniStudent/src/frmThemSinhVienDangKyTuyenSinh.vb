@@ -157,6 +157,7 @@ Public Class frmThemSinhVienDangKyTuyenSinh
             txtMa_sv.Text = objHSSV.Ma_sv
             txtSBD.Text = objHSSV.SBD
             txtHo_Ten.Text = objHSSV.Ho_ten
+            dtmNgay_sinh.Checked = True
             dtmNgay_sinh.Value = objHSSV.Ngay_sinh
             txtTongDiem.Text = objHSSV.Tong_diem
             ' The gender is stored as the list position, and the same index is written back on

@@ -584,6 +584,7 @@ Partial Class frmTuyenSinhHoSoAdd
         Me.dtmNgay_cap.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtmNgay_cap.Location = New System.Drawing.Point(406, 136)
         Me.dtmNgay_cap.Name = "dtmNgay_cap"
+        Me.dtmNgay_cap.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtmNgay_cap.ShowCheckBox = True
         Me.dtmNgay_cap.Size = New System.Drawing.Size(159, 23)
         Me.dtmNgay_cap.TabIndex = 14
@@ -633,6 +634,7 @@ Partial Class frmTuyenSinhHoSoAdd
         Me.dtmNgay_sinh.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtmNgay_sinh.Location = New System.Drawing.Point(406, 20)
         Me.dtmNgay_sinh.Name = "dtmNgay_sinh"
+        Me.dtmNgay_sinh.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtmNgay_sinh.ShowCheckBox = True
         Me.dtmNgay_sinh.Size = New System.Drawing.Size(138, 23)
         Me.dtmNgay_sinh.TabIndex = 1
@@ -1588,6 +1590,7 @@ Partial Class frmTuyenSinhHoSoAdd
         Me.dtmNgay_tiep_nhan.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtmNgay_tiep_nhan.Location = New System.Drawing.Point(881, 31)
         Me.dtmNgay_tiep_nhan.Name = "dtmNgay_tiep_nhan"
+        Me.dtmNgay_tiep_nhan.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtmNgay_tiep_nhan.ShowCheckBox = True
         Me.dtmNgay_tiep_nhan.Size = New System.Drawing.Size(121, 23)
         Me.dtmNgay_tiep_nhan.TabIndex = 4

@@ -1196,6 +1196,7 @@ Partial Class frmTuyenSinhHoSoXetTuyenEVRIMEX
         Me.dtmNgay_nhap.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.dtmNgay_nhap.Location = New System.Drawing.Point(972, 6)
         Me.dtmNgay_nhap.Name = "dtmNgay_nhap"
+        Me.dtmNgay_nhap.CalendarFont = New System.Drawing.Font("Microsoft Sans Serif", 8.0!)
         Me.dtmNgay_nhap.ShowCheckBox = True
         Me.dtmNgay_nhap.Size = New System.Drawing.Size(123, 23)
         Me.dtmNgay_nhap.TabIndex = 266

@@ -50,6 +50,7 @@ Public Class frmVayVonNganHang
             cmbHoc_ky.SelectedValue = mHoc_ky
             cmbNam_hoc.Text = mNam_hoc
             txtSoTien.Text = DV(0)("So_tien")
+            dtmNgayVay.Checked = True
             dtmNgayVay.Value = DV(0)("Ngay_vay")
             cmbNganHang.SelectedValue = DV(0)("ID_ngan_hang")
             grdDanhSachSinhVien.DataSource = DV

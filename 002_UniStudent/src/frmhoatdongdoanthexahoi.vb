@@ -152,6 +152,7 @@ Public Class frmHoatDongDoanTheXaHoi
             txtMa_sv.Text = mHoatDongXH.Ma_sv
             ' A stored date outside the picker's MinDate or MaxDate throws here and is reported by
             ' the Catch below.
+            dtmNgay_thang.Checked = True
             dtmNgay_thang.Value = mHoatDongXH.Ngay_thang
             lblHo_ten.Text = mHoatDongXH.Ho_ten
             lblLop_hoc.Text = mHoatDongXH.Ten_lop

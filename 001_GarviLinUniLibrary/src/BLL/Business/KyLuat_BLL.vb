@@ -34,7 +34,7 @@ Namespace Global.GarviLin.BLL.Business
         Private Const SQL_SINH_VIEN_KY_LUAT As String = _
             "SELECT ks.ID_ky_luat, kl.So_QD, kl.Ngay_QD, kl.Hoc_ky, kl.Nam_hoc, kl.ID_hanh_vi, hv.Hanh_vi, " & _
             "kl.ID_xu_ly, xl.Xu_ly, kl.ID_cap, cap.Ten_cap AS Cap_ky_luat, kl.Noi_dung, " & _
-            "ks.Xoa_ky_luat, ks.Ngay_xoa, ks.Lydo_xoa, ks.So_QD_xoa, " & _
+            "ks.Xoa_ky_luat, ks.Ngay_xoa, IFNULL(ks.Lydo_xoa, '') AS Lydo_xoa, ks.So_QD_xoa, " & _
             "ks.ID_sv, a.Ma_sv, a.Ho_ten, a.Ngay_sinh, c.ID_lop, c.Ten_lop " & _
             "FROM svKyLuat kl INNER JOIN svKyLuatSinhVien ks ON ks.ID_ky_luat = kl.ID_ky_luat " & _
             "INNER JOIN svHoSoSinhVien a ON a.ID_sv = ks.ID_sv " & _
