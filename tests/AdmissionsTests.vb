@@ -72,7 +72,7 @@ Public Class AdmissionsTests
         Using t = OnDialog("frmTuyenSinhHoSoAdd", Sub(f)
                                                       Dim frm = CType(f, frmTuyenSinhHoSoAdd)
                                                       frm.cmbNam_tuyen_sinh.Text = mNam.ToString
-                                                      FillFile(frm, "trần thị bình", "18")
+                                                      FillFile(frm, "trần thị bình", "21,5")
                                                       frm.cmdSave.PerformClick()
                                                       frm.cmbNam_tuyen_sinh.Text = mNam.ToString
                                                       FillFile(frm, "lê văn cường", "12")
@@ -98,6 +98,8 @@ Public Class AdmissionsTests
             Assert.Equal(2, m.Texts.Where(Function(s) s = "Đã cập nhật thành công hồ sơ thí sinh!").Count)
             Dim dt = Files()
             Assert.Equal({"Trần Thị Bình", "Lê Văn Cường"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("Ho_ten").ToString).ToArray)
+            Assert.Equal(21.5, CDbl(dt.Rows(0)("Diem1")))
+            Assert.Equal(21.5, CDbl(dt.Rows(0)("Tong_diem")))
             Assert.Equal(CInt(dt.Rows(0)("Ma_ho_so")) + 1, CInt(dt.Rows(1)("Ma_ho_so")))
             Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNopTuyenSinh WHERE ID_ho_so = @ID AND ID_giay_to = @GT", "@ID", dt.Rows(0)("ID_ho_so"), "@GT", mID_giay_to)))
 

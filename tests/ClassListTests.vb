@@ -153,7 +153,8 @@ Public Class ClassListTests
                         Assert.True(d.Visible)
                         d.txtHo_Ten.Text = "Võ Thị Em"
                         d.dtmNgay_sinh.Checked = True
-                        d.dtmNgay_sinh.Value = New Date(2007, 5, 6)
+                        d.dtmNgay_sinh.Value = New Date(2007, 5, 16)
+                        Assert.Equal("16/05/2007", d.dtmNgay_sinh.Text)
                         d.cmbID_gioi_tinh.SelectedValue = 1
                         Dim gt = CType(d.grdViewGiayTo.DataSource, DataView)
                         For i As Integer = 0 To gt.Count - 1
@@ -465,8 +466,8 @@ Public Class ClassListTests
         Using p As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
             Dim ws = p.Workbook.Worksheets.Add("DanhSach")
             Dim rows = {New String() {"Ma_sv", "Ho_ten", "Ngay_sinh", "Gioi_tinh", "Noi_sinh", "Dienthoai_canhan", "Email", "Ghi_chu_hoso"},
-                        New String() {Ma(s1), "Vũ Văn Vĩnh", "2007-04-05", "Nam", "", "0988000111", "vinh@example.com", ""},
-                        New String() {"P4EX02", "Xa Thị Xuân", "2007-06-07", "Nữ", "", "", "", "Chuyển đến"}}
+                        New String() {Ma(s1), "Vũ Văn Vĩnh", "15/04/2005", "Nam", "", "0988000111", "vinh@example.com", ""},
+                        New String() {"P4EX02", "Xa Thị Xuân", "03/11/2004", "Nữ", "", "", "", "Chuyển đến"}}
             For r As Integer = 0 To rows.Length - 1
                 For c As Integer = 0 To rows(r).Length - 1
                     ws.Cells(r + 1, c + 1).Value = rows(r)(c)
@@ -495,6 +496,8 @@ Public Class ClassListTests
             Assert.Contains("Vũ Văn Vĩnh", names)
             Assert.Contains("Xa Thị Xuân", names)
             Assert.Equal("0988000111", UDB.ExecuteScalar("SELECT Dienthoai_canhan FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s1).ToString)
+            Assert.Equal(New Date(2005, 4, 15), CDate(UDB.ExecuteScalar("SELECT Ngay_sinh FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s1)))
+            Assert.Equal(New Date(2004, 11, 3), CDate(UDB.ExecuteScalar("SELECT Ngay_sinh FROM svHoSoSinhVien WHERE Ma_sv = 'P4EX02'")))
         Finally
             frm.Close()
             IO.File.Delete(file)

@@ -233,7 +233,8 @@ Public Class EnrolmentTests
                                                            Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
                                                            f.txtHo_Ten.Text = Ten
                                                            f.dtmNgay_sinh.Checked = True
-                                                           f.dtmNgay_sinh.Value = New Date(2008, 2, 3)
+                                                           f.dtmNgay_sinh.Value = New Date(2008, 2, 23)
+                                                           Assert.Equal("23/02/2008", f.dtmNgay_sinh.Text)
                                                            f.txtTongDiem.Text = "20"
                                                            f.cmbHe.SelectedValue = d.ID_he
                                                            f.cmbChuyenNganh.SelectedValue = d.ID_cn

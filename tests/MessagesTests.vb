@@ -419,10 +419,10 @@ Public Class SendSMSTests
     Private Shared Function Students(ByVal Prefix As String, ParamArray sv()() As Object) As DataView
         GarviLin.Machine.UDB.ExecuteSQL("DELETE FROM svHoSoSinhVien WHERE Ma_sv LIKE @Ma_sv", "@Ma_sv", Prefix & "%")
         For Each s In sv
-            GarviLin.Machine.UDB.ExecuteSQL("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten, Email, Dienthoai_canhan, DeviceID) VALUES (@Ma_sv, @Ho_ten, @Email, @Dienthoai, @DeviceID)",
+            GarviLin.Machine.UDB.ExecuteSQL("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten, Email, Dienthoai_canhan, DeviceID, Ngay_sinh) VALUES (@Ma_sv, @Ho_ten, @Email, @Dienthoai, @DeviceID, '2006-07-25')",
                                             "@Ma_sv", s(0), "@Ho_ten", s(1), "@Email", s(2), "@Dienthoai", "0912345678", "@DeviceID", s(3))
         Next
-        Return GarviLin.Machine.UDB.SelectTable("SELECT ID_sv, Ma_sv, Ho_ten, 'CNTT K15' AS Ten_lop, Dienthoai_canhan, Email FROM svHoSoSinhVien WHERE Ma_sv LIKE @Ma_sv ORDER BY Ma_sv",
+        Return GarviLin.Machine.UDB.SelectTable("SELECT ID_sv, Ma_sv, Ho_ten, Ngay_sinh, 'CNTT K15' AS Ten_lop, Dienthoai_canhan, Email FROM svHoSoSinhVien WHERE Ma_sv LIKE @Ma_sv ORDER BY Ma_sv",
                                                 "@Ma_sv", Prefix & "%").DefaultView
     End Function
 
@@ -506,7 +506,7 @@ Public Class SendSMSTests
             Dim dv As DataView = Students("SMSB", New Object() {"SMSB01", "Phạm Văn Dũng", "dung.smsb.student.example", DBNull.Value},
                                           New Object() {"SMSB02", "Hoàng Thị Em", "", DBNull.Value})
             Open(dv, Sub(frm)
-                         Find(Of TextBox)(frm, "txtNoi_dung").Text = "Chào [Ho_ten]"
+                         Find(Of TextBox)(frm, "txtNoi_dung").Text = "Chào [Ho_ten] ([Ngay_sinh])"
                          Find(Of CheckBox)(frm, "chkMessge").Checked = True
                          Find(Of CheckBox)(frm, "chkEmail").Checked = True
                          Click(frm, "cmdSMS")
@@ -514,7 +514,7 @@ Public Class SendSMSTests
             ' The notice shows although nothing went out: the code does not check the address first.
             Assert.Equal({"Đã gửi đi thành công !"}, msgs.Texts.ToArray())
             Assert.Equal(0, Mails("dung.smsb.student.example"))
-            Assert.Equal("Chào Phạm Văn Dũng", dv(0)("Noi_dung"))
+            Assert.Equal("Chào Phạm Văn Dũng (25/07/2006)", dv(0)("Noi_dung"))
         End Using
     End Sub
 

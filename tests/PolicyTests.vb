@@ -27,7 +27,7 @@ Public Module PolicyData
         For i As Integer = 0 To ten.Length - 1
             Dim id As Integer = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten, Ngay_sinh, ID_gioi_tinh, Ten_truong_THPT, Nam_tot_nghiep, Xep_loai_tot_nghiep) " &
                                                    "VALUES (@ma, @ten, @ns, @gt, 'THPT Chu Văn An', '2025', 'Khá')",
-                                                   "@ma", "CS00" & (i + 1).ToString, "@ten", ten(i), "@ns", New Date(2007, 1 + i, 10), "@gt", i Mod 2)
+                                                   "@ma", "CS00" & (i + 1).ToString, "@ten", ten(i), "@ns", New Date(2007, 1 + i, 25), "@gt", i Mod 2)
             UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (@sv, @lop, 1)", "@sv", id, "@lop", If(i < 3, ID_lop1, ID_lop2))
             ID_sv.Add(id)
         Next
@@ -642,6 +642,8 @@ Public Class PolicyTests
                                                          f.cmbHoc_ky.SelectedValue = 1
                                                          f.txtSo_QD.Text = "55/QĐ-KT"
                                                          f.dtmNgay_QD.Checked = True
+                                                         f.dtmNgay_QD.Value = New Date(2025, 12, 25)
+                                                         Assert.Equal("25/12/2025", f.dtmNgay_QD.Text)
                                                          f.cmbID_cap.SelectedValue = PolicyData.ID_cap
                                                          f.cmbID_loai_kt.SelectedValue = PolicyData.ID_loai_kt
                                                          f.txtHinh_thuc.Text = "Giấy khen"
@@ -694,6 +696,15 @@ Public Class PolicyTests
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svKyLuatSinhVien WHERE ID_ky_luat = @id", "@id", id))
             Dim dv As DataView = frm.grdViewLop.DataSource
             Assert.Equal(1, dv.Count)
+            Using kl As New KhiMo(Of frmKyLuat)(Sub(f)
+                                                     Assert.True(f.dtmNgay_QD.Checked)
+                                                     f.txtSo_QD.Text = "07b/QĐ-KL"
+                                                     f.cmdSave.PerformClick()
+                                                 End Sub)
+                frm.cmdEdit.PerformClick()
+                Assert.Empty(kl.Loi)
+            End Using
+            Assert.Equal("07b/QĐ-KL", UDB.ExecuteScalar("SELECT So_QD FROM svKyLuat WHERE ID_ky_luat = @id", "@id", id))
 
             frm.cmdIn_QD.PerformClick()
             Assert.Contains("frmReportView", m.Closed)

@@ -435,6 +435,7 @@ Public Class SupportTests
                     dlg.dtpDen_ngay1.Checked = True
                     dlg.dtpTu_ngay1.Value = New Date(2025, 9, 1)
                     dlg.dtpDen_ngay1.Value = New Date(2025, 9, 30)
+                    Assert.Equal("30/09/2025", dlg.dtpDen_ngay1.Text)
                     dlg.chkCho_dang_ky.Checked = True
                     dlg.cmbTu_khoa_hoc.SelectedValue = 2025
                     dlg.cmbDen_khoa_hoc.SelectedValue = 2025

@@ -288,6 +288,11 @@ Public Class SearchStatsTests
             Assert.Equal(2, dv.Count)
             Assert.Equal("2", frm.lblSo_sv.Text)
             Assert.Equal(New Integer() {d.ID_binh, d.ID_chi}.OrderBy(Function(x) x), dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).OrderBy(Function(x) x))
+            ' A birth date typed as the grid shows it.
+            frm.txtNgay_sinh.Text = "02/07/2005"
+            frm.cmdSearch.PerformClick()
+            Assert.Equal(d.ID_binh, CInt(CType(frm.grdViewKetQua.DataSource, DataView)(0)("ID_sv")))
+            frm.txtNgay_sinh.Text = ""
             ' A code matches exactly.
             frm.txtHo_ten.Text = ""
             frm.txtMa_sinh_vien.Text = d.Ma & "Nguyễn Văn An"

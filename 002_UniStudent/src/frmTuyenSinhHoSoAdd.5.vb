@@ -31,13 +31,13 @@ Partial Public Class frmTuyenSinhHoSoAdd
             .Ho_ten_me = mdlCommon.FormatWordsWithFirstCapital(txtHo_ten_me.Text.Trim)
             .Nghe_nghiep_cha = txtNghe_nghiep_cha.Text.Trim
             .Nghe_nghiep_me = txtNghe_nghiep_me.Text.Trim
-            ' Val reads leading digits and a period decimal whatever the culture. "7.5" gives 7.5,
-            ' "7,5" gives 7, and an empty box gives 0.
-            .Diem1 = Val(txtmon_1.Text.Trim)
-            .Diem2 = Val(txtmon_2.Text.Trim)
-            .Diem3 = Val(txtmon_3.Text.Trim)
-            .Diem4 = Val(txtmon_4.Text.Trim)
-            .Tong_diem = Val(txtTong_diem.Text.Trim)
+            ' Scores are read in the machine's number format ("21,5" on Vietnamese settings);
+            ' an empty box gives 0.
+            .Diem1 = Doc_diem(txtmon_1.Text.Trim)
+            .Diem2 = Doc_diem(txtmon_2.Text.Trim)
+            .Diem3 = Doc_diem(txtmon_3.Text.Trim)
+            .Diem4 = Doc_diem(txtmon_4.Text.Trim)
+            .Tong_diem = Doc_diem(txtTong_diem.Text.Trim)
             .Ten_truongTHPT = txtTen_truongTHPT.Text.Trim
             .Dia_chi_truong_PTTH = txtDia_chi_truong_PTTH.Text.Trim
             .ID_doi_tuong_tuyen_sinh = cmbID_doi_tuong_tuyen_sinh.SelectedValue
@@ -62,15 +62,15 @@ Partial Public Class frmTuyenSinhHoSoAdd
             .ModifyDate = Date.Now
             .Ton_giao = txtTon_giao.Text.Trim
             .ID_khu_vuc_tuyen_sinh = cmbID_khu_vuc_tuyen_sinh.SelectedValue
-            .Diem_UT_DT = Val(txtDiem_UT_DT.Text.Trim)
-            .Diem_UT_KV = Val(txtDiem_UT_KV.Text.Trim)
+            .Diem_UT_DT = Doc_diem(txtDiem_UT_DT.Text.Trim)
+            .Diem_UT_KV = Doc_diem(txtDiem_UT_KV.Text.Trim)
             .Nam_tot_nghiep = txtNam_tot_nghiep.Text.Trim
             .Ma_truong_THPT = txtMa_truongTHPT.Text.Trim
             .Tu_van_tuyen_sinh = txtTu_van_tuyen_sinh.Text.Trim
             .Ghi_chu_tuyen_sinh = txtGhi_chu_tuyen_sinh.Text.Trim
             .So_dien_thoai_bo = txtSo_dien_thoai_bo.Text.Trim
             .So_dien_thoai_me = txtSo_dien_thoai_me.Text.Trim
-            .DiemTBHK = Val(txtDiem_TBHK.Text.Trim)
+            .DiemTBHK = Doc_diem(txtDiem_TBHK.Text.Trim)
             .Co_quan_cu_di_hoc = chkCo_quan_cu_di_hoc.Checked
             .Da_co_bang_so_cap = chkDa_co_bang_so_cap.Checked
             ' The first item maps to 1. With nothing selected the index is -1, so the value is 0.
@@ -319,10 +319,15 @@ Partial Public Class frmTuyenSinhHoSoAdd
     End Sub
 
 
+    ' A score as typed, in the machine's number format; empty or not a number gives 0.
+    Private Function Doc_diem(ByVal s As String) As Double
+        Return If(IsNumeric(s), CDbl(s), 0)
+    End Function
+
     Private Sub txtmon_1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtmon_1.TextChanged, txtmon_2.TextChanged, txtmon_3.TextChanged, txtmon_4.TextChanged, txtDiem_UT_DT.TextChanged, txtDiem_UT_KV.TextChanged
         ' This runs on every keystroke in any of the six boxes. Priority points count in the
         ' total: 8 + 7 + 6 + 0 + 0.5 + 1 = 22.5.
-        txtTong_diem.Text = Val(txtmon_1.Text.Trim) + Val(txtmon_2.Text.Trim) + Val(txtmon_3.Text.Trim) + Val(txtmon_4.Text.Trim) + Val(txtDiem_UT_KV.Text.Trim) + Val(txtDiem_UT_DT.Text.Trim)
+        txtTong_diem.Text = Doc_diem(txtmon_1.Text.Trim) + Doc_diem(txtmon_2.Text.Trim) + Doc_diem(txtmon_3.Text.Trim) + Doc_diem(txtmon_4.Text.Trim) + Doc_diem(txtDiem_UT_KV.Text.Trim) + Doc_diem(txtDiem_UT_DT.Text.Trim)
     End Sub
 
     Private Sub cmbID_huyen_tt_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_huyen_tt.SelectedIndexChanged
