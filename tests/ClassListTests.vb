@@ -500,6 +500,29 @@ Public Class ClassListTests
             IO.File.Delete(file)
         End Try
     End Sub
+    ''' <summary>221's list exported to Excel: birth dates are dates shown dd/MM/yyyy, texts are text.</summary>
+    <Fact>
+    Public Sub Exported_class_list_keeps_dates_and_texts_in_their_formats()
+        Seed()
+        Dim ID_lop = Lop("P4-XL1")
+        SinhVien(ID_lop, "Hà Văn Hải", 0)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "p4_export_" & Guid.NewGuid.ToString("N") & ".xlsx")
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            Dim grd = frm.grdDanhSachSinhVien
+            Call New GarviLin.UniLibrary.ExportToExcel With {.Hien_thi_tien_trinh = False}.ExportFromDataGridViewToExcel(grd, FileName1:=file)
+            Using p As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Dim ws = p.Workbook.Worksheets(1)
+                Dim cot = Function(Ten As String) ws.Cells(1, 1, 1, ws.Dimension.End.Column).First(Function(c) c.Text = grd.Columns(Ten).HeaderText).Start.Column
+                Assert.Equal(grd.Rows(0).Cells("Ngay_sinh").FormattedValue.ToString, ws.Cells(2, cot("Ngay_sinh")).Text)
+                Assert.Equal("@", ws.Cells(2, cot("Ho_ten")).Style.Numberformat.Format)
+            End Using
+        Finally
+            frm.Close()
+            IO.File.Delete(file)
+        End Try
+    End Sub
     <Fact>
     Public Sub Messages_and_student_cards_take_the_class_list()
         Seed()

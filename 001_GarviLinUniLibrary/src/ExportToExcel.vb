@@ -410,8 +410,9 @@ Public Class ExportToExcel
                                 If range.Value.ToString = "TRUE" Then
                                     range.Value = "X"
                                 End If
-                                If Not grdVieew.Columns.Item(j).ValueType Is Nothing Then
-                                    Select Case grdVieew.Columns.Item(j).ValueType.Name
+                                ' Under Mono a bound column's ValueType stays empty: the cell value's type stands in.
+                                If Not grdVieew.Columns.Item(j).ValueType Is Nothing OrElse grdVieew.Columns.Item(j).IsDataBound Then
+                                    Select Case If(grdVieew.Columns.Item(j).ValueType, grdVieew.Rows.Item(i).Cells(j).Value.GetType).Name
                                         Case "Int", "Int32", "Decimal", "Double", "Single"
                                             ' Two decimals only when the value's text contains a
                                             ' period. Example: 1234.5 shows as 1,234.50 and 1234
