@@ -323,6 +323,48 @@ Public Class AdmissionsTests
         Assert.True(dt.Rows.Cast(Of DataRow).All(Function(r) CInt(r("Nam_tuyen_sinh")) = mNam AndAlso CInt(r("ID_nganh_nhap_hoc")) = mID_nganh AndAlso CDbl(r("Tong_diem")) = 20))
         Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoSinhVienTemp WHERE UserID = @U", "@U", uid)))
     End Sub
+    ''' <summary>With the unit code ZENNONIX, 282's import takes every applicant written under the header of the template it offers.</summary>
+    <Fact>
+    Public Sub Zennonix_import_takes_every_applicant_of_the_filled_template()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "p8_mau_" & Guid.NewGuid.ToString("N") & ".xlsx")
+        IO.File.WriteAllBytes(file, Global.UniStudent.My.Resources.Resources.DanhSachTuyenSinhCCLLCTMau)
+        Dim ten = {"Hoàng Văn Thắng", "Đinh Thị Hoa", "Vương Văn Long"}
+        Using p As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            Dim ws = p.Workbook.Worksheets(1)
+            Dim dong = ws.Dimension.End.Row
+            For i = 0 To 2
+                ws.Cells(dong + 1 + i, 3).Value = ten(i)
+            Next
+            p.Save()
+        End Using
+        ' The year list of 282 holds the years of the files already there.
+        Call New GarviLin.BLL.Business.HoSoTuyenSinh_BLL().Insert_HoSoTuyenSinh_Import_HVCTKQHCM(New GarviLin.Entity.Entity.HoSoTuyenSinh With {.Ho_ten = "Phan Văn Cũ", .Nam_tuyen_sinh = mNam, .id_he_nhap_hoc = mID_he})
+        Dim don_vi As String = mdlCommon.gDon_vi_su_dung
+        mdlCommon.gDon_vi_su_dung = "ZENNONIX"
+        Try
+            Using m As New Messages()
+                Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyetZENNONIX)
+                frm.cmbNam_tuyen_sinh.SelectedValue = mNam
+                frm.cmbID_he.SelectedValue = mID_he
+                ' The file dialog is skipped: the file name is set as the dialog would set it.
+                Using t = OnDialog("frmDanhSachTuyenSinhImportZENNONIX", Sub(f)
+                                                                     Dim d = CType(f, frmTuyenSinhImportZENNONIX)
+                                                                     GetType(frmTuyenSinhImportZENNONIX).GetField("xlsFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(d, file)
+                                                                     FillCombo(d.cmbChonFile, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(file).DefaultView, "SheetName", "SheetName1")
+                                                                     d.cmbChonFile.SelectedIndex = 0
+                                                                     d.cmdSave.PerformClick()
+                                                                 End Sub)
+                    frm.cmdImportHoSo.PerformClick()
+                End Using
+                Assert.Contains("Đã thêm mới 3 học viên và cập nhật 0 học viên thành công !", m.Texts)
+                frm.Close()
+            End Using
+        Finally
+            mdlCommon.gDon_vi_su_dung = don_vi
+            IO.File.Delete(file)
+        End Try
+        Assert.Equal({"Phan Văn Cũ"}.Concat(ten), Files().Rows.Cast(Of DataRow).Select(Function(r) r("Ho_ten").ToString))
+    End Sub
     ''' <summary>With the unit code ZENNONIX, 282 opens the review by status: eligible, not eligible, to the council.</summary>
     <Fact>
     Public Sub Zennonix_review_sets_the_status_and_moves_the_eligible()
