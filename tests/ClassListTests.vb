@@ -634,6 +634,19 @@ Public Class ClassListTests
                 Assert.Equal(grd.Rows(0).Cells("Ngay_sinh").FormattedValue.ToString, ws.Cells(2, cot("Ngay_sinh")).Text)
                 Assert.Equal("@", ws.Cells(2, cot("Ho_ten")).Style.Numberformat.Format)
             End Using
+            ' A mark with a decimal comma keeps its decimals.
+            Using f As New Form, g As New DataGridView With {.Name = "grdDiem"}
+                Dim dt As New DataTable
+                dt.Columns.Add("Diem", GetType(Double))
+                dt.Rows.Add(18.5)
+                f.Controls.Add(g)
+                g.DataSource = dt
+                f.Show()
+                Call New GarviLin.UniLibrary.ExportToExcel With {.Hien_thi_tien_trinh = False}.ExportFromDataGridViewToExcel(g, FileName1:=file)
+            End Using
+            Using p As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+                Assert.Equal("#,##0.00", p.Workbook.Worksheets(1).Cells(2, 1).Style.Numberformat.Format)
+            End Using
         Finally
             frm.Close()
             IO.File.Delete(file)

@@ -414,10 +414,10 @@ Public Class ExportToExcel
                                 If Not grdVieew.Columns.Item(j).ValueType Is Nothing OrElse grdVieew.Columns.Item(j).IsDataBound Then
                                     Select Case If(grdVieew.Columns.Item(j).ValueType, grdVieew.Rows.Item(i).Cells(j).Value.GetType).Name
                                         Case "Int", "Int32", "Decimal", "Double", "Single"
-                                            ' Two decimals only when the value's text contains a
-                                            ' period. Example: 1234.5 shows as 1,234.50 and 1234
+                                            ' Two decimals only when the value's text contains the
+                                            ' decimal separator. Example: 1234.5 shows as 1,234.50 and 1234
                                             ' as 1,234.
-                                            If (range.Value.ToString.Contains(".")) Then
+                                            If (range.Value.ToString.Contains(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)) Then
                                                 range.Style.Numberformat.Format = "#,##0.00"
                                             Else
                                                 range.Style.Numberformat.Format = "#,##0"
