@@ -323,10 +323,8 @@ Public Class AdmissionsTests
             frm.txtDia_diem.Text = "Cơ sở 1"
             frm.txtThoi_gian.Text = "8 giờ"
             frm.dtmNgay_nhap.Checked = True
-            For i As Integer = 0 To 1
-                frm.grdViewGiayBaoNhaohoc.CurrentCell = frm.grdViewGiayBaoNhaohoc.Item("Ho_ten", i)
-                frm.grdViewGiayBaoNhaohoc.Item("Chon", i).Value = True
-            Next
+            frm.grdViewGiayBaoNhaohoc.CurrentCell = frm.grdViewGiayBaoNhaohoc.Item("Chon", 0)
+            frm.optCheckAll_GoiNhapHoc.Checked = True
             frm.cmdInGiayBao.PerformClick()
             ' One notice for each of the two.
             Assert.Equal(2, m.Closed.FindAll(Function(n) n = "frmReportView").Count)

@@ -106,6 +106,8 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
 
     Private Sub optCheckAll_GoiNhapHoc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optCheckAll_GoiNhapHoc.CheckedChanged
         Try
+            ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+            grdViewGiayBaoNhaohoc.EndEdit()
             If optCheckAll_GoiNhapHoc.Checked = True Then
                 ' Same as the approved grid: column 0 is the tick, and only visible rows change.
                 For i As Integer = 0 To grdViewGiayBaoNhaohoc.Rows.Count - 1
