@@ -19,8 +19,14 @@ sed "s/^ServerName=.*/ServerName=127.0.0.1;Port=$PORT/" "$ROOT/002_UniStudent/sr
 cp "$ROOT/stubs/EvreNia/EvreNiaServer.ini" "$OUT/"
 cd "$OUT"
 set +e
-LANG=vi_VN.UTF-8 MONO_IOMAP=all timeout 2400 xvfb-run -a mono xunit.console.exe UniStudent.Tests.dll -noshadow -noappdomain -parallel none -nologo -xml results.xml "$@"
-RC=$?
+# Mono now and then crashes natively before the runner writes its results: then once more, on a fresh database.
+for TRY in 1 2; do
+  LANG=vi_VN.UTF-8 MONO_IOMAP=all timeout 2400 xvfb-run -a mono xunit.console.exe UniStudent.Tests.dll -noshadow -noappdomain -parallel none -nologo -xml results.xml "$@"
+  RC=$?
+  if [ -f results.xml ] || [ $TRY = 2 ]; then break; fi
+  echo "No results (the runner ended with $RC): running the tests again."
+  "$ROOT/scripts/db.sh" --fresh "$OUT/db" "$PORT" >/dev/null
+done
 set -e
 kill "$(cat "$OUT/db/mysqld.pid")" 2>/dev/null || true
 # The results file decides: Mono may still raise an error while the runner shuts its windows down.
