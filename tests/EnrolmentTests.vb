@@ -149,8 +149,8 @@ Public Class EnrolmentTests
         Dim d = TaoDuLieu()
         Dim id = ThemSinhVien(d, "Tạ Cập Nhật", 0, d.Ma & "U1")
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Email = 'cu@x.vn', Dienthoai_canhan = '0900' WHERE ID_sv = @s", "@s", id)
-        Dim path = TaoExcel({New Object() {"Ma_sv", "Email", "Dienthoai_canhan"},
-                             New Object() {d.Ma & "U1", "moi@x.vn", ""}})
+        Dim path = TaoExcel({New Object() {"Ma_sv", "Email", "Dienthoai_canhan", "Ngay_sinh"},
+                             New Object() {d.Ma & "U1", "moi@x.vn", "", "15/04/2005"}})
         Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
         Using m As New Messages()
             KhiHien(Of frmChuyenDuLieu)(Sub(f)
@@ -164,6 +164,7 @@ Public Class EnrolmentTests
         End Using
         Assert.Equal("moi@x.vn", Scalar("SELECT Email FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
         Assert.Equal("0900", Scalar("SELECT Dienthoai_canhan FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
+        Assert.Equal(New Date(2005, 4, 15), CDate(UDB.ExecuteScalar("SELECT Ngay_sinh FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id)))
         list.Close()
     End Sub
 

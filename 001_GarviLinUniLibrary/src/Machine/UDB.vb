@@ -114,13 +114,15 @@ Namespace Global.GarviLin.Machine
 
         ''' <summary>
         ''' The T-SQL forms of the given SQL that MariaDB lacks: DELETE without FROM, two-argument ISNULL,
-        ''' GETDATE(), [bracketed] names, and + joining a quoted string.
+        ''' GETDATE(), [bracketed] names, + joining a quoted string, and 'dd/MM/yyyy' text set to a Ngay… (date) column,
+        ''' which SQL Server reads in the day/month order of the Vietnamese settings and MariaDB refuses.
         ''' </summary>
         Public Shared Function Translate(ByVal sql As String) As String
             Dim s As String = Regex.Replace(sql, "^(\s*DELETE)\s+(?!FROM\b)([\w.]+)", "$1 FROM $2", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "\bISNULL\s*\(", "IFNULL(", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "\bGETDATE\s*\(\s*\)", "NOW()", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "\[(\w+)\]", "`$1`")
+            s = Regex.Replace(s, "(\bNgay\w*`?\s*=\s*)N?'(\d{1,2})/(\d{1,2})/(\d{4})'", "$1'$4-$3-$2'", RegexOptions.IgnoreCase)
             If s.Contains("'") AndAlso s.Contains("+") Then s = ConcatStrings(s)
             Return s
         End Function
