@@ -657,7 +657,7 @@ Public Class ClassListTests
         Seed()
         Tieu_de_263()
         Dim ID_lop = Lop("P4-TN1")
-        Dim s1 = SinhVien(ID_lop, "Yên Văn Yên", 0)
+        SinhVien(ID_lop, "Yên Văn Yên", 0)
         SinhVien(ID_lop, "Âu Thị Ánh", 1)
         Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
         Try
@@ -668,8 +668,8 @@ Public Class ClassListTests
                 Assert.Equal({"frmSendSMS"}, m.Closed)
                 Assert.Empty(m.Texts)
             End Using
-            ' Student cards: only the ticked students go to the card screen.
-            Tick(frm.grdDanhSachSinhVien, Ma(s1))
+            ' Student cards: "Chọn tất cả" takes every student of the class, the grid's current row too.
+            frm.chkAll.Checked = True
             frm.cmdPrintThe.PerformClick()
             Dim the = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmInTheSinhVien)().Last
             Try
@@ -677,15 +677,15 @@ Public Class ClassListTests
                 the.Show()
                 Application.DoEvents()
                 Dim dv = CType(the.grdDanhSachSinhVien.DataSource, DataView)
-                Assert.Equal(1, dv.Count)
-                Assert.Equal("Yên Văn Yên", dv(0)("Ho_ten"))
+                Assert.Equal(2, dv.Count)
+                Assert.Equal("Âu Thị Ánh", dv(0)("Ho_ten"))
                 ' A sheet of cards: the ticked student's card, with the school's title of 263 on it.
                 Dim the1 As Func(Of frmReportView, String) =
                     Function(x)
                         Dim r = CType(x.C1Report1.Fields("Subreport1").Subreport.DataSource.Recordset, DataTable).Rows(0)
                         Return x.C1Prev.Document.DocumentName & ":" & r("Ho_ten").ToString & ":" & r("Tieu_de_ten_truong").ToString
                     End Function
-                Assert.Equal("TheSinhVienMain:YÊN VĂN YÊN:TRƯỜNG CAO ĐẲNG P4", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", the1))
+                Assert.Equal("TheSinhVienMain:ÂU THỊ ÁNH:TRƯỜNG CAO ĐẲNG P4", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", the1))
             Finally
                 the.Close()
             End Try

@@ -311,9 +311,13 @@ Public Class frmDanhSachLop
                 Exit Sub
             End If
 
+            ' Ends the grid's pending cell edit first and the current row's edit after, or Mono's grid
+            ' would write its old value back over the row, or keep the new one unsaved.
+            grdDanhSachSinhVien.EndEdit()
             For i As Integer = 0 To Dtb.Count - 1
                 Dtb.Item(i)("Chon") = chkAll.Checked
             Next
+            grdDanhSachSinhVien.BindingContext(Dtb).EndCurrentEdit()
 
             grdDanhSachSinhVien.DataSource = Dtb
             grdDanhSachSinhVien.ClearSelection()
