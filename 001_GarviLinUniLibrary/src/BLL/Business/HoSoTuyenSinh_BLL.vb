@@ -9,7 +9,8 @@ Namespace Global.GarviLin.BLL.Business
         End Sub
 
         Public Function GET_LIST_YEAR() As DataTable
-            Return UDB.SelectTable("SELECT DISTINCT Nam_tuyen_sinh FROM svHoSoTuyenSinh ORDER BY Nam_tuyen_sinh DESC")
+            ' The current year is listed before any file is entered, as the screens select it first.
+            Return UDB.SelectTable("SELECT Nam_tuyen_sinh FROM svHoSoTuyenSinh UNION SELECT @Nam ORDER BY Nam_tuyen_sinh DESC", "@Nam", Now.Year)
         End Function
 
         Public Function GET_MA_HO_SO() As DataTable
