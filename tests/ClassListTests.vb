@@ -565,6 +565,9 @@ Public Class ClassListTests
             tm.Dispose()
             Chon_lop(frm.trvLop, mLopA)
             Assert.Contains("Email", frm.grdDanhSachSinhVien.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.DataPropertyName))
+            ' A name that matches no one, then the class picked again: its list is loaded again.
+            frm.txtHo_ten.Text = "Không có ai"
+            Chon_lop(frm.trvLop, mLopA)
         Finally
             UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = '0' WHERE ID_tham_so = 'Hien_thi_truong_thong_tin_tuy_bien'")
             If frm IsNot Nothing Then frm.Close()

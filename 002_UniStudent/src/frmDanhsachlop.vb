@@ -339,6 +339,9 @@ Public Class frmDanhSachLop
                 sFilter &= " AND (Ho_ten like '%" & sTu_khoa & "%' OR SoQD_tuyen_sinh='" & sTu_khoa & "')"
             End If
 
+            ' Mono's grid keeps the current cell of a row the filter hides, and fails on the next load;
+            ' letting it go takes the focus, which the name box gets back below.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             dtb.RowFilter = sFilter
 
             Dim Nam As Integer = 0
@@ -359,6 +362,7 @@ Public Class frmDanhSachLop
                     dtb.Sort = "Hoten_order"
             End Select
             grdDanhSachSinhVien.DataSource = dtb
+            txtHo_ten.Focus()
             ' The total is the sum of the two counts, so a row whose Gioi_tinh is neither value is
             ' not counted.
             txtSo_sv.Text = Nam + Nu
