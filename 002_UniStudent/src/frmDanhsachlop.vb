@@ -311,9 +311,13 @@ Public Class frmDanhSachLop
                 Exit Sub
             End If
 
+            ' Ends the grid's pending cell edit first and the current row's edit after, or Mono's grid
+            ' would write its old value back over the row, or keep the new one unsaved.
+            grdDanhSachSinhVien.EndEdit()
             For i As Integer = 0 To Dtb.Count - 1
                 Dtb.Item(i)("Chon") = chkAll.Checked
             Next
+            grdDanhSachSinhVien.BindingContext(Dtb).EndCurrentEdit()
 
             grdDanhSachSinhVien.DataSource = Dtb
             grdDanhSachSinhVien.ClearSelection()
@@ -335,6 +339,9 @@ Public Class frmDanhSachLop
                 sFilter &= " AND (Ho_ten like '%" & sTu_khoa & "%' OR SoQD_tuyen_sinh='" & sTu_khoa & "')"
             End If
 
+            ' Mono's grid keeps the current cell of a row the filter hides, and fails on the next load;
+            ' letting it go takes the focus, which the name box gets back below.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             dtb.RowFilter = sFilter
 
             Dim Nam As Integer = 0
@@ -355,6 +362,7 @@ Public Class frmDanhSachLop
                     dtb.Sort = "Hoten_order"
             End Select
             grdDanhSachSinhVien.DataSource = dtb
+            txtHo_ten.Focus()
             ' The total is the sum of the two counts, so a row whose Gioi_tinh is neither value is
             ' not counted.
             txtSo_sv.Text = Nam + Nu
