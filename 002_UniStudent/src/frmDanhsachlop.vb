@@ -829,6 +829,8 @@ Public Class frmDanhSachLop
                 ' Moving focus off the grid ends a checkbox edit still in progress, so the last
                 ' tick is in Chon before unticked rows are dropped.
                 lblNam.Focus()
+                ' Under Mono the current row stays in an open row edit, whose tick a table copy leaves out.
+                BindingContext(grdDanhSachSinhVien.DataSource).EndCurrentEdit()
                 Dim dt As DataTable = grdDanhSachSinhVien.DataSource.table.Copy
 
                 ' Runs from the last row down, so removing a row does not shift the indexes still
