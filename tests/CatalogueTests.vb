@@ -70,6 +70,15 @@ Public Class CatalogueTests
     End Sub
 
     <Fact>
+    Public Sub Allowance_sums_typed_with_thousands_dots_are_stored_whole()
+        Dim frm = CType(MainWindow.OpenScreen(2792), frmDMBase)
+        Assert.Empty(Them(frm, "Ma_dt_hb", "Q9A", "Ten_dt_hb", "Trợ cấp Q9A", "So_tien", "280.000"))
+        Assert.Empty(Them(frm, "Ma_dt_hb", "Q9B", "Ten_dt_hb", "Trợ cấp Q9B", "So_tien", "1.500.000"))
+        Assert.Equal("280000,1500000", UDB.ExecuteScalar("SELECT GROUP_CONCAT(So_tien ORDER BY Ma_dt_hb) FROM svDoiTuongHocBong WHERE Ma_dt_hb LIKE 'Q9_'").ToString)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub A_province_with_districts_is_not_deleted_and_rights_limit_the_buttons()
         Dim tinh = CType(MainWindow.OpenScreen(276), frmDMBase)
         Assert.Empty(Them(tinh, "Ma_tinh", "01", "Ten_tinh", "Hà Nội"))

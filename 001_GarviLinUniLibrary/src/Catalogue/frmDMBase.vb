@@ -574,7 +574,7 @@ Namespace Global.GarviLin.Catalogue
                     Dim s As String = o.Text.Trim
                     If s = "" Then Return DBNull.Value
                     Dim d As Double
-                    If Not Double.TryParse(s, Globalization.NumberStyles.Float, Globalization.CultureInfo.CurrentCulture, d) AndAlso
+                    If Not Double.TryParse(s, Globalization.NumberStyles.Float Or Globalization.NumberStyles.AllowThousands, Globalization.CultureInfo.CurrentCulture, d) AndAlso
                        Not Double.TryParse(s, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, d) Then Return Nothing
                     If c.Kieu = KieuCot.So_nguyen Then
                         If d <> Math.Floor(d) Then Return Nothing
