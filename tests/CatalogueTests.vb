@@ -79,6 +79,13 @@ Public Class CatalogueTests
     End Sub
 
     <Fact>
+    Public Sub A_faculty_with_advisers_is_not_deleted()
+        MainWindow.Main()
+        Dong_dang_dung_khong_xoa_duoc(272, "INSERT INTO tkbGiaoVien(Ho_ten, ID_khoa) VALUES ('Ngô Văn Tư', @ID)",
+                                      {"Ma_khoa", "Q9A", "Ten_khoa", "Khoa Q9A"}, {"Ma_khoa", "Q9B", "Ten_khoa", "Khoa Q9B"})
+    End Sub
+
+    <Fact>
     Public Sub A_province_with_districts_is_not_deleted_and_rights_limit_the_buttons()
         Dim tinh = CType(MainWindow.OpenScreen(276), frmDMBase)
         Assert.Empty(Them(tinh, "Ma_tinh", "01", "Ten_tinh", "Hà Nội"))

@@ -29,6 +29,7 @@ Namespace Global.GarviLin.Catalogue
             Them_tham_chieu("htUsersAccessHe", "ID_khoa")
             Them_tham_chieu("svHoSoSinhVien", "ID_khoa_nhap_hoc")
             Them_tham_chieu("svHoSoTuyenSinh", "ID_khoa_nhap_hoc")
+            Them_tham_chieu("tkbGiaoVien", "ID_khoa")
         End Sub
     End Class
 End Namespace
