@@ -94,7 +94,7 @@ Public Class PushNotificationTests
     Private Const Script As String = "stubs/NotificationService/notification_service.py"
 
     ''' <summary>What the service kept for a path, once it holds at least Min entries (the posts are asynchronous).</summary>
-    Private Shared Function Received(ByVal svc As StandIn, ByVal Path As String, Optional ByVal Min As Integer = 1) As JArray
+    Friend Shared Function Received(ByVal svc As StandIn, ByVal Path As String, Optional ByVal Min As Integer = 1) As JArray
         Dim sw = Stopwatch.StartNew()
         Do
             Dim a As JArray = svc.GetJson("/received?path=" & Path)
@@ -515,6 +515,23 @@ Public Class SendSMSTests
             Assert.Equal({"Đã gửi đi thành công !"}, msgs.Texts.ToArray())
             Assert.Equal(0, Mails("dung.smsb.student.example"))
             Assert.Equal("Chào Phạm Văn Dũng (25/07/2006)", dv(0)("Noi_dung"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub An_empty_placeholder_is_left_empty_and_every_message_goes()
+        Using svc As New StandIn(Script), msgs As New Messages(), boxes As New MsgBoxes()
+            Tham_so("URL_API", svc.Url)
+            Dim dv As DataView = Students("SMSD", New Object() {"SMSD01", "Ngô Văn Khải", DBNull.Value, DBNull.Value},
+                                          New Object() {"SMSD02", "Lý Thị Lan", "lan.smsd@student.example", DBNull.Value})
+            Open(dv, Sub(frm)
+                         Find(Of TextBox)(frm, "txtNoi_dung").Text = "Email: [Email]."
+                         Find(Of CheckBox)(frm, "chkMessge").Checked = True
+                         Click(frm, "cmdSMS")
+                     End Sub)
+            Assert.Equal({"Đã gửi đi thành công !"}, msgs.Texts.ToArray())
+            Dim body As JArray = CType(PushNotificationTests.Received(svc, "/TinNhan/SendMany")(0)("body"), JArray)
+            Assert.Equal({"Email: .", "Email: lan.smsd@student.example."}, body.Select(Function(m) CStr(m("Content"))).ToArray())
         End Using
     End Sub
 

@@ -101,7 +101,7 @@ Public Class frmSendSMS
                 For i As Integer = 0 To sTemp.Length - 1
                     If sTemp(i) <> "" Then
                         sTruong_du_lieu = sTemp(i)
-                        sNoiDung_sv = sNoiDung_sv.Replace("[" & sTruong_du_lieu & "]", mdvSinhVien(k)(sTruong_du_lieu))
+                        sNoiDung_sv = sNoiDung_sv.Replace("[" & sTruong_du_lieu & "]", mdvSinhVien(k)(sTruong_du_lieu) & "")
                     End If
                 Next
                 mdvSinhVien(k)("Noi_dung") = sNoiDung_sv
