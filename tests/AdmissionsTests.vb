@@ -221,6 +221,24 @@ Public Class AdmissionsTests
     End Sub
 
     <Fact>
+    Public Sub Review_reads_a_cut_off_with_a_decimal_comma()
+        Using m As New Messages()
+            AddTwoFiles(m)
+            UDB.ExecuteSQL("INSERT INTO svXetTuyenSinh (Nam_tuyen_sinh, ID_he, ID_chuyen_nganh, Tong_diem) VALUES (@Nam, @ID_he, @ID_cn, 21.6)", "@Nam", mNam, "@ID_he", mID_he, "@ID_cn", mID_nganh)
+            Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyet)
+            frm.cmbNam_tuyen_sinh.SelectedValue = mNam
+            frm.cmbID_he.SelectedValue = mID_he
+            frm.cmbID_chuyen_nganh.SelectedValue = mID_nganh
+            ' The saved cut-off 21,6, then the same typed anew: the file scoring 21,5 is left out.
+            Assert.Equal(0, CType(frm.grdDanhSachThiSinh.DataSource, DataView).Count)
+            frm.txtTong_diem.Text = ""
+            Go(frm.txtTong_diem, frm.grdDanhSachThiSinh, "Lê Văn Cường", "21,6")
+            Assert.Equal(0, CType(frm.grdDanhSachThiSinh.DataSource, DataView).Count)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Review_admits_files_records_the_cut_off_and_moves_them_to_enrolment()
         Using m As New Messages()
             AddTwoFiles(m)

@@ -133,7 +133,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
                 Me.cmbPhuong_an_xet.SelectedText = dataview.Item(0)("Hinh_thuc_xet_tuyen").ToString()
                 txtTong_diem.Text = dataview.Item(0)("Tong_diem").ToString()
             Else
-                ' DBNull.Value.ToString() is an empty string, so Val later gives 0 and the score
+                ' DBNull.Value.ToString() is an empty string, which is not numeric, so the score
                 ' filter is skipped.
                 txtTong_diem.Text = DBNull.Value.ToString()
             End If
@@ -157,8 +157,8 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
                 strRowFilter += "AND id_he_nhap_hoc =" & cmbID_he.SelectedValue
             End If
             'loc theo diem
-            If Val(txtTong_diem.Text) > 0 Then
-                strRowFilter += "AND Tong_diem >=" & Val(txtTong_diem.Text)
+            If IsNumeric(txtTong_diem.Text) AndAlso CDbl(txtTong_diem.Text) > 0 Then
+                strRowFilter += "AND Tong_diem >=" & Str(CDbl(txtTong_diem.Text))
             End If
 
             'loc theo nganh hoc nguyen vong 2

@@ -19,10 +19,10 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             If Me.cmbID_he.SelectedValue > 0 Then
                 sFilter += "AND id_he_nhap_hoc =" & Me.cmbID_he.SelectedValue
             End If
-            ' Val returns 0 for empty or non-numeric text, so no minimum score is applied in that
-            ' case.
-            If Val(Me.txtTong_diem.Text) > 0 Then
-                sFilter += "AND Tong_diem >=" & Val(Me.txtTong_diem.Text)
+            ' No minimum score is applied for empty or non-numeric text. CDbl reads the decimal
+            ' comma as the saved cut-off does; Str writes the point the filter reads.
+            If IsNumeric(Me.txtTong_diem.Text) AndAlso CDbl(Me.txtTong_diem.Text) > 0 Then
+                sFilter += "AND Tong_diem >=" & Str(CDbl(Me.txtTong_diem.Text))
             End If
             Dim bDang_go As Boolean = txtTong_diem.Focused
             ' With the second-choice box ticked, the programme filter matches the second-choice
