@@ -378,6 +378,9 @@ Public Class PolicyTests
 
             PolicyData.In_ra("DanhsachSinhVienTroCapSoTien", 3, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick())
             PolicyData.In_ra("Tong_hop_huong_tro_cap", 2, Sub() frm.cmdTong_hop.PerformClick(), frm.C1Report1)
+            ' Each student of the term's list counts once: 2 in CTXH-K1A, 1 in CTXH-K1B.
+            Dim dvTong As DataView = frm.C1Report1.DataSource.Recordset
+            Assert.Equal({"2", "1"}, dvTong.Cast(Of DataRowView).Select(Function(r) r("Tong_so").ToString).ToArray)
             PolicyData.In_ra("DanhsachSinhVienTroCapTongHop", 3, Sub() frm.cmdTong_hop_mau2.PerformClick())
 
             m.Answer = MsgBoxResult.Yes

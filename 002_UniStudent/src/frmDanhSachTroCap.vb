@@ -314,7 +314,7 @@ Public Class frmDanhSachTroCap
             ' numeric class IDs. Hoc_ky is placed unquoted as a number. Nam_hoc is quoted, with
             ' its quotes doubled.
             ss = "select c.ID_lop,c.Khoa_hoc,c.Ten_lop,d.ID_dt_hb,Count(d.ID_dt_hb) as So_luong, e.Ten_dt_hb,d.Hoc_ky,d.Nam_hoc " _
-            & "from svhososinhvien a inner join svdanhsach b on a.ID_sv=b.ID_sv inner join svlop c on b.ID_lop=c.ID_lop inner join svDanhSachTroCap d On a.ID_doi_tuong_TC=d.ID_dt_hb " _
+            & "from svhososinhvien a inner join svdanhsach b on a.ID_sv=b.ID_sv inner join svlop c on b.ID_lop=c.ID_lop inner join svDanhSachTroCap d On a.ID_sv=d.ID_sv " _
             & " inner join svDoituonghocbong e on d.ID_dt_hb=e.ID_dt_hb " _
             & " inner join svHe f on c.ID_he=f.ID_he where c.ID_lop in (" & HeKhoaKhoaLop1.ID_lop_list & ") and d.Hoc_ky=" & cmbHoc_ky.SelectedValue & " and d.Nam_hoc='" & Replace(cmbNam_hoc.Text, "'", "''") & "' " _
             & "group by c.ID_lop,c.Khoa_hoc,c.Ten_lop,d.ID_dt_hb,e.Ten_dt_hb,d.Hoc_ky,d.Nam_hoc " _
@@ -322,13 +322,13 @@ Public Class frmDanhSachTroCap
             dt1 = objBll.DanhMuc_Load(ss)
 
             ss = "select distinct d.ID_dt_hb,e.Ten_dt_hb,e.Ma_dt_hb " _
-            & "from svhososinhvien a inner join svdanhsach b on a.ID_sv=b.ID_sv inner join svlop c on b.ID_lop=c.ID_lop inner join svDanhSachTroCap d On a.ID_doi_tuong_TC=d.ID_dt_hb " _
+            & "from svhososinhvien a inner join svdanhsach b on a.ID_sv=b.ID_sv inner join svlop c on b.ID_lop=c.ID_lop inner join svDanhSachTroCap d On a.ID_sv=d.ID_sv " _
             & " inner join svDoituonghocbong e on d.ID_dt_hb=e.ID_dt_hb " _
             & " inner join svHe f on c.ID_he=f.ID_he where c.ID_lop in (" & HeKhoaKhoaLop1.ID_lop_list & ") and d.Hoc_ky=" & cmbHoc_ky.SelectedValue & " and d.Nam_hoc='" & Replace(cmbNam_hoc.Text, "'", "''") & "' "
             dv = objBll.DanhMuc_Load(ss)
 
             ss = "select distinct c.ID_lop,c.Khoa_hoc,c.Ten_lop,f.Ten_he " _
-            & "from svhososinhvien a inner join svdanhsach b on a.ID_sv=b.ID_sv inner join svlop c on b.ID_lop=c.ID_lop inner join svDanhSachTroCap d On a.ID_doi_tuong_TC=d.ID_dt_hb " _
+            & "from svhososinhvien a inner join svdanhsach b on a.ID_sv=b.ID_sv inner join svlop c on b.ID_lop=c.ID_lop inner join svDanhSachTroCap d On a.ID_sv=d.ID_sv " _
             & " inner join svDoituonghocbong e on d.ID_dt_hb=e.ID_dt_hb " _
             & " inner join svHe f on c.ID_he=f.ID_he where c.ID_lop in (" & HeKhoaKhoaLop1.ID_lop_list & ") and d.Hoc_ky=" & cmbHoc_ky.SelectedValue & " and d.Nam_hoc='" & Replace(cmbNam_hoc.Text, "'", "''") & "' " _
             & "order by c.Khoa_hoc DESC,c.Ten_lop"
