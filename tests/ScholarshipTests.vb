@@ -162,6 +162,13 @@ Public Class ScholarshipTests
             Assert.Equal(2000000.0, CDbl(Dong(dv, "P7001")("HB_HT")))
             Assert.Equal(9.3, CDbl(Dong(dv, "P7001")("TBCHT10")))
             Assert.Equal(95.0, CDbl(Dong(dv, "P7001")("Tong_diem_rl")))
+            ' Both lists before the review print the four students who have a level.
+            For Each mnu In {frm.cmdDanhSachTruocKhiXetCoDiemTBCMR, frm.cmdDanhSachTruocKhiXetCoPhanLoai}
+                Dim n As Integer = -1
+                P7Data.KhiMo(Of frmReportView)(Sub(f) n = CType(f.C1Report1.DataSource.Recordset, DataView).Count)
+                mnu.PerformClick()
+                Assert.Equal(4, n)
+            Next
 
             frm.cmdProcess.PerformClick()
             Assert.Empty(m.Texts)

@@ -201,7 +201,9 @@ Namespace Global.GarviLin.BLL.Business
             Next
             kq.AcceptChanges()
             kq.DefaultView.Sort = ThuTuXep(kq, Uu_tien_diem_hoc_tap, Thang_diem)
-            Return kq.DefaultView.ToTable()
+            kq = kq.DefaultView.ToTable()
+            kq.AcceptChanges()   ' như dòng đọc từ cơ sở dữ liệu: Delete chỉ đánh dấu, dòng vẫn ở chỗ cũ
+            Return kq
         End Function
 
         ''' <summary>
