@@ -234,6 +234,35 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
+    Public Sub Enrolment_call_of_the_last_student_not_yet_registered_stores_its_documents()
+        Dim d = TaoDuLieu()
+        ThemSinhVien(d, "Mai Cuối An", 0, "", 2019)
+        ThemSinhVien(d, "Mai Cuối Bảo", 1, "", 2019)
+        Dim idGT = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('CB', 'Căn cước', @h, 3, 0, 3)", "@h", d.ID_he)
+        Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+        Try
+            frm.cmbNam_nhap_hoc.Text = "2019"
+            frm.cmdRefresh.PerformClick()
+            frm.optChua.Checked = True
+            Dim dv As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Count - 1).Cells("Ho_ten")
+            Dim id = CInt(dv(dv.Count - 1)("ID_sv"))
+            frm.cmbTrinhDo.SelectedIndex = 0
+            frm.chkIn_phieu.Checked = False
+            frm.grdViewGiayTo.CurrentCell = Nothing
+            CType(frm.grdViewGiayTo.DataSource, DataView).Cast(Of DataRowView).First(Function(r) CInt(r("ID_giay_to")) = idGT).Row("Chon") = True
+            Using m As New Messages()
+                frm.cmdSave.PerformClick()
+                Assert.Equal({"Thu giấy tờ thành công!"}, m.Texts)
+            End Using
+            Assert.Equal("1", Scalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_sv = @s AND ID_giay_to = @g", "@s", id, "@g", idGT))
+        Finally
+            frm.Close()
+            UDB.ExecuteSQL("DELETE FROM svLoaiGiayTo WHERE ID_giay_to = @g", "@g", idGT)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Enrolment_call_adds_an_applicant_who_then_shows_in_its_list()
         Dim d = TaoDuLieu()
         Dim Ten As String = "Đinh Thêm Mới " & d.Ma

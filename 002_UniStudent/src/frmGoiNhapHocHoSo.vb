@@ -280,7 +280,6 @@ Public Class frmGoiNhapHocHoSo
             ' The saved values are copied into the grid row. The receipt printed below copies that
             ' row, so it shows what was just saved.
             clsGoiNhapHoc.UpdateDangKyHoc(objSv)
-            dv(row)("Dang_ky_hoc") = 1
             dv(row)("Ngay_nhap_hoc") = objSv.Ngay_nhap_hoc
             dv(row)("UserName_tiep_nhan") = objSv.UserName_tiep_nhan
             dv(row)("Ngay_nhap_hoc") = objSv.Ngay_nhap_hoc
@@ -317,6 +316,7 @@ Public Class frmGoiNhapHocHoSo
             If chkIn_phieu.Checked Then
                 Call cmdPrintPhieu_Click(sender, e)
             End If
+            dv(row)("Dang_ky_hoc") = 1
             Call Load_data()
             Thongbao("Thu giấy tờ thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
