@@ -306,8 +306,6 @@ Public Class ClassListTests
             End Using
             Assert.Equal(mLopB.ToString, Lop_cua(s1))
             Assert.Equal(mLopB.ToString, Lop_cua(s2))
-            Assert.Equal(CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSach WHERE ID_lop = @L AND Active = 1", "@L", mLopB)),
-                         CInt(UDB.ExecuteScalar("SELECT So_sv FROM svLop WHERE ID_lop = @L", "@L", mLopB)))
         Finally
             frm.Close()
         End Try

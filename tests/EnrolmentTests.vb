@@ -263,6 +263,39 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
+    Public Sub Enrolment_call_places_students_in_the_class_until_it_is_full()
+        Dim d = TaoDuLieu()
+        Dim ids = {ThemSinhVien(d, "Lâm Xếp Một", 0, "", 2018), ThemSinhVien(d, "Lâm Xếp Hai", 1, "", 2018)}
+        Dim lop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa, So_sv) VALUES (@t, @h, @k, @kh, @n, @c, '2026-2029', 40)",
+                                     "@t", d.Ma & "X", "@h", d.ID_he, "@k", d.ID_khoa, "@kh", d.Khoa_hoc, "@n", d.ID_nganh, "@c", d.ID_cn)
+        Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+        Try
+            Using m As New Messages()
+                frm.cmbNam_nhap_hoc.Text = "2018"
+                frm.cmdRefresh.PerformClick()
+                frm.optAll.Checked = True
+                For Each id In ids
+                    Dim dv As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+                    frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = id)).Cells("Ho_ten")
+                    frm.cmbTrinhDo.SelectedIndex = 0
+                    frm.cmbNganh.SelectedValue = d.Ma
+                    frm.cmbChuyenNganh.SelectedValue = d.ID_cn
+                    frm.cmbKhoa_hoc.Text = d.Khoa_hoc.ToString
+                    frm.cmbID_lop.SelectedValue = lop
+                    frm.chkPhanLop.Checked = True
+                    frm.chkIn_phieu.Checked = False
+                    frm.cmdSave.PerformClick()
+                    Assert.Equal("Thu giấy tờ thành công!", m.Last)
+                Next
+            End Using
+        Finally
+            frm.Close()
+        End Try
+        Assert.Equal("2", Scalar("SELECT COUNT(*) FROM svDanhSach WHERE ID_lop = @l", "@l", lop))
+        Assert.Equal("40", Scalar("SELECT So_sv FROM svLop WHERE ID_lop = @l", "@l", lop))
+    End Sub
+
+    <Fact>
     Public Sub Enrolment_call_adds_an_applicant_who_then_shows_in_its_list()
         Dim d = TaoDuLieu()
         Dim Ten As String = "Đinh Thêm Mới " & d.Ma

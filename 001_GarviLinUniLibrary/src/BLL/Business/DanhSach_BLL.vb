@@ -13,11 +13,6 @@ Namespace Global.GarviLin.BLL.Business
             mID_lop = If(ID_lop, "")
         End Sub
 
-        ' Sĩ số lớp theo danh sách.
-        Private Shared Sub Cap_nhat_si_so(ByVal ID_lop As Integer)
-            UDB.ExecuteSQL("UPDATE svLop SET So_sv = (SELECT COUNT(*) FROM svDanhSach D WHERE D.ID_lop = @ID_lop AND D.Active = 1) WHERE ID_lop = @ID_lop", "@ID_lop", ID_lop)
-        End Sub
-
         ''' <summary>Sinh viên đã có trong danh sách một lớp chưa.</summary>
         Public Function Check_DanhSach(ByVal ID_sv As Integer) As Boolean
             Return CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSach WHERE ID_sv = @ID_sv", "@ID_sv", ID_sv)) > 0
@@ -27,13 +22,11 @@ Namespace Global.GarviLin.BLL.Business
             Dim n As Integer = UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Mat_khau, Active, Ngay_vao_lop) VALUES (@ID_sv, @ID_lop, @Mat_khau, @Active, @Ngay)" &
                                               " ON DUPLICATE KEY UPDATE Active = @Active",
                                               "@ID_sv", obj.ID_sv, "@ID_lop", obj.ID_lop, "@Mat_khau", obj.Mat_khau, "@Active", obj.Active, "@Ngay", Date.Now)
-            Cap_nhat_si_so(obj.ID_lop)
             Return n
         End Function
 
         Public Function Delete_DanhSach(ByVal ID_sv As Integer, ByVal ID_lop As Integer) As Integer
             Dim n As Integer = UDB.ExecuteSQL("DELETE FROM svDanhSach WHERE ID_sv = @ID_sv AND ID_lop = @ID_lop", "@ID_sv", ID_sv, "@ID_lop", ID_lop)
-            Cap_nhat_si_so(ID_lop)
             Return n
         End Function
 
