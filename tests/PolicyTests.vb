@@ -828,4 +828,36 @@ Public Class PolicyTests
             Assert.Equal(0, PolicyData.Dem("SELECT COUNT(*) FROM svKyLuat WHERE ID_ky_luat = @id", "@id", id))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Discipline_is_lifted_from_the_list_and_then_said_to_be_lifted()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(229), frmKyLuatList)
+        Dim id As Integer = UDB.InsertIdentity("INSERT INTO svKyLuat (So_QD, Ngay_QD, Hoc_ky, Nam_hoc, ID_hanh_vi, ID_xu_ly, ID_cap) VALUES ('08/QĐ-KL', '2026-03-02', @hk, @nh, @hv, @xl, @cap)",
+                                               "@hk", frm.cmbHoc_ky.SelectedValue, "@nh", frm.cmbNam_hoc.Text, "@hv", PolicyData.ID_hanh_vi, "@xl", PolicyData.ID_xu_ly, "@cap", PolicyData.ID_cap)
+        UDB.ExecuteSQL("INSERT INTO svKyLuatSinhVien (ID_ky_luat, ID_sv) VALUES (@id, @sv)", "@id", id, "@sv", PolicyData.ID_sv(4))
+        Try
+            Using m As New Messages()
+                PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+                Using xoa As New KhiMo(Of frmKyLuatXoaAn)(Sub(f)
+                                                              f.chkXoa.Checked = True
+                                                              f.dtmNgay_xoa.Checked = True
+                                                              f.dtmNgay_xoa.Value = New Date(2026, 5, 4)
+                                                              f.cmdSave.PerformClick()
+                                                          End Sub)
+                    frm.cmdXoa_an_ky_luat.PerformClick()
+                    Assert.Equal(1, xoa.Lan)
+                    Assert.Empty(xoa.Loi)
+                End Using
+                Assert.True(CBool(CType(frm.grdViewLop.DataSource, DataView)(0)("Xoa_ky_luat")))
+                Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svKyLuatSinhVien WHERE ID_ky_luat = @id AND Xoa_ky_luat AND Ngay_xoa = '2026-05-04'", "@id", id))
+                frm.cmdXoa_an_ky_luat.PerformClick()
+                Assert.Equal("Đã xóa án kỷ luật rồi !", m.Last)
+            End Using
+        Finally
+            frm.Close()
+            UDB.ExecuteSQL("DELETE FROM svKyLuatSinhVien WHERE ID_ky_luat = @id", "@id", id)
+            UDB.ExecuteSQL("DELETE FROM svKyLuat WHERE ID_ky_luat = @id", "@id", id)
+        End Try
+    End Sub
 End Class

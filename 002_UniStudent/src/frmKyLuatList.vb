@@ -156,6 +156,8 @@ Public Class frmKyLuatList
                 Thongbao("Đã xóa án kỷ luật rồi !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
             End If
+            Dim frm As New frmKyLuatXoaAn(CInt(dtview(Me.grdViewLop.CurrentRow.Index).Item("ID_sv")), CInt(dtview(Me.grdViewLop.CurrentRow.Index).Item("ID_ky_luat")))
+            frm.ShowDialog()
             Me.grdViewLop.DataSource = Me.Load_ky_luat()
 
         Catch ex As Exception
@@ -254,6 +256,7 @@ Public Class frmKyLuatList
             End If
             Dim mTable As New DataTable
             mTable.Columns.Add("ID_ky_luat", GetType(Integer))
+            mTable.Columns.Add("ID_sv", GetType(Integer))
             mTable.Columns.Add("So_QD", GetType(String))
             mTable.Columns.Add("Ngay_QD", GetType(DateTime))
             mTable.Columns.Add("ID_hanh_vi", GetType(Integer))
@@ -284,6 +287,7 @@ Public Class frmKyLuatList
             For i As Integer = 0 To dt.DefaultView.Count - 1
                 mRowRep = mTable.NewRow
                 mRowRep.Item("ID_ky_luat") = dt.DefaultView.Item(i).Item("ID_ky_luat")
+                mRowRep.Item("ID_sv") = dt.DefaultView.Item(i).Item("ID_sv")
                 mRowRep.Item("So_QD") = dt.DefaultView.Item(i).Item("So_QD")
                 mRowRep.Item("Ngay_QD") = dt.DefaultView.Item(i).Item("Ngay_QD")
                 mRowRep.Item("ID_hanh_vi") = dt.DefaultView.Item(i).Item("ID_hanh_vi")
