@@ -309,6 +309,31 @@ Public Class SearchStatsTests
     End Sub
 
     <Fact>
+    Public Sub Ministry_form_02_gives_the_share_of_graduates_graded_kha_gioi_in_per_cent()
+        Dim d = TaoDuLieu()
+        Dim ma = "P7" & Date.Now.ToString("HHmmssfff")
+        Dim idHe = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @t)", "@m", ma, "@t", "Cao đẳng " & ma)
+        Dim idNganh = UDB.InsertIdentity("INSERT INTO svNganh(Ma_nganh, Ten_nganh) VALUES (@m, @m)", "@m", ma)
+        Dim idLop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa, Ra_truong) SELECT @m, @h, ID_khoa, 84, @n, ID_chuyen_nganh, @k, 1 FROM svLop WHERE ID_lop = @l",
+                                       "@m", ma, "@h", idHe, "@n", idNganh, "@k", "2023-" & Date.Today.Year, "@l", d.ID_lop1)
+        For Each xl In {"Khá", "Trung bình"}
+            Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, Xep_loai_tot_nghiep) VALUES (@m, 'Lê Minh', @x)", "@m", ma & xl, "@x", xl)
+            UDB.ExecuteSQL("INSERT INTO svDanhSach(ID_sv, ID_lop, Active) VALUES (@s, @l, 1)", "@s", id, "@l", idLop)
+        Next
+        Using m As New Messages()
+            Dim frm = CType(MainWindow.OpenScreen(259), frmThongKeBieuMauTheoBLDTBXH)
+            frm.cmbBieu_mau.SelectedIndex = 1
+            frm.cmbNam.Text = Date.Today.Year.ToString
+            frm.cmdThongKe.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim r = CType(frm.fgKetQuaThongKe.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) x("Ten_nganh").ToString = ma)
+            Assert.Equal(50.0, CDbl(r("Tong_so_CD_kha_gioi")))
+            Assert.Equal("Tỷ lệ TN khá, giỏi (%)", Ban_in(AddressOf frm.cmdPrintBaocoTotNghiepViecLam.PerformClick, "", Function(x) x.C1Report1.Fields("h_Tong_so_CD_kha_gioi").Text))
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Ministry_forms_count_students_by_system_age_and_branch()
         Dim d = TaoDuLieu()
         Dim bgd As New GarviLin.BLL.Business.ThongKeBieuMauTheoQDBGDDT_BLL

@@ -53,7 +53,7 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>
         ''' Biểu 02: theo ngành, kết quả tốt nghiệp năm Nam của các lớp đã ra trường có niên khóa kết thúc năm Nam:
-        ''' số đã vào lớp, số đủ điều kiện và số tốt nghiệp (đang ở lớp), số tốt nghiệp khá giỏi (xếp loại khá trở lên).
+        ''' số đã vào lớp, số đủ điều kiện và số tốt nghiệp (đang ở lớp), tỷ lệ tốt nghiệp khá giỏi (xếp loại khá trở lên, % số tốt nghiệp).
         ''' </summary>
         Public Function ThongKe_BieuMauSo02_Load_List(ByVal Nam As Integer, ByVal Tu_ngay As Date, ByVal Den_ngay As Date) As DataTable
             Dim cot As String() = {"Tong_so_tot_nghiep", "Tong_so_CD_nhap_hoc", "Tong_so_CD_Dudk_tot_nghiep", "Tong_so_CD_tot_nghiep", "Tong_so_CD_kha_gioi",
@@ -78,6 +78,11 @@ Namespace Global.GarviLin.BLL.Business
                     If td <> "SC" AndAlso (xl = "khá" Or xl = "giỏi" Or xl = "xuất sắc") Then Cong(dr, "Tong_so_" & td & "_kha_gioi", 1)
                 End If
             Next
+            For Each dr As DataRow In kq.Rows
+                For Each td As String In {"CD", "TC"}
+                    If CInt(dr("Tong_so_" & td & "_tot_nghiep")) > 0 Then dr("Tong_so_" & td & "_kha_gioi") = Math.Round(CInt(dr("Tong_so_" & td & "_kha_gioi")) * 100.0 / CInt(dr("Tong_so_" & td & "_tot_nghiep")), 2)
+                Next
+            Next
             kq.AcceptChanges()
             Return kq
         End Function
@@ -86,7 +91,7 @@ Namespace Global.GarviLin.BLL.Business
             Dim kq As New DataTable("BieuMau")
             kq.Columns.Add("Ten_nganh", GetType(String))
             For Each c As String In Cot
-                kq.Columns.Add(c, GetType(Integer))
+                kq.Columns.Add(c, If(c.EndsWith("_kha_gioi"), GetType(Double), GetType(Integer)))
             Next
             kq.Columns.Add("Ghi_chu", GetType(String))
             kq.Columns.Add("Nam", GetType(Integer))
