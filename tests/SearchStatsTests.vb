@@ -168,6 +168,53 @@ Public Class SearchStatsTests
         End Using
     End Sub
 
+    ''' <summary>Values of the printed rows that do not fit on one line of their field at its font (the engine writes 3 hundredths of an inch in from a bordered field's sides).</summary>
+    Private Shared Function Cat(ByVal xem As frmReportView, ByVal ParamArray Truong As String()) As String
+        Dim kq As String = ""
+        Using b As New Bitmap(1, 1)
+            b.SetResolution(100, 100)
+            Using g As Graphics = Graphics.FromImage(b), sf As New StringFormat()
+                g.PageUnit = GraphicsUnit.Pixel
+                For Each ten In Truong
+                    Dim f = xem.C1Report1.Fields(ten), n, dong As Integer
+                    Using fnt As New Font(f.Font.Name, f.Font.Size, If(f.Font.Bold, FontStyle.Bold, FontStyle.Regular))
+                        For Each r As DataRowView In CType(xem.C1Report1.DataSource.Recordset, DataView)
+                            Dim s = r(f.Text).ToString
+                            g.MeasureString(s, fnt, New SizeF(CSng(f.Width / 14.4 - 6), CSng(f.Height / 14.4)), sf, n, dong)
+                            If n < s.Length OrElse dong > 1 Then kq &= ten & ":" & s & " "
+                        Next
+                    End Using
+                Next
+            End Using
+        End Using
+        Return kq
+    End Function
+
+    <Fact>
+    Public Sub Printed_student_codes_and_percentages_fit_their_fields()
+        Dim d = TaoDuLieu()
+        Dim idHe = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES ('SV23TH', 'SV23TH')")
+        Dim idLop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) SELECT 'SV23TH', @h, ID_khoa, 83, ID_nganh, ID_chuyen_nganh, '2023-2026' FROM svLop WHERE ID_lop = @l",
+                                       "@h", idHe, "@l", d.ID_lop1)
+        ' A boy and two girls with 10-character codes: 33,33 % and 66,67 %.
+        For i As Integer = 1 To 3
+            Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, ID_gioi_tinh) VALUES (@m, 'Lê Minh', @g)", "@m", "SV23TH000" & i, "@g", If(i = 1, 0, 1))
+            UDB.ExecuteSQL("INSERT INTO svDanhSach(ID_sv, ID_lop, Active) VALUES (@s, @l, 1)", "@s", id, "@l", idLop)
+        Next
+        Dim frm = MoTheoHe(Of frmThongKeHoSoSinhVienTheoNhom)(255, idHe)
+        frm.cmbNhomTheo.SelectedIndex = 0
+        frm.cmbLoaiThongKe.SelectedIndex = 0
+        frm.cmdThongKe.PerformClick()
+        Assert.Equal("", Ban_in(AddressOf frm.cmdPrintMau1.PerformClick, "", Function(x) Cat(x, "d_Tong_pt_sv1", "d_Tong_pt_sv2")))
+        frm.Close()
+        Dim tk = MoTheoHe(Of frmTimKiemNangCao)(252, idHe)
+        tk.cmbField1.SelectedValue = CType(tk.cmbField1.DataSource, DataTable).Select("FieldID='Ma_sv'")(0)("ID")
+        tk.cmbValue1.Text = "SV23TH"
+        tk.cmdSearch.PerformClick()
+        Assert.Equal("", Ban_in(AddressOf tk.cmdPrintDSMau1.PerformClick, "", Function(x) Cat(x, "d_Ma_sv")) & Ban_in(AddressOf tk.cmdPrint_mau1.PerformClick, "", Function(x) Cat(x, "d_Ma_sv")))
+        tk.Close()
+    End Sub
+
     <Fact>
     Public Sub Conduct_grades_of_a_semester_are_counted_per_class()
         Dim d = TaoDuLieu()
