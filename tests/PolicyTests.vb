@@ -274,6 +274,28 @@ Public Class PolicyTests
         frm.Close()
     End Sub
 
+    ' Issue 24.1: a filter (category, code or name) that leaves the left list empty, then Tìm kiếm: the class is listed again.
+    <Fact>
+    Public Sub Policy_search_after_a_filter_that_hides_every_student_lists_the_class_again()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(226), frmDoiTuongChinhSach)
+        UDB.ExecuteSQL("DELETE FROM svDoiTuongChinhSach")
+        Using m As New Messages()
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop1
+            frm.cmdSeach.PerformClick()
+            For Each Loc As Action In {Sub() frm.cmbID_doi_tuong_filter.SelectedValue = PolicyData.ID_dt2, Sub() frm.txtMa_sv.Text = "X", Sub() frm.txtHo_ten.Text = "X"}
+                PolicyData.Bam(frm.grdDanhSachSinhVien, "CS002")
+                Loc()
+                Assert.Equal(0, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+                frm.cmdSeach.PerformClick()
+                Assert.Equal(3, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+            Next
+            Assert.Empty(m.Texts)
+        End Using
+        frm.Close()
+    End Sub
+
     <Fact>
     Public Sub Policy_groups_refuse_an_empty_choice()
         PolicyData.Ensure()

@@ -478,6 +478,7 @@ Public Class frmDoiTuongChinhSach
                 ' category filter and the name filter.
                 stringRowFilter = stringRowFilter & " and Ma_sv like '%" & txtMa_sv.Text.Replace("'", "''") & "%' "
             End If
+            grdDanhSachSinhVien.CurrentCell = Nothing
             myDataView.RowFilter = stringRowFilter
             grdDanhSachSinhVien.DataSource = myDataView
             lblSo_sv.Text = myDataView.Count
@@ -498,6 +499,7 @@ Public Class frmDoiTuongChinhSach
             If txtHo_ten.Text <> "" Then
                 stringRowFilter = stringRowFilter & " and Ho_ten like '%" & txtHo_ten.Text.Replace("'", "''") & "%' "
             End If
+            grdDanhSachSinhVien.CurrentCell = Nothing
             myDataView.RowFilter = stringRowFilter
             grdDanhSachSinhVien.DataSource = myDataView
             lblSo_sv.Text = myDataView.Count
@@ -646,6 +648,7 @@ Public Class frmDoiTuongChinhSach
             If dv Is Nothing Then
                 Exit Sub
             End If
+            grdDanhSachSinhVien.CurrentCell = Nothing
             If cmbID_doi_tuong_filter.Text <> "" Then
                 ' ID_dt is numeric, so the selected id goes into the filter unquoted.
                 dv.RowFilter = "ID_dt=" & cmbID_doi_tuong_filter.SelectedValue.ToString
