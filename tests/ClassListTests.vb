@@ -697,6 +697,41 @@ Public Class ClassListTests
         End Try
     End Sub
 
+    ' Issue 24.2: after the cards are printed, a student is unticked and another row clicked; the next print takes the new choice.
+    <Fact>
+    Public Sub Cards_printed_again_after_a_student_is_unticked_take_the_new_choice()
+        Seed()
+        Tieu_de_263()
+        Dim ID_lop = Lop("P4-TN2")
+        SinhVien(ID_lop, "Âu Văn An", 0)
+        SinhVien(ID_lop, "Bùi Thị Bé", 1)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            frm.chkAll.Checked = True
+            frm.cmdPrintThe.PerformClick()
+            Dim the = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmInTheSinhVien)().Last
+            Try
+                the.MdiParent = MainWindow.Main()
+                the.Show()
+                Application.DoEvents()
+                Dim grd = the.grdDanhSachSinhVien
+                Dim ten As Func(Of frmReportView, String) = Function(x) String.Join(",", {"Subreport1", "Subreport2"}.SelectMany(Function(s) CType(x.C1Report1.Fields(s).Subreport.DataSource.Recordset, DataTable).Rows.Cast(Of DataRow)).Select(Function(r) r("Ho_ten")))
+                Assert.Equal("ÂU VĂN AN,BÙI THỊ BÉ", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
+                ' The second student's box is clicked off (an open checkbox edit), then the first row is clicked.
+                grd.CurrentCell = grd.Rows(1).Cells(0)
+                CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = False
+                grd.NotifyCurrentCellDirty(True)
+                grd.CurrentCell = grd.Rows(0).Cells(1)
+                Assert.Equal("ÂU VĂN AN", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
+            Finally
+                the.Close()
+            End Try
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Graduation_records_take_the_marks_of_the_ticked_students()
         Seed()

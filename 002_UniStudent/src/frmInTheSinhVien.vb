@@ -454,8 +454,8 @@ Public Class frmInTheSinhVien
 
             dsSv = CType(grdDanhSachSinhVien.DataSource, DataView)
 
-            ' This filter is set on the grid's own view. After printing, the grid keeps showing
-            ' only chosen rows, and Button1_Click then walks only those rows.
+            ' This filter is set on the grid's own view and taken off after the print: a row unticked
+            ' under it would leave Mono's grid, which still points at it and ends the program.
             dsSv.RowFilter = "Chon=1"
             If dsSv.Count = 0 Then
                 Me.Cursor = Cursors.Default
@@ -573,6 +573,7 @@ Public Class frmInTheSinhVien
                 End If
 
             Next
+            dsSv.RowFilter = ""
 
             Me.Cursor = Cursors.Default
             Thongbao("Bạn đã in xong thẻ HSSV !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -767,8 +768,7 @@ Public Class frmInTheSinhVien
             ' longer equal the grid's.
             dt_sv = Convert_MaSV_To_KhongDau(form.Table.Copy)
 
-            ' Walks the grid's current view. A Chon=1 filter left by a front print limits the
-            ' rename to the chosen rows.
+            ' Walks the grid's current view.
             For i As Integer = 0 To form.Count - 1
                 Folder_Name_path = txtPathName.Text
                 File_Name_rename = txtPathName.Text
