@@ -95,6 +95,8 @@ Public Module ConductData
             If r.Cells("Ma_sv").Value.ToString = Ma_sv Then grd.CurrentCell = r.Cells(Column)
         Next
         grd.BeginEdit(True)
+        ' A read-only cell takes no typing.
+        If grd.EditingControl Is Nothing Then Exit Sub
         grd.EditingControl.Text = Text
         grd.NotifyCurrentCellDirty(True)
         grd.EndEdit()
@@ -188,6 +190,24 @@ Public Class ConductTests
         End Try
         Assert.Null(Diem(c(1), YT))
         Assert.Null(Diem(c(2), YT))
+    End Sub
+
+    ' 231: a locked mark is not typed over, and Lưu keeps it.
+    <Fact>
+    Public Sub LockedMarksCannotBeTypedOver()
+        Dim c() As Integer = NewClass("P6L231R")
+        Mark(c(1), 1, "2024-2025", YT, 8)
+        Dim f = Open231(c(0), YT)
+        Try
+            Using m As New Messages() With {.Answer = MsgBoxResult.Yes}
+                f.cmdKhoa_diem.PerformClick()
+                TypeInto(f.grdDanhSachSinhVien, "P6L231RA", "Diem", "9")
+                f.cmdSave.PerformClick()
+            End Using
+        Finally
+            f.Close()
+        End Try
+        Assert.Equal(8.0, CDbl(Diem(c(1), YT)))
     End Sub
 
     ' 231: marks imported from an Excel sheet (code, mark, note columns); a mark above the maximum and an unknown code are skipped.

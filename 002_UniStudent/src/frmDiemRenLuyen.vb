@@ -531,13 +531,15 @@ Public Class frmDiemRenLuyen
                         Lock_diem = True
 
                     End If
-                    grdDanhSachSinhVien.Rows(i).Cells("Diem").ReadOnly = True
                     Dim dataGridViewImgCell As New DataGridViewImageCell
                     dataGridViewImgCell.Value = Me.ImageList.Images(0)
                     dataGridViewImgCell.ImageLayout = DataGridViewImageCellLayout.Normal
                     ' The image cell is replaced for each row because this runs again after every
                     ' rebind and column rebuild.
                     grdDanhSachSinhVien.Rows(i).Cells("imgLock") = dataGridViewImgCell
+                    ' Mono's grid puts a cell set by name in before the row's cells, moving them one column on:
+                    ' the Diem cell is made read-only once the image cell is in.
+                    grdDanhSachSinhVien.Rows(i).Cells("Diem").ReadOnly = True
 
                 Else
                     Dim dataGridViewImgCell As New DataGridViewImageCell
