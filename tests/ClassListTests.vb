@@ -697,6 +697,39 @@ Public Class ClassListTests
         End Try
     End Sub
 
+    ' 221: the student cards of the print menu leave the ticks as the user clicked them, on the current row or the next.
+    <Fact>
+    Public Sub Student_cards_leave_the_ticks_as_they_were()
+        Seed()
+        Tieu_de_263()
+        Dim ID_lop = Lop("P4-IN2")
+        SinhVien(ID_lop, "Uông Văn Út", 0)
+        SinhVien(ID_lop, "Vi Thị Vân", 1)
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            Dim g = frm.grdDanhSachSinhVien
+            Dim Chon = g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "Chon")
+            ' A click on a row's tick box: the grid's edit and the row's stay open.
+            Dim Bam As Action(Of Integer) = Sub(i)
+                                                g.CurrentCell = g.Rows(i).Cells(Chon.Index)
+                                                g.BeginEdit(True)
+                                                CType(g.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = Not CBool(g.CurrentCell.Value)
+                                                g.NotifyCurrentCellDirty(True)
+                                                g.EndEdit()
+                                            End Sub
+            Bam(0)
+            Assert.Equal("TheSinhVien:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint_InTheSV_Mattruoc.PerformClick))
+            Bam(0)
+            Bam(1)
+            Assert.Equal("TheSinhVien:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint_InTheSV_Mattruoc.PerformClick))
+            Assert.Equal("TheSinhVienMatSau:1:", Ban_in(AddressOf frm.cmdPrint_InTheSV_MatSau.PerformClick))
+            Assert.Equal("Vi Thị Vân", String.Join(",", CType(g.DataSource, DataView).Table.Select("Chon = True").Select(Function(r) r("Ho_ten"))))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Graduation_records_take_the_marks_of_the_ticked_students()
         Seed()

@@ -976,6 +976,8 @@ Public Class frmDanhSachLop
             Dtb = CType(grdDanhSachSinhVien.DataSource, DataView)
             ' Only ticked rows are printed. The filter is then set to "1=1", which shows every row
             ' of the table rather than the filter that was in place before.
+            ' Under Mono the current row stays in an open row edit, whose tick the filter leaves out.
+            BindingContext(Dtb).EndCurrentEdit()
             Dtb.RowFilter = "Chon=True"
             If Dtb.Count = 0 Then
                 Dtb.RowFilter = "1=1"
@@ -986,6 +988,8 @@ Public Class frmDanhSachLop
             Dim report_code As String = "TheSinhVien"
             frm.ShowDialog(report_code, Dtb, "", "", "", "", chkPrint.Checked)
             Cursor = Cursors.Default
+            ' Mono's grid opens an edit on the first ticked row, which would tick the row put there next.
+            grdDanhSachSinhVien.EndEdit()
             Dtb.RowFilter = "1=1"
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -999,6 +1003,8 @@ Public Class frmDanhSachLop
             Dtb = CType(grdDanhSachSinhVien.DataSource, DataView)
             ' Only ticked rows are printed. The filter is then set to "1=1", which shows every row
             ' of the table rather than the filter that was in place before.
+            ' Under Mono the current row stays in an open row edit, whose tick the filter leaves out.
+            BindingContext(Dtb).EndCurrentEdit()
             Dtb.RowFilter = "Chon=True"
             If Dtb.Count = 0 Then
                 Dtb.RowFilter = "1=1"
@@ -1009,6 +1015,8 @@ Public Class frmDanhSachLop
             Dim report_code As String = "TheSinhVienMatSau"
             frm.ShowDialog(report_code, Dtb, "", "", "", "", chkPrint.Checked)
             Cursor = Cursors.Default
+            ' Mono's grid opens an edit on the first ticked row, which would tick the row put there next.
+            grdDanhSachSinhVien.EndEdit()
             Dtb.RowFilter = "1=1"
         Catch ex As Exception
             Cursor = Cursors.Default
