@@ -62,6 +62,14 @@ Public Class AdmissionsTests
         CType(f.grdViewGiayTo.DataSource, DataView)(0)("Chon") = True
     End Sub
 
+    ''' <summary>A click on the first row's tick box: the tick stays in the grid's editor.</summary>
+    Private Shared Sub Bam(ByVal grd As DataGridView)
+        grd.CurrentCell = grd.Item("Chon", 0)
+        grd.BeginEdit(True)
+        CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+        grd.NotifyCurrentCellDirty(True)
+    End Sub
+
     Private Function Files() As DataTable
         Return UDB.SelectTable("SELECT * FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he ORDER BY ID_ho_so", "@ID_he", mID_he)
     End Function
@@ -253,8 +261,7 @@ Public Class AdmissionsTests
             Dim dv = CType(frm.grdDanhSachThiSinh.DataSource, DataView)
             Assert.Equal(1, dv.Count)
             Assert.Equal("Trần Thị Bình", dv(0)("Ho_ten"))
-            frm.grdDanhSachThiSinh.CurrentCell = frm.grdDanhSachThiSinh.Item("Ho_ten", 0)
-            frm.grdDanhSachThiSinh.Item("Chon", 0).Value = True
+            Bam(frm.grdDanhSachThiSinh)
             m.Answer = MsgBoxResult.Yes
             frm.cmdAdd.PerformClick()
             Assert.Contains("Đã phê duyệt thành công 1 hồ sơ!", m.Texts)
@@ -290,8 +297,7 @@ Public Class AdmissionsTests
             Assert.Equal(mID_nganh, CInt(sv.Rows(0)("ID_nganh_nhap_hoc")))
 
             ' Cancelling the admission puts it back on the applicants' list.
-            frm.grdDanhSachTrungTuyen.CurrentCell = frm.grdDanhSachTrungTuyen.Item("Ho_ten", 0)
-            frm.grdDanhSachTrungTuyen.Item("Chon", 0).Value = True
+            Bam(frm.grdDanhSachTrungTuyen)
             frm.cmdDel.PerformClick()
             Assert.Contains("Đã hủy trúng tuyến thành công 1 hồ sơ!", m.Texts)
             Assert.False(CBool(Files().Rows(0)("Trung_tuyen")))

@@ -160,6 +160,8 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachThiSinh.EndEdit()
             ' The year and track must be chosen before anything is approved or saved.
             If cmbNam_tuyen_sinh.SelectedIndex < 0 Then Thongbao("Bạn phải chọn năm tuyển sinh!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter) : Exit Sub
             If Me.cmbID_he.SelectedIndex < 0 Then Thongbao("Bạn phải chọn hệ!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter) : Exit Sub
@@ -243,6 +245,8 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
     End Sub
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachTrungTuyen.EndEdit()
 
             Dim obj As New BLL.Business.HoSoTuyenSinh_BLL
             Dim so_hs_trung_tuyen As Integer = 0
