@@ -722,6 +722,15 @@ Public Class ClassListTests
                 grd.NotifyCurrentCellDirty(True)
                 grd.CurrentCell = grd.Rows(0).Cells(1)
                 Assert.Equal("ÂU VĂN AN", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
+                ' The last box is clicked off too: the print asks for a choice, and the list stays to choose from.
+                grd.CurrentCell = grd.Rows(0).Cells(0)
+                CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = False
+                grd.NotifyCurrentCellDirty(True)
+                Using m As New Messages()
+                    the.cmdPrint_InTheSV_Mattruoc.PerformClick()
+                    Assert.Equal("Bạn phải chọn HSSV trên danh sách !", m.Last)
+                End Using
+                Assert.Equal(2, grd.Rows.Count)
             Finally
                 the.Close()
             End Try

@@ -458,6 +458,7 @@ Public Class frmInTheSinhVien
             ' under it would leave Mono's grid, which still points at it and ends the program.
             dsSv.RowFilter = "Chon=1"
             If dsSv.Count = 0 Then
+                dsSv.RowFilter = ""
                 Me.Cursor = Cursors.Default
                 Thongbao("Bạn phải chọn HSSV trên danh sách !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
