@@ -200,6 +200,8 @@ Public Class ConductTests
         Dim f = Open231(c(0), YT)
         Try
             Using m As New Messages() With {.Answer = MsgBoxResult.Yes}
+                ' B's empty mark is entered and left empty first: no error, and no mark for B.
+                TypeInto(f.grdDanhSachSinhVien, "P6L231RB", "Diem", "")
                 f.cmdKhoa_diem.PerformClick()
                 TypeInto(f.grdDanhSachSinhVien, "P6L231RA", "Diem", "9")
                 f.cmdSave.PerformClick()
@@ -208,6 +210,7 @@ Public Class ConductTests
             f.Close()
         End Try
         Assert.Equal(8.0, CDbl(Diem(c(1), YT)))
+        Assert.Null(Diem(c(2), YT))
     End Sub
 
     ' 231: marks imported from an Excel sheet (code, mark, note columns); a mark above the maximum and an unknown code are skipped.

@@ -69,6 +69,12 @@ Public Class frmDiemRenLuyen
     Private Sub grdDanhSachSinhVien_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) _
         Handles grdDanhSachSinhVien.DataError
         Try
+            ' Mono's grid also commits a mark cell left empty and cannot read "" as a number: as on .NET, it is no mark.
+            If grdDanhSachSinhVien.CurrentCell.EditedFormattedValue.ToString = "" Then
+                grdDanhSachSinhVien.CancelEdit()
+                grdDanhSachSinhVien.CurrentCell.Value = DBNull.Value
+                Exit Sub
+            End If
             mdlMsg.Thongbao("Bạn phải nhập điểm rèn luyện là chữ số !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             ' DataError fires when the typed text cannot be converted to the bound column's type.
             ' The cell is reset to 0, and Fail = False makes cmdSave_Click and KhoaDuLieu exit
