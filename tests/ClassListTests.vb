@@ -731,6 +731,13 @@ Public Class ClassListTests
                     Assert.Equal("Bạn phải chọn HSSV trên danh sách !", m.Last)
                 End Using
                 Assert.Equal(2, grd.Rows.Count)
+                ' Only the second student is ticked again: the print leaves the first row unticked, so the next print is the same.
+                grd.CurrentCell = grd.Rows(1).Cells(0)
+                CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+                grd.NotifyCurrentCellDirty(True)
+                grd.CurrentCell = grd.Rows(0).Cells(1)
+                Assert.Equal("BÙI THỊ BÉ", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
+                Assert.Equal("BÙI THỊ BÉ", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
             Finally
                 the.Close()
             End Try

@@ -574,6 +574,8 @@ Public Class frmInTheSinhVien
                 End If
 
             Next
+            ' Mono's grid opens an edit on the first ticked row, which would tick the row put there next.
+            grdDanhSachSinhVien.EndEdit()
             dsSv.RowFilter = ""
 
             Me.Cursor = Cursors.Default
