@@ -722,6 +722,22 @@ Public Class ClassListTests
                 grd.NotifyCurrentCellDirty(True)
                 grd.CurrentCell = grd.Rows(0).Cells(1)
                 Assert.Equal("ÂU VĂN AN", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
+                ' The last box is clicked off too: the print asks for a choice, and the list stays to choose from.
+                grd.CurrentCell = grd.Rows(0).Cells(0)
+                CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = False
+                grd.NotifyCurrentCellDirty(True)
+                Using m As New Messages()
+                    the.cmdPrint_InTheSV_Mattruoc.PerformClick()
+                    Assert.Equal("Bạn phải chọn HSSV trên danh sách !", m.Last)
+                End Using
+                Assert.Equal(2, grd.Rows.Count)
+                ' Only the second student is ticked again: the print leaves the first row unticked, so the next print is the same.
+                grd.CurrentCell = grd.Rows(1).Cells(0)
+                CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
+                grd.NotifyCurrentCellDirty(True)
+                grd.CurrentCell = grd.Rows(0).Cells(1)
+                Assert.Equal("BÙI THỊ BÉ", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
+                Assert.Equal("BÙI THỊ BÉ", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
             Finally
                 the.Close()
             End Try
