@@ -62,14 +62,6 @@ Public Class AdmissionsTests
         CType(f.grdViewGiayTo.DataSource, DataView)(0)("Chon") = True
     End Sub
 
-    ''' <summary>A click on the first row's tick box: the tick stays in the grid's editor.</summary>
-    Private Shared Sub Bam(ByVal grd As DataGridView)
-        grd.CurrentCell = grd.Item("Chon", 0)
-        grd.BeginEdit(True)
-        CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
-        grd.NotifyCurrentCellDirty(True)
-    End Sub
-
     Private Function Files() As DataTable
         Return UDB.SelectTable("SELECT * FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he ORDER BY ID_ho_so", "@ID_he", mID_he)
     End Function
@@ -91,6 +83,15 @@ Public Class AdmissionsTests
         End Using
         list.Close()
     End Sub
+
+    ''' <summary>282 on the year, training system and branch of the files.</summary>
+    Private Function OpenReview() As frmTuyenSinhHoSoXetDuyet
+        Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyet)
+        frm.cmbNam_tuyen_sinh.SelectedValue = mNam
+        frm.cmbID_he.SelectedValue = mID_he
+        frm.cmbID_chuyen_nganh.SelectedValue = mID_nganh
+        Return frm
+    End Function
 
     Private Function OpenList() As frmTuyenSinhHoSoList
         Dim list = CType(MainWindow.OpenScreen(281), frmTuyenSinhHoSoList)
@@ -218,10 +219,7 @@ Public Class AdmissionsTests
             Go(list.txtHo_ten, list.grdDanhSachThiSinh, "Trần Thị Bình", "Cường")
             Assert.Equal("1", list.lblSo_ho_so.Text)
             list.Close()
-            Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyet)
-            frm.cmbNam_tuyen_sinh.SelectedValue = mNam
-            frm.cmbID_he.SelectedValue = mID_he
-            frm.cmbID_chuyen_nganh.SelectedValue = mID_nganh
+            Dim frm = OpenReview()
             Go(frm.txtTong_diem, frm.grdDanhSachThiSinh, "Lê Văn Cường", "15")
             Assert.Equal(1, CType(frm.grdDanhSachThiSinh.DataSource, DataView).Count)
             frm.Close()
@@ -233,10 +231,7 @@ Public Class AdmissionsTests
         Using m As New Messages()
             AddTwoFiles(m)
             UDB.ExecuteSQL("INSERT INTO svXetTuyenSinh (Nam_tuyen_sinh, ID_he, ID_chuyen_nganh, Tong_diem) VALUES (@Nam, @ID_he, @ID_cn, 21.6)", "@Nam", mNam, "@ID_he", mID_he, "@ID_cn", mID_nganh)
-            Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyet)
-            frm.cmbNam_tuyen_sinh.SelectedValue = mNam
-            frm.cmbID_he.SelectedValue = mID_he
-            frm.cmbID_chuyen_nganh.SelectedValue = mID_nganh
+            Dim frm = OpenReview()
             ' The saved cut-off 21,6, then the same typed anew: the file scoring 21,5 is left out.
             Assert.Equal(0, CType(frm.grdDanhSachThiSinh.DataSource, DataView).Count)
             frm.txtTong_diem.Text = ""
@@ -250,10 +245,7 @@ Public Class AdmissionsTests
     Public Sub Review_admits_files_records_the_cut_off_and_moves_them_to_enrolment()
         Using m As New Messages()
             AddTwoFiles(m)
-            Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyet)
-            frm.cmbNam_tuyen_sinh.SelectedValue = mNam
-            frm.cmbID_he.SelectedValue = mID_he
-            frm.cmbID_chuyen_nganh.SelectedValue = mID_nganh
+            Dim frm = OpenReview()
             frm.cmbPhuong_an_xet.SelectedIndex = 1
             frm.txtTong_diem.Text = "15"
             Application.DoEvents()
@@ -261,7 +253,7 @@ Public Class AdmissionsTests
             Dim dv = CType(frm.grdDanhSachThiSinh.DataSource, DataView)
             Assert.Equal(1, dv.Count)
             Assert.Equal("Trần Thị Bình", dv(0)("Ho_ten"))
-            Bam(frm.grdDanhSachThiSinh)
+            Bam_o_chon(frm.grdDanhSachThiSinh, 0, frm.grdDanhSachThiSinh.Columns("Chon").Index, True)
             m.Answer = MsgBoxResult.Yes
             frm.cmdAdd.PerformClick()
             Assert.Contains("Đã phê duyệt thành công 1 hồ sơ!", m.Texts)
@@ -297,7 +289,7 @@ Public Class AdmissionsTests
             Assert.Equal(mID_nganh, CInt(sv.Rows(0)("ID_nganh_nhap_hoc")))
 
             ' Cancelling the admission puts it back on the applicants' list.
-            Bam(frm.grdDanhSachTrungTuyen)
+            Bam_o_chon(frm.grdDanhSachTrungTuyen, 0, frm.grdDanhSachTrungTuyen.Columns("Chon").Index, True)
             frm.cmdDel.PerformClick()
             Assert.Contains("Đã hủy trúng tuyến thành công 1 hồ sơ!", m.Texts)
             Assert.False(CBool(Files().Rows(0)("Trung_tuyen")))

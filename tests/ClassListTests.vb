@@ -91,6 +91,17 @@ Public Class ClassListTests
         Application.DoEvents()
     End Sub
 
+    ' "Chọn tất cả", then "In thẻ SV": the card screen, shown in the main window.
+    Private Shared Function Man_hinh_the(ByVal frm As frmDanhSachLop) As frmInTheSinhVien
+        frm.chkAll.Checked = True
+        frm.cmdPrintThe.PerformClick()
+        Dim the = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmInTheSinhVien)().Last
+        the.MdiParent = MainWindow.Main()
+        the.Show()
+        Application.DoEvents()
+        Return the
+    End Function
+
     Private Shared Function Tat_ca(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
         Dim ds As New List(Of TreeNode)
         For Each n As TreeNode In nodes
@@ -670,13 +681,8 @@ Public Class ClassListTests
                 Assert.Empty(m.Texts)
             End Using
             ' Student cards: "Chọn tất cả" takes every student of the class, the grid's current row too.
-            frm.chkAll.Checked = True
-            frm.cmdPrintThe.PerformClick()
-            Dim the = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmInTheSinhVien)().Last
+            Dim the = Man_hinh_the(frm)
             Try
-                the.MdiParent = MainWindow.Main()
-                the.Show()
-                Application.DoEvents()
                 Dim dv = CType(the.grdDanhSachSinhVien.DataSource, DataView)
                 Assert.Equal(2, dv.Count)
                 Assert.Equal("Âu Thị Ánh", dv(0)("Ho_ten"))
@@ -706,35 +712,24 @@ Public Class ClassListTests
         Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
         Try
             Chon_lop(frm.trvLop, ID_lop)
-            frm.chkAll.Checked = True
-            frm.cmdPrintThe.PerformClick()
-            Dim the = UniStudent.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmInTheSinhVien)().Last
+            Dim the = Man_hinh_the(frm)
             Try
-                the.MdiParent = MainWindow.Main()
-                the.Show()
-                Application.DoEvents()
                 Dim grd = the.grdDanhSachSinhVien
                 Dim ten As Func(Of frmReportView, String) = Function(x) String.Join(",", {"Subreport1", "Subreport2"}.SelectMany(Function(s) CType(x.C1Report1.Fields(s).Subreport.DataSource.Recordset, DataTable).Rows.Cast(Of DataRow)).Select(Function(r) r("Ho_ten")))
                 Assert.Equal("ÂU VĂN AN,BÙI THỊ BÉ", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
                 ' The second student's box is clicked off (an open checkbox edit), then the first row is clicked.
-                grd.CurrentCell = grd.Rows(1).Cells(0)
-                CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = False
-                grd.NotifyCurrentCellDirty(True)
+                Bam_o_chon(grd, 1, 0, False)
                 grd.CurrentCell = grd.Rows(0).Cells(1)
                 Assert.Equal("ÂU VĂN AN", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
                 ' The last box is clicked off too: the print asks for a choice, and the list stays to choose from.
-                grd.CurrentCell = grd.Rows(0).Cells(0)
-                CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = False
-                grd.NotifyCurrentCellDirty(True)
+                Bam_o_chon(grd, 0, 0, False)
                 Using m As New Messages()
                     the.cmdPrint_InTheSV_Mattruoc.PerformClick()
                     Assert.Equal("Bạn phải chọn HSSV trên danh sách !", m.Last)
                 End Using
                 Assert.Equal(2, grd.Rows.Count)
                 ' Only the second student is ticked again: the print leaves the first row unticked, so the next print is the same.
-                grd.CurrentCell = grd.Rows(1).Cells(0)
-                CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
-                grd.NotifyCurrentCellDirty(True)
+                Bam_o_chon(grd, 1, 0, True)
                 grd.CurrentCell = grd.Rows(0).Cells(1)
                 Assert.Equal("BÙI THỊ BÉ", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
                 Assert.Equal("BÙI THỊ BÉ", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", ten))
@@ -761,10 +756,7 @@ Public Class ClassListTests
             Dim Chon = g.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "Chon")
             ' A click on a row's tick box: the grid's edit and the row's stay open.
             Dim Bam As Action(Of Integer) = Sub(i)
-                                                g.CurrentCell = g.Rows(i).Cells(Chon.Index)
-                                                g.BeginEdit(True)
-                                                CType(g.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = Not CBool(g.CurrentCell.Value)
-                                                g.NotifyCurrentCellDirty(True)
+                                                Bam_o_chon(g, i, Chon.Index, Not CBool(g.Rows(i).Cells(Chon.Index).Value))
                                                 g.EndEdit()
                                             End Sub
             Bam(0)

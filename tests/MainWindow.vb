@@ -37,6 +37,14 @@ Public Module MainWindow
         Return frm
     End Function
 
+    ''' <summary>A click on a row's tick box: the new value stays in the grid's open cell edit.</summary>
+    Public Sub Bam_o_chon(ByVal grd As DataGridView, ByVal Dong As Integer, ByVal Cot As Integer, ByVal Gia_tri As Boolean)
+        grd.CurrentCell = grd.Rows(Dong).Cells(Cot)
+        grd.BeginEdit(True)
+        CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = Gia_tri
+        grd.NotifyCurrentCellDirty(True)
+    End Sub
+
     ''' <summary>The menu item of a function, as Load_chuc_nang made it from the user's rights.</summary>
     Public Function MenuItem(ByVal FunctionID As Integer) As ToolStripItem
         For Each top As ToolStripMenuItem In Main().MenuStrip1.Items.OfType(Of ToolStripMenuItem)()
