@@ -510,8 +510,8 @@ Public Class SupportTests
             Dim dv As DataView = frm.grdViewDanhSachDangKyChiTieu.DataSource
             Assert.Equal(2, dv.Count)   ' Giang was not approved for tuition support
             Assert.Equal(5.0, CDbl(Dong(dv, "P7001")("So_tin_chi_dk")))
-            P7Data.Tick(frm.grdViewDanhSachDangKyChiTieu, "P7001")
-            P7Data.Tick(frm.grdViewDanhSachDangKyChiTieu, "P7005")
+            ' Chọn tất cả with the grid's editor open on the first row's tick box, as the list leaves it.
+            frm.chkAllSV.Checked = True
             frm.cmdAdd.PerformClick()
             Assert.Equal("Đã thêm danh sách hỗ trợ sinh hoạt phí thành công !", m.Last)
             Dim da As DataView = frm.grdViewDanhSachHoTroSHP.DataSource

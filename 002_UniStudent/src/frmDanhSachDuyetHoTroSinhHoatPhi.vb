@@ -143,6 +143,8 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
                 Me.Cursor = Cursors.WaitCursor
                 ' Walks the view, not the table. Rows hidden by the name filter keep their old
                 ' Chon value.
+                ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+                grdViewDanhSachDangKyChiTieu.EndEdit()
                 For i As Integer = 0 To dv.Count - 1
                     dv(i)("Chon") = chkAllSV.Checked
                 Next i
