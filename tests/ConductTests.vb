@@ -200,7 +200,8 @@ Public Class ConductTests
         Dim f = Open231(c(0), YT)
         Try
             Using m As New Messages() With {.Answer = MsgBoxResult.Yes}
-                ' B's empty mark is entered and left empty first: no error, and no mark for B.
+                ' B's mark is mistyped, then emptied: no mark for B, and the lock below is drawn.
+                TypeInto(f.grdDanhSachSinhVien, "P6L231RB", "Diem", "abc")
                 TypeInto(f.grdDanhSachSinhVien, "P6L231RB", "Diem", "")
                 f.cmdKhoa_diem.PerformClick()
                 TypeInto(f.grdDanhSachSinhVien, "P6L231RA", "Diem", "9")

@@ -69,10 +69,11 @@ Public Class frmDiemRenLuyen
     Private Sub grdDanhSachSinhVien_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) _
         Handles grdDanhSachSinhVien.DataError
         Try
-            ' Mono's grid also commits a mark cell left empty and cannot read "" as a number: as on .NET, it is no mark.
+            ' Mono's grid also commits a mark cell left empty and cannot read "" as a number: as on .NET, it is no mark and no mistake.
             If grdDanhSachSinhVien.CurrentCell.EditedFormattedValue.ToString = "" Then
                 grdDanhSachSinhVien.CancelEdit()
                 grdDanhSachSinhVien.CurrentCell.Value = DBNull.Value
+                Fail = True
                 Exit Sub
             End If
             mdlMsg.Thongbao("Bạn phải nhập điểm rèn luyện là chữ số !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
