@@ -368,16 +368,20 @@ Public Class ConductTests
         End Try
     End Sub
 
-    ' 233: the year's result is the average of its terms, graded; the summary prints with the grade counts.
+    ' 233: the year's result is the average of its terms, graded; the summary prints with the grade counts,
+    ' whole in its field of the print (with a third student, Yếu, it takes more than one line).
     <Fact>
     Public Sub YearResultsAverageTheTerms()
         Dim c() As Integer = NewClass("P6L233")
         Mark(c(1), 1, "2024-2025", YT, 80) : Mark(c(1), 2, "2024-2025", YT, 91)
         Mark(c(2), 1, "2024-2025", YT, 60)
+        Dim c3 As Integer = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten) VALUES ('P6L233C', 'Lê Văn Cường')")
+        UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (@S, @L, 1)", "@S", c3, "@L", c(0))
+        Mark(c3, 1, "2024-2025", YT, 40)
         Dim f = OpenSummary(Of frmDiemRenLuyenNam)(233, c(0))
         Try
             f.cmbNam_hoc.SelectedValue = 2024
-            Using m As New Messages("frmReportView")
+            Using m As New Messages()
                 f.cmdTongHop.PerformClick()
                 Dim a = Row(f.grdDanhSachSinhVien, "P6L233A"), b = Row(f.grdDanhSachSinhVien, "P6L233B")
                 Assert.Equal(80.0, CDbl(a("Tong_diem_ky1")))
@@ -385,12 +389,23 @@ Public Class ConductTests
                 Assert.Equal(86.0, CDbl(a("Tong_diem_rl")))
                 Assert.Equal("Tốt", a("Xep_loai"))
                 Assert.Equal(60.0, CDbl(b("Tong_diem_rl")))
-                f.cmdBangDiemRenLuyen.PerformClick()
                 Assert.Empty(m.Texts)
-                Assert.Contains("frmReportView", m.Closed)
-                Assert.Equal("Tổng số: 2. Xuất sắc: 0 (0%); Tốt: 1 (50%); Khá: 0 (0%); Trung bình: 1 (50%); Yếu: 0 (0%)",
-                             CType(f.grdDanhSachSinhVien.DataSource, DataView)(0)("PhanLoaiKetQuaRenLuyen"))
             End Using
+            ' The part of the summary on the lines that the field's box holds whole at its font.
+            Assert.Equal("Tổng số: 3. Xuất sắc: 0 (0%); Tốt: 1 (33,33%); Khá: 0 (0%); Trung bình: 1 (33,33%); Yếu: 1 (33,33%)",
+                         Ban_in(AddressOf f.cmdBangDiemRenLuyen.PerformClick, "",
+                                Function(x)
+                                    Dim o = x.C1Report1.Fields("PhanLoaiKetQuaRenLuyen"), n As Integer
+                                    Dim s As String = CType(x.C1Report1.DataSource.Recordset, DataTable).Rows(0)(o.Text).ToString
+                                    Using bmp As New Bitmap(1, 1)
+                                        bmp.SetResolution(100, 100)
+                                        Using g As Graphics = Graphics.FromImage(bmp), fnt As New Font(o.Font.Name, o.Font.Size)
+                                            g.PageUnit = GraphicsUnit.Pixel
+                                            g.MeasureString(s, fnt, New SizeF(CSng(o.Width / 14.4), CSng(o.Height / 14.4)), New StringFormat(StringFormatFlags.LineLimit), n, 0)
+                                        End Using
+                                    End Using
+                                    Return s.Substring(0, n)
+                                End Function))
         Finally
             f.Close()
         End Try

@@ -162,12 +162,24 @@ Public Class ScholarshipTests
             Assert.Equal(2000000.0, CDbl(Dong(dv, "P7001")("HB_HT")))
             Assert.Equal(9.3, CDbl(Dong(dv, "P7001")("TBCHT10")))
             Assert.Equal(95.0, CDbl(Dong(dv, "P7001")("Tong_diem_rl")))
-            ' Both lists before the review print the four students who have a level.
+            ' Both lists before the review print the four students who have a level: the first with each one's
+            ' TBCMR, the second with the table of counts per class (its column heads and a row per class) in its field.
             For Each mnu In {frm.cmdDanhSachTruocKhiXetCoDiemTBCMR, frm.cmdDanhSachTruocKhiXetCoPhanLoai}
-                Dim n As Integer = -1
-                P7Data.KhiMo(Of frmReportView)(Sub(f) n = CType(f.C1Report1.DataSource.Recordset, DataView).Count)
+                Dim n As Integer = -1, co As Boolean
+                P7Data.KhiMo(Of frmReportView)(
+                    Sub(f)
+                        n = CType(f.C1Report1.DataSource.Recordset, DataView).Count
+                        If mnu Is frm.cmdDanhSachTruocKhiXetCoDiemTBCMR Then
+                            co = f.C1Report1.Sections(C1.C1Report.SectionTypeEnum.Detail).Fields.Cast(Of C1.C1Report.Field).Any(Function(x) x.Text = "TBCMR10")
+                        Else
+                            Dim o = f.C1Report1.Fields("rptSubTongHopPhanLoai"), s = o.Subreport.Sections
+                            co = s(C1.C1Report.SectionTypeEnum.Header).Height + s(C1.C1Report.SectionTypeEnum.PageHeader).Height +
+                                 CType(o.Subreport.DataSource.Recordset, DataView).Count * s(C1.C1Report.SectionTypeEnum.Detail).Height <= o.Height
+                        End If
+                    End Sub)
                 mnu.PerformClick()
                 Assert.Equal(4, n)
+                Assert.True(co, mnu.Text)
             Next
 
             frm.cmdProcess.PerformClick()
