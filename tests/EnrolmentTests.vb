@@ -238,12 +238,15 @@ Public Class EnrolmentTests
         Dim d = TaoDuLieu()
         ThemSinhVien(d, "Mai Cuối An", 0, "", 2019)
         ThemSinhVien(d, "Mai Cuối Bảo", 1, "", 2019)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Xep_loai_tot_nghiep = 'Khá' WHERE Nam_nhap_hoc = 2019")
         Dim idGT = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('CB', 'Căn cước', @h, 3, 0, 3)", "@h", d.ID_he)
         Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
         Try
             frm.cmbNam_nhap_hoc.Text = "2019"
             frm.cmdRefresh.PerformClick()
             frm.optChua.Checked = True
+            ' A second filter, on the Xếp loại the save then changes to Giỏi.
+            frm.cmbTrinhDo_search.SelectedIndex = 1
             Dim dv As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
             frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Count - 1).Cells("Ho_ten")
             Dim id = CInt(dv(dv.Count - 1)("ID_sv"))

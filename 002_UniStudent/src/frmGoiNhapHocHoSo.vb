@@ -253,6 +253,9 @@ Public Class frmGoiNhapHocHoSo
             objSv.Ghi_chu_hoso = txtGhi_chu.Text
             Bo_phan_tiep_nhan = dv(row)("UserName_tiep_nhan").ToString
 
+            ' The row's writes wait in an edit until EndEdit below, so a search filter on a
+            ' written column (Xếp loại, Hệ, Ngành) keeps the row at this index until then.
+            dv(row).BeginEdit()
             ' A refused payment check, or a student already in a class, leaves through Exit Sub
             ' before UpdateDangKyHoc. Nothing is saved in those cases.
             If chkPhanLop.Checked Then
@@ -317,6 +320,7 @@ Public Class frmGoiNhapHocHoSo
                 Call cmdPrintPhieu_Click(sender, e)
             End If
             dv(row)("Dang_ky_hoc") = 1
+            dv(row).EndEdit()
             Call Load_data()
             Thongbao("Thu giấy tờ thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
