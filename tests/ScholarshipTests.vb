@@ -146,6 +146,8 @@ Public Class ScholarshipTests
     <Fact>
     Public Sub Scholarship_holders_of_a_term_are_chosen_by_marks_conduct_and_discipline_then_saved()
         UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
+        ' Six more classes, with no student, for this test only: the table of counts per class has 8 rows.
+        UDB.ExecuteSQL("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc) VALUES " & String.Join(", ", Enumerable.Range(1, 6).Select(Function(i) "('P7L" & i & "', 7101, 7101, 2025)")))
         Dim frm = XetHocBong()
         Using m As New Messages()
             frm.optChua_xet.Checked = True
@@ -163,7 +165,8 @@ Public Class ScholarshipTests
             Assert.Equal(9.3, CDbl(Dong(dv, "P7001")("TBCHT10")))
             Assert.Equal(95.0, CDbl(Dong(dv, "P7001")("Tong_diem_rl")))
             ' Both lists before the review print the four students who have a level: the first with each one's
-            ' TBCMR, the second with the table of counts per class (its column heads and a row per class) in its field.
+            ' TBCMR, the second with the table of counts per class, whose field grows to hold its heads and 8 rows and
+            ' so pushes the signatures onto a second page.
             For Each mnu In {frm.cmdDanhSachTruocKhiXetCoDiemTBCMR, frm.cmdDanhSachTruocKhiXetCoPhanLoai}
                 Dim n As Integer = -1, co As Boolean
                 P7Data.KhiMo(Of frmReportView)(
@@ -172,15 +175,15 @@ Public Class ScholarshipTests
                         If mnu Is frm.cmdDanhSachTruocKhiXetCoDiemTBCMR Then
                             co = f.C1Report1.Sections(C1.C1Report.SectionTypeEnum.Detail).Fields.Cast(Of C1.C1Report.Field).Any(Function(x) x.Text = "TBCMR10")
                         Else
-                            Dim o = f.C1Report1.Fields("rptSubTongHopPhanLoai"), s = o.Subreport.Sections
-                            co = s(C1.C1Report.SectionTypeEnum.Header).Height + s(C1.C1Report.SectionTypeEnum.PageHeader).Height +
-                                 CType(o.Subreport.DataSource.Recordset, DataView).Count * s(C1.C1Report.SectionTypeEnum.Detail).Height <= o.Height
+                            co = CType(f.C1Report1.Fields("rptSubTongHopPhanLoai").Subreport.DataSource.Recordset, DataView).Count = 8 AndAlso
+                                 f.C1Prev.ToolBars.Navigation.LblOfPages.Text = "/ 2"
                         End If
                     End Sub)
                 mnu.PerformClick()
                 Assert.Equal(4, n)
                 Assert.True(co, mnu.Text)
             Next
+            UDB.ExecuteSQL("DELETE FROM svLop WHERE Ten_lop LIKE 'P7L%'")
 
             frm.cmdProcess.PerformClick()
             Assert.Empty(m.Texts)

@@ -498,10 +498,19 @@ Namespace Global.C1.C1Report
             Return Nothing
         End Function
 
+        ''' <summary>How much a field grows past its box: a CanGrow subreport field grows to its subreport's laid-out height.</summary>
+        Private Shared Function Growth(ByVal f As Field) As Single
+            If Not (f.Visible AndAlso f.CanGrow AndAlso f.Subreport IsNot Nothing) Then Return 0
+            Dim items As List(Of DrawItem) = f.Subreport.BuildPages(New RectangleF(0, 0, CSng(f.Width / TwipsPerHundredth), Single.MaxValue / 4))(0)
+            Return Math.Max(0, items.Select(Function(i) i.Rect.Bottom).DefaultIfEmpty().Max() - CSng(f.Height / TwipsPerHundredth))
+        End Function
+
         Private Shared Sub AddBand(ByVal page As List(Of DrawItem), ByVal sec As Section, ByVal x0 As Single, ByVal y As Single, ByVal record As Object)
             For Each f As Field In sec.Fields.List
                 If Not f.Visible Then Continue For
-                Dim r As New RectangleF(x0 + CSng(f.Left / TwipsPerHundredth), y + CSng(f.Top / TwipsPerHundredth), CSng(f.Width / TwipsPerHundredth), CSng(f.Height / TwipsPerHundredth))
+                ' A field below a growing field moves down by its growth.
+                Dim dy As Single = sec.Fields.List.Where(Function(o) f.Top >= o.Top + o.Height).Select(Function(o) Growth(o)).DefaultIfEmpty().Max()
+                Dim r As New RectangleF(x0 + CSng(f.Left / TwipsPerHundredth), y + CSng(f.Top / TwipsPerHundredth) + dy, CSng(f.Width / TwipsPerHundredth), CSng(f.Height / TwipsPerHundredth) + Growth(f))
                 page.Add(New DrawItem With {.Field = f, .Rect = r, .Record = record})
             Next
         End Sub
@@ -513,7 +522,8 @@ Namespace Global.C1.C1Report
             Dim hdr As Section = _sections(SectionTypeEnum.Header), ph As Section = _sections(SectionTypeEnum.PageHeader)
             Dim det As Section = _sections(SectionTypeEnum.Detail), pf As Section = _sections(SectionTypeEnum.PageFooter)
             Dim ftr As Section = _sections(SectionTypeEnum.Footer)
-            Dim H As Func(Of Section, Single) = Function(s) If(s.Visible, CSng(s.BandHeight() / TwipsPerHundredth), 0.0F)
+            ' A band grows as much as its most growing field.
+            Dim H As Func(Of Section, Single) = Function(s) If(s.Visible, CSng(s.BandHeight() / TwipsPerHundredth) + s.Fields.List.Select(Function(f) Growth(f)).DefaultIfEmpty().Max(), 0.0F)
             Dim first As Object = If(rows.Count > 0, rows(0), Nothing)
             Dim page As List(Of DrawItem) = Nothing
             Dim y As Single
