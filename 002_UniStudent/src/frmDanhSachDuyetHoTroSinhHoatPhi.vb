@@ -162,6 +162,8 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
             dv = CType(grdViewDanhSachHoTroSHP.DataSource, DataView)
             If dv.Count > 0 Then
                 Me.Cursor = Cursors.WaitCursor
+                ' As in chkAllSV: the grid's pending cell edit is ended first.
+                grdViewDanhSachHoTroSHP.EndEdit()
                 For i As Integer = 0 To dv.Count - 1
                     dv(i)("Chon") = chkAllHP.Checked
                 Next i
