@@ -546,11 +546,12 @@ Public Class SupportTests
             Assert.Equal(2, CType(frm.C1Report1.DataSource.Recordset, DataView).Count)
             Assert.Equal("=IIF(Thang10,""x"","""")", frm.C1Report1.Fields("1Thang10").Text)
         End Using
-        ' Chọn tất cả of the approved list, then Hủy duyệt, takes every student off.
-        frm.chkAllHP.Checked = True
-        frm.cmdRemove.PerformClick()
-        Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroSinhHoatPhi WHERE ID_sv BETWEEN 7101 AND 7106")))
         Using m As New Messages()
+            ' Chọn tất cả of the approved list, then Hủy duyệt, takes every student off.
+            frm.chkAllHP.Checked = True
+            frm.cmdRemove.PerformClick()
+            Assert.Equal("Đã xóa 2 sinh viên hỗ trợ sinh hoạt phí thành công !", m.Last)
+            Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroSinhHoatPhi WHERE ID_sv BETWEEN 7101 AND 7106")))
             frm.cmbTu_thang.SelectedValue = CByte(11)
             frm.cmbDen_thang.SelectedValue = CByte(9)
             frm.cmdList.PerformClick()
