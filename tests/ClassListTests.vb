@@ -200,6 +200,9 @@ Public Class ClassListTests
             Assert.Equal({"DanhSachSinhVien:2:Trường Cao đẳng P4", "Danhsachsinhviennoisinh:2:Trường Cao đẳng P4", "DanhsachSinhVienSBD:2:Trường Cao đẳng P4",
                           "DanhsachSinhVienTongDiem:2:Trường Cao đẳng P4", "DanhSachSinhVienNhanHoSo:2:Trường Cao đẳng P4", "SoDangBa:2:Trường Cao đẳng P4"},
                          ds.Select(Function(b) Ban_in(AddressOf b.PerformClick)).ToArray)
+            ' Nobody ticked (issue 28.2): no cards, and the list stays whole to tick.
+            Array.ForEach({frm.cmdPrint_InTheSV_Mattruoc, frm.cmdPrint_InTheSV_Mattruoc, frm.cmdPrint_InTheSV_MatSau, frm.cmdPrint_InTheSV_MatSau}, Sub(b) b.PerformClick())
+            Assert.Equal(2, frm.grdDanhSachSinhVien.Rows.Count)
             Tick(frm.grdDanhSachSinhVien, Ma(s1))
             Assert.Equal("TheSinhVien:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint_InTheSV_Mattruoc.PerformClick))
             Assert.Equal("TheSinhVienMatSau:1:", Ban_in(AddressOf frm.cmdPrint_InTheSV_MatSau.PerformClick))

@@ -976,7 +976,8 @@ Public Class frmDanhSachLop
             Dtb = CType(grdDanhSachSinhVien.DataSource, DataView)
             ' Only ticked rows are printed. The filter is then set to "1=1", which shows every row
             ' of the table rather than the filter that was in place before.
-            ' Under Mono the current row stays in an open row edit, whose tick the filter leaves out.
+            ' Under Mono the grid's edit and the current row's stay open: the filter would drop their tick or empty the grid.
+            grdDanhSachSinhVien.EndEdit()
             BindingContext(Dtb).EndCurrentEdit()
             Dtb.RowFilter = "Chon=True"
             If Dtb.Count = 0 Then
@@ -1003,7 +1004,8 @@ Public Class frmDanhSachLop
             Dtb = CType(grdDanhSachSinhVien.DataSource, DataView)
             ' Only ticked rows are printed. The filter is then set to "1=1", which shows every row
             ' of the table rather than the filter that was in place before.
-            ' Under Mono the current row stays in an open row edit, whose tick the filter leaves out.
+            ' Under Mono the grid's edit and the current row's stay open: the filter would drop their tick or empty the grid.
+            grdDanhSachSinhVien.EndEdit()
             BindingContext(Dtb).EndCurrentEdit()
             Dtb.RowFilter = "Chon=True"
             If Dtb.Count = 0 Then
