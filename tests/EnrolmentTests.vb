@@ -406,11 +406,19 @@ Public Class EnrolmentTests
             frm.cmdSearch.PerformClick()
             Dim dv As DataView = CType(frm.grdViewDanhSach.DataSource, DataView)
             Assert.Equal(3, dv.Count)
-            For Each r As DataRowView In dv
-                r.Row("Chon") = 1
-            Next
+            ' Issue 28.3: a click on the tick of the first class, the current row, is seen (nobody is chosen, so nobody is placed),
+            ' and a search after "Chọn tất cả" and "Chọn >>" lists the applicants again.
+            frm.btnAdd1.PerformClick()
+            frm.grdDsLopChon.Focus()
+            Bam_o_chon(frm.grdDsLopChon, 0, 0, True)
+            frm.cmdProcess.PerformClick()
+            Assert.Equal("Đã cập nhật thành công danh sách sinh viên !", m.Last)
+            frm.cmdSearch.PerformClick()
+            frm.optAll1.Checked = True
             frm.btnAdd1.PerformClick()
             Assert.Equal("3", frm.lblSo_sv_chon.Text)
+            frm.cmdSearch.PerformClick()
+            Assert.Equal("3", frm.lblSo_sv.Text)
             ' No class chosen: nothing is assigned.
             frm.cmdProcess.PerformClick()
             Assert.Equal("Bạn phải chọn ít nhất một lớp trên danh sách để phân !", m.Last)

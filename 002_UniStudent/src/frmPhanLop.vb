@@ -121,6 +121,8 @@ Public Class frmPhanLop
             cmbValue.Focus()
 
             Dim dvLop As DataView = CType(grdDsLopChon.DataSource, DataView)
+            ' Under Mono the current row stays in an open row edit, whose tick the copy below leaves out.
+            BindingContext(dvLop).EndCurrentEdit()
             Dim intChonLop As Byte = 0
             For i As Integer = 0 To dvLop.Count - 1
                 ' This first check looks only at classes visible under the current filter.
@@ -288,6 +290,8 @@ Public Class frmPhanLop
             Dim dv As New DataView
             dv = grdViewDanhSach.DataSource
             If dv.Count <= 0 Then Exit Sub
+            ' Mono's grid keeps an edit open on the current row; once Chọn >> takes that row away, the next search fails.
+            grdViewDanhSach.EndEdit()
             For i As Integer = 0 To dv.Count - 1
                 dv.Item(i).Item("Chon") = optAll1.Checked
             Next
