@@ -199,17 +199,6 @@ Public Class AdmissionsTests
         End Using
     End Sub
 
-    ''' <summary>Types the text into the box key by key, each key going to the box only while it keeps the focus.</summary>
-    Private Shared Sub Go(ByVal box As TextBox, ByVal grd As DataGridView, ByVal Ho_ten As String, ByVal text As String)
-        grd.CurrentCell = grd.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Ho_ten").Value.ToString = Ho_ten).Cells("Ho_ten")
-        box.Focus()
-        For Each c As Char In text
-            Assert.True(box.Focused, "focus lost before " & c)
-            box.AppendText(c)
-            Application.DoEvents()
-        Next
-    End Sub
-
     <Fact>
     Public Sub List_and_review_filter_as_a_name_and_a_score_are_typed()
         Using m As New Messages()

@@ -1,4 +1,5 @@
 Imports UniStudent
+Imports Xunit
 
 ''' <summary>
 ''' The program's main window, signed in through its login dialog as a user starts it; OpenScreen
@@ -43,6 +44,17 @@ Public Module MainWindow
         grd.BeginEdit(True)
         CType(grd.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = Gia_tri
         grd.NotifyCurrentCellDirty(True)
+    End Sub
+
+    ''' <summary>A click on the grid's cell showing Gia_tri, then the text typed into the box key by key, each key going to the box only while it keeps the focus.</summary>
+    Public Sub Go(ByVal box As TextBox, ByVal grd As DataGridView, ByVal Gia_tri As String, ByVal text As String)
+        grd.CurrentCell = grd.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).First(Function(o) o.Visible AndAlso Gia_tri.Equals(o.FormattedValue))
+        box.Focus()
+        For Each c As Char In text
+            Assert.True(box.Focused, "focus lost before " & c)
+            box.AppendText(c)
+            Application.DoEvents()
+        Next
     End Sub
 
     ''' <summary>The menu item of a function, as Load_chuc_nang made it from the user's rights.</summary>

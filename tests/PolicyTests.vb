@@ -296,6 +296,89 @@ Public Class PolicyTests
         frm.Close()
     End Sub
 
+    ' Issue 28.1: a code, name or decision number typed key by key into a filter box (222, 223, 226, 227, 2291, 245 and its
+    ' two dialogs, 246) stays in it with the focus, the list follows it, and emptying the box lists everyone again.
+    <Fact>
+    Public Sub Filter_boxes_keep_the_focus_and_every_key_typed()
+        PolicyData.Ensure()
+        PolicyData.Bo_tro_cap()
+        UDB.ExecuteSQL("DELETE FROM svDoiTuongChinhSach")
+        P7Data.Seed()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 1), (7105, 1, 4, 1), (7106, 1, 4, 2)")
+        Dim Loc = Sub(box As TextBox, grd As DataGridView, O As String, text As String, n As Integer)
+                      Dim tat_ca As Integer = grd.RowCount
+                      Go(box, grd, O, text)
+                      Assert.Equal(n, grd.RowCount)
+                      For Each c As Char In text
+                          box.Text = box.Text.Remove(box.TextLength - 1)
+                          Application.DoEvents()
+                      Next
+                      Assert.True(box.Focused, "focus lost when emptied")
+                      Assert.Equal(tat_ca, grd.RowCount)
+                  End Sub
+        Using m As New Messages()
+            Dim f222 = CType(MainWindow.OpenScreen(222), frmDanhSachSinhVienNgoaiNganSach)
+            PolicyData.ChonHe(f222.HeKhoaKhoaLop1)
+            f222.cmdSeach.PerformClick()
+            Loc(f222.txtMa_sv, f222.grdViewDanhSach, "CS005", "CS002", 1)
+            Loc(f222.txtHo_ten, f222.grdViewDanhSach, "CS005", "Bình", 1)
+            Dim f223 = CType(MainWindow.OpenScreen(223), frmGiayToNhan)
+            PolicyData.ChonCay(f223.trvLop, PolicyData.ID_lop1)
+            Loc(f223.txtHo_ten, f223.grdDanhSachSinhVien, "CS003", "Bình", 1)
+            Dim f226 = CType(MainWindow.OpenScreen(226), frmDoiTuongChinhSach)
+            PolicyData.ChonHe(f226.HeKhoaKhoaLop1)
+            f226.cmdSeach.PerformClick()
+            Loc(f226.txtMa_sv, f226.grdDanhSachSinhVien, "CS005", "CS002", 1)
+            Loc(f226.txtHo_ten, f226.grdDanhSachSinhVien, "CS005", "Bình", 1)
+            Loc(f226.txtSo_QD, f226.grdDanhSachSinhVien, "CS005", "126/QĐ-CĐ", 5)
+            Dim f227 = CType(MainWindow.OpenScreen(227), frmDoiTuongTroCap)
+            PolicyData.ChonHe(f227.HeKhoaKhoaLop1)
+            f227.cmdSeach.PerformClick()
+            Loc(f227.txtMa_sv, f227.grdDanhSachSinhVien, "CS005", "CS002", 1)
+            Loc(f227.txtHo_ten, f227.grdDanhSachSinhVien, "CS005", "Bình", 1)
+            Dim f2291 = CType(MainWindow.OpenScreen(2291), frmNhanXetCuoiKhoa)
+            PolicyData.ChonCay(f2291.trvLop)
+            Loc(f2291.txtHo_ten, f2291.grdDanhSachSinhVien, "CS005", "Bình", 1)
+            Dim f245 = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
+            P7Data.ChonLop(f245.HeKhoaKhoaLop1)
+            f245.cmdSearchDK.PerformClick()
+            Loc(f245.txtMa_ten_sv, f245.grdViewSinhVienHoTroHPDangKy, "P7006", "P7005", 1)
+            ' A code matching no one, Tìm kiếm, then the box emptied: everyone is listed again.
+            f245.txtMa_ten_sv.Text = "X"
+            f245.cmdSearchDK.PerformClick()
+            f245.txtMa_ten_sv.Clear()
+            Assert.Equal(3, f245.grdViewSinhVienHoTroHPDangKy.RowCount)
+            Using dk As New KhiMo(Of frmDanhSachHoTroHocPhiAdd)(Sub(f)
+                                                                    P7Data.ChonLop(f.HeKhoaKhoaLop1)
+                                                                    f.cmdList.PerformClick()
+                                                                    Loc(f.txtHo_ten, f.grdDanhSachSinhVien, "P7004", "Bình", 1)
+                                                                    f.Close()
+                                                                End Sub),
+                  tinh As New KhiMo(Of frmLoaiChiTieuTinh)(Sub(f)
+                                                              Loc(f.txtTen_tinh, f.grdViewTinh, "Tỉnh Một P7", "Hai P7", 1)
+                                                              f.Close()
+                                                          End Sub)
+                f245.cmdDangKy.PerformClick()
+                f245.cmdLoaiChiTieuTinh.PerformClick()
+                Assert.Empty(dk.Loi.Concat(tinh.Loi))
+                Assert.Equal(2, dk.Lan + tinh.Lan)
+            End Using
+            Dim f246 = CType(P7Data.Mo(246), frmDanhSachDuyetHoTroSinhHoatPhi)
+            P7Data.ChonLop(f246.HeKhoaKhoaLop1)
+            P7Data.ChonKy(f246.cmbHoc_ky, f246.cmbNam_hoc)
+            f246.cmbTu_thang.SelectedValue = CByte(9)
+            f246.cmbDen_thang.SelectedValue = CByte(11)
+            f246.cmdList.PerformClick()
+            Loc(f246.txtHo_ten, f246.grdViewDanhSachDangKyChiTieu, "P7005", "Văn", 1)
+            f246.cmdList.PerformClick()
+            Assert.Empty(m.Texts)
+            For Each f As Form In {f222, f223, f226, f227, f2291, f245, f246}
+                f.Close()
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Policy_groups_refuse_an_empty_choice()
         PolicyData.Ensure()

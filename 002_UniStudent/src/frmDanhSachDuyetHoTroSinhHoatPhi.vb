@@ -183,7 +183,10 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
                     ' doubled because the text goes into a DataView filter expression.
                     sFilter = "Ma_sv='" & txtHo_ten.Text.Replace("'", "''") & "'" & " OR Ho_ten LIKE '%" & txtHo_ten.Text.Replace("'", "''") & "%'"
                 End If
+                ' Mono's grid keeps the cell of a row the filter hides, and takes the focus: the box being typed in gets it back.
+                grdViewDanhSachDangKyChiTieu.CurrentCell = Nothing
                 dv.RowFilter = sFilter
+                txtHo_ten.Focus()
                 ' The count shown follows the filter, not the full list.
                 txtSo_sv.Text = dv.Count
             End If

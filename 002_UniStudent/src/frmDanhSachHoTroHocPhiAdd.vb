@@ -177,7 +177,10 @@ Public Class frmDanhSachHoTroHocPhiAdd
                 ' Matches an exact student code or a part of the name; single quotes are doubled
                 ' so a name like O'Neil keeps the filter expression valid.
                 If txtHo_ten.Text <> "" Then str = "Ma_sv='" & txtHo_ten.Text.Replace("'", "''") & "' OR Ho_ten LIKE '%" & txtHo_ten.Text.Replace("'", "''") & "%'"
+                ' Mono's grid keeps the cell of a row the filter hides, and takes the focus: the box being typed in gets it back.
+                grdDanhSachSinhVien.CurrentCell = Nothing
                 view.RowFilter = str
+                txtHo_ten.Focus()
 
                 txtSo_sv.Text = view.Count
             End If

@@ -183,6 +183,10 @@ Public Class frmDanhSachHoTroHocPhiOnline
                     key += " AND Da_tot_nghiep>0"
 
                 End If
+                ' Mono's grid keeps the cell of a row the filter hides. Its edit ends first as on leaving it: a plain end
+                ' moves the focus into the grid, and the code box's Leave (this Sub) would filter in the middle of it.
+                grdViewSinhVienHoTroHPDangKy.EndEdit(DataGridViewDataErrorContexts.LeaveControl)
+                grdViewSinhVienHoTroHPDangKy.CurrentCell = Nothing
                 dv.RowFilter = key
                 ' Shows the count after filtering, not the loaded total.
                 labSo_ban_ghi.Text = dv.Count
@@ -195,6 +199,8 @@ Public Class frmDanhSachHoTroHocPhiOnline
     Private Sub txtMa_ten_sv_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtMa_ten_sv.TextChanged
         Try
             Call Fillter_data(Nothing, Nothing)
+            ' Mono's grid takes the focus when it is filtered: the code box gets it back.
+            txtMa_ten_sv.Focus()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

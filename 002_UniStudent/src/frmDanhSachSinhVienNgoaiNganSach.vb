@@ -315,8 +315,11 @@ Public Class frmDanhSachSinhVienNgoaiNganSach
             End If
 
 
+            ' Mono's grid keeps the cell of a row the filter hides, and takes the focus: the box being typed in gets it back.
+            Me.grdViewDanhSach.CurrentCell = Nothing
             mdv_DS_SV.RowFilter = str_loc
             Me.grdViewDanhSach.DataSource = mdv_DS_SV
+            txtHo_ten.Focus()
 
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -390,8 +393,10 @@ Public Class frmDanhSachSinhVienNgoaiNganSach
             End If
 
 
+            Me.grdViewDanhSach.CurrentCell = Nothing
             mdv_DS_SV.RowFilter = str_loc
             Me.grdViewDanhSach.DataSource = mdv_DS_SV
+            txtMa_sv.Focus()
 
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

@@ -482,6 +482,8 @@ Public Class frmDoiTuongChinhSach
             myDataView.RowFilter = stringRowFilter
             grdDanhSachSinhVien.DataSource = myDataView
             lblSo_sv.Text = myDataView.Count
+            ' Mono's grid takes the focus when it is filtered: the box being typed in gets it back.
+            txtMa_sv.Focus()
         Catch ex As Exception
             ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -503,6 +505,7 @@ Public Class frmDoiTuongChinhSach
             myDataView.RowFilter = stringRowFilter
             grdDanhSachSinhVien.DataSource = myDataView
             lblSo_sv.Text = myDataView.Count
+            sender.Focus()
         Catch ex As Exception
             ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

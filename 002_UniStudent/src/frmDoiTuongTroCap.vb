@@ -461,9 +461,12 @@ Public Class frmDoiTuongTroCap
             End If
             ' Each text box replaces the whole RowFilter, so the name filter and the code filter
             ' do not combine. Typing in one drops the other.
+            ' Mono's grid keeps the cell of a row the filter hides, and takes the focus: the box being typed in gets it back.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             dtView.RowFilter = filter
             grdDanhSachSinhVien.DataSource = dtView
             lblSo_sv.Text = dtView.Count
+            txtHo_ten.Focus()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -476,9 +479,11 @@ Public Class frmDoiTuongTroCap
             If txtMa_sv.Text <> "" Then
                 filter += " and Ma_sv like '%" & txtMa_sv.Text.Replace("'", "''") & "%' "
             End If
+            grdDanhSachSinhVien.CurrentCell = Nothing
             dtView.RowFilter = filter
             grdDanhSachSinhVien.DataSource = dtView
             lblSo_sv.Text = dtView.Count
+            txtMa_sv.Focus()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

@@ -610,9 +610,12 @@ Public Class frmGiayToNhan
             End If
             ' This is dtSV.DefaultView, so the filter also decides which rows optAll changes and
             ' which rows the summary report prints.
+            ' Mono's grid keeps the cell of a row the filter hides, and takes the focus: the box being typed in gets it back.
+            Me.grdDanhSachSinhVien.CurrentCell = Nothing
             dv.RowFilter = strFilter
             '
             Me.grdDanhSachSinhVien.DataSource = dv
+            txtHo_ten.Focus()
         Catch ex As Exception
             Thongbao(ex.Message)
         End Try

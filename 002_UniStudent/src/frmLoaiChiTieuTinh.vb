@@ -43,7 +43,10 @@ Public Class frmLoaiChiTieuTinh
             If chkTinhDaDK.Checked Then
                 str &= " AND " & "Chon=1"
             End If
+            ' Mono's grid keeps the cell of a row the filter hides, and takes the focus: the box being typed in gets it back.
+            Me.grdViewTinh.CurrentCell = Nothing
             dv.RowFilter = str
+            If TypeOf sender Is TextBox Then sender.Focus()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

@@ -116,6 +116,8 @@ Public Class frmNhanXetCuoiKhoa
                 Next
                 Filter &= " and Ho_ten like '%" & ten & "%' "
             End If
+            ' Mono's grid keeps the cell of a row the filter hides, and takes the focus: the box being typed in gets it back.
+            grdDanhSachSinhVien.CurrentCell = Nothing
             dtvSv.RowFilter = Filter
             ' The counts are taken on a copy so that changing its RowFilter leaves the grid's view
             ' untouched.
@@ -135,6 +137,7 @@ Public Class frmNhanXetCuoiKhoa
                     dtvSv.Sort = "Hoten_order"
             End Select
             grdDanhSachSinhVien.DataSource = dtvSv
+            txtHo_ten.Focus()
             txtSo_sv.Text = soNam + soNu
             txtNam.Text = soNam
             txtNu.Text = soNu
