@@ -400,6 +400,8 @@ Public Class EnrolmentTests
     Public Sub Class_assignment_puts_the_chosen_students_into_the_chosen_classes_in_turn()
         Dim d = TaoDuLieu()
         Dim ids = {ThemSinhVien(d, "Hồ Phân Một " & d.Ma & "PL", 0), ThemSinhVien(d, "Hồ Phân Hai " & d.Ma & "PL", 1), ThemSinhVien(d, "Hồ Phân Ba " & d.Ma & "PL", 0)}
+        ' A class of no system, for a course year that has no class of the test's system.
+        UDB.ExecuteSQL("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc) VALUES (@t, 0, 0, @kh)", "@t", d.Ma & "Z", "@kh", d.Khoa_hoc + 100)
         Dim frm As frmPhanLop = CType(MainWindow.OpenScreen(215), frmPhanLop)
         Using m As New Messages()
             frm.cmbF1.SelectedValue = "Ho_ten"
@@ -425,13 +427,24 @@ Public Class EnrolmentTests
             ' No class chosen: nothing is assigned.
             frm.cmdProcess.PerformClick()
             Assert.Equal("Bạn phải chọn ít nhất một lớp trên danh sách để phân !", m.Last)
+            ' Issue 28: the system, a course year with none of its classes, then the test's course year lists the classes
+            ' again, and their ticks are clicked. A second Phân lớp, on the emptied chosen list, runs too.
+            frm.cmbHe.SelectedValue = d.ID_he
+            frm.cmbKhoaHoc.SelectedValue = d.Khoa_hoc + 100
+            frm.cmbKhoaHoc.SelectedValue = d.Khoa_hoc
+            frm.grdDsLopChon.Focus()
             Dim lop As DataView = CType(frm.grdDsLopChon.DataSource, DataView)
-            For Each r As DataRowView In lop
-                If CInt(r("ID_lop")) = d.ID_lop1 OrElse CInt(r("ID_lop")) = d.ID_lop2 Then r.Row("Chon") = True
+            For i As Integer = 0 To lop.Count - 1
+                If CInt(lop(i)("ID_lop")) = d.ID_lop1 OrElse CInt(lop(i)("ID_lop")) = d.ID_lop2 Then Bam_o_chon(frm.grdDsLopChon, i, 0, True)
             Next
             frm.cmdProcess.PerformClick()
             Assert.Equal("Đã cập nhật thành công danh sách sinh viên !", m.Last)
+            frm.grdDsLopChon.Focus()
+            Bam_o_chon(frm.grdDsLopChon, 0, 0, True)
+            frm.cmdProcess.PerformClick()
+            Assert.Equal("Đã cập nhật thành công danh sách sinh viên !", m.Last)
         End Using
+        UDB.ExecuteSQL("DELETE FROM svLop WHERE Ten_lop = @t", "@t", d.Ma & "Z")
         Dim dt = UDB.SelectTable("SELECT ID_lop, COUNT(*) AS n FROM svDanhSach WHERE ID_sv IN (@a, @b, @c) GROUP BY ID_lop ORDER BY n DESC", "@a", ids(0), "@b", ids(1), "@c", ids(2))
         Assert.Equal(2, dt.Rows.Count)
         Assert.Equal(2, CInt(dt.Rows(0)("n")))

@@ -211,6 +211,8 @@ Public Class frmPhanLop
             Next
             ' After saving, the temporary chosen list is emptied so the same students cannot be
             ' saved twice from the screen.
+            ' Mono's grid keeps its current cell on the cleared rows, and the next Phân lớp fails on it.
+            grdViewDanhSachChon.CurrentCell = Nothing
             dv.Table.Clear()                                        'Xoa ds tam
             grdViewDanhSachChon.DataSource = dv                     'Day du lieu vao danh sach da chon
             lblSo_sv_chon.Text = 0
@@ -567,6 +569,9 @@ Public Class frmPhanLop
 
         'Fill data vào combobox khoa và lớp
         Try
+            ' Mono's grid keeps its current cell and tick edit through a filter and empties itself once a filter
+            ' leaves no row: the cell is let go first, here and in the three class filters below.
+            grdDsLopChon.CurrentCell = Nothing
 
             Dim objDM As GarviLin.BLL.Business.DanhMuc_BLL               'Danh mục   
 
@@ -611,6 +616,7 @@ Public Class frmPhanLop
     Private Sub cmbKhoa_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbKhoa.SelectedIndexChanged
         If Loader = False Then Exit Sub
         Try
+            grdDsLopChon.CurrentCell = Nothing
             ' Every row of the table is unticked, including rows the new filter hides. cmdProcess
             ' reads ticks from the whole table, so a hidden class could otherwise still receive
             ' students.
@@ -647,6 +653,7 @@ Public Class frmPhanLop
     Private Sub cmbKhoaHoc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbKhoaHoc.SelectedIndexChanged
         If Loader = False Then Exit Sub
         Try
+            grdDsLopChon.CurrentCell = Nothing
             For Each dr As DataRow In dvDSLop.Table.Rows
                 dr.Item("Chon") = False
             Next
@@ -676,6 +683,7 @@ Public Class frmPhanLop
     Private Sub cmbCN_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCN.SelectedIndexChanged
         If Loader = False Then Exit Sub
         Try
+            grdDsLopChon.CurrentCell = Nothing
             For Each dr As DataRow In dvDSLop.Table.Rows
                 dr.Item("Chon") = False
             Next
