@@ -432,6 +432,7 @@ Public Class EnrolmentTests
             frm.cmbHe.SelectedValue = d.ID_he
             frm.cmbKhoaHoc.SelectedValue = d.Khoa_hoc + 100
             frm.cmbKhoaHoc.SelectedValue = d.Khoa_hoc
+            Assert.Equal("Bạn phải chọn ít nhất một lớp trên danh sách để phân !", m.Last)   ' the picks show no box
             frm.grdDsLopChon.Focus()
             Dim lop As DataView = CType(frm.grdDsLopChon.DataSource, DataView)
             For i As Integer = 0 To lop.Count - 1

@@ -66,8 +66,9 @@ Namespace Global.GarviLin.BLL.Business
                                    " WHERE 1 = 1" & DieuKienLop() & " ORDER BY H.Ten_he")
         End Function
 
+        ''' <summary>Các khoa có lớp của hệ ID_he (0 là mọi hệ), with the ID_he asked for: 215 filters this list by the class filter's ID_he.</summary>
         Public Function Khoa(Optional ByVal ID_he As Integer = 0) As DataTable
-            Return UDB.SelectTable("SELECT DISTINCT K.ID_khoa, K.Ten_khoa, K.Ma_khoa FROM svKhoa K INNER JOIN svLop L ON L.ID_khoa = K.ID_khoa" &
+            Return UDB.SelectTable("SELECT DISTINCT K.ID_khoa, K.Ten_khoa, K.Ma_khoa, @ID_he AS ID_he FROM svKhoa K INNER JOIN svLop L ON L.ID_khoa = K.ID_khoa" &
                                    " WHERE (@ID_he = 0 OR L.ID_he = @ID_he)" & DieuKienLop() & " ORDER BY K.Ten_khoa", "@ID_he", ID_he)
         End Function
 
