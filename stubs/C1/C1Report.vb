@@ -506,11 +506,13 @@ Namespace Global.C1.C1Report
         End Function
 
         Private Shared Sub AddBand(ByVal page As List(Of DrawItem), ByVal sec As Section, ByVal x0 As Single, ByVal y As Single, ByVal record As Object)
+            ' Each field's growth is laid out once for the band.
+            Dim grow As Dictionary(Of Field, Single) = sec.Fields.List.ToDictionary(Function(o) o, Function(o) Growth(o))
             For Each f As Field In sec.Fields.List
                 If Not f.Visible Then Continue For
                 ' A field below a growing field moves down by its growth.
-                Dim dy As Single = sec.Fields.List.Where(Function(o) f.Top >= o.Top + o.Height).Select(Function(o) Growth(o)).DefaultIfEmpty().Max()
-                Dim r As New RectangleF(x0 + CSng(f.Left / TwipsPerHundredth), y + CSng(f.Top / TwipsPerHundredth) + dy, CSng(f.Width / TwipsPerHundredth), CSng(f.Height / TwipsPerHundredth) + Growth(f))
+                Dim dy As Single = sec.Fields.List.Where(Function(o) f.Top >= o.Top + o.Height).Select(Function(o) grow(o)).DefaultIfEmpty().Max()
+                Dim r As New RectangleF(x0 + CSng(f.Left / TwipsPerHundredth), y + CSng(f.Top / TwipsPerHundredth) + dy, CSng(f.Width / TwipsPerHundredth), CSng(f.Height / TwipsPerHundredth) + grow(f))
                 page.Add(New DrawItem With {.Field = f, .Rect = r, .Record = record})
             Next
         End Sub
