@@ -299,6 +299,31 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
+    Public Sub Enrolment_call_stores_the_first_major_of_the_list_when_it_is_picked()
+        Dim d = TaoDuLieu()
+        Dim id = ThemSinhVien(d, "Hà Ngành Đầu", 0, "", 2017)
+        ' A major whose code sorts before the student's, so the list's first item is another major.
+        UDB.ExecuteSQL("INSERT INTO svNganh(Ma_nganh, Ten_nganh, ID_khoa) VALUES (@m, @t, @k)", "@m", "A" & d.Ma, "@t", "Kế toán " & d.Ma, "@k", d.ID_khoa)
+        Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+        Dim dau As String = CType(frm.cmbNganh.DataSource, DataTable).Rows(0)("ID_nganh").ToString
+        Try
+            Using m As New Messages()
+                frm.cmbNam_nhap_hoc.Text = "2017"
+                frm.cmdRefresh.PerformClick()
+                frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(0).Cells("Ho_ten")
+                frm.cmbTrinhDo.SelectedIndex = 0
+                frm.cmbNganh.SelectedIndex = 0
+                frm.chkIn_phieu.Checked = False
+                frm.cmdSave.PerformClick()
+                Assert.Equal("Thu giấy tờ thành công!", m.Last)
+            End Using
+        Finally
+            frm.Close()
+        End Try
+        Assert.Equal(dau, Scalar("SELECT ID_nganh_nhap_hoc FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
+    End Sub
+
+    <Fact>
     Public Sub Enrolment_call_adds_an_applicant_who_then_shows_in_its_list()
         Dim d = TaoDuLieu()
         Dim Ten As String = "Đinh Thêm Mới " & d.Ma

@@ -225,7 +225,7 @@ Public Class frmGoiNhapHocHoSo
             ' cmbNganh's SelectedValue holds Ma_nganh, as the query in
             ' cmbNganh_SelectedIndexChanged shows. So ID_nganh is read from the bound table row at
             ' SelectedIndex.
-            If cmbNganh.SelectedIndex > 0 Then
+            If cmbNganh.SelectedIndex >= 0 Then
                 Dim dtNganhID As DataTable = cmbNganh.DataSource
                 If cmbNganh.Items.Count > 0 Then
                     objSv.ID_nganh_nhap_hoc = dtNganhID.Rows(cmbNganh.SelectedIndex)("ID_nganh")
