@@ -143,7 +143,7 @@ Public Class ConductTests
         Assert.Null(Diem(c(1), VP))
     End Sub
 
-    ' 231: a mark typed as text or above the criterion's maximum is refused, and nothing is saved meanwhile.
+    ' 231: a mark typed as text or above the criterion's maximum is refused, and nothing is saved until Esc gives the mistyped one up.
     <Fact>
     Public Sub MarksThatAreNotNumbersOrAboveTheMaximumAreRefused()
         Dim c() As Integer = NewClass("P6L231E")
@@ -157,13 +157,18 @@ Public Class ConductTests
                 m.Texts.Clear()
                 f.cmdSave.PerformClick()
                 Assert.DoesNotContain("Đã cập nhập điểm rèn luyện ", m.Texts)
+                ' Esc gives the mistyped mark up: Lưu saves again, EB with the 0 put in its place.
+                Dim esc As Message = Message.Create(f.grdDanhSachSinhVien.EditingControl.Handle, &H100, New IntPtr(Keys.Escape), IntPtr.Zero)
+                f.grdDanhSachSinhVien.EditingControl.PreProcessMessage(esc)
+                f.cmdSave.PerformClick()
+                Assert.Contains("Đã cập nhập điểm rèn luyện ", m.Texts)
             Finally
                 f.grdDanhSachSinhVien.CancelEdit()
                 f.Close()
                 Application.DoEvents()
             End Try
         End Using
-        Assert.Null(Diem(c(2), KL))
+        Assert.Equal(0.0, CDbl(Diem(c(2), KL)))
     End Sub
 
     ' 231: locking keeps the class's marks from being deleted; unlocked, they are deleted.

@@ -907,6 +907,10 @@ Public Class frmDiemRenLuyen
         End Try
 
     End Sub
+    Private Sub grdDanhSachSinhVien_ControlRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles grdDanhSachSinhVien.ControlRemoved
+        ' Mono's grid raises no CellEndEdit when Esc cancels an edit, it only takes the edit box away: as on .NET, the mark left (0 after a mistyped one) is no mistake.
+        Fail = True
+    End Sub
     Private Function Row_filter() As DataView
         Try
             Dim viewz As DataView
