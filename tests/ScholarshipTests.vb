@@ -509,6 +509,27 @@ Public Class SupportTests
         Assert.Equal(2025, CInt(lich.Rows(0)("Tu_khoa_hoc")))
     End Sub
 
+    ' Issue 32.1: a code typed into the Mã SV box lists its student; the box emptied lists everyone again with the
+    ' count, and Tìm kiếm with the caret in the box shows no message.
+    <Fact>
+    Public Sub Emptying_the_code_box_lists_every_application_again()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 0), (7102, 1, 1, 0), (7105, 1, 1, 0)")
+        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        Using m As New Messages()
+            frm.cmdSearchDK.PerformClick()
+            Go(frm.txtMa_ten_sv, frm.grdViewSinhVienHoTroHPDangKy, "P7001", "P7002")
+            Assert.Equal(1, frm.grdViewSinhVienHoTroHPDangKy.RowCount)
+            frm.txtMa_ten_sv.Clear()
+            Assert.Equal(3, frm.grdViewSinhVienHoTroHPDangKy.RowCount)
+            Assert.Equal("3", frm.labSo_ban_ghi.Text)
+            frm.cmdSearchDK.PerformClick()
+            Assert.Empty(m.Texts)
+        End Using
+        frm.Close()
+    End Sub
+
     <Fact>
     Public Sub Living_cost_support_is_approved_by_month_for_supported_students()
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")

@@ -184,9 +184,11 @@ Public Class frmDanhSachHoTroHocPhiOnline
 
                 End If
                 ' Mono's grid keeps the cell of a row the filter hides. Its edit ends first as on leaving it: a plain end
-                ' moves the focus into the grid, and the code box's Leave (this Sub) would filter in the middle of it.
+                ' moves the focus into the grid, and the code box's Leave (this Sub) would filter in the middle of it. The
+                ' grid still so ends the edit of the cell the binding moves to while the filter rebuilds the rows: the Leave
+                ' that comes then finds the filter set and leaves that cell to the grid.
                 grdViewSinhVienHoTroHPDangKy.EndEdit(DataGridViewDataErrorContexts.LeaveControl)
-                grdViewSinhVienHoTroHPDangKy.CurrentCell = Nothing
+                If dv.RowFilter <> key Then grdViewSinhVienHoTroHPDangKy.CurrentCell = Nothing
                 dv.RowFilter = key
                 ' Shows the count after filtering, not the loaded total.
                 labSo_ban_ghi.Text = dv.Count
