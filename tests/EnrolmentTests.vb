@@ -453,6 +453,31 @@ Public Class EnrolmentTests
         frm.Close()
     End Sub
 
+    ' Issue 32.2: "Tìm theo" Giới tính, then Đăng ký học on the result before, "=" and a picked value list their applicants.
+    <Fact>
+    Public Sub Class_assignment_search_by_gender_and_registration_lists_the_applicants_of_the_picked_value()
+        Dim d = TaoDuLieu()
+        ThemSinhVien(d, "Vũ Nam " & d.Ma & "GT", 0)
+        Dim idNu = ThemSinhVien(d, "Vũ Nữ " & d.Ma & "GT", 1)
+        ThemSinhVien(d, "Vũ Nữ Hai " & d.Ma & "GT", 1)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dang_ky_hoc = 1 WHERE ID_sv = @s", "@s", idNu)
+        Dim frm As frmPhanLop = CType(MainWindow.OpenScreen(215), frmPhanLop)
+        frm.chkOld.Checked = True
+        Using m As New Messages()
+            For Each c In {({"ID_gioi_tinh", "Nữ", "2"}), ({"Dang_ky_hoc", "Đã đăng ký học", "1"})}
+                frm.cmbF1.SelectedValue = c(0)
+                frm.cmbOpera.SelectedIndex = frm.cmbOpera.FindStringExact("=")
+                frm.cmbValue.SelectedIndex = frm.cmbValue.FindStringExact(c(1))
+                frm.cmdSearch.PerformClick()
+                Assert.Empty(m.Texts)
+                Dim dv As DataView = CType(frm.grdViewDanhSach.DataSource, DataView)
+                Assert.Equal(c(2), dv.Cast(Of DataRowView).Where(Function(r) r("Ho_ten").ToString.EndsWith(d.Ma & "GT")).Count.ToString)
+                Assert.True(dv.Cast(Of DataRowView).All(Function(r) CInt(r("ID_gioi_tinh")) = 1 AndAlso CInt(r(c(0))) = 1))
+            Next
+        End Using
+        frm.Close()
+    End Sub
+
     ' ---------------------------------------------------------------- 216
 
     <Fact>

@@ -76,9 +76,10 @@ Namespace Global.GarviLin.BLL.Business
             Return dt.DefaultView
         End Function
 
+        ' These two lists give their ids as text: the screen's search compares the picked value with "".
         Public Function TableNhapHoc() As DataTable
             Dim dt As New DataTable
-            dt.Columns.Add("ID", GetType(Integer))
+            dt.Columns.Add("ID", GetType(String))
             dt.Columns.Add("Dang_ky_hoc", GetType(String))
             dt.Rows.Add(1, "Đã đăng ký học")
             dt.Rows.Add(0, "Chưa đăng ký học")
@@ -86,7 +87,7 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function TableGioiTinh() As DataTable
-            Return UDB.SelectTable("SELECT ID_gioi_tinh, Gioi_tinh FROM svGioiTinh ORDER BY ID_gioi_tinh")
+            Return UDB.SelectTable("SELECT CAST(ID_gioi_tinh AS CHAR) AS ID_gioi_tinh, Gioi_tinh FROM svGioiTinh ORDER BY svGioiTinh.ID_gioi_tinh")
         End Function
 
         Public Function TableHoSoTimKiem() As DataTable
