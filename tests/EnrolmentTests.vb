@@ -324,6 +324,37 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
+    Public Sub Enrolment_call_takes_the_first_major_picked_from_the_list_after_a_student_of_it()
+        Dim d = TaoDuLieu()
+        Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+        Dim dau As DataRow = CType(frm.cmbNganh.DataSource, DataTable).Rows(0)
+        ' The first student has the list's first major, the next one has none.
+        Dim ids = {ThemSinhVien(d, "Hà Trước Một", 0, "", 2016), ThemSinhVien(d, "Hà Sau Hai", 1, "", 2016)}
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Nganh_tuyen_sinh = IF(ID_sv = @a, @t, '') WHERE ID_sv IN (@a, @b)", "@a", ids(0), "@b", ids(1), "@t", dau("Ten_nganh"))
+        Try
+            Using m As New Messages()
+                frm.cmbNam_nhap_hoc.Text = "2016"
+                frm.cmdRefresh.PerformClick()
+                Dim dv As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+                For Each id In ids
+                    frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = id)).Cells("Ho_ten")
+                Next
+                ' A click on the first item of the open list, as Mono's list takes it.
+                frm.cmbNganh.DroppedDown = True
+                Dim lst As Object = GetType(ComboBox).GetField("listbox_ctrl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm.cmbNganh)
+                lst.GetType().GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lst, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                Assert.Equal(dau("Ten_nganh").ToString, frm.cmbNganh.Text)
+                frm.chkIn_phieu.Checked = False
+                frm.cmdSave.PerformClick()
+                Assert.Equal("Thu giấy tờ thành công!", m.Last)
+            End Using
+        Finally
+            frm.Close()
+        End Try
+        Assert.Equal(dau("ID_nganh").ToString, Scalar("SELECT ID_nganh_nhap_hoc FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", ids(1)))
+    End Sub
+
+    <Fact>
     Public Sub Enrolment_call_adds_an_applicant_who_then_shows_in_its_list()
         Dim d = TaoDuLieu()
         Dim Ten As String = "Đinh Thêm Mới " & d.Ma

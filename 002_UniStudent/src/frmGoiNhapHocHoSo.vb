@@ -921,6 +921,9 @@ Public Class frmGoiNhapHocHoSo
                     End If
                 End If
             End If
+            ' An emptied Text leaves Mono's combo on the last student's ngành, and a click on that
+            ' same item puts no text back in the box. The selection is let go with the text.
+            If cmbNganh.Text = "" Then cmbNganh.SelectedIndex = -1
 
             If cmbID_he.Text <> "" Then
                 Dim dvGiaytoDaNop As DataView = LoadGiayTo(cmbID_he.SelectedValue, IIf(cmbKhoa_hoc.Text.ToString = "", 0, cmbKhoa_hoc.Text))
