@@ -503,6 +503,46 @@ Public Class EnrolmentTests
         frm.Close()
     End Sub
 
+    ' Issue 32: the ticks of the student lists show as the user sets them: "Chọn tất cả", a tick clicked on or off once
+    ' the current cell moves on, and the chosen students' ticks until their own "Chọn tất cả" clears them.
+    <Fact>
+    Public Sub Class_assignment_shows_the_ticks_of_the_students()
+        Dim d = TaoDuLieu()
+        ThemSinhVien(d, "Đỗ Tích Một " & d.Ma & "TT", 0)
+        ThemSinhVien(d, "Đỗ Tích Hai " & d.Ma & "TT", 1)
+        Dim frm As frmPhanLop = CType(MainWindow.OpenScreen(215), frmPhanLop)
+        frm.cmbF1.SelectedValue = "Ho_ten"
+        frm.cmbOpera.SelectedIndex = frm.cmbOpera.FindStringExact("like")
+        frm.cmbValue.Text = d.Ma & "TT"
+        frm.cmdSearch.PerformClick()
+        ' The middle of a row's tick box, as the grid paints it.
+        Dim Hop = Function(g As DataGridView, Dong As Integer) As String
+                      Dim r = g.GetCellDisplayRectangle(0, Dong, False)
+                      Using b As New Bitmap(g.Width, g.Height)
+                          g.DrawToBitmap(b, New Rectangle(0, 0, g.Width, g.Height))
+                          Return String.Join(" ", From x In Enumerable.Range(r.X + r.Width \ 2 - 4, 9) From y In Enumerable.Range(r.Y + r.Height \ 2 - 4, 9) Select b.GetPixel(x, y).ToArgb)
+                      End Using
+                  End Function
+        Dim ds = frm.grdViewDanhSach
+        Dim Trong = Hop(ds, 1)
+        frm.optAll1.Checked = True
+        Dim Tich = Hop(ds, 1)
+        Assert.NotEqual(Trong, Tich)
+        For Each Gia_tri In {False, True}
+            Bam_o_chon(ds, 1, 0, Gia_tri)
+            ds.CurrentCell = ds.Rows(0).Cells(1)
+            Assert.Equal(If(Gia_tri, Tich, Trong), Hop(ds, 1))
+        Next
+        frm.btnAdd1.PerformClick()
+        Dim chon = frm.grdViewDanhSachChon
+        Assert.Equal(Tich, Hop(chon, 1))
+        frm.optAll2.Checked = True
+        frm.optAll2.Checked = False
+        chon.CurrentCell = chon.Rows(1).Cells(1)
+        Assert.Equal(Trong, Hop(chon, 0))
+        frm.Close()
+    End Sub
+
     ' ---------------------------------------------------------------- 216
 
     <Fact>

@@ -31,6 +31,8 @@ Public Class frmPhanLop
         Call mdlCommon.SetUpDataGridView(Me.grdHoSoSx)
         Call mdlCommon.SetUpDataGridView(Me.grdViewDanhSach)
         Call mdlCommon.SetUpDataGridView(Me.grdViewDanhSachChon)
+        DataGridViewCheckBoxColumn2.CellTemplate = New ChonCell
+        DataGridViewCheckBoxColumn3.CellTemplate = New ChonCell
 
         Dim objPhanLop As New GarviLin.BLL.Business.PhanLop_BLL
         'Fill vào tìm kiếm
@@ -309,6 +311,8 @@ Public Class frmPhanLop
             Dim dv As New DataView
             dv = grdViewDanhSachChon.DataSource
             If dv.Count <= 0 Then Exit Sub
+            ' Mono's grid would write the tick its current cell held when its edit began back over the new one.
+            grdViewDanhSachChon.EndEdit()
             For i As Integer = 0 To dv.Count - 1
                 dv.Item(i).Item("Chon") = optAll2.Checked
             Next
@@ -793,5 +797,15 @@ Public Class frmPhanLop
         Next
 
     End Sub
+
+    ' Mono's check-box cell draws, toggles and edits its tick from a Boolean Value only, where .NET's reads 1/0 too:
+    ' the cell of the student grids gives their Chon of 1/0 as True/False.
+    Private Class ChonCell
+        Inherits DataGridViewCheckBoxCell
+        Protected Overrides Function GetValue(ByVal rowIndex As Integer) As Object
+            Dim v As Object = MyBase.GetValue(rowIndex)
+            Return If(TypeOf v Is Integer, v.Equals(1), v)
+        End Function
+    End Class
 
 End Class
