@@ -559,6 +559,10 @@ Public Class EnrolmentTests
         frm.optAll1.Checked = True
         Dim Tich = Hop(ds, 1)
         Assert.NotEqual(Trong, Tich)
+        ' A sort field's tick too stays drawn once the current cell moves.
+        Bam_o_chon(frm.grdHoSo, 1, 0, True)
+        frm.grdHoSo.CurrentCell = frm.grdHoSo.Rows(0).Cells(1)
+        Assert.Equal(Tich, Hop(frm.grdHoSo, 1))
         For Each Gia_tri In {False, True}
             Bam_o_chon(ds, 1, 0, Gia_tri)
             ds.CurrentCell = ds.Rows(0).Cells(1)

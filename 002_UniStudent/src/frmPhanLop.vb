@@ -33,6 +33,8 @@ Public Class frmPhanLop
         Call mdlCommon.SetUpDataGridView(Me.grdViewDanhSachChon)
         DataGridViewCheckBoxColumn2.CellTemplate = New ChonCell
         DataGridViewCheckBoxColumn3.CellTemplate = New ChonCell
+        DataGridViewCheckBoxColumn1.CellTemplate = New ChonCell
+        DataGridViewCheckBoxColumn4.CellTemplate = New ChonCell
 
         Dim objPhanLop As New GarviLin.BLL.Business.PhanLop_BLL
         'Fill vào tìm kiếm
@@ -799,7 +801,7 @@ Public Class frmPhanLop
     End Sub
 
     ' Mono's check-box cell draws, toggles and edits its tick from a Boolean Value only, where .NET's reads 1/0 too:
-    ' the cell of the student grids gives their Chon of 1/0 as True/False.
+    ' the cell of the student and sort-field grids gives their Chon of 1/0 as True/False.
     Private Class ChonCell
         Inherits DataGridViewCheckBoxCell
         Protected Overrides Function GetValue(ByVal rowIndex As Integer) As Object
