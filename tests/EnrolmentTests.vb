@@ -266,6 +266,26 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
+    Public Sub Enrolment_call_search_to_a_date_lists_the_students_received_that_day()
+        Dim d = TaoDuLieu()
+        Dim id = ThemSinhVien(d, "Lý Ngày Nhận", 0, "", 2030)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dang_ky_hoc = 1, UserName_tiep_nhan = 'admin', Ngay_nhap_hoc = @n WHERE ID_sv = @s", "@n", New Date(2026, 9, 3, 10, 30, 0), "@s", id)
+        Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+        Try
+            frm.cmbNam_nhap_hoc.Text = "2030"
+            frm.cmdRefresh.PerformClick()
+            frm.dtpNhap_hoc_tu_ngay.Value = New Date(2026, 9, 3)
+            frm.dtpNhap_hoc_tu_ngay.Checked = True
+            frm.dtpNhap_hoc_den_ngay.Value = New Date(2026, 9, 3)
+            frm.dtpNhap_hoc_den_ngay.Checked = True
+            frm.optAll.Checked = True
+            Assert.Equal(1, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Enrolment_call_places_students_in_the_class_until_it_is_full()
         Dim d = TaoDuLieu()
         Dim ids = {ThemSinhVien(d, "Lâm Xếp Một", 0, "", 2018), ThemSinhVien(d, "Lâm Xếp Hai", 1, "", 2018)}

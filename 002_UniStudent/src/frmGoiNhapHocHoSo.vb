@@ -136,7 +136,8 @@ Public Class frmGoiNhapHocHoSo
                 Filter += " And Ngay_nhap_hoc >= '" & dtpNhap_hoc_tu_ngay.Value.Date & "'"
             End If
             If dtpNhap_hoc_den_ngay.Checked = True Then
-                Filter += " And Ngay_nhap_hoc <= '" & dtpNhap_hoc_den_ngay.Value.Date & "'"
+                ' Ngay_nhap_hoc keeps the time of the call, so the day after is the bound.
+                Filter += " And Ngay_nhap_hoc < '" & dtpNhap_hoc_den_ngay.Value.Date.AddDays(1) & "'"
             End If
             ' Da_phan_lop above zero keeps only students who already sit in a class.
             If chkDaPhanLop.Checked Then
