@@ -482,4 +482,23 @@ Public Class SearchStatsTests
             frm.Close()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Advanced_search_reads_a_mark_typed_with_a_decimal_comma()
+        Dim d = TaoDuLieu()
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Tong_diem = IF(ID_sv = @a, 21.5, 21.25) WHERE ID_sv IN (@a, @b)", "@a", d.ID_an, "@b", d.ID_binh)
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmTimKiemNangCao)(252, d.ID_he)
+            frm.cmbNhomTruongTimKiem.SelectedValue = 205
+            frm.cmbField1.SelectedValue = CType(frm.cmbField1.DataSource, DataTable).Select("FieldID='Tong_diem'")(0)("ID")
+            frm.cmbOperator1.SelectedValue = ">="
+            frm.cmbValue1.Text = "21,5"
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            ' Bình's 21,25 is below 21,5.
+            Dim dv = CType(frm.grdViewKetQua.DataSource, DataView)
+            Assert.Equal({d.ID_an}, dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).ToArray)
+            frm.Close()
+        End Using
+    End Sub
 End Class

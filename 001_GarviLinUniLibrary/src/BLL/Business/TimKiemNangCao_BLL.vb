@@ -110,6 +110,8 @@ Namespace Global.GarviLin.BLL.Business
                 Dim p As String = "@p" & i.ToString
                 Dim v As Object = d.Gia_tri
                 If d.Toan_tu.Contains("LIKE") Then v = "%" & If(v, "").ToString & "%"
+                ' A number typed with the regional decimal comma (21,5) goes to the database as the number.
+                If d.Kieu = 3 AndAlso IsNumeric(v) Then v = CDbl(v)
                 If d.Kieu = 2 AndAlso v IsNot Nothing AndAlso IsDate(v) Then
                     dk &= If(dk = "", "", " " & d.Ket_noi & " ") & "DATE(SV." & d.Cot & ") " & d.Toan_tu & " " & p
                     v = CDate(v).Date
