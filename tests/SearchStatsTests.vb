@@ -501,4 +501,21 @@ Public Class SearchStatsTests
             frm.Close()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Advanced_search_by_a_yes_no_field_offers_yes_and_no()
+        Dim d = TaoDuLieu()
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ngoai_ngan_sach = 1 WHERE ID_sv = @c", "@c", d.ID_chi)
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmTimKiemNangCao)(252, d.ID_he)
+            frm.cmbNhomTruongTimKiem.SelectedValue = 206
+            frm.cmbField1.SelectedValue = CType(frm.cmbField1.DataSource, DataTable).Select("FieldID='Ngoai_ngan_sach'")(0)("ID")
+            frm.cmbValue1.Text = "Có"
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim dv = CType(frm.grdViewKetQua.DataSource, DataView)
+            Assert.Equal({d.ID_chi}, dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).ToArray)
+            frm.Close()
+        End Using
+    End Sub
 End Class

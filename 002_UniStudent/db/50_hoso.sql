@@ -151,6 +151,9 @@ INSERT IGNORE INTO svTimKiemTruong (ID, FieldGroup, FieldID, FieldName, FieldNam
 (143, 214, 'UserName_tiep_nhan', 'Người tiếp nhận', 'Received by', 1, 2.5, 16, 4),
 (150, 215, 'Dang_hoc', 'Đang học', 'Studying', 5, 1.5, 32, 1),
 (151, 215, 'Rut_ho_so', 'Rút hồ sơ', 'Withdrawn', 5, 1.5, 32, 2);
+-- The yes/no fields (FieldType 5) take their value from a list, as the lookup fields do (DTable).
+CREATE OR REPLACE VIEW svTimKiemCoKhong AS SELECT 1 AS Gia_tri, 'Có' AS Ten UNION ALL SELECT 0, 'Không';
+UPDATE svTimKiemTruong SET DTable = 'svTimKiemCoKhong', DFieldID = 'Gia_tri', DFieldName = 'Ten' WHERE FieldType = 5 AND DTable = '';
 
 -- The class list (group 201) shows these by default; every other group shows code, name and its own fields.
 INSERT IGNORE INTO svTruongHienThiMacDinh (FieldGroup, FieldID, STT) VALUES
