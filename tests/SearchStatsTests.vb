@@ -518,4 +518,22 @@ Public Class SearchStatsTests
             frm.Close()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Advanced_search_shows_the_studying_students_ticked()
+        Dim d = TaoDuLieu()
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmTimKiemNangCao)(252, d.ID_he)
+            frm.cmbID_hien_thi.SelectedValue = 215
+            frm.cmbField1.SelectedValue = CType(frm.cmbField1.DataSource, DataTable).Select("FieldID='Ma_sv'")(0)("ID")
+            frm.cmbValue1.Text = d.Ma
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            ' An, Bình and Chi study: their Đang học is drawn ticked.
+            Dim rows = frm.grdViewKetQua.Rows.Cast(Of DataGridViewRow).ToList
+            Assert.Equal(3, rows.Count)
+            Assert.All(rows, Sub(r) Assert.Equal(True, r.Cells("Dang_hoc").FormattedValue))
+            frm.Close()
+        End Using
+    End Sub
 End Class

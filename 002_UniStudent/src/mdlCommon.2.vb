@@ -164,6 +164,7 @@ Partial Module mdlCommon
             Dim cols As Object
             If clsSearch.FieldShow.FieldShow(i).FieldType = 5 Then
                 cols = New DataGridViewCheckBoxColumn
+                cols.CellTemplate = New CoKhongCell
             ElseIf clsSearch.FieldShow.FieldShow(i).FieldType = 2 Then
                 cols = New DataGridViewTextBoxColumn
                 cols.DefaultCellStyle.NullValue = ""
@@ -182,6 +183,16 @@ Partial Module mdlCommon
             grdView.Columns.Add(cols)
         Next
     End Sub
+
+    ' Mono's check-box cell draws its tick from a Boolean Value only, where .NET's reads 1/0 too:
+    ' a yes/no field held as 1/0 (Dang_hoc) is given as True/False.
+    Private Class CoKhongCell
+        Inherits DataGridViewCheckBoxCell
+        Protected Overrides Function GetValue(ByVal rowIndex As Integer) As Object
+            Dim v As Object = MyBase.GetValue(rowIndex)
+            Return If(TypeOf v Is Integer, v.Equals(1), v)
+        End Function
+    End Class
     Public Sub SetErrPro(ByVal Obj As Object, ByVal ErrPro As ErrorProvider, Optional ByVal strMessage As String = "", Optional ByVal Align As ErrorIconAlignment = ErrorIconAlignment.MiddleLeft)
         ErrPro.SetIconAlignment(Obj, Align)
         ErrPro.BlinkStyle = ErrorBlinkStyle.NeverBlink
