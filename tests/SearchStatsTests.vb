@@ -482,4 +482,58 @@ Public Class SearchStatsTests
             frm.Close()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Advanced_search_reads_a_mark_typed_with_a_decimal_comma()
+        Dim d = TaoDuLieu()
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Tong_diem = IF(ID_sv = @a, 21.5, 21.25) WHERE ID_sv IN (@a, @b)", "@a", d.ID_an, "@b", d.ID_binh)
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmTimKiemNangCao)(252, d.ID_he)
+            frm.cmbNhomTruongTimKiem.SelectedValue = 205
+            frm.cmbField1.SelectedValue = CType(frm.cmbField1.DataSource, DataTable).Select("FieldID='Tong_diem'")(0)("ID")
+            frm.cmbOperator1.SelectedValue = ">="
+            frm.cmbValue1.Text = "21,5"
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            ' Bình's 21,25 is below 21,5.
+            Dim dv = CType(frm.grdViewKetQua.DataSource, DataView)
+            Assert.Equal({d.ID_an}, dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).ToArray)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Advanced_search_by_a_yes_no_field_offers_yes_and_no()
+        Dim d = TaoDuLieu()
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ngoai_ngan_sach = 1 WHERE ID_sv = @c", "@c", d.ID_chi)
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmTimKiemNangCao)(252, d.ID_he)
+            frm.cmbNhomTruongTimKiem.SelectedValue = 206
+            frm.cmbField1.SelectedValue = CType(frm.cmbField1.DataSource, DataTable).Select("FieldID='Ngoai_ngan_sach'")(0)("ID")
+            frm.cmbValue1.Text = "Có"
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            Dim dv = CType(frm.grdViewKetQua.DataSource, DataView)
+            Assert.Equal({d.ID_chi}, dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).ToArray)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Advanced_search_shows_the_studying_students_ticked()
+        Dim d = TaoDuLieu()
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmTimKiemNangCao)(252, d.ID_he)
+            frm.cmbID_hien_thi.SelectedValue = 215
+            frm.cmbField1.SelectedValue = CType(frm.cmbField1.DataSource, DataTable).Select("FieldID='Ma_sv'")(0)("ID")
+            frm.cmbValue1.Text = d.Ma
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            ' An, Bình and Chi study: their Đang học is drawn ticked.
+            Dim rows = frm.grdViewKetQua.Rows.Cast(Of DataGridViewRow).ToList
+            Assert.Equal(3, rows.Count)
+            Assert.All(rows, Sub(r) Assert.Equal(True, r.Cells("Dang_hoc").FormattedValue))
+            frm.Close()
+        End Using
+    End Sub
 End Class
