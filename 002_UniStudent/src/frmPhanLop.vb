@@ -800,14 +800,4 @@ Public Class frmPhanLop
 
     End Sub
 
-    ' Mono's check-box cell draws, toggles and edits its tick from a Boolean Value only, where .NET's reads 1/0 too:
-    ' the cell of the student and sort-field grids gives their Chon of 1/0 as True/False.
-    Private Class ChonCell
-        Inherits DataGridViewCheckBoxCell
-        Protected Overrides Function GetValue(ByVal rowIndex As Integer) As Object
-            Dim v As Object = MyBase.GetValue(rowIndex)
-            Return If(TypeOf v Is Integer, v.Equals(1), v)
-        End Function
-    End Class
-
 End Class

@@ -164,7 +164,7 @@ Partial Module mdlCommon
             Dim cols As Object
             If clsSearch.FieldShow.FieldShow(i).FieldType = 5 Then
                 cols = New DataGridViewCheckBoxColumn
-                cols.CellTemplate = New CoKhongCell
+                cols.CellTemplate = New ChonCell
             ElseIf clsSearch.FieldShow.FieldShow(i).FieldType = 2 Then
                 cols = New DataGridViewTextBoxColumn
                 cols.DefaultCellStyle.NullValue = ""
@@ -184,9 +184,9 @@ Partial Module mdlCommon
         Next
     End Sub
 
-    ' Mono's check-box cell draws its tick from a Boolean Value only, where .NET's reads 1/0 too:
-    ' a yes/no field held as 1/0 (Dang_hoc) is given as True/False.
-    Private Class CoKhongCell
+    ' Mono's check-box cell draws, toggles and edits its tick from a Boolean Value only, where .NET's reads 1/0 too:
+    ' a tick held as 1/0 (Dang_hoc, 215's Chon) is given as True/False.
+    Friend Class ChonCell
         Inherits DataGridViewCheckBoxCell
         Protected Overrides Function GetValue(ByVal rowIndex As Integer) As Object
             Dim v As Object = MyBase.GetValue(rowIndex)
