@@ -417,7 +417,9 @@ Public Class SupportTests
                     P7Data.ChonLop(dlg.HeKhoaKhoaLop1)
                     dlg.cmdList.PerformClick()
                     Dim dv As DataView = dlg.grdDanhSachSinhVien.DataSource
-                    For Each ma_sv In Ma_svs
+                    ' No codes: Chọn tất cả, with the grid's editor open on the first row's tick box, as the list leaves it.
+                    If Ma_svs Is Nothing Then dlg.chkAllSV.Checked = True
+                    For Each ma_sv In If(Ma_svs, New String() {})
                         P7Data.Tick(dlg.grdDanhSachSinhVien, ma_sv)
                     Next
                     dlg.cmbID_loai_chi_tieu.SelectedValue = 2
@@ -464,6 +466,12 @@ Public Class SupportTests
             frm.cmdPrintTongHop.PerformClick()
             Assert.Contains("frmReportView", m.Closed)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Choosing_every_listed_student_registers_the_first_one_too()
+        DangKy(Nothing)
+        Assert.Equal(6, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")))
     End Sub
 
     <Fact>
