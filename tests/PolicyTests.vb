@@ -947,6 +947,8 @@ Public Class PolicyTests
         Try
             Using m As New Messages()
                 PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+                ' Tìm kiếm lists the decision put in after the screen opened, as the picker may already stand on the system.
+                frm.cmdSearch.PerformClick()
                 Using xoa As New KhiMo(Of frmKyLuatXoaAn)(Sub(f)
                                                               f.chkXoa.Checked = True
                                                               f.dtmNgay_xoa.Checked = True
