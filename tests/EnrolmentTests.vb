@@ -554,6 +554,29 @@ Public Class EnrolmentTests
         frm.Close()
     End Sub
 
+    ' "Tìm theo" Ngày sinh and then Tổng điểm on the result before, typed as under vi-VN (dd/MM/yyyy, decimal comma), list the applicant of that value.
+    <Fact>
+    Public Sub Class_assignment_search_by_a_typed_date_and_score_lists_the_applicant_of_that_value()
+        Dim d = TaoDuLieu()
+        ThemSinhVien(d, "Đào Một " & d.Ma & "NS", 0)
+        Dim id = ThemSinhVien(d, "Đào Hai " & d.Ma & "NS", 1)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ngay_sinh = '2006-12-31', Tong_diem = 20.5 WHERE ID_sv = @s", "@s", id)
+        Dim frm As frmPhanLop = CType(MainWindow.OpenScreen(215), frmPhanLop)
+        frm.chkOld.Checked = True
+        Using m As New Messages()
+            For Each c In {({"Ngay_sinh", "31/12/2006"}), ({"Tong_diem", "20,5"})}
+                frm.cmbF1.SelectedValue = c(0)
+                frm.cmbOpera.SelectedIndex = frm.cmbOpera.FindStringExact("=")
+                frm.cmbValue.Text = c(1)
+                frm.cmdSearch.PerformClick()
+                Assert.Empty(m.Texts)
+                Dim dv As DataView = CType(frm.grdViewDanhSach.DataSource, DataView)
+                Assert.Equal({id}, dv.Cast(Of DataRowView).Where(Function(r) r("Ho_ten").ToString.EndsWith(d.Ma & "NS")).Select(Function(r) CInt(r("ID_sv"))))
+            Next
+        End Using
+        frm.Close()
+    End Sub
+
     ' Issue 32: the ticks of the student lists show as the user sets them: "Chọn tất cả", a tick clicked on or off once
     ' the current cell moves on, and the chosen students' ticks until their own "Chọn tất cả" clears them.
     <Fact>

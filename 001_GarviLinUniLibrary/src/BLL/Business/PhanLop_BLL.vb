@@ -48,6 +48,9 @@ Namespace Global.GarviLin.BLL.Business
                     sql &= " AND T." & mField & " LIKE @Gia_tri"
                     args.Add("@Gia_tri") : args.Add("%" & If(mGia_tri, "").ToString & "%")
                 Else
+                    ' A typed date or score is read as the user types it (dd/MM/yyyy, decimal comma): MariaDB reads such text as no date, and "20,5" as 20.
+                    If mField = "Ngay_sinh" AndAlso IsDate(mGia_tri) Then mGia_tri = CDate(mGia_tri)
+                    If mField = "Tong_diem" AndAlso IsNumeric(mGia_tri) Then mGia_tri = CDbl(mGia_tri)
                     sql &= " AND T." & mField & " " & mToan_tu & " @Gia_tri"
                     args.Add("@Gia_tri") : args.Add(If(mGia_tri Is Nothing, DBNull.Value, mGia_tri))
                 End If
