@@ -379,6 +379,200 @@ Public Class PolicyTests
         End Using
     End Sub
 
+    ' Issue 32 (QA): "Chọn tất cả" ends the grid's pending cell edit, which Mono's grid otherwise writes back over the
+    ' current row once its cell is left: the row showed ticked but was not added, saved or printed.
+    <Fact>
+    Public Sub Tick_all_boxes_keep_every_row_once_the_current_cell_moves()
+        PolicyData.Ensure()
+        PolicyData.Bo_tro_cap()
+        For Each bang In {"svDoiTuongChinhSach", "svDanhSachTroCap", "svDanhSachHuongTroCapNoiTru"}
+            UDB.ExecuteSQL("DELETE FROM " & bang)
+        Next
+        For Each gt In {"Học bạ", "Giấy khai sinh"}
+            Dim id = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo (Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('CSGT', @t, @h, 1, 1, 1)", "@t", gt, "@h", PolicyData.ID_he)
+            UDB.ExecuteSQL("INSERT INTO svLoaiGiayToKhoaHoc (Khoa_hoc, ID_giay_to) VALUES (2025, @g)", "@g", id)
+        Next
+        Dim uid As Integer = mdlCommon.gobjUser.UserID
+        For Each ten In {"Phạm Minh Đức", "Vũ Thị Lan"}
+            UDB.ExecuteSQL("INSERT INTO svHoSoSinhVienTemp (UserID, Ho_ten, Ngay_sinh, ID_gioi_tinh, Tong_diem) VALUES (@U, @T, '2008-01-02', 1, 20)", "@U", uid, "@T", ten)
+            UDB.ExecuteSQL("INSERT INTO svHoSoSinhVien (Ma_sv, SBD, Ho_ten, Ngay_sinh, ID_gioi_tinh, ID_he_nhap_hoc, He_nhap_hoc, Nam_nhap_hoc) VALUES ('', 'CSGOI', @T, '2007-05-09', 0, @h, 'Cao đẳng chính sách', 2019)", "@T", ten, "@h", PolicyData.ID_he)
+        Next
+        P7Data.Seed()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 1), (7102, 1, 1, 0), (7103, 1, 1, 0)")
+        UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaCaNhan WHERE ID_sv BETWEEN 7101 AND 7106")
+        Dim c() As Integer = ConductData.NewClass("CSL234")
+        ConductData.Mark(c(1), 1, "2024-2025", ConductData.YT, 80)
+        ' Chọn tất cả on the list as it comes, then the current cell moves on: every row stays ticked. Then a row's
+        ' box clicked, Chọn tất cả on and off, and the cell moves on: no row stays ticked.
+        Dim Chon_het = Sub(grd As DataGridView, chk As CheckBox)
+                           Dim cot = grd.Columns.Cast(Of DataGridViewColumn).First(Function(o) o.DataPropertyName = "Chon").Index
+                           Dim Tich = Function() CType(grd.DataSource, DataView).Cast(Of DataRowView).Count(Function(r) r("Chon").Equals(True) OrElse r("Chon").Equals(1))
+                           Dim Roi_o = Sub() grd.CurrentCell = grd.Rows(If(grd.CurrentCell IsNot Nothing AndAlso grd.CurrentCell.RowIndex = 0, grd.RowCount - 1, 0)).Cells(cot)
+                           Assert.True(grd.RowCount > 1, grd.FindForm.Name & " " & grd.Name)
+                           chk.Checked = True
+                           Roi_o()
+                           Assert.True(grd.RowCount = Tich(), grd.FindForm.Name & " " & chk.Name)
+                           chk.Checked = False
+                           Bam_o_chon(grd, 0, cot, True)
+                           chk.Checked = True
+                           chk.Checked = False
+                           Roi_o()
+                           Assert.True(0 = Tich(), grd.FindForm.Name & " " & chk.Name & " off")
+                           chk.Checked = True
+                       End Sub
+        Dim sv As String = PolicyData.Ma(1, 2, 3, 4, 5)
+        Try
+            Using m As New Messages()
+                Dim f222 = CType(MainWindow.OpenScreen(222), frmDanhSachSinhVienNgoaiNganSach)
+                PolicyData.ChonHe(f222.HeKhoaKhoaLop1)
+                f222.cmdSeach.PerformClick()
+                Chon_het(f222.grdViewDanhSach, f222.optAll)
+                f222.btnAdd.PerformClick()
+                Chon_het(f222.grdViewSinhVienDaChon, f222.optAll1)
+                Dim f223 = CType(MainWindow.OpenScreen(223), frmGiayToNhan)
+                PolicyData.ChonCay(f223.trvLop, PolicyData.ID_lop1)
+                Chon_het(f223.grdDanhSachSinhVien, f223.optAll)
+                Dim f226 = CType(MainWindow.OpenScreen(226), frmDoiTuongChinhSach)
+                PolicyData.ChonHe(f226.HeKhoaKhoaLop1)
+                f226.cmdSeach.PerformClick()
+                Chon_het(f226.grdDanhSachSinhVien, f226.optAll)
+                f226.cmbID_doi_tuong.SelectedValue = PolicyData.ID_dt1
+                f226.btnAdd1.PerformClick()
+                Chon_het(f226.grdDanhSachSinhVienToiDuong, f226.optAll1)
+                Dim f227 = CType(MainWindow.OpenScreen(227), frmDoiTuongTroCap)
+                PolicyData.ChonHe(f227.HeKhoaKhoaLop1)
+                f227.cmdSeach.PerformClick()
+                Chon_het(f227.grdDanhSachSinhVien, f227.optAll)
+                f227.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb2
+                f227.btnAdd1.PerformClick()
+                f227.cmdSeach.PerformClick()
+                Chon_het(f227.grdDanhSachSinhVienToiDuong, f227.optAll1)
+                Dim f2291 = CType(MainWindow.OpenScreen(2291), frmNhanXetCuoiKhoa)
+                PolicyData.ChonCay(f2291.trvLop)
+                Chon_het(f2291.grdDanhSachSinhVien, f2291.chkAll)
+                Dim f2295 = CType(MainWindow.OpenScreen(2295), frmDanhSachTroCap)
+                f2295.cmbHoc_ky.SelectedValue = 1
+                PolicyData.ChonHe(f2295.HeKhoaKhoaLop1)
+                f2295.cmdSeach.PerformClick()
+                f2295.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb2
+                Chon_het(f2295.grdDanhSachSinhVien, f2295.optAll)
+                f2295.txtSotien_trocap.Text = "1490000"
+                f2295.txtPhantram_trocap.Text = "100"
+                f2295.btnAdd1.PerformClick()
+                f2295.cmdSeach.PerformClick()
+                Chon_het(f2295.grdDanhSachSinhVienTroCap, f2295.optAll1)
+                Dim f2301 = CType(MainWindow.OpenScreen(2301), frmDanhSachHuongTroCapNoiTru)
+                f2301.cmbHoc_ky.SelectedValue = 1
+                PolicyData.ChonHe(f2301.HeKhoaKhoaLop1)
+                f2301.cmdSeach.PerformClick()
+                f2301.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb2
+                f2301.txtTong_so_thang_huong.Text = "5"
+                f2301.txtSo_tin_chi_huong_trong_ky.Text = "15"
+                f2301.txtSo_tin_chi_khoa_hoc.Text = "120"
+                Chon_het(f2301.grdDanhSachSinhVien, f2301.optAll)
+                f2301.btnAdd1.PerformClick()
+                f2301.cmdSeach.PerformClick()
+                Chon_het(f2301.grdDanhSachHuongTroCapNoiTru, f2301.optAll1)
+                Dim f2290 = CType(MainWindow.OpenScreen(2290), frmQuyetDinhThoiHocList)
+                PolicyData.ChonHe(f2290.HeKhoaKhoaLop2)
+                f2290.cmbLoai_QD.SelectedIndex = 0
+                Using tim As New TimSinhVien(PolicyData.Ma(2, 5)),
+                      qd As New KhiMo(Of frmQuyetDinhThoiHoc)(Sub(f)
+                                                                   f.txtSo_qd.Text = "CS/QĐ-CĐ"
+                                                                   f.txtNoi_dung.Text = "Tự nguyện xin thôi học"
+                                                                   f.cmdAdd.PerformClick()
+                                                                   f.cmdSave.PerformClick()
+                                                               End Sub)
+                    f2290.cmdNgungHoc.PerformClick()
+                End Using
+                Chon_het(f2290.grdViewQuyetDinh, f2290.chkAllSV)
+                Dim f221 = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+                PolicyData.ChonCay(f221.trvLop, PolicyData.ID_lop1)
+                Using them As New KhiMo(Of frmDanhsachLopThemSinhVien)(Sub(f)
+                                                                            Chon_het(f.grdViewGiayTo, f.chkAll1)
+                                                                            f.Close()
+                                                                        End Sub)
+                    f221.cmdAdd.PerformClick()
+                    Assert.Empty(them.Loi)
+                End Using
+                Dim f211 = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
+                Chon_het(f211.grdDanhSachSinhVien, f211.optCheckAll)
+                Dim f281 = CType(MainWindow.OpenScreen(281), frmTuyenSinhHoSoList)
+                Using nhap As New KhiMo(Of frmTuyenSinhHoSoImport)(Sub(f)
+                                                                        Chon_het(f.grdDanhSachSinhVien, f.optCheckAll)
+                                                                        f.Close()
+                                                                    End Sub)
+                    f281.cmdImportExcel.PerformClick()
+                    Assert.Empty(nhap.Loi)
+                End Using
+                Dim f212 = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+                f212.cmbNam_nhap_hoc.Text = "2019"
+                f212.cmdRefresh.PerformClick()
+                f212.grdDanhSachSinhVien.CurrentCell = f212.grdDanhSachSinhVien.Rows(0).Cells("Ho_ten")
+                Chon_het(f212.grdViewGiayTo, f212.chkAll1)
+                Dim f234 = CType(MainWindow.OpenScreen(234), frmDiemRenLuyenToanKhoa)
+                ConductData.PickClass(f234.HeKhoaKhoaLop1, c(0))
+                f234.cmdTongHop.PerformClick()
+                Chon_het(f234.grdDanhSachSinhVien, f234.chkAll)
+                Dim f241 = CType(P7Data.Mo(241), frmXetHocBong)
+                P7Data.ChonLop(f241.HeKhoaKhoaLop1)
+                P7Data.ChonKy(f241.cmbHoc_ky, f241.cmbNam_hoc)
+                f241.cmbPhuongan.SelectedIndex = 0
+                f241.optChua_xet.Checked = True
+                f241.cmdSeach.PerformClick()
+                Chon_het(f241.grdView, f241.chkAll)
+                Dim f242 = CType(P7Data.Mo(242), frmXetDanhHieuThiDuaCaNhan)
+                P7Data.ChonLop(f242.HeKhoaKhoaLop1)
+                P7Data.ChonKy(f242.cmbHoc_ky, f242.cmbNam_hoc)
+                f242.cmdProcess.PerformClick()
+                Chon_het(f242.grdDanhSachSinhVien, f242.optAll)
+                f242.btnAdd1.PerformClick()
+                Chon_het(f242.grdDanhSachXet, f242.optAll1)
+                Dim f243 = CType(P7Data.Mo(243), frmDanhHieuThiDuaCaNhanToanKhoa)
+                P7Data.ChonLop(f243.HeKhoaKhoaLop1)
+                f243.cmdProcess.PerformClick()
+                Chon_het(f243.grdDanhSachSinhVien, f243.optAll)
+                f243.btnAdd1.PerformClick()
+                Chon_het(f243.grdDanhSachXet, f243.optAll1)
+                Dim f245 = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
+                P7Data.ChonLop(f245.HeKhoaKhoaLop1)
+                f245.cmdSearchDK.PerformClick()
+                Chon_het(f245.grdViewSinhVienHoTroHPDangKy, f245.chkAll)
+                Using dk As New KhiMo(Of frmDanhSachHoTroHocPhiAdd)(Sub(f)
+                                                                        P7Data.ChonLop(f.HeKhoaKhoaLop1)
+                                                                        f.cmdList.PerformClick()
+                                                                        Chon_het(f.grdDanhSachSinhVien, f.chkAllSV)
+                                                                        f.cmbID_loai_chi_tieu.SelectedValue = 1
+                                                                        Chon_het(f.grdViewDanhSachDoiTuongHP, f.chkAllHP)
+                                                                        f.Close()
+                                                                    End Sub)
+                    f245.cmdDangKy.PerformClick()
+                    Assert.Empty(dk.Loi)
+                    Assert.Equal(1, dk.Lan)
+                End Using
+                For Each f As Form In {f222, f223, f226, f227, f2291, f2295, f2301, f2290, f221, f211, f281, f212, f234, f241, f242, f243, f245}
+                    f.Close()
+                Next
+            End Using
+        Finally
+            UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd IN (SELECT ID_qd FROM svQuyetDinhThoiHoc WHERE So_qd = 'CS/QĐ-CĐ')")
+            UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHoc WHERE So_qd = 'CS/QĐ-CĐ'")
+            UDB.ExecuteSQL("UPDATE svDanhSach SET Active = 1 WHERE ID_sv IN (" & sv & ")")
+            UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ngoai_ngan_sach = 0 WHERE ID_sv IN (" & sv & ")")
+            PolicyData.Bo_tro_cap()
+            For Each bang In {"svDoiTuongChinhSach", "svDanhSachTroCap", "svDanhSachHuongTroCapNoiTru"}
+                UDB.ExecuteSQL("DELETE FROM " & bang)
+            Next
+            UDB.ExecuteSQL("DELETE FROM svLoaiGiayToKhoaHoc WHERE ID_giay_to IN (SELECT ID_giay_to FROM svLoaiGiayTo WHERE ID_he = @h)", "@h", PolicyData.ID_he)
+            UDB.ExecuteSQL("DELETE FROM svLoaiGiayTo WHERE ID_he = @h", "@h", PolicyData.ID_he)
+            UDB.ExecuteSQL("DELETE FROM svHoSoSinhVienTemp WHERE UserID = @U", "@U", uid)
+            UDB.ExecuteSQL("DELETE FROM svHoSoSinhVien WHERE SBD = 'CSGOI'")
+            UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
+            UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaCaNhan WHERE ID_sv BETWEEN 7101 AND 7106")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Policy_groups_refuse_an_empty_choice()
         PolicyData.Ensure()

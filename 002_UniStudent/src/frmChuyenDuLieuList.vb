@@ -237,6 +237,8 @@ Public Class frmChuyenDuLieuList
 
             If dv.Count > 0 Then
                 Dim i As Integer
+                ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+                grdDanhSachSinhVien.EndEdit()
                 For i = 0 To dv.Count - 1
                     dv(i)("Chon") = optCheckAll.Checked
                 Next

@@ -214,6 +214,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
             Dim dv As New DataView
             dv = CType(grdDanhSachSinhVien.DataSource, DataView)
             If dv.Count <= 0 Then Exit Sub
+            ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+            grdDanhSachSinhVien.EndEdit()
             For i As Integer = 0 To dv.Count - 1
                 dv(i)("Chon") = optAll.Checked
             Next
@@ -230,6 +232,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
             Dim dv As New DataView
             dv = CType(grdDanhSachXet.DataSource, DataView)
             If dv.Count <= 0 Then Exit Sub
+            ' As in optAll: the grid's pending cell edit is ended first.
+            grdDanhSachXet.EndEdit()
             For i As Integer = 0 To dv.Count - 1
                 dv(i)("Chon") = optAll1.Checked
             Next

@@ -140,6 +140,8 @@ Public Class frmDanhSachHoTroHocPhiAdd
             Dim dv As DataView = CType(grdDanhSachSinhVien.DataSource, DataView)
             If dv.Count > 0 Then
                 Cursor = Cursors.WaitCursor
+                ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+                grdDanhSachSinhVien.EndEdit()
                 For i As Integer = 0 To dv.Count - 1
                     ' Only rows passing the current filter are ticked; hidden rows keep their
                     ' state.
@@ -157,6 +159,8 @@ Public Class frmDanhSachHoTroHocPhiAdd
             Dim dv As DataView = CType(grdViewDanhSachDoiTuongHP.DataSource, DataView)
             If dv.Count > 0 Then
                 Cursor = Cursors.WaitCursor
+                ' As in chkAllSV: the grid's pending cell edit is ended first.
+                grdViewDanhSachDoiTuongHP.EndEdit()
                 For i As Integer = 0 To dv.Count - 1
                     dv.Item(i)("Chon") = chkAllHP.Checked
                 Next

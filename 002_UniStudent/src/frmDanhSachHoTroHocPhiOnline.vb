@@ -117,6 +117,8 @@ Public Class frmDanhSachHoTroHocPhiOnline
         Dim dv As DataView = grdViewSinhVienHoTroHPDangKy.DataSource
 
         If Not dv Is Nothing Then
+            ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+            grdViewSinhVienHoTroHPDangKy.EndEdit()
             For i As Integer = 0 To dv.Count - 1
                 ' Only rows that pass the current RowFilter are ticked. The approve and cancel
                 ' loops walk the same filtered view, so hidden rows are never processed.

@@ -195,6 +195,8 @@ Public Class frmDanhSachHuongTroCapNoiTru
             Exit Sub
         End If
         Dim i As Integer
+        ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+        grdDanhSachSinhVien.EndEdit()
         For i = 0 To DataView1.Count - 1 Step 1
             DataView1.Item(i)("Chon") = optAll.Checked
         Next
@@ -208,6 +210,8 @@ Public Class frmDanhSachHuongTroCapNoiTru
             Exit Sub
         End If
         Dim i As Integer
+        ' As in optAll: the grid's pending cell edit is ended first.
+        grdDanhSachHuongTroCapNoiTru.EndEdit()
         For i = 0 To DataView1.Count - 1 Step 1
             DataView1.Item(i)("Chon") = optAll1.Checked
         Next

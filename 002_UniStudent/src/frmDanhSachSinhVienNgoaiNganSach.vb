@@ -31,6 +31,8 @@ Public Class frmDanhSachSinhVienNgoaiNganSach
 
         If Not mdv_SV_chua_vao_Ns Is Nothing Then
 
+            ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+            grdViewDanhSach.EndEdit()
             For i As Integer = 0 To mdv_SV_chua_vao_Ns.Count - 1
 
                 ' The DataView holds only rows passing the current name/code filter, so select-all
@@ -47,6 +49,8 @@ Public Class frmDanhSachSinhVienNgoaiNganSach
 
         If Not mdv_SV_chua_vao_Ns Is Nothing Then
 
+            ' As in optAll: the grid's pending cell edit is ended first.
+            grdViewSinhVienDaChon.EndEdit()
             For i As Integer = 0 To mdv_SV_chua_vao_Ns.Count - 1
 
                 mdv_SV_chua_vao_Ns(i)("Chon") = optAll1.Checked

@@ -128,6 +128,8 @@ Public Class frmDanhSachTroCap
         Dim i As Integer
         dv = CType(Me.grdDanhSachSinhVien.DataSource, DataView)
         If dv Is Nothing OrElse dv.Count = 0 Then Exit Sub
+        ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+        Me.grdDanhSachSinhVien.EndEdit()
         For i = 0 To dv.Count - 1 Step 1
             dv.Item(i).Item("Chon") = optAll.Checked
         Next
@@ -139,6 +141,8 @@ Public Class frmDanhSachTroCap
         Dim i As Integer
         dv = CType(Me.grdDanhSachSinhVienTroCap.DataSource, DataView)
         If dv Is Nothing OrElse dv.Count = 0 Then Exit Sub
+        ' As in optAll: the grid's pending cell edit is ended first.
+        Me.grdDanhSachSinhVienTroCap.EndEdit()
         For i = 0 To dv.Count - 1 Step 1
             dv.Item(i).Item("Chon") = optAll1.Checked
         Next

@@ -219,6 +219,8 @@ Public Class frmDanhsachLopThemSinhVien
             Dim dv As New DataView
             dv = CType(grdViewGiayTo.DataSource, DataView)
             If dv Is Nothing Then Exit Sub
+            ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+            grdViewGiayTo.EndEdit()
             For i As Integer = 0 To dv.Count - 1
                 dv(i)("Chon") = chkAll1.Checked
             Next

@@ -243,6 +243,8 @@ Public Class frmDiemRenLuyenToanKhoa
         ' left unchanged.
         Try
             Dim dt As DataView = grdDanhSachSinhVien.DataSource
+            ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+            grdDanhSachSinhVien.EndEdit()
             For i = 0 To dt.Count - 1
                 dt(i).Item("Chon") = chkAll.Checked
             Next

@@ -162,6 +162,8 @@ Public Class frmDoiTuongChinhSach
             If dataRow_temp.Count = 0 Then
                 Exit Sub
             End If
+            ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+            grdDanhSachSinhVien.EndEdit()
             For i As Int32 = 0 To dataRow_temp.Count - 1
                 dataRow_temp.Item(i).Item("Chon") = optAll.Checked
             Next
@@ -293,6 +295,8 @@ Public Class frmDoiTuongChinhSach
         If dataRow_temp.Count = 0 Then
             Exit Sub
         End If
+        ' As in optAll: the grid's pending cell edit is ended first.
+        grdDanhSachSinhVienToiDuong.EndEdit()
         For i As Int32 = 0 To dataRow_temp.Count - 1
             dataRow_temp.Item(i).Item("Chon") = optAll1.Checked
         Next

@@ -221,6 +221,8 @@ Public Class frmDoiTuongTroCap
         If dtv Is Nothing OrElse dtv.Count = 0 Then Exit Sub
 
         Dim I As Integer = 0
+        ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+        grdDanhSachSinhVien.EndEdit()
         For I = 0 To dtv.Count - 1
             ' Only rows visible under the current RowFilter are ticked or unticked.
             dtv(I)("Chon") = optAll.Checked
@@ -398,6 +400,8 @@ Public Class frmDoiTuongTroCap
             Exit Sub
         Else
             Dim I As Integer = 0
+            ' As in optAll: the grid's pending cell edit is ended first.
+            grdDanhSachSinhVienToiDuong.EndEdit()
             For I = 0 To dtv.Count - 1
                 dtv(I)("Chon") = optAll1.Checked
             Next

@@ -122,6 +122,8 @@ Public Class frmGiayToNhan
             Dim dv As New DataView
             dv = grdDanhSachSinhVien.DataSource
             If dv.Count <= 0 Then Exit Sub
+            ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+            grdDanhSachSinhVien.EndEdit()
             ' DataView indexing covers only rows passing the current name filter, so hidden
             ' students keep their Chon value.
             For i As Integer = 0 To dv.Count - 1

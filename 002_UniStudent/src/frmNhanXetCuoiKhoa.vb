@@ -81,6 +81,8 @@ Public Class frmNhanXetCuoiKhoa
             If dtvSv Is Nothing OrElse dtvSv.Count <= 0 Then
                 Exit Sub
             End If
+            ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+            grdDanhSachSinhVien.EndEdit()
             ' Sets Chon only on rows that pass the current filter.
             For i As Integer = 0 To dtvSv.Count - 1
                 dtvSv(i).Item("Chon") = chkAll.Checked

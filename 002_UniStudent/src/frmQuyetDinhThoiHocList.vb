@@ -156,6 +156,8 @@ Public Class frmQuyetDinhThoiHocList
             If Not (grdViewQuyetDinh.DataSource Is Nothing) Then
                 Dim dv As System.Data.DataView = CType(Me.grdViewQuyetDinh.DataSource, System.Data.DataView)
                 Dim i As Integer
+                ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+                grdViewQuyetDinh.EndEdit()
                 For i = 0 To dv.Count - 1
                     ' Ticks or unticks only the rows visible under the current filter.
                     dv.Item(i).Item("Chon") = chkAllSV.Checked

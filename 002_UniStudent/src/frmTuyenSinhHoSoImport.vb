@@ -118,6 +118,8 @@ Public Class frmTuyenSinhHoSoImport
             Dim dv As New DataView
             dv = grdDanhSachSinhVien.DataSource
             If dv.Count <= 0 Then Exit Sub
+            ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+            grdDanhSachSinhVien.EndEdit()
             For i As Integer = 0 To dv.Count - 1
                 ' This ticks or unticks every row in the view, not only the visible or selected
                 ' rows.

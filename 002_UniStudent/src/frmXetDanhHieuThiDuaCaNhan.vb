@@ -253,6 +253,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
             dv = CType(grdDanhSachSinhVien.DataSource, DataView)
             Dim i As Integer
             If dv.Count > 0 Then
+                ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+                grdDanhSachSinhVien.EndEdit()
                 For i = 0 To dv.Count - 1
                     dv.Item(i).Item("Chon") = Me.optAll.Checked
                 Next
@@ -272,6 +274,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
             dv = CType(grdDanhSachXet.DataSource, DataView)
             Dim i As Integer
             If dv.Count > 0 Then
+                ' As in optAll: the grid's pending cell edit is ended first.
+                grdDanhSachXet.EndEdit()
                 For i = 0 To dv.Count - 1
                     dv.Item(i).Item("Chon") = Me.optAll1.Checked
                 Next

@@ -101,6 +101,8 @@ Partial Public Class frmXetHocBong
 
     Private Sub chkAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAll.CheckedChanged
         Dim myView As DataView = grdView.DataSource
+        ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
+        grdView.EndEdit()
         ' Chon is set on every row the view currently exposes, so a RowFilter on the view limits
         ' which rows change.
         For Dong As Integer = 0 To myView.Count - 1
