@@ -243,6 +243,21 @@ Public Class ScholarshipTests
     End Sub
 
     <Fact>
+    Public Sub Listing_again_after_going_to_the_last_column_shows_the_list()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
+        Dim frm = XetHocBong()
+        Using m As New Messages()
+            frm.optChua_xet.Checked = True
+            frm.cmdSeach.PerformClick()
+            ' The user goes to the last column: the grid scrolls sideways.
+            frm.grdView.CurrentCell = frm.grdView.Rows(0).Cells(frm.grdView.Columns.Count - 1)
+            frm.cmdSeach.PerformClick()
+            Assert.True(frm.grdView.Columns.Contains("Ma_sv"))
+            Assert.Equal(6, frm.grdView.Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Wrong_amounts_and_saving_before_listing_are_refused()
         Dim frm = XetHocBong()
         Using m As New Messages()

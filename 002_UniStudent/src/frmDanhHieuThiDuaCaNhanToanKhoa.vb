@@ -462,6 +462,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem10()
         Try
+            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
+            If grdDanhSachSinhVien.Rows.Count > 0 Then grdDanhSachSinhVien.CurrentCell = grdDanhSachSinhVien.Rows(0).Cells(0)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
@@ -607,6 +609,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem4()
         Try
+            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
+            If grdDanhSachSinhVien.Rows.Count > 0 Then grdDanhSachSinhVien.CurrentCell = grdDanhSachSinhVien.Rows(0).Cells(0)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
@@ -751,6 +755,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem10()
         Try
+            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
+            If grdDanhSachXet.Rows.Count > 0 Then grdDanhSachXet.CurrentCell = grdDanhSachXet.Rows(0).Cells(0)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             grdDanhSachXet.CurrentCell = Nothing
             grdDanhSachXet.Columns.Clear()
@@ -896,6 +902,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem4()
         Try
+            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
+            If grdDanhSachXet.Rows.Count > 0 Then grdDanhSachXet.CurrentCell = grdDanhSachXet.Rows(0).Cells(0)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             grdDanhSachXet.CurrentCell = Nothing
             grdDanhSachXet.Columns.Clear()
