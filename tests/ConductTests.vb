@@ -462,6 +462,24 @@ Public Class ConductTests
         End Try
     End Sub
 
+    ' 234: a box just ticked, still in the grid's editor, prints that student's sheet.
+    <Fact>
+    Public Sub TheStudentJustTickedGetsASheet()
+        Dim c() As Integer = NewClass("P6L234T")
+        Mark(c(1), 1, "2024-2025", YT, 80)
+        Dim f = OpenSummary(Of frmDiemRenLuyenToanKhoa)(234, c(0))
+        Try
+            Using m As New Messages("frmReportView")
+                f.cmdTongHop.PerformClick()
+                Bam_o_chon(f.grdDanhSachSinhVien, 0, f.grdDanhSachSinhVien.Columns("Chon").Index, True)
+                f.cmdPrintNhieuSinhVien.PerformClick()
+                Assert.Equal("Đã in bảng điểm 1 sinh viên thành công !", m.Last)
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     ' 235: bonus points typed for the term are saved, and cleared ones deleted.
     <Fact>
     Public Sub BonusPointsAreSaved()

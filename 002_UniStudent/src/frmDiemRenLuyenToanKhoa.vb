@@ -434,6 +434,8 @@ Public Class frmDiemRenLuyenToanKhoa
     Private Sub cmdPrintNhieuSinhVien_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintNhieuSinhVien.Click
         Try
             ' Prints one score sheet per ticked row, in the view's current order.
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachSinhVien.EndEdit()
             If grdDanhSachSinhVien.DataSource IsNot Nothing Then
                 Dim dts As New GarviLin.MarkCore.Business.DiemSinhVien
                 Dim TenBaoCao As String = "BangDiemRenLuyenToanKhoaSinhVien"
