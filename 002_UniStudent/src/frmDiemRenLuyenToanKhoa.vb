@@ -34,6 +34,8 @@ Public Class frmDiemRenLuyenToanKhoa
     ''' </summary>
     Private Sub FormatDataView(ByVal dtNam As DataTable)
         Try
+            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
+            If grdDanhSachSinhVien.Rows.Count > 0 Then grdDanhSachSinhVien.CurrentCell = grdDanhSachSinhVien.Rows(0).Cells(0)
             ' Leave the current cell first: Mono's grid leaves it while clearing the columns and then reads a row it no longer has.
             grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
@@ -434,6 +436,8 @@ Public Class frmDiemRenLuyenToanKhoa
     Private Sub cmdPrintNhieuSinhVien_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintNhieuSinhVien.Click
         Try
             ' Prints one score sheet per ticked row, in the view's current order.
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachSinhVien.EndEdit()
             If grdDanhSachSinhVien.DataSource IsNot Nothing Then
                 Dim dts As New GarviLin.MarkCore.Business.DiemSinhVien
                 Dim TenBaoCao As String = "BangDiemRenLuyenToanKhoaSinhVien"
