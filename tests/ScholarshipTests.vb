@@ -257,6 +257,49 @@ Public Class ScholarshipTests
         End Using
     End Sub
 
+    ' 235 (another class), 251 (search again, as 252 and 221 build their lists) and 282 (list again) after going to the last column.
+    <Fact>
+    Public Sub Other_lists_rebuilt_after_going_to_the_last_column_do_not_end_the_program()
+        Dim errors As New List(Of String)
+        Dim h As System.Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception.Message)
+        Dim last As Action(Of DataGridView) = Sub(g)
+                                                  g.CurrentCell = g.Rows(0).Cells(g.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).Last().Index)
+                                                  Application.DoEvents()
+                                              End Sub
+        Dim c1() As Integer = ConductData.NewClass("P7L235S"), c2() As Integer = ConductData.NewClass("P7L235T")
+        UDB.ExecuteSQL("INSERT INTO svHoSoTuyenSinh (Ma_ho_so, Ho_ten, Nam_tuyen_sinh, ID_he_nhap_hoc) VALUES ('7101', 'Nguyễn Văn An', 2071, 7101)")
+        AddHandler Application.ThreadException, h
+        Try
+            Dim f235 = CType(P7Data.Mo(235), frmDiemThuongRenLuyen)
+            f235.cmbHoc_ky.SelectedValue = 1
+            f235.cmbNam_hoc.SelectedValue = 2024
+            ConductData.PickClass(f235.trvLop, c1(0))
+            last(f235.grdDanhSachSinhVien)
+            ConductData.PickClass(f235.trvLop, c2(0))
+            Assert.Equal(2, f235.grdDanhSachSinhVien.Rows.Count)
+            f235.Close()
+            Dim f251 = CType(P7Data.Mo(251), frmTimKiemDonGian)
+            f251.HeKhoaKhoaLop1.cmbID_he.SelectedValue = 7101
+            f251.txtHo_ten.Text = "Văn"
+            f251.cmdSearch.PerformClick()
+            last(f251.grdViewKetQua)
+            f251.cmdSearch.PerformClick()
+            Application.DoEvents()
+            f251.Close()
+            Dim f282 = CType(P7Data.Mo(282), frmTuyenSinhHoSoXetDuyet)
+            f282.cmbNam_tuyen_sinh.SelectedValue = 2071
+            f282.cmdSeach.PerformClick()
+            last(f282.grdDanhSachThiSinh)
+            f282.cmdSeach.PerformClick()
+            Application.DoEvents()
+            f282.Close()
+        Finally
+            RemoveHandler Application.ThreadException, h
+            UDB.ExecuteSQL("DELETE FROM svHoSoTuyenSinh WHERE Nam_tuyen_sinh = 2071")
+        End Try
+        Assert.Empty(errors)
+    End Sub
+
     <Fact>
     Public Sub Wrong_amounts_and_saving_before_listing_are_refused()
         Dim frm = XetHocBong()

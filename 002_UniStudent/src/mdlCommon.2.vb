@@ -144,6 +144,8 @@ Partial Module mdlCommon
     Public Sub FormatGridView(ByVal clsSearch As GarviLin.BLL.Business.TimKiemNangCao_BLL, ByVal FieldGroup As String, ByVal grdView As DataGridView, Optional ByVal Chon As Boolean = False)
         clsSearch.AddFieldShow(CInt(FieldGroup), gobjUser.UserID, 2, gTruong_he_thong, gobjUser.UserID)
         SetUpDataGridView(grdView)
+        ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
+        If grdView.Rows.Count > 0 Then grdView.CurrentCell = grdView.Rows(0).Cells(0)
         ' Mono's grid leaves the current cell of rows it drops when its columns are cleared.
         grdView.CurrentCell = Nothing
         grdView.Columns.Clear()
