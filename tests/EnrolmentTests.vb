@@ -272,14 +272,17 @@ Public Class EnrolmentTests
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dang_ky_hoc = 1, UserName_tiep_nhan = 'admin', Ngay_nhap_hoc = @n WHERE ID_sv = @s", "@n", New Date(2026, 9, 3, 10, 30, 0), "@s", id)
         Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
         Try
-            frm.cmbNam_nhap_hoc.Text = "2030"
-            frm.cmdRefresh.PerformClick()
-            frm.dtpNhap_hoc_tu_ngay.Value = New Date(2026, 9, 3)
-            frm.dtpNhap_hoc_tu_ngay.Checked = True
-            frm.dtpNhap_hoc_den_ngay.Value = New Date(2026, 9, 3)
-            frm.dtpNhap_hoc_den_ngay.Checked = True
-            frm.optAll.Checked = True
-            Assert.Equal(1, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+            ' Whether the system has documents depends on the tests run before: a box about it is answered.
+            Using m As New Messages()
+                frm.cmbNam_nhap_hoc.Text = "2030"
+                frm.cmdRefresh.PerformClick()
+                frm.dtpNhap_hoc_tu_ngay.Value = New Date(2026, 9, 3)
+                frm.dtpNhap_hoc_tu_ngay.Checked = True
+                frm.dtpNhap_hoc_den_ngay.Value = New Date(2026, 9, 3)
+                frm.dtpNhap_hoc_den_ngay.Checked = True
+                frm.optAll.Checked = True
+                Assert.Equal(1, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+            End Using
         Finally
             frm.Close()
         End Try
