@@ -338,6 +338,16 @@ Public Class AdmissionsTests
         End Using
     End Sub
 
+    ' 282 opened a second time shows no 'Object reference not set' boxes.
+    <Fact>
+    Public Sub Review_opens_again_with_no_message()
+        Using m As New Messages()
+            OpenReview().Close()
+            OpenReview().Close()
+            Assert.Empty(m.Texts)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Review_asks_for_the_system_branch_and_notice_details()
         Using m As New Messages()

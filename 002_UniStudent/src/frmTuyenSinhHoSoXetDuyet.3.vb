@@ -470,13 +470,15 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
 
     ''' <summary>
     ''' The grids are set up and the combo lists filled before is_loaded is set. Anything that
-    ''' checks the flag during LoadCombos or LoadCombos_print therefore still sees False, unless an
-    ''' earlier instance already set it. An exception in any step skips every step after it,
+    ''' checks the flag during LoadCombos or LoadCombos_print therefore still sees False, also when an
+    ''' earlier instance set it. An exception in any step skips every step after it,
     ''' including setting the flag and hiding the print items. TuyBienTheoDonViSuDung runs last, so
     ''' whatever it sets overrides the defaults just above it.
     ''' </summary>
     Private Sub frmTuyenSinhHoSoList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            ' The flag is shared: an earlier instance left it set, and the filters ran on grids not yet bound.
+            is_loaded = False
 
             ' Ðinh dang luoi
             Me.SetUpDataGridView(grdDanhSachThiSinh)
