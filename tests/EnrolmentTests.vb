@@ -580,6 +580,32 @@ Public Class EnrolmentTests
         frm.Close()
     End Sub
 
+    ' 211 and 215 Xóa delete the row whose box was ticked last, its tick still in the grid's editor.
+    <Fact>
+    Public Sub Delete_takes_the_row_ticked_last()
+        Dim d = TaoDuLieu()
+        Dim id = ThemSinhVien(d, "Hồ Xóa " & d.Ma & "XO", 0)
+        UDB.ExecuteSQL("INSERT INTO svHoSoSinhVienTemp (UserID, Ho_ten, Ngay_sinh, ID_gioi_tinh) VALUES (@U, @T, '2008-01-02', 1)", "@U", gobjUser.UserID, "@T", "Hồ Tạm " & d.Ma)
+        Dim frm As frmPhanLop = CType(MainWindow.OpenScreen(215), frmPhanLop)
+        Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
+        Using m As New Messages()
+            m.Answer = MsgBoxResult.Yes
+            frm.cmbF1.SelectedValue = "Ho_ten"
+            frm.cmbOpera.SelectedIndex = frm.cmbOpera.FindStringExact("like")
+            frm.cmbValue.Text = d.Ma & "XO"
+            frm.cmdSearch.PerformClick()
+            Bam_o_chon(frm.grdViewDanhSach, 0, 0, True)
+            frm.cmdDelete.PerformClick()
+            Dim dv As DataView = CType(list.grdDanhSachSinhVien.DataSource, DataView)
+            Bam_o_chon(list.grdDanhSachSinhVien, dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("Ho_ten").ToString = "Hồ Tạm " & d.Ma), 0, True)
+            list.cmdDelete.PerformClick()
+        End Using
+        frm.Close()
+        list.Close()
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
+        Assert.Equal("0", Scalar("SELECT COUNT(*) FROM svHoSoSinhVienTemp WHERE Ho_ten = @t", "@t", "Hồ Tạm " & d.Ma))
+    End Sub
+
     ' Issue 32: the ticks of the student lists show as the user sets them: "Chọn tất cả", a tick clicked on or off once
     ' the current cell moves on, and the chosen students' ticks until their own "Chọn tất cả" clears them.
     <Fact>

@@ -178,6 +178,8 @@ Public Class frmChuyenDuLieuList
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         Try
+            ' The box ticked last is still in the grid's editor when the toolbar button is clicked: its edit ends first.
+            grdDanhSachSinhVien.EndEdit()
             Dim dv As New DataView
             dv = CType(grdDanhSachSinhVien.DataSource, DataView)
             Dim objBll As New HoSo_BLL

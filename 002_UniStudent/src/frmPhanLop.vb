@@ -253,6 +253,8 @@ Public Class frmPhanLop
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
+            ' The box ticked last is still in the grid's editor when the toolbar button is clicked: its edit ends first.
+            grdViewDanhSach.EndEdit()
             Dim dv As New DataView
             dv = grdViewDanhSach.DataSource
             Dim Hoso As New GarviLin.BLL.Business.HoSo_BLL
