@@ -59,7 +59,7 @@ Public Class AdmissionsTests
         f.cmbID_he.SelectedValue = mID_he
         f.cmbID_chuyen_nganh.SelectedValue = mID_nganh
         f.txtmon_1.Text = Tong
-        CType(f.grdViewGiayTo.DataSource, DataView)(0)("Chon") = True
+        MainWindow.Bam_o_chon(f.grdViewGiayTo, 0, 0, True)
     End Sub
 
     Private Function Files() As DataTable

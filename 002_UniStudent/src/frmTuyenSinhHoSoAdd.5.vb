@@ -388,6 +388,8 @@ Partial Public Class frmTuyenSinhHoSoAdd
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Try
             Dim objHoSoBLL As New HoSoTuyenSinh_BLL
+            ' A ticked paper is still in the grid's editor when a toolbar button is clicked.
+            grdViewGiayTo.EndEdit()
 
             'kiểm tra thông tin đủ điều kiện tiếp nhận hồ sơ của Công an tỉnh.
             If mdlCommon.gDon_vi_su_dung = "SOLVEVIK" AndAlso Me.Check_thongtin_batbuoc() = False Then
