@@ -452,12 +452,10 @@ Public Class AdmissionsTests
                 frm.cmdPheDuyetHSDuDK.PerformClick()
                 Assert.Equal("Bạn hãy chọn thí sinh để phê duyệt !", m.Last)
                 Dim grd = frm.grdDanhSachThiSinh
-                grd.CurrentCell = grd.Item("Ho_ten", 2)
-                grd.Item("Chon", 0).Value = True
+                MainWindow.Bam_o_chon(grd, 0, grd.Columns("Chon").Index, True)
                 frm.cmdPheDuyetHSDuDK.PerformClick()
                 Assert.Equal("Đã phê duyệt 1 thí sinh đủ điều kiện thành công !", m.Last)
-                grd.CurrentCell = grd.Item("Ho_ten", 2)
-                grd.Item("Chon", 1).Value = True
+                MainWindow.Bam_o_chon(grd, 1, grd.Columns("Chon").Index, True)
                 frm.cmdPheDuyetHSXinHoiDong.PerformClick()
                 Assert.Equal("Đã phê duyệt 1 thí sinh xin ý kiến hội đồng thành công !", m.Last)
                 Assert.Equal({1, 2, 0}, UDB.SelectTable("SELECT Trung_tuyen + 0 FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he ORDER BY ID_ho_so", "@ID_he", mID_he).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray)

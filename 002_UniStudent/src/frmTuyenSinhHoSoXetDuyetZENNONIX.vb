@@ -160,6 +160,8 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
     End Sub
     Private Sub cmdPheDuyetHSDuDK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPheDuyetHSDuDK.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachThiSinh.EndEdit()
             Dim dbTS As New HoSoTuyenSinh_BLL
             Dim mdtVView As DataView = CType(grdDanhSachThiSinh.DataSource, DataView)
             Dim mSoluong As Integer = 0
@@ -185,6 +187,8 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
     End Sub
     Private Sub cmdPheDuyetHSKhongDuDK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPheDuyetHSKhongDuDK.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachThiSinh.EndEdit()
             Dim dbTS As New HoSoTuyenSinh_BLL
             Dim mdtVView As DataView = CType(grdDanhSachThiSinh.DataSource, DataView)
             Dim mSoluong As Integer = 0
@@ -205,6 +209,8 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
     End Sub
     Private Sub cmdPheDuyetHSXinHoiDong_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPheDuyetHSXinHoiDong.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachThiSinh.EndEdit()
             Dim dbTS As New HoSoTuyenSinh_BLL
             Dim mdtVView As DataView = CType(grdDanhSachThiSinh.DataSource, DataView)
             Dim mSoluong As Integer = 0
@@ -225,6 +231,8 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
     End Sub
     Private Sub cmdDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachThiSinh.EndEdit()
             If Thongbao("Chắc chắn bạn muốn xóa thí sinh không ?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Dim dbTS As New HoSoTuyenSinh_BLL
                 Dim mdtVView As DataView = CType(grdDanhSachThiSinh.DataSource, DataView)
