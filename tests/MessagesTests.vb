@@ -469,7 +469,7 @@ Public Class SendSMSTests
                          ' The app users are marked; Cường is ticked and taken off the list.
                          Assert.Equal(1, dv.Table.Select("DeviceID = 1").Length)
                          Assert.Equal("SMSA01", dv.Table.Select("DeviceID = 1")(0)("Ma_sv"))
-                         dv.Table.Select("Ma_sv = 'SMSA03'")(0)("Chon") = True
+                         MainWindow.Bam_o_chon(Find(Of DataGridView)(frm, "grdDanhSachSinhVien"), 2, 0, True)
                          Click(frm, "cmdDelSinhVien")
                          Assert.Equal(2, dv.Count)
                          Find(Of TextBox)(frm, "txtNoi_dung").Text = "Chào [Ho_ten], lớp [Ten_lop] thi ngày 20/12."

@@ -213,6 +213,8 @@ Public Class frmSendSMS
 
     Private Sub cmdDelSinhVien_Click(sender As Object, e As EventArgs) Handles cmdDelSinhVien.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachSinhVien.EndEdit()
             Dim dvSinhVien As DataView = grdDanhSachSinhVien.DataSource
             If dvSinhVien.Count <= 0 Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
