@@ -362,7 +362,7 @@ Public Class AdmissionsTests
     Public Sub Import_moves_the_staged_rows_into_files_of_the_chosen_system_and_year()
         Dim uid As Integer = mdlCommon.gobjUser.UserID
         UDB.ExecuteSQL("DELETE FROM svHoSoSinhVienTemp WHERE UserID = @U", "@U", uid)
-        For Each ten In {"Phạm Minh Đức", "Vũ Thị Lan"}
+        For Each ten In {"Phạm Minh Đức", "Vũ Thị Lan", "Trịnh Văn Bỏ"}
             UDB.ExecuteSQL("INSERT INTO svHoSoSinhVienTemp (UserID, Ho_ten, Ngay_sinh, ID_gioi_tinh, ID_nganh_nhap_hoc, Tong_diem) VALUES (@U, @Ten, @Ns, 1, @Nganh, 20)",
                            "@U", uid, "@Ten", ten, "@Ns", New Date(2008, 1, 2), "@Nganh", mID_nganh)
         Next
@@ -371,7 +371,12 @@ Public Class AdmissionsTests
             Dim shown As Integer = -1
             Using t = OnDialog("frmTuyenSinhHoSoImport", Sub(f)
                                                              Dim frm = CType(f, frmTuyenSinhHoSoImport)
-                                                             shown = CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count
+                                                             Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+                                                             shown = dv.Count
+                                                             ' The one ticked is taken off the list before the rest are saved.
+                                                             MainWindow.Bam_o_chon(frm.grdDanhSachSinhVien, Enumerable.Range(0, dv.Count).First(Function(i) dv(i)("Ho_ten").ToString = "Trịnh Văn Bỏ"), 0, True)
+                                                             m.Answer = MsgBoxResult.Yes
+                                                             frm.cmdDelete.PerformClick()
                                                              frm.cmdSave.PerformClick()
                                                              frm.cmbID_he.SelectedValue = mID_he
                                                              frm.cmbNam_tuyen_sinh.Text = mNam.ToString
@@ -381,7 +386,7 @@ Public Class AdmissionsTests
                 list.cmdImportExcel.PerformClick()
             End Using
             list.Close()
-            Assert.Equal(2, shown)
+            Assert.Equal(3, shown)
             Assert.Contains("Bạn phải chọn hệ đào tạo, năm tuyển sinh  !", m.Texts)
             Assert.Equal("Bạn đã chuyển dữ liệu 2 thí sinh thành công !", m.Last)
         End Using

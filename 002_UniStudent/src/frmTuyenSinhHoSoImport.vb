@@ -62,6 +62,8 @@ Public Class frmTuyenSinhHoSoImport
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         Try
+            ' A ticked box is still in the grid's editor when a toolbar button is clicked.
+            grdDanhSachSinhVien.EndEdit()
             Dim dv As New DataView
             dv = grdDanhSachSinhVien.DataSource
             Dim objHS As New HoSo_BLL
