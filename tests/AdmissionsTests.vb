@@ -172,18 +172,20 @@ Public Class AdmissionsTests
 
     <Fact>
     Public Sub List_prints_the_files_of_the_year()
+        Dim list As frmTuyenSinhHoSoList
         Using m As New Messages("frmReportView")
             AddTwoFiles(m)
-            Dim list = OpenList()
-            list.cmdPrint_HSTuyenSinh.PerformClick()
-            list.cmdPrint_TongHopHoSo.PerformClick()
+            list = OpenList()
             ' The documents handed in, per file of the chosen system.
             list.cmbID_he.SelectedValue = mID_he
             list.cmdTongHopGiayTo.PerformClick()
-            list.Close()
-            Assert.Equal(3, m.Closed.Count)
+            Assert.Equal(1, m.Closed.Count)
             Assert.DoesNotContain(m.Texts, Function(t) t.StartsWith("Không có nội dung báo cáo"))
         End Using
+        ' Both lists print each date of birth whole on its line.
+        Assert.Equal("", Ban_in(AddressOf list.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")) &
+                         Ban_in(AddressOf list.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")))
+        list.Close()
     End Sub
 
     <Fact>
@@ -254,6 +256,8 @@ Public Class AdmissionsTests
             Assert.Equal(mID_nganh, CInt(dt.Rows(0)("ID_Nganh_Trung_Tuyen")))
             Assert.False(CBool(dt.Rows(1)("Trung_tuyen")))
             Assert.Equal(1, CType(frm.grdDanhSachTrungTuyen.DataSource, DataView).Count)
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")) &
+                             Ban_in(AddressOf frm.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")))
             Dim xt = UDB.SelectTable("SELECT * FROM svXetTuyenSinh WHERE ID_he = @ID_he", "@ID_he", mID_he)
             Assert.Equal("Xét theo tổng điểm", xt.Rows(0)("Hinh_thuc_xet_tuyen"))
             Assert.Equal(15.0, CDbl(xt.Rows(0)("Tong_diem")))

@@ -169,7 +169,7 @@ Public Class SearchStatsTests
     End Sub
 
     ''' <summary>Values of the printed rows that do not fit on one line of their field at its font (the engine writes 3 hundredths of an inch in from a bordered field's sides).</summary>
-    Private Shared Function Cat(ByVal xem As frmReportView, ByVal ParamArray Truong As String()) As String
+    Friend Shared Function Cat(ByVal xem As frmReportView, ByVal ParamArray Truong As String()) As String
         Dim kq As String = ""
         Using b As New Bitmap(1, 1)
             b.SetResolution(100, 100)
@@ -179,7 +179,7 @@ Public Class SearchStatsTests
                     Dim f = xem.C1Report1.Fields(ten), n, dong As Integer
                     Using fnt As New Font(f.Font.Name, f.Font.Size, If(f.Font.Bold, FontStyle.Bold, FontStyle.Regular))
                         For Each r As DataRowView In CType(xem.C1Report1.DataSource.Recordset, DataView)
-                            Dim s = r(f.Text).ToString
+                            Dim s = If(TypeOf r(f.Text) Is Date, CDate(r(f.Text)).ToString("dd/MM/yyyy"), r(f.Text).ToString)
                             g.MeasureString(s, fnt, New SizeF(CSng(f.Width / 14.4 - 6), CSng(f.Height / 14.4)), sf, n, dong)
                             If n < s.Length OrElse dong > 1 Then kq &= ten & ":" & s & " "
                         Next
