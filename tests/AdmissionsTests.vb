@@ -59,7 +59,7 @@ Public Class AdmissionsTests
         f.cmbID_he.SelectedValue = mID_he
         f.cmbID_chuyen_nganh.SelectedValue = mID_nganh
         f.txtmon_1.Text = Tong
-        CType(f.grdViewGiayTo.DataSource, DataView)(0)("Chon") = True
+        MainWindow.Bam_o_chon(f.grdViewGiayTo, 0, 0, True)
     End Sub
 
     Private Function Files() As DataTable
@@ -172,18 +172,20 @@ Public Class AdmissionsTests
 
     <Fact>
     Public Sub List_prints_the_files_of_the_year()
+        Dim list As frmTuyenSinhHoSoList
         Using m As New Messages("frmReportView")
             AddTwoFiles(m)
-            Dim list = OpenList()
-            list.cmdPrint_HSTuyenSinh.PerformClick()
-            list.cmdPrint_TongHopHoSo.PerformClick()
+            list = OpenList()
             ' The documents handed in, per file of the chosen system.
             list.cmbID_he.SelectedValue = mID_he
             list.cmdTongHopGiayTo.PerformClick()
-            list.Close()
-            Assert.Equal(3, m.Closed.Count)
+            Assert.Equal(1, m.Closed.Count)
             Assert.DoesNotContain(m.Texts, Function(t) t.StartsWith("Không có nội dung báo cáo"))
         End Using
+        ' Both lists print each date of birth whole on its line.
+        Assert.Equal("", Ban_in(AddressOf list.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")) &
+                         Ban_in(AddressOf list.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")))
+        list.Close()
     End Sub
 
     <Fact>
@@ -254,6 +256,8 @@ Public Class AdmissionsTests
             Assert.Equal(mID_nganh, CInt(dt.Rows(0)("ID_Nganh_Trung_Tuyen")))
             Assert.False(CBool(dt.Rows(1)("Trung_tuyen")))
             Assert.Equal(1, CType(frm.grdDanhSachTrungTuyen.DataSource, DataView).Count)
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")) &
+                             Ban_in(AddressOf frm.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")))
             Dim xt = UDB.SelectTable("SELECT * FROM svXetTuyenSinh WHERE ID_he = @ID_he", "@ID_he", mID_he)
             Assert.Equal("Xét theo tổng điểm", xt.Rows(0)("Hinh_thuc_xet_tuyen"))
             Assert.Equal(15.0, CDbl(xt.Rows(0)("Tong_diem")))
@@ -372,7 +376,7 @@ Public Class AdmissionsTests
     Public Sub Import_moves_the_staged_rows_into_files_of_the_chosen_system_and_year()
         Dim uid As Integer = mdlCommon.gobjUser.UserID
         UDB.ExecuteSQL("DELETE FROM svHoSoSinhVienTemp WHERE UserID = @U", "@U", uid)
-        For Each ten In {"Phạm Minh Đức", "Vũ Thị Lan"}
+        For Each ten In {"Phạm Minh Đức", "Vũ Thị Lan", "Trịnh Văn Bỏ"}
             UDB.ExecuteSQL("INSERT INTO svHoSoSinhVienTemp (UserID, Ho_ten, Ngay_sinh, ID_gioi_tinh, ID_nganh_nhap_hoc, Tong_diem) VALUES (@U, @Ten, @Ns, 1, @Nganh, 20)",
                            "@U", uid, "@Ten", ten, "@Ns", New Date(2008, 1, 2), "@Nganh", mID_nganh)
         Next
@@ -381,7 +385,12 @@ Public Class AdmissionsTests
             Dim shown As Integer = -1
             Using t = OnDialog("frmTuyenSinhHoSoImport", Sub(f)
                                                              Dim frm = CType(f, frmTuyenSinhHoSoImport)
-                                                             shown = CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count
+                                                             Dim dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+                                                             shown = dv.Count
+                                                             ' The one ticked is taken off the list before the rest are saved.
+                                                             MainWindow.Bam_o_chon(frm.grdDanhSachSinhVien, Enumerable.Range(0, dv.Count).First(Function(i) dv(i)("Ho_ten").ToString = "Trịnh Văn Bỏ"), 0, True)
+                                                             m.Answer = MsgBoxResult.Yes
+                                                             frm.cmdDelete.PerformClick()
                                                              frm.cmdSave.PerformClick()
                                                              frm.cmbID_he.SelectedValue = mID_he
                                                              frm.cmbNam_tuyen_sinh.Text = mNam.ToString
@@ -391,7 +400,7 @@ Public Class AdmissionsTests
                 list.cmdImportExcel.PerformClick()
             End Using
             list.Close()
-            Assert.Equal(2, shown)
+            Assert.Equal(3, shown)
             Assert.Contains("Bạn phải chọn hệ đào tạo, năm tuyển sinh  !", m.Texts)
             Assert.Equal("Bạn đã chuyển dữ liệu 2 thí sinh thành công !", m.Last)
         End Using
@@ -462,12 +471,10 @@ Public Class AdmissionsTests
                 frm.cmdPheDuyetHSDuDK.PerformClick()
                 Assert.Equal("Bạn hãy chọn thí sinh để phê duyệt !", m.Last)
                 Dim grd = frm.grdDanhSachThiSinh
-                grd.CurrentCell = grd.Item("Ho_ten", 2)
-                grd.Item("Chon", 0).Value = True
+                MainWindow.Bam_o_chon(grd, 0, grd.Columns("Chon").Index, True)
                 frm.cmdPheDuyetHSDuDK.PerformClick()
                 Assert.Equal("Đã phê duyệt 1 thí sinh đủ điều kiện thành công !", m.Last)
-                grd.CurrentCell = grd.Item("Ho_ten", 2)
-                grd.Item("Chon", 1).Value = True
+                MainWindow.Bam_o_chon(grd, 1, grd.Columns("Chon").Index, True)
                 frm.cmdPheDuyetHSXinHoiDong.PerformClick()
                 Assert.Equal("Đã phê duyệt 1 thí sinh xin ý kiến hội đồng thành công !", m.Last)
                 Assert.Equal({1, 2, 0}, UDB.SelectTable("SELECT Trung_tuyen + 0 FROM svHoSoTuyenSinh WHERE ID_he_nhap_hoc = @ID_he ORDER BY ID_ho_so", "@ID_he", mID_he).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray)
