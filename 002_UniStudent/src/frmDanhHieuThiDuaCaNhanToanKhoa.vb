@@ -466,8 +466,7 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem10()
         Try
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If grdDanhSachSinhVien.Rows.Count > 0 Then grdDanhSachSinhVien.CurrentCell = grdDanhSachSinhVien.Rows(0).Cells(0)
+            ScrollToFirstColumn(grdDanhSachSinhVien)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
@@ -613,8 +612,7 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem4()
         Try
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If grdDanhSachSinhVien.Rows.Count > 0 Then grdDanhSachSinhVien.CurrentCell = grdDanhSachSinhVien.Rows(0).Cells(0)
+            ScrollToFirstColumn(grdDanhSachSinhVien)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()
@@ -759,8 +757,7 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem10()
         Try
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If grdDanhSachXet.Rows.Count > 0 Then grdDanhSachXet.CurrentCell = grdDanhSachXet.Rows(0).Cells(0)
+            ScrollToFirstColumn(grdDanhSachXet)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             grdDanhSachXet.CurrentCell = Nothing
             grdDanhSachXet.Columns.Clear()
@@ -906,8 +903,7 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem4()
         Try
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If grdDanhSachXet.Rows.Count > 0 Then grdDanhSachXet.CurrentCell = grdDanhSachXet.Rows(0).Cells(0)
+            ScrollToFirstColumn(grdDanhSachXet)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             grdDanhSachXet.CurrentCell = Nothing
             grdDanhSachXet.Columns.Clear()

@@ -34,8 +34,7 @@ Public Class frmDiemRenLuyenToanKhoa
     ''' </summary>
     Private Sub FormatDataView(ByVal dtNam As DataTable)
         Try
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If grdDanhSachSinhVien.Rows.Count > 0 Then grdDanhSachSinhVien.CurrentCell = grdDanhSachSinhVien.Rows(0).Cells(0)
+            ScrollToFirstColumn(grdDanhSachSinhVien)
             ' Leave the current cell first: Mono's grid leaves it while clearing the columns and then reads a row it no longer has.
             grdDanhSachSinhVien.CurrentCell = Nothing
             grdDanhSachSinhVien.Columns.Clear()

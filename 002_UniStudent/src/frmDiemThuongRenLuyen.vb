@@ -73,8 +73,7 @@ Public Class frmDiemThuongRenLuyen
     ''' </summary>
     Private Sub FormatDataView()
         Try
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If grdDanhSachSinhVien.Rows.Count > 0 Then grdDanhSachSinhVien.CurrentCell = grdDanhSachSinhVien.Rows(0).Cells(0)
+            ScrollToFirstColumn(grdDanhSachSinhVien)
             grdDanhSachSinhVien.Columns.Clear()
 
             Dim imgLock As New DataGridViewTextBoxColumn

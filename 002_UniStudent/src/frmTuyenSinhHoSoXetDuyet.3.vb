@@ -17,8 +17,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             ' of every column. It also drops any columns set up beforehand.
             With GridView
                 ' Xoa cac cot da tao truoc do
-                ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-                If .Rows.Count > 0 Then .CurrentCell = .Rows(0).Cells(0)
+                ScrollToFirstColumn(GridView)
                 .CurrentCell = Nothing
                 .Columns.Clear()
 

@@ -547,8 +547,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem10()
         Try
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If Me.grdDanhSachSinhVien.Rows.Count > 0 Then Me.grdDanhSachSinhVien.CurrentCell = Me.grdDanhSachSinhVien.Rows(0).Cells(0)
+            ScrollToFirstColumn(Me.grdDanhSachSinhVien)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             Me.grdDanhSachSinhVien.CurrentCell = Nothing
             Me.grdDanhSachSinhVien.Columns.Clear()
@@ -704,8 +703,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachSinhVien_ThangDiem4()
         Try
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If Me.grdDanhSachSinhVien.Rows.Count > 0 Then Me.grdDanhSachSinhVien.CurrentCell = Me.grdDanhSachSinhVien.Rows(0).Cells(0)
+            ScrollToFirstColumn(Me.grdDanhSachSinhVien)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             Me.grdDanhSachSinhVien.CurrentCell = Nothing
             Me.grdDanhSachSinhVien.Columns.Clear()
@@ -858,8 +856,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem10()
         Try
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If Me.grdDanhSachXet.Rows.Count > 0 Then Me.grdDanhSachXet.CurrentCell = Me.grdDanhSachXet.Rows(0).Cells(0)
+            ScrollToFirstColumn(Me.grdDanhSachXet)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             Me.grdDanhSachXet.CurrentCell = Nothing
             Me.grdDanhSachXet.Columns.Clear()
@@ -1011,8 +1008,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     ''' </summary>
     Private Sub FormatDataView_DanhSachXet_ThangDiem4()
         Try
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If Me.grdDanhSachXet.Rows.Count > 0 Then Me.grdDanhSachXet.CurrentCell = Me.grdDanhSachXet.Rows(0).Cells(0)
+            ScrollToFirstColumn(Me.grdDanhSachXet)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             Me.grdDanhSachXet.CurrentCell = Nothing
             Me.grdDanhSachXet.Columns.Clear()

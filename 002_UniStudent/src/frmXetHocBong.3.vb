@@ -266,8 +266,7 @@ Partial Public Class frmXetHocBong
     Private Sub FormatDataViewThangDiem10()
         Try
             ' Columns are cleared first so that calling this again does not add duplicates.
-            ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-            If grdView.Rows.Count > 0 Then grdView.CurrentCell = grdView.Rows(0).Cells(0)
+            ScrollToFirstColumn(grdView)
             ' Under Mono a current cell left in edit (EditOnEnter) makes clearing a bound grid's columns fail.
             grdView.CurrentCell = Nothing
             grdView.Columns.Clear()

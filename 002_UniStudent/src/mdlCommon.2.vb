@@ -144,8 +144,7 @@ Partial Module mdlCommon
     Public Sub FormatGridView(ByVal clsSearch As GarviLin.BLL.Business.TimKiemNangCao_BLL, ByVal FieldGroup As String, ByVal grdView As DataGridView, Optional ByVal Chon As Boolean = False)
         clsSearch.AddFieldShow(CInt(FieldGroup), gobjUser.UserID, 2, gTruong_he_thong, gobjUser.UserID)
         SetUpDataGridView(grdView)
-        ' Mono's grid keeps its sideways scroll through the clear and paints the first columns added there (Index was out of range, the program ends): the first cell scrolls it back.
-        If grdView.Rows.Count > 0 Then grdView.CurrentCell = grdView.Rows(0).Cells(0)
+        ScrollToFirstColumn(grdView)
         ' Mono's grid leaves the current cell of rows it drops when its columns are cleared.
         grdView.CurrentCell = Nothing
         grdView.Columns.Clear()
@@ -184,6 +183,12 @@ Partial Module mdlCommon
             cols.ReadOnly = True
             grdView.Columns.Add(cols)
         Next
+    End Sub
+
+    ' Mono's grid keeps its sideways scroll through Columns.Clear and paints the first columns added there
+    ' (Index was out of range, the program ends): going to the first cell scrolls it back first.
+    Public Sub ScrollToFirstColumn(ByVal grd As DataGridView)
+        If grd.Rows.Count > 0 Then grd.CurrentCell = grd.Rows(0).Cells(0)
     End Sub
 
     ' Mono's check-box cell draws, toggles and edits its tick from a Boolean Value only, where .NET's reads 1/0 too:
