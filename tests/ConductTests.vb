@@ -506,6 +506,28 @@ Public Class ConductTests
         Assert.Equal("Hiến máu", d.Rows(0)("Ly_do"))
     End Sub
 
+    ' 235: a stored bonus emptied in its cell, the cell left, is deleted on Lưu.
+    <Fact>
+    Public Sub AnEmptiedBonusIsDeleted()
+        Dim c() As Integer = NewClass("P6L235X")
+        Bonus(c(1), 1, "2024-2025", 4)
+        Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
+        Try
+            f.cmbHoc_ky.SelectedValue = 1
+            f.cmbNam_hoc.SelectedValue = 2024
+            PickClass(f.trvLop, c(0))
+            Using m As New Messages()
+                TypeInto(f.grdDanhSachSinhVien, "P6L235XA", "Diem", "")
+                f.grdDanhSachSinhVien.CurrentCell = f.grdDanhSachSinhVien.Rows(1).Cells("Ho_ten")
+                f.cmdSave.PerformClick()
+                Assert.Equal({"Đã cập nhập điểm thưởng rèn luyện "}, m.Texts)
+            End Using
+        Finally
+            f.Close()
+        End Try
+        Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDiemThuongRenLuyen WHERE ID_sv = @A", "@A", c(1))))
+    End Sub
+
     ' 235: a bonus typed as text is refused and set back to 0.
     <Fact>
     Public Sub BonusPointsMustBeNumbers()

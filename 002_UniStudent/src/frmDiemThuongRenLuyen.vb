@@ -209,6 +209,8 @@ Public Class frmDiemThuongRenLuyen
             If e.ColumnIndex = grdDanhSachSinhVien.Columns("Diem").Index Then
                 ' A cleared cell (DBNull) is allowed through; on save it deletes the student's
                 ' record. Only non-numeric text is rejected and replaced with 0.
+                ' Mono's grid commits a cell left empty as "" where .NET's gives DBNull: as on .NET, it is no bonus.
+                If grdDanhSachSinhVien.Rows(grdDanhSachSinhVien.CurrentRow.Index).Cells("Diem").Value.ToString = "" Then grdDanhSachSinhVien.Rows(grdDanhSachSinhVien.CurrentRow.Index).Cells("Diem").Value = DBNull.Value
                 If Not IsDBNull(grdDanhSachSinhVien.Rows(grdDanhSachSinhVien.CurrentRow.Index).Cells("Diem").Value) And Not IsNumeric(grdDanhSachSinhVien.Rows(grdDanhSachSinhVien.CurrentRow.Index).Cells("Diem").Value) Then
                     Thongbao("Bạn phải nhập điểm rèn luyện là chữ số !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     grdDanhSachSinhVien.Rows(grdDanhSachSinhVien.CurrentRow.Index).Cells("Diem").Value = 0
