@@ -241,6 +241,8 @@ Public Class AdmissionsTests
     Public Sub Review_admits_files_records_the_cut_off_and_moves_them_to_enrolment()
         Using m As New Messages()
             AddTwoFiles(m)
+            ' A system as long as the office's, printed whole in the detailed list below.
+            UDB.ExecuteSQL("UPDATE svHe SET Ten_he = 'Cao đẳng chính quy' WHERE ID_he = @ID_he", "@ID_he", mID_he)
             Dim frm = OpenReview()
             frm.cmbPhuong_an_xet.SelectedIndex = 1
             frm.txtTong_diem.Text = "15"
@@ -261,7 +263,7 @@ Public Class AdmissionsTests
             Assert.Equal(mID_nganh, CInt(dt.Rows(0)("ID_Nganh_Trung_Tuyen")))
             Assert.False(CBool(dt.Rows(1)("Trung_tuyen")))
             Assert.Equal(1, CType(frm.grdDanhSachTrungTuyen.DataSource, DataView).Count)
-            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")) &
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh", "d_Ten_he", "d_Nganh_Trung_Tuyen")) &
                              Ban_in(AddressOf frm.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")))
             Dim xt = UDB.SelectTable("SELECT * FROM svXetTuyenSinh WHERE ID_he = @ID_he", "@ID_he", mID_he)
             Assert.Equal("Xét theo tổng điểm", xt.Rows(0)("Hinh_thuc_xet_tuyen"))
