@@ -520,6 +520,25 @@ Public Class SearchStatsTests
     End Sub
 
     <Fact>
+    Public Sub Advanced_search_by_studying_no_finds_the_students_who_left()
+        Dim d = TaoDuLieu()
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmTimKiemNangCao)(252, d.ID_he)
+            frm.cmbNhomTruongTimKiem.SelectedValue = 215
+            frm.cmbField1.SelectedValue = CType(frm.cmbField1.DataSource, DataTable).Select("FieldID='Dang_hoc'")(0)("ID")
+            frm.cmbValue1.Text = "Không"
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(m.Texts)
+            ' Dũng has left his class.
+            Assert.Equal({d.ID_dung}, CType(frm.grdViewKetQua.DataSource, DataView).Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).ToArray)
+            frm.cmbValue1.Text = "Có"
+            frm.cmdSearch.PerformClick()
+            Assert.Equal(3, CType(frm.grdViewKetQua.DataSource, DataView).Count)
+            frm.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Advanced_search_shows_the_studying_students_ticked()
         Dim d = TaoDuLieu()
         Using m As New Messages()
