@@ -342,6 +342,25 @@ Public Class ScholarshipTests
         End Using
         Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")))
     End Sub
+
+    <Fact>
+    Public Sub Reviewed_list_of_another_faculty_holds_none_of_the_first_faculty()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("INSERT IGNORE INTO svKhoa (ID_khoa, Ma_khoa, Ten_khoa) VALUES (7102, 'KQP7', 'Khoa Quản trị P7')")
+        UDB.ExecuteSQL("INSERT IGNORE INTO svLop (ID_lop, Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES (7103, 'P7C', 7101, 7102, 2025, '2025-2028')")
+        Dim frm = XetHocBong()
+        Using m As New Messages()
+            frm.optChua_xet.Checked = True
+            frm.cmdSeach.PerformClick()
+            frm.cmdProcess.PerformClick()
+            Assert.Equal(4, CType(frm.grdView.DataSource, DataView).Count)
+            ' Khoa B, with no student reviewed: Đã xét (checked by the saving) lists nobody
+            frm.HeKhoaKhoaLop1.cmbID_khoa.SelectedValue = 7102
+            frm.cmdSeach.PerformClick()
+            Assert.Equal(0, CType(frm.grdView.DataSource, DataView).Count)
+        End Using
+        UDB.ExecuteSQL("DELETE FROM svLop WHERE ID_lop = 7103")
+    End Sub
 End Class
 
 <Collection("UI")>

@@ -50,7 +50,7 @@ Namespace Global.GarviLin.BLL.Business
         ''' </summary>
         Public Function Load_DanhSachSV_DaXet_HocBong(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Phuong_an As Integer, ByVal objLop As Object) As DataTable
             Dim dsLop As String = mID_lops
-            If (dsLop Is Nothing OrElse dsLop.Trim = "") AndAlso objLop IsNot Nothing Then dsLop = objLop.dsID_lop
+            If objLop IsNot Nothing Then dsLop = objLop.dsID_lop
             Dim lop As New GarviLin.MarkCore.Entity.Lop
             lop.dsID_lop = dsLop
             Dim idHe As Integer = mID_he
