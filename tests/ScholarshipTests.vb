@@ -596,6 +596,28 @@ Public Class SupportTests
         frm.Close()
     End Sub
 
+    ' A quota type picked, then Delete (it goes to the focused control, the form sees it first): the combo is emptied and
+    ' every application is listed again.
+    <Fact>
+    Public Sub Delete_after_picking_a_quota_type_lists_every_application_again()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 0), (7102, 1, 1, 0), (7103, 1, 2, 0), (7105, 1, 2, 0)")
+        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        Using m As New Messages()
+            frm.cmdSearchDK.PerformClick()
+            frm.cmbID_loai_chi_tieu.Focus()
+            frm.cmbID_loai_chi_tieu.SelectedValue = 2
+            Assert.Equal("2", frm.labSo_ban_ghi.Text)
+            Dim del As Message = Message.Create(frm.ActiveControl.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.ActiveControl, {del})
+            Assert.Equal(-1, frm.cmbID_loai_chi_tieu.SelectedIndex)
+            Assert.Equal("4", frm.labSo_ban_ghi.Text)
+            Assert.Empty(m.Texts)
+        End Using
+        frm.Close()
+    End Sub
+
     <Fact>
     Public Sub Living_cost_support_is_approved_by_month_for_supported_students()
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")

@@ -211,7 +211,10 @@ Public Class frmDanhSachHoTroHocPhiOnline
     End Sub
     Private Sub cmbTrang_thai_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbTrang_thai.SelectedIndexChanged, cmbHienThi.SelectedIndexChanged, cmbID_tinh_dau_thau.SelectedIndexChanged, cmbID_loai_chi_tieu.SelectedIndexChanged, cmbID_tinh_thuong_tru.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             Call Fillter_data(Nothing, Nothing)
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then sender.Focus()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

@@ -348,8 +348,8 @@ BeginLine:
     ''' </summary>
     ''' <param name="frm">Tên form</param>
     Public Sub HandleCombo_Delkey(ByVal frm As Form)
-        ' Only direct children of the form are visited; combo boxes inside group boxes or panels
-        ' are not reached.
+        ' The Object overload empties the focused list combo, in panels, group boxes and tabs too.
+        HandleCombo_Delkey(CObj(frm))
         Dim ctl As Control
         For Each ctl In frm.Controls
             If TypeOf ctl Is System.Windows.Forms.ComboBox Then   'kiem tra neu la ComboBox
