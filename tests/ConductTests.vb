@@ -492,10 +492,12 @@ Public Class ConductTests
             PickClass(f.trvLop, c(0))
             Row(f.grdDanhSachSinhVien, "P6L235A")("Diem") = 6
             Row(f.grdDanhSachSinhVien, "P6L235A")("Ly_do") = "Hiến máu"
-            Row(f.grdDanhSachSinhVien, "P6L235B")("Diem") = DBNull.Value
             Using m As New Messages()
+                ' B's stored bonus emptied in its cell, the cell left, as a user clears it.
+                TypeInto(f.grdDanhSachSinhVien, "P6L235B", "Diem", "")
+                f.grdDanhSachSinhVien.CurrentCell = f.grdDanhSachSinhVien.Rows(0).Cells("Ho_ten")
                 f.cmdSave.PerformClick()
-                Assert.Equal("Đã cập nhập điểm thưởng rèn luyện ", m.Last)
+                Assert.Equal({"Đã cập nhập điểm thưởng rèn luyện "}, m.Texts)
             End Using
         Finally
             f.Close()
@@ -504,28 +506,6 @@ Public Class ConductTests
         Assert.Equal(1, d.Rows.Count)
         Assert.Equal(6.0, CDbl(d.Rows(0)("Diem")))
         Assert.Equal("Hiến máu", d.Rows(0)("Ly_do"))
-    End Sub
-
-    ' 235: a stored bonus emptied in its cell, the cell left, is deleted on Lưu.
-    <Fact>
-    Public Sub AnEmptiedBonusIsDeleted()
-        Dim c() As Integer = NewClass("P6L235X")
-        Bonus(c(1), 1, "2024-2025", 4)
-        Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
-        Try
-            f.cmbHoc_ky.SelectedValue = 1
-            f.cmbNam_hoc.SelectedValue = 2024
-            PickClass(f.trvLop, c(0))
-            Using m As New Messages()
-                TypeInto(f.grdDanhSachSinhVien, "P6L235XA", "Diem", "")
-                f.grdDanhSachSinhVien.CurrentCell = f.grdDanhSachSinhVien.Rows(1).Cells("Ho_ten")
-                f.cmdSave.PerformClick()
-                Assert.Equal({"Đã cập nhập điểm thưởng rèn luyện "}, m.Texts)
-            End Using
-        Finally
-            f.Close()
-        End Try
-        Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDiemThuongRenLuyen WHERE ID_sv = @A", "@A", c(1))))
     End Sub
 
     ' 235: a bonus typed as text is refused and set back to 0.
