@@ -296,6 +296,26 @@ Public Class PolicyTests
         frm.Close()
     End Sub
 
+    ' Delete in the emptied semester box (the form hands it to HandleCombo_Delkey): the class is listed again without a message.
+    <Fact>
+    Public Sub Policy_Delete_in_the_semester_lists_the_class_again()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(226), frmDoiTuongChinhSach)
+        UDB.ExecuteSQL("DELETE FROM svDoiTuongChinhSach")
+        Using m As New Messages()
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop1
+            frm.cmdSeach.PerformClick()
+            frm.cmbHoc_ky.Focus()
+            Dim del As Message = Message.Create(frm.cmbHoc_ky.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.cmbHoc_ky, {del})
+            Assert.Equal(-1, frm.cmbHoc_ky.SelectedIndex)
+            Assert.Empty(m.Texts)
+            Assert.Equal(3, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+        End Using
+        frm.Close()
+    End Sub
+
     ' Issue 28.1: a code, name or decision number typed key by key into a filter box (222, 223, 226, 227, 2291, 245 and its
     ' two dialogs, 246) stays in it with the focus, the list follows it, and emptying the box lists everyone again.
     <Fact>

@@ -14,9 +14,9 @@ Namespace Global.GarviLin.BLL.Business
             mID_lops = ID_lops
         End Sub
 
-        Public Sub New(ByVal ID_lops As String, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String)
+        Public Sub New(ByVal ID_lops As String, ByVal Hoc_ky As String, ByVal Nam_hoc As String)
             mID_lops = ID_lops
-            mHoc_ky = Hoc_ky
+            mHoc_ky = Val(Hoc_ky)
             mNam_hoc = Nam_hoc
         End Sub
 
