@@ -46,6 +46,12 @@ Public Module MainWindow
         grd.NotifyCurrentCellDirty(True)
     End Sub
 
+    ''' <summary>Delete pressed in the focused control: the key goes to its window (the form, KeyPreview on, sees it first).</summary>
+    Public Sub Bam_Delete(ByVal ctl As Control)
+        Dim del As Message = Message.Create(ctl.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {del})
+    End Sub
+
     ''' <summary>A click on the grid's cell showing Gia_tri, then the text typed into the box key by key, each key going to the box only while it keeps the focus.</summary>
     Public Sub Go(ByVal box As TextBox, ByVal grd As DataGridView, ByVal Gia_tri As String, ByVal text As String)
         grd.CurrentCell = grd.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).First(Function(o) o.Visible AndAlso Gia_tri.Equals(o.FormattedValue))

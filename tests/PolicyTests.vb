@@ -307,8 +307,7 @@ Public Class PolicyTests
             frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop1
             frm.cmdSeach.PerformClick()
             frm.cmbHoc_ky.Focus()
-            Dim del As Message = Message.Create(frm.cmbHoc_ky.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)
-            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.cmbHoc_ky, {del})
+            Bam_Delete(frm.cmbHoc_ky)
             Assert.Equal(-1, frm.cmbHoc_ky.SelectedIndex)
             Assert.Empty(m.Texts)
             Assert.Equal(3, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)

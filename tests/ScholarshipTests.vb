@@ -628,8 +628,7 @@ Public Class SupportTests
             frm.cmbID_loai_chi_tieu.Focus()
             frm.cmbID_loai_chi_tieu.SelectedValue = 2
             Assert.Equal("2", frm.labSo_ban_ghi.Text)
-            Dim del As Message = Message.Create(frm.ActiveControl.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)
-            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.ActiveControl, {del})
+            Bam_Delete(frm.ActiveControl)
             Assert.Equal(-1, frm.cmbID_loai_chi_tieu.SelectedIndex)
             Assert.Equal("4", frm.labSo_ban_ghi.Text)
             Assert.Empty(m.Texts)
