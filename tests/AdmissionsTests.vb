@@ -175,10 +175,10 @@ Public Class AdmissionsTests
         Dim list As frmTuyenSinhHoSoList
         Using m As New Messages("frmReportView")
             AddTwoFiles(m)
-            ' A 10-digit phone, a system and a source as long as the office's.
+            ' A 10-digit phone, a system, a source and a name as long as the office's.
             Dim idNguon = UDB.InsertIdentity("INSERT INTO svNguonTuyenSinh (Nguon_tuyen_sinh) VALUES ('Đăng ký online')")
             UDB.ExecuteSQL("UPDATE svHe SET Ten_he = 'Cao đẳng chính quy' WHERE ID_he = @ID_he", "@ID_he", mID_he)
-            UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Dienthoai_canhan = '0911000001', ID_nguon_tuyen_sinh = @n WHERE ID_he_nhap_hoc = @ID_he", "@n", idNguon, "@ID_he", mID_he)
+            UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Dienthoai_canhan = '0911000001', ID_nguon_tuyen_sinh = @n, Ho_ten = REPLACE(Ho_ten, 'Lê Văn Cường', 'Nguyễn Hoàng Trường') WHERE ID_he_nhap_hoc = @ID_he", "@n", idNguon, "@ID_he", mID_he)
             list = OpenList()
             UDB.ExecuteSQL("DELETE FROM svNguonTuyenSinh WHERE ID_nguon_tuyen_sinh = @n", "@n", idNguon)
             ' The documents handed in, per file of the chosen system.
@@ -187,8 +187,8 @@ Public Class AdmissionsTests
             Assert.Equal(1, m.Closed.Count)
             Assert.DoesNotContain(m.Texts, Function(t) t.StartsWith("Không có nội dung báo cáo"))
         End Using
-        ' Both lists print each date of birth whole on its line, the detailed one each phone, system and source too.
-        Assert.Equal("", Ban_in(AddressOf list.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh", "d_Dienthoai_canhan", "d_Ten_he", "d_Nguon_tuyen_sinh")) &
+        ' Both lists print each date of birth whole on its line, the detailed one each name, phone, system and source too.
+        Assert.Equal("", Ban_in(AddressOf list.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Dienthoai_canhan", "d_Ten_he", "d_Nguon_tuyen_sinh")) &
                          Ban_in(AddressOf list.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")))
         list.Close()
     End Sub
