@@ -545,6 +545,36 @@ Public Class ClassListTests
             frm.Close()
         End Try
     End Sub
+    ' Sửa with another Từ năm: the officer's row takes the new years and title (nothing was changed before).
+    <Fact>
+    Public Sub Editing_a_class_officer_saves_the_new_start_year()
+        Seed()
+        Dim ID_cd = UDB.InsertIdentity("INSERT INTO svChucDanh (Ma_chuc_danh, Chuc_danh) VALUES ('P4BT', 'Bí thư')")
+        Dim ID_lop = Lop("P4-CB2")
+        Dim s1 = SinhVien(ID_lop, "Vi Văn Vũ", 0)
+        UDB.ExecuteSQL("INSERT INTO svCanBoLop (ID_sv, ID_chuc_danh, Nam_bat_dau, Nam_ket_thuc) VALUES (@S, @C, 2025, 2026)", "@S", s1, "@C", ID_cd)
+        Dim frm = CType(MainWindow.OpenScreen(225), frmCanBoLopList)
+        Try
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, ID_lop)
+                Tick(frm.grdViewLop, Ma(s1))
+                Dim tm = Khi_mo(Of frmCanBoLop)(
+                    Sub(d)
+                        d.cmbTu_nam.SelectedValue = 2026
+                        d.cmbDen_nam.SelectedValue = 2027
+                        d.cmdSave.PerformClick()
+                        d.Close()
+                    End Sub)
+                frm.cmdEdit.PerformClick()
+                tm.Dispose()
+                Assert.Equal("Bạn đã cập nhật chức danh thành công !", m.Last)
+            End Using
+            Assert.Equal("2026-2027", UDB.ExecuteScalar("SELECT CONCAT(Nam_bat_dau, '-', Nam_ket_thuc) FROM svCanBoLop WHERE ID_sv = @S", "@S", s1).ToString)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub With_custom_fields_the_class_list_shows_the_fields_chosen_for_it()
         Seed()

@@ -84,10 +84,10 @@ Public Class frmCanBoLop
                 'neu tồn tại rồi thì update, không thì insert
                 'dung cho TH edit danh sách cán bộ lớp
                 If mEdit And Not mAdd Then
-                    ' The row's own ID_chuc_danh finds the stored record, and the role picked in
-                    ' cmbChucDanh replaces it, so an edit can move a student from one role to
+                    ' The row's own ID_chuc_danh and Nam_bat_dau find the stored record, and the role
+                    ' and years picked replace them, so an edit can move a student from one role to
                     ' another.
-                    objCBL_BLL.Update_CanBoLop(objCBL, objCBL.ID_sv, objCBL.Nam_bat_dau, _
+                    objCBL_BLL.Update_CanBoLop(objCBL, objCBL.ID_sv, CInt(tblCanBoLop(i)("Nam_bat_dau")), _
                                                 CInt(tblCanBoLop(i)("ID_chuc_danh")), CInt(cmbChucDanh.SelectedValue))
                 ElseIf Not mEdit And mAdd Then
                     'neu chuc danh cua sv do da ton tai trong csdl roi thi cap nhat
