@@ -361,6 +361,32 @@ Public Class ScholarshipTests
         End Using
         UDB.ExecuteSQL("DELETE FROM svLop WHERE ID_lop = 7103")
     End Sub
+
+    <Fact>
+    Public Sub Reviewed_list_of_another_system_takes_its_own_regulation()
+        UDB.ExecuteSQL("INSERT IGNORE INTO svHe (ID_he, Ma_he, Ten_he, Quy_che) VALUES (7102, 'CDP7B', 'Cao đẳng P7 B', 72)")
+        UDB.ExecuteSQL("INSERT IGNORE INTO svThamSoQuyChe (Quy_che, Ma_tham_so, Gia_tri) VALUES (72, 'TBCHT_lam_tron', 0)")
+        UDB.ExecuteSQL("INSERT IGNORE INTO svLop (ID_lop, Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) VALUES (7190, 'P7D', 7102, 7101, 2025, 7101, 7101, '2025-2028')")
+        UDB.ExecuteSQL("INSERT IGNORE INTO svHoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (7190, 'P7007', 'Đỗ Thị Hoa', '2006-07-07')")
+        UDB.ExecuteSQL("INSERT IGNORE INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (7190, 7190, 1)")
+        UDB.ExecuteSQL("INSERT IGNORE INTO mkDiem (ID_diem, ID_sv, ID_mon, Hoc_ky, Nam_hoc, TBCHP) VALUES (7190, 7190, 7101, 1, '2025-2026', 8.5), (7191, 7190, 7102, 1, '2025-2026', 8)")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHocBong (ID_sv, ID_xep_loai_hb, HB_HT, Hoc_ky, Nam_hoc, Phuong_an_xet) VALUES (7190, 7102, 1500000, 1, '2025-2026', '1')")
+        Dim frm = XetHocBong()
+        Using m As New Messages()
+            frm.optChua_xet.Checked = True
+            frm.cmdSeach.PerformClick()
+            frm.optDa_xet.Checked = True
+            ' Hệ B, whose regulation rounds the term average to whole marks: 8,3 is 8
+            frm.HeKhoaKhoaLop1.cmbID_he.SelectedValue = 7102
+            frm.HeKhoaKhoaLop1.cmbID_khoa.SelectedValue = 7101
+            frm.HeKhoaKhoaLop1.cmbKhoa_hoc.SelectedValue = 2025
+            frm.cmdSeach.PerformClick()
+            Assert.Equal(8.0, CDbl(P7Data.Dong(CType(frm.grdView.DataSource, DataView), "P7007")("TBCHT10")))
+        End Using
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv = 7190")
+        UDB.ExecuteSQL("DELETE FROM svDanhSach WHERE ID_sv = 7190")
+        UDB.ExecuteSQL("DELETE FROM svLop WHERE ID_lop = 7190")
+    End Sub
 End Class
 
 <Collection("UI")>

@@ -54,7 +54,7 @@ Namespace Global.GarviLin.BLL.Business
             Dim lop As New GarviLin.MarkCore.Entity.Lop
             lop.dsID_lop = dsLop
             Dim idHe As Integer = mID_he
-            If idHe = 0 AndAlso objLop IsNot Nothing Then idHe = objLop.ID_he
+            If objLop IsNot Nothing Then idHe = objLop.ID_he
             Dim clsDiem As New GarviLin.MarkCore.Business.DiemTongHop(idHe, "")
             Dim dtDiem As DataTable = clsDiem.Load_DiemTongHopHocKy_XetHocBong(Hoc_ky, Nam_hoc, lop, 0, False, False, False, True)
             Dim dtHB As DataTable = UDB.SelectTable("SELECT hb.ID_sv, hb.ID_phan_bo, hb.ID_xep_loai_hb, hb.HB_HT, hb.HB_CS, IFNULL(hb.Ghi_chu, '') AS Ghi_chu, hb.Phuong_an_xet, " &
