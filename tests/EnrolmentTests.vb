@@ -266,6 +266,37 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
+    Public Sub Enrolment_call_clears_an_emptied_note_and_keeps_a_paper_given_back()
+        Dim d = TaoDuLieu()
+        Dim id = ThemSinhVien(d, "Đỗ Trả Cúc", 1, "", 2021)
+        Dim idGT = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('BS', 'Bằng tốt nghiệp', @h, 4, 0, 4)", "@h", d.ID_he)
+        UDB.ExecuteSQL("INSERT INTO svHoSoNop (ID_sv, ID_giay_to, Ghi_chu_nop, Da_tra, Ngay_tra, Nguoi_tra) VALUES (@s, @g, 'Bản sao', 1, '2026-01-05', 'admin')", "@s", id, "@g", idGT)
+        Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+        Try
+            frm.cmbNam_nhap_hoc.Text = "2021"
+            frm.cmdRefresh.PerformClick()
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(0).Cells("Ho_ten")
+            frm.cmbTrinhDo.SelectedIndex = 0
+            frm.chkIn_phieu.Checked = False
+            frm.grdViewGiayTo.CurrentCell = Nothing
+            ' The paper's note emptied; the paper was given back in 224.
+            Dim r = CType(frm.grdViewGiayTo.DataSource, DataView).Cast(Of DataRowView).First(Function(x) CInt(x("ID_giay_to")) = idGT)
+            Assert.Equal("Bản sao", r("Ghi_chu_nop"))
+            r.Row("Ghi_chu_nop") = ""
+            Using m As New Messages()
+                frm.cmdSave.PerformClick()
+                Assert.Equal({"Thu giấy tờ thành công!"}, m.Texts)
+            End Using
+            Dim n = UDB.SelectTable("SELECT Ghi_chu_nop, Da_tra FROM svHoSoNop WHERE ID_sv = @s AND ID_giay_to = @g", "@s", id, "@g", idGT).Rows(0)
+            Assert.Equal("", n("Ghi_chu_nop").ToString)
+            Assert.True(CBool(n("Da_tra")))
+        Finally
+            frm.Close()
+            UDB.ExecuteSQL("DELETE FROM svLoaiGiayTo WHERE ID_giay_to = @g", "@g", idGT)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Enrolment_call_search_to_a_date_lists_the_students_received_that_day()
         Dim d = TaoDuLieu()
         Dim id = ThemSinhVien(d, "Lý Ngày Nhận", 0, "", 2030)

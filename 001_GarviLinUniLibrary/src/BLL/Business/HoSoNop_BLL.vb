@@ -24,10 +24,11 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Update_HoSoNop(ByVal obj As Global.GarviLin.Entity.Entity.HoSoNop) As Integer
-            ' Ghi chú nộp rỗng giữ ghi chú đã có (màn hình trả giấy tờ không mang ghi chú nộp).
-            Return UDB.ExecuteSQL("UPDATE svHoSoNop SET Ghi_chu_nop = IF(@Ghi_chu_nop = '', Ghi_chu_nop, @Ghi_chu_nop), Da_tra = @Da_tra," &
-                                  " Ngay_tra = @Ngay_tra, Nguoi_tra = @Nguoi_tra, Ghi_chu_tra = @Ghi_chu_tra WHERE ID_sv = @ID_sv AND ID_giay_to = @ID_giay_to",
-                                  "@Ghi_chu_nop", If(obj.Ghi_chu_nop, ""), "@Da_tra", obj.Da_tra,
+            ' Người gọi không mang ghi chú nộp (màn hình trả giấy tờ) giữ ghi chú đã có; không mang ghi chú trả (gọi nhập học,
+            ' hồ sơ tuyển sinh) giữ việc trả đã lưu.
+            Return UDB.ExecuteSQL("UPDATE svHoSoNop SET Ghi_chu_nop = IFNULL(@Ghi_chu_nop, Ghi_chu_nop)" & If(obj.Ghi_chu_tra Is Nothing, "", ", Da_tra = @Da_tra," &
+                                  " Ngay_tra = @Ngay_tra, Nguoi_tra = @Nguoi_tra, Ghi_chu_tra = @Ghi_chu_tra") & " WHERE ID_sv = @ID_sv AND ID_giay_to = @ID_giay_to",
+                                  "@Ghi_chu_nop", If(obj.Ghi_chu_nop, CObj(DBNull.Value)), "@Da_tra", obj.Da_tra,
                                   "@Ngay_tra", If(obj.Da_tra AndAlso obj.Ngay_tra <> Date.MinValue, CType(obj.Ngay_tra, Object), DBNull.Value),
                                   "@Nguoi_tra", If(obj.Nguoi_tra, ""), "@Ghi_chu_tra", If(obj.Ghi_chu_tra, ""), "@ID_sv", obj.ID_sv, "@ID_giay_to", obj.ID_giay_to)
         End Function
