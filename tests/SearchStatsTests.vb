@@ -444,14 +444,31 @@ Public Class SearchStatsTests
     End Sub
 
     <Fact>
-    Public Sub Advanced_search_with_no_class_chosen_finds_the_students_of_every_class()
+    Public Sub Advanced_search_finds_every_class_with_none_chosen_and_nobody_in_a_faculty_without_classes_of_the_system()
         Dim d = TaoDuLieu()
-        ' The search as the screen runs it with no class chosen: the class picker's list is then "0".
-        Dim tk As New GarviLin.BLL.Business.TimKiemNangCao_BLL
-        tk.AddFieldSearch(CInt(UDB.ExecuteScalar("SELECT ID FROM svTimKiemTruong WHERE FieldID = 'Ma_sv'")), "LIKE", "AND", d.Ma, d.Ma)
-        Dim dv = tk.KetQuaTimKiem(0, "0", False)
-        ' An and Bình of one class, Chi of the other; Dũng has left.
-        Assert.Equal({d.ID_an, d.ID_binh, d.ID_chi}, dv.Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).OrderBy(Function(x) x).ToArray)
+        ' A faculty whose only class is of another system.
+        Dim ma = "PK" & Date.Now.ToString("HHmmssfff")
+        Dim idKhoa = UDB.InsertIdentity("INSERT INTO svKhoa(Ma_khoa, Ten_khoa) VALUES (@m, 'Khoa Kinh tế')", "@m", ma)
+        Dim idHe = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @m)", "@m", ma)
+        UDB.ExecuteSQL("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) SELECT @m, @h, @k, 81, ID_nganh, ID_chuyen_nganh, Nien_khoa FROM svLop WHERE ID_lop = @l",
+                       "@m", ma, "@h", idHe, "@k", idKhoa, "@l", d.ID_lop1)
+        Using m As New Messages()
+            Dim frm = MoTheoHe(Of frmTimKiemNangCao)(252, d.ID_he)
+            frm.HeKhoaKhoaLop1.cmbID_he.SelectedIndex = -1
+            frm.cmbField1.SelectedValue = CType(frm.cmbField1.DataSource, DataTable).Select("FieldID='Ma_sv'")(0)("ID")
+            frm.cmbValue1.Text = d.Ma
+            frm.cmdSearch.PerformClick()
+            ' An and Bình of one class, Chi of the other; Dũng has left.
+            Dim ds = Function() CType(frm.grdViewKetQua.DataSource, DataView).Cast(Of DataRowView).Select(Function(r) CInt(r("ID_sv"))).OrderBy(Function(x) x).ToArray
+            Assert.Equal({d.ID_an, d.ID_binh, d.ID_chi}, ds())
+            ' The test's system has no class in that faculty.
+            frm.HeKhoaKhoaLop1.cmbID_he.SelectedValue = d.ID_he
+            frm.HeKhoaKhoaLop1.cmbID_khoa.SelectedValue = idKhoa
+            frm.cmdSearch.PerformClick()
+            Assert.Empty(ds())
+            Assert.Empty(m.Texts)
+            frm.Close()
+        End Using
     End Sub
 
     <Fact>

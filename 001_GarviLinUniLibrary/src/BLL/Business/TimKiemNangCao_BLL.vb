@@ -99,9 +99,9 @@ Namespace Global.GarviLin.BLL.Business
 
         Public Function KetQuaTimKiem(ByVal Kieu As Integer, ByVal dsID_lop As String, ByVal Ban_ghi_co_du_lieu As Boolean) As DataView
             ' Kieu 0: sinh viên đang học (trừ khi có điều kiện trên Đang học); 1: đã thôi học; khác: tất cả. Ban_ghi_co_du_lieu: chỉ các sinh viên có dữ liệu
-            ' ở ít nhất một trường hiển thị. dsID_lop "0" (chưa chọn lớp) là mọi lớp.
+            ' ở ít nhất một trường hiển thị.
             Dim args As New List(Of Object)
-            Dim sql As String = "SELECT SV.* FROM " & NGUON & " WHERE SV.ID_lop IS NOT NULL" & DieuKienLop(If(dsID_lop = "0", "", dsID_lop))
+            Dim sql As String = "SELECT SV.* FROM " & NGUON & " WHERE SV.ID_lop IS NOT NULL" & DieuKienLop(dsID_lop)
             If Kieu = 0 AndAlso Not mDieuKien.Exists(Function(x) x.Cot = "Dang_hoc") Then sql &= " AND SV.Dang_hoc = 1"
             If Kieu = 1 Then sql &= " AND SV.Dang_hoc = 0"
             Dim dk As String = ""
