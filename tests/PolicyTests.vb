@@ -1000,6 +1000,44 @@ Public Class PolicyTests
         End Using
     End Sub
 
+    ' CS002 lodged from 01/09/2025 to 01/02/2026 and has lived in room 101 since; 2292 Xem chi tiết, Sửa on that lodging.
+    Private Shared Sub SuaLanNgoaiTruCu(ByVal Doi As Action(Of frmNgoaiTruSua))
+        PolicyData.Ensure()
+        UDB.ExecuteSQL("DELETE FROM svNoiNgoaiTru")
+        UDB.ExecuteSQL("INSERT INTO svNoiNgoaiTru (ID_sv, Tu_ngay, Den_ngay, Ten_chu_ho, Dia_chi, ID_phuong) VALUES (@sv, '2025-09-01', '2026-02-01', 'Đỗ Văn Hùng', '12 ngõ 5 Láng Hạ', @p)", "@sv", PolicyData.ID_sv(1), "@p", PolicyData.ID_phuong)
+        UDB.ExecuteSQL("INSERT INTO svNoiNgoaiTru (ID_sv, Tu_ngay, ID_nha_ktx, ID_tang, ID_phong_ktx) VALUES (@sv, '2026-02-01', @n, 1, @ph)", "@sv", PolicyData.ID_sv(1), "@n", PolicyData.ID_nha, "@ph", PolicyData.ID_phong1)
+        Dim frm = CType(MainWindow.OpenScreen(2292), frmNhapSinhVienNoiNgoaiTruList)
+        Using m As New Messages()
+            PolicyData.ChonCay(frm.trvLop, PolicyData.ID_lop1)
+            Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Table.Rows.IndexOf(dv.Table.Select("Ma_sv = 'CS002'")(0))).Cells("Ma_sv")
+            Using sua As New KhiMo(Of frmNgoaiTruSua)(Sub(f)
+                                                           Doi(f)
+                                                           f.cmdSave.PerformClick()
+                                                       End Sub),
+                  qua_trinh As New KhiMo(Of frmNgoaiTruXemQuaTrinh)(Sub(f)
+                                                                         f.cmdEdit.PerformClick()
+                                                                         f.Close()
+                                                                     End Sub)
+                frm.cmdXemChiTiet.PerformClick()
+                Assert.Equal(1, sua.Lan)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Residence_a_new_start_date_of_an_earlier_lodging_leaves_the_dormitory_stay()
+        SuaLanNgoaiTruCu(Sub(f) f.dtmTu_ngay.Value = #9/10/2025#)
+        Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svNoiNgoaiTru WHERE Tu_ngay = '2025-09-10' AND Dia_chi = '12 ngõ 5 Láng Hạ'"))
+        Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svNoiNgoaiTru WHERE Tu_ngay = '2026-02-01' AND Den_ngay IS NULL AND ID_phong_ktx = @p", "@p", PolicyData.ID_phong1))
+    End Sub
+
+    <Fact>
+    Public Sub Residence_a_new_end_date_of_an_earlier_lodging_is_saved()
+        SuaLanNgoaiTruCu(Sub(f) f.dtmDen_ngay.Value = #1/20/2026#)
+        Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svNoiNgoaiTru WHERE Tu_ngay = '2025-09-01' AND Den_ngay = '2026-01-20'"))
+    End Sub
+
     <Fact>
     Public Sub Leave_decisions_are_made_changed_printed_and_deleted()
         PolicyData.Ensure()

@@ -52,11 +52,12 @@ Public Class frmNgoaiTruSua
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Try
             If Check_value() = False Then Exit Sub
+            ' The stay is found by the start date it had before getValua takes the edited one.
+            Dim Tu_ngay_cu As Date = mNoiNgoaiTru.Tu_ngay
 
             getValua()
 
-            ' getValua runs first, so the start date passed here is the one just edited.
-            clsNoiNgoaiTru.Update_NoiNgoaiTru(mNoiNgoaiTru, mID_sv, mNoiNgoaiTru.Tu_ngay)
+            clsNoiNgoaiTru.Update_NoiNgoaiTru(mNoiNgoaiTru, mID_sv, Tu_ngay_cu)
 
             Me.Close()
         Catch ex As Exception

@@ -103,7 +103,7 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>
         ''' Sửa lần ở của sinh viên bắt đầu ngày Tu_ngay; khi ngày bắt đầu vừa được sửa (không còn dòng nào
-        ''' của ngày đó), sửa nơi ở hiện tại.
+        ''' của ngày đó), sửa nơi ở hiện tại. Den_ngay trống: lần ở chưa kết thúc.
         ''' </summary>
         Public Function Update_NoiNgoaiTru(ByVal obj As GarviLin.Entity.Entity.NoiNgoaiTru, ByVal ID_sv As Integer, ByVal Tu_ngay As Date) As Integer
             Dim id As Object = UDB.ExecuteScalar("SELECT ID_noi_ngoai_tru FROM svNoiNgoaiTru WHERE ID_sv = @ID_sv AND DATE(Tu_ngay) = @Tu_ngay", _
@@ -121,10 +121,10 @@ Namespace Global.GarviLin.BLL.Business
                     tang = CInt(dt.Rows(0)("ID_tang"))
                 End If
             End If
-            Return UDB.ExecuteSQL("UPDATE svNoiNgoaiTru SET Tu_ngay = @Tu_ngay, Ten_chu_ho = @Ten_chu_ho, Dia_chi = @Dia_chi, Dien_thoai = @Dien_thoai, " & _
+            Return UDB.ExecuteSQL("UPDATE svNoiNgoaiTru SET Tu_ngay = @Tu_ngay, Den_ngay = @Den_ngay, Ten_chu_ho = @Ten_chu_ho, Dia_chi = @Dia_chi, Dien_thoai = @Dien_thoai, " & _
                                   "ID_phuong = @ID_phuong, ID_nha_ktx = @ID_nha_ktx, ID_tang = @ID_tang, ID_phong_ktx = @ID_phong_ktx, Trang_thai = @Trang_thai, " & _
                                   "Ghi_chu = @Ghi_chu WHERE ID_noi_ngoai_tru = @ID", _
-                                  "@Tu_ngay", obj.Tu_ngay.Date, "@Ten_chu_ho", obj.Ten_chu_ho, "@Dia_chi", obj.Dia_chi, "@Dien_thoai", obj.Dien_thoai, _
+                                  "@Tu_ngay", obj.Tu_ngay.Date, "@Den_ngay", If(String.IsNullOrEmpty(obj.Den_ngay), DBNull.Value, CObj(CDate(obj.Den_ngay).Date)), "@Ten_chu_ho", obj.Ten_chu_ho, "@Dia_chi", obj.Dia_chi, "@Dien_thoai", obj.Dien_thoai, _
                                   "@ID_phuong", obj.ID_phuong, "@ID_nha_ktx", nha, "@ID_tang", tang, "@ID_phong_ktx", obj.ID_phong_ktx, _
                                   "@Trang_thai", obj.Trang_thai, "@Ghi_chu", obj.Ghi_chu, "@ID", id)
         End Function
