@@ -506,6 +506,25 @@ Public Class EnrolmentTests
 
     ' ---------------------------------------------------------------- 215
 
+    ' A system picked for the class list keeps the focus through the filter, so Delete empties it and lists every class again.
+    <Fact>
+    Public Sub Class_assignment_Delete_after_picking_a_system_lists_every_class_again()
+        Dim d = TaoDuLieu()
+        Dim frm As frmPhanLop = CType(MainWindow.OpenScreen(215), frmPhanLop)
+        Using m As New Messages()
+            Dim n As Integer = frm.grdDsLopChon.RowCount
+            frm.cmbHe.Focus()
+            frm.cmbHe.SelectedValue = d.ID_he
+            Application.DoEvents()
+            Assert.True(frm.grdDsLopChon.RowCount < n)
+            Bam_Delete(frm.ActiveControl)
+            Assert.Equal(-1, frm.cmbHe.SelectedIndex)
+            Assert.Equal(n, frm.grdDsLopChon.RowCount)
+            Assert.Empty(m.Texts)
+        End Using
+        frm.Close()
+    End Sub
+
     <Fact>
     Public Sub Class_assignment_puts_the_chosen_students_into_the_chosen_classes_in_turn()
         Dim d = TaoDuLieu()

@@ -315,6 +315,27 @@ Public Class PolicyTests
         frm.Close()
     End Sub
 
+    ' A group picked in 2295 (as in 226, 227 and 2301) keeps the focus through the search, so Delete empties it.
+    <Fact>
+    Public Sub Allowance_Delete_after_picking_a_group_empties_it()
+        PolicyData.Ensure()
+        PolicyData.Bo_tro_cap()
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET ID_doi_tuong_TC = @hb WHERE Ma_sv IN ('CS001', 'CS003', 'CS004')", "@hb", PolicyData.ID_hb2)
+        Dim frm = CType(MainWindow.OpenScreen(2295), frmDanhSachTroCap)
+        Using m As New Messages()
+            frm.cmbHoc_ky.SelectedValue = 1
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            frm.cmdSeach.PerformClick()
+            frm.cmbDoi_tuong_hb.Focus()
+            frm.cmbDoi_tuong_hb.SelectedValue = PolicyData.ID_hb2
+            Application.DoEvents()
+            Bam_Delete(frm.ActiveControl)
+            Assert.Equal(-1, frm.cmbDoi_tuong_hb.SelectedIndex)
+            Assert.Empty(m.Texts)
+        End Using
+        frm.Close()
+    End Sub
+
     ' Issue 28.1: a code, name or decision number typed key by key into a filter box (222, 223, 226, 227, 2291, 245 and its
     ' two dialogs, 246) stays in it with the focus, the list follows it, and emptying the box lists everyone again.
     <Fact>

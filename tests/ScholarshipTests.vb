@@ -662,6 +662,33 @@ Public Class SupportTests
         frm.Close()
     End Sub
 
+    ' The Đăng ký dialog: a quota type picked keeps the focus through the filter, so Delete empties it and lists every application again.
+    <Fact>
+    Public Sub Registration_Delete_after_picking_a_quota_type_lists_every_application_again()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 0), (7102, 1, 1, 0), (7103, 1, 2, 0), (7105, 1, 2, 0)")
+        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        Dim So As New List(Of String)
+        Using m As New Messages(), dk As New KhiMo(Of frmDanhSachHoTroHocPhiAdd)(Sub(f)
+                                                                                    P7Data.ChonLop(f.HeKhoaKhoaLop1)
+                                                                                    f.cmdList.PerformClick()
+                                                                                    For Each loai In {1, 2}
+                                                                                        f.cmbID_loai_chi_tieu.Focus()
+                                                                                        f.cmbID_loai_chi_tieu.SelectedValue = loai
+                                                                                        Application.DoEvents()
+                                                                                    Next
+                                                                                    So.Add(f.txtSo_sv_dt_hp.Text)
+                                                                                    Bam_Delete(f.ActiveControl)
+                                                                                    So.Add(f.cmbID_loai_chi_tieu.SelectedIndex & "/" & f.txtSo_sv_dt_hp.Text)
+                                                                                    f.Close()
+                                                                                End Sub)
+            frm.cmdDangKy.PerformClick()
+            Assert.Equal({"2", "-1/4"}, So)
+            Assert.Empty(m.Texts)
+        End Using
+        frm.Close()
+    End Sub
+
     <Fact>
     Public Sub Living_cost_support_is_approved_by_month_for_supported_students()
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")

@@ -197,6 +197,7 @@ Public Class frmDanhSachHoTroHocPhiAdd
 
     Private Sub cmbloai_chi_tieu_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbID_loai_chi_tieu.SelectedIndexChanged
         Try
+            Dim focused As Boolean = cmbID_loai_chi_tieu.Focused
             If Loader AndAlso Not grdViewDanhSachDoiTuongHP.DataSource Is Nothing Then
 
 
@@ -219,6 +220,8 @@ Public Class frmDanhSachHoTroHocPhiAdd
                     cmbID_tinh_dau_thau.Enabled = False
                 End If
             End If
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then cmbID_loai_chi_tieu.Focus()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

@@ -224,6 +224,7 @@ Public Class frmDanhSachHuongTroCapNoiTru
     ''' </summary>
     Private Sub cmbDoi_tuong_hb_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDoi_tuong_hb.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             If mLoader = True Then
                 cmdSeach_Click(sender, e)
                 Dim DataView1 As DataView = DirectCast(cmbDoi_tuong_hb.DataSource, DataView)
@@ -233,6 +234,8 @@ Public Class frmDanhSachHuongTroCapNoiTru
                 ' rows in view order.
                 If Value >= 0 Then txtMuc_huong_tro_cap_thang.Text = DataView1(Value)("Sotien_trocap").ToString()
             End If
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then sender.Focus()
         Catch ex As Exception
             Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

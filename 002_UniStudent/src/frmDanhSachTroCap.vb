@@ -151,6 +151,7 @@ Public Class frmDanhSachTroCap
 
     Private Sub cmbDoi_tuong_hb_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDoi_tuong_hb.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             ' The search runs first, so the upper grid is refiltered to the new category before
             ' the amount fields are refilled.
             If mLoader = True Then
@@ -165,6 +166,8 @@ Public Class frmDanhSachTroCap
                     txtPhantram_trocap.Text = dv.Item(index).Item("Phantram_trocap").ToString
                 End If
             End If
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then sender.Focus()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

@@ -650,6 +650,7 @@ Public Class frmDoiTuongChinhSach
 
     Private Sub cmbID_doi_tuong_filter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_doi_tuong_filter.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             Dim dv As DataView
             dv = grdDanhSachSinhVien.DataSource
             If dv Is Nothing Then
@@ -663,6 +664,8 @@ Public Class frmDoiTuongChinhSach
 
                 dv.RowFilter = "1=1"
             End If
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then sender.Focus()
         Catch ex As Exception
             ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -670,11 +673,14 @@ Public Class frmDoiTuongChinhSach
 
     Private Sub cmbHoc_ky_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbHoc_ky.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             ' mLoader stays False during Load, so filling the combos does not start a search
             ' before the class picker is ready.
             If mLoader = True Then
                 cmdSeach_Click(Nothing, Nothing)
             End If
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then sender.Focus()
         Catch ex As Exception
             ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -682,9 +688,12 @@ Public Class frmDoiTuongChinhSach
 
     Private Sub cmbNam_hoc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbNam_hoc.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             If mLoader = True Then
                 cmdSeach_Click(Nothing, Nothing)
             End If
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then sender.Focus()
         Catch ex As Exception
             ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

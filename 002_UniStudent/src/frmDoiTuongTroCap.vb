@@ -413,6 +413,7 @@ Public Class frmDoiTuongTroCap
 
     Private Sub cmbDoi_tuong_hb_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDoi_tuong_hb.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             Dim dtView As DataView = grdDanhSachSinhVienToiDuong.DataSource
             If dtView Is Nothing Then Exit Sub
             grdDanhSachSinhVienToiDuong.CurrentCell = Nothing
@@ -425,6 +426,8 @@ Public Class frmDoiTuongTroCap
             End If
             ' The total shows only the rows that pass the category filter.
             lblTong_so_doi_tuong.Text = dtView.Count
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then sender.Focus()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

@@ -577,6 +577,7 @@ Public Class frmPhanLop
 
         'Fill data vào combobox khoa và lớp
         Try
+            Dim focused As Boolean = sender.Focused
             ' Mono's grid keeps its current cell and tick edit through a filter and empties itself once a filter
             ' leaves no row: the cell is let go first, here and in the three class filters below.
             grdDsLopChon.CurrentCell = Nothing
@@ -615,6 +616,8 @@ Public Class frmPhanLop
 
             dvDSLop.RowFilter = strFilter
             grdDsLopChon.DataSource = dvDSLop
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then sender.Focus()
 
         Catch ex As Exception
             Call mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

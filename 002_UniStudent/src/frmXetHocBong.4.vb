@@ -462,6 +462,7 @@ Partial Public Class frmXetHocBong
     ''' </summary>
     Private Sub optDa_xet_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDa_xet.CheckedChanged, cmbPhuongan.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             If Not Loader Then Exit Sub
             Dim Dtcopy As DataTable = LoadDS_SinhVien()
             If Dtcopy Is Nothing Then Exit Sub
@@ -476,6 +477,8 @@ Partial Public Class frmXetHocBong
             End If
 
             Me.grdView.DataSource = vi
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then sender.Focus()
         Catch ex As Exception
             ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
