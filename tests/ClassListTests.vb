@@ -211,6 +211,23 @@ Public Class ClassListTests
         End Try
     End Sub
 
+    ' 221: a three-word name in Sổ đăng bạ and an 8-digit SBD in the SBD and score lists print whole on their line.
+    <Fact>
+    Public Sub Class_list_prints_a_three_word_name_and_an_exam_number_whole()
+        Seed()
+        Dim ID_lop = Lop("P4-IN2")
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET SBD = '02012345' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0))
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_DSSo_dang_ba.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSSoBD.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD")))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Adding_a_student_puts_a_new_record_in_the_class_with_its_documents()
         Seed()
@@ -438,6 +455,22 @@ Public Class ClassListTests
                          Function(x) Mau(x) & ":" & CType(x.C1Report1.Fields("rptSub1").Subreport.DataSource.Recordset, DataTable).Rows(0)("Ten_giay_to").ToString))
             Assert.StartsWith("RpGiayToThieu:", Ban_in(AddressOf frm.cmdPrint_gt_tra.PerformClick))
             Ban_in(AddressOf frm.PrintTH.PerformClick)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    ' 223: the list of missing papers prints a three-word name and a paper such as 'Bằng tốt nghiệp THPT' whole on their line.
+    <Fact>
+    Public Sub Missing_papers_print_the_name_and_the_paper_whole()
+        Seed()
+        Giay_to("P4BTNT", "Bằng tốt nghiệp THPT")
+        Dim ID_lop = Lop("P4-GT4")
+        SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0)
+        Dim frm = CType(MainWindow.OpenScreen(223), frmGiayToNhan)
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_gt_tra.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_giay_to")))
         Finally
             frm.Close()
         End Try

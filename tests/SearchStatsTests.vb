@@ -178,7 +178,8 @@ Public Class SearchStatsTests
                 For Each ten In Truong
                     Dim f = xem.C1Report1.Fields(ten), n, dong As Integer
                     Using fnt As New Font(f.Font.Name, f.Font.Size, If(f.Font.Bold, FontStyle.Bold, FontStyle.Regular))
-                        For Each r As DataRowView In CType(xem.C1Report1.DataSource.Recordset, DataView)
+                        Dim rs As Object = xem.C1Report1.DataSource.Recordset
+                        For Each r As DataRowView In If(TypeOf rs Is DataTable, CType(rs, DataTable).DefaultView, CType(rs, DataView))
                             Dim s = If(TypeOf r(f.Text) Is Date, CDate(r(f.Text)).ToString("dd/MM/yyyy"), r(f.Text).ToString)
                             g.MeasureString(s, fnt, New SizeF(CSng(f.Width / 14.4 - 6), CSng(f.Height / 14.4)), sf, n, dong)
                             If n < s.Length OrElse dong > 1 Then kq &= ten & ":" & s & " "
