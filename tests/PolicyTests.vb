@@ -331,6 +331,11 @@ Public Class PolicyTests
             Application.DoEvents()
             Bam_Delete(frm.ActiveControl)
             Assert.Equal(-1, frm.cmbDoi_tuong_hb.SelectedIndex)
+            ' Học kỳ emptied the same way, then Tìm kiếm: no term, no allowance listed, and no message.
+            frm.cmbHoc_ky.Focus()
+            Bam_Delete(frm.cmbHoc_ky)
+            frm.cmdSeach.PerformClick()
+            Assert.Equal(-1, frm.cmbHoc_ky.SelectedIndex)
             Assert.Empty(m.Texts)
         End Using
         frm.Close()

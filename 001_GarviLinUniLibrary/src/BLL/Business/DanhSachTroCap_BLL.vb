@@ -7,14 +7,14 @@ Namespace Global.GarviLin.BLL.Business
         End Sub
 
         ''' <summary>Sinh viên của các lớp có trong danh sách trợ cấp của học kỳ, năm học.</summary>
-        Public Function DanhSach_TroCap(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal ID_lops As String) As DataTable
+        Public Function DanhSach_TroCap(ByVal Hoc_ky As String, ByVal Nam_hoc As String, ByVal ID_lops As String) As DataTable
             Dim sql As String = "SELECT TC.ID_sv, TC.Hoc_ky, TC.Nam_hoc, TC.ID_dt_hb, TC.Sotien_trocap, TC.Phantram_trocap, TC.Ghi_chu, " & _
                 "HB.Ma_dt_hb, HB.Ten_dt_hb, V.Ma_sv, V.Ho_ten, V.Ho, V.Ten, V.Ngay_sinh, V.Gioi_tinh, V.ID_lop, V.Ten_lop, V.Chuyen_nganh, V.Ten_khoa, V.Ten_he, V.Khoa_hoc " & _
                 "FROM svDanhSachTroCap TC INNER JOIN v_svHoSoSinhVien V ON V.ID_sv = TC.ID_sv " & _
                 "LEFT JOIN svDoiTuongHocBong HB ON HB.ID_dt_hb = TC.ID_dt_hb " & _
                 "WHERE TC.Hoc_ky = @Hoc_ky AND TC.Nam_hoc = @Nam_hoc AND V.ID_lop IS NOT NULL"
             If If(ID_lops, "").Trim <> "" Then sql &= " AND V.ID_lop IN (" & ID_lops & ")"
-            Return DoiTuongChinhSach_BLL.ThemCotChon(UDB.SelectTable(sql & " ORDER BY V.Ten_lop, V.Ten, V.Ho", "@Hoc_ky", Hoc_ky, "@Nam_hoc", Nam_hoc))
+            Return DoiTuongChinhSach_BLL.ThemCotChon(UDB.SelectTable(sql & " ORDER BY V.Ten_lop, V.Ten, V.Ho", "@Hoc_ky", Val(Hoc_ky), "@Nam_hoc", Nam_hoc))
         End Function
 
         Public Function Check_DanhSachTroCap(ByVal obj As GarviLin.Entity.Entity.DanhSachTroCap) As Boolean
