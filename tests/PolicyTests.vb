@@ -1120,6 +1120,32 @@ Public Class PolicyTests
         End Using
     End Sub
 
+    ' A year with no decisions emptied the list and Mono's grid kept its current cell: the next year picked answered 'Index was out of range'.
+    <Fact>
+    Public Sub Leave_decisions_are_listed_again_after_a_year_with_none()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(2290), frmQuyetDinhThoiHocList)
+        Dim id_qd As Integer = UDB.InsertIdentity("INSERT INTO svQuyetDinhThoiHoc (So_qd, Ngay_qd, Loai_qd, Hoc_ky, Nam_hoc) VALUES ('102/QĐ-CĐ', '2026-10-01', 2, 1, @nh)", "@nh", frm.cmbNam_Hoc.Text)
+        Try
+            UDB.ExecuteSQL("INSERT INTO svQuyetDinhThoiHocChiTiet (ID_qd, ID_sv, ID_lop_cu) VALUES (@qd, @sv, @lop)", "@qd", id_qd, "@sv", PolicyData.ID_sv(0), "@lop", PolicyData.ID_lop1)
+            Using m As New Messages()
+                PolicyData.ChonHe(frm.HeKhoaKhoaLop2)
+                frm.cmdSearch.PerformClick()
+                Dim so_dong As Integer = frm.grdViewQuyetDinh.Rows.Count
+                Dim nam As Integer = frm.cmbNam_Hoc.SelectedValue
+                frm.cmbNam_Hoc.SelectedValue = nam + 1
+                Assert.Equal(0, frm.grdViewQuyetDinh.Rows.Count)
+                frm.cmbNam_Hoc.SelectedValue = nam
+                Assert.Equal(so_dong, frm.grdViewQuyetDinh.Rows.Count)
+                Assert.Empty(m.Texts)
+            End Using
+        Finally
+            frm.Close()
+            UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd = @qd", "@qd", id_qd)
+            UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHoc WHERE ID_qd = @qd", "@qd", id_qd)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Reward_decisions_are_made_with_their_students_printed_and_deleted()
         PolicyData.Ensure()

@@ -73,6 +73,7 @@ Public Class frmQuyetDinhThoiHocList
     Private Sub Fillter_QuyetDinh()
         If grdViewQuyetDinh.DataSource Is Nothing Then Exit Sub
         Dim dv As DataView = DirectCast(grdViewQuyetDinh.DataSource, DataView)
+        grdViewQuyetDinh.CurrentCell = Nothing
         ' An empty end year means single-year mode, where term and year filter by equality. A
         ' chosen end year switches to range mode, where the term is not filtered at all.
         If cmbDen_nam_hoc.Text = "" Then
