@@ -274,7 +274,7 @@ Public Class PolicyTests
         frm.Close()
     End Sub
 
-    ' Issue 24.1: a filter (category, code or name) that leaves the left list empty, then Tìm kiếm: the class is listed again.
+    ' Issue 24.1: a filter (category, code or name) that leaves the left list empty, then Tìm kiếm, or Delete in the semester box: the class is listed again.
     <Fact>
     Public Sub Policy_search_after_a_filter_that_hides_every_student_lists_the_class_again()
         PolicyData.Ensure()
@@ -291,26 +291,12 @@ Public Class PolicyTests
                 frm.cmdSeach.PerformClick()
                 Assert.Equal(3, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
             Next
-            Assert.Empty(m.Texts)
-        End Using
-        frm.Close()
-    End Sub
-
-    ' Delete in the emptied semester box (the form hands it to HandleCombo_Delkey): the class is listed again without a message.
-    <Fact>
-    Public Sub Policy_Delete_in_the_semester_lists_the_class_again()
-        PolicyData.Ensure()
-        Dim frm = CType(MainWindow.OpenScreen(226), frmDoiTuongChinhSach)
-        UDB.ExecuteSQL("DELETE FROM svDoiTuongChinhSach")
-        Using m As New Messages()
-            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
-            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop1
-            frm.cmdSeach.PerformClick()
+            ' Delete in the semester box (the form hands it to HandleCombo_Delkey) empties it: the class is listed again.
             frm.cmbHoc_ky.Focus()
             Bam_Delete(frm.cmbHoc_ky)
             Assert.Equal(-1, frm.cmbHoc_ky.SelectedIndex)
-            Assert.Empty(m.Texts)
             Assert.Equal(3, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+            Assert.Empty(m.Texts)
         End Using
         frm.Close()
     End Sub
