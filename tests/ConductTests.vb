@@ -480,11 +480,14 @@ Public Class ConductTests
         End Try
     End Sub
 
-    ' 235: bonus points typed for the term are saved, and cleared ones deleted.
+    ' 235: bonus points typed for the term are saved, cleared ones deleted, and a stored 1,5 shown so and kept.
     <Fact>
     Public Sub BonusPointsAreSaved()
         Dim c() As Integer = NewClass("P6L235")
+        Dim CC As Integer = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten, Ngay_sinh, ID_gioi_tinh) VALUES ('P6L235C', 'Lê Văn Cường', '2006-03-01', 0)")
+        UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (@S, @L, 1)", "@S", CC, "@L", c(0))
         Bonus(c(2), 1, "2024-2025", 4)
+        Bonus(CC, 1, "2024-2025", 1.5)
         Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
         Try
             f.cmbHoc_ky.SelectedValue = 1
@@ -492,6 +495,8 @@ Public Class ConductTests
             PickClass(f.trvLop, c(0))
             Row(f.grdDanhSachSinhVien, "P6L235A")("Diem") = 6
             Row(f.grdDanhSachSinhVien, "P6L235A")("Ly_do") = "Hiến máu"
+            Assert.Equal("1,5", Row(f.grdDanhSachSinhVien, "P6L235C")("Diem").ToString)
+            Row(f.grdDanhSachSinhVien, "P6L235C")("Ly_do") = "Hiến máu"
             Using m As New Messages()
                 ' B's stored bonus emptied in its cell, the cell left, as a user clears it.
                 TypeInto(f.grdDanhSachSinhVien, "P6L235B", "Diem", "")
@@ -506,6 +511,7 @@ Public Class ConductTests
         Assert.Equal(1, d.Rows.Count)
         Assert.Equal(6.0, CDbl(d.Rows(0)("Diem")))
         Assert.Equal("Hiến máu", d.Rows(0)("Ly_do"))
+        Assert.Equal(1.5, CDbl(UDB.ExecuteScalar("SELECT Diem FROM svDiemThuongRenLuyen WHERE ID_sv = @S", "@S", CC)))
     End Sub
 
     ' 235: a bonus typed as text is refused and set back to 0.

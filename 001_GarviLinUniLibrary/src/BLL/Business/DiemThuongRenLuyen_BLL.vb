@@ -16,14 +16,14 @@ Namespace Global.GarviLin.BLL.Business
 
         Public Function Load_DiemThuongRenLuyen() As DataTable
             ' Sinh viên đang học của các lớp, kèm điểm thưởng học kỳ mHoc_ky năm học mNam_hoc (trống khi chưa có). Diem là chữ,
-            ' như người dùng gõ: màn hình tự kiểm tra điểm gõ vào có phải là số không.
+            ' như người dùng gõ (dấu thập phân của máy): màn hình tự kiểm tra điểm gõ vào có phải là số không.
             Dim dt As DataTable = GarviLin.Machine.UDB.SelectTable("SELECT V.ID_sv, V.Ma_sv, V.Ho_ten, V.Ngay_sinh, V.Ten_lop," &
                 " CONCAT(IFNULL(V.Ten, ''), ' ', IFNULL(V.Ho, '')) AS Hoten_order, @Hoc_ky AS Hoc_ky, @Nam_hoc AS Nam_hoc," &
-                " CAST(T.Diem AS CHAR) AS Diem, T.Ly_do, T.Locked + 0 AS Locked" &
+                " REPLACE(CAST(T.Diem AS CHAR), '.', @Dau) AS Diem, T.Ly_do, T.Locked + 0 AS Locked" &
                 " FROM v_svHoSoSinhVien V LEFT JOIN svDiemThuongRenLuyen T ON T.ID_sv = V.ID_sv AND T.Hoc_ky = @Hoc_ky AND T.Nam_hoc = @Nam_hoc" &
                 " WHERE V.Dang_hoc = 1 AND V.ID_lop IN (" & If(If(mID_lops, "").Trim = "", "0", mID_lops) & ")" &
                 " ORDER BY V.Ten_lop, V.Ten, V.Ho, V.Ngay_sinh",
-                "@Hoc_ky", mHoc_ky, "@Nam_hoc", If(mNam_hoc, "").Trim)
+                "@Hoc_ky", mHoc_ky, "@Nam_hoc", If(mNam_hoc, "").Trim, "@Dau", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
             ' Các dòng như đã đọc (Unchanged): màn hình chỉ lưu các dòng người dùng sửa.
             dt.AcceptChanges()
             Return dt
