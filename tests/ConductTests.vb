@@ -526,4 +526,31 @@ Public Class ConductTests
             f.Close()
         End Try
     End Sub
+
+    ' 235: Lưu as often as the user likes, the lock marks staying in their own column.
+    <Fact>
+    Public Sub BonusPointsSavedThreeTimes()
+        Dim c() As Integer = NewClass("P6L235K")
+        Bonus(c(1), 1, "2024-2025", 4)
+        Bonus(c(2), 1, "2024-2025", 5)
+        UDB.ExecuteSQL("UPDATE svDiemThuongRenLuyen SET Locked = 1 WHERE ID_sv = @S", "@S", c(1))
+        Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
+        Try
+            f.cmbHoc_ky.SelectedValue = 1
+            f.cmbNam_hoc.SelectedValue = 2024
+            PickClass(f.trvLop, c(0))
+            Using m As New Messages()
+                For k As Integer = 1 To 3
+                    f.cmdSave.PerformClick()
+                Next
+                Assert.Equal(3, m.Texts.Count)
+            End Using
+            For Each r As DataGridViewRow In f.grdDanhSachSinhVien.Rows
+                Assert.StartsWith("P6L235K", r.Cells("Ma_sv").FormattedValue.ToString)
+                Assert.IsType(Of Bitmap)(r.Cells("imgLock").FormattedValue)
+            Next
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class

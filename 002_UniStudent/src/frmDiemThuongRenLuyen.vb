@@ -197,6 +197,8 @@ Public Class frmDiemThuongRenLuyen
                             grdDanhSachSinhVien.Rows(i).Cells("imgLock") = imgLine
 
                         End If
+                        ' Mono's grid puts a cell set by name in before the cell there rather than in its place: that cell is taken out, so each column keeps its own cell.
+                        If grdDanhSachSinhVien.Rows(i).Cells.Count > grdDanhSachSinhVien.ColumnCount Then grdDanhSachSinhVien.Rows(i).Cells.RemoveAt(grdDanhSachSinhVien.Columns("imgLock").Index + 1)
                     End If
                 Next
             End If
