@@ -175,20 +175,24 @@ Public Class AdmissionsTests
         Dim list As frmTuyenSinhHoSoList
         Using m As New Messages("frmReportView")
             AddTwoFiles(m)
-            ' A 10-digit phone, a system, a source and a name as long as the office's.
+            ' A 10-digit phone, a system, a source, and a four-word name, a place of birth, an address and a branch longer than their columns.
             Dim idNguon = UDB.InsertIdentity("INSERT INTO svNguonTuyenSinh (Nguon_tuyen_sinh) VALUES ('Đăng ký online')")
+            Dim idTinh = UDB.InsertIdentity("INSERT INTO svTinh (Ten_tinh) VALUES ('Thừa Thiên Huế')")
             UDB.ExecuteSQL("UPDATE svHe SET Ten_he = 'Cao đẳng chính quy' WHERE ID_he = @ID_he", "@ID_he", mID_he)
-            UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Dienthoai_canhan = '0911000001', ID_nguon_tuyen_sinh = @n, Ho_ten = REPLACE(Ho_ten, 'Lê Văn Cường', 'Nguyễn Hoàng Trường') WHERE ID_he_nhap_hoc = @ID_he", "@n", idNguon, "@ID_he", mID_he)
+            UDB.ExecuteSQL("UPDATE svNganh SET Ten_nganh = 'Công nghệ thông tin' WHERE ID_nganh = @ID_nganh", "@ID_nganh", mID_nganh)
+            UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Dienthoai_canhan = '0911000001', ID_nguon_tuyen_sinh = @n, ID_tinh_ns = @t, Dia_chi_tt = 'Lục Nam, Bắc Giang'," &
+                           " Ho_ten = REPLACE(Ho_ten, 'Lê Văn Cường', 'Nguyễn Thị Thanh Hương') WHERE ID_he_nhap_hoc = @ID_he", "@n", idNguon, "@t", idTinh, "@ID_he", mID_he)
             list = OpenList()
             UDB.ExecuteSQL("DELETE FROM svNguonTuyenSinh WHERE ID_nguon_tuyen_sinh = @n", "@n", idNguon)
+            UDB.ExecuteSQL("DELETE FROM svTinh WHERE ID_tinh = @t", "@t", idTinh)
             ' The documents handed in, per file of the chosen system.
             list.cmbID_he.SelectedValue = mID_he
             list.cmdTongHopGiayTo.PerformClick()
             Assert.Equal(1, m.Closed.Count)
             Assert.DoesNotContain(m.Texts, Function(t) t.StartsWith("Không có nội dung báo cáo"))
         End Using
-        ' Both lists print each date of birth whole on its line, the detailed one each name, phone, system and source too.
-        Assert.Equal("", Ban_in(AddressOf list.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Dienthoai_canhan", "d_Ten_he", "d_Nguon_tuyen_sinh")) &
+        ' Both lists print each date of birth whole on its row, the detailed one each of its values too, within the page.
+        Assert.Equal("", Ban_in(AddressOf list.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Noi_sinh", "d_Dia_chi_tt", "d_Dienthoai_canhan", "d_Ten_he", "d_Ten_nganh", "d_Nguon_tuyen_sinh")) &
                          Ban_in(AddressOf list.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")))
         list.Close()
     End Sub
@@ -241,8 +245,10 @@ Public Class AdmissionsTests
     Public Sub Review_admits_files_records_the_cut_off_and_moves_them_to_enrolment()
         Using m As New Messages()
             AddTwoFiles(m)
-            ' A system as long as the office's, printed whole in the detailed list below.
+            ' A system as long as the office's, a four-word name and a place of birth longer than their columns, printed whole in the detailed list below.
             UDB.ExecuteSQL("UPDATE svHe SET Ten_he = 'Cao đẳng chính quy' WHERE ID_he = @ID_he", "@ID_he", mID_he)
+            Dim idTinh = UDB.InsertIdentity("INSERT INTO svTinh (Ten_tinh) VALUES ('Thừa Thiên Huế')")
+            UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Ho_ten = 'Nguyễn Thị Thanh Hương', ID_tinh_ns = @t WHERE Ho_ten = 'Trần Thị Bình' AND ID_he_nhap_hoc = @ID_he", "@t", idTinh, "@ID_he", mID_he)
             Dim frm = OpenReview()
             frm.cmbPhuong_an_xet.SelectedIndex = 1
             frm.txtTong_diem.Text = "15"
@@ -250,7 +256,7 @@ Public Class AdmissionsTests
             ' Only the file scoring 15 or more is listed; admit it.
             Dim dv = CType(frm.grdDanhSachThiSinh.DataSource, DataView)
             Assert.Equal(1, dv.Count)
-            Assert.Equal("Trần Thị Bình", dv(0)("Ho_ten"))
+            Assert.Equal("Nguyễn Thị Thanh Hương", dv(0)("Ho_ten"))
             Bam_o_chon(frm.grdDanhSachThiSinh, 0, frm.grdDanhSachThiSinh.Columns("Chon").Index, True)
             m.Answer = MsgBoxResult.Yes
             frm.cmdAdd.PerformClick()
@@ -263,8 +269,9 @@ Public Class AdmissionsTests
             Assert.Equal(mID_nganh, CInt(dt.Rows(0)("ID_Nganh_Trung_Tuyen")))
             Assert.False(CBool(dt.Rows(1)("Trung_tuyen")))
             Assert.Equal(1, CType(frm.grdDanhSachTrungTuyen.DataSource, DataView).Count)
-            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh", "d_Ten_he", "d_Nganh_Trung_Tuyen")) &
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Noi_sinh", "d_Ten_he", "d_Nganh_Trung_Tuyen")) &
                              Ban_in(AddressOf frm.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")))
+            UDB.ExecuteSQL("DELETE FROM svTinh WHERE ID_tinh = @t", "@t", idTinh)
             Dim xt = UDB.SelectTable("SELECT * FROM svXetTuyenSinh WHERE ID_he = @ID_he", "@ID_he", mID_he)
             Assert.Equal("Xét theo tổng điểm", xt.Rows(0)("Hinh_thuc_xet_tuyen"))
             Assert.Equal(15.0, CDbl(xt.Rows(0)("Tong_diem")))
@@ -285,7 +292,7 @@ Public Class AdmissionsTests
             Assert.Equal("Đã chuyển dữ liệu thành công !", m.Last)
             Dim sv = UDB.SelectTable("SELECT * FROM svHoSoSinhVien WHERE ID_he_nhap_hoc = @ID_he", "@ID_he", mID_he)
             Assert.Equal(1, sv.Rows.Count)
-            Assert.Equal("Trần Thị Bình", sv.Rows(0)("Ho_ten"))
+            Assert.Equal("Nguyễn Thị Thanh Hương", sv.Rows(0)("Ho_ten"))
             Assert.Equal(mID_nganh, CInt(sv.Rows(0)("ID_nganh_nhap_hoc")))
 
             ' Cancelling the admission puts it back on the applicants' list.

@@ -211,20 +211,26 @@ Public Class ClassListTests
         End Try
     End Sub
 
-    ' 221: a three-word name in Sổ đăng bạ and an 8-digit SBD in the SBD and score lists print whole on their line.
+    ' 221: a three-word name, the parents' names, place of birth and residence in Sổ đăng bạ, an 8-digit SBD and the
+    ' branch in the SBD list, the SBD in the score list print whole on their row.
     <Fact>
-    Public Sub Class_list_prints_a_three_word_name_and_an_exam_number_whole()
+    Public Sub Class_list_prints_long_names_places_and_an_exam_number_whole()
         Seed()
         Dim ID_lop = Lop("P4-IN2")
-        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET SBD = '02012345' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0))
+        Dim ID_tinh = UDB.InsertIdentity("INSERT INTO svTinh (Ten_tinh) VALUES ('Hải Dương')")
+        Dim ID_huyen = UDB.InsertIdentity("INSERT INTO svHuyen (Ten_huyen, ID_tinh) VALUES ('Cẩm Giàng', @T)", "@T", ID_tinh)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET SBD = '02012345', ID_tinh_ns = @T, ID_huyen_tt = @H, Ho_khau_tt = 'Lục Nam, Bắc Giang', Ho_ten_cha = 'Nguyễn Hoàng Sơn'," &
+                       " Ho_ten_me = 'Trần Thị Thanh Hương', Nganh_tuyen_sinh = 'Công nghệ thông tin' WHERE ID_sv = @S", "@T", ID_tinh, "@H", ID_huyen, "@S", SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0))
         Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
         Try
             Chon_lop(frm.trvLop, ID_lop)
-            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_DSSo_dang_ba.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSSoBD.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD")) &
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_DSSo_dang_ba.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Noi_sinh_day_du", "d_Ho_khau_tt", "d_Ho_ten_cha", "d_Ho_ten_me")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSSoBD.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Nganh_tuyen_sinh")) &
                              Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD")))
         Finally
             frm.Close()
+            UDB.ExecuteSQL("DELETE FROM svHuyen WHERE ID_huyen = @H", "@H", ID_huyen)
+            UDB.ExecuteSQL("DELETE FROM svTinh WHERE ID_tinh = @T", "@T", ID_tinh)
         End Try
     End Sub
 
@@ -533,9 +539,9 @@ Public Class ClassListTests
     Public Sub Class_officers_are_added_printed_and_deleted()
         Seed()
         Tieu_de_263()
-        Dim ID_cd = UDB.InsertIdentity("INSERT INTO svChucDanh (Ma_chuc_danh, Chuc_danh) VALUES ('P4LT', 'Lớp trưởng')")
+        Dim ID_cd = UDB.InsertIdentity("INSERT INTO svChucDanh (Ma_chuc_danh, Chuc_danh) VALUES ('P4LT', 'Lớp phó học tập')")
         Dim ID_lop = Lop("P4-CB1")
-        Dim s1 = SinhVien(ID_lop, "Sầm Văn Sơn", 0)
+        Dim s1 = SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0)
         Dim s2 = SinhVien(ID_lop, "Tạ Thị Tâm", 1)
         Dim frm = CType(MainWindow.OpenScreen(225), frmCanBoLopList)
         Try
@@ -562,9 +568,10 @@ Public Class ClassListTests
             End Using
             Dim cb = CType(frm.grdViewLop.DataSource, DataView)
             Assert.Equal(2, cb.Count)
-            Assert.Equal("Lớp trưởng", cb(0)("Chuc_danh"))
+            Assert.Equal("Lớp phó học tập", cb(0)("Chuc_danh"))
             Assert.Equal(2026, CInt(cb(0)("Nam_bat_dau")))
-            Assert.Equal("DanhsachSinhVienCanBoLop:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintList.PerformClick))
+            ' A three-word name and a three-word title print whole on their row.
+            Assert.Equal("DanhsachSinhVienCanBoLop:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintList.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Chuc_danh")))
             ' Deleting the first one.
             Using m As New Messages()
                 m.Answer = MsgBoxResult.Yes

@@ -168,22 +168,27 @@ Public Class SearchStatsTests
         End Using
     End Sub
 
-    ''' <summary>Values of the printed rows that do not fit on one line of their field at its font (the engine writes 3 hundredths of an inch in from a bordered field's sides).</summary>
+    ''' <summary>
+    ''' Values of the printed rows that do not fit their field as the report lays it out for the row (on one line
+    ''' unless the field can grow), at its font (the engine writes 3 hundredths of an inch in from a bordered field's
+    ''' sides), or whose field ends past the printable width of the page (A4 less 720-twip margins, in hundredths of
+    ''' an inch).
+    ''' </summary>
     Friend Shared Function Cat(ByVal xem As frmReportView, ByVal ParamArray Truong As String()) As String
         Dim kq As String = ""
+        Dim ngang = xem.C1Report1.Layout.Orientation = C1.C1Report.OrientationEnum.Landscape
+        Dim trang As New RectangleF(50, 50, If(ngang, 1069, 727), If(ngang, 727, 1069))
         Using b As New Bitmap(1, 1)
             b.SetResolution(100, 100)
             Using g As Graphics = Graphics.FromImage(b), sf As New StringFormat()
                 g.PageUnit = GraphicsUnit.Pixel
-                For Each ten In Truong
-                    Dim f = xem.C1Report1.Fields(ten), n, dong As Integer
+                For Each o In xem.C1Report1.BuildPages(trang).SelectMany(Function(p) p).Where(Function(x) Truong.Contains(x.Field.Name))
+                    Dim f = o.Field, r = CType(o.Record, DataRowView), n, dong As Integer
                     Using fnt As New Font(f.Font.Name, f.Font.Size, If(f.Font.Bold, FontStyle.Bold, FontStyle.Regular))
-                        Dim rs As Object = xem.C1Report1.DataSource.Recordset
-                        For Each r As DataRowView In If(TypeOf rs Is DataTable, CType(rs, DataTable).DefaultView, CType(rs, DataView))
-                            Dim s = If(TypeOf r(f.Text) Is Date, CDate(r(f.Text)).ToString("dd/MM/yyyy"), r(f.Text).ToString)
-                            g.MeasureString(s, fnt, New SizeF(CSng(f.Width / 14.4 - 6), CSng(f.Height / 14.4)), sf, n, dong)
-                            If n < s.Length OrElse dong > 1 Then kq &= ten & ":" & s & " "
-                        Next
+                        Dim s = If(TypeOf r(f.Text) Is Date, CDate(r(f.Text)).ToString("dd/MM/yyyy"), r(f.Text).ToString)
+                        ' A field that cannot grow keeps its value on one line.
+                        Dim cao = g.MeasureString(s, fnt, New SizeF(o.Rect.Width - 6, 10000), sf, n, dong).Height
+                        If cao > o.Rect.Height OrElse (dong > 1 AndAlso Not f.CanGrow) OrElse o.Rect.Right > trang.Right Then kq &= f.Name & ":" & s & " "
                     End Using
                 Next
             End Using

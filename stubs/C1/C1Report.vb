@@ -498,16 +498,43 @@ Namespace Global.C1.C1Report
             Return Nothing
         End Function
 
-        ''' <summary>How much a field grows past its box: a CanGrow subreport field grows to its subreport's laid-out height.</summary>
-        Private Shared Function Growth(ByVal f As Field) As Single
-            If Not (f.Visible AndAlso f.CanGrow AndAlso f.Subreport IsNot Nothing) Then Return 0
-            Dim items As List(Of DrawItem) = f.Subreport.BuildPages(New RectangleF(0, 0, CSng(f.Width / TwipsPerHundredth), Single.MaxValue / 4))(0)
-            Return Math.Max(0, items.Select(Function(i) i.Rect.Bottom).DefaultIfEmpty().Max() - CSng(f.Height / TwipsPerHundredth))
+        ''' <summary>
+        ''' How much a field grows past its box for a record: a CanGrow subreport field grows to its subreport's
+        ''' laid-out height, a CanGrow text field to the height of its text wrapped as DrawPage writes it.
+        ''' </summary>
+        Private Shared Function Growth(ByVal f As Field, ByVal record As Object, ByVal rows As List(Of Object)) As Single
+            If Not (f.Visible AndAlso f.CanGrow) Then Return 0
+            Dim r As New RectangleF(0, 0, CSng(f.Width / TwipsPerHundredth), CSng(f.Height / TwipsPerHundredth))
+            If f.Subreport IsNot Nothing Then
+                Dim items As List(Of DrawItem) = f.Subreport.BuildPages(New RectangleF(0, 0, r.Width, Single.MaxValue / 4))(0)
+                Return Math.Max(0, items.Select(Function(i) i.Rect.Bottom).DefaultIfEmpty().Max() - r.Height)
+            End If
+            Dim text As String = TextOf(f, record, rows, 1, 1)
+            If String.IsNullOrEmpty(text) Then Return 0
+            Using b As New Bitmap(1, 1)
+                b.SetResolution(100, 100)
+                Using g As Graphics = Graphics.FromImage(b), fnt As Font = f.Font.ToFont(), sf As StringFormat = FormatOf(f)
+                    g.PageUnit = GraphicsUnit.Pixel
+                    g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
+                    Dim tr As RectangleF = Inner(f, r)
+                    Return Math.Max(0, g.MeasureString(text, fnt, New SizeF(tr.Width, Single.MaxValue / 4), sf).Height - tr.Height)
+                End Using
+            End Using
         End Function
 
-        Private Shared Sub AddBand(ByVal page As List(Of DrawItem), ByVal sec As Section, ByVal x0 As Single, ByVal y As Single, ByVal record As Object)
+        ''' <summary>Each field's growth in a band for a record; a bordered field as high as the band grows with the band, so the cells of a row still meet.</summary>
+        Private Shared Function Growth(ByVal sec As Section, ByVal record As Object, ByVal rows As List(Of Object)) As Dictionary(Of Field, Single)
+            Dim grow As Dictionary(Of Field, Single) = sec.Fields.List.ToDictionary(Function(o) o, Function(o) Growth(o, record, rows))
+            Dim band As Single = grow.Values.DefaultIfEmpty().Max()
+            For Each f As Field In sec.Fields.List
+                If f.BorderStyle = BorderStyleEnum.Solid AndAlso f.Top <= 0 AndAlso f.Top + f.Height >= sec.BandHeight() Then grow(f) = band
+            Next
+            Return grow
+        End Function
+
+        Private Shared Sub AddBand(ByVal page As List(Of DrawItem), ByVal sec As Section, ByVal x0 As Single, ByVal y As Single, ByVal record As Object, ByVal rows As List(Of Object))
             ' Each field's growth is laid out once for the band.
-            Dim grow As Dictionary(Of Field, Single) = sec.Fields.List.ToDictionary(Function(o) o, Function(o) Growth(o))
+            Dim grow As Dictionary(Of Field, Single) = Growth(sec, record, rows)
             For Each f As Field In sec.Fields.List
                 If Not f.Visible Then Continue For
                 ' A field below a growing field moves down by its growth.
@@ -524,42 +551,43 @@ Namespace Global.C1.C1Report
             Dim hdr As Section = _sections(SectionTypeEnum.Header), ph As Section = _sections(SectionTypeEnum.PageHeader)
             Dim det As Section = _sections(SectionTypeEnum.Detail), pf As Section = _sections(SectionTypeEnum.PageFooter)
             Dim ftr As Section = _sections(SectionTypeEnum.Footer)
-            ' A band grows as much as its most growing field.
-            Dim H As Func(Of Section, Single) = Function(s) If(s.Visible, CSng(s.BandHeight() / TwipsPerHundredth) + s.Fields.List.Select(Function(f) Growth(f)).DefaultIfEmpty().Max(), 0.0F)
+            ' A band grows as much as its most growing field for the record.
+            Dim H As Func(Of Section, Object, Single) = Function(s, rec) If(s.Visible, CSng(s.BandHeight() / TwipsPerHundredth) + Growth(s, rec, rows).Values.DefaultIfEmpty().Max(), 0.0F)
             Dim first As Object = If(rows.Count > 0, rows(0), Nothing)
             Dim page As List(Of DrawItem) = Nothing
             Dim y As Single
-            Dim bottom As Single = area.Bottom - H(pf)
+            Dim bottom As Single = area.Bottom - H(pf, first)
             Dim newPage As Action = Sub()
-                                        If page IsNot Nothing AndAlso pf.Visible Then AddBand(page, pf, area.Left, bottom, first)
+                                        If page IsNot Nothing AndAlso pf.Visible Then AddBand(page, pf, area.Left, bottom, first, rows)
                                         page = New List(Of DrawItem)
                                         pages.Add(page)
                                         y = area.Top
-                                        If ph.Visible Then AddBand(page, ph, area.Left, y, first) : y += H(ph)
+                                        If ph.Visible Then AddBand(page, ph, area.Left, y, first, rows) : y += H(ph, first)
                                     End Sub
             newPage()
             If hdr.Visible Then
                 ' The report header comes before the page header on the first page.
-                Dim shift As Single = H(hdr)
+                Dim shift As Single = H(hdr, first)
                 For Each it As DrawItem In page
                     it.Rect.Offset(0, shift)
                 Next
-                AddBand(page, hdr, area.Left, area.Top, first)
+                AddBand(page, hdr, area.Left, area.Top, first, rows)
                 y += shift
             End If
-            If det.Visible AndAlso H(det) > 0 Then
+            If det.Visible AndAlso H(det, first) > 0 Then
                 For Each rec As Object In rows
-                    If y + H(det) > bottom AndAlso y > area.Top + H(ph) + 1 Then newPage()
-                    AddBand(page, det, area.Left, y, rec)
-                    y += H(det)
+                    Dim hr As Single = H(det, rec)
+                    If y + hr > bottom AndAlso y > area.Top + H(ph, first) + 1 Then newPage()
+                    AddBand(page, det, area.Left, y, rec, rows)
+                    y += hr
                 Next
             End If
-            If ftr.Visible AndAlso H(ftr) > 0 Then
-                If y + H(ftr) > bottom AndAlso y > area.Top + H(ph) + 1 Then newPage()
-                AddBand(page, ftr, area.Left, y, first)
-                y += H(ftr)
+            If ftr.Visible AndAlso H(ftr, first) > 0 Then
+                If y + H(ftr, first) > bottom AndAlso y > area.Top + H(ph, first) + 1 Then newPage()
+                AddBand(page, ftr, area.Left, y, first, rows)
+                y += H(ftr, first)
             End If
-            If pf.Visible Then AddBand(page, pf, area.Left, bottom, first)
+            If pf.Visible Then AddBand(page, pf, area.Left, bottom, first, rows)
             Return pages
         End Function
 
@@ -586,20 +614,10 @@ Namespace Global.C1.C1Report
                 If f.Subreport IsNot Nothing Then
                     DrawSubreport(g, f.Subreport, r)
                 Else
-                    Dim text As String = If(f.Calculated, Evaluate(f.Text, it.Record, allRows, pageNo, pageCount), f.Text)
-                    Dim v As Object = If(f.Calculated AndAlso f.Format <> "", ValueOf(f.Text, it.Record, pageNo, pageCount), Nothing)
-                    If TypeOf v Is IFormattable Then text = CType(v, IFormattable).ToString(f.Format, Nothing)
+                    Dim text As String = TextOf(f, it.Record, allRows, pageNo, pageCount)
                     If Not String.IsNullOrEmpty(text) Then
-                        Using fnt As Font = f.Font.ToFont(), sf As New StringFormat()
-                            Select Case f.Align
-                                Case FieldAlignEnum.CenterMiddle, FieldAlignEnum.CenterCenter : sf.Alignment = StringAlignment.Center : sf.LineAlignment = StringAlignment.Center
-                                Case FieldAlignEnum.RightMiddle : sf.Alignment = StringAlignment.Far : sf.LineAlignment = StringAlignment.Center
-                                Case Else : sf.Alignment = StringAlignment.Near : sf.LineAlignment = StringAlignment.Near
-                            End Select
-                            If f.TextDirection = 90 OrElse f.TextDirection = 270 Then sf.FormatFlags = StringFormatFlags.DirectionVertical
-                            Dim tr As RectangleF = r
-                            If f.BorderStyle = BorderStyleEnum.Solid AndAlso tr.Width > 8 Then tr.Inflate(-3, 0)
-                            g.DrawString(text, fnt, Brushes.Black, tr, sf)
+                        Using fnt As Font = f.Font.ToFont(), sf As StringFormat = FormatOf(f)
+                            g.DrawString(text, fnt, Brushes.Black, Inner(f, r), sf)
                         End Using
                     End If
                 End If
@@ -610,6 +628,32 @@ Namespace Global.C1.C1Report
                 End If
             Next
         End Sub
+
+        ''' <summary>The text a field writes for a record.</summary>
+        Private Shared Function TextOf(ByVal f As Field, ByVal record As Object, ByVal rows As List(Of Object), ByVal page As Integer, ByVal pages As Integer) As String
+            Dim text As String = If(f.Calculated, Evaluate(f.Text, record, rows, page, pages), f.Text)
+            Dim v As Object = If(f.Calculated AndAlso f.Format <> "", ValueOf(f.Text, record, page, pages), Nothing)
+            If TypeOf v Is IFormattable Then text = CType(v, IFormattable).ToString(f.Format, Nothing)
+            Return text
+        End Function
+
+        ''' <summary>How a field's text is placed in its box.</summary>
+        Private Shared Function FormatOf(ByVal f As Field) As StringFormat
+            Dim sf As New StringFormat()
+            Select Case f.Align
+                Case FieldAlignEnum.CenterMiddle, FieldAlignEnum.CenterCenter : sf.Alignment = StringAlignment.Center : sf.LineAlignment = StringAlignment.Center
+                Case FieldAlignEnum.RightMiddle : sf.Alignment = StringAlignment.Far : sf.LineAlignment = StringAlignment.Center
+                Case Else : sf.Alignment = StringAlignment.Near : sf.LineAlignment = StringAlignment.Near
+            End Select
+            If f.TextDirection = 90 OrElse f.TextDirection = 270 Then sf.FormatFlags = StringFormatFlags.DirectionVertical
+            Return sf
+        End Function
+
+        ''' <summary>The box a field's text is written in: a bordered field's is 3 hundredths of an inch in from its sides.</summary>
+        Private Shared Function Inner(ByVal f As Field, ByVal r As RectangleF) As RectangleF
+            If f.BorderStyle = BorderStyleEnum.Solid AndAlso r.Width > 8 Then r.Inflate(-3, 0)
+            Return r
+        End Function
 
         ''' <summary>A subreport is laid out inside the field's box (its first page only).</summary>
         Private Shared Sub DrawSubreport(ByVal g As Graphics, ByVal sub1 As C1Report, ByVal r As RectangleF)
