@@ -504,4 +504,52 @@ Public Class AdmissionsTests
             mdlCommon.gDon_vi_su_dung = don_vi
         End Try
     End Sub
+    ''' <summary>281, 282 and, with the unit code ZENNONIX, 282: a year, system, branch, unit or status picked with the mouse keeps the focus through the list's reload or filter, so Delete empties it.</summary>
+    <Fact>
+    Public Sub Filters_picked_with_the_mouse_are_emptied_by_Delete()
+        For Each nam In {mNam - 1, mNam}
+            UDB.ExecuteSQL("INSERT INTO svHoSoTuyenSinh (Ho_ten, ID_he_nhap_hoc, ID_nganh_nhap_hoc, ID_Nganh_Trung_Tuyen, Nam_tuyen_sinh, Trung_tuyen, Don_vi) VALUES" &
+                           " ('Lê Văn An', @h, @n, @n, @y, 1, 'Sở Y tế'), ('Mai Thị Hoa', @h, @n, @n, @y, 0, 'Sở Y tế')", "@h", mID_he, "@n", mID_nganh, "@y", nam)
+        Next
+        Dim Xoa = Sub(frm As Form, cmb As ComboBox, Gia_tri As Object)
+                      cmb.Focus()
+                      If TypeOf Gia_tri Is String Then cmb.SelectedIndex = cmb.FindStringExact(Gia_tri) Else cmb.SelectedValue = Gia_tri
+                      Application.DoEvents()
+                      MainWindow.Bam_Delete(frm.ActiveControl)
+                      Assert.Equal(cmb.Name & " -1", cmb.Name & " " & cmb.SelectedIndex)
+                  End Sub
+        Dim don_vi As String = mdlCommon.gDon_vi_su_dung
+        Using m As New Messages()
+            Dim list = CType(MainWindow.OpenScreen(281), frmTuyenSinhHoSoList)
+            list.cmbNam_tuyen_sinh.SelectedValue = mNam
+            Xoa(list, list.cmbID_he, mID_he)
+            Xoa(list, list.cmbID_chuyen_nganh, mID_nganh)
+            Xoa(list, list.cmbNam_tuyen_sinh, mNam - 1)
+            list.Close()
+            Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyet)
+            frm.cmbNam_tuyen_sinh.SelectedValue = mNam
+            Xoa(frm, frm.cmbID_he, mID_he)
+            Xoa(frm, frm.cmbID_chuyen_nganh, mID_nganh)
+            Xoa(frm, frm.cmbNam_tuyen_sinh, mNam - 1)
+            frm.TabControl1.SelectedIndex = 1
+            frm.cmbNam_tuyen_sinh1.SelectedValue = mNam
+            Xoa(frm, frm.cmbID_he1, mID_he)
+            Xoa(frm, frm.cmbID_chuyen_nganh1, mID_nganh)
+            Xoa(frm, frm.cmbNam_tuyen_sinh1, mNam - 1)
+            frm.Close()
+            mdlCommon.gDon_vi_su_dung = "ZENNONIX"
+            Try
+                Dim z = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyetZENNONIX)
+                z.cmbNam_tuyen_sinh.SelectedValue = mNam
+                z.cmdSeach.PerformClick()
+                Xoa(z, z.cmbID_he, mID_he)
+                Xoa(z, z.cmbDonVi, "Sở Y tế")
+                Xoa(z, z.cmbTrang_thai_xet, "Đủ điều kiện")
+                Xoa(z, z.cmbNam_tuyen_sinh, mNam - 1)
+                z.Close()
+            Finally
+                mdlCommon.gDon_vi_su_dung = don_vi
+            End Try
+        End Using
+    End Sub
 End Class

@@ -229,7 +229,7 @@ Public Class ClassListTests
     End Sub
 
     <Fact>
-    Public Sub Adding_a_student_puts_a_new_record_in_the_class_with_its_documents()
+    Public Sub Adding_a_student_puts_a_new_record_in_the_class_with_its_documents_and_Delete_empties_a_picked_system()
         Seed()
         ' A document of the system, asked of the class's cohort.
         Dim ID_giay_to = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo (Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('P4HB', 'Học bạ THPT', @H, 1, 1, 1)", "@H", mID_he)
@@ -240,10 +240,24 @@ Public Class ClassListTests
             ' The second class of the tree: the dialog keeps it.
             Chon_lop(frm.trvLop, mLopB)
             Dim before = CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count
+            Dim Sau_Delete As New List(Of Integer)
             Using m As New Messages()
                 ' First an empty name: the dialog stays and says what is missing; then the full entry.
                 Dim tm = Khi_mo(Of frmDanhsachLopThemSinhVien)(
                     Sub(d)
+                        ' A major or system picked keeps the focus through the reload of the documents, so Delete empties it.
+                        Dim p = d.HeKhoaKhoaLop1
+                        For Each c In {New With {.cmb = p.cmbID_chuyen_nganh, .v = mID_cn}, New With {.cmb = p.cmbID_he, .v = mID_he}}
+                            c.cmb.Focus()
+                            MainWindow.Bam_Delete(c.cmb)
+                            c.cmb.SelectedValue = c.v
+                            Application.DoEvents()
+                            MainWindow.Bam_Delete(d.ActiveControl)
+                            Sau_Delete.Add(c.cmb.SelectedIndex)
+                        Next
+                        p.cmbID_he.SelectedValue = mID_he
+                        p.cmbKhoa_hoc.SelectedValue = 2026
+                        p.cmbID_lop.SelectedValue = mLopB
                         d.txtMa_sv.Text = "P4MOI01"
                         d.cmdSave.PerformClick()
                         Application.DoEvents()
@@ -261,6 +275,7 @@ Public Class ClassListTests
                     End Sub)
                 frm.cmdAdd.PerformClick()
                 tm.Dispose()
+                Assert.Equal({-1, -1}, Sau_Delete)
                 Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Texts(0))
                 Assert.StartsWith("Đã bổ sung thành công sinh viên :Võ Thị Em", m.Last)
             End Using

@@ -506,23 +506,29 @@ Public Class EnrolmentTests
 
     ' ---------------------------------------------------------------- 215
 
-    ' A system picked for the class list keeps the focus through the filter, so Delete empties it and lists every class again.
+    ' A system, faculty, course year or major picked for the class list keeps the focus through the filter, so Delete
+    ' empties it and lists every class again (a class of no system, faculty or major shows the filter at work).
     <Fact>
-    Public Sub Class_assignment_Delete_after_picking_a_system_lists_every_class_again()
+    Public Sub Class_assignment_Delete_after_picking_a_class_filter_lists_every_class_again()
         Dim d = TaoDuLieu()
+        UDB.ExecuteSQL("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc) VALUES (@t, 0, 0, @kh)", "@t", d.Ma & "Y", "@kh", d.Khoa_hoc + 100)
         Dim frm As frmPhanLop = CType(MainWindow.OpenScreen(215), frmPhanLop)
         Using m As New Messages()
             Dim n As Integer = frm.grdDsLopChon.RowCount
-            frm.cmbHe.Focus()
-            frm.cmbHe.SelectedValue = d.ID_he
-            Application.DoEvents()
-            Assert.True(frm.grdDsLopChon.RowCount < n)
-            Bam_Delete(frm.ActiveControl)
-            Assert.Equal(-1, frm.cmbHe.SelectedIndex)
-            Assert.Equal(n, frm.grdDsLopChon.RowCount)
+            For Each c In {New With {.cmb = frm.cmbHe, .Gia_tri = d.ID_he}, New With {.cmb = frm.cmbKhoa, .Gia_tri = d.ID_khoa},
+                           New With {.cmb = frm.cmbKhoaHoc, .Gia_tri = d.Khoa_hoc}, New With {.cmb = frm.cmbCN, .Gia_tri = d.ID_cn}}
+                c.cmb.Focus()
+                c.cmb.SelectedValue = c.Gia_tri
+                Application.DoEvents()
+                Assert.True(frm.grdDsLopChon.RowCount < n, c.cmb.Name)
+                Bam_Delete(frm.ActiveControl)
+                Assert.Equal(-1, c.cmb.SelectedIndex)
+                Assert.Equal(n, frm.grdDsLopChon.RowCount)
+            Next
             Assert.Empty(m.Texts)
         End Using
         frm.Close()
+        UDB.ExecuteSQL("DELETE FROM svLop WHERE Ten_lop = @t", "@t", d.Ma & "Y")
     End Sub
 
     <Fact>

@@ -252,7 +252,7 @@ Public Class PolicyTests
     End Sub
 
     <Fact>
-    Public Sub Policy_groups_of_two_kinds_in_one_class_are_listed_after_a_search()
+    Public Sub Policy_groups_of_two_kinds_in_one_class_are_listed_after_a_search_and_Delete_empties_the_group_picked()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(226), frmDoiTuongChinhSach)
         UDB.ExecuteSQL("DELETE FROM svDoiTuongChinhSach")
@@ -270,6 +270,12 @@ Public Class PolicyTests
             Assert.Empty(m.Texts)
             Assert.Equal(3, CType(frm.grdDanhSachSinhVienToiDuong.DataSource, DataView).Count)
             Assert.Equal(0, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+            ' A group picked keeps the focus through the filter of the right list, so Delete empties it.
+            frm.cmbID_doi_tuong.Focus()
+            frm.cmbID_doi_tuong.SelectedValue = PolicyData.ID_dt1
+            Application.DoEvents()
+            Bam_Delete(frm.ActiveControl)
+            Assert.Equal(-1, frm.cmbID_doi_tuong.SelectedIndex)
         End Using
         frm.Close()
     End Sub
@@ -1112,8 +1118,9 @@ Public Class PolicyTests
     End Sub
 
     ' A year with no decisions emptied the list and Mono's grid kept its current cell: the next year picked answered 'Index was out of range'.
+    ' A term, type or end year picked keeps the focus through the search, so Delete empties it.
     <Fact>
-    Public Sub Leave_decisions_are_listed_again_after_a_year_with_none()
+    Public Sub Leave_decisions_are_listed_again_after_a_year_with_none_and_Delete_empties_a_picked_filter()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(2290), frmQuyetDinhThoiHocList)
         Dim id_qd As Integer = UDB.InsertIdentity("INSERT INTO svQuyetDinhThoiHoc (So_qd, Ngay_qd, Loai_qd, Hoc_ky, Nam_hoc) VALUES ('102/QĐ-CĐ', '2026-10-01', 2, 1, @nh)", "@nh", frm.cmbNam_Hoc.Text)
@@ -1128,6 +1135,13 @@ Public Class PolicyTests
                 Assert.Equal(0, frm.grdViewQuyetDinh.Rows.Count)
                 frm.cmbNam_Hoc.SelectedValue = nam
                 Assert.Equal(so_dong, frm.grdViewQuyetDinh.Rows.Count)
+                For Each cmb In {frm.cmbHoc_Ky, frm.cmbLoai_QD, frm.cmbDen_nam_hoc}
+                    cmb.Focus()
+                    cmb.SelectedIndex = 2
+                    Application.DoEvents()
+                    Bam_Delete(frm.ActiveControl)
+                    Assert.Equal(-1, cmb.SelectedIndex)
+                Next
                 Assert.Empty(m.Texts)
             End Using
         Finally

@@ -156,6 +156,7 @@ Public Class HeKhoaKhoaLop
     ''' choice to the globals for the next load, and recomputes the lists.
     ''' </summary>
     Private Sub cmbID_he_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_he.SelectedIndexChanged, cmbID_khoa.SelectedIndexChanged, cmbKhoa_hoc.SelectedIndexChanged
+        Dim focused As Boolean = TypeOf sender Is Control AndAlso sender.Focused
         If flag = True Then
             FillCombo(cmbID_chuyen_nganh, clsLop.Chuyen_nganh_dao_tao(cmbID_he.SelectedValue, cmbID_khoa.SelectedValue, cmbKhoa_hoc.SelectedValue).DefaultView, "ID_chuyen_nganh", "Ten_chuyen_nganh")
             gID_he = cmbID_he.SelectedValue
@@ -181,6 +182,8 @@ Public Class HeKhoaKhoaLop
             cmbID_chuyen_nganh.SelectedIndex = -1
             GetDanhSachID_lop()
             RaiseEvent HeKhoaKhoaChuyenNganhLop_Selected_()
+            ' Mono's grid that the screen filters on this event takes the focus: the combo picked from gets it back, here and below.
+            If focused Then sender.Focus()
         End If
     End Sub
 
@@ -189,6 +192,7 @@ Public Class HeKhoaKhoaLop
     ''' refill, the list follows the remembered globals and the remembered class is selected again.
     ''' </summary>
     Private Sub cmbID_chuyen_nganh_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_chuyen_nganh.SelectedIndexChanged
+        Dim focused As Boolean = TypeOf sender Is Control AndAlso sender.Focused
         If flag = True Then
             FillCombo(cmbID_lop, clsLop.Lop_hoc(cmbID_he.SelectedValue, cmbID_khoa.SelectedValue, cmbKhoa_hoc.SelectedValue, cmbID_chuyen_nganh.SelectedValue), "ID_lop", "Ten_lop")
             mID_chuyen_nganh = cmbID_chuyen_nganh.SelectedValue
@@ -207,6 +211,7 @@ Public Class HeKhoaKhoaLop
             RaiseEvent HeKhoaKhoaChuyenNganhLop_Selected_()
             cmbID_lop.SelectedValue = gID_lop
         End If
+        If focused Then sender.Focus()
     End Sub
     ''' <summary>
     ''' When a class is picked, both queries and the list narrow to that one class. Otherwise they

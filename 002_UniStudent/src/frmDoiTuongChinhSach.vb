@@ -702,6 +702,7 @@ Public Class frmDoiTuongChinhSach
 
     Private Sub cmbID_doi_tuong_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_doi_tuong.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             Dim dv As DataView
             dv = grdDanhSachSinhVienToiDuong.DataSource
             If dv Is Nothing Then
@@ -716,6 +717,8 @@ Public Class frmDoiTuongChinhSach
                 dv.RowFilter = "1=1"
                 lblTong_so_doi_tuong.Text = dv.Count
             End If
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            If focused Then sender.Focus()
 
         Catch ex As Exception
             ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

@@ -616,7 +616,7 @@ Public Class frmPhanLop
 
             dvDSLop.RowFilter = strFilter
             grdDsLopChon.DataSource = dvDSLop
-            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back.
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back, here and below.
             If focused Then sender.Focus()
 
         Catch ex As Exception
@@ -627,6 +627,7 @@ Public Class frmPhanLop
     Private Sub cmbKhoa_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbKhoa.SelectedIndexChanged
         If Loader = False Then Exit Sub
         Try
+            Dim focused As Boolean = sender.Focused
             grdDsLopChon.CurrentCell = Nothing
             ' Every row of the table is unticked, including rows the new filter hides. cmdProcess
             ' reads ticks from the whole table, so a hidden class could otherwise still receive
@@ -655,6 +656,7 @@ Public Class frmPhanLop
             If cmbCN.SelectedValue > 0 Then strFilter += " and ID_chuyen_nganh=" & cmbCN.SelectedValue
             dvDSLop.RowFilter = strFilter
             grdDsLopChon.DataSource = dvDSLop
+            If focused Then sender.Focus()
 
         Catch ex As Exception
             Call mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -664,6 +666,7 @@ Public Class frmPhanLop
     Private Sub cmbKhoaHoc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbKhoaHoc.SelectedIndexChanged
         If Loader = False Then Exit Sub
         Try
+            Dim focused As Boolean = sender.Focused
             grdDsLopChon.CurrentCell = Nothing
             For Each dr As DataRow In dvDSLop.Table.Rows
                 dr.Item("Chon") = False
@@ -685,6 +688,7 @@ Public Class frmPhanLop
             If cmbCN.SelectedValue > 0 Then strFilter += " and ID_chuyen_nganh=" & cmbCN.SelectedValue
             dvDSLop.RowFilter = strFilter
             grdDsLopChon.DataSource = dvDSLop
+            If focused Then sender.Focus()
 
         Catch ex As Exception
             Call mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -694,6 +698,7 @@ Public Class frmPhanLop
     Private Sub cmbCN_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCN.SelectedIndexChanged
         If Loader = False Then Exit Sub
         Try
+            Dim focused As Boolean = sender.Focused
             grdDsLopChon.CurrentCell = Nothing
             For Each dr As DataRow In dvDSLop.Table.Rows
                 dr.Item("Chon") = False
@@ -708,6 +713,7 @@ Public Class frmPhanLop
 
             dvDSLop.RowFilter = strFilter
             grdDsLopChon.DataSource = dvDSLop
+            If focused Then sender.Focus()
 
         Catch ex As Exception
             Call mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

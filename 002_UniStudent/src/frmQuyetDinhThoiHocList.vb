@@ -172,6 +172,7 @@ Public Class frmQuyetDinhThoiHocList
     Private Sub cmbLoai_QD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLoai_QD.SelectedIndexChanged
         Dim ex As Exception
         Try
+            Dim focused As Boolean = TypeOf sender Is Control AndAlso sender.Focused
             Me.ErrorProvider1.Dispose()
             ' Index 1 is "Ngừng học, Nghỉ học bảo lưu" and index 3 is "Chuyển trường". Every other
             ' index, including 0 for all types, shows the new-decision and mark-transfer buttons.
@@ -196,6 +197,8 @@ Public Class frmQuyetDinhThoiHocList
             If flg Then
                 Fillter_QuyetDinh()
             End If
+            ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back, here and below.
+            If focused Then sender.Focus()
         Catch ex
         End Try
     End Sub
@@ -204,7 +207,9 @@ Public Class frmQuyetDinhThoiHocList
     ''' </summary>
     Private Sub cmbHocKy_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbHoc_Ky.SelectedIndexChanged, cmbNam_Hoc.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             cmdSearch_Click(sender, e)
+            If focused Then sender.Focus()
         Catch ex As Exception
             Thongbao(ex.Message)
         End Try
@@ -637,12 +642,14 @@ Public Class frmQuyetDinhThoiHocList
     End Sub
 
     Private Sub cmbDen_nam_hoc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDen_nam_hoc.SelectedIndexChanged
+        Dim focused As Boolean = sender.Focused
         If cmbDen_nam_hoc.SelectedIndex >= 0 Then
             ' Range mode ignores the term, so the term is cleared to match. Setting the index to
             ' -1 may raise cmbHoc_Ky's own change event and run a search before the one below.
             cmbHoc_Ky.SelectedIndex = -1
         End If
         cmdSearch_Click(sender, e)
+        If focused Then sender.Focus()
     End Sub
 
 End Class

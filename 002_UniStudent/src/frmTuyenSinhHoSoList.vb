@@ -81,6 +81,7 @@ Public Class frmTuyenSinhHoSoList
     ''' </summary>
     Private Sub Fillter_Data(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_he.SelectedIndexChanged, cmbID_khoa.SelectedIndexChanged, cmbID_chuyen_nganh.SelectedIndexChanged, cmbID_chuyen_nganh1.SelectedIndexChanged, cmbNguon_tuyen_sinh.SelectedIndexChanged, txtHo_ten.TextChanged, txtMa_ho_so.TextChanged, txtNguoi_tiep_nhan.TextChanged, txtTu_van_tuyen_sinh.TextChanged, txtGhi_chu_tuyen_sinh.TextChanged, chkHienThiGhiChu.CheckedChanged, chkRut_ho_so.CheckedChanged
         Try
+            Dim focused As Boolean = TypeOf sender Is Control AndAlso sender.Focused
             If is_loaded = True Then
                 Dim dv As DataView
                 Dim rowFilter As String
@@ -149,8 +150,8 @@ Public Class frmTuyenSinhHoSoList
                 dv.RowFilter = rowFilter
                 ' Shows the count after filtering, not the total loaded.
                 lblSo_ho_so.Text = dv.Count.ToString
-                ' Mono's grid takes the focus when its current row moves: the box being typed in gets it back.
-                If TypeOf sender Is TextBox Then sender.Focus()
+                ' Mono's grid takes the focus when its current row moves: the box typed in or combo picked from gets it back.
+                If focused Then sender.Focus()
 
             End If
         Catch ex As Exception
@@ -245,10 +246,12 @@ Public Class frmTuyenSinhHoSoList
     Private Sub cmbNam_tuyen_sinh_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNam_tuyen_sinh.SelectedValueChanged
         Try
 
+            Dim focused As Boolean = sender.Focused
             ' While Load is running, is_loaded is False, so this call returns without loading
             ' anything.
             cmdSeach_Click(Nothing, Nothing)
 
+            If focused Then sender.Focus()
 
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

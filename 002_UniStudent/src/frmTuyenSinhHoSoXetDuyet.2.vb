@@ -91,6 +91,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
     End Sub
     Private Sub Fillter_Data(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_chuyen_nganh.SelectedIndexChanged, cmbID_he.SelectedIndexChanged, chkNV2.CheckedChanged
         Try
+            Dim focused As Boolean = TypeOf sender Is Control AndAlso sender.Focused
             ' Until is_loaded is True these handlers return at once, so filling the combos at load
             ' does not run the filters. The field is Shared, so every open instance of this form
             ' uses the same value.
@@ -187,6 +188,8 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
 
             lblSo_ho_so_trung_tuyen.Text = grdDanhSachTrungTuyenData.Count.ToString
 
+            ' Mono's grids take the focus when they are filtered: the combo picked from gets it back, here and below.
+            If focused Then sender.Focus()
         Catch Ex As Exception
             Thongbao(Ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
         End Try
@@ -198,6 +201,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
     ''' </summary>
     Private Sub Fillter_Data_print(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_he1.SelectedIndexChanged, cmbID_chuyen_nganh1.SelectedIndexChanged
         Try
+            Dim focused As Boolean = TypeOf sender Is Control AndAlso sender.Focused
             If is_loaded = False Then Exit Sub
 
 
@@ -233,6 +237,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             grdViewGiayBaoNhaohoc.DataSource = grdData
 
             lblSo_ho_so_nhap_hoc.Text = grdData.Count.ToString
+            If focused Then sender.Focus()
         Catch Ex As Exception
             Thongbao(Ex.Message, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
 

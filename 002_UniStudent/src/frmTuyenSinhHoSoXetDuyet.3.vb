@@ -527,7 +527,9 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
     ''' is passed for sender and e, so cmdSeach_Click must not depend on either.
     ''' </summary>
     Private Sub cmbNam_tuyen_sinh_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNam_tuyen_sinh.SelectedValueChanged
+        Dim focused As Boolean = sender.Focused
         cmdSeach_Click(Nothing, Nothing)
+        If focused Then sender.Focus()
     End Sub
 
     ''' <summary>

@@ -86,6 +86,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
 
     Private Sub cmbNam_tuyen_sinh1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbNam_tuyen_sinh1.SelectedIndexChanged
         Try
+            Dim focused As Boolean = sender.Focused
             If is_loaded Then
                 If cmbNam_tuyen_sinh1.Text <> "" Then
                     Clear_selected_print()
@@ -99,6 +100,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
                     Me.Clear_selected_print()
                 End If
             End If
+            If focused Then sender.Focus()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

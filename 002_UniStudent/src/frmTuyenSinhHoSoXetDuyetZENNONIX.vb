@@ -80,7 +80,9 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
     ''' Changing the year reloads the applicant list from the database.
     ''' </summary>
     Private Sub cmbNam_tuyen_sinh_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbNam_tuyen_sinh.SelectedValueChanged
+        Dim focused As Boolean = sender.Focused
         cmdSeach_Click(Nothing, Nothing)
+        If focused Then sender.Focus()
     End Sub
     Private Sub cmdSeach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSeach.Click
         Try
@@ -119,6 +121,7 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
     End Sub
     Private Sub Fillter_Data(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbID_he.SelectedIndexChanged, cmbDonVi.SelectedIndexChanged, cmbTrang_thai_xet.SelectedIndexChanged
         Try
+            Dim focused As Boolean = TypeOf sender Is Control AndAlso sender.Focused
             If is_loaded = True Then
                 If grdDanhSachThiSinh.DataSource Is Nothing = False Then
                     ' Starting from "1=1" lets every condition below append " AND ..." without
@@ -139,6 +142,8 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
                     grdDanhSachThiSinh.CurrentCell = Nothing
                     mdtbTable.RowFilter = mstrFilter
                     lblSo_ho_so.Text = CStr(mdtbTable.Count)
+                    ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back, here and in the year's.
+                    If focused Then sender.Focus()
                 End If
             End If
         Catch ex As System.Exception
