@@ -1151,6 +1151,33 @@ Public Class PolicyTests
         End Try
     End Sub
 
+    ' A stop-study decision keeps no new class (0) and the class list of a Hệ starts with "0": it was listed whatever Hệ was picked.
+    <Fact>
+    Public Sub A_stop_study_decision_is_listed_for_the_He_of_its_class_only()
+        PolicyData.Ensure()
+        Dim id_he2 As Integer = UDB.InsertIdentity("INSERT INTO svHe (Ma_he, Ten_he) VALUES ('CSP5B', 'Trung cấp chính sách')")
+        Dim id_lop As Integer = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('TCXH-K1A', @he, @khoa, 2025, '2025-2027')", "@he", id_he2, "@khoa", PolicyData.ID_khoa)
+        Dim frm = CType(MainWindow.OpenScreen(2290), frmQuyetDinhThoiHocList)
+        Dim id_qd As Integer = UDB.InsertIdentity("INSERT INTO svQuyetDinhThoiHoc (So_qd, Ngay_qd, Loai_qd, Hoc_ky, Nam_hoc) VALUES ('103/QĐ-CĐ', '2026-10-01', 2, 1, @nh)", "@nh", frm.cmbNam_Hoc.Text)
+        Try
+            UDB.ExecuteSQL("INSERT INTO svQuyetDinhThoiHocChiTiet (ID_qd, ID_sv, ID_lop_cu, ID_lop_moi) VALUES (@qd, @sv, @lop, 0)", "@qd", id_qd, "@sv", PolicyData.ID_sv(0), "@lop", PolicyData.ID_lop1)
+            Using m As New Messages()
+                frm.HeKhoaKhoaLop2.cmbID_he.SelectedValue = id_he2
+                frm.cmdSearch.PerformClick()
+                Assert.Empty(CType(frm.grdViewQuyetDinh.DataSource, DataView).Table.Select("ID_qd = " & id_qd))
+                PolicyData.ChonHe(frm.HeKhoaKhoaLop2)
+                frm.cmdSearch.PerformClick()
+                Assert.Single(CType(frm.grdViewQuyetDinh.DataSource, DataView).Table.Select("ID_qd = " & id_qd))
+            End Using
+        Finally
+            frm.Close()
+            UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd = @qd", "@qd", id_qd)
+            UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHoc WHERE ID_qd = @qd", "@qd", id_qd)
+            UDB.ExecuteSQL("DELETE FROM svLop WHERE ID_lop = @l", "@l", id_lop)
+            UDB.ExecuteSQL("DELETE FROM svHe WHERE ID_he = @he", "@he", id_he2)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Reward_decisions_are_made_with_their_students_printed_and_deleted()
         PolicyData.Ensure()

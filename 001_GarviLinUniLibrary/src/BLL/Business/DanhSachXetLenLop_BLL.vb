@@ -39,7 +39,7 @@ Namespace Global.GarviLin.BLL.Business
                 "FROM svQuyetDinhThoiHoc QD INNER JOIN svQuyetDinhThoiHocChiTiet CT ON CT.ID_qd = QD.ID_qd " & _
                 "INNER JOIN svHoSoSinhVien S ON S.ID_sv = CT.ID_sv LEFT JOIN svGioiTinh G ON G.ID_gioi_tinh = S.ID_gioi_tinh " & _
                 "LEFT JOIN svLop LC ON LC.ID_lop = CT.ID_lop_cu LEFT JOIN svLop LM ON LM.ID_lop = CT.ID_lop_moi WHERE 1=1"
-            If If(ID_lops, "").Trim <> "" Then sql &= " AND (CT.ID_lop_cu IN (" & ID_lops & ") OR CT.ID_lop_moi IN (" & ID_lops & "))"
+            If If(ID_lops, "").Trim <> "" Then sql &= " AND (CT.ID_lop_cu IN (" & ID_lops & ") OR (CT.ID_lop_moi > 0 AND CT.ID_lop_moi IN (" & ID_lops & ")))"
             Dim dt As DataTable = UDB.SelectTable(sql & " ORDER BY QD.Ngay_qd DESC, QD.ID_qd DESC, LC.Ten_lop, S.Ma_sv")
             Dim c As DataColumn = dt.Columns.Add("Chon", GetType(Boolean))
             c.DefaultValue = False
