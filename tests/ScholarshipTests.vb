@@ -486,6 +486,27 @@ Public Class TitleTests
     End Sub
 
     <Fact>
+    Public Sub Classes_moved_down_back_up_and_down_again_show_in_each_list()
+        UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102)")
+        Dim frm = CType(P7Data.Mo(244), frmDanhHieuThiDuaTapThe)
+        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Using m As New Messages()
+            frm.cmdSeach.PerformClick()
+            frm.cmbID_cap.SelectedValue = 7101
+            ' Thêm, Bỏ, Thêm for both classes, the cursor left on the second tick box as a click leaves it.
+            For Each grd In {frm.grdDanhSachLop, frm.grdViewDSDanhHieu, frm.grdDanhSachLop}
+                Assert.Equal(2, grd.Rows.Count)
+                P7Data.TickRow(grd, 0)
+                P7Data.TickRow(grd, 1)
+                grd.CurrentCell = grd.Rows(1).Cells(0)
+                If grd Is frm.grdDanhSachLop Then frm.btnAdd1.PerformClick() Else frm.btnReMove1.PerformClick()
+            Next
+            Assert.Equal(2, frm.grdViewDSDanhHieu.Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Class_titles_of_every_class_ticked_at_once_are_saved()
         UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102)")
         Dim frm = CType(P7Data.Mo(244), frmDanhHieuThiDuaTapThe)

@@ -319,6 +319,8 @@ Public Class frmDanhHieuThiDuaTapThe
   Private Sub btnAdd1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd1.Click
     Try
       Me.grdDanhSachLop.EndEdit()
+      ' Under Mono a current cell on a row moved out stays behind in the emptied grid, and a row moved back in is then not shown.
+      Me.grdDanhSachLop.CurrentCell = Nothing
       If CheckInputData() = False Then Exit Sub
       Dim dv As New DataView
       Dim dv1 As New DataView
@@ -392,6 +394,8 @@ Public Class frmDanhHieuThiDuaTapThe
   Private Sub btnReMove1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReMove1.Click
     Try
       Me.grdViewDSDanhHieu.EndEdit()
+      ' As in Thêm, the current cell goes before rows move out.
+      Me.grdViewDSDanhHieu.CurrentCell = Nothing
       Dim dv1 As New DataView
       Dim dv As New DataView
       dv = CType(grdViewDSDanhHieu.DataSource, DataView)
