@@ -703,6 +703,9 @@ Public Class EnrolmentTests
         frm.optAll2.Checked = False
         chon.CurrentCell = chon.Rows(1).Cells(1)
         Assert.Equal(Trong, Hop(chon, 0))
+        ' Every student, and every sort field, moved over and back twice, their boxes clicked: each list shows its rows (as on 244).
+        Chuyen_qua_lai(chon, ds, AddressOf frm.btnReMove1.PerformClick, AddressOf frm.btnAdd1.PerformClick)
+        Chuyen_qua_lai(frm.grdHoSo, frm.grdHoSoSx, AddressOf frm.btnAdd.PerformClick, AddressOf frm.btnRemove.PerformClick)
         frm.Close()
     End Sub
 

@@ -46,6 +46,24 @@ Public Module MainWindow
         grd.NotifyCurrentCellDirty(True)
     End Sub
 
+    ''' <summary>
+    ''' Every row moved from list a to list b, back, there again and back, each time with every tick box clicked (the
+    ''' cursor left on the last one; Sap_xep: the list first sorted by a click on its Mã SV header): the emptied list
+    ''' shows no row and the other one every row.
+    ''' </summary>
+    Public Sub Chuyen_qua_lai(ByVal a As DataGridView, ByVal b As DataGridView, ByVal Sang_b As Action, ByVal Sang_a As Action, Optional ByVal Sap_xep As Boolean = False)
+        Dim n As Integer = a.Rows.Count + b.Rows.Count
+        For Each grd In {a, b, a, b}
+            If Sap_xep Then grd.Sort(grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = "Ma_sv"), ComponentModel.ListSortDirection.Descending)
+            For i As Integer = 0 To grd.Rows.Count - 1
+                Bam_o_chon(grd, i, grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName.ToLower = "chon").Index, True)
+            Next
+            grd.EndEdit()   ' as the focus going to the button does
+            If grd Is a Then Sang_b() Else Sang_a()
+            Assert.Equal({0, n}, {grd.Rows.Count, If(grd Is a, b, a).Rows.Count})
+        Next
+    End Sub
+
     ''' <summary>Delete pressed in the focused control: the key goes to its window (the form, KeyPreview on, sees it first).</summary>
     Public Sub Bam_Delete(ByVal ctl As Control)
         Dim del As Message = Message.Create(ctl.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)

@@ -657,6 +657,10 @@ Public Class PolicyTests
             frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop1
             frm.cmdSeach.PerformClick()
             PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLop", 1, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick())
+            ' Every student moved down, up, down and up again, their boxes clicked, then from lists sorted by Mã SV: each list shows its students (as on 244).
+            For Each Sap_xep In {False, True}
+                Chuyen_qua_lai(frm.grdDanhSachSinhVien, frm.grdDanhSachSinhVienToiDuong, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick, Sap_xep)
+            Next
         End Using
     End Sub
 
@@ -726,6 +730,8 @@ Public Class PolicyTests
             PolicyData.Danh_dau(frm.grdDanhSachSinhVienTroCap.DataSource, "CS003")
             frm.btnReMove1.PerformClick()
             Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachTroCap WHERE Hoc_ky = 1 AND Nam_hoc = @nh", "@nh", nam_hoc))
+            ' As in 227: every student moved down, up, down and up again from lists sorted by Mã SV.
+            Chuyen_qua_lai(frm.grdDanhSachSinhVien, frm.grdDanhSachSinhVienTroCap, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick, True)
         End Using
     End Sub
 
@@ -791,6 +797,8 @@ Public Class PolicyTests
             PolicyData.Danh_dau(frm.grdDanhSachHuongTroCapNoiTru.DataSource, "CS005")
             frm.btnReMove1.PerformClick()
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachHuongTroCapNoiTru WHERE Hoc_ky = 1 AND Nam_hoc = @nh", "@nh", nam_hoc))
+            ' As in 227: every student moved down, up, down and up again from lists sorted by Mã SV.
+            Chuyen_qua_lai(frm.grdDanhSachSinhVien, frm.grdDanhSachHuongTroCapNoiTru, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick, True)
         End Using
     End Sub
     <Fact>

@@ -430,6 +430,8 @@ Public Class TitleTests
             Dim an = Dong(frm.grdDanhSachXet.DataSource, "P7001")
             Assert.Equal(95.0, CDbl(an("Tong_diem_rl")))
             Assert.Equal(P7Data.XepLoaiRL(95), an("Xep_loai_rl").ToString)
+            ' Every student moved down, up, down and up again, their boxes clicked: each list shows its students (as on 244).
+            Chuyen_qua_lai(frm.grdDanhSachSinhVien, frm.grdDanhSachXet, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick)
         End Using
     End Sub
 
@@ -454,6 +456,8 @@ Public Class TitleTests
             P7Data.Tick(frm.grdDanhSachXet, "P7005")
             frm.btnReMove1.PerformClick()
             Assert.Equal("Bạn đã xóa thành công danh hiệu thi đua cá nhân !", m.Last)
+            ' As in 242: every student moved down, up, down and up again.
+            Chuyen_qua_lai(frm.grdDanhSachSinhVien, frm.grdDanhSachXet, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick)
         End Using
         Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaCaNhan WHERE ID_sv = 7105")))
     End Sub

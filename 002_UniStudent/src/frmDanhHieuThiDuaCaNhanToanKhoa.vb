@@ -249,6 +249,8 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
         Try
             ' Commits a checkbox the user is still editing, so the latest tick is counted.
             grdDanhSachSinhVien.EndEdit()
+            ' Under Mono a current cell on a row moved out stays behind in the emptied grid (as on 244).
+            grdDanhSachSinhVien.CurrentCell = Nothing
             Dim clsDanhHieuThiDuaCaNhan_BLL As New DanhHieuThiDuaCaNhan_BLL
             Dim dv As New DataView
             Dim dv1 As New DataView
@@ -339,6 +341,7 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
         Try
             ' Commits a pending checkbox edit so the latest tick is counted.
             grdDanhSachXet.EndEdit()
+            grdDanhSachXet.CurrentCell = Nothing
             Dim clsDanhHieuThiDuaCaNhan_BLL As New DanhHieuThiDuaCaNhan_BLL
             Dim dv As New DataView
             Dim dv1 As New DataView

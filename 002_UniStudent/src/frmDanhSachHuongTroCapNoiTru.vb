@@ -244,7 +244,6 @@ Public Class frmDanhSachHuongTroCapNoiTru
     Private Sub btnAdd1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd1.Click
         Try
             grdDanhSachSinhVien.EndEdit()
-            grdDanhSachSinhVien.CurrentCell = Nothing
             Dim Check As Boolean = CheckInputData()
             If Check = False Then
                 Exit Sub
@@ -272,6 +271,7 @@ Public Class frmDanhSachHuongTroCapNoiTru
             ' after its values are read, so no index is read after its row is deleted.
             For i As Integer = NewRowChuaTroCap.Rows.Count - 1 To 0 Step -1
                 If NewRowChuaTroCap.Rows(i).Item("Chon") = True Then
+                    grdDanhSachSinhVien.CancelEdit() : grdDanhSachSinhVien.CurrentCell = Nothing   ' as on 215
                     ' The new row goes straight into the table bound to the allowance grid, so the
                     ' grid shows it without a reload.
                     Dim NewRow = mdtDaTroCap.NewRow

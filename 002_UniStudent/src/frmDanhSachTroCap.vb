@@ -178,7 +178,6 @@ Public Class frmDanhSachTroCap
             ' Commits the checkbox edit still open in the grid. Without it, the last box ticked
             ' would not yet be in Chon.
             grdDanhSachSinhVien.EndEdit()
-            grdDanhSachSinhVien.CurrentCell = Nothing
             If cmbDoi_tuong_hb.Text = "" Then
                 Thongbao("Bạn phải chọn đối tượng trợ cấp", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
@@ -208,6 +207,7 @@ Public Class frmDanhSachTroCap
             ' outright.
             For nRow = dt1.Rows.Count - 1 To 0 Step -1
                 If CType(dt1.Rows(nRow).Item("Chon"), Boolean) = True Then
+                    grdDanhSachSinhVien.CancelEdit() : grdDanhSachSinhVien.CurrentCell = Nothing   ' as on 215
                     newrow = dt2.NewRow
                     newrow.Item("ID_sv") = dt1.Rows(nRow).Item("ID_sv").ToString
                     newrow.Item("Ma_sv") = dt1.Rows(nRow).Item("Ma_sv").ToString

@@ -240,7 +240,6 @@ Public Class frmDoiTuongTroCap
     Private Sub btnAdd1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd1.Click
         Try
             grdDanhSachSinhVien.EndEdit()
-            grdDanhSachSinhVien.CurrentCell = Nothing
             If cmbDoi_tuong_hb.Text = "" Then
                 Thongbao("Bạn phải chọn đối tượng trợ cấp", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
@@ -266,6 +265,8 @@ Public Class frmDoiTuongTroCap
             ' carries the chosen category.
             For iRow As Integer = dt_Add.Rows.Count - 1 To 0 Step -1
                 If CBool(dt_Add.Rows(iRow)("Chon")) Then
+                    ' As on 215 (a sorted list takes rows out from above the cursor): Mono's edit is dropped, the cursor let go.
+                    grdDanhSachSinhVien.CancelEdit() : grdDanhSachSinhVien.CurrentCell = Nothing
                     dt_Add.Rows(iRow)("Chon") = False
                     dt_Add.Rows(iRow)("ID_dt_hb") = cmbDoi_tuong_hb.SelectedValue
                     dt_Add.Rows(iRow)("Ten_dt_hb") = cmbDoi_tuong_hb.Text
@@ -340,6 +341,7 @@ Public Class frmDoiTuongTroCap
                     If dtv_Delete.Table.Rows(iR).RowState <> DataRowState.Deleted Then
                         Dim IsDelete As Boolean = CBool(dtv_Delete.Table.Rows(iR)("Chon"))
                         If IsDelete Then
+                            grdDanhSachSinhVienToiDuong.CancelEdit() : grdDanhSachSinhVienToiDuong.CurrentCell = Nothing
                             dtv_Delete.Table.Rows(iR)("Chon") = False
                             ' Clearing all three category fields makes the row meet the unassigned
                             ' rule (empty Ma_dt_hb) that LoadDanhSach_SinhVien applies on the next

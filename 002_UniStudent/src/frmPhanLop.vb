@@ -357,6 +357,9 @@ Public Class frmPhanLop
                     Dr = dv1.Table.NewRow
                     Dr.ItemArray = dv.Table.Rows(i).ItemArray
                     dv1.Table.Rows.Add(Dr)
+                    ' Under Mono a cursor on a row taken out stays behind in the grid (as on 244), and a row going from
+                    ' above the cursor puts it on a tick box left, editing a wrong tick: that edit is dropped, the cursor let go.
+                    grdViewDanhSach.CancelEdit() : grdViewDanhSach.CurrentCell = Nothing
                     dv.Table.Rows(i).Delete()
                 End If
             Next
@@ -415,6 +418,7 @@ Public Class frmPhanLop
                 ' skipped.
                 If Not dv1.Table.Rows(i).RowState = DataRowState.Deleted Then       'Ko duoc xoa roi
                     If dv1.Table.Rows(i).Item("Chon") = 1 Then                      'Va duoc chon
+                        grdViewDanhSachChon.CancelEdit() : grdViewDanhSachChon.CurrentCell = Nothing
                         ' A student already in the main list is only dropped from the chosen list.
                         ' Otherwise the class fields are cleared and the row is moved back.
                         If Check_SV(dv, dv1.Table.Rows(i).Item("ID_SV")) Then       'Ma co sinh vien tron dsp thi xoa
@@ -478,6 +482,7 @@ Public Class frmPhanLop
             ' valid.
             For i As Integer = dv.Count - 1 To 0 Step -1
                 If dv.Table.Rows(i).Item("Chon") = 1 Then
+                    grdHoSo.CancelEdit() : grdHoSo.CurrentCell = Nothing
                     dv.Table.Rows(i).Delete()
                 End If
             Next
@@ -517,7 +522,7 @@ Public Class frmPhanLop
             Next
 
             For I1 As Integer = dv.Count - 1 To 0 Step -1
-                If dv.Table.Rows(I1).Item("Chon") = 1 Then dv.Table.Rows(I1).Delete()
+                If dv.Table.Rows(I1).Item("Chon") = 1 Then grdHoSoSx.CancelEdit() : grdHoSoSx.CurrentCell = Nothing : dv.Table.Rows(I1).Delete()
             Next
             dv1.Table.AcceptChanges()
             dv.Table.AcceptChanges()

@@ -295,6 +295,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
             ' Commits a pending checkbox edit so the last click is already in Chon before the loop
             ' reads it.
             grdDanhSachSinhVien.EndEdit()
+            ' Under Mono a current cell on a row moved out stays behind in the emptied grid (as on 244).
+            grdDanhSachSinhVien.CurrentCell = Nothing
             Dim clsDanhHieuTD As New GarviLin.BLL.Business.DanhHieuThiDuaCaNhan_BLL
             Dim dv As New DataView
             Dim dvXet As New DataView
@@ -392,6 +394,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
             ' Commits a pending checkbox edit so the last click is already in Chon before the loop
             ' reads it.
             grdDanhSachXet.EndEdit()
+            grdDanhSachXet.CurrentCell = Nothing
             Dim clsDanhHieuTD As New GarviLin.BLL.Business.DanhHieuThiDuaCaNhan_BLL
             Dim dv As New DataView
             Dim dvXet As New DataView
