@@ -185,15 +185,12 @@ Public Class AdmissionsTests
             list = OpenList()
             UDB.ExecuteSQL("DELETE FROM svNguonTuyenSinh WHERE ID_nguon_tuyen_sinh = @n", "@n", idNguon)
             UDB.ExecuteSQL("DELETE FROM svTinh WHERE ID_tinh = @t", "@t", idTinh)
-            ' The documents handed in, per file of the chosen system.
-            list.cmbID_he.SelectedValue = mID_he
-            list.cmdTongHopGiayTo.PerformClick()
-            Assert.Equal(1, m.Closed.Count)
-            Assert.DoesNotContain(m.Texts, Function(t) t.StartsWith("Không có nội dung báo cáo"))
         End Using
-        ' Both lists print each date of birth whole on its row, the detailed one each of its values too, within the page.
-        Assert.Equal("", Ban_in(AddressOf list.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Noi_sinh", "d_Dia_chi_tt", "d_Dienthoai_canhan", "d_Ten_he", "d_Ten_nganh", "d_Nguon_tuyen_sinh")) &
-                         Ban_in(AddressOf list.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")))
+        ' The documents handed in, per file of the chosen system, and both lists print each of their values whole on its row, within the page.
+        list.cmbID_he.SelectedValue = mID_he
+        Assert.Equal("", Ban_in(AddressOf list.cmdTongHopGiayTo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_nganh")) &
+                         Ban_in(AddressOf list.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Noi_sinh", "d_Dia_chi_tt", "d_Dienthoai_canhan", "d_Ten_he", "d_Ten_nganh", "d_Nguon_tuyen_sinh")) &
+                         Ban_in(AddressOf list.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Ten_he", "d_Ten_nganh")))
         list.Close()
     End Sub
 
@@ -245,7 +242,7 @@ Public Class AdmissionsTests
     Public Sub Review_admits_files_records_the_cut_off_and_moves_them_to_enrolment()
         Using m As New Messages()
             AddTwoFiles(m)
-            ' A system as long as the office's, a four-word name and a place of birth longer than their columns, printed whole in the detailed list below.
+            ' A system as long as the office's, a four-word name and a place of birth longer than their columns, printed whole in the lists below.
             UDB.ExecuteSQL("UPDATE svHe SET Ten_he = 'Cao đẳng chính quy' WHERE ID_he = @ID_he", "@ID_he", mID_he)
             Dim idTinh = UDB.InsertIdentity("INSERT INTO svTinh (Ten_tinh) VALUES ('Thừa Thiên Huế')")
             UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Ho_ten = 'Nguyễn Thị Thanh Hương', ID_tinh_ns = @t WHERE Ho_ten = 'Trần Thị Bình' AND ID_he_nhap_hoc = @ID_he", "@t", idTinh, "@ID_he", mID_he)
@@ -270,7 +267,7 @@ Public Class AdmissionsTests
             Assert.False(CBool(dt.Rows(1)("Trung_tuyen")))
             Assert.Equal(1, CType(frm.grdDanhSachTrungTuyen.DataSource, DataView).Count)
             Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Noi_sinh", "d_Ten_he", "d_Nganh_Trung_Tuyen")) &
-                             Ban_in(AddressOf frm.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ngay_sinh")))
+                             Ban_in(AddressOf frm.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh")))
             UDB.ExecuteSQL("DELETE FROM svTinh WHERE ID_tinh = @t", "@t", idTinh)
             Dim xt = UDB.SelectTable("SELECT * FROM svXetTuyenSinh WHERE ID_he = @ID_he", "@ID_he", mID_he)
             Assert.Equal("Xét theo tổng điểm", xt.Rows(0)("Hinh_thuc_xet_tuyen"))

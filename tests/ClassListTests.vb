@@ -211,8 +211,9 @@ Public Class ClassListTests
         End Try
     End Sub
 
-    ' 221: a three-word name, the parents' names, place of birth and residence in Sổ đăng bạ, an 8-digit SBD and the
-    ' branch in the SBD list, the SBD in the score list print whole on their row.
+    ' 221: a three-word name, the parents' names, place of birth and residence and the conduct grade of the list's first
+    ' student in Sổ đăng bạ, an 8-digit SBD and the branch in the SBD list, the SBD in the score list, a three-word Họ đệm
+    ' and a place of birth in the other lists, of one class and of several, print whole on their row.
     <Fact>
     Public Sub Class_list_prints_long_names_places_and_an_exam_number_whole()
         Seed()
@@ -221,14 +222,29 @@ Public Class ClassListTests
         Dim ID_huyen = UDB.InsertIdentity("INSERT INTO svHuyen (Ten_huyen, ID_tinh) VALUES ('Cẩm Giàng', @T)", "@T", ID_tinh)
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET SBD = '02012345', ID_tinh_ns = @T, ID_huyen_tt = @H, Ho_khau_tt = 'Lục Nam, Bắc Giang', Ho_ten_cha = 'Nguyễn Hoàng Sơn'," &
                        " Ho_ten_me = 'Trần Thị Thanh Hương', Nganh_tuyen_sinh = 'Công nghệ thông tin' WHERE ID_sv = @S", "@T", ID_tinh, "@H", ID_huyen, "@S", SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0))
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Noi_sinh = 'Thừa Thiên Huế' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Thị Thanh Hương", 1))
+        UDB.ExecuteSQL("INSERT INTO svDiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Diem) SELECT ID_sv, 1, '2026-2027', 55 FROM svDanhSach WHERE ID_lop = @L", "@L", ID_lop)
+        ' A conduct grade of the test's own, just under the mark.
+        Dim ID_xl = UDB.InsertIdentity("INSERT INTO svXepLoaiRenLuyen (Ma_xep_loai, Xep_loai, Tu_diem, Den_diem) VALUES ('P4TB', 'Trung bình P4', 54.5, 55.5)")
         Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
         Try
             Chon_lop(frm.trvLop, ID_lop)
-            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_DSSo_dang_ba.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Noi_sinh_day_du", "d_Ho_khau_tt", "d_Ho_ten_cha", "d_Ho_ten_me")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSSoBD.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Nganh_tuyen_sinh")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD")))
+            Assert.Equal("Trung bình P4,Trung bình P4", Ban_in(AddressOf frm.cmdPrint_DSSo_dang_ba.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Noi_sinh_day_du", "d_Ho_khau_tt", "d_Ho_ten_cha", "d_Ho_ten_me", "d_Xep_loai") &
+                             String.Join(",", CType(x.C1Report1.DataSource.Recordset, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("Xep_loai")))))
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_DSSoBD.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Nganh_tuyen_sinh")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Ho")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSNhanHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")))
+            ' The classes of the specialisation.
+            frm.trvLop.trvLop.SelectedNode = Tat_ca(frm.trvLop.trvLop.Nodes).First(Function(n) n.Level = 4 AndAlso n.Tag.ToString.Split("#"c)(4) = ID_lop.ToString).Parent
+            Application.DoEvents()
+            Assert.Equal("DanhSachSinhVienNhieuLop", Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) Mau(x).Split(":"c)(0) & SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")))
         Finally
             frm.Close()
+            UDB.ExecuteSQL("DELETE FROM svXepLoaiRenLuyen WHERE ID_xep_loai = @X", "@X", ID_xl)
             UDB.ExecuteSQL("DELETE FROM svHuyen WHERE ID_huyen = @H", "@H", ID_huyen)
             UDB.ExecuteSQL("DELETE FROM svTinh WHERE ID_tinh = @T", "@T", ID_tinh)
         End Try

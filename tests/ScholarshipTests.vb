@@ -203,9 +203,10 @@ Public Class ScholarshipTests
             frm.cmdPrintDuocCap.PerformClick()
             Assert.Contains("frmReportView", m.Closed)
         End Using
-        ' the term summary of the holders' marks
-        Dim so As String = ""
-        Using m As New Messages("frmReportView")
+        ' the term summary of the holders' marks, a four-word name whole on its row
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = 7102")
+        Dim so As String = "", cat As String = Nothing
+        Using m As New Messages()
             P7Data.KhiMo(Of frmTongHopHocKy)(
                 Sub(dlg)
                     P7Data.ChonLop(dlg.HeKhoaKhoaLop1)
@@ -213,13 +214,14 @@ Public Class ScholarshipTests
                     dlg.cmbPA_xet_hoc_bong.SelectedIndex = 0
                     dlg.cmdTongHop.PerformClick()
                     so = dlg.labSo_ban_ghi.Text
-                    dlg.cmdInBangDiemChiTiet.PerformClick()
+                    cat = Ban_in(AddressOf dlg.cmdInBangDiemChiTiet.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten"))
                 End Sub)
             frm.cmdTongHopDiemKy.PerformClick()
             Assert.Empty(m.Texts)
-            Assert.Contains("frmReportView", m.Closed)
         End Using
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Trần Thị Bình' WHERE ID_sv = 7102")
         Assert.Equal("4", so)
+        Assert.Equal("", cat)
     End Sub
 
     <Fact>

@@ -176,13 +176,15 @@ Public Class SearchStatsTests
     ''' </summary>
     Friend Shared Function Cat(ByVal xem As frmReportView, ByVal ParamArray Truong As String()) As String
         Dim kq As String = ""
-        Dim ngang = xem.C1Report1.Layout.Orientation = C1.C1Report.OrientationEnum.Landscape
+        ' The report the preview shows, which a print may build and hand it.
+        Dim rp = CType(xem.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report
+        Dim ngang = rp.Layout.Orientation = C1.C1Report.OrientationEnum.Landscape
         Dim trang As New RectangleF(50, 50, If(ngang, 1069, 727), If(ngang, 727, 1069))
         Using b As New Bitmap(1, 1)
             b.SetResolution(100, 100)
             Using g As Graphics = Graphics.FromImage(b), sf As New StringFormat()
                 g.PageUnit = GraphicsUnit.Pixel
-                For Each o In xem.C1Report1.BuildPages(trang).SelectMany(Function(p) p).Where(Function(x) Truong.Contains(x.Field.Name))
+                For Each o In rp.BuildPages(trang).SelectMany(Function(p) p).Where(Function(x) Truong.Contains(x.Field.Name))
                     Dim f = o.Field, r = CType(o.Record, DataRowView), n, dong As Integer
                     Using fnt As New Font(f.Font.Name, f.Font.Size, If(f.Font.Bold, FontStyle.Bold, FontStyle.Regular))
                         Dim s = If(TypeOf r(f.Text) Is Date, CDate(r(f.Text)).ToString("dd/MM/yyyy"), r(f.Text).ToString)

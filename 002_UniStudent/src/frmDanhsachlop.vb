@@ -889,6 +889,9 @@ Public Class frmDanhSachLop
             Dim Dtb As DataView
             Dtb = CType(grdDanhSachSinhVien.DataSource, DataView)
             If Dtb.Count = 0 Then Exit Sub
+            ' Mono's binding keeps the list's current row in edit: the edit is ended first, or that student's conduct
+            ' grade, worked out on the grid's table below, would print empty.
+            grdDanhSachSinhVien.BindingContext(Dtb).EndCurrentEdit()
             ' This is the grid's own table, not a copy, so the columns added below stay on the
             ' grid's data.
             Dim dtb_sv_semed As DataTable = Dtb.Table
