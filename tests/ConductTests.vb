@@ -480,6 +480,15 @@ Public Class ConductTests
         End Try
     End Sub
 
+    ''' <summary>235 opened on term 1 of 2024-2025 and the class.</summary>
+    Private Function OpenBonus(ByVal ID_lop As Integer) As frmDiemThuongRenLuyen
+        Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
+        f.cmbHoc_ky.SelectedValue = 1
+        f.cmbNam_hoc.SelectedValue = 2024
+        PickClass(f.trvLop, ID_lop)
+        Return f
+    End Function
+
     ' 235: bonus points typed for the term are saved, cleared ones deleted, and a stored 1,5 shown so and kept.
     <Fact>
     Public Sub BonusPointsAreSaved()
@@ -488,11 +497,8 @@ Public Class ConductTests
         UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (@S, @L, 1)", "@S", CC, "@L", c(0))
         Bonus(c(2), 1, "2024-2025", 4)
         Bonus(CC, 1, "2024-2025", 1.5)
-        Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
+        Dim f = OpenBonus(c(0))
         Try
-            f.cmbHoc_ky.SelectedValue = 1
-            f.cmbNam_hoc.SelectedValue = 2024
-            PickClass(f.trvLop, c(0))
             Row(f.grdDanhSachSinhVien, "P6L235A")("Diem") = 6
             Row(f.grdDanhSachSinhVien, "P6L235A")("Ly_do") = "Hiến máu"
             Assert.Equal("1,5", Row(f.grdDanhSachSinhVien, "P6L235C")("Diem").ToString)
@@ -518,11 +524,8 @@ Public Class ConductTests
     <Fact>
     Public Sub BonusPointsMustBeNumbers()
         Dim c() As Integer = NewClass("P6L235E")
-        Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
+        Dim f = OpenBonus(c(0))
         Try
-            f.cmbHoc_ky.SelectedValue = 1
-            f.cmbNam_hoc.SelectedValue = 2024
-            PickClass(f.trvLop, c(0))
             Using m As New Messages()
                 TypeInto(f.grdDanhSachSinhVien, "P6L235EA", "Diem", "năm")
                 Assert.Equal("Bạn phải nhập điểm rèn luyện là chữ số !", m.Last)
@@ -540,11 +543,8 @@ Public Class ConductTests
         Bonus(c(1), 1, "2024-2025", 4)
         Bonus(c(2), 1, "2024-2025", 5)
         UDB.ExecuteSQL("UPDATE svDiemThuongRenLuyen SET Locked = 1 WHERE ID_sv = @S", "@S", c(1))
-        Dim f = CType(OpenScreen(235), frmDiemThuongRenLuyen)
+        Dim f = OpenBonus(c(0))
         Try
-            f.cmbHoc_ky.SelectedValue = 1
-            f.cmbNam_hoc.SelectedValue = 2024
-            PickClass(f.trvLop, c(0))
             Using m As New Messages()
                 For k As Integer = 1 To 3
                     f.cmdSave.PerformClick()

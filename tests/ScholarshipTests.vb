@@ -466,10 +466,7 @@ Public Class TitleTests
 
     <Fact>
     Public Sub Class_titles_follow_the_class_average_and_are_saved()
-        UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102)")
-        Dim frm = CType(P7Data.Mo(244), frmDanhHieuThiDuaTapThe)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
-        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Dim frm = Mo244()
         Using m As New Messages()
             frm.cmdSeach.PerformClick()
             Dim dv As DataView = frm.grdDanhSachLop.DataSource
@@ -493,31 +490,26 @@ Public Class TitleTests
 
     <Fact>
     Public Sub Classes_moved_down_back_up_and_down_again_show_in_each_list()
-        UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102)")
-        Dim frm = CType(P7Data.Mo(244), frmDanhHieuThiDuaTapThe)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
-        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Dim frm = Mo244()
         Using m As New Messages()
             frm.cmdSeach.PerformClick()
             frm.cmbID_cap.SelectedValue = 7101
-            ' Thêm, Bỏ, Thêm for both classes, the cursor left on the second tick box as a click leaves it.
-            For Each grd In {frm.grdDanhSachLop, frm.grdViewDSDanhHieu, frm.grdDanhSachLop}
-                Assert.Equal(2, grd.Rows.Count)
-                P7Data.TickRow(grd, 0)
-                P7Data.TickRow(grd, 1)
-                grd.CurrentCell = grd.Rows(1).Cells(0)
-                If grd Is frm.grdDanhSachLop Then frm.btnAdd1.PerformClick() Else frm.btnReMove1.PerformClick()
-            Next
-            Assert.Equal(2, frm.grdViewDSDanhHieu.Rows.Count)
+            MainWindow.Chuyen_qua_lai(frm.grdDanhSachLop, frm.grdViewDSDanhHieu, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick)
         End Using
     End Sub
 
-    <Fact>
-    Public Sub Class_titles_of_every_class_ticked_at_once_are_saved()
+    ''' <summary>244 opened anew on the two classes and the term, with no title stored for them.</summary>
+    Private Function Mo244() As frmDanhHieuThiDuaTapThe
         UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102)")
         Dim frm = CType(P7Data.Mo(244), frmDanhHieuThiDuaTapThe)
         P7Data.ChonLop(frm.HeKhoaKhoaLop1)
         P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub Class_titles_of_every_class_ticked_at_once_are_saved()
+        Dim frm = Mo244()
         Using m As New Messages()
             frm.cmdSeach.PerformClick()
             frm.cmbID_cap.SelectedValue = 7101
