@@ -330,21 +330,22 @@ Public Class ConductTests
         End Try
     End Sub
 
-    ' 232: the term's results are printed, and its statistics screen opens on the same term.
+    ' 232: the term's results are printed (a long name and grade whole), and its statistics screen opens on the same term.
     <Fact>
     Public Sub TermResultsArePrintedAndTheStatisticsOpen()
         Dim c() As Integer = NewClass("P6L232P")
         Mark(c(1), 2, "2024-2025", YT, 55)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = @S", "@S", c(1))
         Dim f = OpenSummary(Of frmDiemRenLuyenKy)(232, c(0))
         Try
             f.cmbHoc_ky.SelectedIndex = 1
             f.cmbNam_hoc.SelectedValue = 2024
-            Using m As New Messages("frmReportView")
+            Using m As New Messages()
                 f.cmdTongHop.PerformClick()
-                f.cmdPrintDiemRenLuyenA4Ngang.PerformClick()
                 Assert.Empty(m.Texts)
-                Assert.Contains("frmReportView", m.Closed)
             End Using
+            ' The four-word name and "Trung bình" print whole on their row.
+            Assert.Equal("", Ban_in(AddressOf f.cmdPrintDiemRenLuyenA4Ngang.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai")))
             Using m As New Messages()
                 f.cmdPhanLoai.PerformClick()
                 Assert.Empty(m.Texts)
@@ -375,13 +376,14 @@ Public Class ConductTests
     End Sub
 
     ' 233: the year's result is the average of its terms, graded; the summary prints with the grade counts,
-    ' whole in its field of the print (with a third student, Yếu, it takes more than one line).
+    ' whole in its field of the print (with a third student, Yếu, it takes more than one line); her four-word name and
+    ' the second's "Trung bình" print whole on their rows.
     <Fact>
     Public Sub YearResultsAverageTheTerms()
         Dim c() As Integer = NewClass("P6L233")
         Mark(c(1), 1, "2024-2025", YT, 80) : Mark(c(1), 2, "2024-2025", YT, 91)
         Mark(c(2), 1, "2024-2025", YT, 60)
-        Dim c3 As Integer = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten) VALUES ('P6L233C', 'Lê Văn Cường')")
+        Dim c3 As Integer = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten) VALUES ('P6L233C', 'Nguyễn Thị Thanh Hương')")
         UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (@S, @L, 1)", "@S", c3, "@L", c(0))
         Mark(c3, 1, "2024-2025", YT, 40)
         Dim f = OpenSummary(Of frmDiemRenLuyenNam)(233, c(0))
@@ -410,7 +412,7 @@ Public Class ConductTests
                                             g.MeasureString(s, fnt, New SizeF(CSng(o.Width / 14.4), CSng(o.Height / 14.4)), New StringFormat(StringFormatFlags.LineLimit), n, 0)
                                         End Using
                                     End Using
-                                    Return s.Substring(0, n)
+                                    Return s.Substring(0, n) & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai")
                                 End Function))
         Finally
             f.Close()
@@ -443,19 +445,20 @@ Public Class ConductTests
         End Try
     End Sub
 
-    ' 234: the course summary prints each year's column headed by its school year.
+    ' 234: the course summary prints each year's column headed by its school year, a long name and grade whole.
     <Fact>
     Public Sub CourseSummaryHeadsTheYearsWithTheirSchoolYears()
         Dim c() As Integer = NewClass("P6L234P")
-        Mark(c(1), 1, "2024-2025", YT, 80) : Mark(c(1), 1, "2025-2026", YT, 70)
+        Mark(c(1), 1, "2024-2025", YT, 60) : Mark(c(1), 1, "2025-2026", YT, 50)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = @S", "@S", c(1))
         Dim f = OpenSummary(Of frmDiemRenLuyenToanKhoa)(234, c(0))
         Try
-            Using m As New Messages("frmReportView")
+            Using m As New Messages()
                 f.cmdTongHop.PerformClick()
-                f.cmdBangDiemRenLuyen.PerformClick()
                 Assert.Empty(m.Texts)
-                Assert.Contains("frmReportView", m.Closed)
             End Using
+            ' The four-word name and "Trung bình" print whole on their row.
+            Assert.Equal("", Ban_in(AddressOf f.cmdBangDiemRenLuyen.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai")))
             Assert.Equal("2025-2026", f.C1Report1.Fields("3Tong_diem_nam2").Text)
         Finally
             f.Close()

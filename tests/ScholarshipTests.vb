@@ -146,6 +146,7 @@ Public Class ScholarshipTests
     <Fact>
     Public Sub Scholarship_holders_of_a_term_are_chosen_by_marks_conduct_and_discipline_then_saved()
         UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = 7102")
         ' Six more classes, with no student, for this test only: the table of counts per class has 8 rows.
         UDB.ExecuteSQL("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc) VALUES " & String.Join(", ", Enumerable.Range(1, 6).Select(Function(i) "('P7L" & i & "', 7101, 7101, 2025)")))
         Dim frm = XetHocBong()
@@ -198,13 +199,8 @@ Public Class ScholarshipTests
         Assert.Equal("4", frm.lblTong_sv.Text)
         Assert.Equal(P7Data.XepLoaiRL(95), frm.grdView.Rows(0).Cells("Xep_loai_rl").Value.ToString)   ' An's conduct grade, as printed
 
-        ' the printed list of holders
-        Using m As New Messages("frmReportView")
-            frm.cmdPrintDuocCap.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
-        End Using
-        ' the term summary of the holders' marks, a four-word name whole on its row
-        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = 7102")
+        ' the printed list of holders and the term summary of their marks, a four-word name whole on its row
+        Assert.Equal("", Ban_in(AddressOf frm.cmdPrintDuocCap.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai_rl", "d_Xep_loai_HB")))
         Dim so As String = "", cat As String = Nothing
         Using m As New Messages()
             P7Data.KhiMo(Of frmTongHopHocKy)(
