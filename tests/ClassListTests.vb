@@ -497,17 +497,17 @@ Public Class ClassListTests
         End Try
     End Sub
 
-    ' 223: the list of missing papers prints a three-word name and a paper such as 'Bằng tốt nghiệp THPT' whole on their line.
+    ' 223: the list of missing papers prints a three-word name and a paper such as 'Bằng tốt nghiệp trung học phổ thông' whole on its row.
     <Fact>
     Public Sub Missing_papers_print_the_name_and_the_paper_whole()
         Seed()
-        Giay_to("P4BTNT", "Bằng tốt nghiệp THPT")
+        Giay_to("P4BTNT", "Bằng tốt nghiệp trung học phổ thông")
         Dim ID_lop = Lop("P4-GT4")
         SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0)
         Dim frm = CType(MainWindow.OpenScreen(223), frmGiayToNhan)
         Try
             Chon_lop(frm.trvLop, ID_lop)
-            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_gt_tra.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_giay_to")))
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_gt_tra.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_giay_to")))
         Finally
             frm.Close()
         End Try

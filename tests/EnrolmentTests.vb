@@ -190,7 +190,8 @@ Public Class EnrolmentTests
         Dim d = TaoDuLieu()
         Dim Nam As Integer = 2020
         Dim idA = ThemSinhVien(d, "Phạm Gọi An", 0, "", Nam)
-        ThemSinhVien(d, "Vũ Gọi Bình", 1, "", Nam)
+        Dim idB = ThemSinhVien(d, "Nguyễn Thị Thanh Hương", 1, "", Nam)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Nganh_tuyen_sinh = 'Công nghệ thông tin' WHERE ID_sv = @s", "@s", idB)
         Dim idGT1 = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('HB', 'Học bạ THPT', @h, 1, 1, 1)", "@h", d.ID_he)
         Dim idGT2 = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('KS', 'Giấy khai sinh', @h, 2, 1, 2)", "@h", d.ID_he)
         Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
@@ -226,10 +227,11 @@ Public Class EnrolmentTests
         Dim ds As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
         frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(ds.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = idA)).Cells("Ho_ten")
         Assert.Equal("PhieuGoiNhapHoc:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintPhieu.PerformClick))
-        Assert.Equal("PhieuGoiNhapHocDanhSach:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintDanSachMau1.PerformClick))
-        Assert.Equal("PhieuGoiNhapHocDanhSachMau2:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintDanSachMau2.PerformClick))
+        ' A four-word name and a three-word branch print whole on their row.
+        Assert.Equal("PhieuGoiNhapHocDanhSach:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintDanSachMau1.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_Ho_dem", "d_Nganh_tuyen_sinh", "d_Ten_lop")))
+        Assert.Equal("PhieuGoiNhapHocDanhSachMau2:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintDanSachMau2.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_Ho_ten", "d_He_nhap_hoc", "d_Nganh_tuyen_sinh", "d_Ten_lop")))
         frm.cmbID_he_search.SelectedValue = d.ID_he
-        Assert.Equal("TongHopNopGiayTo", Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) x.C1Prev.Document.DocumentName))
+        Assert.Equal("TongHopNopGiayTo", Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) x.C1Prev.Document.DocumentName & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Nganh_tuyen_sinh")))
         frm.Close()
     End Sub
 

@@ -31,10 +31,10 @@ Public Module PolicyData
             UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (@sv, @lop, 1)", "@sv", id, "@lop", If(i < 3, ID_lop1, ID_lop2))
             ID_sv.Add(id)
         Next
-        ID_dt1 = UDB.InsertIdentity("INSERT INTO svDoiTuong (Ma_dt, Ten_dt, Phan_tram_mien_giam) VALUES ('CS1', 'Con thương binh', 100)")
+        ID_dt1 = UDB.InsertIdentity("INSERT INTO svDoiTuong (Ma_dt, Ten_dt, Phan_tram_mien_giam) VALUES ('CS1', 'Con của người hoạt động kháng chiến bị nhiễm chất độc hóa học', 100)")
         ID_dt2 = UDB.InsertIdentity("INSERT INTO svDoiTuong (Ma_dt, Ten_dt, Phan_tram_mien_giam) VALUES ('CS2', 'Hộ nghèo', 70)")
-        ID_hb1 = UDB.InsertIdentity("INSERT INTO svDoiTuongHocBong (Ma_dt_hb, Ten_dt_hb, So_tien) VALUES ('TC1', 'Trợ cấp xã hội', 140000)")
-        ID_hb2 = UDB.InsertIdentity("INSERT INTO svDoiTuongHocBong (Ma_dt_hb, Ten_dt_hb, So_tien) VALUES ('TC2', 'Trợ cấp dân tộc nội trú', 1490000)")
+        ID_hb1 = UDB.InsertIdentity("INSERT INTO svDoiTuongHocBong (Ma_dt_hb, Ten_dt_hb, So_tien) VALUES ('TC1', 'Trợ cấp xã hội cho sinh viên mồ côi cả cha lẫn mẹ', 140000)")
+        ID_hb2 = UDB.InsertIdentity("INSERT INTO svDoiTuongHocBong (Ma_dt_hb, Ten_dt_hb, So_tien) VALUES ('TC2', 'Trợ cấp học sinh, sinh viên dân tộc nội trú', 1490000)")
         ID_nha = UDB.InsertIdentity("INSERT INTO svToaNhaKyTucXa (Ma_nha, Ten_nha, So_tang) VALUES ('A', 'Nhà A', 5)")
         ID_phong1 = UDB.InsertIdentity("INSERT INTO svPhongKyTucXa (ID_nha_ktx, ID_tang, So_phong_ktx, Suc_chua) VALUES (@nha, 1, '101', 8)", "@nha", ID_nha)
         ID_phong2 = UDB.InsertIdentity("INSERT INTO svPhongKyTucXa (ID_nha_ktx, ID_tang, So_phong_ktx, Suc_chua) VALUES (@nha, 2, '201', 8)", "@nha", ID_nha)
@@ -120,9 +120,9 @@ Public Module PolicyData
     ''' <summary>
     ''' Clicks a print button with the report titles of 263 entered and reads the preview as a user does: the named
     ''' layout with the rows and the signer, each printed column in the rows. Returns the title. bc: the report the
-    ''' screen builds itself, which the preview shows as it is.
+    ''' screen builds itself, which the preview shows as it is. Truong: printed fields whose values must fit (SearchStatsTests.Cat).
     ''' </summary>
-    Public Function In_ra(ByVal Ten As String, ByVal So_dong As Integer, ByVal Bam As Action, Optional ByVal bc As C1.C1Report.C1Report = Nothing) As String
+    Public Function In_ra(ByVal Ten As String, ByVal So_dong As Integer, ByVal Bam As Action, Optional ByVal bc As C1.C1Report.C1Report = Nothing, Optional ByVal Truong As String() = Nothing) As String
         UDB.ExecuteSQL("DELETE FROM BaoCaoTieuDe")
         UDB.ExecuteSQL("INSERT INTO BaoCaoTieuDe (ID_dv, UserID, Tieu_de_ten_truong, Tieu_de_chuc_danh1, Tieu_de_nguoi_ky1) VALUES ('', 0, 'Trường Cao đẳng Cộng đồng', 'HIỆU TRƯỞNG', 'Nguyễn Văn Ký')")
         Dim xem As New List(Of String)
@@ -133,6 +133,8 @@ Public Module PolicyData
                                                    For Each fd As C1.C1Report.Field In r.Sections(C1.C1Report.SectionTypeEnum.Detail).Fields
                                                        If fd.Calculated AndAlso Not fd.Text.Split("&"c).Any(Function(t) dv.Table.Columns.Contains(t.Trim)) Then xem.Add("thiếu " & fd.Text)
                                                    Next
+                                                   Dim cat = If(Truong Is Nothing, "", SearchStatsTests.Cat(f, Truong))
+                                                   If cat <> "" Then xem.Add(cat)
                                                    f.Close()
                                                End Sub)
             Bam()
@@ -237,10 +239,10 @@ Public Class PolicyTests
             frm.cmdUpdate_So_QD.PerformClick()
             Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svDoiTuongChinhSach WHERE So_QD = '15/QĐ-CĐ'"))
 
-            Assert.Equal("DANH SÁCH SINH VIÊN CHÍNH SÁCH", PolicyData.In_ra("DanhsachSinhVienDoiTuong", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick()))
-            PolicyData.In_ra("DanhsachSinhVienDoiTuongTongHop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick())
+            Assert.Equal("DANH SÁCH SINH VIÊN CHÍNH SÁCH", PolicyData.In_ra("DanhsachSinhVienDoiTuong", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt"}))
+            PolicyData.In_ra("DanhsachSinhVienDoiTuongTongHop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt"})
             PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick())
-            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLopMau2", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuongMau2.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLopMau2", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuongMau2.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt"})
 
             dvCo = frm.grdDanhSachSinhVienToiDuong.DataSource
             PolicyData.Danh_dau(dvCo, "CS004")
@@ -646,8 +648,8 @@ Public Class PolicyTests
             Assert.Equal(3, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
 
             PolicyData.In_ra("DanhsachSinhVienDoiTuongTroCapNhieuLop", 5, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick())
-            PolicyData.In_ra("DanhsachSinhVienDoiTuongTroCapNhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick())
-            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuongTroCap_NhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienDoiTuongTroCapNhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
+            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuongTroCap_NhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
 
             m.Answer = MsgBoxResult.Yes
             PolicyData.Danh_dau(frm.grdDanhSachSinhVienToiDuong.DataSource, "CS005")
@@ -716,12 +718,12 @@ Public Class PolicyTests
             Assert.Equal(3, CType(frm.grdDanhSachSinhVienTroCap.DataSource, DataView).Count)
             Assert.Equal(0, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
 
-            PolicyData.In_ra("DanhsachSinhVienTroCapSoTien", 3, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienTroCapSoTien", 3, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
             PolicyData.In_ra("Tong_hop_huong_tro_cap", 2, Sub() frm.cmdTong_hop.PerformClick(), frm.C1Report1)
             ' Each student of the term's list counts once: 2 in CTXH-K1A, 1 in CTXH-K1B.
             Dim dvTong As DataView = frm.C1Report1.DataSource.Recordset
             Assert.Equal({"2", "1"}, dvTong.Cast(Of DataRowView).Select(Function(r) r("Tong_so").ToString).ToArray)
-            PolicyData.In_ra("DanhsachSinhVienTroCapTongHop", 3, Sub() frm.cmdTong_hop_mau2.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienTroCapTongHop", 3, Sub() frm.cmdTong_hop_mau2.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
 
             m.Answer = MsgBoxResult.Yes
             frm.cmdCopy.PerformClick()
@@ -786,8 +788,8 @@ Public Class PolicyTests
             frm.cmdSeach.PerformClick()
             Assert.Equal(2, CType(frm.grdDanhSachHuongTroCapNoiTru.DataSource, DataView).Count)
 
-            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTru", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick())
-            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTruTongHop", 2, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTru", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
+            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTruTongHop", 2, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
 
             m.Answer = MsgBoxResult.Yes
             frm.cmdCopy.PerformClick()

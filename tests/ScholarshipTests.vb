@@ -568,6 +568,9 @@ Public Class SupportTests
         Assert.Equal(3, rows.Rows.Count)
         Assert.Equal("7101", rows.Rows(0)("ID_tinh_dau_thau"))
 
+        ' A four-word name and an eight-character class name, to print whole on their row.
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = 7101")
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24KT01' WHERE ID_lop = 7101")
         Dim frm = CType(MainWindow.Main().ActiveMdiChild, frmDanhSachHoTroHocPhiOnline)
         Using m As New Messages()
             frm.cmdSearchDK.PerformClick()
@@ -592,10 +595,10 @@ Public Class SupportTests
             Assert.Equal("15/QĐ-P7", Dong(dv2, "P7005")("So_quyet_dinh"))
         End Using
         Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106 AND Trang_thai = 1 AND Nguoi_duyet = 'admin'")))
-        Using m As New Messages("frmReportView")
-            frm.cmdPrintTongHop.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
-        End Using
+        Dim cat = Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu"))
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Văn An' WHERE ID_sv = 7101")
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7A' WHERE ID_lop = 7101")
+        Assert.Equal("", cat)
     End Sub
 
     <Fact>
@@ -721,6 +724,9 @@ Public Class SupportTests
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroSinhHoatPhi WHERE ID_sv BETWEEN 7101 AND 7106")
         UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 1), (7105, 1, 4, 1), (7106, 1, 4, 2)")
+        ' A four-word name and an eight-character class name, to print whole on their row.
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = 7101")
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24KT01' WHERE ID_lop = 7101")
         Dim frm = CType(P7Data.Mo(246), frmDanhSachDuyetHoTroSinhHoatPhi)
         P7Data.ChonLop(frm.HeKhoaKhoaLop1)
         P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
@@ -742,17 +748,15 @@ Public Class SupportTests
             Assert.True(CBool(Dong(da, "P7005")("Thang10")))
         End Using
         Assert.Equal(6, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroSinhHoatPhi WHERE ID_sv BETWEEN 7101 AND 7106")))
-        Using m As New Messages("frmReportView")
-            frm.cmdBaoCaoTongHopTheoLop.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
-            ' The two detail prints tick each student's months.
-            frm.cmdBaoCaoChiTietSinhVien.PerformClick()
-            frm.cmdBaoCaoChiTietSinhVienMau2.PerformClick()
-            Assert.Empty(m.Texts)
-            Assert.Equal(3, m.Closed.Count)
-            Assert.Equal(2, CType(frm.C1Report1.DataSource.Recordset, DataView).Count)
-            Assert.Equal("=IIF(Thang10,""x"","""")", frm.C1Report1.Fields("1Thang10").Text)
-        End Using
+        ' The two detail prints tick each student's months.
+        Dim cat = Ban_in(AddressOf frm.cmdBaoCaoTongHopTheoLop.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu")) &
+                  Ban_in(AddressOf frm.cmdBaoCaoChiTietSinhVien.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu")) &
+                  Ban_in(AddressOf frm.cmdBaoCaoChiTietSinhVienMau2.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop"))
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Văn An' WHERE ID_sv = 7101")
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7A' WHERE ID_lop = 7101")
+        Assert.Equal("", cat)
+        Assert.Equal(2, CType(frm.C1Report1.DataSource.Recordset, DataView).Count)
+        Assert.Equal("=IIF(Thang10,""x"","""")", frm.C1Report1.Fields("1Thang10").Text)
         Using m As New Messages()
             ' Chọn tất cả of the approved list, then Hủy duyệt, takes every student off.
             frm.chkAllHP.Checked = True

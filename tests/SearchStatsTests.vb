@@ -204,9 +204,9 @@ Public Class SearchStatsTests
         Dim idHe = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES ('SV23TH', 'SV23TH')")
         Dim idLop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) SELECT 'SV23TH', @h, ID_khoa, 83, ID_nganh, ID_chuyen_nganh, '2023-2026' FROM svLop WHERE ID_lop = @l",
                                        "@h", idHe, "@l", d.ID_lop1)
-        ' A boy and two girls with 10-character codes: 33,33 % and 66,67 %.
+        ' A boy and two girls with 10-character codes: 33,33 % and 66,67 %; a four-word name.
         For i As Integer = 1 To 3
-            Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, ID_gioi_tinh) VALUES (@m, 'Lê Minh', @g)", "@m", "SV23TH000" & i, "@g", If(i = 1, 0, 1))
+            Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, ID_gioi_tinh) VALUES (@m, @t, @g)", "@m", "SV23TH000" & i, "@t", If(i = 3, "Nguyễn Thị Thanh Hương", "Lê Minh"), "@g", If(i = 1, 0, 1))
             UDB.ExecuteSQL("INSERT INTO svDanhSach(ID_sv, ID_lop, Active) VALUES (@s, @l, 1)", "@s", id, "@l", idLop)
         Next
         Dim frm = MoTheoHe(Of frmThongKeHoSoSinhVienTheoNhom)(255, idHe)
@@ -219,7 +219,7 @@ Public Class SearchStatsTests
         tk.cmbField1.SelectedValue = CType(tk.cmbField1.DataSource, DataTable).Select("FieldID='Ma_sv'")(0)("ID")
         tk.cmbValue1.Text = "SV23TH"
         tk.cmdSearch.PerformClick()
-        Assert.Equal("", Ban_in(AddressOf tk.cmdPrintDSMau1.PerformClick, "", Function(x) Cat(x, "d_Ma_sv")) & Ban_in(AddressOf tk.cmdPrint_mau1.PerformClick, "", Function(x) Cat(x, "d_Ma_sv")))
+        Assert.Equal("", Ban_in(AddressOf tk.cmdPrintDSMau1.PerformClick, "", Function(x) Cat(x, "d_Ma_sv", "d_Ho_ten", "d_Ten_lop")) & Ban_in(AddressOf tk.cmdPrint_mau1.PerformClick, "", Function(x) Cat(x, "d_Ma_sv")))
         tk.Close()
     End Sub
 
