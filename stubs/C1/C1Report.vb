@@ -68,11 +68,17 @@ Namespace Global.C1.C1Report
         Public Property Size As Single = 11
         Public Property Bold As Boolean
         Public Property Italic As Boolean
+        Private Shared ReadOnly Made As New Dictionary(Of String, Font)
+        ''' <summary>The font, made once for each name, size and style and kept: libgdiplus may free a font family twice when fonts are made and freed by the thousand.</summary>
         Friend Function ToFont() As Font
             Dim st As FontStyle = FontStyle.Regular
             If Bold Then st = st Or FontStyle.Bold
             If Italic Then st = st Or FontStyle.Italic
-            Return New Font(If(String.IsNullOrEmpty(Name), "Times New Roman", Name), If(Size > 0, Size, 11), st, GraphicsUnit.Point)
+            Dim key As String = Name & "|" & Size & "|" & st
+            SyncLock Made
+                If Not Made.ContainsKey(key) Then Made(key) = New Font(If(String.IsNullOrEmpty(Name), "Times New Roman", Name), If(Size > 0, Size, 11), st, GraphicsUnit.Point)
+                Return Made(key)
+            End SyncLock
         End Function
     End Class
 
@@ -513,11 +519,11 @@ Namespace Global.C1.C1Report
             If String.IsNullOrEmpty(text) Then Return 0
             Using b As New Bitmap(1, 1)
                 b.SetResolution(100, 100)
-                Using g As Graphics = Graphics.FromImage(b), fnt As Font = f.Font.ToFont(), sf As StringFormat = FormatOf(f)
+                Using g As Graphics = Graphics.FromImage(b), sf As StringFormat = FormatOf(f)
                     g.PageUnit = GraphicsUnit.Pixel
                     g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
                     Dim tr As RectangleF = Inner(f, r)
-                    Return Math.Max(0, g.MeasureString(text, fnt, New SizeF(tr.Width, Single.MaxValue / 4), sf).Height - tr.Height)
+                    Return Math.Max(0, g.MeasureString(text, f.Font.ToFont(), New SizeF(tr.Width, Single.MaxValue / 4), sf).Height - tr.Height)
                 End Using
             End Using
         End Function
@@ -616,8 +622,8 @@ Namespace Global.C1.C1Report
                 Else
                     Dim text As String = TextOf(f, it.Record, allRows, pageNo, pageCount)
                     If Not String.IsNullOrEmpty(text) Then
-                        Using fnt As Font = f.Font.ToFont(), sf As StringFormat = FormatOf(f)
-                            g.DrawString(text, fnt, Brushes.Black, Inner(f, r), sf)
+                        Using sf As StringFormat = FormatOf(f)
+                            g.DrawString(text, f.Font.ToFont(), Brushes.Black, Inner(f, r), sf)
                         End Using
                     End If
                 End If
