@@ -538,9 +538,8 @@ Namespace Global.C1.C1Report
             Return grow
         End Function
 
-        Private Shared Sub AddBand(ByVal page As List(Of DrawItem), ByVal sec As Section, ByVal x0 As Single, ByVal y As Single, ByVal record As Object, ByVal rows As List(Of Object))
-            ' Each field's growth is laid out once for the band.
-            Dim grow As Dictionary(Of Field, Single) = Growth(sec, record, rows)
+        ''' <summary>Lays a band out for a record, with its fields' growth for that record (Growth).</summary>
+        Private Shared Sub AddBand(ByVal page As List(Of DrawItem), ByVal sec As Section, ByVal x0 As Single, ByVal y As Single, ByVal record As Object, ByVal grow As Dictionary(Of Field, Single))
             For Each f As Field In sec.Fields.List
                 If Not f.Visible Then Continue For
                 ' A field below a growing field moves down by its growth.
@@ -558,17 +557,18 @@ Namespace Global.C1.C1Report
             Dim det As Section = _sections(SectionTypeEnum.Detail), pf As Section = _sections(SectionTypeEnum.PageFooter)
             Dim ftr As Section = _sections(SectionTypeEnum.Footer)
             ' A band grows as much as its most growing field for the record.
-            Dim H As Func(Of Section, Object, Single) = Function(s, rec) If(s.Visible, CSng(s.BandHeight() / TwipsPerHundredth) + Growth(s, rec, rows).Values.DefaultIfEmpty().Max(), 0.0F)
+            Dim Tall As Func(Of Section, Dictionary(Of Field, Single), Single) = Function(s, grow) CSng(s.BandHeight() / TwipsPerHundredth) + grow.Values.DefaultIfEmpty().Max()
+            Dim H As Func(Of Section, Object, Single) = Function(s, rec) If(s.Visible, Tall(s, Growth(s, rec, rows)), 0.0F)
             Dim first As Object = If(rows.Count > 0, rows(0), Nothing)
             Dim page As List(Of DrawItem) = Nothing
             Dim y As Single
             Dim bottom As Single = area.Bottom - H(pf, first)
             Dim newPage As Action = Sub()
-                                        If page IsNot Nothing AndAlso pf.Visible Then AddBand(page, pf, area.Left, bottom, first, rows)
+                                        If page IsNot Nothing AndAlso pf.Visible Then AddBand(page, pf, area.Left, bottom, first, Growth(pf, first, rows))
                                         page = New List(Of DrawItem)
                                         pages.Add(page)
                                         y = area.Top
-                                        If ph.Visible Then AddBand(page, ph, area.Left, y, first, rows) : y += H(ph, first)
+                                        If ph.Visible Then AddBand(page, ph, area.Left, y, first, Growth(ph, first, rows)) : y += H(ph, first)
                                     End Sub
             newPage()
             If hdr.Visible Then
@@ -577,23 +577,26 @@ Namespace Global.C1.C1Report
                 For Each it As DrawItem In page
                     it.Rect.Offset(0, shift)
                 Next
-                AddBand(page, hdr, area.Left, area.Top, first, rows)
+                AddBand(page, hdr, area.Left, area.Top, first, Growth(hdr, first, rows))
                 y += shift
             End If
             If det.Visible AndAlso H(det, first) > 0 Then
+                Dim top As Single = area.Top + H(ph, first)
                 For Each rec As Object In rows
-                    Dim hr As Single = H(det, rec)
-                    If y + hr > bottom AndAlso y > area.Top + H(ph, first) + 1 Then newPage()
-                    AddBand(page, det, area.Left, y, rec, rows)
+                    ' The record's growth is measured once, for its height and its layout.
+                    Dim grow As Dictionary(Of Field, Single) = Growth(det, rec, rows)
+                    Dim hr As Single = Tall(det, grow)
+                    If y + hr > bottom AndAlso y > top + 1 Then newPage()
+                    AddBand(page, det, area.Left, y, rec, grow)
                     y += hr
                 Next
             End If
             If ftr.Visible AndAlso H(ftr, first) > 0 Then
                 If y + H(ftr, first) > bottom AndAlso y > area.Top + H(ph, first) + 1 Then newPage()
-                AddBand(page, ftr, area.Left, y, first, rows)
+                AddBand(page, ftr, area.Left, y, first, Growth(ftr, first, rows))
                 y += H(ftr, first)
             End If
-            If pf.Visible Then AddBand(page, pf, area.Left, bottom, first, rows)
+            If pf.Visible Then AddBand(page, pf, area.Left, bottom, first, Growth(pf, first, rows))
             Return pages
         End Function
 
