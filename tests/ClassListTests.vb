@@ -213,14 +213,15 @@ Public Class ClassListTests
 
     ' 221: a three-word name, the parents' names, place of birth and residence and the conduct grade of the list's first
     ' student in Sổ đăng bạ, an 8-digit SBD and the branch in the SBD list, the SBD in the score list, a three-word Họ đệm
-    ' and a place of birth in the other lists, of one class and of several, print whole on their row.
+    ' and a place of birth in the other lists, of one class and of several, print whole on their row; a birth date stored
+    ' with its clock time prints as a date.
     <Fact>
     Public Sub Class_list_prints_long_names_places_and_an_exam_number_whole()
         Seed()
         Dim ID_lop = Lop("P4-IN2")
         Dim ID_tinh = UDB.InsertIdentity("INSERT INTO svTinh (Ten_tinh) VALUES ('Hải Dương')")
         Dim ID_huyen = UDB.InsertIdentity("INSERT INTO svHuyen (Ten_huyen, ID_tinh) VALUES ('Cẩm Giàng', @T)", "@T", ID_tinh)
-        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET SBD = '02012345', ID_tinh_ns = @T, ID_huyen_tt = @H, Ho_khau_tt = 'Lục Nam, Bắc Giang', Ho_ten_cha = 'Nguyễn Hoàng Sơn'," &
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET SBD = '02012345', Ngay_sinh = '2007-08-20 18:40:49', ID_tinh_ns = @T, ID_huyen_tt = @H, Ho_khau_tt = 'Lục Nam, Bắc Giang', Ho_ten_cha = 'Nguyễn Hoàng Sơn'," &
                        " Ho_ten_me = 'Trần Thị Thanh Hương', Nganh_tuyen_sinh = 'Công nghệ thông tin' WHERE ID_sv = @S", "@T", ID_tinh, "@H", ID_huyen, "@S", SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0))
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Noi_sinh = 'Thừa Thiên Huế' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Thị Thanh Hương", 1))
         UDB.ExecuteSQL("INSERT INTO svDiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Diem) SELECT ID_sv, 1, '2026-2027', 55 FROM svDanhSach WHERE ID_lop = @L", "@L", ID_lop)
@@ -233,8 +234,8 @@ Public Class ClassListTests
                              String.Join(",", CType(x.C1Report1.DataSource.Recordset, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("Xep_loai")))))
             Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_DSSoBD.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Nganh_tuyen_sinh")) &
                              Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Ho")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh", "d_Ngay_sinh")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ngay_sinh")) &
                              Ban_in(AddressOf frm.cmdPrint_DSNhanHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")))
             ' The classes of the specialisation.
             frm.trvLop.trvLop.SelectedNode = Tat_ca(frm.trvLop.trvLop.Nodes).First(Function(n) n.Level = 4 AndAlso n.Tag.ToString.Split("#"c)(4) = ID_lop.ToString).Parent

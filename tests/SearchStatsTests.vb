@@ -186,7 +186,8 @@ Public Class SearchStatsTests
                 g.PageUnit = GraphicsUnit.Pixel
                 For Each o In rp.BuildPages(trang).SelectMany(Function(p) p).Where(Function(x) Truong.Contains(x.Field.Name))
                     Dim f = o.Field, r = CType(o.Record, DataRowView), n, dong As Integer
-                    Dim s = If(TypeOf r(f.Text) Is Date, CDate(r(f.Text)).ToString("dd/MM/yyyy"), r(f.Text).ToString)
+                    ' The value as the engine writes it (a date with its clock time unless the field has a date format).
+                    Dim s = C1.C1Report.C1Report.TextOf(f, r, Nothing, 1, 1)
                     ' A field that cannot grow keeps its value on one line.
                     Dim cao = g.MeasureString(s, f.Font.ToFont(), New SizeF(o.Rect.Width - 6, 10000), sf, n, dong).Height
                     If cao > o.Rect.Height OrElse (dong > 1 AndAlso Not f.CanGrow) OrElse o.Rect.Right > trang.Right Then kq &= f.Name & ":" & s & " "

@@ -639,7 +639,7 @@ Namespace Global.C1.C1Report
         End Sub
 
         ''' <summary>The text a field writes for a record.</summary>
-        Private Shared Function TextOf(ByVal f As Field, ByVal record As Object, ByVal rows As List(Of Object), ByVal page As Integer, ByVal pages As Integer) As String
+        Friend Shared Function TextOf(ByVal f As Field, ByVal record As Object, ByVal rows As List(Of Object), ByVal page As Integer, ByVal pages As Integer) As String
             Dim text As String = If(f.Calculated, Evaluate(f.Text, record, rows, page, pages), f.Text)
             Dim v As Object = If(f.Calculated AndAlso f.Format <> "", ValueOf(f.Text, record, page, pages), Nothing)
             If TypeOf v Is IFormattable Then text = CType(v, IFormattable).ToString(f.Format, Nothing)
