@@ -707,6 +707,34 @@ Public Class SupportTests
         frm.Close()
     End Sub
 
+    ' Issue 41.3: the class's registrations approved, the registered list's filter leaves it empty; Thêm then lists its two
+    ' new registrations with their count, and Xóa đăng ký takes one off, with no raw message.
+    <Fact>
+    Public Sub Registration_Add_and_Remove_list_their_students_when_the_others_are_approved()
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 1), (7105, 1, 1, 1)")
+        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        Dim So As New List(Of String)
+        Using m As New Messages(), dk As New KhiMo(Of frmDanhSachHoTroHocPhiAdd)(Sub(f)
+                                                                                    P7Data.ChonLop(f.HeKhoaKhoaLop1)
+                                                                                    f.cmdList.PerformClick()
+                                                                                    f.cmbID_loai_chi_tieu.SelectedValue = 1
+                                                                                    P7Data.Tick(f.grdDanhSachSinhVien, "P7002")
+                                                                                    P7Data.Tick(f.grdDanhSachSinhVien, "P7003")
+                                                                                    f.cmdAdd.PerformClick()
+                                                                                    So.Add(f.txtSo_sv_dt_hp.Text & "/" & f.grdViewDanhSachDoiTuongHP.RowCount)
+                                                                                    P7Data.Tick(f.grdViewDanhSachDoiTuongHP, "P7003")
+                                                                                    f.cmdRemove.PerformClick()
+                                                                                    So.Add(f.txtSo_sv_dt_hp.Text & "/" & f.grdViewDanhSachDoiTuongHP.RowCount)
+                                                                                    f.Close()
+                                                                                End Sub)
+            frm.cmdDangKy.PerformClick()
+            Assert.Equal({"2/2", "1/1"}, So)
+            Assert.Equal({"Đã thêm danh sách đăng ký hỗ trợ học phí thành công !", "Đã xóa danh sách đăng ký hỗ trợ học phí thành công !"}, m.Texts)
+        End Using
+        frm.Close()
+    End Sub
+
     <Fact>
     Public Sub Living_cost_support_is_approved_by_month_for_supported_students()
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")

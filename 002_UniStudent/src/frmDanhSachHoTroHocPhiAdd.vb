@@ -207,6 +207,8 @@ Public Class frmDanhSachHoTroHocPhiAdd
 
                 ' With no quota type selected, every row with Trang_thai 0 is shown.
                 If cmbID_loai_chi_tieu.SelectedIndex >= 0 Then str &= " AND ID_loai_chi_tieu=" & cmbID_loai_chi_tieu.SelectedValue.ToString
+                ' Mono's grid keeps the cell of a row the filter hides, and the next binding of the list (Danh sách, Thêm, Xóa) then fails: it is let go first.
+                grdViewDanhSachDoiTuongHP.CurrentCell = Nothing
                 view.RowFilter = str
                 grdViewDanhSachDoiTuongHP.DataSource = view
                 txtSo_sv_dt_hp.Text = view.Count
