@@ -23,11 +23,11 @@ Public Class SearchStatsTests
         Dim d As New DuLieu
         d.Ma = "P8" & Date.Now.ToString("HHmmssfff")
         d.ID_he = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @t)", "@m", d.Ma, "@t", "Cao đẳng chính quy " & d.Ma)
-        Dim idKhoa = UDB.InsertIdentity("INSERT INTO svKhoa(Ma_khoa, Ten_khoa) VALUES (@m, 'Khoa Công nghệ')", "@m", d.Ma)
+        Dim idKhoa = UDB.InsertIdentity("INSERT INTO svKhoa(Ma_khoa, Ten_khoa) VALUES (@m, 'Khoa Công nghệ thông tin')", "@m", d.Ma)
         Dim idNganh = UDB.InsertIdentity("INSERT INTO svNganh(Ma_nganh, Ten_nganh, ID_khoa) VALUES (@m, @t, @k)", "@m", d.Ma, "@t", "Tin học " & d.Ma, "@k", idKhoa)
         Dim idCN = UDB.InsertIdentity("INSERT INTO svChuyenNganh(Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (@m, 'Lập trình', @n)", "@m", d.Ma, "@n", idNganh)
         Dim idCN2 = UDB.InsertIdentity("INSERT INTO svChuyenNganh(Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES (@m, 'Mạng máy tính', @n)", "@m", d.Ma & "M", "@n", idNganh)
-        d.Ten_lop1 = d.Ma & "A" : d.Ten_lop2 = d.Ma & "B"
+        d.Ten_lop1 = "CĐ24 Kế toán doanh nghiệp chất lượng cao 01" : d.Ten_lop2 = d.Ma & "B"
         Dim sqlLop = "INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) VALUES (@t, @h, @k, 81, @n, @c, '2024-2027')"
         d.ID_lop1 = UDB.InsertIdentity(sqlLop, "@t", d.Ten_lop1, "@h", d.ID_he, "@k", idKhoa, "@n", idNganh, "@c", idCN)
         d.ID_lop2 = UDB.InsertIdentity(sqlLop, "@t", d.Ten_lop2, "@h", d.ID_he, "@k", idKhoa, "@n", idNganh, "@c", idCN2)
@@ -79,7 +79,7 @@ Public Class SearchStatsTests
     <Fact>
     Public Sub Discipline_statistic_counts_students_of_each_class_by_behaviour_in_grid_and_chart()
         Dim d = TaoDuLieu()
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             Dim frm = MoTheoHe(Of frmThongKeKyLuatTheoNhom)(253, d.ID_he)
             frm.cmbLoaiThongKe.SelectedIndex = 0
             frm.cmbNhomTheo.SelectedIndex = 0
@@ -95,8 +95,8 @@ Public Class SearchStatsTests
             Assert.Equal(0, CInt(l1("Tong_so_sv_XL" & ViTri(dm, "ID_hanh_vi", d.ID_hv2))))
             Assert.Equal(1, CInt(l2("Tong_so_sv")))
             Assert.Equal(dm.Rows.Count, frm.C1Chart1.ChartGroups(0).ChartData.SeriesList.Count)
-            frm.cmdPrintMau1.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            ' The long class name grows in its cell.
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrintMau1.PerformClick, "", Function(x) Cat(x, "d_Ten_lop")))
             Assert.Empty(m.Texts)
             frm.Close()
         End Using
@@ -201,24 +201,29 @@ Public Class SearchStatsTests
     Public Sub Printed_student_codes_and_percentages_fit_their_fields()
         Dim d = TaoDuLieu()
         Dim idHe = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES ('SV23TH', 'SV23TH')")
-        Dim idLop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) SELECT 'SV23TH', @h, ID_khoa, 83, ID_nganh, ID_chuyen_nganh, '2023-2026' FROM svLop WHERE ID_lop = @l",
-                                       "@h", idHe, "@l", d.ID_lop1)
-        ' A boy and two girls with 10-character codes: 33,33 % and 66,67 %; a four-word name.
+        Dim idLop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) SELECT @t, @h, ID_khoa, 83, ID_nganh, ID_chuyen_nganh, '2023-2026' FROM svLop WHERE ID_lop = @l",
+                                       "@t", "CĐ24 Kế toán doanh nghiệp chất lượng cao 01", "@h", idHe, "@l", d.ID_lop1)
+        ' A boy and two girls with 10-character codes: 33,33 % and 66,67 %; a long name, class name and address.
         For i As Integer = 1 To 3
-            Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, ID_gioi_tinh) VALUES (@m, @t, @g)", "@m", "SV23TH000" & i, "@t", If(i = 3, "Nguyễn Thị Thanh Hương", "Lê Minh"), "@g", If(i = 1, 0, 1))
+            Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, ID_gioi_tinh, Dia_chi_tt, Ho_khau_tt, Dia_chi_truong_THPT) VALUES (@m, @t, @g, @d, @d, @d)", "@m", "SV23TH000" & i,
+                                        "@t", If(i = 3, "Công Tằng Tôn Nữ Thị Phương Thảo", "Lê Minh"), "@g", If(i = 1, 0, 1), "@d", "Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương")
             UDB.ExecuteSQL("INSERT INTO svDanhSach(ID_sv, ID_lop, Active) VALUES (@s, @l, 1)", "@s", id, "@l", idLop)
         Next
         Dim frm = MoTheoHe(Of frmThongKeHoSoSinhVienTheoNhom)(255, idHe)
         frm.cmbNhomTheo.SelectedIndex = 0
         frm.cmbLoaiThongKe.SelectedIndex = 0
         frm.cmdThongKe.PerformClick()
-        Assert.Equal("", Ban_in(AddressOf frm.cmdPrintMau1.PerformClick, "", Function(x) Cat(x, "d_Tong_pt_sv1", "d_Tong_pt_sv2")))
+        Assert.Equal("", Ban_in(AddressOf frm.cmdPrintMau1.PerformClick, "", Function(x) Cat(x, "d_Tong_pt_sv1", "d_Tong_pt_sv2", "d_Ten_lop")))
         frm.Close()
         Dim tk = MoTheoHe(Of frmTimKiemNangCao)(252, idHe)
         tk.cmbField1.SelectedValue = CType(tk.cmbField1.DataSource, DataTable).Select("FieldID='Ma_sv'")(0)("ID")
         tk.cmbValue1.Text = "SV23TH"
         tk.cmdSearch.PerformClick()
-        Assert.Equal("", Ban_in(AddressOf tk.cmdPrintDSMau1.PerformClick, "", Function(x) Cat(x, "d_Ma_sv", "d_Ho_ten", "d_Ten_lop")) & Ban_in(AddressOf tk.cmdPrint_mau1.PerformClick, "", Function(x) Cat(x, "d_Ma_sv")))
+        Assert.Equal("", Ban_in(AddressOf tk.cmdPrintDSMau1.PerformClick, "", Function(x) Cat(x, "d_Ma_sv", "d_Ho_ten", "d_Ten_lop")) &
+                         Ban_in(AddressOf tk.cmdPrint_mau1.PerformClick, "", Function(x) Cat(x, "d_Ma_sv", "d_Ho_ten", "d_Ten_lop")) &
+                         Ban_in(AddressOf tk.cmdPrint_mau2.PerformClick, "", Function(x) Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Dia_chi_tt", "d_Ho_khau_tt")) &
+                         Ban_in(AddressOf tk.cmdPrint_mau3.PerformClick, "", Function(x) Cat(x, "d_Ho_ten", "d_Ten_lop")) &
+                         Ban_in(AddressOf tk.cmdPrint_mau4.PerformClick, "", Function(x) Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Dia_chi_truong_THPT")))
         tk.Close()
     End Sub
 
@@ -233,7 +238,7 @@ Public Class SearchStatsTests
         UDB.ExecuteSQL(sql, "@s", d.ID_an, "@l", idLoai, "@d", -5)
         UDB.ExecuteSQL(sql, "@s", d.ID_binh, "@l", idLoai, "@d", 64)
         UDB.ExecuteSQL("INSERT INTO svDiemThuongRenLuyen(ID_sv, Hoc_ky, Nam_hoc, Diem) VALUES (@s, 1, '2025-2026', 2), (@s2, 1, '2025-2026', 2)", "@s", d.ID_an, "@s2", d.ID_binh)
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             Dim frm = MoTheoHe(Of frmThongKeXepLoaiRenLuyen)(256, d.ID_he)
             frm.cmbKyThongKe.SelectedIndex = 0
             frm.cmbNhomTheo.SelectedIndex = 0
@@ -253,8 +258,8 @@ Public Class SearchStatsTests
             Assert.Equal(1, CInt(l1(cot("Tốt P8"))))
             Assert.Equal(1, CInt(l1(cot("Khá P8"))))
             Assert.Equal(xl.Count, frm.C1Chart1.ChartGroups(0).ChartData.SeriesList.Count)
-            frm.cmdPrintMau1.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            ' The long class name grows in its cell.
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrintMau1.PerformClick, "", Function(x) Cat(x, "d_Ten_lop")))
             Assert.Empty(m.Texts)
             ' The grade captions end where the caption row does, above the rows.
             Assert.Equal(1335.0, frm.C1Report1.Sections(C1.C1Report.SectionTypeEnum.PageHeader).Height)
@@ -272,11 +277,15 @@ Public Class SearchStatsTests
         Dim bd = New GarviLin.BLL.Business.TongHopThongKe_BLL().ThongKe_BienDong_SinhVien_NEW(d.ID_lop1.ToString, 1, "2025-2026", 81, 81)
         Assert.Equal(1, CInt(bd.Rows(0)("So_sv_ky_luat")))
         Assert.Equal(1, CInt(bd.Rows(0)("So_sv_khen_thuong")))
-        Using m As New Messages("frmReportView")
+        Using m As New Messages()
             Dim frm = MoTheoHe(Of frmThongKeBDSinhVien)(257, d.ID_he)
-            frm.cmdPrint_he.PerformClick()
+            ' The long class, system and faculty names grow in their cells.
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_BDSV.PerformClick, "", Function(x) Cat(x, "d_Ten_lop", "d_Ten_he", "d_Ten_khoa")) &
+                             Ban_in(AddressOf frm.cmdPrint_he.PerformClick, "", Function(x) Cat(x, "d_Ten_he")) &
+                             Ban_in(AddressOf frm.cmdPrint_khoa.PerformClick, "", Function(x) Cat(x, "d_Ten_khoa", "d_Ten_lop")) &
+                             Ban_in(AddressOf frm.cmdPrint_nganh.PerformClick, "", Function(x) Cat(x, "d_Ten_nganh", "d_Ten_lop")) &
+                             Ban_in(AddressOf frm.cmdPrint_lop.PerformClick, "", Function(x) Cat(x, "d_Ten_lop", "d_Ten_khoa")))
             Assert.Empty(m.Texts)
-            Assert.Contains("frmReportView", m.Closed)
             frm.Close()
         End Using
     End Sub
@@ -365,9 +374,9 @@ Public Class SearchStatsTests
     <Fact>
     Public Sub Ministry_form_02_gives_the_share_of_graduates_graded_kha_gioi_in_per_cent()
         Dim d = TaoDuLieu()
-        Dim ma = "P7" & Date.Now.ToString("HHmmssfff")
+        Dim ma = "P7" & Date.Now.ToString("HHmmssfff"), nganh = "Kế toán doanh nghiệp " & ma
         Dim idHe = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @t)", "@m", ma, "@t", "Cao đẳng " & ma)
-        Dim idNganh = UDB.InsertIdentity("INSERT INTO svNganh(Ma_nganh, Ten_nganh) VALUES (@m, @m)", "@m", ma)
+        Dim idNganh = UDB.InsertIdentity("INSERT INTO svNganh(Ma_nganh, Ten_nganh) VALUES (@m, @t)", "@m", ma, "@t", nganh)
         Dim idLop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa, Ra_truong) SELECT @m, @h, ID_khoa, 84, @n, ID_chuyen_nganh, @k, 1 FROM svLop WHERE ID_lop = @l",
                                        "@m", ma, "@h", idHe, "@n", idNganh, "@k", "2023-" & Date.Today.Year, "@l", d.ID_lop1)
         For Each xl In {"Khá", "Trung bình"}
@@ -380,9 +389,10 @@ Public Class SearchStatsTests
             frm.cmbNam.Text = Date.Today.Year.ToString
             frm.cmdThongKe.PerformClick()
             Assert.Empty(m.Texts)
-            Dim r = CType(frm.fgKetQuaThongKe.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) x("Ten_nganh").ToString = ma)
+            Dim r = CType(frm.fgKetQuaThongKe.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) x("Ten_nganh").ToString = nganh)
             Assert.Equal(50.0, CDbl(r("Tong_so_CD_kha_gioi")))
-            Assert.Equal("Tỷ lệ TN khá, giỏi (%)", Ban_in(AddressOf frm.cmdPrintBaocoTotNghiepViecLam.PerformClick, "", Function(x) x.C1Report1.Fields("h_Tong_so_CD_kha_gioi").Text))
+            ' The caption as the grid names it; the long branch name grows in its cell.
+            Assert.Equal("Tỷ lệ TN khá, giỏi (%)", Ban_in(AddressOf frm.cmdPrintBaocoTotNghiepViecLam.PerformClick, "", Function(x) x.C1Report1.Fields("h_Tong_so_CD_kha_gioi").Text & Cat(x, "d_Ten_nganh")))
             frm.Close()
         End Using
     End Sub
