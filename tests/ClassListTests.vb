@@ -212,18 +212,18 @@ Public Class ClassListTests
     End Sub
 
     ' 221: a three-word name, the parents' names, place of birth and residence and the conduct grade of the list's first
-    ' student in Sổ đăng bạ, an 8-digit SBD and the branch in the SBD list, the SBD in the score list, a three-word Họ đệm
-    ' and a place of birth in the other lists, of one class and of several, print whole on their row; a birth date stored
-    ' with its clock time prints as a date.
+    ' student in Sổ đăng bạ, an 8-digit SBD and the branch in the SBD list, the SBD in the score list, a three-word Họ đệm,
+    ' a long place of birth, residence and class name in the other lists, of one class and of several, print whole on their
+    ' row; a birth date stored with its clock time prints as a date.
     <Fact>
     Public Sub Class_list_prints_long_names_places_and_an_exam_number_whole()
         Seed()
-        Dim ID_lop = Lop("P4-IN2")
+        Dim ID_lop = Lop("CĐ24 Kế toán doanh nghiệp chất lượng cao 01")
         Dim ID_tinh = UDB.InsertIdentity("INSERT INTO svTinh (Ten_tinh) VALUES ('Hải Dương')")
         Dim ID_huyen = UDB.InsertIdentity("INSERT INTO svHuyen (Ten_huyen, ID_tinh) VALUES ('Cẩm Giàng', @T)", "@T", ID_tinh)
-        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET SBD = '02012345', Ngay_sinh = '2007-08-20 18:40:49', ID_tinh_ns = @T, ID_huyen_tt = @H, Ho_khau_tt = 'Lục Nam, Bắc Giang', Ho_ten_cha = 'Nguyễn Hoàng Sơn'," &
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET SBD = '02012345', Ngay_sinh = '2007-08-20 18:40:49', ID_tinh_ns = @T, ID_huyen_tt = @H, Ho_khau_tt = 'Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương', Ho_ten_cha = 'Nguyễn Hoàng Sơn'," &
                        " Ho_ten_me = 'Trần Thị Thanh Hương', Nganh_tuyen_sinh = 'Công nghệ thông tin' WHERE ID_sv = @S", "@T", ID_tinh, "@H", ID_huyen, "@S", SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0))
-        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Noi_sinh = 'Thừa Thiên Huế' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Thị Thanh Hương", 1))
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Noi_sinh = 'Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Thị Thanh Hương", 1))
         UDB.ExecuteSQL("INSERT INTO svDiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Diem) SELECT ID_sv, 1, '2026-2027', 55 FROM svDanhSach WHERE ID_lop = @L", "@L", ID_lop)
         ' A conduct grade of the test's own, just under the mark.
         Dim ID_xl = UDB.InsertIdentity("INSERT INTO svXepLoaiRenLuyen (Ma_xep_loai, Xep_loai, Tu_diem, Den_diem) VALUES ('P4TB', 'Trung bình P4', 54.5, 55.5)")
@@ -235,13 +235,13 @@ Public Class ClassListTests
             Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_DSSoBD.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Nganh_tuyen_sinh")) &
                              Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Ho")) &
                              Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh", "d_Ngay_sinh")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ngay_sinh")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ngay_sinh", "d_Noi_sinh", "d_Ho_khau_tt")) &
                              Ban_in(AddressOf frm.cmdPrint_DSNhanHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")))
             ' The classes of the specialisation.
             frm.trvLop.trvLop.SelectedNode = Tat_ca(frm.trvLop.trvLop.Nodes).First(Function(n) n.Level = 4 AndAlso n.Tag.ToString.Split("#"c)(4) = ID_lop.ToString).Parent
             Application.DoEvents()
             Assert.Equal("DanhSachSinhVienNhieuLop", Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) Mau(x).Split(":"c)(0) & SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten_lop", "d_Noi_sinh", "d_Ho_khau_tt")) &
                              Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")))
         Finally
             frm.Close()
@@ -424,15 +424,16 @@ Public Class ClassListTests
     Public Sub Off_budget_students_move_between_the_two_lists_and_are_printed()
         Seed()
         Tieu_de_263()
-        Dim s1 = SinhVien(mLopB, "Ngô Văn Nam", 0)
-        Dim s2 = SinhVien(mLopB, "Ôn Thị Oanh", 1)
+        Dim ID_lop = Lop("CĐ24 Kế toán doanh nghiệp chất lượng cao 01")
+        Dim s1 = SinhVien(ID_lop, "Công Tằng Tôn Nữ Thị Phương Thảo", 1)
+        Dim s2 = SinhVien(ID_lop, "Ôn Thị Oanh", 1)
         Dim frm = CType(MainWindow.OpenScreen(222), frmDanhSachSinhVienNgoaiNganSach)
         Try
             Using m As New Messages()
                 frm.HeKhoaKhoaLop1.cmbID_he.SelectedValue = mID_he
                 frm.HeKhoaKhoaLop1.cmbKhoa_hoc.SelectedValue = 2026
                 frm.HeKhoaKhoaLop1.cmbID_chuyen_nganh.SelectedValue = mID_cn
-                frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = mLopB
+                frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = ID_lop
                 frm.cmdSeach.PerformClick()
                 Tick(frm.grdViewDanhSach, Ma(s1))
                 Tick(frm.grdViewDanhSach, Ma(s2))
@@ -441,13 +442,18 @@ Public Class ClassListTests
             End Using
             Dim chon = CType(frm.grdViewSinhVienDaChon.DataSource, DataView)
             Assert.Equal(2, chon.Count)
-            Assert.Equal("DanhSachSinhVienNgoaiNganSach:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint.PerformClick))
+            ' A long name and class name print whole on their row.
+            Assert.Equal("DanhSachSinhVienNgoaiNganSach:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop")))
             Assert.True(CBool(UDB.ExecuteScalar("SELECT Ngoai_ngan_sach FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s2)))
             ' Taking one back off the list.
             Tick(frm.grdViewSinhVienDaChon, Ma(s2))
             frm.btnDel.PerformClick()
             Assert.False(CBool(UDB.ExecuteScalar("SELECT Ngoai_ngan_sach FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s2)))
             Assert.Equal(1, CType(frm.grdViewSinhVienDaChon.DataSource, DataView).Count)
+            ' With no class picked, the layout of several classes (a bound list lets its pick go at the second try).
+            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedIndex = -1
+            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedIndex = -1
+            Assert.Equal("DanhSachSinhVienNgoaiNganSachNhieuLop:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop")))
         Finally
             frm.Close()
         End Try

@@ -445,12 +445,14 @@ Public Class ConductTests
         End Try
     End Sub
 
-    ' 234: the course summary prints each year's column headed by its school year, a long name and grade whole.
+    ' 234: the course summary prints each year's column headed by its school year, a long name and grade whole; the
+    ' student's sheet heads it with the long name and class whole, the lines below moved down.
     <Fact>
     Public Sub CourseSummaryHeadsTheYearsWithTheirSchoolYears()
         Dim c() As Integer = NewClass("P6L234P")
         Mark(c(1), 1, "2024-2025", YT, 60) : Mark(c(1), 1, "2025-2026", YT, 50)
-        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = @S", "@S", c(1))
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Công Tằng Tôn Nữ Thị Phương Thảo' WHERE ID_sv = @S", "@S", c(1))
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CĐ24 Kế toán doanh nghiệp chất lượng cao 01' WHERE ID_lop = @L", "@L", c(0))
         Dim f = OpenSummary(Of frmDiemRenLuyenToanKhoa)(234, c(0))
         Try
             Using m As New Messages()
@@ -460,6 +462,8 @@ Public Class ConductTests
             ' The four-word name and "Trung bình" print whole on their row.
             Assert.Equal("", Ban_in(AddressOf f.cmdBangDiemRenLuyen.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai")))
             Assert.Equal("2025-2026", f.C1Report1.Fields("3Tong_diem_nam2").Text)
+            f.grdDanhSachSinhVien.CurrentCell = f.grdDanhSachSinhVien.Rows.Cast(Of DataGridViewRow).First(Function(r) r.DataBoundItem("ID_sv") = c(1)).Cells("Ma_sv")
+            Assert.Equal("", Ban_in(AddressOf f.cmdPrintTungSinhVien.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "sv0a", "sv1a", "sv1b", "sv2a", "sv2b")))
         Finally
             f.Close()
         End Try

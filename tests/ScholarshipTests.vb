@@ -147,6 +147,7 @@ Public Class ScholarshipTests
     Public Sub Scholarship_holders_of_a_term_are_chosen_by_marks_conduct_and_discipline_then_saved()
         UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = 7102")
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CĐ24 Kế toán doanh nghiệp chất lượng cao 01' WHERE ID_lop = 7102")
         ' Six more classes, with no student, for this test only: the table of counts per class has 8 rows.
         UDB.ExecuteSQL("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc) VALUES " & String.Join(", ", Enumerable.Range(1, 6).Select(Function(i) "('P7L" & i & "', 7101, 7101, 2025)")))
         Dim frm = XetHocBong()
@@ -167,9 +168,9 @@ Public Class ScholarshipTests
             Assert.Equal(95.0, CDbl(Dong(dv, "P7001")("Tong_diem_rl")))
             ' Both lists before the review print the four students who have a level: the first with each one's
             ' TBCMR, the second with the table of counts per class, whose field grows to hold its heads and 8 rows and
-            ' so pushes the signatures onto a second page.
+            ' so pushes the signatures onto a second page; a long class name prints whole in both tables.
             For Each mnu In {frm.cmdDanhSachTruocKhiXetCoDiemTBCMR, frm.cmdDanhSachTruocKhiXetCoPhanLoai}
-                Dim n As Integer = -1, co As Boolean
+                Dim n As Integer = -1, co As Boolean, cat_lop As String = Nothing
                 P7Data.KhiMo(Of frmReportView)(
                     Sub(f)
                         n = CType(f.C1Report1.DataSource.Recordset, DataView).Count
@@ -179,10 +180,12 @@ Public Class ScholarshipTests
                             co = CType(f.C1Report1.Fields("rptSubTongHopPhanLoai").Subreport.DataSource.Recordset, DataView).Count = 8 AndAlso
                                  f.C1Prev.ToolBars.Navigation.LblOfPages.Text = "/ 2"
                         End If
+                        cat_lop = SearchStatsTests.Cat(f, "d_Ten_lop")
                     End Sub)
                 mnu.PerformClick()
                 Assert.Equal(4, n)
                 Assert.True(co, mnu.Text)
+                Assert.Equal("", cat_lop)
             Next
             UDB.ExecuteSQL("DELETE FROM svLop WHERE Ten_lop LIKE 'P7L%'")
 
@@ -200,7 +203,8 @@ Public Class ScholarshipTests
         Assert.Equal(P7Data.XepLoaiRL(95), frm.grdView.Rows(0).Cells("Xep_loai_rl").Value.ToString)   ' An's conduct grade, as printed
 
         ' the printed list of holders and the term summary of their marks, a four-word name whole on its row
-        Assert.Equal("", Ban_in(AddressOf frm.cmdPrintDuocCap.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai_rl", "d_Xep_loai_HB")))
+        Assert.Equal("", Ban_in(AddressOf frm.cmdPrintDuocCap.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai_rl", "d_Xep_loai_HB")) &
+                         Ban_in(AddressOf frm.cmdPhanLoai.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ten_lop")))
         Dim so As String = "", cat As String = Nothing
         Using m As New Messages()
             P7Data.KhiMo(Of frmTongHopHocKy)(
@@ -216,6 +220,7 @@ Public Class ScholarshipTests
             Assert.Empty(m.Texts)
         End Using
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Trần Thị Bình' WHERE ID_sv = 7102")
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7B' WHERE ID_lop = 7102")
         Assert.Equal("4", so)
         Assert.Equal("", cat)
     End Sub

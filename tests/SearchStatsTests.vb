@@ -171,8 +171,8 @@ Public Class SearchStatsTests
     ''' <summary>
     ''' Values of the printed rows that do not fit their field as the report lays it out for the row (on one line
     ''' unless the field can grow), at its font (the engine writes 3 hundredths of an inch in from a bordered field's
-    ''' sides), or whose field ends past the printable width of the page (A4 less 720-twip margins, in hundredths of
-    ''' an inch).
+    ''' sides), whose field ends past the printable width of the page (A4 less 720-twip margins, in hundredths of
+    ''' an inch) or runs into another field of its page.
     ''' </summary>
     Friend Shared Function Cat(ByVal xem As frmReportView, ByVal ParamArray Truong As String()) As String
         Dim kq As String = ""
@@ -184,13 +184,16 @@ Public Class SearchStatsTests
             b.SetResolution(100, 100)
             Using g As Graphics = Graphics.FromImage(b), sf As New StringFormat()
                 g.PageUnit = GraphicsUnit.Pixel
-                For Each o In rp.BuildPages(trang).SelectMany(Function(p) p).Where(Function(x) Truong.Contains(x.Field.Name))
+                ' A subreport's fields are laid out in its field's box, as the engine draws them.
+                Dim trangs = rp.BuildPages(trang).Select(Function(p) p.Concat(p.Where(Function(x) x.Field.Subreport IsNot Nothing).SelectMany(Function(x) x.Field.Subreport.BuildPages(New RectangleF(x.Rect.X, x.Rect.Y, x.Rect.Width, Single.MaxValue / 4))(0))).ToList).ToList
+                For Each o In trangs.SelectMany(Function(p) p).Where(Function(x) Truong.Contains(x.Field.Name))
                     Dim f = o.Field, r = CType(o.Record, DataRowView), n, dong As Integer
                     ' The value as the engine writes it (a date with its clock time unless the field has a date format).
                     Dim s = C1.C1Report.C1Report.TextOf(f, r, Nothing, 1, 1)
                     ' A field that cannot grow keeps its value on one line.
                     Dim cao = g.MeasureString(s, f.Font.ToFont(), New SizeF(o.Rect.Width - 6, 10000), sf, n, dong).Height
-                    If cao > o.Rect.Height OrElse (dong > 1 AndAlso Not f.CanGrow) OrElse o.Rect.Right > trang.Right Then kq &= f.Name & ":" & s & " "
+                    Dim chen = trangs.First(Function(p) p.Contains(o)).Any(Function(x) x IsNot o AndAlso x.Field.Subreport Is Nothing AndAlso RectangleF.Intersect(x.Rect, o.Rect).Width > 0.5 AndAlso RectangleF.Intersect(x.Rect, o.Rect).Height > 0.5)
+                    If cao > o.Rect.Height OrElse (dong > 1 AndAlso Not f.CanGrow) OrElse o.Rect.Right > trang.Right OrElse chen Then kq &= f.Name & ":" & s & " "
                 Next
             End Using
         End Using

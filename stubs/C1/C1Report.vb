@@ -528,9 +528,13 @@ Namespace Global.C1.C1Report
             End Using
         End Function
 
-        ''' <summary>Each field's growth in a band for a record; a bordered field as high as the band grows with the band, so the cells of a row still meet.</summary>
+        ''' <summary>How far each field's bottom moves down in a band for a record: its own growth and that of the fields above it, which push it down;
+        ''' a bordered field as high as the band grows with the band, so the cells of a row still meet.</summary>
         Private Shared Function Growth(ByVal sec As Section, ByVal record As Object, ByVal rows As List(Of Object)) As Dictionary(Of Field, Single)
             Dim grow As Dictionary(Of Field, Single) = sec.Fields.List.ToDictionary(Function(o) o, Function(o) Growth(o, record, rows))
+            For Each f As Field In sec.Fields.List.OrderBy(Function(o) o.Top)
+                grow(f) += Pushed(sec, f, grow)
+            Next
             Dim band As Single = grow.Values.DefaultIfEmpty().Max()
             For Each f As Field In sec.Fields.List
                 If f.BorderStyle = BorderStyleEnum.Solid AndAlso f.Top <= 0 AndAlso f.Top + f.Height >= sec.BandHeight() Then grow(f) = band
@@ -538,13 +542,17 @@ Namespace Global.C1.C1Report
             Return grow
         End Function
 
+        ''' <summary>How far a field is pushed down: as far as the bottom of the fields above it moves.</summary>
+        Private Shared Function Pushed(ByVal sec As Section, ByVal f As Field, ByVal grow As Dictionary(Of Field, Single)) As Single
+            Return sec.Fields.List.Where(Function(o) o IsNot f AndAlso f.Top >= o.Top + o.Height).Select(Function(o) grow(o)).DefaultIfEmpty().Max()
+        End Function
+
         ''' <summary>Lays a band out for a record, with its fields' growth for that record (Growth).</summary>
         Private Shared Sub AddBand(ByVal page As List(Of DrawItem), ByVal sec As Section, ByVal x0 As Single, ByVal y As Single, ByVal record As Object, ByVal grow As Dictionary(Of Field, Single))
             For Each f As Field In sec.Fields.List
                 If Not f.Visible Then Continue For
-                ' A field below a growing field moves down by its growth.
-                Dim dy As Single = sec.Fields.List.Where(Function(o) f.Top >= o.Top + o.Height).Select(Function(o) grow(o)).DefaultIfEmpty().Max()
-                Dim r As New RectangleF(x0 + CSng(f.Left / TwipsPerHundredth), y + CSng(f.Top / TwipsPerHundredth) + dy, CSng(f.Width / TwipsPerHundredth), CSng(f.Height / TwipsPerHundredth) + grow(f))
+                Dim dy As Single = Pushed(sec, f, grow)
+                Dim r As New RectangleF(x0 + CSng(f.Left / TwipsPerHundredth), y + CSng(f.Top / TwipsPerHundredth) + dy, CSng(f.Width / TwipsPerHundredth), CSng(f.Height / TwipsPerHundredth) + grow(f) - dy)
                 page.Add(New DrawItem With {.Field = f, .Rect = r, .Record = record})
             Next
         End Sub
