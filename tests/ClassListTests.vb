@@ -214,15 +214,16 @@ Public Class ClassListTests
     ' 221: a three-word name, the parents' names, place of birth and residence and the conduct grade of the list's first
     ' student in Sổ đăng bạ, an 8-digit SBD and the branch in the SBD list, the SBD in the score list, a three-word Họ đệm,
     ' a long place of birth, residence and class name in the other lists, of one class and of several, print whole on their
-    ' row; a birth date stored with its clock time prints as a date.
+    ' row; a birth date stored with its clock time prints as a date, in the lists and on the card.
     <Fact>
     Public Sub Class_list_prints_long_names_places_and_an_exam_number_whole()
         Seed()
         Dim ID_lop = Lop("CĐ24 Kế toán doanh nghiệp chất lượng cao 01")
         Dim ID_tinh = UDB.InsertIdentity("INSERT INTO svTinh (Ten_tinh) VALUES ('Hải Dương')")
         Dim ID_huyen = UDB.InsertIdentity("INSERT INTO svHuyen (Ten_huyen, ID_tinh) VALUES ('Cẩm Giàng', @T)", "@T", ID_tinh)
+        Dim ID_truong = SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0)
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET SBD = '02012345', Ngay_sinh = '2007-08-20 18:40:49', ID_tinh_ns = @T, ID_huyen_tt = @H, Ho_khau_tt = 'Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương', Ho_ten_cha = 'Nguyễn Hoàng Sơn'," &
-                       " Ho_ten_me = 'Trần Thị Thanh Hương', Nganh_tuyen_sinh = 'Công nghệ thông tin' WHERE ID_sv = @S", "@T", ID_tinh, "@H", ID_huyen, "@S", SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0))
+                       " Ho_ten_me = 'Trần Thị Thanh Hương', Nganh_tuyen_sinh = 'Công nghệ thông tin' WHERE ID_sv = @S", "@T", ID_tinh, "@H", ID_huyen, "@S", ID_truong)
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Noi_sinh = 'Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Thị Thanh Hương", 1))
         UDB.ExecuteSQL("INSERT INTO svDiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Diem) SELECT ID_sv, 1, '2026-2027', 55 FROM svDanhSach WHERE ID_lop = @L", "@L", ID_lop)
         ' A conduct grade of the test's own, just under the mark.
@@ -236,13 +237,17 @@ Public Class ClassListTests
                              Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Ho")) &
                              Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh", "d_Ngay_sinh")) &
                              Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ngay_sinh", "d_Noi_sinh", "d_Ho_khau_tt")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSNhanHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")))
+                             Ban_in(AddressOf frm.cmdPrint_DSNhanHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten_lop")))
             ' The classes of the specialisation.
             frm.trvLop.trvLop.SelectedNode = Tat_ca(frm.trvLop.trvLop.Nodes).First(Function(n) n.Level = 4 AndAlso n.Tag.ToString.Split("#"c)(4) = ID_lop.ToString).Parent
             Application.DoEvents()
-            Assert.Equal("DanhSachSinhVienNhieuLop", Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) Mau(x).Split(":"c)(0) & SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh")) &
+            Assert.Equal("DanhSachSinhVienNhieuLop", Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) Mau(x).Split(":"c)(0) & SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh", "d_Ten_lop")) &
                              Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten_lop", "d_Noi_sinh", "d_Ho_khau_tt")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho")))
+                             Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten_lop")))
+            ' The card joins the birth date to its caption, as a date too.
+            Tick(frm.grdDanhSachSinhVien, Ma(ID_truong))
+            Assert.Equal("Ngày sinh: 20/08/2007", Ban_in(AddressOf frm.cmdPrint_InTheSV_Mattruoc.PerformClick, "",
+                                                         Function(x) C1.C1Report.C1Report.TextOf(x.C1Report1.Fields("d_Ngay_sinh"), CType(x.C1Report1.DataSource.Recordset, DataView)(0), Nothing, 1, 1)))
         Finally
             frm.Close()
             UDB.ExecuteSQL("DELETE FROM svXepLoaiRenLuyen WHERE ID_xep_loai = @X", "@X", ID_xl)

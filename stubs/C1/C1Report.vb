@@ -12,7 +12,7 @@
 '   </Reports>
 ' DataSource.Recordset takes a DataTable or DataView; Document is a PrintDocument that lays out
 ' the sections, printing the Detail section once per data row (a calculated field's text is an
-' expression: column names, "text" and numbers joined by & or +, IIF(column, a, b), Page, Pages,
+' expression: column names, "text" and numbers joined by & or +, IIF(column, a, b), Format(column, "dd/MM/yyyy"), Page, Pages,
 ' and Sum(...) over all rows), so a preview control shows it and it prints.
 Option Strict Off
 
@@ -423,7 +423,7 @@ Namespace Global.C1.C1Report
 
         ''' <summary>
         ''' Value of a calculated field for one data row: column names, "quoted text" and numbers joined
-        ''' by &amp; or +, IIF(column, a, b), Page and Pages; Sum(...) adds the value up over all rows.
+        ''' by &amp; or +, IIF(column, a, b), Format(column, "dd/MM/yyyy"), Page and Pages; Sum(...) adds the value up over all rows.
         ''' </summary>
         Friend Shared Function Evaluate(ByVal expr As String, ByVal record As Object, ByVal rows As List(Of Object), ByVal page As Integer, ByVal pages As Integer) As String
             If String.IsNullOrEmpty(expr) Then Return ""
@@ -493,6 +493,12 @@ Namespace Global.C1.C1Report
                     End If
                     Return ValueOf(If(truth, args(1), args(2)), record, page, pages)
                 End If
+            End If
+            If t.StartsWith("Format(", StringComparison.OrdinalIgnoreCase) AndAlso t.EndsWith(")") Then
+                Dim args As List(Of String) = SplitTop(t.Substring(7, t.Length - 8), ",")
+                Dim v As Object = ValueOf(args(0), record, page, pages)
+                If args.Count = 2 AndAlso TypeOf v Is IFormattable Then Return CType(v, IFormattable).ToString(CStr(ValueOf(args(1), record, page, pages)), Nothing)
+                Return v
             End If
             If String.Equals(t, "Page", StringComparison.OrdinalIgnoreCase) Then Return page
             If String.Equals(t, "Pages", StringComparison.OrdinalIgnoreCase) Then Return pages
