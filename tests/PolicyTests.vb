@@ -16,14 +16,14 @@ Public Module PolicyData
         MainWindow.Main()
         If ID_he > 0 Then Exit Sub
         ID_he = UDB.InsertIdentity("INSERT INTO svHe (Ma_he, Ten_he) VALUES ('CSP5', 'Cao đẳng chính sách')")
-        ID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('KCS', 'Khoa Công tác xã hội')")
+        ID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('KCS', 'Khoa Công nghệ thông tin')")
         Dim ID_nganh As Integer = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES ('6760101', 'Công tác xã hội', @khoa)", "@khoa", ID_khoa)
         ID_chuyen_nganh = UDB.InsertIdentity("INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES ('CTXH', 'Công tác xã hội', @n)", "@n", ID_nganh)
-        ID_lop1 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CTXH-K1A', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
+        ID_lop1 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CĐ24 Kế toán doanh nghiệp chất lượng cao 01', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
         ID_lop2 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CTXH-K1B', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
         ID_lop3 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CTXH-K1C', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
         UDB.ExecuteSQL("UPDATE svLop SET ID_nganh = @n, ID_chuyen_nganh = @cn WHERE ID_he = @he", "@n", ID_nganh, "@cn", ID_chuyen_nganh, "@he", ID_he)
-        Dim ten As String() = {"Nguyễn Văn An", "Trần Thị Bình", "Lê Văn Cường", "Phạm Thị Dung", "Hoàng Văn Em"}
+        Dim ten As String() = {"Nguyễn Văn An", "Trần Thị Bình", "Công Tằng Tôn Nữ Thị Phương Thảo", "Phạm Thị Dung", "Hoàng Văn Em"}
         For i As Integer = 0 To ten.Length - 1
             Dim id As Integer = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten, Ngay_sinh, ID_gioi_tinh, Ten_truong_THPT, Nam_tot_nghiep, Xep_loai_tot_nghiep) " &
                                                    "VALUES (@ma, @ten, @ns, @gt, 'THPT Chu Văn An', '2025', 'Khá')",
@@ -720,7 +720,7 @@ Public Class PolicyTests
 
             PolicyData.In_ra("DanhsachSinhVienTroCapSoTien", 3, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
             PolicyData.In_ra("Tong_hop_huong_tro_cap", 2, Sub() frm.cmdTong_hop.PerformClick(), frm.C1Report1)
-            ' Each student of the term's list counts once: 2 in CTXH-K1A, 1 in CTXH-K1B.
+            ' Each student of the term's list counts once: 2 in the first class, 1 in CTXH-K1B.
             Dim dvTong As DataView = frm.C1Report1.DataSource.Recordset
             Assert.Equal({"2", "1"}, dvTong.Cast(Of DataRowView).Select(Function(r) r("Tong_so").ToString).ToArray)
             PolicyData.In_ra("DanhsachSinhVienTroCapTongHop", 3, Sub() frm.cmdTong_hop_mau2.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
@@ -811,8 +811,8 @@ Public Class PolicyTests
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
             Dim dv As DataView = frm.grdGiaoVienChuNhiem.DataSource
             Assert.Equal(3, dv.Count)
-            dv.Table.Select("Ten_lop = 'CTXH-K1A'")(0)("Giao_vien_chu_nhiem") = "Nguyễn Thị Hoa"
-            dv.Table.Select("Ten_lop = 'CTXH-K1A'")(0)("So_dien_thoai") = "0912345678"
+            dv.Table.Select("ID_lop = " & PolicyData.ID_lop1)(0)("Giao_vien_chu_nhiem") = "Nguyễn Thị Hoa"
+            dv.Table.Select("ID_lop = " & PolicyData.ID_lop1)(0)("So_dien_thoai") = "0912345678"
             dv.Table.Select("Ten_lop = 'CTXH-K1B'")(0)("Giao_vien_chu_nhiem") = "Trần Văn Nam"
             frm.cmdUpdateGVChuNhiem.PerformClick()
             Assert.Equal("Đã cập nhật thành công !", m.Last)
@@ -820,12 +820,12 @@ Public Class PolicyTests
 
             dv = frm.grdGiaoVienChuNhiem.DataSource
             Assert.Equal("Trần Văn Nam", dv.Table.Select("Ten_lop = 'CTXH-K1B'")(0)("Giao_vien_chu_nhiem"))
-            dv.Table.Select("Ten_lop = 'CTXH-K1A'")(0)("Giao_vien_chu_nhiem") = "Lê Thu Hà"
+            dv.Table.Select("ID_lop = " & PolicyData.ID_lop1)(0)("Giao_vien_chu_nhiem") = "Công Tằng Tôn Nữ Thị Phương Thảo"
             frm.cmdUpdateGVChuNhiem.PerformClick()
-            Assert.Equal("Lê Thu Hà", UDB.ExecuteScalar("SELECT Giao_vien_chu_nhiem FROM svGiaoVienChuNhiemLop WHERE ID_lop = @l", "@l", PolicyData.ID_lop1))
+            Assert.Equal("Công Tằng Tôn Nữ Thị Phương Thảo", UDB.ExecuteScalar("SELECT Giao_vien_chu_nhiem FROM svGiaoVienChuNhiemLop WHERE ID_lop = @l", "@l", PolicyData.ID_lop1))
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svGiaoVienChuNhiemLop WHERE ID_lop = @l", "@l", PolicyData.ID_lop1))
 
-            PolicyData.In_ra("DanhSachGiaoVienChuNhiemLop", 3, Sub() frm.cmdIn_ds.PerformClick())
+            PolicyData.In_ra("DanhSachGiaoVienChuNhiemLop", 3, Sub() frm.cmdIn_ds.PerformClick(), Nothing, {"Ten_lop", "Ten_khoa", "Giao_vien_chu_nhiem"})
         End Using
     End Sub
 
@@ -862,7 +862,7 @@ Public Class PolicyTests
             End Using
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDangVienSinhVien WHERE Doi_tuong_dang = @l", "@l", loai))
 
-            PolicyData.In_ra("DanhSachSinhVienDangVien", 2, Sub() frm.cmdIn_QD.PerformClick())
+            PolicyData.In_ra("DanhSachSinhVienDangVien", 2, Sub() frm.cmdIn_QD.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Doi_tuong_dang", "Ngay_ket_nap_dang"})
 
             frm.grdViewLop.CurrentCell = frm.grdViewLop.Rows(1).Cells("Ma_sv")
             frm.cmdDelete.PerformClick()
@@ -902,6 +902,8 @@ Public Class PolicyTests
             UDB.ExecuteSQL("INSERT INTO svDiemDanhChiTiet (ID_sv, Ngay_thang, Ten_mon, Ten_ca, So_tiet, Di_hoc, Khong_ly_do, Co_ly_do, Di_muon) VALUES (@sv, @ngay, @mon, @ca, @tiet, @di, @kld, @cld, @muon)",
                            "@sv", PolicyData.ID_sv(CInt(b(0)) - 1), "@ngay", b(1), "@mon", b(2), "@ca", b(3), "@tiet", b(4), "@di", b(5), "@kld", b(6), "@cld", b(7), "@muon", b(8))
         Next
+        ' A note longer than its column, to print whole on its row.
+        UDB.ExecuteSQL("UPDATE svDiemDanhChiTiet SET Ghi_chu = 'Nghỉ không phép, đã báo giáo viên chủ nhiệm'")
         Dim frm = CType(MainWindow.OpenScreen(2297), frmDanhSachDiemDanh)
         Using m As New Messages()
             PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
@@ -935,8 +937,8 @@ Public Class PolicyTests
             frm.grdDanhSachTongHop.CurrentCell = frm.grdDanhSachTongHop.Rows(0).Cells("Ma_sv")
             Assert.Equal(1, CType(frm.grdDanhSachChiTiet.DataSource, DataView).Count)
 
-            PolicyData.In_ra("DanhsachSinhVienTongHopDiemDanh", 1, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick())
-            PolicyData.In_ra("DanhsachSinhVienChiTietDiemDanh", 1, Sub() frm.cmdPrint_DanhSachChiTietSV.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienTongHopDiemDanh", 1, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "So_buoi_di_muon"})
+            PolicyData.In_ra("DanhsachSinhVienChiTietDiemDanh", 1, Sub() frm.cmdPrint_DanhSachChiTietSV.PerformClick(), Nothing, {"Ho_ten", "Ten_mon", "Ghi_chu"})
         End Using
     End Sub
 
@@ -989,7 +991,7 @@ Public Class PolicyTests
             End Using
             dv = frm.grdDanhSachSinhVien.DataSource
             Assert.Contains("101", dv.Table.Select("Ma_sv = 'CS002'")(0)("Noi_o").ToString)
-            Assert.Equal("DANH SÁCH SINH VIÊN NỘI TRÚ", PolicyData.In_ra("rpDanhSachSinhVienNoiTru", 1, Sub() frm.cmdIndanhsachnoitru.PerformClick()))
+            Assert.Equal("DANH SÁCH SINH VIÊN NỘI TRÚ", PolicyData.In_ra("rpDanhSachSinhVienNoiTru", 1, Sub() frm.cmdIndanhsachnoitru.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_nha", "Tu_ngay"}))
 
             frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(hang).Cells("Ma_sv")
             Using ngoai_tru As New KhiMo(Of frmNgoaiTru)(Sub(f)
@@ -999,7 +1001,7 @@ Public Class PolicyTests
                                                               f.TxtTen_chu_ho.Text = "Đỗ Văn Hùng"
                                                               f.cmdSave.PerformClick()
                                                               Assert.Equal("Bạn nhập địa chỉ !", m.Last)
-                                                              f.txtDia_chi.Text = "12 ngõ 5 Láng Hạ"
+                                                              f.txtDia_chi.Text = "Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương"
                                                               f.txtDien_thoai.Text = "0987654321"
                                                               f.cmdSave.PerformClick()
                                                           End Sub)
@@ -1012,8 +1014,8 @@ Public Class PolicyTests
             dv = frm.grdDanhSachSinhVien.DataSource
             Assert.Equal("Phường Láng Hạ", dv.Table.Select("Ma_sv = 'CS002'")(0)("Ten_phuong"))
 
-            Assert.Equal("THỐNG KÊ SINH VIÊN NỘI TRÚ, NGOẠI TRÚ THEO LỚP", PolicyData.In_ra("RpDSSVNoiNgoaiTru_New", 1, Sub() frm.cmdPrintThongKe.PerformClick()))
-            PolicyData.In_ra("RpDSSVNoiNgoaiTru", 3, Sub() frm.cmdInDanhSach.PerformClick())
+            Assert.Equal("THỐNG KÊ SINH VIÊN NỘI TRÚ, NGOẠI TRÚ THEO LỚP", PolicyData.In_ra("RpDSSVNoiNgoaiTru_New", 1, Sub() frm.cmdPrintThongKe.PerformClick(), Nothing, {"Ten_lop"}))
+            PolicyData.In_ra("RpDSSVNoiNgoaiTru", 3, Sub() frm.cmdInDanhSach.PerformClick(), Nothing, {"Ho_ten", "Noi_o"})
 
             frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(hang).Cells("Ma_sv")
             Using qua_trinh As New KhiMo(Of frmNgoaiTruXemQuaTrinh)(Sub(f)
@@ -1113,9 +1115,9 @@ Public Class PolicyTests
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSach WHERE ID_sv = @sv AND Active = 1", "@sv", PolicyData.ID_sv(4)))
 
             Dim so_dong As Integer = CType(frm.grdViewQuyetDinh.DataSource, DataView).Count
-            PolicyData.In_ra("DanhSachThoiHocNgungHoc", so_dong, Sub() frm.cmdPrint_ds_qd.PerformClick())
-            PolicyData.In_ra("DanhSachThoiHocNgungHocTheoLoaiQD", so_dong, Sub() frm.cmdDanhSachTheoLoaiQuyetDinh.PerformClick())
-            PolicyData.In_ra("DanhSachQuyetDinhXetHocTiep", so_dong, Sub() frm.cmdDanhSachTheoXetHocTiep.PerformClick())
+            PolicyData.In_ra("DanhSachThoiHocNgungHoc", so_dong, Sub() frm.cmdPrint_ds_qd.PerformClick(), Nothing, {"Ho_ten", "Ten_lop_cu", "Ly_do"})
+            PolicyData.In_ra("DanhSachThoiHocNgungHocTheoLoaiQD", so_dong, Sub() frm.cmdDanhSachTheoLoaiQuyetDinh.PerformClick(), Nothing, {"Ho_ten", "Ten_lop_cu", "Ly_do"})
+            PolicyData.In_ra("DanhSachQuyetDinhXetHocTiep", so_dong, Sub() frm.cmdDanhSachTheoXetHocTiep.PerformClick(), Nothing, {"Ho_ten", "Ten_lop_cu", "Lop_moi", "Ngay_qd"})
 
             m.Answer = MsgBoxResult.Yes
             dv = frm.grdViewQuyetDinh.DataSource
@@ -1205,7 +1207,7 @@ Public Class PolicyTests
                                                          Assert.Equal("25/12/2025", f.dtmNgay_QD.Text)
                                                          f.cmbID_cap.SelectedValue = PolicyData.ID_cap
                                                          f.cmbID_loai_kt.SelectedValue = PolicyData.ID_loai_kt
-                                                         f.txtHinh_thuc.Text = "Giấy khen"
+                                                         f.txtHinh_thuc.Text = "Giấy khen của Hiệu trưởng và tiền thưởng"
                                                          f.cmdAdd.PerformClick()
                                                          f.cmdSave.PerformClick()
                                                      End Sub)
@@ -1219,8 +1221,8 @@ Public Class PolicyTests
             frm.cmbID_loai_kt.SelectedValue = PolicyData.ID_loai_kt
             Assert.Equal(2, dv.Count)
 
-            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKhenThuong", 2, Sub() frm.cmdPrintDanhSach.PerformClick())
-            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKhenThuong", 2, Sub() frm.cmdPrintQD.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKhenThuong", 2, Sub() frm.cmdPrintDanhSach.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Loai_khen_thuong", "Hinh_thuc"})
+            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKhenThuong", 2, Sub() frm.cmdPrintQD.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Loai_khen_thuong", "Hinh_thuc"})
 
             m.Answer = MsgBoxResult.Yes
             frm.cmdDelete.PerformClick()
@@ -1258,7 +1260,7 @@ Public Class PolicyTests
             ' Sửa: the decision, not lifted, opens and saves its change.
             Using kl As New KhiMo(Of frmKyLuat)(Sub(f)
                                                      Assert.True(f.dtmNgay_QD.Checked)
-                                                     f.txtNoi_dung.Text = "Sử dụng điện thoại trong phòng thi"
+                                                     f.txtNoi_dung.Text = "Sử dụng điện thoại di động trong phòng thi kết thúc học phần"
                                                      f.cmdSave.PerformClick()
                                                      f.Close()
                                                  End Sub)
@@ -1266,10 +1268,10 @@ Public Class PolicyTests
                 Assert.Equal(1, kl.Lan)
                 Assert.Empty(kl.Loi)
             End Using
-            Assert.Equal("Sử dụng điện thoại trong phòng thi", UDB.ExecuteScalar("SELECT Noi_dung FROM svKyLuat WHERE ID_ky_luat = @id", "@id", id))
+            Assert.Equal("Sử dụng điện thoại di động trong phòng thi kết thúc học phần", UDB.ExecuteScalar("SELECT Noi_dung FROM svKyLuat WHERE ID_ky_luat = @id", "@id", id))
 
-            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKyLuat", 1, Sub() frm.cmdIn_ds.PerformClick())
-            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKyLuat", 1, Sub() frm.cmdIn_QD.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKyLuat", 1, Sub() frm.cmdIn_ds.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Noi_dung"})
+            PolicyData.In_ra("DanhsachSinhVienQuyetDinhKyLuat", 1, Sub() frm.cmdIn_QD.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Noi_dung"})
 
             m.Answer = MsgBoxResult.Ok
             frm.cmdDelete.PerformClick()
