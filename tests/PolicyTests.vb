@@ -242,7 +242,7 @@ Public Class PolicyTests
             Assert.Equal("DANH SÁCH SINH VIÊN CHÍNH SÁCH", PolicyData.In_ra("DanhsachSinhVienDoiTuong", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt"}))
             PolicyData.In_ra("DanhsachSinhVienDoiTuongTongHop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt"})
             PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick())
-            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLopMau2", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuongMau2.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt"})
+            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLopMau2", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuongMau2.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt", "hPhan_tram_mien_giam"})
 
             dvCo = frm.grdDanhSachSinhVienToiDuong.DataSource
             PolicyData.Danh_dau(dvCo, "CS004")
@@ -655,10 +655,13 @@ Public Class PolicyTests
             PolicyData.Danh_dau(frm.grdDanhSachSinhVienToiDuong.DataSource, "CS005")
             frm.btnReMove1.PerformClick()
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svHoSoSinhVien WHERE ID_doi_tuong_TC = @hb", "@hb", PolicyData.ID_hb1))
-            ' One class: the group-by-type list of the policy screen (226) prints the allowance types.
+            ' One class: the group-by-type list of the policy screen (226) prints the allowance types; the one-class list's
+            ' subtitle, with the faculty and the long class name, takes two lines.
+            frm.HeKhoaKhoaLop1.cmbID_khoa.SelectedValue = PolicyData.ID_khoa
             frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop1
             frm.cmdSeach.PerformClick()
             PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLop", 1, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienDoiTuongTroCap", 3, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Tieu_de2"})
             ' Every student moved down, up, down and up again, their boxes clicked, then from lists sorted by Mã SV: each list shows its students (as on 244).
             For Each Sap_xep In {False, True}
                 Chuyen_qua_lai(frm.grdDanhSachSinhVien, frm.grdDanhSachSinhVienToiDuong, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick, Sap_xep)
@@ -788,7 +791,7 @@ Public Class PolicyTests
             frm.cmdSeach.PerformClick()
             Assert.Equal(2, CType(frm.grdDanhSachHuongTroCapNoiTru.DataSource, DataView).Count)
 
-            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTru", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
+            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTru", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb", "hTong_so_thang_huong", "hSo_tien_huong_theo_ky", "Tong_tien_huong_trong_ky"})
             PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTruTongHop", 2, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
 
             m.Answer = MsgBoxResult.Yes
