@@ -248,6 +248,8 @@ Public Class ClassListTests
             Tick(frm.grdDanhSachSinhVien, Ma(ID_truong))
             Assert.Equal("Ngày sinh: 20/08/2007", Ban_in(AddressOf frm.cmdPrint_InTheSV_Mattruoc.PerformClick, "",
                                                          Function(x) C1.C1Report.C1Report.TextOf(x.C1Report1.Fields("d_Ngay_sinh"), CType(x.C1Report1.DataSource.Recordset, DataView)(0), Nothing, 1, 1)))
+            ' The certificate's national motto fits its box.
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_GiayChungNhanSinhVien.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Quoc_hieu")))
         Finally
             frm.Close()
             UDB.ExecuteSQL("DELETE FROM svXepLoaiRenLuyen WHERE ID_xep_loai = @X", "@X", ID_xl)

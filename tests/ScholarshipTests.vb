@@ -770,7 +770,7 @@ Public Class SupportTests
         End Using
         Assert.Equal(6, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroSinhHoatPhi WHERE ID_sv BETWEEN 7101 AND 7106")))
         ' The two detail prints tick each student's months.
-        Dim cat = Ban_in(AddressOf frm.cmdBaoCaoTongHopTheoLop.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu")) &
+        Dim cat = Ban_in(AddressOf frm.cmdBaoCaoTongHopTheoLop.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu", "h_So_thang_huong")) &
                   Ban_in(AddressOf frm.cmdBaoCaoChiTietSinhVien.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu")) &
                   Ban_in(AddressOf frm.cmdBaoCaoChiTietSinhVienMau2.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop"))
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Văn An' WHERE ID_sv = 7101")
