@@ -214,7 +214,8 @@ Public Class ClassListTests
     ' 221: a three-word name, the parents' names, place of birth and residence and the conduct grade of the list's first
     ' student in Sổ đăng bạ, an 8-digit SBD and the branch in the SBD list, the SBD in the score list, a three-word Họ đệm,
     ' a long place of birth, residence and class name in the other lists, of one class and of several, print whole on their
-    ' row; a birth date stored with its clock time prints as a date, in the lists and on the card.
+    ' row, and the class's line under the title whole; a birth date stored with its clock time prints as a date, in the
+    ' lists and on the card.
     <Fact>
     Public Sub Class_list_prints_long_names_places_and_an_exam_number_whole()
         Seed()
@@ -236,7 +237,7 @@ Public Class ClassListTests
             Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_DSSoBD.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Nganh_tuyen_sinh")) &
                              Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Ho")) &
                              Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh", "d_Ngay_sinh")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ngay_sinh", "d_Noi_sinh", "d_Ho_khau_tt")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ngay_sinh", "d_Noi_sinh", "d_Ho_khau_tt", "Tieu_de3")) &
                              Ban_in(AddressOf frm.cmdPrint_DSNhanHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten_lop")))
             ' The classes of the specialisation.
             frm.trvLop.trvLop.SelectedNode = Tat_ca(frm.trvLop.trvLop.Nodes).First(Function(n) n.Level = 4 AndAlso n.Tag.ToString.Split("#"c)(4) = ID_lop.ToString).Parent
