@@ -685,59 +685,60 @@ Public Class SupportTests
         frm.Close()
     End Sub
 
-    ' The Đăng ký dialog: a quota type picked keeps the focus through the filter, so Delete empties it and lists every application again.
-    <Fact>
-    Public Sub Registration_Delete_after_picking_a_quota_type_lists_every_application_again()
+    ' Opens 245's Đăng ký dialog with the P7 students' applications given (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu,
+    ' Trang_thai), lists the classes' students, takes the steps and closes it; the messages shown.
+    Private Function Trong_DangKy(ByVal Don As String, ByVal Buoc As Action(Of frmDanhSachHoTroHocPhiAdd)) As List(Of String)
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
-        UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 0), (7102, 1, 1, 0), (7103, 1, 2, 0), (7105, 1, 2, 0)")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES " & Don)
         Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
-        Dim So As New List(Of String)
         Using m As New Messages(), dk As New KhiMo(Of frmDanhSachHoTroHocPhiAdd)(Sub(f)
                                                                                     P7Data.ChonLop(f.HeKhoaKhoaLop1)
                                                                                     f.cmdList.PerformClick()
-                                                                                    For Each loai In {1, 2}
-                                                                                        f.cmbID_loai_chi_tieu.Focus()
-                                                                                        f.cmbID_loai_chi_tieu.SelectedValue = loai
-                                                                                        Application.DoEvents()
-                                                                                    Next
-                                                                                    So.Add(f.txtSo_sv_dt_hp.Text)
-                                                                                    Bam_Delete(f.ActiveControl)
-                                                                                    So.Add(f.cmbID_loai_chi_tieu.SelectedIndex & "/" & f.txtSo_sv_dt_hp.Text)
+                                                                                    Buoc(f)
                                                                                     f.Close()
                                                                                 End Sub)
             frm.cmdDangKy.PerformClick()
-            Assert.Equal({"2", "-1/4"}, So)
-            Assert.Empty(m.Texts)
+            frm.Close()
+            Return m.Texts
         End Using
-        frm.Close()
+    End Function
+
+    ' The Đăng ký dialog: a quota type picked keeps the focus through the filter, so Delete empties it and lists every application again.
+    <Fact>
+    Public Sub Registration_Delete_after_picking_a_quota_type_lists_every_application_again()
+        Dim So As New List(Of String)
+        Assert.Empty(Trong_DangKy("(7101, 1, 1, 0), (7102, 1, 1, 0), (7103, 1, 2, 0), (7105, 1, 2, 0)",
+                                  Sub(f)
+                                      For Each loai In {1, 2}
+                                          f.cmbID_loai_chi_tieu.Focus()
+                                          f.cmbID_loai_chi_tieu.SelectedValue = loai
+                                          Application.DoEvents()
+                                      Next
+                                      So.Add(f.txtSo_sv_dt_hp.Text)
+                                      Bam_Delete(f.ActiveControl)
+                                      So.Add(f.cmbID_loai_chi_tieu.SelectedIndex & "/" & f.txtSo_sv_dt_hp.Text)
+                                  End Sub))
+        Assert.Equal({"2", "-1/4"}, So)
     End Sub
 
     ' Issue 41.3: the class's registrations approved, the registered list's filter leaves it empty; Thêm then lists its two
     ' new registrations with their count, and Xóa đăng ký takes one off, with no raw message.
     <Fact>
     Public Sub Registration_Add_and_Remove_list_their_students_when_the_others_are_approved()
-        UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
-        UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 1), (7105, 1, 1, 1)")
-        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
         Dim So As New List(Of String)
-        Using m As New Messages(), dk As New KhiMo(Of frmDanhSachHoTroHocPhiAdd)(Sub(f)
-                                                                                    P7Data.ChonLop(f.HeKhoaKhoaLop1)
-                                                                                    f.cmdList.PerformClick()
-                                                                                    f.cmbID_loai_chi_tieu.SelectedValue = 1
-                                                                                    P7Data.Tick(f.grdDanhSachSinhVien, "P7002")
-                                                                                    P7Data.Tick(f.grdDanhSachSinhVien, "P7003")
-                                                                                    f.cmdAdd.PerformClick()
-                                                                                    So.Add(f.txtSo_sv_dt_hp.Text & "/" & f.grdViewDanhSachDoiTuongHP.RowCount)
-                                                                                    P7Data.Tick(f.grdViewDanhSachDoiTuongHP, "P7003")
-                                                                                    f.cmdRemove.PerformClick()
-                                                                                    So.Add(f.txtSo_sv_dt_hp.Text & "/" & f.grdViewDanhSachDoiTuongHP.RowCount)
-                                                                                    f.Close()
-                                                                                End Sub)
-            frm.cmdDangKy.PerformClick()
-            Assert.Equal({"2/2", "1/1"}, So)
-            Assert.Equal({"Đã thêm danh sách đăng ký hỗ trợ học phí thành công !", "Đã xóa danh sách đăng ký hỗ trợ học phí thành công !"}, m.Texts)
-        End Using
-        frm.Close()
+        Assert.Equal({"Đã thêm danh sách đăng ký hỗ trợ học phí thành công !", "Đã xóa danh sách đăng ký hỗ trợ học phí thành công !"},
+                     Trong_DangKy("(7101, 1, 1, 1), (7105, 1, 1, 1)",
+                                  Sub(f)
+                                      f.cmbID_loai_chi_tieu.SelectedValue = 1
+                                      P7Data.Tick(f.grdDanhSachSinhVien, "P7002")
+                                      P7Data.Tick(f.grdDanhSachSinhVien, "P7003")
+                                      f.cmdAdd.PerformClick()
+                                      So.Add(f.txtSo_sv_dt_hp.Text & "/" & f.grdViewDanhSachDoiTuongHP.RowCount)
+                                      P7Data.Tick(f.grdViewDanhSachDoiTuongHP, "P7003")
+                                      f.cmdRemove.PerformClick()
+                                      So.Add(f.txtSo_sv_dt_hp.Text & "/" & f.grdViewDanhSachDoiTuongHP.RowCount)
+                                  End Sub))
+        Assert.Equal({"2/2", "1/1"}, So)
     End Sub
 
     <Fact>
