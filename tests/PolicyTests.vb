@@ -239,9 +239,9 @@ Public Class PolicyTests
             frm.cmdUpdate_So_QD.PerformClick()
             Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svDoiTuongChinhSach WHERE So_QD = '15/QĐ-CĐ'"))
 
-            Assert.Equal("DANH SÁCH SINH VIÊN CHÍNH SÁCH", PolicyData.In_ra("DanhsachSinhVienDoiTuong", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt"}))
-            PolicyData.In_ra("DanhsachSinhVienDoiTuongTongHop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt"})
-            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick())
+            Assert.Equal("DANH SÁCH SINH VIÊN CHÍNH SÁCH", PolicyData.In_ra("DanhsachSinhVienDoiTuong", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt", "So_QD"}))
+            PolicyData.In_ra("DanhsachSinhVienDoiTuongTongHop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt", "So_QD"})
+            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick(), Nothing, {"Tieu_de1"})
             PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLopMau2", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuongMau2.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt", "hPhan_tram_mien_giam"})
 
             dvCo = frm.grdDanhSachSinhVienToiDuong.DataSource
@@ -721,12 +721,12 @@ Public Class PolicyTests
             Assert.Equal(3, CType(frm.grdDanhSachSinhVienTroCap.DataSource, DataView).Count)
             Assert.Equal(0, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
 
-            PolicyData.In_ra("DanhsachSinhVienTroCapSoTien", 3, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
+            PolicyData.In_ra("DanhsachSinhVienTroCapSoTien", 3, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb", "Phantram_trocap"})
             PolicyData.In_ra("Tong_hop_huong_tro_cap", 2, Sub() frm.cmdTong_hop.PerformClick(), frm.C1Report1)
             ' Each student of the term's list counts once: 2 in the first class, 1 in CTXH-K1B.
             Dim dvTong As DataView = frm.C1Report1.DataSource.Recordset
             Assert.Equal({"2", "1"}, dvTong.Cast(Of DataRowView).Select(Function(r) r("Tong_so").ToString).ToArray)
-            PolicyData.In_ra("DanhsachSinhVienTroCapTongHop", 3, Sub() frm.cmdTong_hop_mau2.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
+            PolicyData.In_ra("DanhsachSinhVienTroCapTongHop", 3, Sub() frm.cmdTong_hop_mau2.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb", "Phantram_trocap"})
 
             m.Answer = MsgBoxResult.Yes
             frm.cmdCopy.PerformClick()
@@ -792,7 +792,7 @@ Public Class PolicyTests
             Assert.Equal(2, CType(frm.grdDanhSachHuongTroCapNoiTru.DataSource, DataView).Count)
 
             PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTru", 2, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb", "hTong_so_thang_huong", "hSo_tien_huong_theo_ky", "Tong_tien_huong_trong_ky"})
-            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTruTongHop", 2, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
+            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTruTongHop", 2, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb", "Tong_tien_huong_trong_ky"})
 
             m.Answer = MsgBoxResult.Yes
             frm.cmdCopy.PerformClick()
