@@ -353,4 +353,53 @@ Public Class ReportTests
         Assert.Equal("Trường Cao đẳng Công nghệ", ts.Doc_tham_so(ts.Load_ThamSoHeThong(2).DefaultView, "Ten_truong"))
         ts.Update_ThamSoHeThong("Ten_truong", "Trường Cao đẳng", "admin")
     End Sub
+
+    ''' <summary>A long value of a column that the seeded layouts print: by the column's type in the database, or by its name where a
+    ''' print's query makes it (codes, phone numbers and given names as long as real ones; text longer than a line).</summary>
+    Private Shared Function Gia_tri_dai(ByVal cot As String, ByVal kieu As String) As Object
+        Dim c = cot.ToLowerInvariant()
+        If kieu = "datetime" OrElse (kieu = "" AndAlso c.StartsWith("ngay")) Then Return New Date(2007, 8, 20, 18, 40, 49)
+        If c.Contains("tien") Then Return 12500000.0
+        If kieu = "double" OrElse (kieu = "" AndAlso (c.StartsWith("diem") OrElse c.StartsWith("tb") OrElse c.Contains("ty_le") OrElse c.Contains("_pt"))) Then Return 53.85
+        If kieu = "int" OrElse kieu = "tinyint" OrElse (kieu = "" AndAlso (c.StartsWith("so_") OrElse c.StartsWith("tong") OrElse c.StartsWith("sl"))) Then Return 2026
+        If c = "sbd" Then Return "26000103"
+        If c.StartsWith("ma_") Then Return "SV23TH0001"
+        If c.StartsWith("dien_thoai") Then Return "09123456789"
+        If c = "ten" Then Return "Nguyên"
+        If c = "gioi_tinh" Then Return "Nữ"
+        Return "Công Tằng Tôn Nữ Thị Phương Thảo, lớp CĐ24 Kế toán doanh nghiệp chất lượng cao 01, thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, tỉnh Hải Dương"
+    End Function
+
+    <Fact>
+    Public Sub Seeded_layouts_print_long_values_whole()
+        Dim kieu As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        For Each r As DataRow In UDB.SelectTable("SELECT COLUMN_NAME, MAX(DATA_TYPE) FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() GROUP BY COLUMN_NAME").Rows
+            kieu(r(0).ToString) = r(1).ToString
+        Next
+        ' What the screens put in the titles, the ministry, school and signer lines.
+        Dim tieu_de = "TỔNG HỢP HỒ SƠ SINH VIÊN HỆ: CAO ĐẲNG CHÍNH QUY - KHOA: KẾ TOÁN - TÀI CHÍNH - NGÂN HÀNG - LỚP: CĐ24 KẾ TOÁN DOANH NGHIỆP CHẤT LƯỢNG CAO 01 TRƯỜNG CAO ĐẲNG KỸ THUẬT THỪA THIÊN HUẾ"
+        Dim kq As String = ""
+        For Each bc As DataRow In UDB.SelectTable("SELECT ReportName, ReportNote FROM ReportView ORDER BY ReportName").Rows
+            Dim doc As New Xml.XmlDocument()
+            doc.LoadXml(bc("ReportNote").ToString)
+            Dim rp As New C1.C1Report.C1Report
+            rp.Load(doc, bc("ReportName").ToString)
+            Dim dt As New DataTable
+            For Each f As C1.C1Report.Field In rp.Fields
+                If f.Name.StartsWith("Tieu_de") Then f.Text = tieu_de
+                If Not f.Calculated Then Continue For
+                For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Text.RegularExpressions.Regex.Replace(f.Text, """[^""]*""", ""), "\b[A-Za-z_]\w*\b(?!\s*\()")
+                    If Not dt.Columns.Contains(m.Value) AndAlso Not {"page", "pages"}.Contains(m.Value.ToLowerInvariant()) Then
+                        Dim v = Gia_tri_dai(m.Value, If(kieu.ContainsKey(m.Value), kieu(m.Value), ""))
+                        dt.Columns.Add(m.Value, v.GetType()).DefaultValue = v
+                    End If
+                Next
+            Next
+            dt.Rows.Add(dt.NewRow())
+            rp.DataSource.Recordset = dt
+            Dim loi = SearchStatsTests.Cat(rp, Function(f) f.Subreport Is Nothing AndAlso f.LineSlant = C1.C1Report.LineSlantEnum.NoSlant)
+            If loi <> "" Then kq &= bc("ReportName").ToString & ": " & loi & vbLf
+        Next
+        Assert.True(kq = "", kq)
+    End Sub
 End Class

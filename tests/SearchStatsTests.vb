@@ -169,31 +169,43 @@ Public Class SearchStatsTests
     End Sub
 
     ''' <summary>
-    ''' Values of the printed rows that do not fit their field as the report lays it out for the row (on one line
-    ''' unless the field can grow), at its font (the engine writes 3 hundredths of an inch in from a bordered field's
-    ''' sides), whose field ends past the printable width of the page (A4 less 720-twip margins, in hundredths of
-    ''' an inch) or runs into another field of its page.
+    ''' Values of the printed fields that do not fit their field as the report lays it out for the row (on one line
+    ''' unless the field can grow or writes the layout's own caption), at its font (the engine writes 3 hundredths of an inch in from a
+    ''' bordered field's sides), that split a word, whose field ends past the printable width of the page (A4 less 720-twip margins,
+    ''' in hundredths of an inch) or runs into another field of its page.
     ''' </summary>
     Friend Shared Function Cat(ByVal xem As frmReportView, ByVal ParamArray Truong As String()) As String
-        Dim kq As String = ""
         ' The report the preview shows, which a print may build and hand it.
-        Dim rp = CType(xem.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report
+        Return Cat(CType(xem.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report, Function(f) Truong.Contains(f.Name))
+    End Function
+
+    Friend Shared Function Cat(ByVal rp As C1.C1Report.C1Report, ByVal Truong As Func(Of C1.C1Report.Field, Boolean)) As String
+        Dim kq As String = ""
         Dim ngang = rp.Layout.Orientation = C1.C1Report.OrientationEnum.Landscape
-        Dim trang As New RectangleF(50, 50, If(ngang, 1069, 727), If(ngang, 727, 1069))
+        Dim a3 = rp.Layout.PaperSize = Drawing.Printing.PaperKind.A3
+        Dim hang = rp.DataSource.Rows()
+        Dim trang As New RectangleF(50, 50, If(ngang, If(a3, 1554, 1069), If(a3, 1069, 727)), If(ngang, If(a3, 1069, 727), If(a3, 1554, 1069)))
         Using b As New Bitmap(1, 1)
             b.SetResolution(100, 100)
             Using g As Graphics = Graphics.FromImage(b), sf As New StringFormat()
                 g.PageUnit = GraphicsUnit.Pixel
+                g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
                 ' A subreport's fields are laid out in its field's box, as the engine draws them.
                 Dim trangs = rp.BuildPages(trang).Select(Function(p) p.Concat(p.Where(Function(x) x.Field.Subreport IsNot Nothing).SelectMany(Function(x) x.Field.Subreport.BuildPages(New RectangleF(x.Rect.X, x.Rect.Y, x.Rect.Width, Single.MaxValue / 4))(0))).ToList).ToList
-                For Each o In trangs.SelectMany(Function(p) p).Where(Function(x) Truong.Contains(x.Field.Name))
-                    Dim f = o.Field, r = CType(o.Record, DataRowView), n, dong As Integer
+                For Each o In trangs.SelectMany(Function(p) p).Where(Function(x) Truong(x.Field))
+                    Dim f = o.Field, r = TryCast(o.Record, DataRowView), n, dong As Integer
                     ' The value as the engine writes it (a date with its clock time unless the field has a date format).
-                    Dim s = C1.C1Report.C1Report.TextOf(f, r, Nothing, 1, 1)
-                    ' A field that cannot grow keeps its value on one line.
-                    Dim cao = g.MeasureString(s, f.Font.ToFont(), New SizeF(o.Rect.Width - 6, 10000), sf, n, dong).Height
-                    Dim chen = trangs.First(Function(p) p.Contains(o)).Any(Function(x) x IsNot o AndAlso x.Field.Subreport Is Nothing AndAlso RectangleF.Intersect(x.Rect, o.Rect).Width > 0.5 AndAlso RectangleF.Intersect(x.Rect, o.Rect).Height > 0.5)
-                    If cao > o.Rect.Height OrElse (dong > 1 AndAlso Not f.CanGrow) OrElse o.Rect.Right > trang.Right OrElse chen Then kq &= f.Name & ":" & s & " "
+                    Dim s = C1.C1Report.C1Report.TextOf(f, r, hang, 1, 1)
+                    If s = "" Then Continue For
+                    Dim rong = o.Rect.Width - If(f.BorderStyle = C1.C1Report.BorderStyleEnum.Solid, 6, 0)
+                    Dim cao = g.MeasureString(s, f.Font.ToFont(), New SizeF(rong, 10000), sf, n, dong).Height
+                    ' A field that cannot grow keeps a value on one line; the layout's own caption may take the lines its box holds.
+                    Dim dong_mot = dong > 1 AndAlso Not f.CanGrow AndAlso (f.Calculated OrElse f.Name.StartsWith("Tieu_de"))
+                    Dim tach = s.Split(" "c, ChrW(10)).Any(Function(w) g.MeasureString(w, f.Font.ToFont()).Width > rong + 0.5)
+                    ' A frame that writes nothing may hold other fields.
+                    Dim chen = trangs.First(Function(p) p.Contains(o)).Any(Function(x) x IsNot o AndAlso x.Field.Subreport Is Nothing AndAlso RectangleF.Intersect(x.Rect, o.Rect).Width > 0.5 AndAlso RectangleF.Intersect(x.Rect, o.Rect).Height > 0.5 AndAlso C1.C1Report.C1Report.TextOf(x.Field, x.Record, hang, 1, 1) <> "")
+                    Dim vi = If(cao > o.Rect.Height + 0.1, " cao", "") & If(dong_mot, " dong", "") & If(tach, " tach", "") & If(o.Rect.Right > trang.Right, " ngoai", "") & If(chen, " chen", "")
+                    If vi <> "" Then kq &= f.Name & "(" & vi.Trim() & "):" & s & " "
                 Next
             End Using
         End Using

@@ -548,9 +548,9 @@ Namespace Global.C1.C1Report
             Return grow
         End Function
 
-        ''' <summary>How far a field is pushed down: as far as the bottom of the fields above it moves.</summary>
+        ''' <summary>How far a field is pushed down: as far as the bottom of the fields above it that it overlaps from side to side moves.</summary>
         Private Shared Function Pushed(ByVal sec As Section, ByVal f As Field, ByVal grow As Dictionary(Of Field, Single)) As Single
-            Return sec.Fields.List.Where(Function(o) o IsNot f AndAlso f.Top >= o.Top + o.Height).Select(Function(o) grow(o)).DefaultIfEmpty().Max()
+            Return sec.Fields.List.Where(Function(o) o IsNot f AndAlso f.Top >= o.Top + o.Height AndAlso f.Left < o.Left + o.Width AndAlso o.Left < f.Left + f.Width).Select(Function(o) grow(o)).DefaultIfEmpty().Max()
         End Function
 
         ''' <summary>Lays a band out for a record, with its fields' growth for that record (Growth).</summary>
