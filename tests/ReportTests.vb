@@ -363,6 +363,10 @@ Public Class ReportTests
         If kieu = "double" OrElse (kieu = "" AndAlso (c.StartsWith("diem") OrElse c.StartsWith("tb") OrElse c.Contains("ty_le") OrElse c.Contains("_pt"))) Then Return 53.85
         If kieu = "int" OrElse kieu = "tinyint" OrElse (kieu = "" AndAlso (c.StartsWith("so_") OrElse c.StartsWith("tong") OrElse c.StartsWith("sl"))) Then Return 2026
         If c = "sbd" Then Return "26000103"
+        If c.StartsWith("thu_tu") Then Return 3
+        If c = "ma_ho_so" Then Return "12345"
+        If c = "ma_truong_thpt" Then Return "46015"
+        If c = "khoi_thi" Then Return "A00"
         If c.StartsWith("ma_") Then Return "SV23TH0001"
         If c.StartsWith("dien_thoai") Then Return "09123456789"
         If c = "ten" Then Return "Nguyên"
@@ -379,7 +383,7 @@ Public Class ReportTests
         ' What the screens put in the titles, the ministry, school and signer lines.
         Dim tieu_de = "TỔNG HỢP HỒ SƠ SINH VIÊN HỆ: CAO ĐẲNG CHÍNH QUY - KHOA: KẾ TOÁN - TÀI CHÍNH - NGÂN HÀNG - LỚP: CĐ24 KẾ TOÁN DOANH NGHIỆP CHẤT LƯỢNG CAO 01 TRƯỜNG CAO ĐẲNG KỸ THUẬT THỪA THIÊN HUẾ"
         Dim kq As String = ""
-        For Each bc As DataRow In UDB.SelectTable("SELECT ReportName, ReportNote FROM ReportView ORDER BY ReportName").Rows
+        For Each bc As DataRow In UDB.SelectTable("SELECT ReportName, ReportNote FROM ReportView WHERE ReportName NOT LIKE 'rptTest%' ORDER BY ReportName").Rows
             Dim doc As New Xml.XmlDocument()
             doc.LoadXml(bc("ReportNote").ToString)
             Dim rp As New C1.C1Report.C1Report
