@@ -359,11 +359,11 @@ Public Class ReportTests
     Private Shared Function Gia_tri_dai(ByVal cot As String, ByVal kieu As String) As Object
         Dim c = cot.ToLowerInvariant()
         If kieu = "datetime" OrElse (kieu = "" AndAlso c.StartsWith("ngay")) Then Return New Date(2007, 8, 20, 18, 40, 49)
+        If c.StartsWith("thu_tu") Then Return 3
         If c.Contains("tien") Then Return 12500000.0
         If kieu = "double" OrElse (kieu = "" AndAlso (c.StartsWith("diem") OrElse c.StartsWith("tb") OrElse c.Contains("ty_le") OrElse c.Contains("_pt"))) Then Return 53.85
         If kieu = "int" OrElse kieu = "tinyint" OrElse (kieu = "" AndAlso (c.StartsWith("so_") OrElse c.StartsWith("tong") OrElse c.StartsWith("sl"))) Then Return 2026
         If c = "sbd" Then Return "26000103"
-        If c.StartsWith("thu_tu") Then Return 3
         If c = "ma_ho_so" Then Return "12345"
         If c = "ma_truong_thpt" Then Return "46015"
         If c = "khoi_thi" Then Return "A00"

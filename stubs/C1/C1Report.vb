@@ -639,9 +639,15 @@ Namespace Global.C1.C1Report
                 Else
                     Dim text As String = TextOf(f, it.Record, allRows, pageNo, pageCount)
                     If Not String.IsNullOrEmpty(text) Then
+                        ' The accents stacked on a capital (Ổ, Ỗ, Ẳ) rise up to 2 px above the font's line, past a box as high as the text:
+                        ' the text is cut 3 px above and below its box instead of at the box.
+                        Dim st As Drawing2D.GraphicsState = g.Save()
+                        g.IntersectClip(RectangleF.Inflate(r, 0, 3))
                         Using sf As StringFormat = FormatOf(f)
+                            sf.FormatFlags = sf.FormatFlags Or StringFormatFlags.NoClip
                             g.DrawString(text, f.Font.ToFont(), Brushes.Black, Inner(f, r), sf)
                         End Using
+                        g.Restore(st)
                     End If
                 End If
                 If f.BorderStyle = BorderStyleEnum.Solid Then
