@@ -218,17 +218,17 @@ Public Class SearchStatsTests
         Dim idHe = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES ('SV23TH', 'SV23TH')")
         Dim idLop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa) SELECT @t, @h, ID_khoa, 83, ID_nganh, ID_chuyen_nganh, '2023-2026' FROM svLop WHERE ID_lop = @l",
                                        "@t", "CĐ24 Kế toán doanh nghiệp chất lượng cao 01", "@h", idHe, "@l", d.ID_lop1)
-        ' A boy and two girls with 10-character codes: 33,33 % and 66,67 %; a long name, class name and address.
-        For i As Integer = 1 To 3
-            Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, ID_gioi_tinh, Dia_chi_tt, Ho_khau_tt, Dia_chi_truong_THPT) VALUES (@m, @t, @g, @d, @d, @d)", "@m", "SV23TH000" & i,
-                                        "@t", If(i = 3, "Công Tằng Tôn Nữ Thị Phương Thảo", "Lê Minh"), "@g", If(i = 1, 0, 1), "@d", "Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương")
+        ' Six boys and seven girls with 10-character codes: 46,15 % and 53,85 %; a long name, class name and address.
+        For i As Integer = 1 To 13
+            Dim id = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien(Ma_sv, Ho_ten, ID_gioi_tinh, Dia_chi_tt, Ho_khau_tt, Dia_chi_truong_THPT) VALUES (@m, @t, @g, @d, @d, @d)", "@m", "SV23TH" & i.ToString("0000"),
+                                        "@t", If(i = 3, "Công Tằng Tôn Nữ Thị Phương Thảo", "Lê Minh"), "@g", If(i <= 6, 0, 1), "@d", "Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương")
             UDB.ExecuteSQL("INSERT INTO svDanhSach(ID_sv, ID_lop, Active) VALUES (@s, @l, 1)", "@s", id, "@l", idLop)
         Next
         Dim frm = MoTheoHe(Of frmThongKeHoSoSinhVienTheoNhom)(255, idHe)
         frm.cmbNhomTheo.SelectedIndex = 0
         frm.cmbLoaiThongKe.SelectedIndex = 0
         frm.cmdThongKe.PerformClick()
-        Assert.Equal("", Ban_in(AddressOf frm.cmdPrintMau1.PerformClick, "", Function(x) Cat(x, "d_Tong_pt_sv1", "d_Tong_pt_sv2", "d_Ten_lop")))
+        Assert.Equal("", String.Concat({frm.cmdPrintMau1, frm.cmdPrintMau2, frm.cmdPrintMau3, frm.cmdPrintMau4}.Select(Function(b) Ban_in(AddressOf b.PerformClick, "", Function(x) Cat(x, "d_Tong_pt_sv1", "d_Tong_pt_sv2", "d_Ten_lop")))))
         frm.Close()
         Dim tk = MoTheoHe(Of frmTimKiemNangCao)(252, idHe)
         tk.cmbField1.SelectedValue = CType(tk.cmbField1.DataSource, DataTable).Select("FieldID='Ma_sv'")(0)("ID")
