@@ -588,7 +588,7 @@ Public Class SupportTests
             Assert.Equal("15/QĐ-P7", Dong(dv2, "P7005")("So_quyet_dinh"))
         End Using
         Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106 AND Trang_thai = 1 AND Nguoi_duyet = 'admin'")))
-        Dim cat = Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu"))
+        Dim cat = Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de1", "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu"))
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Văn An' WHERE ID_sv = 7101")
         UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7A' WHERE ID_lop = 7101")
         Assert.Equal("", cat)
@@ -754,7 +754,7 @@ Public Class SupportTests
         P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
         Using m As New Messages()
             frm.cmbTu_thang.SelectedValue = CByte(9)
-            frm.cmbDen_thang.SelectedValue = CByte(11)
+            frm.cmbDen_thang.SelectedValue = CByte(12)
             frm.cmdList.PerformClick()
             Assert.Empty(m.Texts)
             Dim dv As DataView = frm.grdViewDanhSachDangKyChiTieu.DataSource
@@ -766,14 +766,14 @@ Public Class SupportTests
             Assert.Equal("Đã thêm danh sách hỗ trợ sinh hoạt phí thành công !", m.Last)
             Dim da As DataView = frm.grdViewDanhSachHoTroSHP.DataSource
             Assert.Equal(2, da.Count)
-            Assert.Equal(3, CInt(Dong(da, "P7001")("So_thang_huong")))
+            Assert.Equal(4, CInt(Dong(da, "P7001")("So_thang_huong")))
             Assert.True(CBool(Dong(da, "P7005")("Thang10")))
         End Using
-        Assert.Equal(6, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroSinhHoatPhi WHERE ID_sv BETWEEN 7101 AND 7106")))
+        Assert.Equal(8, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroSinhHoatPhi WHERE ID_sv BETWEEN 7101 AND 7106")))
         ' The two detail prints tick each student's months.
         Dim cat = Ban_in(AddressOf frm.cmdBaoCaoTongHopTheoLop.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu", "h_So_thang_huong")) &
                   Ban_in(AddressOf frm.cmdBaoCaoChiTietSinhVien.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu")) &
-                  Ban_in(AddressOf frm.cmdBaoCaoChiTietSinhVienMau2.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop"))
+                  Ban_in(AddressOf frm.cmdBaoCaoChiTietSinhVienMau2.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "2Thang9", "2Thang10", "2Thang11", "2Thang12"))
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Văn An' WHERE ID_sv = 7101")
         UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7A' WHERE ID_lop = 7101")
         Assert.Equal("", cat)
