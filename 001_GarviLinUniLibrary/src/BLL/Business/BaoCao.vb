@@ -119,13 +119,13 @@ Namespace Global.GarviLin.BLL.Business
 
             '--- Phần đầu báo cáo: tên bộ, tên trường bên trái; các dòng tiêu đề ở giữa
             Dim rong_trai As Double = W * 0.45
-            ThemTruong(secHeader, "Tieu_de_ten_bo", Tieu_de_ten_bo, 0, 0, rong_trai, Cao_dong, "CenterMiddle", False, 11, False)
-            ThemTruong(secHeader, "Tieu_de_ten_truong", Tieu_de_ten_truong, 0, Cao_dong, rong_trai, Cao_dong, "CenterMiddle", True, 11, False)
+            ThemTruong(secHeader, "Tieu_de_ten_bo", Tieu_de_ten_bo, 0, 0, rong_trai, Cao_dong, "CenterMiddle", False, 11, False).CanGrow = True
+            ThemTruong(secHeader, "Tieu_de_ten_truong", Tieu_de_ten_truong, 0, Cao_dong, rong_trai, Cao_dong, "CenterMiddle", True, 11, False).CanGrow = True
             y = 2 * Cao_dong + 50
             Dim tieu_de() As String = {Tieu_de1, Tieu_de2, Tieu_de3, Tieu_de4}
             For i As Integer = 0 To tieu_de.Length - 1
                 If tieu_de(i) <> "" Then
-                    ThemTruong(secHeader, "Tieu_de" & (i + 1).ToString, tieu_de(i), 0, y, W, If(i = 0, 360, Cao_dong), "CenterMiddle", i < 2, If(i = 0, 14, 12), False)
+                    ThemTruong(secHeader, "Tieu_de" & (i + 1).ToString, tieu_de(i), 0, y, W, If(i = 0, 360, Cao_dong), "CenterMiddle", i < 2, If(i = 0, 14, 12), False).CanGrow = True
                     y += If(i = 0, 360, Cao_dong)
                 End If
             Next
@@ -142,6 +142,9 @@ Namespace Global.GarviLin.BLL.Business
                 cao_tieu_de = Math.Max(cao_tieu_de, cot.FieldTop + h)
                 Dim f As Object = ThemTruong(secDetail, "CT_" & (i + 1).ToString, cot.FieldID, x, 0, rong_cot, DetailHeight, CanLe(cot.FieldAlign), False, 10, True)
                 f.Calculated = (cot.FieldID <> "")
+                ' Ô dữ liệu giãn theo nội dung; cột ngày (Ngay_...) in dd/MM/yyyy, không kèm giờ.
+                f.CanGrow = True
+                If cot.FieldID.StartsWith("Ngay_") Then f.Format = "dd/MM/yyyy"
                 x += rong_cot
             Next
             For i As Integer = 0 To BaoCaoGroup.Count - 1
