@@ -51,13 +51,15 @@ End Module
 Public Class ClassListTests
     Private Shared mID_he, mID_khoa, mID_cn, mLopA, mLopB As Integer
     Private Shared mDem As Integer = 0
+    ' A class name of the column's full 100 characters (svLop.Ten_lop).
+    Private Const Lop_100 As String = "CĐ26 Kế toán doanh nghiệp sản xuất, thương mại và dịch vụ định hướng ứng dụng chất lượng cao (lớp 2)"
 
     ' A training system, faculty, specialisation and two classes of one cohort, made once.
     Private Shared Sub Seed()
         Db.Connect()
         If mLopA > 0 Then Exit Sub
         mID_he = UDB.InsertIdentity("INSERT INTO svHe (Ma_he, Ten_he, STT) VALUES ('P4CD', 'Cao đẳng P4', 1)")
-        mID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('P4K', 'Khoa Kinh tế P4')")
+        mID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('P4K', 'Khoa Kế toán - Tài chính - Ngân hàng')")
         Dim ID_nganh As Integer = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES ('P4N', 'Kế toán', @K)", "@K", mID_khoa)
         mID_cn = UDB.InsertIdentity("INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES ('P4CN', 'Kế toán doanh nghiệp', @N)", "@N", ID_nganh)
         mLopA = Lop("P4-KT1")
@@ -213,19 +215,21 @@ Public Class ClassListTests
 
     ' 221: a three-word name, the parents' names, place of birth and residence and the conduct grade of the list's first
     ' student in Sổ đăng bạ, an 8-digit SBD and the branch in the SBD list, the SBD in the score list, a three-word Họ đệm,
-    ' a long place of birth, residence and class name in the other lists, of one class and of several, print whole on their
-    ' row, and the class's line under the title whole; a birth date stored with its clock time prints as a date, in the
-    ' lists and on the card.
+    ' the given name Nguyên, a long place of birth, residence and class name in the other lists, of one class and of several,
+    ' print whole on their row, and the class's lines under the title (a 100-character class) whole; a birth date stored
+    ' with its clock time prints as a date, in the lists and on the card; the certificates print the school's line
+    ' "TRƯỜNG … XÁC NHẬN" and the class line whole.
     <Fact>
     Public Sub Class_list_prints_long_names_places_and_an_exam_number_whole()
         Seed()
-        Dim ID_lop = Lop("CĐ24 Kế toán doanh nghiệp chất lượng cao 01")
+        Tieu_de_263()
+        Dim ID_lop = Lop(Lop_100)
         Dim ID_tinh = UDB.InsertIdentity("INSERT INTO svTinh (Ten_tinh) VALUES ('Hải Dương')")
         Dim ID_huyen = UDB.InsertIdentity("INSERT INTO svHuyen (Ten_huyen, ID_tinh) VALUES ('Cẩm Giàng', @T)", "@T", ID_tinh)
         Dim ID_truong = SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0)
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET SBD = '02012345', Ngay_sinh = '2007-08-20 18:40:49', ID_tinh_ns = @T, ID_huyen_tt = @H, Ho_khau_tt = 'Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương', Ho_ten_cha = 'Nguyễn Hoàng Sơn'," &
                        " Ho_ten_me = 'Trần Thị Thanh Hương', Nganh_tuyen_sinh = 'Công nghệ thông tin' WHERE ID_sv = @S", "@T", ID_tinh, "@H", ID_huyen, "@S", ID_truong)
-        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Noi_sinh = 'Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Thị Thanh Hương", 1))
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Noi_sinh = 'Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Thị Thanh Nguyên", 1))
         UDB.ExecuteSQL("INSERT INTO svDiemRenLuyen (ID_sv, Hoc_ky, Nam_hoc, Diem) SELECT ID_sv, 1, '2026-2027', 55 FROM svDanhSach WHERE ID_lop = @L", "@L", ID_lop)
         ' A conduct grade of the test's own, just under the mark.
         Dim ID_xl = UDB.InsertIdentity("INSERT INTO svXepLoaiRenLuyen (Ma_xep_loai, Xep_loai, Tu_diem, Den_diem) VALUES ('P4TB', 'Trung bình P4', 54.5, 55.5)")
@@ -234,23 +238,25 @@ Public Class ClassListTests
             Chon_lop(frm.trvLop, ID_lop)
             Assert.Equal("Trung bình P4,Trung bình P4", Ban_in(AddressOf frm.cmdPrint_DSSo_dang_ba.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Noi_sinh_day_du", "d_Ho_khau_tt", "d_Ho_ten_cha", "d_Ho_ten_me", "d_Xep_loai") &
                              String.Join(",", CType(x.C1Report1.DataSource.Recordset, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("Xep_loai")))))
-            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_DSSoBD.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Nganh_tuyen_sinh")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Ho")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh", "d_Ngay_sinh")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ngay_sinh", "d_Noi_sinh", "d_Ho_khau_tt", "Tieu_de3")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSNhanHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten_lop")))
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_DSSoBD.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Nganh_tuyen_sinh", "d_Ten", "Tieu_de2")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_SBD", "d_Ho", "d_Ten")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten", "d_Noi_sinh", "d_Ngay_sinh", "Tieu_de2")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten", "d_Ngay_sinh", "d_Noi_sinh", "d_Ho_khau_tt", "Tieu_de3")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSNhanHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten", "d_Ten_lop", "Tieu_de2")))
             ' The classes of the specialisation.
             frm.trvLop.trvLop.SelectedNode = Tat_ca(frm.trvLop.trvLop.Nodes).First(Function(n) n.Level = 4 AndAlso n.Tag.ToString.Split("#"c)(4) = ID_lop.ToString).Parent
             Application.DoEvents()
-            Assert.Equal("DanhSachSinhVienNhieuLop", Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) Mau(x).Split(":"c)(0) & SearchStatsTests.Cat(x, "d_Ho", "d_Noi_sinh", "d_Ten_lop")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten_lop", "d_Noi_sinh", "d_Ho_khau_tt")) &
-                             Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten_lop")))
+            Assert.Equal("DanhSachSinhVienNhieuLop", Ban_in(AddressOf frm.cmdPrint_DSSV.PerformClick, "", Function(x) Mau(x).Split(":"c)(0) & SearchStatsTests.Cat(x, "d_Ho", "d_Ten", "d_Noi_sinh", "d_Ten_lop")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSNoiSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten", "d_Ten_lop", "d_Noi_sinh", "d_Ho_khau_tt")) &
+                             Ban_in(AddressOf frm.cmdPrint_DSTongDiem.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho", "d_Ten", "d_Ten_lop")))
             ' The card joins the birth date to its caption, as a date too.
             Tick(frm.grdDanhSachSinhVien, Ma(ID_truong))
             Assert.Equal("Ngày sinh: 20/08/2007", Ban_in(AddressOf frm.cmdPrint_InTheSV_Mattruoc.PerformClick, "",
                                                          Function(x) C1.C1Report.C1Report.TextOf(x.C1Report1.Fields("d_Ngay_sinh"), CType(x.C1Report1.DataSource.Recordset, DataView)(0), Nothing, 1, 1)))
-            ' The certificate's national motto fits its box.
-            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_GiayChungNhanSinhVien.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Quoc_hieu")))
+            ' The certificates' national motto fits its box; the school's line the screen hands them prints, and the class line whole.
+            Assert.Equal(Enumerable.Repeat("TRƯỜNG CAO ĐẲNG P4 XÁC NHẬN", 3),
+                         {frm.cmdPrint_GiayChungNhanSinhVien, frm.cmdPrint_GiayXacNhanVayVon, frm.cmdPrint_ve_xe}.Select(Function(b) Ban_in(AddressOf b.PerformClick, "",
+                             Function(x) If(x.C1Report1.Fields.Contains("Tieu_de2"), x.C1Report1.Fields("Tieu_de2").Text, "") & SearchStatsTests.Cat(x, "Quoc_hieu", "Tieu_de2", "d3"))))
         Finally
             frm.Close()
             UDB.ExecuteSQL("DELETE FROM svXepLoaiRenLuyen WHERE ID_xep_loai = @X", "@X", ID_xl)
@@ -432,13 +438,14 @@ Public Class ClassListTests
     Public Sub Off_budget_students_move_between_the_two_lists_and_are_printed()
         Seed()
         Tieu_de_263()
-        Dim ID_lop = Lop("CĐ24 Kế toán doanh nghiệp chất lượng cao 01")
+        Dim ID_lop = Lop(Lop_100)
         Dim s1 = SinhVien(ID_lop, "Công Tằng Tôn Nữ Thị Phương Thảo", 1)
         Dim s2 = SinhVien(ID_lop, "Ôn Thị Oanh", 1)
         Dim frm = CType(MainWindow.OpenScreen(222), frmDanhSachSinhVienNgoaiNganSach)
         Try
             Using m As New Messages()
                 frm.HeKhoaKhoaLop1.cmbID_he.SelectedValue = mID_he
+                frm.HeKhoaKhoaLop1.cmbID_khoa.SelectedValue = mID_khoa
                 frm.HeKhoaKhoaLop1.cmbKhoa_hoc.SelectedValue = 2026
                 frm.HeKhoaKhoaLop1.cmbID_chuyen_nganh.SelectedValue = mID_cn
                 frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = ID_lop
@@ -450,8 +457,8 @@ Public Class ClassListTests
             End Using
             Dim chon = CType(frm.grdViewSinhVienDaChon.DataSource, DataView)
             Assert.Equal(2, chon.Count)
-            ' A long name and class name print whole on their row.
-            Assert.Equal("DanhSachSinhVienNgoaiNganSach:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop")))
+            ' A long name and class name print whole on their row, and the line of the long faculty and class under the title.
+            Assert.Equal("DanhSachSinhVienNgoaiNganSach:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "Tieu_de2")))
             Assert.True(CBool(UDB.ExecuteScalar("SELECT Ngoai_ngan_sach FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s2)))
             ' Taking one back off the list.
             Tick(frm.grdViewSinhVienDaChon, Ma(s2))
@@ -461,7 +468,7 @@ Public Class ClassListTests
             ' With no class picked, the layout of several classes (a bound list lets its pick go at the second try).
             frm.HeKhoaKhoaLop1.cmbID_lop.SelectedIndex = -1
             frm.HeKhoaKhoaLop1.cmbID_lop.SelectedIndex = -1
-            Assert.Equal("DanhSachSinhVienNgoaiNganSachNhieuLop:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop")))
+            Assert.Equal("DanhSachSinhVienNgoaiNganSachNhieuLop:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "Tieu_de2")))
         Finally
             frm.Close()
         End Try
@@ -512,17 +519,25 @@ Public Class ClassListTests
         End Try
     End Sub
 
-    ' 223: the list of missing papers prints a three-word name and a paper such as 'Bằng tốt nghiệp trung học phổ thông' whole on its row.
+    ' 223: the list of missing papers prints a long name and a paper such as 'Bằng tốt nghiệp trung học phổ thông' whole on its
+    ' row; the summary prints the title with a 100-character class, the name and the class whole and a birth date stored with
+    ' its clock time as a date.
     <Fact>
     Public Sub Missing_papers_print_the_name_and_the_paper_whole()
         Seed()
         Giay_to("P4BTNT", "Bằng tốt nghiệp trung học phổ thông")
-        Dim ID_lop = Lop("P4-GT4")
-        SinhVien(ID_lop, "Nguyễn Hoàng Trường", 0)
+        Dim ID_lop = Lop(Lop_100)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ngay_sinh = '2007-08-20 18:40:49' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Công Tằng Tôn Nữ Thị Phương Thảo", 1))
         Dim frm = CType(MainWindow.OpenScreen(223), frmGiayToNhan)
         Try
             Chon_lop(frm.trvLop, ID_lop)
             Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_gt_tra.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_giay_to")))
+            ' The summary: Họ đệm, birth date and class.
+            Assert.Equal("20/08/2007", Ban_in(AddressOf frm.PrintTH.PerformClick, "",
+                         Function(x)
+                             Dim rp = CType(x.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report
+                             Return SearchStatsTests.Cat(x, "CT_4", "CT_6", "CT_8") & C1.C1Report.C1Report.TextOf(rp.Fields("CT_6"), CType(rp.DataSource.Recordset, DataView)(0), Nothing, 1, 1)
+                         End Function))
         Finally
             frm.Close()
         End Try
