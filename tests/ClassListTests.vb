@@ -532,11 +532,11 @@ Public Class ClassListTests
         Try
             Chon_lop(frm.trvLop, ID_lop)
             Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_gt_tra.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_giay_to")))
-            ' The summary: Họ đệm, birth date and class.
+            ' The summary: its title, Họ đệm, birth date and class.
             Assert.Equal("20/08/2007", Ban_in(AddressOf frm.PrintTH.PerformClick, "",
                          Function(x)
                              Dim rp = CType(x.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report
-                             Return SearchStatsTests.Cat(x, "CT_4", "CT_6", "CT_8") & C1.C1Report.C1Report.TextOf(rp.Fields("CT_6"), CType(rp.DataSource.Recordset, DataView)(0), Nothing, 1, 1)
+                             Return SearchStatsTests.Cat(x, "Tieu_de1", "CT_4", "CT_6", "CT_8") & C1.C1Report.C1Report.TextOf(rp.Fields("CT_6"), CType(rp.DataSource.Recordset, DataView)(0), Nothing, 1, 1)
                          End Function))
         Finally
             frm.Close()

@@ -171,8 +171,8 @@ Public Class SearchStatsTests
     ''' <summary>
     ''' Values of the printed fields that do not fit their field as the report lays it out for the row (on one line
     ''' unless the field can grow or writes the layout's own caption), at its font (the engine writes 3 hundredths of an inch in from a
-    ''' bordered field's sides), that split a word, whose field ends past the printable width of the page (A4 less 720-twip margins,
-    ''' in hundredths of an inch) or runs into another field of its page.
+    ''' bordered field's sides), that split a word, whose field ends past the printable width of the page (its paper less its margins)
+    ''' or runs into another field of its page.
     ''' </summary>
     Friend Shared Function Cat(ByVal xem As frmReportView, ByVal ParamArray Truong As String()) As String
         ' The report the preview shows, which a print may build and hand it.
@@ -181,10 +181,12 @@ Public Class SearchStatsTests
 
     Friend Shared Function Cat(ByVal rp As C1.C1Report.C1Report, ByVal Truong As Func(Of C1.C1Report.Field, Boolean)) As String
         Dim kq As String = ""
-        Dim ngang = rp.Layout.Orientation = C1.C1Report.OrientationEnum.Landscape
-        Dim a3 = rp.Layout.PaperSize = Drawing.Printing.PaperKind.A3
+        ' The printable area of the report's paper (A4 or A3) within its margins, in hundredths of an inch.
+        Dim l = rp.Layout, a3 = l.PaperSize = Drawing.Printing.PaperKind.A3
+        Dim giay As New SizeF(If(a3, 1169, 827), If(a3, 1654, 1169))
+        If l.Orientation = C1.C1Report.OrientationEnum.Landscape Then giay = New SizeF(giay.Height, giay.Width)
+        Dim trang As New RectangleF(CSng(l.MarginLeft / 14.4), CSng(l.MarginTop / 14.4), CSng(giay.Width - (l.MarginLeft + l.MarginRight) / 14.4), CSng(giay.Height - (l.MarginTop + l.MarginBottom) / 14.4))
         Dim hang = rp.DataSource.Rows()
-        Dim trang As New RectangleF(50, 50, If(ngang, If(a3, 1554, 1069), If(a3, 1069, 727)), If(ngang, If(a3, 1069, 727), If(a3, 1554, 1069)))
         Using b As New Bitmap(1, 1)
             b.SetResolution(100, 100)
             Using g As Graphics = Graphics.FromImage(b), sf As New StringFormat()
