@@ -16,10 +16,10 @@ Public Module PolicyData
         MainWindow.Main()
         If ID_he > 0 Then Exit Sub
         ID_he = UDB.InsertIdentity("INSERT INTO svHe (Ma_he, Ten_he) VALUES ('CSP5', 'Cao đẳng chính sách')")
-        ID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('KCS', 'Khoa Công nghệ thông tin')")
+        ID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('KCS', 'Khoa Kế toán - Tài chính - Ngân hàng')")
         Dim ID_nganh As Integer = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES ('6760101', 'Công tác xã hội', @khoa)", "@khoa", ID_khoa)
         ID_chuyen_nganh = UDB.InsertIdentity("INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES ('CTXH', 'Công tác xã hội', @n)", "@n", ID_nganh)
-        ID_lop1 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CĐ24 Kế toán doanh nghiệp chất lượng cao 01', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
+        ID_lop1 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CĐ24 Kế toán doanh nghiệp chất lượng cao 01 liên kết Trường Đại học Kinh tế - Đại học Huế (lớp 2)', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
         ID_lop2 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CTXH-K1B', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
         ID_lop3 = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, Nien_khoa) VALUES ('CTXH-K1C', @he, @khoa, 2025, '2025-2028')", "@he", ID_he, "@khoa", ID_khoa)
         UDB.ExecuteSQL("UPDATE svLop SET ID_nganh = @n, ID_chuyen_nganh = @cn WHERE ID_he = @he", "@n", ID_nganh, "@cn", ID_chuyen_nganh, "@he", ID_he)
@@ -73,9 +73,19 @@ Public Module PolicyData
         ID_he = 0
     End Sub
 
-    ''' <summary>Chooses the test training system in a screen's class picker (both classes).</summary>
-    Public Sub ChonHe(ByVal picker As HeKhoaKhoaLop)
+    ''' <summary>
+    ''' Chooses the test training system in a screen's class picker (both classes, whatever class it kept from the last
+    ''' screen); Khoa: its long faculty, course and major too, and ID_lop: that class, so the heading the prints take (Tieu_de) is long.
+    ''' </summary>
+    Public Sub ChonHe(ByVal picker As HeKhoaKhoaLop, Optional ByVal Khoa As Boolean = False, Optional ByVal ID_lop As Integer = 0)
+        picker.cmbID_he.SelectedIndex = -1
         picker.cmbID_he.SelectedValue = ID_he
+        If Khoa Then
+            picker.cmbID_khoa.SelectedValue = ID_khoa
+            picker.cmbKhoa_hoc.SelectedValue = 2025
+            picker.cmbID_chuyen_nganh.SelectedValue = ID_chuyen_nganh
+        End If
+        If ID_lop > 0 Then picker.cmbID_lop.SelectedValue = ID_lop
         Application.DoEvents()
     End Sub
 
@@ -250,6 +260,11 @@ Public Class PolicyTests
             Assert.Equal("Bạn đã xóa thành công!", m.Last)
             Assert.Equal(1, CType(frm.grdDanhSachSinhVienToiDuong.DataSource, DataView).Count)
             Assert.Equal(4, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+            ' One class: the heading, with the long faculty and class, takes two lines on the landscape lists.
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1, True, PolicyData.ID_lop1)
+            frm.cmdSeach.PerformClick()
+            PolicyData.In_ra("DanhsachSinhVienDoiTuong", 1, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Tieu_de2"})
+            PolicyData.In_ra("DanhsachSinhVienDoiTuongTongHop", 1, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick(), Nothing, {"Tieu_de2"})
         End Using
     End Sub
 
@@ -635,7 +650,7 @@ Public Class PolicyTests
         PolicyData.Bo_tro_cap()
         Dim frm = CType(MainWindow.OpenScreen(227), frmDoiTuongTroCap)
         Using m As New Messages()
-            PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1, True)
             frm.cmdSeach.PerformClick()
             Dim dvChua As DataView = frm.grdDanhSachSinhVien.DataSource
             Assert.Equal(5, dvChua.Count)
@@ -647,20 +662,20 @@ Public Class PolicyTests
             Assert.Equal(2, CType(frm.grdDanhSachSinhVienToiDuong.DataSource, DataView).Count)
             Assert.Equal(3, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
 
-            PolicyData.In_ra("DanhsachSinhVienDoiTuongTroCapNhieuLop", 5, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick())
+            ' No class picked: the heading, with the long faculty, course and major, takes two lines.
+            PolicyData.In_ra("DanhsachSinhVienDoiTuongTroCapNhieuLop", 5, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Tieu_de2"})
             PolicyData.In_ra("DanhsachSinhVienDoiTuongTroCapNhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoLop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
-            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuongTroCap_NhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb"})
+            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuongTroCap_NhieuLop", 2, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "Ten_dt_hb", "Tieu_de2"})
 
             m.Answer = MsgBoxResult.Yes
             PolicyData.Danh_dau(frm.grdDanhSachSinhVienToiDuong.DataSource, "CS005")
             frm.btnReMove1.PerformClick()
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svHoSoSinhVien WHERE ID_doi_tuong_TC = @hb", "@hb", PolicyData.ID_hb1))
             ' One class: the group-by-type list of the policy screen (226) prints the allowance types; the one-class list's
-            ' subtitle, with the faculty and the long class name, takes two lines.
-            frm.HeKhoaKhoaLop1.cmbID_khoa.SelectedValue = PolicyData.ID_khoa
-            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = PolicyData.ID_lop1
+            ' subtitle, with the faculty and the long class name, takes two lines (also on the landscape group-by-type list).
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1, True, PolicyData.ID_lop1)
             frm.cmdSeach.PerformClick()
-            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLop", 1, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick())
+            PolicyData.In_ra("DanhsachSinhVienNhomTheoDoiTuong_NhieuLop", 1, Sub() frm.cmdPrint_DanhSachDoiTuongTheoDoiTuong.PerformClick(), Nothing, {"Tieu_de2"})
             PolicyData.In_ra("DanhsachSinhVienDoiTuongTroCap", 3, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Tieu_de2"})
             ' Every student moved down, up, down and up again, their boxes clicked, then from lists sorted by Mã SV: each list shows its students (as on 244).
             For Each Sap_xep In {False, True}
@@ -735,6 +750,11 @@ Public Class PolicyTests
             PolicyData.Danh_dau(frm.grdDanhSachSinhVienTroCap.DataSource, "CS003")
             frm.btnReMove1.PerformClick()
             Assert.Equal(2, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachTroCap WHERE Hoc_ky = 1 AND Nam_hoc = @nh", "@nh", nam_hoc))
+            ' The first class of the long faculty picked: the heading takes two lines.
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1, True, PolicyData.ID_lop1)
+            frm.cmdSeach.PerformClick()
+            PolicyData.In_ra("DanhsachSinhVienTroCapSoTien", 1, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Tieu_de2"})
+            PolicyData.In_ra("DanhsachSinhVienTroCapTongHop", 1, Sub() frm.cmdTong_hop_mau2.PerformClick(), Nothing, {"Tieu_de2"})
             ' As in 227: every student moved down, up, down and up again from lists sorted by Mã SV.
             Chuyen_qua_lai(frm.grdDanhSachSinhVien, frm.grdDanhSachSinhVienTroCap, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick, True)
         End Using
@@ -802,6 +822,11 @@ Public Class PolicyTests
             PolicyData.Danh_dau(frm.grdDanhSachHuongTroCapNoiTru.DataSource, "CS005")
             frm.btnReMove1.PerformClick()
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSachHuongTroCapNoiTru WHERE Hoc_ky = 1 AND Nam_hoc = @nh", "@nh", nam_hoc))
+            ' The first class of the long faculty picked: the heading takes two lines.
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1, True, PolicyData.ID_lop1)
+            frm.cmdSeach.PerformClick()
+            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTru", 1, Sub() frm.cmdPrint_DanhSachTheoLop.PerformClick(), Nothing, {"Tieu_de2"})
+            PolicyData.In_ra("DanhsachSinhVienHuongTroCapNoiTruTongHop", 1, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick(), Nothing, {"Tieu_de2"})
             ' As in 227: every student moved down, up, down and up again from lists sorted by Mã SV.
             Chuyen_qua_lai(frm.grdDanhSachSinhVien, frm.grdDanhSachHuongTroCapNoiTru, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick, True)
         End Using
@@ -871,6 +896,9 @@ Public Class PolicyTests
             frm.cmdDelete.PerformClick()
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDangVienSinhVien"))
             Assert.Equal(1, CType(frm.grdViewLop.DataSource, DataView).Count)
+            ' Her class of the long faculty picked: the heading takes two lines.
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1, True, PolicyData.ID_lop1)
+            PolicyData.In_ra("DanhSachSinhVienDangVien", 1, Sub() frm.cmdIn_QD.PerformClick(), Nothing, {"Tieu_de2"})
         End Using
     End Sub
 
@@ -936,12 +964,14 @@ Public Class PolicyTests
             frm.dtpTu_ngay.Value = #10/7/2025#
             frm.dtpDen_ngay.Checked = True
             frm.dtpDen_ngay.Value = #10/7/2025#
+            ' Her class of the long faculty picked: the heading takes two lines.
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop1, True, PolicyData.ID_lop1)
             frm.cmdSeach.PerformClick()
             frm.grdDanhSachTongHop.CurrentCell = frm.grdDanhSachTongHop.Rows(0).Cells("Ma_sv")
             Assert.Equal(1, CType(frm.grdDanhSachChiTiet.DataSource, DataView).Count)
 
-            PolicyData.In_ra("DanhsachSinhVienTongHopDiemDanh", 1, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "So_buoi_di_muon"})
-            PolicyData.In_ra("DanhsachSinhVienChiTietDiemDanh", 1, Sub() frm.cmdPrint_DanhSachChiTietSV.PerformClick(), Nothing, {"Ho_ten", "Ten_mon", "Ghi_chu"})
+            PolicyData.In_ra("DanhsachSinhVienTongHopDiemDanh", 1, Sub() frm.cmdPrint_DanhSachTongHop.PerformClick(), Nothing, {"Ho_ten", "Ten_lop", "So_buoi_di_muon", "Tieu_de2"})
+            PolicyData.In_ra("DanhsachSinhVienChiTietDiemDanh", 1, Sub() frm.cmdPrint_DanhSachChiTietSV.PerformClick(), Nothing, {"Ho_ten", "Ten_mon", "Ghi_chu", "Tieu_de2"})
         End Using
     End Sub
 
@@ -1117,10 +1147,13 @@ Public Class PolicyTests
             Assert.Equal("101b/QĐ-CĐ", UDB.ExecuteScalar("SELECT So_qd FROM svQuyetDinhThoiHoc WHERE ID_qd = @qd", "@qd", id_qd))
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDanhSach WHERE ID_sv = @sv AND Active = 1", "@sv", PolicyData.ID_sv(4)))
 
+            ' The first class of the long faculty picked: the heading takes two lines.
+            PolicyData.ChonHe(frm.HeKhoaKhoaLop2, True, PolicyData.ID_lop1)
+            frm.cmdSearch.PerformClick()
             Dim so_dong As Integer = CType(frm.grdViewQuyetDinh.DataSource, DataView).Count
-            PolicyData.In_ra("DanhSachThoiHocNgungHoc", so_dong, Sub() frm.cmdPrint_ds_qd.PerformClick(), Nothing, {"Ho_ten", "Ten_lop_cu", "Ly_do"})
-            PolicyData.In_ra("DanhSachThoiHocNgungHocTheoLoaiQD", so_dong, Sub() frm.cmdDanhSachTheoLoaiQuyetDinh.PerformClick(), Nothing, {"Ho_ten", "Ten_lop_cu", "Ly_do"})
-            PolicyData.In_ra("DanhSachQuyetDinhXetHocTiep", so_dong, Sub() frm.cmdDanhSachTheoXetHocTiep.PerformClick(), Nothing, {"Ho_ten", "Ten_lop_cu", "Lop_moi", "Ngay_qd"})
+            PolicyData.In_ra("DanhSachThoiHocNgungHoc", so_dong, Sub() frm.cmdPrint_ds_qd.PerformClick(), Nothing, {"Ho_ten", "Ten_lop_cu", "Ly_do", "Tieu_de2"})
+            PolicyData.In_ra("DanhSachThoiHocNgungHocTheoLoaiQD", so_dong, Sub() frm.cmdDanhSachTheoLoaiQuyetDinh.PerformClick(), Nothing, {"Ho_ten", "Ten_lop_cu", "Ly_do", "Tieu_de2"})
+            PolicyData.In_ra("DanhSachQuyetDinhXetHocTiep", so_dong, Sub() frm.cmdDanhSachTheoXetHocTiep.PerformClick(), Nothing, {"Ho_ten", "Ten_lop_cu", "Lop_moi", "Ngay_qd", "Tieu_de2"})
 
             m.Answer = MsgBoxResult.Yes
             dv = frm.grdViewQuyetDinh.DataSource
