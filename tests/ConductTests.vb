@@ -15,7 +15,7 @@ Public Module ConductData
         If mID_he > 0 Then Exit Sub
         Db.Connect()
         mID_he = UDB.InsertIdentity("INSERT INTO svHe (Ma_he, Ten_he) VALUES ('P6CD', 'Cao đẳng P6')")
-        mID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('P6K', 'Khoa Điện P6')")
+        mID_khoa = UDB.InsertIdentity("INSERT INTO svKhoa (Ma_khoa, Ten_khoa) VALUES ('P6K', 'Khoa Kế toán - Tài chính - Ngân hàng')")
         Dim ID_nganh As Integer = UDB.InsertIdentity("INSERT INTO svNganh (Ma_nganh, Ten_nganh, ID_khoa) VALUES ('P6N', 'Điện', @K)", "@K", mID_khoa)
         mID_cn = UDB.InsertIdentity("INSERT INTO svChuyenNganh (Ma_chuyen_nganh, Chuyen_nganh, ID_nganh) VALUES ('P6CN', 'Điện công nghiệp', @N)", "@N", ID_nganh)
         YT = UDB.InsertIdentity("INSERT INTO svLoaiRenLuyen (Ky_hieu, Ten_loai, Diem_toi_da) VALUES ('YT', 'Ý thức học tập', 60)")
@@ -28,11 +28,12 @@ Public Module ConductData
         End If
     End Sub
 
-    ''' <summary>A new class of course Khoa_hoc with two students (A first by name); returns ID_lop, ID_sv A, ID_sv B.</summary>
-    Public Function NewClass(ByVal Ten_lop As String, Optional ByVal Khoa_hoc As Integer = 2024) As Integer()
+    ''' <summary>A new class of course Khoa_hoc with two students (A first by name); returns ID_lop, ID_sv A, ID_sv B.
+    ''' Ten_dai: the class has a 96-character name (its students' codes still start with Ten_lop).</summary>
+    Public Function NewClass(ByVal Ten_lop As String, Optional ByVal Khoa_hoc As Integer = 2024, Optional ByVal Ten_dai As Boolean = False) As Integer()
         Ensure()
         Dim ID_lop As Integer = UDB.InsertIdentity("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, Nien_khoa) VALUES (@T, @H, @K, @KH, @CN, '2024-2027')",
-                                                   "@T", Ten_lop, "@H", mID_he, "@K", mID_khoa, "@KH", Khoa_hoc, "@CN", mID_cn)
+                                                   "@T", If(Ten_dai, "CĐ24 Kế toán doanh nghiệp chất lượng cao 01 liên kết Trường Đại học Kinh tế - Đại học Huế (lớp 2)", Ten_lop), "@H", mID_he, "@K", mID_khoa, "@KH", Khoa_hoc, "@CN", mID_cn)
         Dim ids As New List(Of Integer) From {ID_lop}
         For Each sv In {({"A", "Nguyễn Văn An"}), ({"B", "Trần Thị Bình"})}
             Dim ID_sv As Integer = UDB.InsertIdentity("INSERT INTO svHoSoSinhVien (Ma_sv, Ho_ten, Ngay_sinh, ID_gioi_tinh) VALUES (@M, @T, @N, 0)",
@@ -276,18 +277,14 @@ Public Class ConductTests
         Assert.Equal(58.0, CDbl(Diem(c(2), YT)))
     End Sub
 
-    ' 231: the class's marks for the criterion are printed.
+    ' 231: the class's marks for the criterion are printed, the heading with the long class name whole.
     <Fact>
     Public Sub ClassMarksArePrinted()
-        Dim c() As Integer = NewClass("P6L231P")
+        Dim c() As Integer = NewClass("P6L231P", Ten_dai:=True)
         Mark(c(1), 1, "2024-2025", YT, 50)
         Dim f = Open231(c(0), YT)
         Try
-            Using m As New Messages("frmReportView")
-                f.cmdInDiemRenLuyen.PerformClick()
-                Assert.Empty(m.Texts)
-                Assert.Contains("frmReportView", m.Closed)
-            End Using
+            Assert.Equal("", Ban_in(AddressOf f.cmdInDiemRenLuyen.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de2")))
         Finally
             f.Close()
         End Try
@@ -333,7 +330,7 @@ Public Class ConductTests
     ' 232: the term's results are printed (a long name and grade whole), and its statistics screen opens on the same term.
     <Fact>
     Public Sub TermResultsArePrintedAndTheStatisticsOpen()
-        Dim c() As Integer = NewClass("P6L232P")
+        Dim c() As Integer = NewClass("P6L232P", Ten_dai:=True)
         Mark(c(1), 2, "2024-2025", YT, 55)
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = @S", "@S", c(1))
         Dim f = OpenSummary(Of frmDiemRenLuyenKy)(232, c(0))
@@ -344,8 +341,9 @@ Public Class ConductTests
                 f.cmdTongHop.PerformClick()
                 Assert.Empty(m.Texts)
             End Using
-            ' The four-word name and "Trung bình" print whole on their row.
-            Assert.Equal("", Ban_in(AddressOf f.cmdPrintDiemRenLuyenA4Ngang.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai")))
+            ' The four-word name and "Trung bình" print whole on their row, the heading with the long faculty and class whole.
+            Assert.Equal("", Ban_in(AddressOf f.cmdPrintDiemRenLuyenA4Ngang.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai", "Tieu_de2")))
+            Assert.Equal("", Ban_in(AddressOf f.cmdPrintDiemRenLuyenA4Doc.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de2")))
             Using m As New Messages()
                 f.cmdPhanLoai.PerformClick()
                 Assert.Empty(m.Texts)
@@ -449,10 +447,9 @@ Public Class ConductTests
     ' student's sheet heads it with the long name and class whole, the lines below moved down.
     <Fact>
     Public Sub CourseSummaryHeadsTheYearsWithTheirSchoolYears()
-        Dim c() As Integer = NewClass("P6L234P")
+        Dim c() As Integer = NewClass("P6L234P", Ten_dai:=True)
         Mark(c(1), 1, "2024-2025", YT, 60) : Mark(c(1), 1, "2025-2026", YT, 50)
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Công Tằng Tôn Nữ Thị Phương Thảo' WHERE ID_sv = @S", "@S", c(1))
-        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CĐ24 Kế toán doanh nghiệp chất lượng cao 01' WHERE ID_lop = @L", "@L", c(0))
         Dim f = OpenSummary(Of frmDiemRenLuyenToanKhoa)(234, c(0))
         Try
             Using m As New Messages()
@@ -462,8 +459,16 @@ Public Class ConductTests
             ' The four-word name and "Trung bình" print whole on their row.
             Assert.Equal("", Ban_in(AddressOf f.cmdBangDiemRenLuyen.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai")))
             Assert.Equal("2025-2026", f.C1Report1.Fields("3Tong_diem_nam2").Text)
+            ' The grades' summary: the heading with the long faculty and class whole.
+            Assert.Equal("", Ban_in(AddressOf f.cmdBangPhanLoaiRL_HT.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de2")))
             f.grdDanhSachSinhVien.CurrentCell = f.grdDanhSachSinhVien.Rows.Cast(Of DataGridViewRow).First(Function(r) r.DataBoundItem("ID_sv") = c(1)).Cells("Ma_sv")
-            Assert.Equal("", Ban_in(AddressOf f.cmdPrintTungSinhVien.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "sv0a", "sv1a", "sv1b", "sv2a", "sv2b")))
+            ' The class wraps on the right; on the left "Khoa" still follows "Ngày sinh" with no blank line between.
+            Assert.Equal("", Ban_in(AddressOf f.cmdPrintTungSinhVien.PerformClick, "",
+                                    Function(x)
+                                        Dim p = CType(x.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report.BuildPages(New RectangleF(50, 50, 727, 1069))(0)
+                                        Dim o = Function(n As String) p.First(Function(i) i.Field.Name = n).Rect
+                                        Return SearchStatsTests.Cat(x, "sv0a", "sv1a", "sv1b", "sv2a", "sv2b") & If(o("sv2a").Top > o("sv1a").Bottom + 0.5, "sv2a moved down", "")
+                                    End Function))
         Finally
             f.Close()
         End Try
