@@ -380,7 +380,7 @@ Public Class ReportTests
         For Each r As DataRow In UDB.SelectTable("SELECT COLUMN_NAME, MAX(DATA_TYPE) FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() GROUP BY COLUMN_NAME").Rows
             kieu(r(0).ToString) = r(1).ToString
         Next
-        ' What the screens put in the titles, the ministry, school and signer lines.
+        ' What the screens put in the titles, the ministry, school and signer lines and the notes under a table.
         Dim tieu_de = "TỔNG HỢP HỒ SƠ SINH VIÊN HỆ: CAO ĐẲNG CHÍNH QUY - KHOA: KẾ TOÁN - TÀI CHÍNH - NGÂN HÀNG - LỚP: CĐ24 KẾ TOÁN DOANH NGHIỆP CHẤT LƯỢNG CAO 01 TRƯỜNG CAO ĐẲNG KỸ THUẬT THỪA THIÊN HUẾ"
         Dim kq As String = ""
         For Each bc As DataRow In UDB.SelectTable("SELECT ReportName, ReportNote FROM ReportView WHERE ReportName NOT LIKE 'rptTest%' ORDER BY ReportName").Rows
@@ -391,6 +391,7 @@ Public Class ReportTests
             Dim dt As New DataTable
             For Each f As C1.C1Report.Field In rp.Fields
                 If f.Name.StartsWith("Tieu_de") Then f.Text = tieu_de
+                If Not f.Calculated AndAlso {"GhiChuTenHocPhan", "GhiChuTenRenLuyen", "PhanLoaiKetQuaHocTap", "PhanLoaiKetQuaRenLuyen"}.Contains(f.Name) Then f.Text = String.Join(" ", Enumerable.Repeat(tieu_de, 4))
                 If Not f.Calculated Then Continue For
                 For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(Text.RegularExpressions.Regex.Replace(f.Text, """[^""]*""", ""), "\b[A-Za-z_]\w*\b(?!\s*\()")
                     If Not dt.Columns.Contains(m.Value) AndAlso Not {"page", "pages"}.Contains(m.Value.ToLowerInvariant()) Then
