@@ -186,11 +186,14 @@ Public Class AdmissionsTests
             UDB.ExecuteSQL("DELETE FROM svNguonTuyenSinh WHERE ID_nguon_tuyen_sinh = @n", "@n", idNguon)
             UDB.ExecuteSQL("DELETE FROM svTinh WHERE ID_tinh = @t", "@t", idTinh)
         End Using
-        ' The documents handed in, per file of the chosen system, and both lists print each of their values whole on its row, within the page.
+        ' The documents handed in, per file of the chosen system, and both lists print each of their values whole on its row, within the page,
+        ' under a school's name as long as a real one.
+        Tieu_de_263()
+        UDB.ExecuteSQL("UPDATE BaoCaoTieuDe SET Tieu_de_ten_truong = 'TRƯỜNG CAO ĐẲNG KỸ THUẬT THỪA THIÊN HUẾ'")
         list.cmbID_he.SelectedValue = mID_he
-        Assert.Equal("", Ban_in(AddressOf list.cmdTongHopGiayTo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_nganh")) &
-                         Ban_in(AddressOf list.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Noi_sinh", "d_Dia_chi_tt", "d_Dienthoai_canhan", "d_Ten_he", "d_Ten_nganh", "d_Nguon_tuyen_sinh")) &
-                         Ban_in(AddressOf list.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Ten_he", "d_Ten_nganh")))
+        Assert.Equal("", Ban_in(AddressOf list.cmdTongHopGiayTo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de_Ten_truong", "d_Ho_ten", "d_Ten_nganh")) &
+                         Ban_in(AddressOf list.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de_Ten_truong", "d_Ho_ten", "d_Ngay_sinh", "d_Noi_sinh", "d_Dia_chi_tt", "d_Dienthoai_canhan", "d_Ten_he", "d_Ten_nganh", "d_Nguon_tuyen_sinh")) &
+                         Ban_in(AddressOf list.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de_Ten_truong", "d_Ho_ten", "d_Ngay_sinh", "d_Ten_he", "d_Ten_nganh")))
         list.Close()
     End Sub
 
@@ -245,7 +248,8 @@ Public Class AdmissionsTests
             ' A system as long as the office's, a four-word name and a place of birth longer than their columns, printed whole in the lists below.
             UDB.ExecuteSQL("UPDATE svHe SET Ten_he = 'Cao đẳng chính quy' WHERE ID_he = @ID_he", "@ID_he", mID_he)
             Dim idTinh = UDB.InsertIdentity("INSERT INTO svTinh (Ten_tinh) VALUES ('Thừa Thiên Huế')")
-            UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Ho_ten = 'Nguyễn Thị Thanh Hương', ID_tinh_ns = @t WHERE Ho_ten = 'Trần Thị Bình' AND ID_he_nhap_hoc = @ID_he", "@t", idTinh, "@ID_he", mID_he)
+            UDB.ExecuteSQL("UPDATE svHoSoTuyenSinh SET Ho_ten = 'Nguyễn Thị Thanh Hương', ID_tinh_ns = @t, Dia_chi_bao_tin = 'Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, tỉnh Hải Dương, gửi qua bưu điện văn hóa xã Cẩm Giàng'" &
+                           " WHERE Ho_ten = 'Trần Thị Bình' AND ID_he_nhap_hoc = @ID_he", "@t", idTinh, "@ID_he", mID_he)
             Dim frm = OpenReview()
             frm.cmbPhuong_an_xet.SelectedIndex = 1
             frm.txtTong_diem.Text = "15"
@@ -266,8 +270,10 @@ Public Class AdmissionsTests
             Assert.Equal(mID_nganh, CInt(dt.Rows(0)("ID_Nganh_Trung_Tuyen")))
             Assert.False(CBool(dt.Rows(1)("Trung_tuyen")))
             Assert.Equal(1, CType(frm.grdDanhSachTrungTuyen.DataSource, DataView).Count)
-            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh", "d_Noi_sinh", "d_Ten_he", "d_Nganh_Trung_Tuyen")) &
-                             Ban_in(AddressOf frm.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ngay_sinh")))
+            Tieu_de_263()
+            UDB.ExecuteSQL("UPDATE BaoCaoTieuDe SET Tieu_de_ten_truong = 'TRƯỜNG CAO ĐẲNG KỸ THUẬT THỪA THIÊN HUẾ'")
+            Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_HSTuyenSinh.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de_Ten_truong", "d_Ho_ten", "d_Ngay_sinh", "d_Noi_sinh", "d_Ten_he", "d_Nganh_Trung_Tuyen")) &
+                             Ban_in(AddressOf frm.cmdPrint_TongHopHoSo.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de_Ten_truong", "d_Ho_ten", "d_Ngay_sinh")))
             UDB.ExecuteSQL("DELETE FROM svTinh WHERE ID_tinh = @t", "@t", idTinh)
             Dim xt = UDB.SelectTable("SELECT * FROM svXetTuyenSinh WHERE ID_he = @ID_he", "@ID_he", mID_he)
             Assert.Equal("Xét theo tổng điểm", xt.Rows(0)("Hinh_thuc_xet_tuyen"))
@@ -299,8 +305,9 @@ Public Class AdmissionsTests
             Assert.False(CBool(Files().Rows(0)("Trung_tuyen")))
             Assert.Equal(0, CInt(Files().Rows(0)("ID_Nganh_Trung_Tuyen")))
 
-            ' Admitted again, the notice tab prints its admission notice with the fees of the branch.
-            UDB.ExecuteSQL("INSERT INTO svKhoanThuNhapHoc (ID_he, ID_nganh, Nam_hoc, STT, Ten_khoan_thu, So_tien) VALUES (@ID_he, @ID_nganh, @Nam_hoc, 1, 'Học phí học kỳ 1', 4500000)",
+            ' Admitted again, the notice tab prints its admission notice with the fees of the branch; a long address, venue and fee name print whole.
+            UDB.ExecuteSQL("INSERT INTO svKhoanThuNhapHoc (ID_he, ID_nganh, Nam_hoc, STT, Ten_khoan_thu, So_tien) VALUES (@ID_he, @ID_nganh, @Nam_hoc, 1," &
+                           " 'Học phí học kỳ 1 theo Nghị định 81/2021/NĐ-CP của Chính phủ, kể cả lệ phí nhập học', 4500000)",
                            "@ID_he", mID_he, "@ID_nganh", mID_nganh, "@Nam_hoc", mNam & "-" & (mNam + 1))
             Dim bll As New GarviLin.BLL.Business.HoSoTuyenSinh_BLL
             bll.Update_Approved_HoSoTuyenSinh(CInt(Files().Rows(0)("ID_ho_so")), 1, 1)
@@ -308,16 +315,14 @@ Public Class AdmissionsTests
             frm.cmbNam_tuyen_sinh1.SelectedValue = mNam
             frm.cmbID_he1.SelectedValue = mID_he
             frm.txtKhoa_hoc.Text = "K" & mNam
-            frm.txtDia_diem.Text = "Cơ sở 1"
+            frm.txtDia_diem.Text = "Hội trường A, cơ sở 2, số 73 đường Nguyễn Huệ, phường Vĩnh Ninh, thành phố Huế, tỉnh Thừa Thiên Huế"
             frm.txtThoi_gian.Text = "8 giờ"
             frm.dtmNgay_nhap.Checked = True
             Dim dn = CType(frm.grdViewGiayBaoNhaohoc.DataSource, DataView)
             Assert.Equal(1, dn.Count)
             frm.grdViewGiayBaoNhaohoc.CurrentCell = frm.grdViewGiayBaoNhaohoc.Item("Ho_ten", 0)
             frm.grdViewGiayBaoNhaohoc.Item("Chon", 0).Value = True
-            m.Close_forms = {"frmReportView"}
-            frm.cmdInGiayBao.PerformClick()
-            Assert.Contains("frmReportView", m.Closed)
+            Assert.Equal("", Ban_in(AddressOf frm.cmdInGiayBao.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Dia_chi_bao_tin", "d_Dia_diem", "d_Ten_khoan_thu")))
             Assert.Equal(1, New GarviLin.BLL.Business.BienLaiThu_BLL().Load_DanhsachKhoanThuNhapHoc_Tuyensinh(mID_he, mID_nganh, mNam & "-" & (mNam + 1)).Rows.Count)
             frm.Close()
         End Using

@@ -190,9 +190,12 @@ Public Class EnrolmentTests
         Dim d = TaoDuLieu()
         Dim Nam As Integer = 2020
         Dim idA = ThemSinhVien(d, "Phạm Gọi An", 0, "", Nam)
-        Dim idB = ThemSinhVien(d, "Nguyễn Thị Thanh Hương", 1, "", Nam)
+        Dim idB = ThemSinhVien(d, "Nguyễn Thị Thanh Nguyên", 1, "", Nam)
+        ' A training system as long as a real one (the summary's title wraps), on the system's list and on A's record.
+        Dim He = "Cao đẳng vừa làm vừa học liên thông từ Trung cấp"
+        UDB.ExecuteSQL("UPDATE svHe SET Ten_he = @t WHERE ID_he = @h", "@t", He, "@h", d.ID_he)
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Nganh_tuyen_sinh = 'Công nghệ thông tin', Dienthoai_canhan = '09123456789', SBD = '02012345' WHERE ID_sv = @s", "@s", idB)
-        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dienthoai_canhan = '0912345678', SBD = '02012346' WHERE ID_sv = @s", "@s", idA)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dienthoai_canhan = '0912345678', SBD = '02012346', He_nhap_hoc = @t WHERE ID_sv = @s", "@t", He, "@s", idA)
         Dim idGT1 = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('HB', 'Học bạ THPT', @h, 1, 1, 1)", "@h", d.ID_he)
         Dim idGT2 = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('KS', 'Giấy khai sinh', @h, 2, 1, 2)", "@h", d.ID_he)
         Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
@@ -222,19 +225,22 @@ Public Class EnrolmentTests
         Assert.Equal("1", Scalar("SELECT Dang_ky_hoc FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", idA))
         Assert.Equal("1", Scalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_sv = @s AND ID_giay_to = @g", "@s", idA, "@g", idGT1))
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_sv = @s AND ID_giay_to = @g", "@s", idA, "@g", idGT2))
-        ' The student's receipt, the two lists and the summary of documents, with the school's title of 263.
+        ' The student's receipt, the two lists and the summary of documents, with the school's title of 263, as long as a real one.
         Tieu_de_263()
+        Dim Truong = "TRƯỜNG CAO ĐẲNG KỸ THUẬT THỪA THIÊN HUẾ"
+        UDB.ExecuteSQL("UPDATE BaoCaoTieuDe SET Tieu_de_ten_truong = @t", "@t", Truong)
         frm.optAll.Checked = True
         Dim ds As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
         frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(ds.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = idA)).Cells("Ho_ten")
-        Assert.Equal("PhieuGoiNhapHoc:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintPhieu.PerformClick))
-        ' A four-word name and a three-word branch print whole on their row; in mẫu 2 an 8-digit SBD, a 10- and an 11-digit
-        ' phone and the enrolment date (stored with its clock time) too.
-        Assert.Equal("PhieuGoiNhapHocDanhSach:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintDanSachMau1.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_Ho_dem", "d_Nganh_tuyen_sinh", "d_Ten_lop")))
-        Assert.Equal("PhieuGoiNhapHocDanhSachMau2:2:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrintDanSachMau2.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_SBD", "d_Ho_ten", "d_He_nhap_hoc", "d_Nganh_tuyen_sinh", "d_Ten_lop", "d_Ngay_nhap_hoc", "d_Dienthoai_canhan")))
+        Assert.Equal("PhieuGoiNhapHoc:1:" & Truong, Ban_in(AddressOf frm.cmdPrintPhieu.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "Tieu_de_Ten_truong", "d_He_nhap_hoc")))
+        ' A four-word name and a three-word branch print whole on their row, and an 8-digit SBD, the given name "Nguyên" and the
+        ' receiver "Quản trị hệ thống" too; in mẫu 2 a 10- and an 11-digit phone and the enrolment date (stored with its clock time) too.
+        Assert.Equal("PhieuGoiNhapHocDanhSach:2:" & Truong, Ban_in(AddressOf frm.cmdPrintDanSachMau1.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_SBD", "d_Ho_dem", "d_Ten", "d_Nganh_tuyen_sinh", "d_Ten_lop", "d_UserName_tiep_nhan")))
+        Assert.Equal("PhieuGoiNhapHocDanhSachMau2:2:" & Truong, Ban_in(AddressOf frm.cmdPrintDanSachMau2.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_SBD", "d_Ho_ten", "d_He_nhap_hoc", "d_Nganh_tuyen_sinh", "d_Ten_lop", "d_Ngay_nhap_hoc", "d_Dienthoai_canhan")))
         frm.cmbID_he_search.SelectedValue = d.ID_he
-        Assert.Equal("TongHopNopGiayTo", Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) x.C1Prev.Document.DocumentName & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Nganh_tuyen_sinh")))
+        Assert.Equal("TongHopNopGiayTo", Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) x.C1Prev.Document.DocumentName & SearchStatsTests.Cat(x, "Tieu_de_Ten_truong", "Tieu_de1", "d_SBD", "d_Ho_ten", "d_Nganh_tuyen_sinh")))
         frm.Close()
+        UDB.ExecuteSQL("UPDATE svHe SET Ten_he = @t WHERE ID_he = @h", "@t", d.Ten_he, "@h", d.ID_he)
     End Sub
 
     <Fact>
