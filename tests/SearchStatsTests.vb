@@ -204,8 +204,9 @@ Public Class SearchStatsTests
                     ' A field that cannot grow keeps a value on one line; the layout's own caption may take the lines its box holds.
                     Dim dong_mot = dong > 1 AndAlso Not f.CanGrow AndAlso (f.Calculated OrElse f.Name.StartsWith("Tieu_de"))
                     Dim tach = s.Split(" "c, ChrW(10)).Any(Function(w) g.MeasureString(w, f.Font.ToFont()).Width > rong + 0.5)
-                    ' A frame that writes nothing may hold other fields.
-                    Dim chen = trangs.First(Function(p) p.Contains(o)).Any(Function(x) x IsNot o AndAlso x.Field.Subreport Is Nothing AndAlso RectangleF.Intersect(x.Rect, o.Rect).Width > 0.5 AndAlso RectangleF.Intersect(x.Rect, o.Rect).Height > 0.5 AndAlso C1.C1Report.C1Report.TextOf(x.Field, x.Record, hang, 1, 1) <> "")
+                    ' A frame that writes nothing may hold other fields, within its border.
+                    Dim chen = trangs.First(Function(p) p.Contains(o)).Any(Function(x) x IsNot o AndAlso x.Field.Subreport Is Nothing AndAlso RectangleF.Intersect(x.Rect, o.Rect).Width > 0.5 AndAlso RectangleF.Intersect(x.Rect, o.Rect).Height > 0.5 AndAlso
+                                   (C1.C1Report.C1Report.TextOf(x.Field, x.Record, hang, 1, 1) <> "" OrElse (x.Field.BorderStyle = C1.C1Report.BorderStyleEnum.Solid AndAlso Not RectangleF.Inflate(x.Rect, 0.5, 0.5).Contains(o.Rect))))
                     Dim vi = If(cao > o.Rect.Height + 0.1, " cao", "") & If(dong_mot, " dong", "") & If(tach, " tach", "") & If(o.Rect.Right > trang.Right, " ngoai", "") & If(chen, " chen", "")
                     If vi <> "" Then kq &= f.Name & "(" & vi.Trim() & "):" & s & " "
                 Next

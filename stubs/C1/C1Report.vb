@@ -535,7 +535,7 @@ Namespace Global.C1.C1Report
         End Function
 
         ''' <summary>How far each field's bottom moves down in a band for a record: its own growth and that of the fields above it, which push it down;
-        ''' a bordered field as high as the band grows with the band, so the cells of a row still meet.</summary>
+        ''' a bordered field as high as the band grows with the band, so the cells of a row still meet, and another bordered field (a card's frame) as far as the fields within it move.</summary>
         Private Shared Function Growth(ByVal sec As Section, ByVal record As Object, ByVal rows As List(Of Object)) As Dictionary(Of Field, Single)
             Dim grow As Dictionary(Of Field, Single) = sec.Fields.List.ToDictionary(Function(o) o, Function(o) Growth(o, record, rows))
             For Each f As Field In sec.Fields.List.OrderBy(Function(o) o.Top)
@@ -543,7 +543,11 @@ Namespace Global.C1.C1Report
             Next
             Dim band As Single = grow.Values.DefaultIfEmpty().Max()
             For Each f As Field In sec.Fields.List
-                If f.BorderStyle = BorderStyleEnum.Solid AndAlso f.Top <= 0 AndAlso f.Top + f.Height >= sec.BandHeight() Then grow(f) = band
+                If f.BorderStyle = BorderStyleEnum.Solid AndAlso f.Top <= 0 AndAlso f.Top + f.Height >= sec.BandHeight() Then
+                    grow(f) = band
+                ElseIf f.BorderStyle = BorderStyleEnum.Solid Then
+                    grow(f) = sec.Fields.List.Where(Function(o) o IsNot f AndAlso o.Left >= f.Left AndAlso o.Left + o.Width <= f.Left + f.Width AndAlso o.Top >= f.Top AndAlso o.Top + o.Height <= f.Top + f.Height).Select(Function(o) grow(o)).Concat({grow(f)}).Max()
+                End If
             Next
             Return grow
         End Function
