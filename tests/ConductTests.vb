@@ -465,7 +465,8 @@ Public Class ConductTests
             ' The class wraps on the right; on the left "Khoa" still follows "Ngày sinh" with no blank line between.
             Assert.Equal("", Ban_in(AddressOf f.cmdPrintTungSinhVien.PerformClick, "",
                                     Function(x)
-                                        Dim p = CType(x.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report.BuildPages(New RectangleF(50, 50, 727, 1069))(0)
+                                        Dim rp = CType(x.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report
+                                        Dim p = rp.BuildPages(rp.PrintableArea())(0)
                                         Dim o = Function(n As String) p.First(Function(i) i.Field.Name = n).Rect
                                         Return SearchStatsTests.Cat(x, "sv0a", "sv1a", "sv1b", "sv2a", "sv2b") & If(o("sv2a").Top > o("sv1a").Bottom + 0.5, "sv2a moved down", "")
                                     End Function))

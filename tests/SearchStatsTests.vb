@@ -181,11 +181,7 @@ Public Class SearchStatsTests
 
     Friend Shared Function Cat(ByVal rp As C1.C1Report.C1Report, ByVal Truong As Func(Of C1.C1Report.Field, Boolean)) As String
         Dim kq As String = ""
-        ' The printable area of the report's paper (A4 or A3) within its margins, in hundredths of an inch.
-        Dim l = rp.Layout, a3 = l.PaperSize = Drawing.Printing.PaperKind.A3
-        Dim giay As New SizeF(If(a3, 1169, 827), If(a3, 1654, 1169))
-        If l.Orientation = C1.C1Report.OrientationEnum.Landscape Then giay = New SizeF(giay.Height, giay.Width)
-        Dim trang As New RectangleF(CSng(l.MarginLeft / 14.4), CSng(l.MarginTop / 14.4), CSng(giay.Width - (l.MarginLeft + l.MarginRight) / 14.4), CSng(giay.Height - (l.MarginTop + l.MarginBottom) / 14.4))
+        Dim trang = rp.PrintableArea()
         Dim hang = rp.DataSource.Rows()
         Using b As New Bitmap(1, 1)
             b.SetResolution(100, 100)

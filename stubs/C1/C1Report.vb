@@ -705,19 +705,27 @@ Namespace Global.C1.C1Report
             Public Render As Func(Of Integer, Bitmap)
         End Class
 
-        ''' <summary>Lays the report out on its paper (one pixel per hundredth of an inch), without a printer.</summary>
-        Friend Function PreparePreview() As PreviewPages
+        ''' <summary>The report's paper (A4, A3 or A5, turned for landscape) in hundredths of an inch.</summary>
+        Friend Function Paper() As Size
             Dim w As Integer = 827, h As Integer = 1169
             Select Case _layout.PaperSize
                 Case PaperKind.A3 : w = 1169 : h = 1654
                 Case PaperKind.A5 : w = 583 : h = 827
             End Select
-            If _layout.Orientation = OrientationEnum.Landscape Then
-                Dim t As Integer = w : w = h : h = t
-            End If
-            Dim area As New RectangleF(CSng(_layout.MarginLeft / TwipsPerHundredth), CSng(_layout.MarginTop / TwipsPerHundredth), _
-                                       CSng(w - (_layout.MarginLeft + _layout.MarginRight) / TwipsPerHundredth), CSng(h - (_layout.MarginTop + _layout.MarginBottom) / TwipsPerHundredth))
-            Dim pages As List(Of List(Of DrawItem)) = BuildPages(area)
+            Return If(_layout.Orientation = OrientationEnum.Landscape, New Size(h, w), New Size(w, h))
+        End Function
+
+        ''' <summary>The part of the paper within the margins, in hundredths of an inch.</summary>
+        Friend Function PrintableArea() As RectangleF
+            Dim p As Size = Paper()
+            Return New RectangleF(CSng(_layout.MarginLeft / TwipsPerHundredth), CSng(_layout.MarginTop / TwipsPerHundredth), _
+                                  CSng(p.Width - (_layout.MarginLeft + _layout.MarginRight) / TwipsPerHundredth), CSng(p.Height - (_layout.MarginTop + _layout.MarginBottom) / TwipsPerHundredth))
+        End Function
+
+        ''' <summary>Lays the report out on its paper (one pixel per hundredth of an inch), without a printer.</summary>
+        Friend Function PreparePreview() As PreviewPages
+            Dim w As Integer = Paper().Width, h As Integer = Paper().Height
+            Dim pages As List(Of List(Of DrawItem)) = BuildPages(PrintableArea())
             Dim pw As Integer = w, ph As Integer = h
             Return New PreviewPages With {.Count = pages.Count, .Size = New Size(w, h), .Render = _
                 Function(i As Integer) As Bitmap
