@@ -520,23 +520,33 @@ Public Class ClassListTests
     End Sub
 
     ' 223: the list of missing papers prints a long name and a paper such as 'Bằng tốt nghiệp trung học phổ thông' whole on its
-    ' row; the summary prints the title with a 100-character class, the name and the class whole and a birth date stored with
-    ' its clock time as a date.
+    ' row; the summary prints the title with a 100-character class, the name and the class whole, a birth date stored with
+    ' its clock time as a date, its rows' numbers 1, 2 under TT, and the first signer on the right under the place line, the
+    ' second on the left, as the seeded layouts have them.
     <Fact>
     Public Sub Missing_papers_print_the_name_and_the_paper_whole()
         Seed()
         Giay_to("P4BTNT", "Bằng tốt nghiệp trung học phổ thông")
         Dim ID_lop = Lop(Lop_100)
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ngay_sinh = '2007-08-20 18:40:49' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Công Tằng Tôn Nữ Thị Phương Thảo", 1))
+        SinhVien(ID_lop, "Phan Thị Xuân", 1)
+        UDB.ExecuteSQL("DELETE FROM BaoCaoTieuDe")
+        UDB.ExecuteSQL("INSERT INTO BaoCaoTieuDe (ID_dv, UserID, Tieu_de_ten_truong, Tieu_de_chuc_danh1, Tieu_de_nguoi_ky1, Tieu_de_chuc_danh2, Tieu_de_nguoi_ky2, Tieu_de_noi_ky)" &
+                       " VALUES ('', 0, 'Trường Cao đẳng P4', 'HIỆU TRƯỞNG', 'Lê Văn Ký', 'NGƯỜI LẬP BIỂU', 'Trần Thị Lập', 'Thừa Thiên Huế')")
         Dim frm = CType(MainWindow.OpenScreen(223), frmGiayToNhan)
         Try
             Chon_lop(frm.trvLop, ID_lop)
             Assert.Equal("", Ban_in(AddressOf frm.cmdPrint_gt_tra.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_giay_to")))
-            ' The summary: its title, Họ đệm, birth date and class.
-            Assert.Equal("20/08/2007", Ban_in(AddressOf frm.PrintTH.PerformClick, "",
+            ' The summary: its title, Họ đệm, birth date and class; TT on the rows as laid out; the signers from left to right,
+            ' and whether the place line stands over the rightmost.
+            Assert.Equal("20/08/2007:1,2:NGƯỜI LẬP BIỂU,HIỆU TRƯỞNG:True", Ban_in(AddressOf frm.PrintTH.PerformClick, "",
                          Function(x)
                              Dim rp = CType(x.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report
-                             Return SearchStatsTests.Cat(x, "Tieu_de1", "CT_4", "CT_6", "CT_8") & C1.C1Report.C1Report.TextOf(rp.Fields("CT_6"), CType(rp.DataSource.Recordset, DataView)(0), Nothing, 1, 1)
+                             Dim tt = rp.BuildPages(rp.PrintableArea()).SelectMany(Function(p) p).Where(Function(o) o.Field.Name = "CT_1")
+                             Dim ky = {rp.Fields("Tieu_de_chuc_danh1"), rp.Fields("Tieu_de_chuc_danh2")}.OrderBy(Function(f) f.Left)
+                             Return SearchStatsTests.Cat(x, "Tieu_de1", "CT_4", "CT_6", "CT_8") & C1.C1Report.C1Report.TextOf(rp.Fields("CT_6"), CType(rp.DataSource.Recordset, DataView)(0), Nothing, 1, 1) &
+                                 ":" & String.Join(",", tt.Select(Function(o) C1.C1Report.C1Report.TextOf(o.Field, o.Record, rp.DataSource.Rows(), 1, 1))) &
+                                 ":" & String.Join(",", ky.Select(Function(f) f.Text)) & ":" & (rp.Fields("Tieu_de_noi_ky").Left = ky.Last().Left)
                          End Function))
         Finally
             frm.Close()

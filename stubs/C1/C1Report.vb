@@ -56,6 +56,12 @@ Namespace Global.C1.C1Report
         Landscape = 2
     End Enum
 
+    ''' <summary>Whether a calculated field adds its value up over the rows printed so far (there are no groups here).</summary>
+    Public Enum RunningSumEnum
+        None = 0
+        Document = 2
+    End Enum
+
     Public Enum AlignHorzEnum
         Near = 0
         Center = 1
@@ -94,6 +100,7 @@ Namespace Global.C1.C1Report
         Public Property Font As New FieldFont
         Public Property Calculated As Boolean
         Public Property CanGrow As Boolean
+        Public Property RunningSum As RunningSumEnum
         ''' <summary>Text angle in degrees (0 or 90/270 for vertical text).</summary>
         Public Property TextDirection As Integer
         Public Property LineSlant As LineSlantEnum = LineSlantEnum.NoSlant
@@ -665,6 +672,7 @@ Namespace Global.C1.C1Report
         ''' <summary>The text a field writes for a record.</summary>
         Friend Shared Function TextOf(ByVal f As Field, ByVal record As Object, ByVal rows As List(Of Object), ByVal page As Integer, ByVal pages As Integer) As String
             Dim text As String = If(f.Calculated, Evaluate(f.Text, record, rows, page, pages), f.Text)
+            If f.Calculated AndAlso f.RunningSum <> RunningSumEnum.None AndAlso rows IsNot Nothing Then text = rows.Take(rows.IndexOf(record) + 1).Sum(Function(r) Val(Evaluate(f.Text, r, rows, page, pages))).ToString()
             Dim v As Object = If(f.Calculated AndAlso f.Format <> "", ValueOf(f.Text, record, page, pages), Nothing)
             If TypeOf v Is IFormattable Then text = CType(v, IFormattable).ToString(f.Format, Nothing)
             Return text

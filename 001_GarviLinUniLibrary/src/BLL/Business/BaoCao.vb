@@ -142,6 +142,8 @@ Namespace Global.GarviLin.BLL.Business
                 cao_tieu_de = Math.Max(cao_tieu_de, cot.FieldTop + h)
                 Dim f As Object = ThemTruong(secDetail, "CT_" & (i + 1).ToString, cot.FieldID, x, 0, rong_cot, DetailHeight, CanLe(cot.FieldAlign), False, 10, True)
                 f.Calculated = (cot.FieldID <> "")
+                ' Cột STT, mà dữ liệu không có: số thứ tự 1, 2, ... của các dòng được in (cộng dồn 1 qua từng dòng).
+                If cot.FieldID = "STT" Then f.Text = "1" : f.RunningSum = GiaTriEnum(f.GetType().GetProperty("RunningSum").PropertyType, "Document")
                 ' Ô dữ liệu giãn theo nội dung; cột ngày (Ngay_...) in dd/MM/yyyy, không kèm giờ.
                 f.CanGrow = True
                 If cot.FieldID.StartsWith("Ngay_") Then f.Format = "dd/MM/yyyy"
@@ -192,7 +194,7 @@ Namespace Global.GarviLin.BLL.Business
             For k As Integer = 0 To 3
                 If chuc_danh(k) <> "" OrElse nguoi_ky(k) <> "" Then cac_cot.Add(k)
             Next
-            ' Các cột ký chia đều trang, dồn về bên phải; nơi ký nằm trên cột ngoài cùng bên phải.
+            ' Các cột ký chia đều trang, dồn về bên phải, xếp từ phải sang trái như các mẫu in: người ký 1 ngoài cùng bên phải, dưới nơi ký, người ký 2 bên trái.
             Dim so_cot As Integer = cac_cot.Count
             Dim rong_ky As Double = W / Math.Max(so_cot, 2)
             If Tieu_de_noi_ky <> "" Then
@@ -203,7 +205,7 @@ Namespace Global.GarviLin.BLL.Business
             If so_cot > 0 Then
                 For j As Integer = 0 To so_cot - 1
                     Dim k As Integer = cac_cot(j)
-                    Dim x_ky As Double = W - (so_cot - j) * rong_ky
+                    Dim x_ky As Double = W - (j + 1) * rong_ky
                     ThemTruong(secFooter, "Tieu_de_chuc_danh" & (k + 1).ToString, chuc_danh(k), x_ky, y, rong_ky, Cao_dong, "CenterMiddle", True, 11, False)
                     ThemTruong(secFooter, "Tieu_de_nguoi_ky" & (k + 1).ToString, nguoi_ky(k), x_ky, y + 4 * Cao_dong, rong_ky, Cao_dong, "CenterMiddle", True, 11, False)
                 Next
