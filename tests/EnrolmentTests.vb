@@ -196,6 +196,9 @@ Public Class EnrolmentTests
         UDB.ExecuteSQL("UPDATE svHe SET Ten_he = @t WHERE ID_he = @h", "@t", He, "@h", d.ID_he)
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Nganh_tuyen_sinh = 'Công nghệ thông tin', Dienthoai_canhan = '09123456789', SBD = '02012345' WHERE ID_sv = @s", "@s", idB)
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dienthoai_canhan = '0912345678', SBD = '02012346', He_nhap_hoc = @t WHERE ID_sv = @s", "@t", He, "@s", idA)
+        ' B's receipts: two paid (2 000 000 in all), one cancelled and one paid back, which do not count; A has none.
+        UDB.ExecuteSQL("INSERT INTO svBienLaiThu(So_phieu, ID_sv, Loai, So_tien_thu_chi, Ngay_thu, Huy_phieu) VALUES ('PT1', @s, 1, 1500000, '2026-09-03', 0)," &
+                       " ('PT2', @s, 1, 500000, '2026-09-04', 0), ('PT3', @s, 1, 700000, '2026-09-04', 1), ('PC1', @s, 0, 300000, '2026-09-05', 0)", "@s", idB)
         Dim idGT1 = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('HB', 'Học bạ THPT', @h, 1, 1, 1)", "@h", d.ID_he)
         Dim idGT2 = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('KS', 'Giấy khai sinh', @h, 2, 1, 2)", "@h", d.ID_he)
         Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
@@ -205,6 +208,8 @@ Public Class EnrolmentTests
             Dim dv As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
             Assert.Equal(2, dv.Count)
             Dim i = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = idA)
+            ' Số tiền: what the student paid on the receipts, empty with none.
+            Assert.Equal({"", "2000000"}, {idA, idB}.Select(Function(s) frm.grdDanhSachSinhVien.Rows(dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = s)).Cells("So_tien").FormattedValue.ToString))
             frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(i).Cells("Ho_ten")
             ' The record's training system picks the documents to hand in.
             Dim gt As DataView = CType(frm.grdViewGiayTo.DataSource, DataView)
@@ -235,7 +240,9 @@ Public Class EnrolmentTests
         Assert.Equal("PhieuGoiNhapHoc:1:" & Truong, Ban_in(AddressOf frm.cmdPrintPhieu.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "Tieu_de_Ten_truong", "d_He_nhap_hoc")))
         ' A four-word name and a three-word branch print whole on their row, and an 8-digit SBD, the given name "Nguyên" and the
         ' receiver "Quản trị hệ thống" too; in mẫu 2 a 10- and an 11-digit phone and the enrolment date (stored with its clock time) too.
-        Assert.Equal("PhieuGoiNhapHocDanhSach:2:" & Truong, Ban_in(AddressOf frm.cmdPrintDanSachMau1.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_SBD", "d_Ho_dem", "d_Ten", "d_Nganh_tuyen_sinh", "d_Ten_lop", "d_UserName_tiep_nhan")))
+        ' B's Số tiền (B's SBD comes first), A's empty.
+        Assert.Equal("PhieuGoiNhapHocDanhSach:2:" & Truong & "2000000,", Ban_in(AddressOf frm.cmdPrintDanSachMau1.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_SBD", "d_Ho_dem", "d_Ten", "d_Nganh_tuyen_sinh", "d_Ten_lop", "d_UserName_tiep_nhan", "d_So_tien") &
+            String.Join(",", CType(x.C1Report1.DataSource.Recordset, DataTable).DefaultView.Cast(Of DataRowView).Select(Function(r) C1.C1Report.C1Report.TextOf(x.C1Report1.Fields("d_So_tien"), r, Nothing, 1, 1)))))
         Assert.Equal("PhieuGoiNhapHocDanhSachMau2:2:" & Truong, Ban_in(AddressOf frm.cmdPrintDanSachMau2.PerformClick, "", Function(x) Mau(x) & SearchStatsTests.Cat(x, "d_SBD", "d_Ho_ten", "d_He_nhap_hoc", "d_Nganh_tuyen_sinh", "d_Ten_lop", "d_Ngay_nhap_hoc", "d_Dienthoai_canhan")))
         frm.cmbID_he_search.SelectedValue = d.ID_he
         Assert.Equal("TongHopNopGiayTo", Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) x.C1Prev.Document.DocumentName & SearchStatsTests.Cat(x, "Tieu_de_Ten_truong", "Tieu_de1", "d_SBD", "d_Ho_ten", "d_Nganh_tuyen_sinh")))
@@ -335,13 +342,25 @@ Public Class EnrolmentTests
         Dim ids = {ThemSinhVien(d, "Lâm Xếp Một", 0, "", 2018), ThemSinhVien(d, "Lâm Xếp Hai", 1, "", 2018)}
         Dim lop = UDB.InsertIdentity("INSERT INTO svLop(Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_nganh, ID_chuyen_nganh, Nien_khoa, So_sv) VALUES (@t, @h, @k, @kh, @n, @c, '2026-2029', 40)",
                                      "@t", d.Ma & "X", "@h", d.ID_he, "@k", d.ID_khoa, "@kh", d.Khoa_hoc, "@n", d.ID_nganh, "@c", d.ID_cn)
+        ' The unit whose students must have paid before they are placed: both have a receipt; a third has only a cancelled one and one
+        ' paid back, and is refused.
+        Dim idC = ThemSinhVien(d, "Lâm Chưa Nộp", 0, "", 2018)
+        UDB.ExecuteSQL("INSERT INTO svBienLaiThu(So_phieu, ID_sv, Loai, So_tien_thu_chi, Huy_phieu) VALUES ('PT4', @a, 1, 800000, 0), ('PT5', @b, 1, 800000, 0)," &
+                       " ('PT6', @c, 1, 800000, 1), ('PC2', @c, 0, 800000, 0)", "@a", ids(0), "@b", ids(1), "@c", idC)
+        Dim don_vi As String = mdlCommon.gDon_vi_su_dung
+        Dim tham_so = Scalar("SELECT Gia_tri FROM htThamSoHeThong WHERE ID_tham_so = 'Don_vi_su_dung'")
+        mdlCommon.gDon_vi_su_dung = "IXVIZO"
+        UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = 'IXVIZO' WHERE ID_tham_so = 'Don_vi_su_dung'")
         Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
         Try
             Using m As New Messages()
                 frm.cmbNam_nhap_hoc.Text = "2018"
                 frm.cmdRefresh.PerformClick()
                 frm.optAll.Checked = True
-                For Each id In ids
+                Dim ds As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+                Assert.True(frm.grdDanhSachSinhVien.Columns("Da_nop_tien").Visible)
+                Assert.Equal({True, True, False}, {ids(0), ids(1), idC}.Select(Function(s) CBool(frm.grdDanhSachSinhVien.Rows(ds.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = s)).Cells("Da_nop_tien").Value)))
+                For Each id In ids.Concat({idC})
                     Dim dv As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
                     frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = id)).Cells("Ho_ten")
                     frm.cmbTrinhDo.SelectedIndex = 0
@@ -352,11 +371,13 @@ Public Class EnrolmentTests
                     frm.chkPhanLop.Checked = True
                     frm.chkIn_phieu.Checked = False
                     frm.cmdSave.PerformClick()
-                    Assert.Equal("Thu giấy tờ thành công!", m.Last)
+                    Assert.Equal(If(id = idC, "Sinh viên này chưa đóng học phí nhập học nên chưa thể phân lớp được, yêu cầu sinh viên phải nộp tiền trước khi phân lớp !", "Thu giấy tờ thành công!"), m.Last)
                 Next
             End Using
         Finally
             frm.Close()
+            mdlCommon.gDon_vi_su_dung = don_vi
+            UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = @g WHERE ID_tham_so = 'Don_vi_su_dung'", "@g", tham_so)
         End Try
         Assert.Equal("2", Scalar("SELECT COUNT(*) FROM svDanhSach WHERE ID_lop = @l", "@l", lop))
         Assert.Equal("40", Scalar("SELECT So_sv FROM svLop WHERE ID_lop = @l", "@l", lop))
