@@ -305,10 +305,14 @@ Public Class AdmissionsTests
             Assert.False(CBool(Files().Rows(0)("Trung_tuyen")))
             Assert.Equal(0, CInt(Files().Rows(0)("ID_Nganh_Trung_Tuyen")))
 
-            ' Admitted again, the notice tab prints its admission notice with the fees of the branch; a long address, venue and fee name print whole.
-            UDB.ExecuteSQL("INSERT INTO svKhoanThuNhapHoc (ID_he, ID_nganh, Nam_hoc, STT, Ten_khoan_thu, So_tien) VALUES (@ID_he, @ID_nganh, @Nam_hoc, 1," &
-                           " 'Học phí học kỳ 1 theo Nghị định 81/2021/NĐ-CP của Chính phủ, kể cả lệ phí nhập học', 4500000)",
-                           "@ID_he", mID_he, "@ID_nganh", mID_nganh, "@Nam_hoc", mNam & "-" & (mNam + 1))
+            ' Admitted again, the notice tab prints its admission notice with the fees of the branch; a long address, venue and fees print whole,
+            ' five of them, one with a name on three lines, each row with its borders, and the signer below them.
+            Dim khoan = {"Học phí học kỳ 1 theo Nghị định 81/2021/NĐ-CP của Chính phủ về cơ chế thu, quản lý học phí đối với cơ sở giáo dục, kể cả lệ phí nhập học",
+                         "Bảo hiểm y tế", "Bảo hiểm thân thể", "Khám sức khỏe", "Đồng phục"}
+            For i As Integer = 0 To 4
+                UDB.ExecuteSQL("INSERT INTO svKhoanThuNhapHoc (ID_he, ID_nganh, Nam_hoc, STT, Ten_khoan_thu, So_tien) VALUES (@ID_he, @ID_nganh, @Nam_hoc, @STT, @Ten, 4500000)",
+                               "@ID_he", mID_he, "@ID_nganh", mID_nganh, "@Nam_hoc", mNam & "-" & (mNam + 1), "@STT", i + 1, "@Ten", khoan(i))
+            Next
             Dim bll As New GarviLin.BLL.Business.HoSoTuyenSinh_BLL
             bll.Update_Approved_HoSoTuyenSinh(CInt(Files().Rows(0)("ID_ho_so")), 1, 1)
             frm.TabControl1.SelectedIndex = 1
@@ -322,8 +326,8 @@ Public Class AdmissionsTests
             Assert.Equal(1, dn.Count)
             frm.grdViewGiayBaoNhaohoc.CurrentCell = frm.grdViewGiayBaoNhaohoc.Item("Ho_ten", 0)
             frm.grdViewGiayBaoNhaohoc.Item("Chon", 0).Value = True
-            Assert.Equal("", Ban_in(AddressOf frm.cmdInGiayBao.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Dia_chi_bao_tin", "d_Dia_diem", "d_Ten_khoan_thu")))
-            Assert.Equal(1, New GarviLin.BLL.Business.BienLaiThu_BLL().Load_DanhsachKhoanThuNhapHoc_Tuyensinh(mID_he, mID_nganh, mNam & "-" & (mNam + 1)).Rows.Count)
+            Assert.Equal("", Ban_in(AddressOf frm.cmdInGiayBao.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Dia_chi_bao_tin", "d_Dia_diem", "d_STT", "d_Ten_khoan_thu", "d_So_tien", "Tieu_de_noi_ky", "Tieu_de_chuc_danh1", "Tieu_de_nguoi_ky1")))
+            Assert.Equal(5, New GarviLin.BLL.Business.BienLaiThu_BLL().Load_DanhsachKhoanThuNhapHoc_Tuyensinh(mID_he, mID_nganh, mNam & "-" & (mNam + 1)).Rows.Count)
             frm.Close()
         End Using
     End Sub

@@ -412,6 +412,13 @@ Public Class ConductTests
                                     End Using
                                     Return s.Substring(0, n) & SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai")
                                 End Function))
+            ' The grades' table of Bảng phân loại, with Kém last, taller than its box: each row whole with its borders, the line under "Kém" too.
+            Dim kem = UDB.InsertIdentity("INSERT INTO svXepLoaiRenLuyen (Ma_xep_loai, Xep_loai, Tu_diem, Den_diem) VALUES ('P6KE', 'Kém', -1, -1)")
+            Try
+                Assert.Equal("", Ban_in(AddressOf f.cmdBangPhanLoaiRL_HT.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Xep_loai", "d_So_luong", "d_Ty_le")))
+            Finally
+                UDB.ExecuteSQL("DELETE FROM svXepLoaiRenLuyen WHERE ID_xep_loai = @X", "@X", kem)
+            End Try
         Finally
             f.Close()
         End Try

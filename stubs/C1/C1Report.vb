@@ -688,10 +688,10 @@ Namespace Global.C1.C1Report
             Return r
         End Function
 
-        ''' <summary>A subreport is laid out inside the field's box (its first page only).</summary>
+        ''' <summary>A subreport is laid out inside the field's box (its first page only); a line of its own on the box's edge (the last row's bottom border) is drawn whole.</summary>
         Private Shared Sub DrawSubreport(ByVal g As Graphics, ByVal sub1 As C1Report, ByVal r As RectangleF)
             Dim state As Drawing2D.GraphicsState = g.Save()
-            g.SetClip(r)
+            g.SetClip(RectangleF.Inflate(r, 1, 1))
             Dim pages As List(Of List(Of DrawItem)) = sub1.BuildPages(New RectangleF(r.X, r.Y, r.Width, Single.MaxValue / 4))
             If pages.Count > 0 Then sub1.DrawPage(g, pages(0), 1, 1)
             g.Restore(state)
