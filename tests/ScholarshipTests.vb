@@ -148,6 +148,8 @@ Public Class ScholarshipTests
         UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = 7102")
         UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CĐ24 Kế toán doanh nghiệp chất lượng cao 01' WHERE ID_lop = 7102")
+        ' A class code of wide letters, to print on one line in the Lớp column.
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24MMT1' WHERE ID_lop = 7101")
         ' Six more classes, with no student, for this test only: the table of counts per class has 8 rows.
         UDB.ExecuteSQL("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc) VALUES " & String.Join(", ", Enumerable.Range(1, 6).Select(Function(i) "('P7L" & i & "', 7101, 7101, 2025)")))
         Dim frm = XetHocBong()
@@ -204,6 +206,7 @@ Public Class ScholarshipTests
 
         ' the printed list of holders and the term summary of their marks, a four-word name whole on its row
         Assert.Equal("", Ban_in(AddressOf frm.cmdPrintDuocCap.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai_rl", "d_Xep_loai_HB")) &
+                         Ban_in(AddressOf frm.cmdDanhSachDuocHocBongXetCoDiemTBCMR.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop")) &
                          Ban_in(AddressOf frm.cmdPhanLoai.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ten_lop")))
         Dim so As String = "", cat As String = Nothing
         Using m As New Messages()
@@ -221,6 +224,7 @@ Public Class ScholarshipTests
         End Using
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Trần Thị Bình' WHERE ID_sv = 7102")
         UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7B' WHERE ID_lop = 7102")
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7A' WHERE ID_lop = 7101")
         Assert.Equal("4", so)
         Assert.Equal("", cat)
     End Sub
@@ -433,6 +437,12 @@ Public Class TitleTests
             Dim an = Dong(frm.grdDanhSachXet.DataSource, "P7001")
             Assert.Equal(95.0, CDbl(an("Tong_diem_rl")))
             Assert.Equal(P7Data.XepLoaiRL(95), an("Xep_loai_rl").ToString)
+            ' The saved list prints a class code of wide letters on its line.
+            UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24MMT1' WHERE ID_lop = 7101")
+            frm.cmdProcess.PerformClick()
+            Dim cat = Ban_in(AddressOf frm.cmdPrint.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop"))
+            UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7A' WHERE ID_lop = 7101")
+            Assert.Equal("", cat)
             ' Every student moved down, up, down and up again, their boxes clicked: each list shows its students (as on 244).
             Chuyen_qua_lai(frm.grdDanhSachSinhVien, frm.grdDanhSachXet, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick)
         End Using
@@ -467,6 +477,8 @@ Public Class TitleTests
 
     <Fact>
     Public Sub Class_titles_follow_the_class_average_and_are_saved()
+        ' A class code of wide letters, to print on one line in the Lớp column.
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24MMT1' WHERE ID_lop = 7101")
         Dim frm = Mo244()
         Using m As New Messages()
             frm.cmdSeach.PerformClick()
@@ -482,6 +494,9 @@ Public Class TitleTests
             frm.cmdSave.PerformClick()
             Assert.Equal("Đã cập nhật thành công danh sách lớp xét danh hiệu thi đua !", m.Last)
         End Using
+        Dim cat = Ban_in(AddressOf frm.cmdPrint.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ten_lop", "d_Ten_he", "d_Ly_do"))
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7A' WHERE ID_lop = 7101")
+        Assert.Equal("", cat)
         Dim saved = UDB.SelectTable("SELECT ID_lop, ID_danh_hieu, ID_cap, Ly_do FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102) ORDER BY ID_lop")
         Assert.Equal(2, saved.Rows.Count)
         Assert.Equal(3, CInt(saved.Rows(0)("ID_danh_hieu")))
@@ -561,9 +576,9 @@ Public Class SupportTests
         Assert.Equal(3, rows.Rows.Count)
         Assert.Equal("7101", rows.Rows(0)("ID_tinh_dau_thau"))
 
-        ' A four-word name and an eight-character class name, to print whole on their row.
+        ' A four-word name and an eight-character class code of wide letters, to print whole on their row.
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = 7101")
-        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24KT01' WHERE ID_lop = 7101")
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24MMT1' WHERE ID_lop = 7101")
         Dim frm = CType(MainWindow.Main().ActiveMdiChild, frmDanhSachHoTroHocPhiOnline)
         Using m As New Messages()
             frm.cmdSearchDK.PerformClick()
@@ -588,7 +603,8 @@ Public Class SupportTests
             Assert.Equal("15/QĐ-P7", Dong(dv2, "P7005")("So_quyet_dinh"))
         End Using
         Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106 AND Trang_thai = 1 AND Nguoi_duyet = 'admin'")))
-        Dim cat = Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de1", "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu"))
+        Dim cat = Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de1", "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu")) &
+                  Ban_in(AddressOf frm.cmdPrintChiTiet.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu"))
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Văn An' WHERE ID_sv = 7101")
         UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7A' WHERE ID_lop = 7101")
         Assert.Equal("", cat)
@@ -746,9 +762,9 @@ Public Class SupportTests
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroSinhHoatPhi WHERE ID_sv BETWEEN 7101 AND 7106")
         UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 1), (7105, 1, 4, 1), (7106, 1, 4, 2)")
-        ' A four-word name and an eight-character class name, to print whole on their row.
+        ' A four-word name and an eight-character class code of wide letters, to print whole on their row.
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = 7101")
-        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24KT01' WHERE ID_lop = 7101")
+        UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24MMT1' WHERE ID_lop = 7101")
         Dim frm = CType(P7Data.Mo(246), frmDanhSachDuyetHoTroSinhHoatPhi)
         P7Data.ChonLop(frm.HeKhoaKhoaLop1)
         P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
