@@ -790,6 +790,17 @@ Public Class SupportTests
         Dim cat = Ban_in(AddressOf frm.cmdBaoCaoTongHopTheoLop.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu", "h_So_thang_huong")) &
                   Ban_in(AddressOf frm.cmdBaoCaoChiTietSinhVien.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Ten_loai_chi_tieu")) &
                   Ban_in(AddressOf frm.cmdBaoCaoChiTietSinhVienMau2.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "2Thang9", "2Thang10", "2Thang11", "2Thang12"))
+        ' Each month head prints whole: the landscape list with months 1 to 8, mẫu 2 with five months, 8 to 12.
+        Dim Thang = Function(Tu As Integer, Den As Integer, In_ra As ToolStripMenuItem)
+                        frm.cmbTu_thang.SelectedValue = CByte(Tu)
+                        frm.cmbDen_thang.SelectedValue = CByte(Den)
+                        frm.cmdList.PerformClick()
+                        Return Ban_in(AddressOf In_ra.PerformClick, "", Function(x) SearchStatsTests.Cat(x, Enumerable.Range(Tu, Den - Tu + 1).Select(Function(i) "2Thang" & i).Concat({"d_Ho_ten", "d_Ten_loai_chi_tieu", "h_Ten_loai_chi_tieu", "h_Ký"}).ToArray()))
+                    End Function
+        cat &= Thang(1, 8, frm.cmdBaoCaoChiTietSinhVien) & Thang(8, 12, frm.cmdBaoCaoChiTietSinhVienMau2)
+        frm.cmbTu_thang.SelectedValue = CByte(9)
+        frm.cmbDen_thang.SelectedValue = CByte(12)
+        frm.cmdList.PerformClick()
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Văn An' WHERE ID_sv = 7101")
         UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7A' WHERE ID_lop = 7101")
         Assert.Equal("", cat)
