@@ -802,8 +802,10 @@ Public Class ClassListTests
     Public Sub Messages_and_student_cards_take_the_class_list_and_the_cards_are_printed()
         Seed()
         Tieu_de_263()
-        Dim ID_lop = Lop("P4-TN1")
-        SinhVien(ID_lop, "Yên Văn Yên", 0)
+        ' A school on two lines, a class of 100 characters, a five-word name and an address on two lines.
+        UDB.ExecuteSQL("UPDATE BaoCaoTieuDe SET Tieu_de_ten_truong = 'Trường Cao đẳng Kỹ thuật Thừa Thiên Huế'")
+        Dim ID_lop = Lop(Lop_100)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dia_chi_tt = 'Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Thị Phương Thảo Nguyên", 0))
         SinhVien(ID_lop, "Âu Thị Ánh", 1)
         Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
         Try
@@ -820,13 +822,16 @@ Public Class ClassListTests
                 Dim dv = CType(the.grdDanhSachSinhVien.DataSource, DataView)
                 Assert.Equal(2, dv.Count)
                 Assert.Equal("Âu Thị Ánh", dv(0)("Ho_ten"))
-                ' A sheet of cards: the ticked student's card, with the school's title of 263 on it.
+                ' A sheet of cards: the ticked student's card, with the school's title of 263 on it; front and back,
+                ' every card's fields within its slot.
+                Dim Cat_the As Func(Of frmReportView, String) = Function(x) SearchStatsTests.Cat(CType(x.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report, Function(f) f.Subreport Is Nothing)
                 Dim the1 As Func(Of frmReportView, String) =
                     Function(x)
                         Dim r = CType(x.C1Report1.Fields("Subreport1").Subreport.DataSource.Recordset, DataTable).Rows(0)
-                        Return x.C1Prev.Document.DocumentName & ":" & r("Ho_ten").ToString & ":" & r("Tieu_de_ten_truong").ToString
+                        Return x.C1Prev.Document.DocumentName & ":" & r("Ho_ten").ToString & ":" & r("Tieu_de_ten_truong").ToString & Cat_the(x)
                     End Function
-                Assert.Equal("TheSinhVienMain:ÂU THỊ ÁNH:TRƯỜNG CAO ĐẲNG P4", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", the1))
+                Assert.Equal("TheSinhVienMain:ÂU THỊ ÁNH:TRƯỜNG CAO ĐẲNG KỸ THUẬT THỪA THIÊN HUẾ", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", the1))
+                Assert.Equal("", Ban_in(AddressOf the.cmdPrint_InTheSV_MatSau.PerformClick, "Bạn đã in xong thẻ HSSV !", Cat_the))
             Finally
                 the.Close()
             End Try

@@ -171,8 +171,8 @@ Public Class SearchStatsTests
     ''' <summary>
     ''' Values of the printed fields that do not fit their field as the report lays it out for the row (on one line
     ''' unless the field can grow or writes the layout's own caption), at its font (the engine writes 3 hundredths of an inch in from a
-    ''' bordered field's sides), that split a word, whose field ends past the printable width of the page (its paper less its margins)
-    ''' or runs into another field of its page.
+    ''' bordered field's sides), that split a word, whose field ends past the printable width of the page (its paper less its margins),
+    ''' runs into another field of its page or is cut at the box of its subreport (a frame too).
     ''' </summary>
     Friend Shared Function Cat(ByVal xem As frmReportView, ByVal ParamArray Truong As String()) As String
         ' The report the preview shows, which a print may build and hand it.
@@ -188,12 +188,22 @@ Public Class SearchStatsTests
             Using g As Graphics = Graphics.FromImage(b), sf As New StringFormat()
                 g.PageUnit = GraphicsUnit.Pixel
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
-                ' A subreport's fields are laid out in its field's box, as the engine draws them.
-                Dim trangs = rp.BuildPages(trang).Select(Function(p) p.Concat(p.Where(Function(x) x.Field.Subreport IsNot Nothing).SelectMany(Function(x) x.Field.Subreport.BuildPages(New RectangleF(x.Rect.X, x.Rect.Y, x.Rect.Width, Single.MaxValue / 4))(0))).ToList).ToList
+                ' A subreport's fields are laid out in its field's box (hop), as the engine draws them, cut at that box.
+                Dim trangs = rp.BuildPages(trang), hop As New Dictionary(Of C1.C1Report.C1Report.DrawItem, RectangleF)
+                For Each p In trangs
+                    For Each x In p.Where(Function(i) i.Field.Subreport IsNot Nothing).ToList
+                        For Each i In x.Field.Subreport.BuildPages(New RectangleF(x.Rect.X, x.Rect.Y, x.Rect.Width, Single.MaxValue / 4))(0)
+                            p.Add(i) : hop(i) = x.Rect
+                        Next
+                    Next
+                Next
                 For Each o In trangs.SelectMany(Function(p) p).Where(Function(x) Truong(x.Field))
                     Dim f = o.Field, r = TryCast(o.Record, DataRowView), n, dong As Integer
                     ' The value as the engine writes it (a date with its clock time unless the field has a date format).
                     Dim s = C1.C1Report.C1Report.TextOf(f, r, hang, 1, 1)
+                    ' A subreport's field or frame that passes the box is cut.
+                    Dim cut = hop.ContainsKey(o) AndAlso Not RectangleF.Inflate(hop(o), 0.5, 0.5).Contains(o.Rect)
+                    If s = "" AndAlso cut Then kq &= f.Name & "(cat) "
                     If s = "" Then Continue For
                     Dim rong = o.Rect.Width - If(f.BorderStyle = C1.C1Report.BorderStyleEnum.Solid, 6, 0)
                     Dim cao = g.MeasureString(s, f.Font.ToFont(), New SizeF(rong, 10000), sf, n, dong).Height
@@ -203,7 +213,7 @@ Public Class SearchStatsTests
                     ' A frame that writes nothing may hold other fields, within its border.
                     Dim chen = trangs.First(Function(p) p.Contains(o)).Any(Function(x) x IsNot o AndAlso x.Field.Subreport Is Nothing AndAlso RectangleF.Intersect(x.Rect, o.Rect).Width > 0.5 AndAlso RectangleF.Intersect(x.Rect, o.Rect).Height > 0.5 AndAlso
                                    (C1.C1Report.C1Report.TextOf(x.Field, x.Record, hang, 1, 1) <> "" OrElse (x.Field.BorderStyle = C1.C1Report.BorderStyleEnum.Solid AndAlso Not RectangleF.Inflate(x.Rect, 0.5, 0.5).Contains(o.Rect))))
-                    Dim vi = If(cao > o.Rect.Height + 0.1, " cao", "") & If(dong_mot, " dong", "") & If(tach, " tach", "") & If(o.Rect.Right > trang.Right, " ngoai", "") & If(chen, " chen", "")
+                    Dim vi = If(cao > o.Rect.Height + 0.1, " cao", "") & If(dong_mot, " dong", "") & If(tach, " tach", "") & If(o.Rect.Right > trang.Right, " ngoai", "") & If(chen, " chen", "") & If(cut, " cat", "")
                     If vi <> "" Then kq &= f.Name & "(" & vi.Trim() & "):" & s & " "
                 Next
             End Using
