@@ -171,8 +171,8 @@ Public Class SearchStatsTests
     ''' <summary>
     ''' Values of the printed fields that do not fit their field as the report lays it out for the row (on one line
     ''' unless the field can grow or writes the layout's own caption), at its font (the engine writes 3 hundredths of an inch in from a
-    ''' bordered field's sides), that split a word, whose field ends past the printable width of the page (its paper less its margins)
-    ''' or runs into another field of its page; a subreport's field that ends past the subreport's box or prints without the line under it.
+    ''' bordered field's sides), that split a word, whose field ends past the printable width of the page (its paper less its margins),
+    ''' runs into another field of its page or is cut at the box of its subreport (a frame too); a bordered subreport field that prints without the line under it.
     ''' </summary>
     Friend Shared Function Cat(ByVal xem As frmReportView, ByVal ParamArray Truong As String()) As String
         ' The report the preview shows, which a print may build and hand it.
@@ -188,7 +188,7 @@ Public Class SearchStatsTests
             Using g As Graphics = Graphics.FromImage(b), sf As New StringFormat()
                 g.PageUnit = GraphicsUnit.Pixel
                 g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
-                ' A subreport's fields are laid out in its field's box (hop), as the engine draws them; the pages as the preview draws them (anh).
+                ' A subreport's fields are laid out in its field's box (hop), as the engine draws them, cut at that box; the pages as the preview draws them (anh).
                 Dim trangs = rp.BuildPages(trang), hop As New Dictionary(Of C1.C1Report.C1Report.DrawItem, RectangleF)
                 For Each p In trangs
                     For Each x In p.Where(Function(i) i.Field.Subreport IsNot Nothing).ToList
@@ -202,6 +202,9 @@ Public Class SearchStatsTests
                     Dim f = o.Field, r = TryCast(o.Record, DataRowView), n, dong As Integer
                     ' The value as the engine writes it (a date with its clock time unless the field has a date format).
                     Dim s = C1.C1Report.C1Report.TextOf(f, r, hang, 1, 1)
+                    ' A subreport's field or frame that passes the box is cut.
+                    Dim cut = hop.ContainsKey(o) AndAlso Not RectangleF.Inflate(hop(o), 0.5, 0.5).Contains(o.Rect)
+                    If s = "" AndAlso cut Then kq &= f.Name & "(cat) "
                     If s = "" Then Continue For
                     Dim rong = o.Rect.Width - If(f.BorderStyle = C1.C1Report.BorderStyleEnum.Solid, 6, 0)
                     Dim cao = g.MeasureString(s, f.Font.ToFont(), New SizeF(rong, 10000), sf, n, dong).Height
@@ -211,10 +214,9 @@ Public Class SearchStatsTests
                     ' A frame that writes nothing may hold other fields, within its border.
                     Dim chen = trangs.First(Function(p) p.Contains(o)).Any(Function(x) x IsNot o AndAlso x.Field.Subreport Is Nothing AndAlso RectangleF.Intersect(x.Rect, o.Rect).Width > 0.5 AndAlso RectangleF.Intersect(x.Rect, o.Rect).Height > 0.5 AndAlso
                                    (C1.C1Report.C1Report.TextOf(x.Field, x.Record, hang, 1, 1) <> "" OrElse (x.Field.BorderStyle = C1.C1Report.BorderStyleEnum.Solid AndAlso Not RectangleF.Inflate(x.Rect, 0.5, 0.5).Contains(o.Rect))))
-                    ' A subreport's field ends within its box, and a bordered one keeps the line under it.
-                    Dim ngoai_hop = hop.ContainsKey(o) AndAlso o.Rect.Bottom > hop(o).Bottom + 0.1
-                    Dim vien = hop.ContainsKey(o) AndAlso Not ngoai_hop AndAlso f.BorderStyle = C1.C1Report.BorderStyleEnum.Solid AndAlso anh(trangs.FindIndex(Function(p) p.Contains(o))).Value.GetPixel(CInt(o.Rect.X + 2), CInt(o.Rect.Bottom)).R > 128
-                    Dim vi = If(cao > o.Rect.Height + 0.1, " cao", "") & If(ngoai_hop, " cat", "") & If(vien, " vien", "") & If(dong_mot, " dong", "") & If(tach, " tach", "") & If(o.Rect.Right > trang.Right, " ngoai", "") & If(chen, " chen", "")
+                    ' A bordered subreport field keeps the line under it.
+                    Dim vien = hop.ContainsKey(o) AndAlso Not cut AndAlso f.BorderStyle = C1.C1Report.BorderStyleEnum.Solid AndAlso anh(trangs.FindIndex(Function(p) p.Contains(o))).Value.GetPixel(CInt(o.Rect.X + 2), CInt(o.Rect.Bottom)).R > 128
+                    Dim vi = If(cao > o.Rect.Height + 0.1, " cao", "") & If(dong_mot, " dong", "") & If(tach, " tach", "") & If(o.Rect.Right > trang.Right, " ngoai", "") & If(chen, " chen", "") & If(cut, " cat", "") & If(vien, " vien", "")
                     If vi <> "" Then kq &= f.Name & "(" & vi.Trim() & "):" & s & " "
                 Next
             End Using
