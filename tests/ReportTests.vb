@@ -371,6 +371,7 @@ Public Class ReportTests
         If c.StartsWith("dien_thoai") Then Return "09123456789"
         If c = "ten" Then Return "Nguyên"
         If c = "gioi_tinh" Then Return "Nữ"
+        If c = "ten_lop" Then Return "CD24MMT1 Kế toán doanh nghiệp chất lượng cao 01, khóa 2024-2027, hệ cao đẳng chính quy, khoa Kế toán - Tài chính - Ngân hàng"
         Return "Công Tằng Tôn Nữ Thị Phương Thảo, lớp CĐ24 Kế toán doanh nghiệp chất lượng cao 01, thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, tỉnh Hải Dương"
     End Function
 
