@@ -197,7 +197,8 @@ Public Class SearchStatsTests
                         Next
                     Next
                 Next
-                Dim anh = trangs.Select(Function(p, i) New Lazy(Of Bitmap)(Function() rp.PreparePreview().Render(i))).ToList
+                Dim xem = New Lazy(Of C1.C1Report.C1Report.PreviewPages)(AddressOf rp.PreparePreview)
+                Dim anh = trangs.Select(Function(p, i) New Lazy(Of Bitmap)(Function() xem.Value.Render(i))).ToList
                 For Each o In trangs.SelectMany(Function(p) p).Where(Function(x) Truong(x.Field))
                     Dim f = o.Field, r = TryCast(o.Record, DataRowView), n, dong As Integer
                     ' The value as the engine writes it (a date with its clock time unless the field has a date format).

@@ -12,9 +12,9 @@ Namespace Global.GarviLin.BLL.Business
             " S.Nam_nhap_hoc, S.Khoa_hoc_nhap_hoc, S.Ngay_nhap_hoc, S.Dang_ky_hoc, S.UserID_tiep_nhan, IFNULL(S.UserName_tiep_nhan, '') AS UserName_tiep_nhan," &
             " IFNULL(S.UserName_tiep_nhan, '') AS Nguoi_thu, S.Ghi_chu_hoso AS Ghi_chu, L.ID_lop, IFNULL(L.Ten_lop, '') AS Ten_lop," &
             " (SELECT COUNT(*) FROM svDanhSach D2 WHERE D2.ID_sv = S.ID_sv) AS Da_phan_lop," &
-            " CAST((SELECT SUM(B.So_tien_thu_chi) FROM svBienLaiThu B WHERE B.ID_sv = S.ID_sv AND B.Loai = 1 AND B.Huy_phieu = 0) AS DECIMAL(18, 0)) AS So_tien," &
-            " (SELECT COUNT(*) FROM svBienLaiThu B WHERE B.ID_sv = S.ID_sv AND B.Loai = 1 AND B.Huy_phieu = 0) AS Da_nop_tien" &
+            " CAST(B.So_tien AS DECIMAL(18, 0)) AS So_tien, B.ID_sv IS NOT NULL AS Da_nop_tien" &
             " FROM svHoSoSinhVien S LEFT JOIN svGioiTinh G ON G.ID_gioi_tinh = S.ID_gioi_tinh" &
+            " LEFT JOIN (SELECT ID_sv, SUM(So_tien_thu_chi) AS So_tien FROM svBienLaiThu WHERE Loai = 1 AND Huy_phieu = 0 GROUP BY ID_sv) B ON B.ID_sv = S.ID_sv" &
             " LEFT JOIN svLop L ON L.ID_lop = (SELECT MIN(D.ID_lop) FROM svDanhSach D WHERE D.ID_sv = S.ID_sv)" &
             " WHERE IFNULL(S.Rut_ho_so, 0) = 0"
 
