@@ -812,11 +812,13 @@ Public Class ClassListTests
     Public Sub Messages_and_student_cards_take_the_class_list_and_the_cards_are_printed()
         Seed()
         Tieu_de_263()
-        ' A school on two lines, a class of 100 characters, a five-word name and an address on two lines.
+        ' A school on two lines, a class of 100 characters, a five-word name, an address of 127 characters and one of 300.
         UDB.ExecuteSQL("UPDATE BaoCaoTieuDe SET Tieu_de_ten_truong = 'Trường Cao đẳng Kỹ thuật Thừa Thiên Huế'")
         Dim ID_lop = Lop(Lop_100)
-        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dia_chi_tt = 'Thôn Đông, xã Cẩm Giàng, huyện Cẩm Giàng, Hải Dương' WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Nguyễn Thị Phương Thảo Nguyên", 0))
-        SinhVien(ID_lop, "Âu Thị Ánh", 1)
+        Dim Dia_chi = "Số nhà 27, kiệt 45 đường Nguyễn Sinh Cung, tổ dân phố 12, khu vực 3, phường Vỹ Dạ, thành phố Huế, tỉnh Thừa Thiên Huế, Việt Nam"
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dia_chi_tt = @d WHERE ID_sv = @S", "@d", Dia_chi, "@S", SinhVien(ID_lop, "Nguyễn Thị Phương Thảo Nguyên", 0))
+        Dim Dia_chi_dai = String.Join(", ", Enumerable.Repeat(Dia_chi, 3)).Substring(0, 300)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dia_chi_tt = @d WHERE ID_sv = @S", "@d", Dia_chi_dai, "@S", SinhVien(ID_lop, "Âu Thị Ánh", 1))
         Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
         Try
             Chon_lop(frm.trvLop, ID_lop)
@@ -841,7 +843,8 @@ Public Class ClassListTests
                         Return x.C1Prev.Document.DocumentName & ":" & r("Ho_ten").ToString & ":" & r("Tieu_de_ten_truong").ToString & Cat_the(x)
                     End Function
                 Assert.Equal("TheSinhVienMain:ÂU THỊ ÁNH:TRƯỜNG CAO ĐẲNG KỸ THUẬT THỪA THIÊN HUẾ", Ban_in(AddressOf the.cmdPrint_InTheSV_Mattruoc.PerformClick, "Bạn đã in xong thẻ HSSV !", the1))
-                Assert.Equal("", Ban_in(AddressOf the.cmdPrint_InTheSV_MatSau.PerformClick, "Bạn đã in xong thẻ HSSV !", Cat_the))
+                ' On the back the address has four lines: the one of 300 characters is cut there, and the card stays in its slot.
+                Assert.Equal("d_Dia_chi_tt(cao):Địa chỉ: " & Dia_chi_dai & " ", Ban_in(AddressOf the.cmdPrint_InTheSV_MatSau.PerformClick, "Bạn đã in xong thẻ HSSV !", Cat_the))
             Finally
                 the.Close()
             End Try

@@ -199,6 +199,8 @@ Public Class EnrolmentTests
         ' B's receipts: two paid (2 000 000 in all), one cancelled and one paid back, which do not count; A has none.
         UDB.ExecuteSQL("INSERT INTO svBienLaiThu(So_phieu, ID_sv, Loai, So_tien_thu_chi, Ngay_thu, Huy_phieu) VALUES ('PT1', @s, 1, 1500000, '2026-09-03', 0)," &
                        " ('PT2', @s, 1, 500000, '2026-09-04', 0), ('PT3', @s, 1, 700000, '2026-09-04', 1), ('PC1', @s, 0, 300000, '2026-09-05', 0)", "@s", idB)
+        ' The admission files that became A and B: B's fee was paid, A's not.
+        UDB.ExecuteSQL("INSERT INTO svHoSoTuyenSinh(Ho_ten, ID_sv, Nop_le_phi) VALUES ('Phạm Gọi An', @a, 0), ('Nguyễn Thị Thanh Nguyên', @b, 1)", "@a", idA, "@b", idB)
         Dim idGT1 = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('HB', 'Học bạ THPT', @h, 1, 1, 1)", "@h", d.ID_he)
         Dim idGT2 = UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES ('KS', 'Giấy khai sinh', @h, 2, 1, 2)", "@h", d.ID_he)
         Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
@@ -210,6 +212,8 @@ Public Class EnrolmentTests
             Dim i = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = idA)
             ' Số tiền: what the student paid on the receipts, empty with none.
             Assert.Equal({"", "2000000"}, {idA, idB}.Select(Function(s) frm.grdDanhSachSinhVien.Rows(dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = s)).Cells("So_tien").FormattedValue.ToString))
+            ' Nộp lệ phí: as ticked on the admission file.
+            Assert.Equal({"False", "True"}, {idA, idB}.Select(Function(s) frm.grdDanhSachSinhVien.Rows(dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = s)).Cells("Nop_le_phi").FormattedValue.ToString))
             frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(i).Cells("Ho_ten")
             ' The record's training system picks the documents to hand in.
             Dim gt As DataView = CType(frm.grdViewGiayTo.DataSource, DataView)

@@ -209,8 +209,8 @@ Public Class SearchStatsTests
                     If s = "" Then Continue For
                     Dim rong = o.Rect.Width - If(f.BorderStyle = C1.C1Report.BorderStyleEnum.Solid, 6, 0)
                     Dim cao = g.MeasureString(s, f.Font.ToFont(), New SizeF(rong, 10000), sf, n, dong).Height
-                    ' A field that cannot grow keeps a value on one line; the layout's own caption may take the lines its box holds.
-                    Dim dong_mot = dong > 1 AndAlso Not f.CanGrow AndAlso (f.Calculated OrElse f.Name.StartsWith("Tieu_de"))
+                    ' A field that cannot grow keeps a value on one line, unless its box holds more (a card's address); the layout's own caption may take the lines its box holds.
+                    Dim dong_mot = dong > 1 AndAlso Not f.CanGrow AndAlso (f.Calculated OrElse f.Name.StartsWith("Tieu_de")) AndAlso o.Rect.Height < 2 * f.Font.ToFont().GetHeight(g)
                     Dim tach = s.Split(" "c, ChrW(10)).Any(Function(w) g.MeasureString(w, f.Font.ToFont()).Width > rong + 0.5)
                     ' A frame that writes nothing may hold other fields, within its border.
                     Dim chen = trangs.First(Function(p) p.Contains(o)).Any(Function(x) x IsNot o AndAlso x.Field.Subreport Is Nothing AndAlso RectangleF.Intersect(x.Rect, o.Rect).Width > 0.5 AndAlso RectangleF.Intersect(x.Rect, o.Rect).Height > 0.5 AndAlso

@@ -3,7 +3,7 @@ Imports GarviLin.Machine
 Namespace Global.GarviLin.BLL.Business
     ''' <summary>Gọi nhập học thí sinh trúng tuyển.</summary>
     Public Class GoiNhapHoc_BLL
-        ' Thí sinh gọi nhập học: hồ sơ, lớp (nếu đã phân), giới tính, tên tách họ/tên, số tiền đã nộp trên phiếu thu; Dang_ky_hoc, Da_nop_tien kiểu có/không.
+        ' Thí sinh gọi nhập học: hồ sơ, lớp (nếu đã phân), giới tính, tên tách họ/tên, số tiền đã nộp trên phiếu thu, lệ phí nộp trên hồ sơ tuyển sinh đã chuyển thành sinh viên; Dang_ky_hoc, Da_nop_tien, Nop_le_phi kiểu có/không.
         Private Const SELECT_GOI_NHAP_HOC As String = "SELECT S.ID_sv, S.SBD, S.Ma_ho_so, S.Ma_sv, S.Ho_ten," &
             " TRIM(LEFT(S.Ho_ten, CHAR_LENGTH(S.Ho_ten) - CHAR_LENGTH(SUBSTRING_INDEX(TRIM(S.Ho_ten), ' ', -1)))) AS Ho," &
             " SUBSTRING_INDEX(TRIM(S.Ho_ten), ' ', -1) AS Ten, S.Ngay_sinh, S.ID_gioi_tinh, G.Gioi_tinh, S.Dienthoai_canhan, S.Tong_diem, S.Khoi_thi," &
@@ -12,6 +12,7 @@ Namespace Global.GarviLin.BLL.Business
             " S.Nam_nhap_hoc, S.Khoa_hoc_nhap_hoc, S.Ngay_nhap_hoc, S.Dang_ky_hoc, S.UserID_tiep_nhan, IFNULL(S.UserName_tiep_nhan, '') AS UserName_tiep_nhan," &
             " IFNULL(S.UserName_tiep_nhan, '') AS Nguoi_thu, S.Ghi_chu_hoso AS Ghi_chu, L.ID_lop, IFNULL(L.Ten_lop, '') AS Ten_lop," &
             " (SELECT COUNT(*) FROM svDanhSach D2 WHERE D2.ID_sv = S.ID_sv) AS Da_phan_lop," &
+            " (SELECT MAX(T.Nop_le_phi) FROM svHoSoTuyenSinh T WHERE T.ID_sv = S.ID_sv) AS Nop_le_phi," &
             " CAST(B.So_tien AS DECIMAL(18, 0)) AS So_tien, B.ID_sv IS NOT NULL AS Da_nop_tien" &
             " FROM svHoSoSinhVien S LEFT JOIN svGioiTinh G ON G.ID_gioi_tinh = S.ID_gioi_tinh" &
             " LEFT JOIN (SELECT ID_sv, SUM(So_tien_thu_chi) AS So_tien FROM svBienLaiThu WHERE Loai = 1 AND Huy_phieu = 0 GROUP BY ID_sv) B ON B.ID_sv = S.ID_sv" &
