@@ -199,26 +199,29 @@ Public Class SearchStatsTests
                 Next
                 Dim xem = New Lazy(Of C1.C1Report.C1Report.PreviewPages)(AddressOf rp.PreparePreview)
                 Dim anh = trangs.Select(Function(p, i) New Lazy(Of Bitmap)(Function() xem.Value.Render(i))).ToList
-                For Each o In trangs.SelectMany(Function(p) p).Where(Function(x) Truong(x.Field))
-                    Dim f = o.Field, r = TryCast(o.Record, DataRowView), n, dong As Integer
-                    ' The value as the engine writes it (a date with its clock time unless the field has a date format).
-                    Dim s = C1.C1Report.C1Report.TextOf(f, r, hang, 1, 1)
-                    ' A subreport's field or frame that passes the box is cut.
-                    Dim cut = hop.ContainsKey(o) AndAlso Not RectangleF.Inflate(hop(o), 0.5, 0.5).Contains(o.Rect)
-                    If s = "" AndAlso cut Then kq &= f.Name & "(cat) "
-                    If s = "" Then Continue For
-                    Dim rong = o.Rect.Width - If(f.BorderStyle = C1.C1Report.BorderStyleEnum.Solid, 6, 0)
-                    Dim cao = g.MeasureString(s, f.Font.ToFont(), New SizeF(rong, 10000), sf, n, dong).Height
-                    ' A field that cannot grow keeps a value on one line, unless its box holds more (a card's address); the layout's own caption may take the lines its box holds.
-                    Dim dong_mot = dong > 1 AndAlso Not f.CanGrow AndAlso (f.Calculated OrElse f.Name.StartsWith("Tieu_de")) AndAlso o.Rect.Height < 2 * f.Font.ToFont().GetHeight(g)
-                    Dim tach = s.Split(" "c, ChrW(10)).Any(Function(w) g.MeasureString(w, f.Font.ToFont()).Width > rong + 0.5)
-                    ' A frame that writes nothing may hold other fields, within its border.
-                    Dim chen = trangs.First(Function(p) p.Contains(o)).Any(Function(x) x IsNot o AndAlso x.Field.Subreport Is Nothing AndAlso RectangleF.Intersect(x.Rect, o.Rect).Width > 0.5 AndAlso RectangleF.Intersect(x.Rect, o.Rect).Height > 0.5 AndAlso
-                                   (C1.C1Report.C1Report.TextOf(x.Field, x.Record, hang, 1, 1) <> "" OrElse (x.Field.BorderStyle = C1.C1Report.BorderStyleEnum.Solid AndAlso Not RectangleF.Inflate(x.Rect, 0.5, 0.5).Contains(o.Rect))))
-                    ' A bordered subreport field keeps the line under it.
-                    Dim vien = hop.ContainsKey(o) AndAlso Not cut AndAlso f.BorderStyle = C1.C1Report.BorderStyleEnum.Solid AndAlso anh(trangs.FindIndex(Function(p) p.Contains(o))).Value.GetPixel(CInt(o.Rect.X + 2), CInt(o.Rect.Bottom)).R > 128
-                    Dim vi = If(cao > o.Rect.Height + 0.1, " cao", "") & If(dong_mot, " dong", "") & If(tach, " tach", "") & If(o.Rect.Right > trang.Right, " ngoai", "") & If(chen, " chen", "") & If(cut, " cat", "") & If(vien, " vien", "")
-                    If vi <> "" Then kq &= f.Name & "(" & vi.Trim() & "):" & s & " "
+                ' Each page's printed fields, with the page they are on.
+                For t As Integer = 0 To trangs.Count - 1
+                    For Each o In trangs(t).Where(Function(x) Truong(x.Field))
+                        Dim f = o.Field, r = TryCast(o.Record, DataRowView), n, dong As Integer
+                        ' The value as the engine writes it (a date with its clock time unless the field has a date format).
+                        Dim s = C1.C1Report.C1Report.TextOf(f, r, hang, 1, 1)
+                        ' A subreport's field or frame that passes the box is cut.
+                        Dim cut = hop.ContainsKey(o) AndAlso Not RectangleF.Inflate(hop(o), 0.5, 0.5).Contains(o.Rect)
+                        If s = "" AndAlso cut Then kq &= f.Name & "(cat) "
+                        If s = "" Then Continue For
+                        Dim rong = o.Rect.Width - If(f.BorderStyle = C1.C1Report.BorderStyleEnum.Solid, 6, 0)
+                        Dim cao = g.MeasureString(s, f.Font.ToFont(), New SizeF(rong, 10000), sf, n, dong).Height
+                        ' A field that cannot grow keeps a value on one line, unless its box holds more (a card's address); the layout's own caption may take the lines its box holds.
+                        Dim dong_mot = dong > 1 AndAlso Not f.CanGrow AndAlso (f.Calculated OrElse f.Name.StartsWith("Tieu_de")) AndAlso o.Rect.Height < 2 * f.Font.ToFont().GetHeight(g)
+                        Dim tach = s.Split(" "c, ChrW(10)).Any(Function(w) g.MeasureString(w, f.Font.ToFont()).Width > rong + 0.5)
+                        ' A frame that writes nothing may hold other fields, within its border.
+                        Dim chen = trangs(t).Any(Function(x) x IsNot o AndAlso x.Field.Subreport Is Nothing AndAlso RectangleF.Intersect(x.Rect, o.Rect).Width > 0.5 AndAlso RectangleF.Intersect(x.Rect, o.Rect).Height > 0.5 AndAlso
+                                       (C1.C1Report.C1Report.TextOf(x.Field, x.Record, hang, 1, 1) <> "" OrElse (x.Field.BorderStyle = C1.C1Report.BorderStyleEnum.Solid AndAlso Not RectangleF.Inflate(x.Rect, 0.5, 0.5).Contains(o.Rect))))
+                        ' A bordered subreport field keeps the line under it.
+                        Dim vien = hop.ContainsKey(o) AndAlso Not cut AndAlso f.BorderStyle = C1.C1Report.BorderStyleEnum.Solid AndAlso anh(t).Value.GetPixel(CInt(o.Rect.X + 2), CInt(o.Rect.Bottom)).R > 128
+                        Dim vi = If(cao > o.Rect.Height + 0.1, " cao", "") & If(dong_mot, " dong", "") & If(tach, " tach", "") & If(o.Rect.Right > trang.Right, " ngoai", "") & If(chen, " chen", "") & If(cut, " cat", "") & If(vien, " vien", "")
+                        If vi <> "" Then kq &= f.Name & "(" & vi.Trim() & "):" & s & " "
+                    Next
                 Next
             End Using
         End Using

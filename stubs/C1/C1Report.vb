@@ -732,7 +732,8 @@ Namespace Global.C1.C1Report
 
         ''' <summary>Lays the report out on its paper (one pixel per hundredth of an inch), without a printer.</summary>
         Friend Function PreparePreview() As PreviewPages
-            Dim w As Integer = Paper().Width, h As Integer = Paper().Height
+            Dim sheet As Size = Paper()
+            Dim w As Integer = sheet.Width, h As Integer = sheet.Height
             Dim pages As List(Of List(Of DrawItem)) = BuildPages(PrintableArea())
             Dim pw As Integer = w, ph As Integer = h
             Return New PreviewPages With {.Count = pages.Count, .Size = New Size(w, h), .Render = _
