@@ -297,6 +297,8 @@ Public Class AdmissionsTests
             Assert.Equal(1, sv.Rows.Count)
             Assert.Equal("Nguyễn Thị Thanh Hương", sv.Rows(0)("Ho_ten"))
             Assert.Equal(mID_nganh, CInt(sv.Rows(0)("ID_nganh_nhap_hoc")))
+            ' Not yet received at enrolment (212): no receiver.
+            Assert.Equal("", sv.Rows(0)("UserName_tiep_nhan").ToString)
 
             ' Cancelling the admission puts it back on the applicants' list.
             Bam_o_chon(frm.grdDanhSachTrungTuyen, 0, frm.grdDanhSachTrungTuyen.Columns("Chon").Index, True)

@@ -331,7 +331,7 @@ Namespace Global.GarviLin.BLL.Business
                     " Email, Ho_ten_cha, Hoat_dong_XH_CT_cha, Dien_thoai_bo, Ho_ten_me, Hoat_dong_XH_CT_me, Dien_thoai_me, Ma_truong_THPT, Ten_truong_THPT," &
                     " Dia_chi_truong_THPT, Nam_tot_nghiep, Hoc_van_hoa_THPT, Trinh_do_van_hoa, Diem1, Diem2, Diem3, Diem4, Diem_UT_KV, Diem_UT_DT, Tong_diem," &
                     " ID_kv, ID_doi_tuong_TS, ID_nhom_doi_tuong, ID_he_nhap_hoc, He_nhap_hoc, ID_nganh_nhap_hoc, Nganh_tuyen_sinh, Nam_nhap_hoc," &
-                    " UserName_tiep_nhan, CreateDate, CreateUserName)" &
+                    " CreateDate, CreateUserName)" &
                     " SELECT T.Ma_ho_so, T.Ho_ten, T.Ngay_sinh, IFNULL(T.ID_gioi_tinh, 0), IFNULL(T.ID_dan_toc, 0), IFNULL(T.ID_tinh_ns, 0), T.Que_quan," &
                     " T.CMND, T.Ngay_cap_CMND, T.ID_noi_cap_CMND, T.Dia_chi_tt, IFNULL(T.ID_tinh_tt, 0)," &
                     " IFNULL(T.ID_huyen_tt, 0), T.Xa_phuong_tt, T.Dia_chi_bao_tin, T.Dienthoai_canhan, T.Dien_thoai_NR," &
@@ -339,7 +339,7 @@ Namespace Global.GarviLin.BLL.Business
                     " T.Dia_chi_truong_PTTH, T.Nam_tot_nghiep, T.Hoc_van_hoa_THPT, T.Trinh_do_van_hoa, T.Diem1, T.Diem2, T.Diem3, T.Diem4, T.Diem_UT_KV, T.Diem_UT_DT, T.Tong_diem," &
                     " IFNULL(T.ID_khu_vuc_tuyen_sinh, 0), IFNULL(T.ID_doi_tuong_TS, 0), IFNULL(T.ID_doi_tuong_TS, 0), T.ID_he_nhap_hoc, H.Ten_he," &
                     " CASE WHEN T.ID_Nganh_Trung_Tuyen > 0 THEN T.ID_Nganh_Trung_Tuyen ELSE T.ID_nganh_nhap_hoc END, N.Ten_nganh, T.Nam_tuyen_sinh," &
-                    " T.Nguoi_tiep_nhan, @Ngay, T.CreateUserName" &
+                    " @Ngay, T.CreateUserName" &
                     " FROM svHoSoTuyenSinh T LEFT JOIN svHe H ON H.ID_he = T.ID_he_nhap_hoc" &
                     " LEFT JOIN svNganh N ON N.ID_nganh = CASE WHEN T.ID_Nganh_Trung_Tuyen > 0 THEN T.ID_Nganh_Trung_Tuyen ELSE T.ID_nganh_nhap_hoc END" &
                     " WHERE T.ID_ho_so = @ID_ho_so", "@Ngay", Date.Now, "@ID_ho_so", r("ID_ho_so"))
