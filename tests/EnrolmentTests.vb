@@ -210,10 +210,12 @@ Public Class EnrolmentTests
             Dim dv As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
             Assert.Equal(2, dv.Count)
             Dim i = dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = idA)
+            ' A column's cells of A and B, as the grid shows them.
+            Dim O = Function(cot As String) {idA, idB}.Select(Function(s) frm.grdDanhSachSinhVien.Rows(dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = s)).Cells(cot).FormattedValue.ToString)
             ' Số tiền: what the student paid on the receipts, empty with none.
-            Assert.Equal({"", "2000000"}, {idA, idB}.Select(Function(s) frm.grdDanhSachSinhVien.Rows(dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = s)).Cells("So_tien").FormattedValue.ToString))
+            Assert.Equal({"", "2000000"}, O("So_tien"))
             ' Nộp lệ phí: as ticked on the admission file.
-            Assert.Equal({"False", "True"}, {idA, idB}.Select(Function(s) frm.grdDanhSachSinhVien.Rows(dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = s)).Cells("Nop_le_phi").FormattedValue.ToString))
+            Assert.Equal({"False", "True"}, O("Nop_le_phi"))
             frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(i).Cells("Ho_ten")
             ' The record's training system picks the documents to hand in.
             Dim gt As DataView = CType(frm.grdViewGiayTo.DataSource, DataView)
