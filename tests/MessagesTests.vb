@@ -381,6 +381,29 @@ Public Class MoodleTests
         End Using
     End Sub
 
+    ''' <summary>A name with an apostrophe still gets its marks, and a second call on the same table takes the new mark.</summary>
+    <Fact>
+    Public Sub Grades_fill_a_name_with_an_apostrophe_and_a_second_call_refreshes_them()
+        Using moodle As New StandIn(Script)
+            Dim t As String = Token(moodle)
+            Dim sv As Integer = New MoodleIntegrationUser().core_user_create_users(moodle.Url, t, NewUser("SV004", "O'Neil", "Anh")).id
+            Dim mc As New MoodleIntegrationCourse()
+            Dim course As Integer = CInt(mc.core_course_create_categories(moodle.Url, t, "CSDL", "Cơ sở dữ liệu", 1, #9/1/2026#, #1/15/2027#).Rows(0)("id"))
+            mc.enrol_manual_enrol_users(moodle.Url, t, 5, sv, course)
+            Grade(moodle, course, sv, "Giữa kỳ", "7")
+            Dim dt As New DataTable
+            dt.Columns.Add("ID", GetType(Integer))
+            dt.Rows.Add(sv)
+            Dim items As List(Of Gradeitems) = Nothing
+            Call New MoodleIntegrationReport().gradereport_user_get_grade_items(moodle.Url, t, course.ToString, dt, items)
+            Dim col As String = "DiemTP" & items.First(Function(g) g.itemtype = "manual").id
+            Assert.Equal(7.0, CDbl(dt.Rows(0)(col)))
+            Grade(moodle, course, sv, "Giữa kỳ", "8.5")
+            Call New MoodleIntegrationReport().gradereport_user_get_grade_items(moodle.Url, t, course.ToString, dt, items)
+            Assert.Equal(8.5, CDbl(dt.Rows(0)(col)))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Grades_leave_the_table_as_it_is_on_errors()
         Using moodle As New StandIn(Script)

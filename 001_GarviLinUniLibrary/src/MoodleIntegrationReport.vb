@@ -26,24 +26,28 @@ Public Class MoodleIntegrationReport
                         .DefaultValueHandling = DefaultValueHandling.Ignore
                     }
                 Dim jsonbj As JObject = JObject.Parse(jsonrespone)
-                ' Json.NET accepts single-quoted strings, so swapping the quotes still
+                ' The parsed response is written back as standard JSON text before it
                 ' deserializes.
-                Dim jStr As String = jsonbj.ToString().Replace("""", "'")
+                Dim jStr As String = jsonbj.ToString()
                 Dim obj1 As ListUsergrades = Newtonsoft.Json.JsonConvert.DeserializeObject(Of ListUsergrades)(jStr)
 
 
                 ' Columns come from the first user's items only, so items other users lack stay
-                ' null. A second call on the same table fails on the duplicate column names.
+                ' null. Columns already on the table from an earlier call are reused.
                 If obj1.usergrades.Count > 0 Then
                     DiemTP = obj1.usergrades.Item(0).gradeitems
 
                     For Each objGrtAdd As Gradeitems In DiemTP
                         If objGrtAdd.itemtype = "manual" Then
                             ' Example: item id 15 gives the column "DiemTP15".
-                            dtSinhVien.Columns.Add("DiemTP" & objGrtAdd.id.ToString, GetType(Double))
+                            If Not dtSinhVien.Columns.Contains("DiemTP" & objGrtAdd.id.ToString) Then
+                                dtSinhVien.Columns.Add("DiemTP" & objGrtAdd.id.ToString, GetType(Double))
+                            End If
                         End If
                     Next
-                    dtSinhVien.Columns.Add("TongDiem", GetType(Double))
+                    If Not dtSinhVien.Columns.Contains("TongDiem") Then
+                        dtSinhVien.Columns.Add("TongDiem", GetType(Double))
+                    End If
                 End If
 
                 For Each objUsergrade As Usergrades In obj1.usergrades
@@ -68,7 +72,8 @@ Public Class MoodleIntegrationReport
             dtSinhVien.AcceptChanges()
             Return dtSinhVien
         Catch ex As Exception
-            ' Any failure returns the table as it stands.
+            ' Any failure returns the table as it stands, with every row visible.
+            dtSinhVien.DefaultView.RowFilter = ""
             Return dtSinhVien
         End Try
 
