@@ -150,10 +150,10 @@ Public Class MoodleIntegrationUser
         Dim postResData() As Byte
         Dim responseStream As String
         Dim resultAdd As User = New User()
-        ' The group is matched by idnumber and the member by username. The username is sent as
-        ' given, while accounts are created with lowercased names.
+        ' The group is matched by idnumber and the member by username. The username is sent
+        ' lowercased, matching how accounts are created.
         request = String.Format(urlHost + "/webservice/rest/server.php?wsfunction=core_cohort_add_cohort_members&moodlewsrestformat=json&wstoken={0}&members[0][cohorttype][type]=idnumber&members[0][cohorttype][value]={1}&members[0][usertype][type]=username&members[0][usertype][value]={2}",
-                                EncodeQueryValue(Token), EncodeQueryValue(idnumber), EncodeQueryValue(username))
+                                EncodeQueryValue(Token), EncodeQueryValue(idnumber), EncodeQueryValue(LCase(username)))
         Try
             client.Headers("content-type") = "application/json"
             responseData = Encoding.UTF8.GetBytes(JsonConvert.SerializeObject("", Formatting.Indented))
