@@ -174,7 +174,7 @@ Public Class PushNotificationTests
     Public Sub An_unreachable_service_shows_a_message()
         Using boxes As New MsgBoxes()
             Dim lst As New List(Of NotificationModel) From {New NotificationModel With {.Ma_sv = "SV001", .Noi_dung = "Chào An"}}
-            Assert.True(New PushNotification().postDataSendNotification("http://127.0.0.1:9", lst))
+            Assert.False(New PushNotification().postDataSendNotification("http://127.0.0.1:9", lst))
             Assert.Equal(1, boxes.Count)
         End Using
     End Sub
@@ -193,11 +193,9 @@ Public Class PushNotificationTests
     <Fact>
     Public Sub A_refused_login_shows_a_message_and_the_messages_are_refused()
         Using svc As New StandIn(Script, "--password", "khac"), boxes As New MsgBoxes()
-            Assert.True(New PushNotification().postDataSendTinNhan(svc.Url, Messages()))
+            Assert.False(New PushNotification().postDataSendTinNhan(svc.Url, Messages()))
             Assert.Equal(1, boxes.Count)
-            Dim got As JArray = Received(svc, "/TinNhan/SendMany")
-            Assert.Single(got)
-            Assert.False(CBool(got(0)("accepted")))
+            Assert.Empty(svc.GetJson("/received?path=/TinNhan/SendMany"))
             Assert.False(CBool(svc.GetJson("/received?path=/Account/LoginToken")(0)("accepted")))
         End Using
     End Sub

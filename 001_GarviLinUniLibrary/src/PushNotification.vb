@@ -112,7 +112,7 @@ Public Class PushNotification
                 dtSV.Columns.Add("transactionContent")
                 dtSV.Columns.Add("credit")
                 dtSV.Columns.Add("channel")
-                For i As Integer = 0 To Result.transactions.Count - 1
+                For i As Integer = 0 To If(Result.transactions Is Nothing, 0, Result.transactions.Count) - 1
                     Dim dtsvrow As DataRow = dtSV.NewRow()
                     dtsvrow("order") = Result.transactions(i).order
                     dtsvrow("transactionDate") = Result.transactions(i).transactionDate
@@ -128,6 +128,8 @@ Public Class PushNotification
             End If
 
         Catch ex As Exception
+            status_code = ""
+            status_message = ex.Message
             Return dtSV
         End Try
 
@@ -147,13 +149,14 @@ Public Class PushNotification
         Dim uri As Uri = New Uri(url + "/Push/SendNotification")
         Dim tokenKey As String = ""
         tokenKey = Me.getToken(url)
+        If String.IsNullOrEmpty(tokenKey) Then Return False
         Try
 
             Client.Headers("content-type") = "application/json"
             Client.Headers("authorization") = "Bearer " + tokenKey
 
             Dim bytes As Byte() = Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(dictData, Formatting.Indented))
-            Client.UploadDataAsync(uri, "post", bytes)
+            Client.UploadData(uri, "post", bytes)
 
             Return True
         Catch ex As Exception
@@ -185,13 +188,14 @@ Public Class PushNotification
         Dim uri As Uri = New Uri(url + "/TinNhan/SendMany")
         Dim tokenKey As String = ""
         tokenKey = Me.getToken(url)
+        If String.IsNullOrEmpty(tokenKey) Then Return False
         Try
 
             Client.Headers("content-type") = "application/json"
             Client.Headers("authorization") = "Bearer " + tokenKey
 
             Dim bytes As Byte() = Encoding.UTF8.GetBytes(JsonConvert.SerializeObject(dictData, Formatting.Indented))
-            Client.UploadDataAsync(uri, "post", bytes)
+            Client.UploadData(uri, "post", bytes)
 
             Return True
         Catch ex As Exception
@@ -230,18 +234,17 @@ Public Class PushNotification
         options = JsonConvert.SerializeObject(dulieu, Formatting.Indented)
         Dim postBytes As Byte() = Encoding.UTF8.GetBytes(options)
         request.Method = "POST"
-        request.ContentType = "application/x-www-form-urlencoded"
+        request.ContentType = "application/json"
         request.ContentLength = postBytes.Length
-        Dim requestStream As Stream = request.GetRequestStream()
-        requestStream.Write(postBytes, 0, postBytes.Length)
-        requestStream.Close()
-        Dim response As WebResponse = request.GetResponse()
-        requestStream = response.GetResponseStream()
-        Dim reader As StreamReader = New StreamReader(requestStream)
-        Dim responseFromServer As String = reader.ReadToEnd()
-        reader.Close()
-        requestStream.Close()
-        response.Close()
+        Using requestStream As Stream = request.GetRequestStream()
+            requestStream.Write(postBytes, 0, postBytes.Length)
+        End Using
+        Dim responseFromServer As String
+        Using response As WebResponse = request.GetResponse()
+            Using reader As StreamReader = New StreamReader(response.GetResponseStream())
+                responseFromServer = reader.ReadToEnd()
+            End Using
+        End Using
 
         Return responseFromServer
 
