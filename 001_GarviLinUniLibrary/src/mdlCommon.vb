@@ -85,7 +85,7 @@ Public Module mdlCommon
                 ComboboxName.ValueMember = dv.Table.Columns.Item(0).ColumnName.ToString
                 ComboboxName.DisplayMember = dv.Table.Columns.Item(0).ColumnName.ToString
             End If
-            ComboboxName.DataSource = dv.Table
+            ComboboxName.DataSource = dv
             ComboboxName.SelectedIndex = -1
         Catch ex As Exception
             Throw ex

@@ -256,7 +256,7 @@ Partial Module mdlCommon
                 ComboboxName.ValueMember = dv.Table.Columns(0).ColumnName.ToString()
                 ComboboxName.DisplayMember = dv.Table.Columns(0).ColumnName.ToString()
             End If
-            ComboboxName.DataSource = dv.Table
+            ComboboxName.DataSource = dv
             ComboboxName.SelectedIndex = -1
         Catch ex As Exception
             Throw (ex)
