@@ -48,6 +48,7 @@ Public Class frmSendSMS
         ' An angle of 90 runs the gradient from top to bottom.
         Dim bg_fill As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
         e.Graphics.FillRectangle(bg_fill, 0, 0, Me.Width, Me.Height)
+        bg_fill.Dispose()
     End Sub
     ''' <summary>
     ''' Call this overload rather than the plain ShowDialog: Load and every handler read

@@ -23,6 +23,7 @@ Public Class BangDiemSinhVien
         Dim b As Brush = New Drawing2D.LinearGradientBrush _
             (gradientRectangle, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Width, Height)
+        b.Dispose()
     End Sub
 
     ''' <summary>

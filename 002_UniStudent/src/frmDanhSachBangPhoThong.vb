@@ -22,6 +22,7 @@ Public Class frmDanhSachBangPhoThong
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim br As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     Private Sub HeKhoaKhoaLop1_Selected() Handles HeKhoaKhoaLop1.HeKhoaKhoaChuyenNganhLop_Selected_

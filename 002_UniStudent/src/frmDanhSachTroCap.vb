@@ -31,6 +31,7 @@ Public Class frmDanhSachTroCap
         ' bottom.
         bgBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        bgBrush.Dispose()
     End Sub
 
     Private Sub frmDoiTuongTroCap_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

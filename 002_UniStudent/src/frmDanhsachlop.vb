@@ -292,6 +292,7 @@ Public Class frmDanhSachLop
         ' whole form.
         Dim myBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0!)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
 #End Region
     Sub New()

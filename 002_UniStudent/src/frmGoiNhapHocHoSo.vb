@@ -62,6 +62,7 @@ Public Class frmGoiNhapHocHoSo
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     ''' <summary>

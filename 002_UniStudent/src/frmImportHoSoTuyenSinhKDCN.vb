@@ -41,6 +41,7 @@ Public Class frmImportHoSoTuyenSinhKDCN
         Dim stringBrush As Brush
         stringBrush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(stringBrush, 0, 0, Me.Width, Me.Height)
+        stringBrush.Dispose()
     End Sub
     Sub LoadComBox()
         Add_Nam(cmbNam_tuyen_sinh)

@@ -24,6 +24,7 @@ Public Class frmKhenThuongList
         ' At 90 degrees the gradient runs top to bottom across the whole form.
         gBrush = New LinearGradientBrush(gRec, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(gBrush, 0, 0, Me.Width, Me.Height)
+        gBrush.Dispose()
     End Sub
     Private Sub frmHoSoSinhVien_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so the form sees Delete even when a combo has focus.

@@ -31,6 +31,7 @@ Public Class frmLopList
         gradBrush = New Drawing2D.LinearGradientBrush _
         (myBounds, gBgColor1, gBgColor2, 90S)
         e.Graphics.FillRectangle(gradBrush, 0, 0, Me.Width, Me.Height)
+        gradBrush.Dispose()
     End Sub
 
     ''' <summary>

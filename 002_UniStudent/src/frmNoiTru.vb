@@ -53,6 +53,7 @@ Public Class frmNoiTru
         Dim rect As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
 

@@ -96,6 +96,7 @@ NEXT_PHONG:
         Dim r As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try

@@ -56,6 +56,7 @@ Public Class frmQuyetDinhThoiHoc
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim br As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     Private Sub Load_data()

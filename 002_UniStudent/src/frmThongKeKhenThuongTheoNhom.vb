@@ -247,6 +247,7 @@ Public Class frmThongKeKhenThuongTheoNhom
         ' At 90 degrees the gradient runs from gBgColor1 at the top to gBgColor2 at the bottom.
         Dim b As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 #End Region
 

@@ -37,6 +37,7 @@ Public Class frmTimKiemDonGian
         ' The gradient runs from gBgColor1 to gBgColor2 at a 90-degree angle.
         Dim br As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rec, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
     Private Sub frmTimKiemDonGian_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' The form sees this key before the focused control because KeyPreview is True.

@@ -198,6 +198,7 @@ Public Class frmTuyenSinhHoSoList
             ' area.
             brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
             e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+            brush.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

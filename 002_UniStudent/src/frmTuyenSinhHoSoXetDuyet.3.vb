@@ -515,6 +515,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
             Dim Rect As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
             Dim brush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(Rect, gBgColor1, gBgColor2, 90.0F)
             e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+            brush.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 

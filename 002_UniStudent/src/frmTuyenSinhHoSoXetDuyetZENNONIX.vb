@@ -69,6 +69,7 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
             ' bottom.
             brush = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
             e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+            brush.Dispose()
         Catch ex As System.Exception
             Thongbao(ex.Message)
         End Try

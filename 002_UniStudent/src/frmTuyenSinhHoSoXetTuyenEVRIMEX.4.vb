@@ -19,6 +19,7 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
                     gBgColor2, 90.0F)
 
             e.Graphics.FillRectangle(gradientBrush, 0, 0, Me.Width, Me.Height)
+            gradientBrush.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

@@ -32,6 +32,7 @@ Public Class frmTuyenSinhImportZENNONIX
         Dim br As New System.Drawing.Drawing2D.LinearGradientBrush _
             (rc, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     Private Sub frmNhapDiemExcel_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -63,6 +63,7 @@ Public Class frmVayVonNganHang
         Dim Rec As New Rectangle(0, 0, Me.Width, Me.Height)
         LGBrush = New Drawing2D.LinearGradientBrush(Rec, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(LGBrush, 0, 0, Me.Width, Me.Height)
+        LGBrush.Dispose()
     End Sub
 
 #End Region

@@ -23,6 +23,7 @@ Public Class frmXemCacTruongDuLieu
         ' At 90 degrees the fill runs from gBgColor1 at the top to gBgColor2 at the bottom.
         brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click

@@ -67,6 +67,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
         Dim myLinearBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rec, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
 
         e.Graphics.FillRectangle(myLinearBrush, 0, 0, Me.Width, Me.Height)
+        myLinearBrush.Dispose()
     End Sub
     Private Sub frmDanhHieuThiDuaTapThe_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Delete Then HeKhoaKhoaLop1.HeKhoaKhoaLop_KeyDown(sender, e)

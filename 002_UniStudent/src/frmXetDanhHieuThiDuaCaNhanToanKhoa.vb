@@ -39,6 +39,7 @@ Public Class frmXetDanhHieuThiDuaCaNhanToanKhoa
             gBgColor2, _
             90.0F) ' Set up the colors for gradiant fill.
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
     Private Sub frmDanhHieuThiDuaTapThe_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Delete Then HeKhoaKhoaLop1.HeKhoaKhoaLop_KeyDown(sender, e)

@@ -24,6 +24,7 @@ Partial Public Class frmXetHocBong
         Dim aBrush As Brush
         aBrush = New Drawing2D.LinearGradientBrush(ARect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(aBrush, 0, 0, Me.Width, Me.Height)
+        aBrush.Dispose()
     End Sub
 
     Private Sub frmDanhHieuThiDuaTapThe_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)

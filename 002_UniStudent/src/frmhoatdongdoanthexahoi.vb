@@ -60,6 +60,7 @@ Public Class frmHoatDongDoanTheXaHoi
         ' bottom, across the whole form.
         Dim oBrush As Brush = New LinearGradientBrush(oRectangle, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
 #End Region
 
