@@ -19,10 +19,12 @@ Public Class Connect_data
                     ' A non-empty ServerIP takes precedence over HostName, and Port must parse as
                     ' an integer.
                     If ServerIP <> "" Then
-                        If (clsClient.ConnectIP(ServerIP, CInt(Port)) = True) Then
+                        If (clsClient.ConnectIP(ServerIP, CInt(Port)) = False) Then
+                            Return False
                         End If
                     Else
-                        If (clsClient.ConnectHostName(HostName, CInt(Port)) = True) Then
+                        If (clsClient.ConnectHostName(HostName, CInt(Port)) = False) Then
+                            Return False
                         End If
                     End If
                     Dim UserDB As String = clsClient.UserNameDataBase()
