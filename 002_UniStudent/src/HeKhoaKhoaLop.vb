@@ -58,13 +58,13 @@ Public Class HeKhoaKhoaLop
         For i As Integer = 0 To mdtLop.Rows.Count - 1
             'Lấy ra các ID_lop theo từng các tiêu chí đã chọn, tiêu chí tìm kiếm được
             If ((mdtLop.Rows(i)("ID_he") = mID_he) Or (mID_he = 0)) And ((mdtLop.Rows(i)("ID_khoa") = mID_khoa) Or (mID_khoa = 0)) And ((mdtLop.Rows(i)("Khoa_hoc") = mKhoa_hoc) Or (mKhoa_hoc = 0)) And ((mdtLop.Rows(i)("ID_chuyen_nganh") = mID_chuyen_nganh) Or (mID_chuyen_nganh = 0)) Then
-                If InStr(mID_lop_list, "," + mdtLop.Rows(i)("ID_lop").ToString + ",") = Nothing Then
+                If InStr(mID_lop_list + ",", "," + mdtLop.Rows(i)("ID_lop").ToString + ",") = Nothing Then
                     mID_lop_list += "," + mdtLop.Rows(i)("ID_lop").ToString
                     ' Takes the value from the last newly listed class. When several classes
                     ' match, only that one's Nien_khoa is kept.
                     mNien_khoa = mdtLop.Rows(i)("Nien_khoa").ToString
                 End If
-                If InStr(mID_dt_list, "," + mdtLop.Rows(i)("ID_dt").ToString + ",") = Nothing Then
+                If InStr(mID_dt_list + ",", "," + mdtLop.Rows(i)("ID_dt").ToString + ",") = Nothing Then
                     mID_dt_list += "," + mdtLop.Rows(i)("ID_dt").ToString
                 End If
             End If
@@ -228,6 +228,17 @@ Public Class HeKhoaKhoaLop
 
             mID_dt_list_new = "SELECT DISTINCT ID_DT FROM SVLOP WHERE 1=1 "
             mID_dt_list_new += " AND ID_Lop= " + cmbID_lop.SelectedValue.ToString
+            mID_dt_list = "0"
+            If Not mdtLop Is Nothing Then
+                For Each r As DataRow In mdtLop.Rows
+                    If r("ID_lop").ToString = cmbID_lop.SelectedValue.ToString Then
+                        mNien_khoa = r("Nien_khoa").ToString
+                        If InStr(mID_dt_list + ",", "," + r("ID_dt").ToString + ",") = Nothing Then
+                            mID_dt_list += "," + r("ID_dt").ToString
+                        End If
+                    End If
+                Next
+            End If
         Else
             GetDanhSachID_lop()
         End If
@@ -343,6 +354,7 @@ Public Class HeKhoaKhoaLop
             If cmbKhoa_hoc.SelectedValue > 0 Then s += " - " + My.Resources.Resources.Khoa_hoc + cmbKhoa_hoc.Text
             If cmbID_chuyen_nganh.SelectedValue > 0 Then s += " - " + My.Resources.Resources.Chuyen_nganh_viet_tat + cmbID_chuyen_nganh.Text
             If cmbID_lop.SelectedValue > 0 Then s += " - " + My.Resources.Resources.Lop + cmbID_lop.Text
+            If s.StartsWith(" - ") Then s = s.Substring(3)
             Return s.Trim
         End Get
     End Property
