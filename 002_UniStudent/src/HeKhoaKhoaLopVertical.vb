@@ -103,12 +103,15 @@ Public Class HeKhoaKhoaLopVertical
         cmbID_he.SelectedValue = mdlCommon.gID_he
         cmbID_khoa.SelectedValue = mdlCommon.gID_khoa
         cmbKhoa_hoc.SelectedValue = mdlCommon.gKhoa_hoc
+        cmbID_nganh.SelectedValue = mdlCommon.gID_nganh
         cmbID_chuyen_nganh.SelectedValue = mdlCommon.gID_chuyen_nganh
+        mdlCommon.FillCombo(cmbID_lop, MyComBll.Lop_hoc(cmbID_he.SelectedValue, cmbID_khoa.SelectedValue, cmbKhoa_hoc.SelectedValue, cmbID_chuyen_nganh.SelectedValue), "ID_lop", "Ten_lop")
         cmbID_lop.SelectedValue = mdlCommon.gID_lop
 
         mID_he = CType(cmbID_he.SelectedValue, Integer)
         mID_khoa = CType(cmbID_khoa.SelectedValue, Integer)
         mKhoa_hoc = CType(cmbKhoa_hoc.SelectedValue, Integer)
+        mID_chuyen_nganh = CType(cmbID_chuyen_nganh.SelectedValue, Integer)
 
         ' The flag stays False until the combos are filled and restored, so those changes do not
         ' run the handlers; one explicit call then builds the list and notifies the host.
@@ -120,6 +123,7 @@ Public Class HeKhoaKhoaLopVertical
         Dim rect As System.Drawing.Rectangle = New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height)
         Dim brush As Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     Public Sub HeKhoaKhoaLop_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -157,6 +161,7 @@ Public Class HeKhoaKhoaLopVertical
             ' The class combo is refilled with the same access query and the current selections.
             mdlCommon.FillCombo(cmbID_lop, MyclsCommon.Lop_hoc(cmbID_he.SelectedValue, cmbID_khoa.SelectedValue, cmbKhoa_hoc.SelectedValue, cmbID_chuyen_nganh.SelectedValue), "ID_lop", "Ten_lop")
             mID_chuyen_nganh = cmbID_chuyen_nganh.SelectedValue
+            gID_chuyen_nganh = cmbID_chuyen_nganh.SelectedValue
 
             GetDanhSachID_lop()
             flag = False
