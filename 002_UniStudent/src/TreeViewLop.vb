@@ -25,7 +25,7 @@ Public Class TreeViewLop
             If nod.Level = 4 Then
                 sTemp = Split(nod.Tag.ToString, "#")
                 ID_lops = ID_lops & sTemp(4).ToString & ","
-                If ID_dts.IndexOf(sTemp(5).ToString) < 0 Then
+                If ("," & ID_dts).IndexOf("," & sTemp(5).ToString & ",") < 0 Then
                     ID_dts = ID_dts & sTemp(5).ToString & ","
                 End If
             Else
@@ -60,8 +60,8 @@ Public Class TreeViewLop
                     ' selection's value.
                     mNien_khoa = dtLop.Rows(i)("Nien_khoa").ToString
                     mID_lop_list = mID_lop_list & dtLop.Rows(i)("ID_lop").ToString & ","
-                    ' The comma in the search keeps each ID_dt once, in first-seen order.
-                    If InStr(mID_dt_list, dtLop.Rows(i)("ID_dt").ToString & ",") <= 0 Then
+                    ' The commas in the search keep each ID_dt once, in first-seen order.
+                    If InStr("," & mID_dt_list, "," & dtLop.Rows(i)("ID_dt").ToString & ",") <= 0 Then
                         mID_dt_list = mID_dt_list & dtLop.Rows(i)("ID_dt").ToString & ","
                     End If
                 End If
@@ -81,7 +81,7 @@ Public Class TreeViewLop
                 If dtLop.Rows(j)("ID_he").ToString = mID_he And dtLop.Rows(j)("ID_khoa").ToString = mID_khoa Then
                     mNien_khoa = dtLop.Rows(j)("Nien_khoa").ToString
                     mID_lop_list = mID_lop_list & dtLop.Rows(j)("ID_lop").ToString & ","
-                    If InStr(mID_dt_list, dtLop.Rows(j)("ID_dt").ToString & ",") <= 0 Then
+                    If InStr("," & mID_dt_list, "," & dtLop.Rows(j)("ID_dt").ToString & ",") <= 0 Then
                         mID_dt_list = mID_dt_list & dtLop.Rows(j)("ID_dt").ToString & ","
                     End If
                 End If
@@ -99,7 +99,7 @@ Public Class TreeViewLop
                     And dtLop.Rows(k)("Khoa_hoc").ToString = mKhoa_hoc Then
                     mNien_khoa = dtLop.Rows(k)("Nien_khoa").ToString
                     mID_lop_list = mID_lop_list & dtLop.Rows(k)("ID_lop").ToString & ","
-                    If InStr(mID_dt_list, dtLop.Rows(k)("ID_dt").ToString & ",") <= 0 Then
+                    If InStr("," & mID_dt_list, "," & dtLop.Rows(k)("ID_dt").ToString & ",") <= 0 Then
                         mID_dt_list = mID_dt_list & dtLop.Rows(k)("ID_dt").ToString & ","
                     End If
                 End If
@@ -117,7 +117,7 @@ Public Class TreeViewLop
                     And dtLop.Rows(g)("ID_khoa").ToString = mID_khoa And dtLop.Rows(g)("ID_chuyen_nganh").ToString = mID_chuyen_nganh Then
                     mNien_khoa = dtLop.Rows(g)("Nien_khoa").ToString
                     mID_lop_list = mID_lop_list & dtLop.Rows(g)("ID_lop").ToString & ","
-                    If InStr(mID_dt_list, dtLop.Rows(g)("ID_dt").ToString & ",") <= 0 Then
+                    If InStr("," & mID_dt_list, "," & dtLop.Rows(g)("ID_dt").ToString & ",") <= 0 Then
                         mID_dt_list = mID_dt_list & dtLop.Rows(g)("ID_dt").ToString & ","
                     End If
                 End If
