@@ -49,6 +49,7 @@ Public Class TruongHienThi
     Private Sub cmdTruongSTT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTruongSTT.Click
         Dim mFormField As New frmHienThiTruong(mFieldGroup, mFieldGroup_List)
         mFormField.ShowDialog()
+        mFormField.Dispose()
         Dim objFieldBLL As New HienThiTruong_BLL
 
         If gTruong_he_thong = True Then
@@ -194,7 +195,8 @@ Public Class TruongHienThi
 
             ' Disposes the caller's table.
             dt.Dispose()
-        Catch
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
 
     End Sub
