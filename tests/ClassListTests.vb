@@ -686,6 +686,42 @@ Public Class ClassListTests
         End Try
     End Sub
 
+    ' Sửa, then Thêm of another student of the class in the dialog: the added student is saved with the title too.
+    <Fact>
+    Public Sub A_student_added_while_editing_class_officers_is_saved()
+        Seed()
+        Dim ID_cd = UDB.InsertIdentity("INSERT INTO svChucDanh (Ma_chuc_danh, Chuc_danh) VALUES ('P4TQ', 'Thủ quỹ')")
+        Dim ID_lop = Lop("P4-CB3")
+        Dim s1 = SinhVien(ID_lop, "Hà Văn Hải", 0)
+        Dim s2 = SinhVien(ID_lop, "Đinh Thị Duyên", 1)
+        UDB.ExecuteSQL("INSERT INTO svCanBoLop (ID_sv, ID_chuc_danh, Nam_bat_dau, Nam_ket_thuc) VALUES (@S, @C, 2025, 2026)", "@S", s1, "@C", ID_cd)
+        Dim frm = CType(MainWindow.OpenScreen(225), frmCanBoLopList)
+        Try
+            Using m As New Messages()
+                Chon_lop(frm.trvLop, ID_lop)
+                Tick(frm.grdViewLop, Ma(s1))
+                Dim tm = Khi_mo(Of frmCanBoLop)(
+                    Sub(d)
+                        Using tim As New TimSinhVien(s2.ToString)
+                            d.cmdAdd.PerformClick()
+                        End Using
+                        d.cmbChucDanh.SelectedValue = ID_cd
+                        d.cmbTu_nam.SelectedValue = 2025
+                        d.cmbDen_nam.SelectedValue = 2026
+                        d.cmdSave.PerformClick()
+                        d.Close()
+                    End Sub)
+                frm.cmdEdit.PerformClick()
+                tm.Dispose()
+                Assert.Equal("Bạn đã cập nhật chức danh thành công !", m.Last)
+            End Using
+            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svCanBoLop WHERE ID_sv = @S AND ID_chuc_danh = @C AND Nam_bat_dau = 2025", "@S", s2, "@C", ID_cd)))
+            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svCanBoLop WHERE ID_sv = @S", "@S", s1)))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub With_custom_fields_the_class_list_shows_the_fields_chosen_for_it()
         Seed()

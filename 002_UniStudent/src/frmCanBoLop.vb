@@ -45,6 +45,7 @@ Public Class frmCanBoLop
         Dim sRect As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim myBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(sRect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
 
     End Sub
     Private Sub frmCanBoLop_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -83,13 +84,14 @@ Public Class frmCanBoLop
                 'kiem tra xem cán bộ lớp này đã tồn tại trong CSDL chưa
                 'neu tồn tại rồi thì update, không thì insert
                 'dung cho TH edit danh sách cán bộ lớp
-                If mEdit And Not mAdd Then
+                If mEdit AndAlso Not IsDBNull(tblCanBoLop(i)("Nam_bat_dau")) AndAlso Not IsDBNull(tblCanBoLop(i)("ID_chuc_danh")) AndAlso _
+                        objCBL_BLL.CheckExist_svCanBoLop(objCBL.ID_sv, CInt(tblCanBoLop(i)("Nam_bat_dau")), CInt(tblCanBoLop(i)("ID_chuc_danh"))) Then
                     ' The row's own ID_chuc_danh and Nam_bat_dau find the stored record, and the role
                     ' and years picked replace them, so an edit can move a student from one role to
                     ' another.
                     objCBL_BLL.Update_CanBoLop(objCBL, objCBL.ID_sv, CInt(tblCanBoLop(i)("Nam_bat_dau")), _
                                                 CInt(tblCanBoLop(i)("ID_chuc_danh")), CInt(cmbChucDanh.SelectedValue))
-                ElseIf Not mEdit And mAdd Then
+                Else
                     'neu chuc danh cua sv do da ton tai trong csdl roi thi cap nhat
                     'neu khong thi insert
                     If objCBL_BLL.CheckExist_svCanBoLop(objCBL.ID_sv, objCBL.Nam_bat_dau, objCBL.ID_chuc_danh) Then
