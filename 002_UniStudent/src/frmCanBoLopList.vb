@@ -18,6 +18,7 @@ Public Class frmCanBoLopList
         Dim Rect As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         Dim bgGradientBrush As Drawing.Brush = New Drawing2D.LinearGradientBrush(Rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(bgGradientBrush, 0, 0, Me.Width, Me.Height)
+        bgGradientBrush.Dispose()
     End Sub
 
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_
@@ -53,7 +54,7 @@ Public Class frmCanBoLopList
         ' has reached the DataView before Chon is read.
         txtTong_so.Focus()
         Dim dvSV As DataView = grdDanhSachSinhVien.DataSource
-        If dvSV.Count <= 0 Then
+        If dvSV Is Nothing OrElse dvSV.Count <= 0 Then
             Exit Sub
         End If
         Dim i As Integer
@@ -78,6 +79,7 @@ Public Class frmCanBoLopList
         dr.mAdd = True
         dr.mEdit = False
         dr.ShowDialog()
+        dr.Dispose()
         ' The officer list is reloaded after the dialog closes, whatever the user did in it.
         grdViewLop.DataSource = DanhSachCanBoLop()
 
@@ -113,6 +115,7 @@ Public Class frmCanBoLopList
             dr.mEdit = True
             dr.mAdd = False
             dr.ShowDialog()
+            dr.Dispose()
             grdViewLop.DataSource = DanhSachCanBoLop()
         Catch ex As Exception
 
