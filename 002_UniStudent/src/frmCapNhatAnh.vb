@@ -25,6 +25,7 @@ Public Class frmCapNhatAnh
         ' bottom.
         bgBrush = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        bgBrush.Dispose()
     End Sub
 
     Private Sub frmCapNhatAnh_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -116,7 +117,9 @@ Public Class frmCapNhatAnh
                 Dim str As New IO.MemoryStream
                 ' Every photo is re-encoded as BMP before storing, whatever its source format.
                 anh.Save(str, System.Drawing.Imaging.ImageFormat.Bmp)
-                Dim b() As Byte = str.GetBuffer()
+                Dim b() As Byte = str.ToArray()
+                str.Dispose()
+                anh.Dispose()
                 DanhSachSinhVien_BLL.UpdateImage(CInt(DanhSach.Rows(count).Item("ID_sv")), b)
                 Dim row As DataRow = DSDaCapNhat.NewRow
                 row.ItemArray = DanhSach.Rows(count).ItemArray
@@ -235,6 +238,15 @@ Public Class frmCapNhatAnh
             Dim Lop_BLL As New Lop_BLL(gobjUser.dsID_lop_sql)
             Dim dv As DataView = Lop_BLL.Lop.DefaultView
             Dim strdk As String = "1=1"
+            If cmbID_he.SelectedValue > 0 Then
+                strdk = strdk + (" and ID_he=" & cmbID_he.SelectedValue)
+            End If
+            If cmbID_khoa.SelectedValue > 0 Then
+                strdk = strdk + (" and ID_khoa=" & cmbID_khoa.SelectedValue)
+            End If
+            If cmbKhoa_hoc.SelectedValue > 0 Then
+                strdk = strdk + (" and Khoa_hoc=" & cmbKhoa_hoc.SelectedValue)
+            End If
             dv.RowFilter = strdk
 
             FillCombo(cmbID_lop, dv)
