@@ -97,6 +97,7 @@ Public Class frmChiTieuTuyenSinh
     End Sub
     Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
         Try
+            If grdChiTieuTuyenSinh.CurrentRow Is Nothing Then Exit Sub
             GroupThongTin.Enabled = True
             Visible_cmd(False)
             Enable_Controls(True)
@@ -135,7 +136,8 @@ Public Class frmChiTieuTuyenSinh
                 ' range. That throws OverflowException, which the Catch below reports.
                 clsEnTity.Chi_tieu_tuyen_sinh = CInt(txtChi_tieu_tuyen_sinh.Text.Trim)
                 If mAdd Then
-                    ' The duplicate check on system, major and year runs only when adding.
+                    ' The duplicate check on system, major and year runs when adding, and when
+                    ' editing only if that combination was changed.
                     If Not clsChiTieu.CheckExits_ChiTieuTuyenSinh(clsEnTity.ID_he, clsEnTity.ID_nganh, clsEnTity.Nam_tuyen_sinh) Then
                         clsChiTieu.Insert_ChiTieuTuyenSinh(clsEnTity)
                     Else
@@ -143,6 +145,13 @@ Public Class frmChiTieuTuyenSinh
                         Exit Sub
                     End If
                 Else
+                    Dim row As DataGridViewRow = grdChiTieuTuyenSinh.CurrentRow
+                    If row Is Nothing OrElse CInt(row.Cells("ID_he").Value) <> CInt(clsEnTity.ID_he) OrElse CInt(row.Cells("ID_nganh").Value) <> CInt(clsEnTity.ID_nganh) OrElse CInt(row.Cells("Nam_tuyen_sinh").Value) <> CInt(clsEnTity.Nam_tuyen_sinh) Then
+                        If clsChiTieu.CheckExits_ChiTieuTuyenSinh(clsEnTity.ID_he, clsEnTity.ID_nganh, clsEnTity.Nam_tuyen_sinh) Then
+                            Thongbao("Ngành đã tồn tại chỉ tiêu vui lòng kiểm tra lại!", MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
+                            Exit Sub
+                        End If
+                    End If
                     clsChiTieu.Update_ChiTieuTuyenSinh(clsEnTity)
                 End If
 
@@ -160,6 +169,7 @@ Public Class frmChiTieuTuyenSinh
     End Sub
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         Try
+            If grdChiTieuTuyenSinh.CurrentRow Is Nothing Then Exit Sub
             ' This id is the one last read from the current grid row. It stays 0 if no row was
             ' ever read.
             clsChiTieu.Delete_ChiTieuTuyenSinh(mID_chi_tieu_tuyen_sinh)
