@@ -1,12 +1,14 @@
 Imports GarviLin.UniLibrary
 Imports GarviLin.Entity.Entity
 Imports GarviLin.BLL.Business
+Imports System.Collections.Generic
 Public Class frmChiTieuTuyenSinhEVRIMEX
     Dim mdtChiTieu As New DataTable
     Dim clsChiTieu As New ChiTieuTuyenSinh_BLL
     Dim mID_chi_tieu_tuyen_sinh As Integer = 0
     Dim loaded As Boolean = False
     Dim mDot_xet As Integer
+    Dim mTohopCache As New Dictionary(Of String, DataView)
 
     Private Sub frmChiTieuTuyenSinh_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -60,7 +62,11 @@ Public Class frmChiTieuTuyenSinhEVRIMEX
         Dim mDV As DataView = grdChiTieuTuyenSinh.DataSource
         ' The row index is read from the DataView, so it matches the grid row even after a header
         ' sort.
-        Dim mDVTohop As DataView = clsChiTieu.Load_TuyenSinhToHopXetTuyen_Load_List(mDV.Item(_index).Item("ID_nganh"), cmbNam_tuyen_sinh_tim_kiem.SelectedValue).DefaultView
+        Dim mKey As String = mDV.Item(_index).Item("ID_nganh").ToString
+        If Not mTohopCache.ContainsKey(mKey) Then
+            mTohopCache(mKey) = clsChiTieu.Load_TuyenSinhToHopXetTuyen_Load_List(mDV.Item(_index).Item("ID_nganh"), cmbNam_tuyen_sinh_tim_kiem.SelectedValue).DefaultView
+        End If
+        Dim mDVTohop As DataView = mTohopCache(mKey)
         grdViewTohopxet.DataSource = mDVTohop
     End Sub
 
@@ -108,13 +114,14 @@ Public Class frmChiTieuTuyenSinhEVRIMEX
 
                 '-Lưu quy đổi mã tổ hợp phương thức 01
                 Dim mDVTOHOPXET As DataView = grdViewTohopxet.DataSource
-                ' This grid only holds the combinations of the major that is current, and picking
-                ' another major replaces it, so unsaved offset edits for the previous major are
-                ' lost.
-                For j As Integer = 0 To mDVTOHOPXET.Count - 1
-                    If mDVTOHOPXET.Item(j).Row.RowState = DataRowState.Modified Then
-                        clsChiTieu.Update_TuyenSinhToHopXetTuyen_DiemChenh(mDVTOHOPXET.Item(j).Item("ID_to_hop_xet_tuyen"), mDVTOHOPXET.Item(j).Item("Diem_chenh_to_hop"))
-                    End If
+                ' The combinations of every major viewed since the last load are kept, so offset
+                ' edits made before picking another major are saved too.
+                For Each mDVTOHOPXET In mTohopCache.Values
+                    For j As Integer = 0 To mDVTOHOPXET.Count - 1
+                        If mDVTOHOPXET.Item(j).Row.RowState = DataRowState.Modified Then
+                            clsChiTieu.Update_TuyenSinhToHopXetTuyen_DiemChenh(mDVTOHOPXET.Item(j).Item("ID_to_hop_xet_tuyen"), mDVTOHOPXET.Item(j).Item("Diem_chenh_to_hop"))
+                        End If
+                    Next
                 Next
 
                 ' Reloading gives fresh rows with no Modified state, so the next save does not
@@ -155,6 +162,7 @@ Public Class frmChiTieuTuyenSinhEVRIMEX
 
             '-Chỉ tiêu tuyển sinh
             mDT = clsChiTieu.Load_ChiTieuTuyenSinh_Load_List(cmbID_he_tim_kiem.SelectedValue, cmbNam_tuyen_sinh_tim_kiem.SelectedValue, mDot_xet)
+            mTohopCache.Clear()
             grdChiTieuTuyenSinh.DataSource = mDT.DefaultView
 
         Catch ex As Exception
