@@ -168,6 +168,63 @@ Public Class EnrolmentTests
         list.Close()
     End Sub
 
+    ' Issue 56: a row whose statement fails is told of, not reported as updated.
+    <Fact>
+    Public Sub Update_from_Excel_tells_of_the_rows_it_could_not_write()
+        Dim d = TaoDuLieu()
+        ThemSinhVien(d, "Tạ Khoa Lỗi", 0, d.Ma & "U3")
+        ' The staging list has a faculty name column; the student record has none, so the row's update fails.
+        Dim path = TaoExcel({New Object() {"Ma_sv", "Khoa_nhap_hoc"},
+                             New Object() {d.Ma & "U3", "Khoa CNTT " & d.Ma}})
+        Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
+        Using m As New Messages()
+            KhiHien(Of frmChuyenDuLieu)(Sub(f)
+                                            GetType(frmChuyenDuLieu).GetField("xlsFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, path)
+                                            FillCombo(f.cmbChonSheet, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(path).DefaultView, "SheetName", "SheetName1")
+                                            f.cmbChonSheet.SelectedIndex = 0
+                                            f.cmdUpdate.PerformClick()
+                                            f.Close()
+                                        End Sub, Sub() list.cmdImport.PerformClick())
+            Assert.StartsWith("Có 1 dòng dữ liệu cập nhật không thành công", m.Last)
+        End Using
+        list.Close()
+    End Sub
+
+    ' Issue 56: a sheet picked after the preview is turned from its font into Unicode too.
+    <Fact>
+    Public Sub Update_from_Excel_converts_the_sheet_picked_after_the_preview()
+        Dim d = TaoDuLieu()
+        Dim id = ThemSinhVien(d, "Tạ Đổi Trang", 0, d.Ma & "U4")
+        ' "Nguyễn Văn Đức" in TCVN3, on two sheets.
+        Dim Tcvn3 = "Nguy" & ChrW(&HD4) & "n V" & ChrW(&HA8) & "n " & ChrW(&HA7) & ChrW(&HF8) & "c"
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "p3sheets" & Date.Now.Ticks & ".xlsx")
+        Using p As New ExcelPackage()
+            For Each Ten In {"Trang1", "Trang2"}
+                Dim ws = p.Workbook.Worksheets.Add(Ten)
+                ws.Cells(1, 1).Value = "Ma_sv" : ws.Cells(1, 2).Value = "Ho_ten"
+                ws.Cells(2, 1).Value = d.Ma & "U4" : ws.Cells(2, 2).Value = Tcvn3
+            Next
+            p.SaveAs(New FileInfo(path))
+        End Using
+        Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
+        Using m As New Messages()
+            KhiHien(Of frmChuyenDuLieu)(Sub(f)
+                                            GetType(frmChuyenDuLieu).GetField("xlsFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, path)
+                                            f.cmbFont.Text = "TCVN3 (ABC)"
+                                            FillCombo(f.cmbChonSheet, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(path).DefaultView, "SheetName", "SheetName1")
+                                            f.cmbChonSheet.SelectedIndex = 0
+                                            f.cmdViewData.PerformClick()
+                                            Application.OpenForms.OfType(Of frmChuyenDuLieuView)().First().Close()
+                                            f.cmbChonSheet.SelectedIndex = 1
+                                            f.cmdUpdate.PerformClick()
+                                            f.Close()
+                                        End Sub, Sub() list.cmdImport.PerformClick())
+            Assert.Equal("Bạn đã cập nhật dữ liệu thành công !", m.Last)
+        End Using
+        Assert.Equal("Nguyễn Văn Đức", Scalar("SELECT Ho_ten FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
+        list.Close()
+    End Sub
+
     <Fact>
     Public Sub Import_turns_TCVN3_and_VNI_text_into_Unicode()
         Dim dt As New DataTable

@@ -123,6 +123,7 @@ Public Class frmChuyenDuLieu
         End With
         myBrush = New Drawing2D.LinearGradientBrush(myRectangle, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
 
     End Sub
 
@@ -164,6 +165,8 @@ Public Class frmChuyenDuLieu
                     Loader = False
                     Dim svDuLieu As New GarviLin.UniLibrary.ExportToExcel
                     dtSrc = svDuLieu.GetDataTable(xlsFile, cmbChonSheet.Text, 1)
+                    flagConvert = False
+                    Index4 = -1
                     ' With no columns, tbSrc is not rebuilt, so the list shows the previous
                     ' sheet's columns.
                     If dtSrc.Columns.Count > 0 Then
@@ -332,6 +335,7 @@ Public Class frmChuyenDuLieu
             Me.ToolStripProgressBar.Value = 0
             Dim dr As DataRow = Nothing
             Dim _Current As Integer = 0
+            Dim soLoi As Integer = 0
             For Each dr In tbErr.Rows
                 Me.ToolStripProgressBar.Value = _Current
                 ' Builds one statement per row, keyed on Ma_sv. Ma_sv itself is never in SET, and
@@ -366,17 +370,22 @@ Public Class frmChuyenDuLieu
                 End With
                 If strSql <> " UPDATE svHoSoSinhVien SET " Then
                     Try
-                        ' A failing statement is ignored and the loop moves on to the next row.
+                        ' A failing statement is counted and the loop moves on to the next row.
                         svCDL_BLL.Update_HoSo(strSql)
                     Catch ex As Exception
-
+                        soLoi += 1
+                        MsgErr = ex.Message
                     End Try
                 End If
                 _Current += 1
             Next
             Me.ToolStripProgressBar.Visible = False
             'End Update
-            Call Thongbao("Bạn đã cập nhật dữ liệu thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            If soLoi > 0 Then
+                Call Thongbao("Có " & soLoi & " dòng dữ liệu cập nhật không thành công: " & MsgErr, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Else
+                Call Thongbao("Bạn đã cập nhật dữ liệu thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            End If
             Open = False
 
         Catch ex As Exception
@@ -402,7 +411,7 @@ Public Class frmChuyenDuLieu
                 ' The template workbook comes from the embedded resource
                 ' HoSoSinhVienFileMauNhapKhau.
                 Dim mem As New MemoryStream(My.Resources.HoSoSinhVienFileMauNhapKhau)
-                Dim fsDest As FileStream = File.OpenWrite(dest)
+                Dim fsDest As FileStream = File.Create(dest)
                 mem.WriteTo(fsDest)
                 fsDest.Close()
                 If Thongbao("Đã tải file mẫu thành công, bạn có muốn mở file không?", MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
@@ -496,8 +505,8 @@ Public Class frmChuyenDuLieu
                         If tbGoal.Rows.Count > 0 Then
                             For j = 0 To tbGoal.Rows.Count - 1
                                 If tbGoal.Rows(j)("COLUMN_NAME").ToString.ToUpper() = lsvTruong_anh_xa.Items(i).SubItems(0).Text.ToUpper() Then
-                                    lsvTen_truong_SQL.Items.Add(tbGoal.Rows(j)("NameVietNam"))
-                                    lsvTen_truong_SQL.Items(lsvTen_truong_SQL.Items.Count - 1).SubItems.Add(tbGoal.Rows(j)("COLUMN_NAME"))
+                                    lsvTen_truong_SQL.Items.Add(tbGoal.Rows(j)("COLUMN_NAME"))
+                                    lsvTen_truong_SQL.Items(lsvTen_truong_SQL.Items.Count - 1).SubItems.Add(tbGoal.Rows(j)("NameVietNam").ToString())
                                     lsvTen_truong_SQL.Items(lsvTen_truong_SQL.Items.Count - 1).SubItems.Add(tbGoal.Rows(j)("DATA_LENGTH"))
                                     lsvTen_truong_SQL.Items(lsvTen_truong_SQL.Items.Count - 1).SubItems.Add(tbGoal.Rows(j)("DATA_TYPE"))
                                 End If
@@ -506,12 +515,17 @@ Public Class frmChuyenDuLieu
                     End If
                     If Not (tbSrc Is Nothing) Then
                         If tbSrc.Rows.Count > 0 Then
+                            Dim arrNguon() As String = Split(lsvTruong_anh_xa.Items(i).SubItems(1).Text, "+")
                             For j = 0 To tbSrc.Rows.Count - 1
-                                If tbSrc.Rows(j)("COLUMN_NAME").ToString.ToUpper() = lsvTruong_anh_xa.Items(i).SubItems(0).Text.ToUpper() Then
-                                    lsvTen_truong_ODBC.Items.Add(tbSrc.Rows(j)("COLUMN_NAME"))
-                                    lsvTen_truong_ODBC.Items(lsvTen_truong_ODBC.Items.Count - 1).SubItems.Add(tbSrc.Rows(j)("DATA_LENGTH"))
-                                    lsvTen_truong_ODBC.Items(lsvTen_truong_ODBC.Items.Count - 1).SubItems.Add(tbSrc.Rows(j)("DATA_TYPE"))
-                                End If
+                                For Each tenNguon As String In arrNguon
+                                    If StrComp(tbSrc.Rows(j)("COLUMN_NAME").ToString, tenNguon, CompareMethod.Text) = 0 Then
+                                        lsvTen_truong_ODBC.Items.Add(tbSrc.Rows(j)("COLUMN_NAME"))
+                                        lsvTen_truong_ODBC.Items(lsvTen_truong_ODBC.Items.Count - 1).SubItems.Add(tbSrc.Rows(j)("NameVietNam").ToString())
+                                        lsvTen_truong_ODBC.Items(lsvTen_truong_ODBC.Items.Count - 1).SubItems.Add(tbSrc.Rows(j)("DATA_LENGTH"))
+                                        lsvTen_truong_ODBC.Items(lsvTen_truong_ODBC.Items.Count - 1).SubItems.Add(tbSrc.Rows(j)("DATA_TYPE"))
+                                        Exit For
+                                    End If
+                                Next
                             Next
                         End If
                     End If
@@ -563,8 +577,8 @@ Public Class frmChuyenDuLieu
 
             Call Thongbao("Đã lưu các thiết lập chuyển đổi", vbInformation + vbOKOnly, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
-            ' Any failure while building or writing the file shows this same message.
-            Call Thongbao("Bạn phải chọn thiết lập chuyển đổi !", vbInformation + vbOKOnly, "Thông báo", ContentAlignment.MiddleCenter)
+            ' Any failure while building or writing the file shows its own message.
+            Call Thongbao(ex.Message, vbInformation + vbOKOnly, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
@@ -914,25 +928,25 @@ Public Class frmChuyenDuLieu
         If dr.Table.Columns.Contains("He_nhap_hoc") And dr.Table.Columns.Contains("ID_he_nhap_hoc") Then
             ' Matches on either code or name; the first matching row wins, and no match leaves the
             ' ID column as it was.
-            dvHe.RowFilter = "Ma_he='" & dr("He_nhap_hoc").ToString.Trim & "' OR Ten_he='" & dr("He_nhap_hoc").ToString.Trim & "'"
+            dvHe.RowFilter = "Ma_he='" & dr("He_nhap_hoc").ToString.Trim.Replace("'", "''") & "' OR Ten_he='" & dr("He_nhap_hoc").ToString.Trim.Replace("'", "''") & "'"
             If dvHe.Count > 0 Then dr("ID_he_nhap_hoc") = dvHe(0)("ID_he")
         End If
         If dr.Table.Columns.Contains("Khoa_nhap_hoc") And dr.Table.Columns.Contains("ID_khoa_nhap_hoc") Then
-            dvKhoa.RowFilter = "Ma_khoa='" & dr("Khoa_nhap_hoc").ToString.Trim & "' OR Ten_khoa='" & dr("Khoa_nhap_hoc").ToString.Trim & "'"
+            dvKhoa.RowFilter = "Ma_khoa='" & dr("Khoa_nhap_hoc").ToString.Trim.Replace("'", "''") & "' OR Ten_khoa='" & dr("Khoa_nhap_hoc").ToString.Trim.Replace("'", "''") & "'"
             If dvKhoa.Count > 0 Then dr("ID_khoa_nhap_hoc") = dvKhoa(0)("ID_khoa")
         End If
         If dr.Table.Columns.Contains("Nganh_nhap_hoc") And dr.Table.Columns.Contains("ID_nganh_nhap_hoc") Then
-            dvNganh.RowFilter = "Ma_nganh='" & dr("Nganh_nhap_hoc").ToString.Trim & "' OR Ten_nganh='" & dr("Nganh_nhap_hoc").ToString.Trim & "'"
+            dvNganh.RowFilter = "Ma_nganh='" & dr("Nganh_nhap_hoc").ToString.Trim.Replace("'", "''") & "' OR Ten_nganh='" & dr("Nganh_nhap_hoc").ToString.Trim.Replace("'", "''") & "'"
             If dvNganh.Count > 0 Then dr("ID_nganh_nhap_hoc") = dvNganh(0)("ID_nganh")
         End If
         ' Runs after the Nganh_nhap_hoc lookup and writes the same ID column, so a matching
         ' Nganh_tuyen_sinh overrides it.
         If dr.Table.Columns.Contains("Nganh_tuyen_sinh") And dr.Table.Columns.Contains("ID_nganh_nhap_hoc") Then
-            dvNganh.RowFilter = "Ma_nganh='" & dr("Nganh_tuyen_sinh").ToString.Trim & "' OR Ten_nganh='" & dr("Nganh_tuyen_sinh").ToString.Trim & "'"
+            dvNganh.RowFilter = "Ma_nganh='" & dr("Nganh_tuyen_sinh").ToString.Trim.Replace("'", "''") & "' OR Ten_nganh='" & dr("Nganh_tuyen_sinh").ToString.Trim.Replace("'", "''") & "'"
             If dvNganh.Count > 0 Then dr("ID_nganh_nhap_hoc") = dvNganh(0)("ID_nganh")
         End If
         If dr.Table.Columns.Contains("Chuyen_nganh_nhap_hoc") And dr.Table.Columns.Contains("ID_Chuyen_nganh_nhap_hoc") Then
-            dvChuyenNganh.RowFilter = "Ma_chuyen_nganh='" & dr("Chuyen_nganh_nhap_hoc").ToString.Trim & "' OR Chuyen_nganh='" & dr("Chuyen_nganh_nhap_hoc").ToString.Trim & "'"
+            dvChuyenNganh.RowFilter = "Ma_chuyen_nganh='" & dr("Chuyen_nganh_nhap_hoc").ToString.Trim.Replace("'", "''") & "' OR Chuyen_nganh='" & dr("Chuyen_nganh_nhap_hoc").ToString.Trim.Replace("'", "''") & "'"
             If dvChuyenNganh.Count > 0 Then dr("ID_Chuyen_nganh_nhap_hoc") = dvChuyenNganh(0)("ID_chuyen_nganh")
         End If
     End Sub
