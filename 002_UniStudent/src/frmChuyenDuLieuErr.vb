@@ -23,6 +23,7 @@ Public Class frmChuyenDuLieuErr
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         linGrBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(linGrBrush, 0, 0, Me.Width, Me.Height)
+        linGrBrush.Dispose()
     End Sub
     Private Sub FormatDataView(ByVal mdt As DataTable)
         Try
