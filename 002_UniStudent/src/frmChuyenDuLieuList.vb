@@ -19,6 +19,7 @@ Public Class frmChuyenDuLieuList
         Dim bg As Brush
         bg = New System.Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(bg, 0, 0, Me.Width, Me.Height)
+        bg.Dispose()
     End Sub
 
     Private Sub frmChuyenDuLieuList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -69,7 +70,7 @@ Public Class frmChuyenDuLieuList
             ' whole transfer with nothing moved. This walks Table.Rows, not the view, so every
             ' loaded row is checked, not only ticked or visible ones.
             For Each dr In dvLstSinhVien.Table.Rows
-                If dr("Ma_sv") <> "" AndAlso objBll.CheckExist_MaSinhVien(CStr(dr("Ma_sv"))) Then
+                If dr("Ma_sv").ToString <> "" AndAlso objBll.CheckExist_MaSinhVien(CStr(dr("Ma_sv"))) Then
                     ToolStripProgressBar.Visible = False
                     Thongbao("Mã sinh viên :" & dr("Ma_sv") & " đã tồn tại ! Bạn không thể chuyển tiếp dữ liệu còn lại ", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     Exit Sub
@@ -226,6 +227,7 @@ Public Class frmChuyenDuLieuList
             grdDanhSachSinhVien.DataSource = LoadDuLieu()
             CountNamNu()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
