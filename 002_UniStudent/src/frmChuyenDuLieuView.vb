@@ -15,6 +15,7 @@ Public Class frmChuyenDuLieuView
         ' An angle of 90 runs the gradient top to bottom.
         br = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
 
