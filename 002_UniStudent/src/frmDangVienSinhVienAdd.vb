@@ -56,6 +56,7 @@ Public Class frmDangVienSinhVienAdd
         ABrush = New LinearGradientBrush(ARect, mdlCommon.gBgColor1, _
         mdlCommon.gBgColor2, 90.0!)
         e.Graphics.FillRectangle(ABrush, 0, 0, Me.Width, Me.Height)
+        ABrush.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -87,15 +88,15 @@ Public Class frmDangVienSinhVienAdd
                     For i As Integer = 0 To vTable.DefaultView.Count - 1
                         If vID_sv_old <> vTable.DefaultView.Item(i)("ID_sv") Then
                             Dim vRow As DataRow = vDataView.Table.NewRow
-                            vRow("Chon") = vTable.Rows(i)("Chon")
-                            vRow("ID_SV") = vTable.Rows(i)("ID_SV")
-                            vRow("Ma_sv") = vTable.Rows(i)("Ma_sv")
-                            vRow("Ho_ten") = vTable.Rows(i)("Ho_ten")
+                            vRow("Chon") = vTable.DefaultView.Item(i)("Chon")
+                            vRow("ID_SV") = vTable.DefaultView.Item(i)("ID_SV")
+                            vRow("Ma_sv") = vTable.DefaultView.Item(i)("Ma_sv")
+                            vRow("Ho_ten") = vTable.DefaultView.Item(i)("Ho_ten")
                             ' Empty birth dates and class IDs are not copied, so those columns
                             ' keep their default.
-                            If vTable.Rows(i)("Ngay_sinh").ToString <> "" Then vRow("Ngay_sinh") = vTable.Rows(i)("Ngay_sinh")
-                            vRow("Ten_lop") = vTable.Rows(i)("Ten_lop")
-                            If vTable.Rows(i)("ID_lop").ToString <> "" Then vRow("ID_lop") = vTable.Rows(i)("ID_lop")
+                            If vTable.DefaultView.Item(i)("Ngay_sinh").ToString <> "" Then vRow("Ngay_sinh") = vTable.DefaultView.Item(i)("Ngay_sinh")
+                            vRow("Ten_lop") = vTable.DefaultView.Item(i)("Ten_lop")
+                            If vTable.DefaultView.Item(i)("ID_lop").ToString <> "" Then vRow("ID_lop") = vTable.DefaultView.Item(i)("ID_lop")
                             vDataView.Table.Rows.Add(vRow)
                             vID_sv_old = vTable.DefaultView.Item(i)("ID_sv")
                         End If
@@ -104,6 +105,7 @@ Public Class frmDangVienSinhVienAdd
                     Next
                 End If
             End If
+            vfrm.Dispose()
             grdDanhSachSinhVien.DataSource = vDataView
         Catch ex As Exception
             Throw ex
@@ -115,6 +117,7 @@ Public Class frmDangVienSinhVienAdd
             Dim vDataView As DataView
             vDataView = CType(grdDanhSachSinhVien.DataSource, DataView)
             If vDataView Is Nothing Then Exit Sub
+            If grdDanhSachSinhVien.CurrentRow Is Nothing Then Exit Sub
             Dim vIndex As Integer = grdDanhSachSinhVien.CurrentRow.Index
             ' The grid row index is used as the view index, so the grid must stay bound to this
             ' view.
