@@ -23,6 +23,7 @@ Public Class frmDangVienSinhVienList
         ' across the whole form.
         Dim oBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(oRect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
     Private Sub trvLop_Select() Handles HeKhoaKhoaLop1.HeKhoaKhoaChuyenNganhLop_Selected_
         ' With no class list selected, the grid keeps its current contents.
@@ -221,6 +222,21 @@ Public Class frmDangVienSinhVienList
         End Try
     End Function
 
+    Private Function EscapeLikeValue(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In value
+            Select Case c
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
+
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
         Try
             If (loader = False) Then
@@ -228,13 +244,13 @@ Public Class frmDangVienSinhVienList
             End If
             Dim strWhere As String = "1=1"
             If (txtMaSV.Text.Trim() <> "") Then
-                strWhere = strWhere & " and ma_sv like '%" & txtMaSV.Text.Trim() & "%' "
+                strWhere = strWhere & " and ma_sv like '%" & EscapeLikeValue(txtMaSV.Text.Trim()) & "%' "
             End If
             If (txtHo_ten.Text.Trim() <> "") Then
-                strWhere = strWhere & " and Ho_ten like '%" & txtHo_ten.Text.Trim() & "%' "
+                strWhere = strWhere & " and Ho_ten like '%" & EscapeLikeValue(txtHo_ten.Text.Trim()) & "%' "
             End If
             If (cmbLoai_doi_tuong.Text.Trim() <> "") Then
-                strWhere = strWhere & " and Doi_tuong_dang like '%" & cmbLoai_doi_tuong.Text.Trim() & "%' "
+                strWhere = strWhere & " and Doi_tuong_dang like '%" & EscapeLikeValue(cmbLoai_doi_tuong.Text.Trim()) & "%' "
             End If
             Dim dtv As DataView = Load_DanhSachDangVienSinhVien_List()
             ' Filtering is done in memory on the reloaded view, so every search reads the whole
@@ -280,7 +296,7 @@ Public Class frmDangVienSinhVienList
                 grdViewLop.DataSource = dtv
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 End Class
