@@ -45,6 +45,7 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
         Dim r1 As New Rectangle(0, 0, Me.Width, Me.Height)
         b1 = New System.Drawing.Drawing2D.LinearGradientBrush(r1, gBgColor1, gBgColor2, 90)
         CType(e.Graphics, Graphics).FillRectangle(b1, 0, 0, Me.Width, Me.Height)
+        b1.Dispose()
     End Sub
     Private Sub frmDanhHieuThiDuaTapThe_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Delete Then HeKhoaKhoaLop1.HeKhoaKhoaLop_KeyDown(sender, e)
@@ -364,6 +365,7 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
                     dr("Ngay_sinh") = dv.Item(i)("Ngay_sinh")
                     dr("DiemRLQD") = dv.Item(i)("DiemRLQD")
                     dr("ID_danh_hieu") = dv.Item(i)("ID_danh_hieu")
+                    dr("Ma_danh_hieu") = dv.Item(i)("Ma_danh_hieu")
                     dr("Danh_hieu") = dv.Item(i)("Danh_hieu")
                     dr("TBCHT10") = dv.Item(i)("TBCHT10")
                     dr("TBCHT4") = dv.Item(i)("TBCHT4")
