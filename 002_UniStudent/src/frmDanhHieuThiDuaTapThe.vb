@@ -76,6 +76,7 @@ Public Class frmDanhHieuThiDuaTapThe
     Dim rect As Rectangle = New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height)
     Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
     e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+    br.Dispose()
   End Sub
 
   Private Sub frmDanhHieuThiDuaTapThe_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -253,6 +254,7 @@ Public Class frmDanhHieuThiDuaTapThe
       Me.txtSoLop1.Text = dv1.Count
       Me.Cursor = Cursors.Default
     Catch ex As Exception
+      Me.Cursor = Cursors.Default
       mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
     End Try
   End Sub
@@ -387,6 +389,7 @@ Public Class frmDanhHieuThiDuaTapThe
       Me.txtSoLop1.Text = dv1.Count
 
     Catch ex As Exception
+      mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
     End Try
   End Sub
@@ -407,7 +410,7 @@ Public Class frmDanhHieuThiDuaTapThe
         If CType(dv(i).Item("Chon"), Boolean) = True Then
           ' The database record is deleted before the row moves back, so it is removed even if the
           ' rest of this pass fails.
-          objDHTD_BLL.Delete_DanhHieuThiDuaTapThe(Me.mHoc_ky, Me.cmbNam_hoc.Text, CType(dv(i).Item("ID_lop"), Integer))
+          objDHTD_BLL.Delete_DanhHieuThiDuaTapThe(CInt(IIf(Xet_theo_nam = 0, 0, Me.mHoc_ky)), Me.cmbNam_hoc.Text, CType(dv(i).Item("ID_lop"), Integer))
           Dim objDHTD_List As DataRow
           ' The returned row carries no level or reason. Both are set again from the controls when
           ' it is re-added.
@@ -436,6 +439,7 @@ Public Class frmDanhHieuThiDuaTapThe
       Me.txtSoLop.Text = dv1.Count
       Me.txtSoLop1.Text = dv.Count
     Catch ex As Exception
+      mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
     End Try
   End Sub
