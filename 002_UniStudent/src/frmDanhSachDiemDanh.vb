@@ -15,6 +15,7 @@ Public Class frmDanhSachDiemDanh
         Dim brush As Brush
         brush = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
     Private Sub frmDoiTuongTroCap_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim objBUS As New DanhMuc_BLL()
