@@ -125,6 +125,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
         ' The angle of 90 degrees runs the gradient top to bottom, from gBgColor1 to gBgColor2.
         Dim brush As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     Private Sub frmDanhSachDoiTuongNopHocPhi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -312,6 +313,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
                     Thongbao("Bạn hãy chọn sinh viên để xóa và số tiền sinh viên chưa được duyệt !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End If
             Else
+                Me.Cursor = Cursors.Default
                 Thongbao("Bạn phải chọn học kỳ, năm học, từ tháng, đến tháng để hỗ trợ sinh hoạt phí !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
