@@ -122,8 +122,9 @@ Public Class frmDanhSachHoTroHocPhiAdd
 
     Private Sub frmDanhSachDoiTuongNopHocPhi_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim brush As Drawing.Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        Using brush As Drawing.Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub frmDanhSachDoiTuongNopHocPhi_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
