@@ -103,8 +103,9 @@ Public Class frmDanhSachHoTroHocPhiOnline
     Private Sub frmNhapDiemThiLop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim vGradientRect As New Rectangle(0, 0, Me.Width, Me.Height)
         ' An angle of 90 runs the gradient from top to bottom.
-        Dim myBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(vGradientRect, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
-        e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        Using myBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(vGradientRect, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
+            e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     Private Sub frmDanhSachHoTroHocPhiOnline_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Delete Then
