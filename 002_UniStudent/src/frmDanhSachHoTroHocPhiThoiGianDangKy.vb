@@ -25,8 +25,9 @@ Public Class frmDanhSachHoTroHocPhiThoiGianDangKy
     Private Sub frmDanhSachHoTroHocPhiThoiGianDangKy_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         ' A 90 degree angle makes the gradient run top to bottom.
-        Dim brush As Brush = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        Using brush As Brush = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub grdViewThoiGianDangKy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdViewThoiGianDangKy.Click
