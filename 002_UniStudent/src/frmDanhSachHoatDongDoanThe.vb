@@ -13,6 +13,7 @@ Public Class frmDanhSachHoatDongDoanThe
     Private Sub frmDanhSachHoatDongDoanThe_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim aBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(aBrush, 0, 0, Me.Width, Me.Height)
+        aBrush.Dispose()
     End Sub
 
     Private Sub frmDanhSachHoatDongDoanThe_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -85,7 +86,7 @@ Public Class frmDanhSachHoatDongDoanThe
     Private Sub optAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optAll.CheckedChanged
         Dim aDv As New DataView
         aDv = grdDanhSachSinhVien.DataSource
-        If aDv.Count = 0 Then Exit Sub
+        If aDv Is Nothing OrElse aDv.Count = 0 Then Exit Sub
         For i As Integer = 0 To aDv.Count - 1
             aDv(i)("Chon") = optAll.Checked
         Next
@@ -95,7 +96,7 @@ Public Class frmDanhSachHoatDongDoanThe
     Private Sub optAll1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optAll1.CheckedChanged
         Dim aDv As New DataView
         aDv = grdDanhSachHoatDongDoanThe.DataSource
-        If aDv.Count = 0 Then Exit Sub
+        If aDv Is Nothing OrElse aDv.Count = 0 Then Exit Sub
         For i As Integer = 0 To aDv.Count - 1
             aDv(i)("Chon") = optAll1.Checked
         Next
@@ -117,7 +118,10 @@ Public Class frmDanhSachHoatDongDoanThe
             Dim aDT As New DataTable
             aDT = grdDanhSachSinhVien.DataSource.Table
 
-            If aDT.Rows.Count <= 0 Then Exit Sub
+            If aDT.Rows.Count <= 0 Then
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
             Dim aBll As New HoatDongDoanThe_BLL
             ' Walks the underlying table, not the view. One record is kept per student, semester
             ' and year: an existing one is overwritten with the new text, otherwise a new one is
@@ -152,7 +156,10 @@ Public Class frmDanhSachHoatDongDoanThe
             grdDanhSachHoatDongDoanThe.EndEdit()
             savedRow = 0
             Dim aDv As DataView = CType(grdDanhSachHoatDongDoanThe.DataSource, DataView)
-            If aDv.Count <= 0 Then Exit Sub
+            If aDv.Count <= 0 Then
+                Me.Cursor = Cursors.Default
+                Exit Sub
+            End If
             
             If Thongbao("Chắc chắn bạn muốn xóa không?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
                 For i As Integer = aDv.Table.Rows.Count - 1 To 0 Step -1
@@ -181,22 +188,26 @@ Public Class frmDanhSachHoatDongDoanThe
     End Sub
 
     Private Sub cmdSeach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSeach.Click
-        If Not HeKhoaKhoaLop1.ID_lop_list Is Nothing Then
-            Dim aDv As New DataView
-            mID_lops = HeKhoaKhoaLop1.ID_lop_list
-            ' The activity list is loaded before the student list because LoadDanhSach_SinhVien
-            ' filters against it.
-            aDv = LoadDanhSach_SinhVien_DoanThe.DefaultView
-            grdDanhSachHoatDongDoanThe.DataSource = aDv
-            Me.lblSo_sv_doanthe.Text = aDv.Count
+        Try
+            If Not HeKhoaKhoaLop1.ID_lop_list Is Nothing Then
+                Dim aDv As New DataView
+                mID_lops = HeKhoaKhoaLop1.ID_lop_list
+                ' The activity list is loaded before the student list because LoadDanhSach_SinhVien
+                ' filters against it.
+                aDv = LoadDanhSach_SinhVien_DoanThe.DefaultView
+                grdDanhSachHoatDongDoanThe.DataSource = aDv
+                Me.lblSo_sv_doanthe.Text = aDv.Count
 
-            Dim aSv_Bll As New DanhSachSinhVien_BLL(mID_lops, False)
-            mdtSinhVien = aSv_Bll.Danh_sach_sinh_vien()
-            Dim aDv1 As New DataView
-            aDv1 = LoadDanhSach_SinhVien.DefaultView
-            grdDanhSachSinhVien.DataSource = aDv1
-            lblSo_sv.Text = aDv1.Count
-        End If
+                Dim aSv_Bll As New DanhSachSinhVien_BLL(mID_lops, False)
+                mdtSinhVien = aSv_Bll.Danh_sach_sinh_vien()
+                Dim aDv1 As New DataView
+                aDv1 = LoadDanhSach_SinhVien.DefaultView
+                grdDanhSachSinhVien.DataSource = aDv1
+                lblSo_sv.Text = aDv1.Count
+            End If
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        End Try
     End Sub
 
     Private Sub cmdExportExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExportExcel.Click
