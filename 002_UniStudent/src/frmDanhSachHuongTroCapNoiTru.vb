@@ -40,8 +40,9 @@ Public Class frmDanhSachHuongTroCapNoiTru
     ''' </summary>
     Private Sub frmDoiTuongTroCap_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim mRect As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim g As Drawing.Brush = New Drawing2D.LinearGradientBrush(mRect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(g, 0, 0, Me.Width, Me.Height)
+        Using g As Drawing.Brush = New Drawing2D.LinearGradientBrush(mRect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(g, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub frmDoiTuongTroCap_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
