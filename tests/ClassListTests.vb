@@ -780,6 +780,8 @@ Public Class ClassListTests
             Next
             p.Save()
         End Using
+        ' A province on file: a blank birthplace matches none of them.
+        Dim ID_tinh = UDB.InsertIdentity("INSERT INTO svTinh (Ten_tinh) VALUES ('Bắc Ninh')")
         Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
         Try
             Chon_lop(frm.trvLop, ID_lop)
@@ -803,9 +805,11 @@ Public Class ClassListTests
             Assert.Equal("0988000111", UDB.ExecuteScalar("SELECT Dienthoai_canhan FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s1).ToString)
             Assert.Equal(New Date(2005, 4, 15), CDate(UDB.ExecuteScalar("SELECT Ngay_sinh FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", s1)))
             Assert.Equal(New Date(2004, 11, 3), CDate(UDB.ExecuteScalar("SELECT Ngay_sinh FROM svHoSoSinhVien WHERE Ma_sv = 'P4EX02'")))
+            Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT ID_tinh_ns FROM svHoSoSinhVien WHERE Ma_sv = 'P4EX02'")))
         Finally
             frm.Close()
             IO.File.Delete(file)
+            UDB.ExecuteSQL("DELETE FROM svTinh WHERE ID_tinh = @T", "@T", ID_tinh)
         End Try
     End Sub
     ''' <summary>221's list exported to Excel: birth dates are dates shown dd/MM/yyyy, texts are text.</summary>

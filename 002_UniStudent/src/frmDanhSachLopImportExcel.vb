@@ -31,6 +31,7 @@ Public Class frmDanhSachLopImportExcel
         Dim bRect As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim bBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(bRect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(bBrush, 0, 0, Me.Width, Me.Height)
+        bBrush.Dispose()
     End Sub
     Private Sub frmNhapDiemExcel_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Delete Then HandleCombo_Delkey(Me)
@@ -185,7 +186,7 @@ Public Class frmDanhSachLopImportExcel
             If dlgSaveFile.ShowDialog = DialogResult.OK Then
                 strFileSave = dlgSaveFile.FileName
                 m = New IO.MemoryStream(My.Resources.DanhSachSinhVienMau)
-                fs = IO.File.OpenWrite(strFileSave)
+                fs = IO.File.Create(strFileSave)
                 m.WriteTo(fs)
                 fs.Close()
                 If Thongbao("Đã tải file mẫu thành công, bạn có muốn mở file không?", MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
@@ -235,6 +236,7 @@ Public Class frmDanhSachLopImportExcel
             ' This is a substring match and the first province found wins. Quotes are doubled so a
             ' name containing an apostrophe cannot break the filter expression. No match returns
             ' "0".
+            If Ten_tinh.Trim = "" Then Return "0"
             dvDM.RowFilter = "Ten_tinh LIKE '%" & Ten_tinh.Replace("'", "''") & "%'"
             If dvDM.Count > 0 Then
                 Return dvDM.Item(0).Item("ID_tinh").ToString

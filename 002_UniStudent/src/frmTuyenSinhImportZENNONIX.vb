@@ -214,7 +214,7 @@ Public Class frmTuyenSinhImportZENNONIX
                 ' The template workbook is an embedded resource and is written to disk byte for
                 ' byte.
                 Dim dataStream As New System.IO.MemoryStream(My.Resources.DanhSachTuyenSinhCCLLCTMau)
-                Dim fs As System.IO.FileStream = System.IO.File.OpenWrite(FileName)
+                Dim fs As System.IO.FileStream = System.IO.File.Create(FileName)
                 dataStream.WriteTo(fs)
                 fs.Close()
                 If Thongbao("Đã tải file mẫu thành công, bạn có muốn mở file không?", MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
@@ -265,6 +265,7 @@ Public Class frmTuyenSinhImportZENNONIX
             ' Single quotes are doubled so a name containing an apostrophe cannot break the filter
             ' expression. LIKE with % on both sides matches any province whose Ten_tinh contains
             ' the text, and the first matching row wins. The filter is replaced on every call.
+            If Ten_tinh.Trim = "" Then Return "0"
             dvDM.RowFilter = "Ten_tinh LIKE '%" & Ten_tinh.Replace("'", "''") & "%'"
             If dvDM.Count > 0 Then
                 Return dvDM(0)("ID_tinh").ToString
