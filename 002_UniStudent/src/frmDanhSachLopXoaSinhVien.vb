@@ -124,8 +124,9 @@ Public Class frmDanhSachLopXoaSinhVien
     Private Sub frmChuyenLopHoc_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim mBgColor_1 As New Rectangle(0, 0, Me.Width, Me.Height)
         ' An angle of 90 makes the gradient run from top to bottom across the whole form.
-        Dim myBgBrush_1 As New Drawing2D.LinearGradientBrush(mBgColor_1, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(myBgBrush_1, 0, 0, Me.Width, Me.Height)
+        Using myBgBrush_1 As New Drawing2D.LinearGradientBrush(mBgColor_1, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(myBgBrush_1, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     Private Sub frmChuyenLopHoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Delete Then
