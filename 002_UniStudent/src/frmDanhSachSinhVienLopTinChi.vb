@@ -29,6 +29,7 @@ Public Class frmDanhSachSinhVienLopTinChi
         ' An angle of 90 makes the gradient run from top to bottom.
         Dim backgroundBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(gradientRectangle, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(backgroundBrush, 0, 0, Me.Width, Me.Height)
+        backgroundBrush.Dispose()
     End Sub
     Private Sub trvLopTinChi_Select() Handles trvLopTinChi.TreeNodeSelected_
         Me.Cursor = Cursors.WaitCursor
@@ -43,17 +44,19 @@ Public Class frmDanhSachSinhVienLopTinChi
             ' data loads.
             mSo_tc = CInt(trvLopTinChi.So_tin_chi)
             mPhong_hoc = trvLopTinChi.Phong_hoc
-            ' Nothing loads without a course ID above zero, so the grid keeps whatever list it
-            ' showed before.
+            ' Nothing loads without a course ID above zero, so the grid is cleared instead.
             If mID_mon_tc > 0 Then
                 Dim Ma_dv As String = gobjUser.ID_dv
                 Dim Ky_hieu As String = ""
                 clsLopTC = New DanhSachLopTinChi_BLL(mID_mon_tc, mID_lop_tc, False, 0, 0, "", "")
                 Dim dtLopTinChi As DataTable = clsLopTC.Danh_sach_sinh_vien()
                 grdViewDanhSachSinhVien.DataSource = dtLopTinChi.DefaultView
+            Else
+                grdViewDanhSachSinhVien.DataSource = Nothing
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
