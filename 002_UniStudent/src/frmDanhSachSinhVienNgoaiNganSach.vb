@@ -25,6 +25,7 @@ Public Class frmDanhSachSinhVienNgoaiNganSach
         ' An angle of 90 runs the gradient from top to bottom over the whole client area.
         Dim b As Brush = New LinearGradientBrush(r, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
     Private Sub optAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optAll.CheckedChanged
         Dim mdv_SV_chua_vao_Ns As DataView = CType(Me.grdViewDanhSach.DataSource, DataView)
@@ -150,7 +151,7 @@ Public Class frmDanhSachSinhVienNgoaiNganSach
             Dim mdv_SV_chua_vao_Ns As DataView = CType(Me.grdViewDanhSach.DataSource, DataView)
             Dim mdv_da_them As DataView = CType(Me.grdViewSinhVienDaChon.DataSource, DataView)
             For i As Integer = 0 To mdv_da_them.Count - 1
-                If mdv_da_them(i)("Chon") Then
+                If Not mdv_da_them(i)("Chon").ToString = "" AndAlso mdv_da_them(i)("Chon") Then
                     mclsDSSV.UpdateNgoaiNganSachArr(mdv_da_them(i)("ID_SV"), 0)
 
 
