@@ -321,6 +321,8 @@ Public Class ClassListTests
             Dim ID_sv = CInt(UDB.ExecuteScalar("SELECT ID_sv FROM svHoSoSinhVien WHERE Ma_sv = 'P4MOI01'"))
             Assert.Equal(mLopB.ToString, Lop_cua(ID_sv))
             Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoNop N INNER JOIN svLoaiGiayTo G ON G.ID_giay_to = N.ID_giay_to WHERE N.ID_sv = @S AND G.Ma_giay_to = 'P4HB'", "@S", ID_sv)))
+            ' The date of enrolment is set before the record is written, so it is stored with it.
+            Assert.False(IsDBNull(UDB.ExecuteScalar("SELECT Ngay_nhap_hoc FROM svHoSoSinhVien WHERE ID_sv = @S", "@S", ID_sv)))
         Finally
             frm.Close()
         End Try

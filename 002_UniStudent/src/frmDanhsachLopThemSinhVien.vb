@@ -129,10 +129,9 @@ Public Class frmDanhsachLopThemSinhVien
         Don_vi_su_dung = clsTS.Doc_tham_so("Don_vi_su_dung")
         Goi_nhap_hoc_giay_to_theo_khoa_hoc = clsTS.Doc_tham_so("Goi_nhap_hoc_giay_to_theo_khoa_hoc")
         Goi_nhap_hoc_giay_to_theo_phong = clsTS.Doc_tham_so("Goi_nhap_hoc_giay_to_theo_phong")
-        Dim dtgiay_to As BLL.Business.LoaiGiayTo_BLL = New BLL.Business.LoaiGiayTo_BLL(HeKhoaKhoaLop1.ID_he, HeKhoaKhoaLop1.Khoa_hoc)
-        Dim dt As DataTable = dtgiay_to.Loai_GiayTo(HeKhoaKhoaLop1.ID_he, HeKhoaKhoaLop1.Khoa_hoc)
+        Dim dt As DataView = LoadGiayTo(HeKhoaKhoaLop1.ID_he, HeKhoaKhoaLop1.Khoa_hoc)
         SetUpDataGridView(grdViewGiayTo)
-        grdViewGiayTo.DataSource = dt.DefaultView
+        grdViewGiayTo.DataSource = dt
         Loader = True
     End Sub
     Private Sub frmDanhsach_lop_add_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -140,6 +139,7 @@ Public Class frmDanhsachLopThemSinhVien
         Dim backRect As Rectangle = New Rectangle(0, 0, Width, Height)
         bgBrush = New Drawing2D.LinearGradientBrush(backRect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(bgBrush, 0, 0, Width, Height)
+        CType(bgBrush, IDisposable).Dispose()
     End Sub
     Private Sub frmDanhsach_lop_add_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Delete Then HandleCombo_Delkey(Me)
@@ -161,7 +161,6 @@ Public Class frmDanhsachLopThemSinhVien
 
             Dim ID_sv As Integer = 0
             Dim strLog As String = "Thêm sinh viên mới " & obj.Ho_ten & "; " & "Ma_sv=" & obj.Ma_sv
-            ID_sv = oSinhVien_BLL.Insert_HoSo(obj)
             If HeKhoaKhoaLop1.ID_chuyen_nganh > 0 Then
                 obj.Nganh_tuyen_sinh = HeKhoaKhoaLop1.Nganh_dao_tao
             Else
@@ -178,6 +177,7 @@ Public Class frmDanhsachLopThemSinhVien
                 obj.ID_nganh_nhap_hoc = ID_nganh
             End If
             obj.Ngay_nhap_hoc = Date.Now()
+            ID_sv = oSinhVien_BLL.Insert_HoSo(obj)
             Dim dvGrid As DataView = CType(grdViewGiayTo.DataSource, DataView)
             If ID_sv > 0 Then
                 Dim obj_DS As New Entity.Entity.DanhSach
