@@ -27,6 +27,7 @@ Public Class frmDiaDiemNhapHoc
             Dim dt As DataTable = clsHoSo.Load_DiaDiemNhapHoc_KDCN_List()
             grdDanhSachTruongTHPT.DataSource = dt.DefaultView
             loaded = True
+            CheckSelectedGridView()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
