@@ -144,6 +144,29 @@ Public Class ConductTests
         Assert.Null(Diem(c(1), VP))
     End Sub
 
+    ' 231: on a study criterion a stored mark left as it is saves and stays.
+    <Fact>
+    Public Sub StoredMarksOfAStudyCriterionAreKeptOnSave()
+        Dim c() As Integer = NewClass("P6L231H")
+        Dim HT As Integer = UDB.InsertIdentity("INSERT INTO svLoaiRenLuyen (Ky_hieu, Ten_loai, Diem_toi_da, Hoc_tap) VALUES ('HT', 'Kết quả học tập', 10, 1)")
+        Try
+            Mark(c(1), 1, "2024-2025", HT, 7)
+            Dim f = Open231(c(0), HT)
+            Try
+                Using m As New Messages()
+                    f.cmdSave.PerformClick()
+                    Assert.Contains("Đã cập nhập điểm rèn luyện ", m.Texts)
+                End Using
+            Finally
+                f.Close()
+            End Try
+            Assert.Equal(7.0, CDbl(Diem(c(1), HT)))
+        Finally
+            UDB.ExecuteSQL("DELETE FROM svDiemRenLuyen WHERE ID_loai_rl = @L", "@L", HT)
+            UDB.ExecuteSQL("DELETE FROM svLoaiRenLuyen WHERE ID_loai_rl = @L", "@L", HT)
+        End Try
+    End Sub
+
     ' 231: a mark typed as text or above the criterion's maximum is refused, and nothing is saved until Esc gives the mistyped one up.
     <Fact>
     Public Sub MarksThatAreNotNumbersOrAboveTheMaximumAreRefused()

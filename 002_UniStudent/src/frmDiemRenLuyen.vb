@@ -51,6 +51,8 @@ Public Class frmDiemRenLuyen
             Viewz.AllowEdit = True
             Viewz.AllowNew = False
             grdDanhSachSinhVien.DataSource = Viewz
+            Dim Lock As Boolean = False
+            KhoaDuLieu(Lock)
         End If
     End Sub
     Private Sub frmDiemRenLuyen_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles _
@@ -65,6 +67,7 @@ Public Class frmDiemRenLuyen
             Drawing2D.LinearGradientBrush(mRect, gBgColor1, gBgColor2, 90)
 
         e.Graphics.FillRectangle(mBrush, 0, 0, Me.Width, Me.Height)
+        mBrush.Dispose()
     End Sub
     Private Sub grdDanhSachSinhVien_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) _
         Handles grdDanhSachSinhVien.DataError
@@ -198,10 +201,10 @@ Public Class frmDiemRenLuyen
                             objrr.Nam_hoc = cmbNam_hoc.Text.Trim
                             objrr.ID_sv = CInt(dataView(i).Item("ID_sv"))
                             objrr.ID_loai_rl = cmbID_loai_rl.SelectedValue
-                            If Hoc_tap And dataView(i).Item("Diem_cong") > 0 Then
-                                objrr.Diem = (-1) * dataView(i).Item("Diem_cong")
+                            If Diem_tru And dataView(i).Item("Diem") > 0 Then
+                                objrr.Diem = (-1) * dataView(i).Item("Diem")
                             Else
-                                objrr.Diem = (dataView(i).Item("Diem_cong"))
+                                objrr.Diem = (dataView(i).Item("Diem"))
                             End If
 
                             objrr.Ghi_chu = dataView(i).Item("Ghi_chu")
