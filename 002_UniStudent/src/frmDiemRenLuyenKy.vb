@@ -424,8 +424,9 @@ Public Class frmDiemRenLuyenKy
     ''' </summary>
     Private Sub frmDiemRenLuyenKy_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim myRect As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim myBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(myRect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        Using myBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(myRect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     ''' <summary>
@@ -532,9 +533,9 @@ Public Class frmDiemRenLuyenKy
             Dim mReportName As String = "TongHopDiemRenLuyenA4Ngang"
 
             Dim dv As DataView = Me.grdDanhSachSinhVien.DataSource
-            ' This report is chosen from the checkbox state at print time, not from the state used
-            ' when the grid was filled.
-            If chkHien_thi_diem_HT.Checked = True Then
+            ' This report is chosen from the grid layout built when the grid was filled, not from
+            ' the checkbox state at print time.
+            If grdDanhSachSinhVien.Columns.Contains("So_mon_thi_lai") Then
                 mReportName = "TongHopDiemRenLuyenHTA4Ngang"
                 TaoBaoCaoTongHopDiemRenLuyen_HocKy_HT(Me.C1Report1, mReportName, dv, clsDiemCore.dtLoaiRenLuyen, Thong_tin_khac, Tieu_de, Ten_truong, Tieu_de_hoc_ky, "")
             Else
