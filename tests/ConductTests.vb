@@ -447,6 +447,27 @@ Public Class ConductTests
         End Try
     End Sub
 
+    ' 233: with the study marks shown too, the year's conduct result is still in its columns.
+    <Fact>
+    Public Sub YearResultsWithStudyMarksKeepTheConductResult()
+        Dim c() As Integer = NewClass("P6L233H")
+        Mark(c(1), 1, "2024-2025", YT, 80) : Mark(c(1), 2, "2024-2025", YT, 91)
+        Dim f = OpenSummary(Of frmDiemRenLuyenNam)(233, c(0))
+        Try
+            f.cmbNam_hoc.SelectedValue = 2024
+            f.chkHienThi.Checked = True
+            Using m As New Messages()
+                f.cmdTongHop.PerformClick()
+                Assert.Empty(m.Texts)
+            End Using
+            Dim a = Row(f.grdDanhSachSinhVien, "P6L233HA")
+            Assert.Equal(86.0, CDbl(a("Tong_diem_rl")))
+            Assert.Equal("Tốt", a("Xep_loai"))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     ' 234: the course's result is the average of the years; one column per year; a student's sheet prints.
     <Fact>
     Public Sub CourseResultsAverageTheYears()

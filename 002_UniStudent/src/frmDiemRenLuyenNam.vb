@@ -93,7 +93,7 @@ Public Class frmDiemRenLuyenNam
             grdDanhSachSinhVien.Columns.Add(col)
 
             '6
-            If cmbLoai_diem.SelectedIndex = 0 Then
+            If cmbLoai_diem.SelectedIndex <> 1 Then
                 col = New DataGridViewTextBoxColumn
                 With col
                     .Name = "TBCHT10"
@@ -405,6 +405,7 @@ Public Class frmDiemRenLuyenNam
         ' gBgColor2 at the bottom, across the whole client area.
         Dim myBrush As New Drawing2D.LinearGradientBrush(myRect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
 #End Region
 
@@ -429,13 +430,12 @@ Public Class frmDiemRenLuyenNam
             Dim bll As New GarviLin.BLL.Business.DanhSachSinhVien_BLL(HeKhoaKhoaLop1.ID_lop_list, False)
 
             Dim vData As DataView = bll.Danh_sach_sinh_vien().DefaultView
-            ' The copy is taken before TongHopDiemRenLuyenNam runs on vData.Table, so dt_data
-            ' holds the list as it was loaded. Moving this line after the call changes what the
-            ' study-mark branch shows.
-            Dim dt_data As DataTable = vData.Table.Copy
             ' The returned value is not used. The yearly conduct totals reach the grid only
             ' through the table this call is given.
             objRenLuyen.TongHopDiemRenLuyenNam(vData.Table, HeKhoaKhoaLop1.objLop, cmbNam_hoc.Text)
+            ' The copy is taken after TongHopDiemRenLuyenNam runs on vData.Table, so dt_data
+            ' holds the yearly conduct totals as well.
+            Dim dt_data As DataTable = vData.Table.Copy
 
             If chkHienThi.Checked = True Then
                 ' cmbLoai_diem index 1 sends 1 to the mark loader, and index 0 or no selection
@@ -636,6 +636,7 @@ Public Class frmDiemRenLuyenNam
             End If
 
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
