@@ -198,8 +198,9 @@ Public Class frmDiemRenLuyenToanKhoa
 
     Private Sub frmDiemRenLuyenToanKhoa_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim r As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim b As Brush = New Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        Using b As Brush = New Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     ''' <summary>
