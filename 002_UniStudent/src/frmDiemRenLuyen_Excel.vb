@@ -53,6 +53,7 @@ Public Class frmDiemRenLuyen_Excel
         rect = New Rectangle(0, 0, Me.Width, Me.Height)
         br = New Drawing2D.LinearGradientBrush(rect, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 #Region "Cmd"
 
