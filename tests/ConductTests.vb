@@ -584,6 +584,23 @@ Public Class ConductTests
         Assert.Equal(1.5, CDbl(UDB.ExecuteScalar("SELECT Diem FROM svDiemThuongRenLuyen WHERE ID_sv = @S", "@S", CC)))
     End Sub
 
+    ' 235: a bonus typed and saved at once, the cell not left, is saved.
+    <Fact>
+    Public Sub BonusPointsSavedWithoutLeavingTheRowAreSaved()
+        Dim c() As Integer = NewClass("P6L235S")
+        Dim f = OpenBonus(c(0))
+        Try
+            Using m As New Messages()
+                TypeInto(f.grdDanhSachSinhVien, "P6L235SA", "Diem", "3")
+                f.cmdSave.PerformClick()
+                Assert.Equal({"Đã cập nhập điểm thưởng rèn luyện "}, m.Texts)
+            End Using
+        Finally
+            f.Close()
+        End Try
+        Assert.Equal(3.0, CDbl(UDB.ExecuteScalar("SELECT Diem FROM svDiemThuongRenLuyen WHERE ID_sv = @S", "@S", c(1))))
+    End Sub
+
     ' 235: a bonus typed as text is refused and set back to 0.
     <Fact>
     Public Sub BonusPointsMustBeNumbers()

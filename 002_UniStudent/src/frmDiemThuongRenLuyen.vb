@@ -31,6 +31,7 @@ Public Class frmDiemThuongRenLuyen
         Dim LinGrBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
 
         e.Graphics.FillRectangle(LinGrBrush, 0, 0, Me.Width, Me.Height)
+        LinGrBrush.Dispose()
     End Sub
 #End Region
 
@@ -247,6 +248,8 @@ Public Class frmDiemThuongRenLuyen
             Dim odtData As DataView = Load_DiemTRL()
             FormatDataView()
             grdDanhSachSinhVien.DataSource = odtData
+            Dim bKhoaDuLieu As Boolean = False
+            KhoaDuLieu(bKhoaDuLieu)
         End If
     End Sub
     Private Function Load_DiemTRL() As DataView
@@ -277,6 +280,7 @@ Public Class frmDiemThuongRenLuyen
                 Thongbao(" Không có dữ liệu để lưu ! ", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
             End If
+            grdDanhSachSinhVien.BindingContext(oDataView).EndCurrentEdit()
             Dim hoc_ky As Integer = CInt(cmbHoc_ky.SelectedValue)
             Dim nam_hoc As String = cmbNam_hoc.Text.Trim
 
@@ -314,6 +318,7 @@ Public Class frmDiemThuongRenLuyen
 
                 End If
             Next
+            oDataView.Table.AcceptChanges()
 
             ' The log entry is written even when no row was changed.
             SaveLog(LoaiSuKien.Them, noi_dung_log)
