@@ -17,6 +17,7 @@ Public Class frmDoiTuongChinhSach
         Dim rect = New Rectangle(0, 0, Me.Width, Me.Height)
         Dim lgBrush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(lgBrush, 0, 0, Me.Width, Me.Height)
+        lgBrush.Dispose()
     End Sub
 
     Private Sub frmDoiTuongChinhSach_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -102,6 +103,9 @@ Public Class frmDoiTuongChinhSach
 
         dv_chua_coDT = grdDanhSachSinhVien.DataSource
         dv_da_coDT = grdDanhSachSinhVienToiDuong.DataSource
+        If dv_chua_coDT Is Nothing OrElse dv_da_coDT Is Nothing Then
+            Exit Sub
+        End If
         ' Stops only when both lists are empty. If one list is empty, the other is still saved.
         If dv_chua_coDT.Count <= 0 And dv_da_coDT.Count <= 0 Then
             Exit Sub
@@ -292,7 +296,7 @@ Public Class frmDoiTuongChinhSach
     Private Sub optAll1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optAll1.CheckedChanged
         Dim dataRow_temp As DataView = New DataView()
         dataRow_temp = grdDanhSachSinhVienToiDuong.DataSource
-        If dataRow_temp.Count = 0 Then
+        If dataRow_temp Is Nothing OrElse dataRow_temp.Count = 0 Then
             Exit Sub
         End If
         ' As in optAll: the grid's pending cell edit is ended first.
@@ -797,7 +801,7 @@ Public Class frmDoiTuongChinhSach
 
 
             Next
-            SaveLog(LoaiSuKien.Xoa, sJustification)
+            SaveLog(LoaiSuKien.Them, sJustification)
             ' Assumes semester n sits at index n-1 in cmbHoc_ky. Changing the index and then the
             ' year text fires the SelectedIndexChanged handlers, which reload both grids for the
             ' target semester.
