@@ -19,6 +19,7 @@ Public Class frmDoiTuongTroCap
         ' the bottom.
         objBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(objBrush, 0, 0, Me.Width, Me.Height)
+        objBrush.Dispose()
     End Sub
 
     Private Sub frmDoiTuongTroCap_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -145,6 +146,7 @@ Public Class frmDoiTuongTroCap
         Dim dtv_Add As DataView = grdDanhSachSinhVien.DataSource
         Dim dtv_Delete As DataView = grdDanhSachSinhVienToiDuong.DataSource
         ' When both lists are empty, nothing is written and no success message appears.
+        If dtv_Add Is Nothing OrElse dtv_Delete Is Nothing Then Exit Sub
         If dtv_Add.Count <= 0 And dtv_Delete.Count <= 0 Then Exit Sub
 
 
@@ -248,7 +250,7 @@ Public Class frmDoiTuongTroCap
             Dim dt_Add As New DataTable
             Dim Mdsnx As String = "Thêm đối tượng trợ cấp " & cmbDoi_tuong_hb.Text & " gồm những sinh viên sau: "
             dt_Add = grdDanhSachSinhVien.DataSource.Table
-            If dt_Add.Rows.Count <= 0 Then Exit Sub
+            If dt_Add.Rows.Count <= 0 Then Cursor = Cursors.Default : Exit Sub
 
             Dim dt_New As New DataTable
             dt_New = grdDanhSachSinhVienToiDuong.DataSource.Table
@@ -270,6 +272,7 @@ Public Class frmDoiTuongTroCap
                     dt_Add.Rows(iRow)("Chon") = False
                     dt_Add.Rows(iRow)("ID_dt_hb") = cmbDoi_tuong_hb.SelectedValue
                     dt_Add.Rows(iRow)("Ten_dt_hb") = cmbDoi_tuong_hb.Text
+                    Mdsnx &= dt_Add.Rows(iRow)("Ma_sv").ToString & "; "
                     Dim newrow As DataRow = dt_New.NewRow
                     newrow.ItemArray = dt_Add.Rows(iRow).ItemArray
                     dt_New.Rows.Add(newrow)
@@ -303,9 +306,6 @@ Public Class frmDoiTuongTroCap
 
             For I = 0 To dtv_Delete.Count - 1
                 objHoSo_BLL.Update_HoSoDTTroCap(dtv_Delete(I)("ID_dt_hb"), dtv_Delete(I)("ID_sv"))
-                ' The log text lists every student in the assigned view, including those assigned
-                ' before this click.
-                Mdsnx &= dtv_Delete(I)("Ma_sv").ToString & "; "
             Next
             SaveLog(LoaiSuKien.Them, Mdsnx)
             lblSo_sv.Text = dtv_Add.Count
@@ -324,7 +324,7 @@ Public Class frmDoiTuongTroCap
                 Dim dtv_Delete As DataView = grdDanhSachSinhVienToiDuong.DataSource
                 Dim dtv_Add As New DataView
                 Dim Mdsnx As String = "Xóa đối tượng trợ cấp gồm những sinh viên sau: "
-                If dtv_Delete.Count <= 0 Then Exit Sub
+                If dtv_Delete.Count <= 0 Then Cursor = Cursors.Default : Exit Sub
                 dtv_Add.AllowNew = True
                 dtv_Add.AllowDelete = True
 
