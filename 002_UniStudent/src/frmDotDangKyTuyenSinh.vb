@@ -14,6 +14,9 @@ Public Class frmDotDangKyTuyenSinh
     Dim mAdd As Boolean = False
     Dim mEdit As Boolean = False
     Dim loaded As Boolean = False
+    Dim mNam_goc As Integer
+    Dim mDot_goc As Integer
+    Dim mPhuong_thuc_goc As Integer
 
     Private Sub frmTuyenSinhDotDangky_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -133,6 +136,14 @@ Public Class frmDotDangKyTuyenSinh
             ' This reloads the fields from the current row before editing. Edit is only visible
             ' outside add mode, so mAdd is False here and the handler runs.
             Call grdTuyenSinhDotDangky_SelectionChanged(sender, e)
+            ' The key the record has now is kept from its grid row, for the update on Save.
+            mNam_goc = 0 : mDot_goc = 0 : mPhuong_thuc_goc = 0
+            If Me.grdTuyenSinhDotDangky.CurrentRow IsNot Nothing Then
+                Dim drGoc As DataRowView = CType(Me.grdTuyenSinhDotDangky.DataSource, DataView)(Me.grdTuyenSinhDotDangky.CurrentRow.Index)
+                mNam_goc = CInt(drGoc("Nam_tuyen_sinh"))
+                mDot_goc = CInt(drGoc("Dot_tuyen_sinh"))
+                mPhuong_thuc_goc = CInt(drGoc("ID_phuong_thuc_xet_tuyen"))
+            End If
             mAdd = False
             mEdit = True
         Catch ex As Exception
@@ -181,9 +192,9 @@ Public Class frmDotDangKyTuyenSinh
                         Exit Sub
                     End If
                 Else
-                    ' The record to update is found by the year, round and method currently shown
-                    ' in the fields.
-                    clsDotDangKy.Update_TuyenSinhDotDangky(objTuyenSinhDotDangky, objTuyenSinhDotDangky.Nam_tuyen_sinh, objTuyenSinhDotDangky.Dot_tuyen_sinh, objTuyenSinhDotDangky.ID_phuong_thuc_xet_tuyen)
+                    ' The record to update is found by the year, round and method it had when
+                    ' editing began.
+                    clsDotDangKy.Update_TuyenSinhDotDangky(objTuyenSinhDotDangky, mNam_goc, mDot_goc, mPhuong_thuc_goc)
                 End If
                 Thongbao("Lưu thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Call Load_TuyenSinhDotDangky_List()
