@@ -13,6 +13,7 @@ Public Class frmEvreNiaInfo
         ' the bottom.
         dBrush = New LinearGradientBrush(myRectangle, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(dBrush, 0, 0, Me.Width, Me.Height)
+        dBrush.Dispose()
     End Sub
 
     Private Sub EvreNia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EvreNia.Click
