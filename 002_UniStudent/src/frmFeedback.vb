@@ -12,8 +12,9 @@ Public Class frmFeedback
     Private Sub frmFeedback_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rectGradient As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         ' An angle of 90 runs the gradient top to bottom, from gBgColor1 to gBgColor2.
-        Dim br As Brush = New Drawing2D.LinearGradientBrush(rectGradient, gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        Using br As Brush = New Drawing2D.LinearGradientBrush(rectGradient, gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub btnSendMail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendMail.Click
