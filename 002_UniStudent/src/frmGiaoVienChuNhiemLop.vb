@@ -20,8 +20,9 @@ Public Class frmGiaoVienChuNhiemLop
 
     Private Sub frmKhenThuongList_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim aRectangle As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim aLinearGradientBrush As Brush = New Drawing2D.LinearGradientBrush(aRectangle, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(aLinearGradientBrush, 0, 0, Me.Width, Me.Height)
+        Using aLinearGradientBrush As Brush = New Drawing2D.LinearGradientBrush(aRectangle, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(aLinearGradientBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub trvLop_Select() Handles HeKhoaKhoaLop1.HeKhoaKhoaChuyenNganhLop_Selected_
