@@ -515,7 +515,17 @@ Public Class ClassListTests
             Assert.Equal("PhieuNopHoSo:1:Trường Cao đẳng P4:Giấy khai sinh", Ban_in(AddressOf frm.cmdNop.PerformClick, "",
                          Function(x) Mau(x) & ":" & CType(x.C1Report1.Fields("rptSub1").Subreport.DataSource.Recordset, DataTable).Rows(0)("Ten_giay_to").ToString))
             Assert.StartsWith("RpGiayToThieu:", Ban_in(AddressOf frm.cmdPrint_gt_tra.PerformClick))
-            Ban_in(AddressOf frm.PrintTH.PerformClick)
+            Dim gks As Func(Of frmReportView, String) = Function(x) String.Join(",", CType(CType(x.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report.DataSource.Recordset, DataView).Cast(Of DataRowView).Select(Function(r) r("GT_" & ID_gks).ToString))
+            Assert.Equal("V,V", Ban_in(AddressOf frm.PrintTH.PerformClick, "", gks))
+            ' The paper taken back from both, the summary printed again marks it missing.
+            Using m As New Messages()
+                m.Answer = MsgBoxResult.Yes
+                Dim i_gks = CType(frm.grdGiayToNop.DataSource, DataView).Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_giay_to")) = ID_gks)
+                frm.grdGiayToNop.CurrentCell = frm.grdGiayToNop.Rows(i_gks).Cells(0)
+                frm.btnReMove1.PerformClick()
+                Assert.Equal("Bạn đã hủy thành công !", m.Last)
+            End Using
+            Assert.Equal("T,T", Ban_in(AddressOf frm.PrintTH.PerformClick, "", gks))
         Finally
             frm.Close()
         End Try

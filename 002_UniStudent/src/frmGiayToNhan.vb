@@ -30,6 +30,7 @@ Public Class frmGiayToNhan
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim brs As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brs, 0, 0, Me.Width, Me.Height)
+        brs.Dispose()
     End Sub
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_
         ' Nodes with no ID_lop_list or with ID_chuyen_nganh of 0 or less leave the current list
@@ -152,7 +153,12 @@ Public Class frmGiayToNhan
                 Exit Sub
             End If
         Catch ex As Exception
-
+            ' With no current row (a rebind, a new column or the name filter lets it go) no
+            ' student was asked for, so the lists stay as they are.
+            If grdDanhSachSinhVien.CurrentRow Is Nothing Then Exit Sub
+            grdGiayToConThieu.DataSource = Nothing
+            grdGiayToNop.DataSource = Nothing
+            Thongbao(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -210,8 +216,8 @@ Public Class frmGiayToNhan
     ''' </summary>
     Private Sub PrintTH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintTH.Click
         Try
-            ' This is dtSV itself, so the GT_ columns and their marks stay on it after the report
-            ' closes and are seen again on the next print.
+            ' This is dtSV itself, so the GT_ columns stay on it after the report closes and are
+            ' reused on the next print, with their marks cleared first.
             Dim dv As DataTable = grdDanhSachSinhVien.DataSource.Table
             '
             Dim cls As New DanhMuc_BLL
@@ -228,6 +234,10 @@ Public Class frmGiayToNhan
                 ' adding an existing column name to a DataTable throws.
                 If dv.Columns.Contains("GT_" & dt.Rows(i).Item("ID_giay_to").ToString) = False Then
                     dv.Columns.Add("GT_" & dt.Rows(i).Item("ID_giay_to").ToString)
+                Else
+                    For Each row As DataRow In dv.Rows
+                        row.Item("GT_" & dt.Rows(i).Item("ID_giay_to").ToString) = DBNull.Value
+                    Next
                 End If
             Next
 
@@ -465,31 +475,36 @@ Public Class frmGiayToNhan
         End Try
     End Sub
     Private Sub cmdPrint_gt_tra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint_gt_tra.Click
-        Dim cls As New HoSoNop_BLL(dsID_lop)
-        Dim cls1 As New DanhMuc_BLL
+        Try
+            Dim cls As New HoSoNop_BLL(dsID_lop)
+            Dim cls1 As New DanhMuc_BLL
 
-        Dim dtHoSoYeuCau As DataTable
-        Dim sql As String = "Select * from svHosoyeucau where ID_he = " & trvLop.ID_he.ToString & " And Khoa_hoc = " & trvLop.Khoa_hoc.ToString
-        dtHoSoYeuCau = cls1.LoadDanhMuc(sql)
-        Dim objLoai_giaytoBLL As New LoaiGiayTo_BLL
+            Dim dtHoSoYeuCau As DataTable
+            Dim sql As String = "Select * from svHosoyeucau where ID_he = " & trvLop.ID_he.ToString & " And Khoa_hoc = " & trvLop.Khoa_hoc.ToString
+            dtHoSoYeuCau = cls1.LoadDanhMuc(sql)
+            Dim objLoai_giaytoBLL As New LoaiGiayTo_BLL
 
-        If dtHoSoYeuCau.Rows.Count > 0 Then
-            objLoai_giaytoBLL = New LoaiGiayTo_BLL(trvLop.ID_he, trvLop.Khoa_hoc)
-        Else
-            objLoai_giaytoBLL = New LoaiGiayTo_BLL(trvLop.ID_he)
-        End If
+            If dtHoSoYeuCau.Rows.Count > 0 Then
+                objLoai_giaytoBLL = New LoaiGiayTo_BLL(trvLop.ID_he, trvLop.Khoa_hoc)
+            Else
+                objLoai_giaytoBLL = New LoaiGiayTo_BLL(trvLop.ID_he)
+            End If
 
-        '
-        Dim dt As DataTable = objLoai_giaytoBLL.Loai_GiayTo
-        Dim dtDSSV As DataTable = cls.Load_DSSV_HoSoThieu(dtSV, dt)
-        '
-        Me.Cursor = Cursors.WaitCursor
-        '
-        Dim tieuDe As String = ""
-        tieuDe = Me.trvLop.Tieu_de
-        Dim rpt As New frmReportView
-        rpt.ShowDialog("RpGiayToThieu", dtDSSV, "", tieuDe, "", "", False)
-        Me.Cursor = Cursors.Default
+            '
+            Dim dt As DataTable = objLoai_giaytoBLL.Loai_GiayTo
+            Dim dtDSSV As DataTable = cls.Load_DSSV_HoSoThieu(dtSV, dt)
+            '
+            Me.Cursor = Cursors.WaitCursor
+            '
+            Dim tieuDe As String = ""
+            tieuDe = Me.trvLop.Tieu_de
+            Dim rpt As New frmReportView
+            rpt.ShowDialog("RpGiayToThieu", dtDSSV, "", tieuDe, "", "", False)
+            Me.Cursor = Cursors.Default
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            Call Thongbao(ex.Message)
+        End Try
     End Sub
     ''' <summary>
     ''' Records every checked document of the current student's missing list for every checked
