@@ -115,8 +115,9 @@ Public Class frmGiayToNhanTongHop
 
     Private Sub frmGoiNhapHoc_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         ' The brush covers the whole form, and the 90-degree angle gives a top-to-bottom gradient.
-        Dim brush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        Using brush As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 #End Region
 
