@@ -15,6 +15,7 @@ Public Class frmGiayToTra
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim br As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
 
@@ -39,7 +40,7 @@ Public Class frmGiayToTra
         dv_ds = grdDanhSachSinhVien.DataSource
 
         ' Stops before CurrentRow is read on an empty list.
-        If dv_ds.Count <= 0 Then
+        If dv_ds Is Nothing OrElse dv_ds.Count <= 0 Then
             Exit Sub
         End If
 
@@ -51,7 +52,7 @@ Public Class frmGiayToTra
         Dim vId_sv As Integer = dv_ds(vCurrent_sv_row).Row("ID_sv")
 
         Dim dv_GiayToTra As DataView = CType(grdHoSoNop.DataSource, DataView)
-        If dv_GiayToTra.Count <= 0 Then
+        If dv_GiayToTra Is Nothing OrElse dv_GiayToTra.Count <= 0 Then
             Exit Sub
         End If
 
@@ -171,14 +172,14 @@ Public Class frmGiayToTra
     End Sub
 
     ''' <summary>
-    ''' Runs on every cell move, even within the same student. If loading fails, the previous
-    ''' document list stays bound.
+    ''' Runs on every cell move, even within the same student. If loading fails, the
+    ''' document list is cleared.
     ''' </summary>
     Private Sub grdDanhSachSinhVien_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdDanhSachSinhVien.CurrentCellChanged
         Try
             grdHoSoNop.DataSource = LoadHoSoNop()
         Catch ex As Exception
-
+            grdHoSoNop.DataSource = Nothing
         End Try
     End Sub
 
@@ -189,7 +190,7 @@ Public Class frmGiayToTra
         ' Ends the grid's pending cell edit first, or Mono's grid would write its old value back over the row.
         grdHoSoNop.EndEdit()
 
-        If dv_giaytotra.Count > 0 Then
+        If dv_giaytotra IsNot Nothing AndAlso dv_giaytotra.Count > 0 Then
             For _row = 0 To dv_giaytotra.Count - 1
                 ' Sets every row to the box state, so unticking clears all returns.
                 dv_giaytotra(_row).Item("Da_tra") = optAll.Checked
