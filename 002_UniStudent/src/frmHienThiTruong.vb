@@ -80,6 +80,7 @@ Public Class frmHienThiTruong
         ' A vertical gradient between the two shared background colours.
         Dim objBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
         e.Graphics.FillRectangle(objBrush, 0, 0, Me.Width, Me.Height)
+        objBrush.Dispose()
     End Sub
 
 #End Region
@@ -155,6 +156,7 @@ Public Class frmHienThiTruong
                     mdtDaChon = ObjBLL.Load_TruongHienThiMacDinh(mFieldGroup)
                 End If
             End If
+            UnCheck_All(trvFields.Nodes)
             Display_list(lsvDanh_sach, mdtDaChon, trvFields)
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -233,6 +235,13 @@ Public Class frmHienThiTruong
         lsv.Select()
     End Sub
 
+    Private Sub UnCheck_All(ByVal Nodes As TreeNodeCollection)
+        For Each nd As TreeNode In Nodes
+            nd.Checked = False
+            UnCheck_All(nd.Nodes)
+        Next
+    End Sub
+
     Private Sub SetButton(ByVal Trangthai As Boolean)
         cmdUp.Enabled = Trangthai
         cmdDown.Enabled = Trangthai
@@ -283,7 +292,8 @@ Public Class frmHienThiTruong
                 KTra = CType(objrowView.Item("FieldGroup"), Integer)
             Next
             dt.Dispose()
-        Catch
+        Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
