@@ -27,6 +27,7 @@ Public Class frmHoatDongDoanTheXaHoiList
         ' At 90 degrees the gradient runs from top to bottom across the whole form.
         Dim brush As Brush = New Drawing2D.LinearGradientBrush(rect, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
@@ -48,6 +49,7 @@ Public Class frmHoatDongDoanTheXaHoiList
             mHoatDongXH.Nam_hoc = cmbNam_hoc.Text
             Dim mForm As New frmHoatDongDoanTheXaHoi(mHoatDongXH)
             mForm.ShowDialog()
+            mForm.Dispose()
             Load_data()
         Catch ex As Exception
             mdlMsg.Thongbao(ex.ToString, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
@@ -80,6 +82,7 @@ Public Class frmHoatDongDoanTheXaHoiList
                 mHoatDongXH.Noi_dung = mDatgridView(mIndex).Item("Noi_dung")
                 Dim mForm As New frmHoatDongDoanTheXaHoi(mHoatDongXH, True)
                 mForm.ShowDialog()
+                mForm.Dispose()
                 Load_data()
             End If
         Catch ex As Exception
@@ -125,6 +128,7 @@ Public Class frmHoatDongDoanTheXaHoiList
             Dim mIndentifer As String = HeKhoaKhoaLop1.Tieu_de
             Dim frm As New frmReportView
             frm.ShowDialog("RpDanhSachHDXH_A4ngang", dt, "", mIndentifer, "", "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             ' The cursor is reset here too, so a failed print does not leave it as a wait cursor.
@@ -144,7 +148,7 @@ Public Class frmHoatDongDoanTheXaHoiList
         Try
             Dim mDataView As New DataView
             mDataView = grdDanhSachSinhVien.DataSource
-            If mDataView.Count > 0 Then
+            If mDataView IsNot Nothing AndAlso mDataView.Count > 0 Then
                 cmdDelete.Enabled = True
                 cmdEdit.Enabled = True
             Else
