@@ -48,6 +48,7 @@ Public Class frmInTheSinhVien
         ' the whole form.
         Dim oBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(oRect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(oBrush, 0, 0, Width, Height)
+        oBrush.Dispose()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
@@ -408,7 +409,11 @@ Public Class frmInTheSinhVien
             ten_chuc_vu = obj1.get_BaoCaoTieuDe(0).Tieu_de_chuc_danh1.ToUpper
             ten_nguoi_ky = obj1.get_BaoCaoTieuDe(0).Tieu_de_nguoi_ky1.ToUpper
             Dim i, j As Integer
-            If CType(grdDanhSachSinhVien.DataSource, DataView).Count = 0 Then Exit Sub
+            If CType(grdDanhSachSinhVien.DataSource, DataView).Count = 0 Then
+                Me.Cursor = Cursors.Default
+                Thongbao("Không có dữ liệu !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
 
             Dim dtDetail1 As New DataTable
             Dim dtDetail2 As New DataTable
@@ -497,6 +502,7 @@ Public Class frmInTheSinhVien
                         Dim Img As Image
                         Img = Image.FromFile(sServerDirectory)
                         Img.Save(ms, System.Drawing.Imaging.ImageFormat.Bmp)
+                        Img.Dispose()
                     End If
                 End If
                 ' A new MemoryStream starts with an empty buffer, so Anh stays DBNull when no
