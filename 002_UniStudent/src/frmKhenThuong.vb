@@ -58,6 +58,7 @@ Public Class frmKhenThuong
         Dim r As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim b As Brush = New Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
 
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
