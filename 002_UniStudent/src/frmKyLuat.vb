@@ -62,6 +62,7 @@ Public Class frmKyLuat
         ' The gradient runs at 90 degrees, from gBgColor1 at the top to gBgColor2 at the bottom.
         Dim oLGBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(oRecF, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(oLGBrush, 0, 0, Me.Width, Me.Height)
+        oLGBrush.Dispose()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Try
@@ -95,18 +96,18 @@ Public Class frmKyLuat
                         ' because isTrung starts at 0.
                         If isTrung <> dt.DefaultView(count)("ID_sv") Then
                             ir = dv.Table.NewRow
-                            ir.Item("Chon") = dt.Rows(count).Item("Chon")
-                            ir.Item("ID_SV") = dt.Rows(count).Item("ID_SV")
-                            ir.Item("Ma_sv") = dt.Rows(count).Item("Ma_sv")
-                            ir.Item("Ho_ten") = dt.Rows(count).Item("Ho_ten")
+                            ir.Item("Chon") = dt.DefaultView(count).Item("Chon")
+                            ir.Item("ID_SV") = dt.DefaultView(count).Item("ID_SV")
+                            ir.Item("Ma_sv") = dt.DefaultView(count).Item("Ma_sv")
+                            ir.Item("Ho_ten") = dt.DefaultView(count).Item("Ho_ten")
                             ' A blank value (DBNull prints as "") is not assigned, so the new row
                             ' keeps its column default.
-                            If dt.Rows(count).Item("Ngay_sinh").ToString() <> "" Then
-                                ir.Item("Ngay_sinh") = dt.Rows(count).Item("Ngay_sinh")
+                            If dt.DefaultView(count).Item("Ngay_sinh").ToString() <> "" Then
+                                ir.Item("Ngay_sinh") = dt.DefaultView(count).Item("Ngay_sinh")
                             End If
-                            ir.Item("Ten_lop") = dt.Rows(count).Item("Ten_lop")
-                            If dt.Rows(count).Item("ID_lop").ToString() <> "" Then
-                                ir.Item("ID_lop") = dt.Rows(count).Item("ID_lop")
+                            ir.Item("Ten_lop") = dt.DefaultView(count).Item("Ten_lop")
+                            If dt.DefaultView(count).Item("ID_lop").ToString() <> "" Then
+                                ir.Item("ID_lop") = dt.DefaultView(count).Item("ID_lop")
                             End If
                             dv.Table.Rows.Add(ir)
                             isTrung = dt.DefaultView(count)("ID_sv")
