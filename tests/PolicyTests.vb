@@ -1322,6 +1322,8 @@ Public Class PolicyTests
         Dim id As Integer = UDB.InsertIdentity("INSERT INTO svKyLuat (So_QD, Ngay_QD, Hoc_ky, Nam_hoc, ID_hanh_vi, ID_xu_ly, ID_cap) VALUES ('08/QĐ-KL', '2026-03-02', @hk, @nh, @hv, @xl, @cap)",
                                                "@hk", frm.cmbHoc_ky.SelectedValue, "@nh", frm.cmbNam_hoc.Text, "@hv", PolicyData.ID_hanh_vi, "@xl", PolicyData.ID_xu_ly, "@cap", PolicyData.ID_cap)
         UDB.ExecuteSQL("INSERT INTO svKyLuatSinhVien (ID_ky_luat, ID_sv) VALUES (@id, @sv)", "@id", id, "@sv", PolicyData.ID_sv(4))
+        ' The student's birth date is not entered: the list still shows the decision.
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ngay_sinh = NULL WHERE ID_sv = @sv", "@sv", PolicyData.ID_sv(4))
         Try
             Using m As New Messages()
                 PolicyData.ChonHe(frm.HeKhoaKhoaLop1)
@@ -1344,6 +1346,7 @@ Public Class PolicyTests
             End Using
         Finally
             frm.Close()
+            UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ngay_sinh = @ns WHERE ID_sv = @sv", "@ns", New Date(2007, 5, 25), "@sv", PolicyData.ID_sv(4))
             UDB.ExecuteSQL("DELETE FROM svKyLuatSinhVien WHERE ID_ky_luat = @id", "@id", id)
             UDB.ExecuteSQL("DELETE FROM svKyLuat WHERE ID_ky_luat = @id", "@id", id)
         End Try

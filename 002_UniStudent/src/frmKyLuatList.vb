@@ -27,6 +27,7 @@ Public Class frmKyLuatList
         ' across the whole client area.
         Dim br As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
 
     End Sub
     Private Sub trvLop_Select() Handles HeKhoaKhoaLop1.HeKhoaKhoaChuyenNganhLop_Selected_
@@ -298,7 +299,7 @@ Public Class frmKyLuatList
                 mRowRep.Item("Ngay_xoa") = dt.DefaultView.Item(i).Item("Ngay_xoa")
                 mRowRep.Item("Lydo_xoa") = dt.DefaultView.Item(i).Item("Lydo_xoa")
                 mRowRep.Item("Noi_dung") = dt.DefaultView.Item(i).Item("Noi_dung")
-                mRowRep.Item("Ngay_sinh") = Format(dt.DefaultView.Item(i).Item("Ngay_sinh"), "dd/MM/yyyy")
+                mRowRep.Item("Ngay_sinh") = dt.DefaultView.Item(i).Item("Ngay_sinh")
                 mRowRep.Item("Ho_ten") = dt.DefaultView.Item(i).Item("Ho_ten")
                 mRowRep.Item("Ma_sv") = dt.DefaultView.Item(i).Item("Ma_sv")
                 mRowRep.Item("Ten_lop") = dt.DefaultView.Item(i).Item("Ten_lop")
