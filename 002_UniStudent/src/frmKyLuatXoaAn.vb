@@ -23,8 +23,9 @@ Public Class frmKyLuatXoaAn
     Private Sub frmKyLuatXoaAn_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         ' 90 degrees runs the gradient from top to bottom.
-        Dim brush2 As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(brush2, 0, 0, Me.Width, Me.Height)
+        Using brush2 As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(brush2, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
