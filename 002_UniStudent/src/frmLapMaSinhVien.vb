@@ -23,6 +23,7 @@ Public Class frmLapMaSinhVien
   Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
   Brush = New Drawing2D.LinearGradientBrush(rect, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0F)
   e.Graphics.FillRectangle(Brush, 0, 0, Me.Width, Me.Height)
+  Brush.Dispose()
  End Sub
 
  Private Sub frmLapMaSinhVien_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
