@@ -21,8 +21,9 @@ Public Class frmLoaiChiTieuTinh
 
     Private Sub frmLoaiChiTieuTinh_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        Using brush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub frmLoaiChiTieuTinh_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
