@@ -46,6 +46,7 @@ Public Class frmLogin
         ' over the full form size.
         Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
     Private Sub frmLogin_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -112,6 +113,7 @@ Public Class frmLogin
     Private Sub cmdThietLap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdThietLap.Click
         Dim frm As New frmServerChange
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click, MyBase.Closed
