@@ -583,6 +583,17 @@ Public Class EnrolmentTests
             Assert.Contains("Đã cập nhật thành công !", m.Texts)
         End Using
         Assert.Equal(Ten & "X", Scalar("SELECT Ten_lop FROM svLop WHERE ID_lop = @l", "@l", ID_lop))
+        ' A new name that another class of the same major already has is refused.
+        Chon(ID_lop)
+        Using m As New Messages()
+            KhiHien(Of frmLop)(Sub(f)
+                                   f.txtTen_lop.Text = d.Ten_lop1
+                                   f.cmdSave.PerformClick()
+                                   f.Close()
+                               End Sub, Sub() list.cmdEdit.PerformClick())
+            Assert.Contains("Tên lớp này đã tồn tại trong chuyên ngành!", m.Texts)
+        End Using
+        Assert.Equal(Ten & "X", Scalar("SELECT Ten_lop FROM svLop WHERE ID_lop = @l", "@l", ID_lop))
         ' A class with a student is not deleted; an empty one is.
         VaoLop(ThemSinhVien(d, "Đỗ Có Lớp", 0), ID_lop)
         Chon(ID_lop)

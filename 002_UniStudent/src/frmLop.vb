@@ -43,8 +43,9 @@ Public Class frmLop
 
     Private Sub frmLop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim br As Brush = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        Using br As Brush = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     Private Sub txtKhoa_hoc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtKhoa_hoc.KeyPress, txtSo_SV.KeyPress
         e.Handled = HandleNumberKey(e.KeyChar, "")
@@ -98,10 +99,11 @@ Public Class frmLop
             Dim myDt As DataTable
             Dim sSQL As String = ""
             Dim sAuditApp As String = ""
-            If Edit = False Then
+            If Edit = False OrElse Not String.Equals(myObj.Ten_lop, ten_lop, StringComparison.OrdinalIgnoreCase) Then
                 sSQL = "Select * from svLop where ID_he = '" & myObj.ID_he.ToString & "' And ID_khoa ='" & myObj.ID_khoa.ToString & "' And Khoa_hoc = '" & myObj.Khoa_hoc & "' And ID_chuyen_nganh = '" & myObj.ID_chuyen_nganh.ToString & "' And Ten_lop = N'" & myObj.Ten_lop.ToString.Replace("'", "''") & "'"
                 myDt = objBllDM.LoadDanhMuc(sSQL)
-                If myDt.Rows.Count > 0 Then
+                ' The name comparison ignores accents, so a renamed class can find its own row: that row is not a duplicate.
+                If myDt.Select("ID_lop <> " & If(Edit, mLop.ID_lop, 0).ToString).Length > 0 Then
                     Thongbao("Tên lớp này đã tồn tại trong chuyên ngành!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     Exit Sub
                 End If
