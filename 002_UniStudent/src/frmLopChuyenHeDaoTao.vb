@@ -47,8 +47,9 @@ Public Class frmLopChuyenHeDaoTao
 
     Private Sub frmLop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
 
-        Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        Using br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        End Using
 
     End Sub
 
