@@ -675,8 +675,9 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuInfo.Click
-        Dim fHethong As New frmEvreNiaInfo
-        fHethong.ShowDialog()
+        Using fHethong As New frmEvreNiaInfo
+            fHethong.ShowDialog()
+        End Using
     End Sub
 
 End Class

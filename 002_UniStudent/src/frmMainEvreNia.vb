@@ -32,8 +32,8 @@ Public Class frmMainEvreNia
             GarviLin.Catalogue.mdlCommon.gFunctionID = gFunctionID
             GarviLin.Catalogue.mdlCommon.gLang_tran = gLang_tran
 
-            ' Paths are built from the process's current directory, not the launcher's own folder.
-            Dim ApplicationAddress As String = System.IO.Directory.GetCurrentDirectory()
+            ' Paths are built from the launcher's own folder.
+            Dim ApplicationAddress As String = Application.StartupPath
             Dim proc As New ProcessStartInfo
 
             ' The index is a tile's position in ListView1 (or a menu Tag), so the designer's tile
@@ -144,12 +144,14 @@ Public Class frmMainEvreNia
     End Sub
 
     Private Sub mnuFeedback_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim frm As New frmFeedback()
-        frm.ShowDialog()
+        Using frm As New frmFeedback()
+            frm.ShowDialog()
+        End Using
     End Sub
 
     Private Sub mnuInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim f_infor As New frmEvreNiaInfo()
-        f_infor.ShowDialog()
+        Using f_infor As New frmEvreNiaInfo()
+            f_infor.ShowDialog()
+        End Using
     End Sub
 End Class
