@@ -36,7 +36,6 @@ Public Class frmNgoaiTru
             lblTen.Text = "Mã Sinh Viên : " & Me.mNoiNgoaiTru.Ma_sv & ", Họ và Tên : " & Me.mHo_ten
             SetQuyenTruyCap(cmdSave, Nothing, Nothing, Nothing)
             If Edit Then
-                If Not Check_value() Then Exit Sub
                 With Me.mNoiNgoaiTru
                     Me.TxtTen_chu_ho.Text = .Ten_chu_ho
                     Me.txtDia_chi.Text = .Dia_chi
@@ -56,8 +55,9 @@ Public Class frmNgoaiTru
     Private Sub frmNgoaiTru_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim re As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         ' An angle of 90 degrees runs the gradient from top to bottom.
-        Dim bgBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(re, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        Using bgBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(re, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
@@ -72,7 +72,7 @@ Public Class frmNgoaiTru
                     .Dia_chi = Me.txtDia_chi.Text.Trim
                     If cmbID_phuong.Text <> "" Then
                         .ID_phuong = CInt(cmbID_phuong.SelectedValue)
-                        .Ten_phuong = CStr(cmbID_phuong.SelectedValue)
+                        .Ten_phuong = cmbID_phuong.Text
                     End If
                     ' Phone and notes are copied only when non-empty, so clearing either box keeps
                     ' the value the entity already had.
@@ -94,7 +94,7 @@ Public Class frmNgoaiTru
                     .Dia_chi = Me.txtDia_chi.Text.Trim
                     If cmbID_phuong.Text <> "" Then
                         .ID_phuong = CInt(cmbID_phuong.SelectedValue)
-                        .Ten_phuong = CStr(cmbID_phuong.SelectedValue)
+                        .Ten_phuong = cmbID_phuong.Text
                     End If
                     If Me.txtDien_thoai.Text.Trim <> "" Then
                         .Dien_thoai = Me.txtDien_thoai.Text.Trim
