@@ -144,7 +144,8 @@ Public Class frmNgoaiTru
                 Return False
             End If
 
-            If cmbID_phuong.Text = "" Then
+            ' Typed text with no matching item has no SelectedValue, which CInt would save as ward 0.
+            If cmbID_phuong.Text = "" OrElse cmbID_phuong.SelectedValue Is Nothing Then
                 Thongbao("Bạn phải chọn Phường nơi ngoại trú !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Return False
             End If

@@ -47,6 +47,7 @@ Public Class frmNgoaiTruSua
         gBrush = New System.Drawing.Drawing2D.LinearGradientBrush(gRect, gBgColor1, _
                            gBgColor2, 90)
         e.Graphics.FillRectangle(gBrush, 0, 0, Me.Width, Me.Height)
+        gBrush.Dispose()
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
@@ -83,9 +84,9 @@ Public Class frmNgoaiTruSua
                 Return False
             End If
 
-            ' The Text test only catches an empty combo; getValua converts SelectedValue with
-            ' CInt.
-            If cmbID_phuong.Text = "" Then
+            ' The Text test catches an empty combo and the SelectedValue test typed text with no
+            ' matching item; getValua converts SelectedValue with CInt.
+            If cmbID_phuong.Text = "" OrElse cmbID_phuong.SelectedValue Is Nothing Then
                 Thongbao("Bạn phải chọn Phường nơi ngoại trú !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Return False
             End If
