@@ -120,7 +120,7 @@ Partial Class frmNgoaiTruXemQuaTrinh
         Me.Ten_phuong.DataPropertyName = "Ten_phuong"
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle13.Format = "dd/MM/yyyy"
-        Me.Ten_phuong.DefaultCellStyle = DataGridViewCellStyle13
+        Me.Den_ngay.DefaultCellStyle = DataGridViewCellStyle13
         resources.ApplyResources(Me.Ten_phuong, "Ten_phuong")
         Me.Ten_phuong.Name = "Ten_phuong"
         Me.Ten_phuong.ReadOnly = True
