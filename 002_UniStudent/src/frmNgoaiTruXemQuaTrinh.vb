@@ -21,6 +21,7 @@ Public Class frmNgoaiTruXemQuaTrinh
         Dim rect As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         Dim Brush As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(Brush, 0, 0, Me.Width, Me.Height)
+        Brush.Dispose()
     End Sub
 
     Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
