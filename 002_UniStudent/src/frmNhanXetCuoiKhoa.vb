@@ -51,11 +51,12 @@ Public Class frmNhanXetCuoiKhoa
             dvSv = objDanhSach.Load_DanhSachSinhVien_List(mID_lops, False).DefaultView
             soNam = objDanhSach.So_sv_nam(dvSv)
             soNu = objDanhSach.So_sv_nu(dvSv)
-            dvSv.Sort = "Hoten_order"
+            dvSv.Sort = If(cmbOrder.SelectedIndex = 0, "Ma_sv", "Hoten_order")
             grdDanhSachSinhVien.DataSource = dvSv
             txtSo_sv.Text = soNam + soNu
             txtNam.Text = soNam
             txtNu.Text = soNu
+            If txtHo_ten.Text <> "" Then txtHo_ten_TextChanged(Nothing, Nothing)
             clsQC = New QuyCheDaoTao
             ' Replaces the default of 25 with the value loaded for the selected ID_he.
             mQuy_che = clsQC.Load_QuyChe(trvLop.ID_he)
@@ -64,8 +65,9 @@ Public Class frmNhanXetCuoiKhoa
     'Form paint
     Private Sub frmDanhSachLop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim br As Brush = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        Using br As Brush = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     'Thoat
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
