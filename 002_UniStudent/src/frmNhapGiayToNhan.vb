@@ -25,6 +25,7 @@ Public Class frmNhapGiayToNhan
         ' gBgColor2, over the whole form.
         Dim gDrawBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rec, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(gDrawBrush, 0, 0, Me.Width, Me.Height)
+        gDrawBrush.Dispose()
     End Sub
 
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_
@@ -220,11 +221,14 @@ Public Class frmNhapGiayToNhan
             ' Skipped until Load has finished; see Loader.
             If Not Loader Then Exit Sub
             If grdDanhSachSinhVien.CurrentRow Is Nothing Then Exit Sub
-            ' Reloads both document lists for the newly selected student. Errors here are ignored,
-            ' and the grids keep their previous contents.
+            ' Reloads both document lists for the newly selected student. On error both grids are
+            ' cleared and the message is shown.
             grdGiayToConThieu.DataSource = LoadGiayToThieu()
             grdGiayToNop.DataSource = LoadHoSoNop()
         Catch ex As Exception
+            grdGiayToConThieu.DataSource = Nothing
+            grdGiayToNop.DataSource = Nothing
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
 
