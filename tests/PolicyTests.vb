@@ -1063,6 +1063,43 @@ Public Class PolicyTests
         End Using
     End Sub
 
+    ' 2292 Sửa on CS002's lodging shows it; on a student with no residence yet it opens the lodging form empty.
+    <Fact>
+    Public Sub Residence_edit_shows_the_lodging_and_opens_for_a_student_with_no_residence()
+        PolicyData.Ensure()
+        UDB.ExecuteSQL("DELETE FROM svNoiNgoaiTru")
+        UDB.ExecuteSQL("INSERT INTO svNoiNgoaiTru (ID_sv, Tu_ngay, Ten_chu_ho, Dia_chi, ID_phuong, Trang_thai) VALUES (@sv, '2025-09-01', 'Đỗ Văn Hùng', '12 ngõ 5 Láng Hạ', @p, 1)", "@sv", PolicyData.ID_sv(1), "@p", PolicyData.ID_phuong)
+        Dim frm = CType(MainWindow.OpenScreen(2292), frmNhapSinhVienNoiNgoaiTruList)
+        Using m As New Messages()
+            PolicyData.ChonCay(frm.trvLop, PolicyData.ID_lop1)
+            For Each sv In {New With {.Ma = "CS002", .Dia_chi = "12 ngõ 5 Láng Hạ", .Co_ngay = True}, New With {.Ma = "CS003", .Dia_chi = "", .Co_ngay = False}}
+                Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
+                frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Table.Rows.IndexOf(dv.Table.Select("Ma_sv = '" & sv.Ma & "'")(0))).Cells("Ma_sv")
+                Using ngoai_tru As New KhiMo(Of frmNgoaiTru)(Sub(f)
+                                                                  Assert.Equal(sv.Dia_chi, f.txtDia_chi.Text)
+                                                                  Assert.Equal(sv.Co_ngay, f.dtmTu_ngay.Checked)
+                                                                  If sv.Co_ngay Then Assert.Equal(#9/1/2025#, f.dtmTu_ngay.Value.Date)
+                                                                  f.Close()
+                                                              End Sub)
+                    frm.cmdEdit.PerformClick()
+                    Assert.Equal(1, ngoai_tru.Lan)
+                    Assert.Empty(ngoai_tru.Loi)
+                End Using
+            Next
+            Dim ds As DataView = frm.grdDanhSachSinhVien.DataSource
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(ds.Table.Rows.IndexOf(ds.Table.Select("Ma_sv = 'CS003'")(0))).Cells("Ma_sv")
+            Using noi_tru As New KhiMo(Of frmNoiTru)(Sub(f)
+                                                          Assert.False(f.dtmTu_ngay.Checked)
+                                                          f.Close()
+                                                      End Sub)
+                frm.cmdEditNoiTru.PerformClick()
+                Assert.Equal(1, noi_tru.Lan)
+                Assert.Empty(noi_tru.Loi)
+            End Using
+            Assert.Empty(m.Texts)
+        End Using
+    End Sub
+
     ' CS002 lodged from 01/09/2025 to 01/02/2026 and has lived in room 101 since; 2292 Xem chi tiết, Sửa on that lodging.
     Private Shared Sub SuaLanNgoaiTruCu(ByVal Doi As Action(Of frmNgoaiTruSua))
         PolicyData.Ensure()

@@ -41,8 +41,11 @@ Public Class frmNgoaiTru
                     Me.txtDia_chi.Text = .Dia_chi
                     Me.txtDien_thoai.Text = .Dien_thoai
                     Me.txtGhi_chu.Text = .Ghi_chu
-                    Me.dtmTu_ngay.Checked = True
-                    Me.dtmTu_ngay.Value = .Tu_ngay
+                    ' A student with no residence yet has no start date: the picker stays unchecked.
+                    If .Tu_ngay <> Nothing Then
+                        Me.dtmTu_ngay.Checked = True
+                        Me.dtmTu_ngay.Value = .Tu_ngay
+                    End If
                 End With
             End If
 

@@ -17,6 +17,7 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
         ' The 90-degree angle makes the gradient run from top to bottom across the whole form.
         Dim brush As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_
         ' When the tree gives no class list, the grid keeps showing the previous class's data.
@@ -38,7 +39,7 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
         Dim frm As New frmNgoaiTruXemQuaTrinh
         Dim dv AS New DataView
         dv = grdDanhSachSinhVien.DataSource
-        If dv.Count <= 0 then
+        If dv Is Nothing OrElse dv.Count <= 0 then
             Exit Sub
         End If
         Dim detail As New Entity.Entity.NoiNgoaiTru
@@ -140,7 +141,7 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
         Try
             Dim dv As New DataView
             dv = grdDanhSachSinhVien.DataSource
-            If dv.Count <= 0 then
+            If dv Is Nothing OrElse dv.Count <= 0 then
                 Exit Sub
             End If
             Dim info As New Entity.Entity.NoiNgoaiTru
@@ -161,7 +162,7 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
         Try
             Dim dv As New DataView
             dv = grdDanhSachSinhVien.DataSource
-            If dv.Count <= 0 then
+            If dv Is Nothing OrElse dv.Count <= 0 then
                 Exit Sub
             End If
             Dim info As New Entity.Entity.NoiNgoaiTru
@@ -170,10 +171,12 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
             info.Ma_sv = dv(i)("Ma_sv")
             info.Ho_ten = dv(i)("Ho_ten")
             info.Ngay_sinh = dv(i)("Ngay_sinh")
-            info.Tu_ngay = dv(i)("Tu_ngay")
-            info.ID_phong_ktx = dv(i)("ID_phong_ktx")
+            If dv(i)("Tu_ngay").ToString <> "" Then
+                info.Tu_ngay = dv(i)("Tu_ngay")
+                info.ID_phong_ktx = dv(i)("ID_phong_ktx")
+                info.ID_nha_KTX = dv(i)("ID_nha_KTX")
+            End If
             info.Dia_chi = dv(i)("Dia_chi")
-            info.ID_nha_KTX = dv(i)("ID_nha_KTX")
             Dim noinoaitru As New BLL.Business.NoiNgoaiTru_BLL(mID_lops)
             Dim frm As New frmNoiTru(info)
             frm.Edit = True
@@ -188,7 +191,7 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
         Try
             Dim dv As New DataView
             dv = grdDanhSachSinhVien.DataSource
-            If dv.Count <= 0 then
+            If dv Is Nothing OrElse dv.Count <= 0 then
                 Exit Sub
             End If
             Dim info As New Entity.Entity.NoiNgoaiTru
@@ -222,7 +225,7 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
         Try
             Dim dv As New DataView
             dv = grdDanhSachSinhVien.DataSource
-            If dv.Count <= 0 Then
+            If dv Is Nothing OrElse dv.Count <= 0 Then
                 Exit Sub
             End If
             Dim info As New Entity.Entity.NoiNgoaiTru
@@ -243,7 +246,7 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
         Try
             Dim dv As New DataView
             dv = grdDanhSachSinhVien.DataSource
-            If dv.Count <= 0 Then
+            If dv Is Nothing OrElse dv.Count <= 0 Then
                 Exit Sub
             End If
             Dim info As New Entity.Entity.NoiNgoaiTru
@@ -252,8 +255,10 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
             info.Ma_sv = dv(i)("Ma_sv")
             info.Ho_ten = dv(i)("Ho_ten")
             info.Ngay_sinh = dv(i)("Ngay_sinh")
-            info.Tu_ngay = dv(i)("Tu_ngay")
-            info.Dia_chi = dv(i)("Dia_chi")
+            If dv(i)("Tu_ngay").ToString <> "" Then
+                info.Tu_ngay = dv(i)("Tu_ngay")
+            End If
+            info.Dia_chi = dv(i)("Dia_chi").ToString
             Dim frm As New frmNgoaiTru(info)
             frm.Edit = True
             frm.ShowDialog()
@@ -267,7 +272,7 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
         Try
             Dim dv As New DataView
             dv = grdDanhSachSinhVien.DataSource
-            If dv.Count <= 0 Then
+            If dv Is Nothing OrElse dv.Count <= 0 Then
                 Exit Sub
             End If
             Dim info As New Entity.Entity.NoiNgoaiTru
@@ -276,8 +281,10 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
             info.Ma_sv = dv(i)("Ma_sv")
             info.Ho_ten = dv(i)("Ho_ten")
             info.Ngay_sinh = dv(i)("Ngay_sinh")
-            info.Tu_ngay = dv(i)("Tu_ngay")
-            info.Dia_chi = dv(i)("Dia_chi")
+            If dv(i)("Tu_ngay").ToString <> "" Then
+                info.Tu_ngay = dv(i)("Tu_ngay")
+            End If
+            info.Dia_chi = dv(i)("Dia_chi").ToString
             Dim noinoaitru As New BLL.Business.NoiNgoaiTru_BLL(mID_lops)
             ' This delete goes through the same call as the dormitory delete above. Only the log
             ' text differs.

@@ -36,8 +36,11 @@ Public Class frmNoiTru
             If Edit Then
                 cmbSo_phong.SelectedValue = mNoiNgoaiTru.ID_phong_ktx
                 txtGhi_chu.Text = mNoiNgoaiTru.Ghi_chu
-                dtmTu_ngay.Checked = True
-                dtmTu_ngay.Value = mNoiNgoaiTru.Tu_ngay
+                ' A student with no residence yet has no start date: the picker stays unchecked.
+                If mNoiNgoaiTru.Tu_ngay <> Nothing Then
+                    dtmTu_ngay.Checked = True
+                    dtmTu_ngay.Value = mNoiNgoaiTru.Tu_ngay
+                End If
                 cmbToa_nha.SelectedValue = mNoiNgoaiTru.ID_nha_KTX
 
             End If
