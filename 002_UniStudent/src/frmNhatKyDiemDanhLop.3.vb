@@ -31,6 +31,7 @@ Partial Public Class frmNhatKyDiemDanhLop
         ' gBgColor2.
         Dim linGrBrush As Drawing2D.LinearGradientBrush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(linGrBrush, 0, 0, Me.Width, Me.Height)
+        linGrBrush.Dispose()
     End Sub
 
 
@@ -58,11 +59,13 @@ Partial Public Class frmNhatKyDiemDanhLop
         ' not only the one in the combo.
         mID_lops_new = HeKhoaKhoaLop1.ID_lop_list
 
-        ' The term combo must show numeric text here; CInt raises an exception for anything else.
-        dv = Load_NhatKyDiemDanhLop(mID_lops_new, CInt(cmbHoc_ky.Text), cmbNam_hoc.Text)
-        grdNhatKyDiemDanhLop.DataSource = dv
-        ' Counts rows after the date filter, so it shows the number of visible log entries.
-        labSo_lop.Text = dv.Count
+        ' The grid is loaded only when the term combo shows numeric text; CInt raises an exception for anything else.
+        If IsNumeric(cmbHoc_ky.Text) Then
+            dv = Load_NhatKyDiemDanhLop(mID_lops_new, CInt(cmbHoc_ky.Text), cmbNam_hoc.Text)
+            grdNhatKyDiemDanhLop.DataSource = dv
+            ' Counts rows after the date filter, so it shows the number of visible log entries.
+            labSo_lop.Text = dv.Count
+        End If
 
         'Hàm xử lý load sỉ số lớp
         If HeKhoaKhoaLop1.cmbID_lop.SelectedIndex >= 0 And mAdd = True Then
@@ -120,11 +123,10 @@ Partial Public Class frmNhatKyDiemDanhLop
         chkNghi_hoc.Checked = False
     End Sub
     ''' <summary>
-    ''' The entry date is unchecked in both modes, so after Edit the user must tick it again before
-    ''' CheckInputData passes.
+    ''' The entry date keeps its checked state, and stays enabled in browse mode, where the copy
+    ''' command reads it as the target date.
     ''' </summary>
     Private Sub Enable_Controls(ByVal Status As Boolean)
-        dtpNgay_diem_danh.Checked = False
         cmbCa_hoc.Enabled = Status
         txtPhong_hoc.Enabled = Status
         cmbNhom_thu.Enabled = Status
@@ -184,6 +186,7 @@ Partial Public Class frmNhatKyDiemDanhLop
             Dim DiaChi As String = " "
             Dim rptName As String = "DanhSachNhatKyDiemDanh"
             rpt.ShowDialog(rptName, dvData, TieuDe, tenDoiTuong, DiaChi, "", False)
+            rpt.Dispose()
             Cursor = Cursors.Default
 
         Catch ex As Exception
