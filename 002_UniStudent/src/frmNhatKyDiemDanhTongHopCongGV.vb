@@ -87,7 +87,7 @@ Public Class frmNhatKyDiemDanhTongHopCongGV
                 objNhatKyDiemDanhLop.ModifyDate = DateTime.Now
 
                 existTest = objNhatKyDiemDanhLopBLL.CheckExist_svNhatKyDiemDanhLop(objNhatKyDiemDanhLop)
-                objNhatKyDiemDanhLopBLL.Insert_NhatKyDiemDanhLop(objNhatKyDiemDanhLop)
+                If existTest = 0 Then objNhatKyDiemDanhLopBLL.Insert_NhatKyDiemDanhLop(objNhatKyDiemDanhLop)
             Next
 
             Thongbao("Lưu thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
