@@ -37,6 +37,7 @@ Public Class frmNoiNgoaiTruList
         ' bottom, across the whole form.
         Dim brush As System.Drawing.Drawing2D.LinearGradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0!)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     Private mID_lops As String = "0"
@@ -67,7 +68,7 @@ Public Class frmNoiNgoaiTruList
         ' The Count check only covers an empty class. A DataView must already be bound by
         ' trvLop_Select.
         dtView = CType(grdDanhSachSinhVien.DataSource, DataView)
-        If dtView.Count <= 0 Then
+        If dtView Is Nothing OrElse dtView.Count <= 0 Then
             Exit Sub
         End If
         Dim ngoaitruEntity As New GarviLin.Entity.Entity.NoiNgoaiTru
@@ -79,6 +80,7 @@ Public Class frmNoiNgoaiTruList
         Else
             ' Hiển thị quá trình trú
             NgoaiTruView.ShowDialog(CType(dtView(SelRow)("ID_sv"), Integer), CType(dtView(SelRow)("Ho_ten"), String))
+            NgoaiTruView.Dispose()
             ' The grid is reloaded after the dialog. The new view comes straight from
             ' Load_noi_ngoai_tru, without the Allow flags set on class selection.
             Me.grdDanhSachSinhVien.DataSource = Load_noi_ngoai_tru()
@@ -148,6 +150,7 @@ Public Class frmNoiNgoaiTruList
             Dim frmBaoCao As New frmReportView
             ' The report gets the class table with the two counts filled in.
             frmBaoCao.ShowDialog("RpDSSVNoiNgoaiTru_New", _nNoilop, "", "", "", "", False)
+            frmBaoCao.Dispose()
         Catch ex As Exception
             ' The full exception text is shown, including the stack, to help trace report
             ' failures.
@@ -161,7 +164,7 @@ Public Class frmNoiNgoaiTruList
             ' The same row lookup is repeated in every add, edit and delete handler. Keep the
             ' column names in step with Load_NoiNgoaiTru.
             dmView = CType(grdDanhSachSinhVien.DataSource, DataView)
-            If dmView.Count <= 0 Then
+            If dmView Is Nothing OrElse dmView.Count <= 0 Then
                 Exit Sub
             End If
             Dim NoiTruEntity As New GarviLin.Entity.Entity.NoiNgoaiTru
@@ -173,6 +176,7 @@ Public Class frmNoiNgoaiTruList
 
             Dim NoiTruForm As New frmNoiTru(NoiTruEntity)
             NoiTruForm.ShowDialog()
+            NoiTruForm.Dispose()
             ' The grid is reloaded so the new residence record shows. The current row moves back
             ' to the top.
             Me.grdDanhSachSinhVien.DataSource = Load_noi_ngoai_tru()
@@ -185,7 +189,7 @@ Public Class frmNoiNgoaiTruList
         Try
             Dim dmView As New DataView
             dmView = CType(grdDanhSachSinhVien.DataSource, DataView)
-            If dmView.Count <= 0 Then
+            If dmView Is Nothing OrElse dmView.Count <= 0 Then
                 Exit Sub
             End If
             Dim NoiTruEntity As New GarviLin.Entity.Entity.NoiNgoaiTru
@@ -194,9 +198,13 @@ Public Class frmNoiNgoaiTruList
             NoiTruEntity.Ma_sv = CType(dmView(SelRow)("Ma_sv"), String)
             NoiTruEntity.Ho_ten = CType(dmView(SelRow)("Ho_ten"), String)
             NoiTruEntity.Ngay_sinh = CType(dmView(SelRow)("Ngay_sinh"), Date)
+            ' A row without Tu_ngay has no residence record to edit.
+            If dmView(SelRow)("Tu_ngay").ToString = "" Then
+                Exit Sub
+            End If
             NoiTruEntity.Tu_ngay = CType(dmView(SelRow)("Tu_ngay"), Date)
             NoiTruEntity.ID_phong_ktx = CType(dmView(SelRow)("ID_phong_ktx"), Integer)
-            NoiTruEntity.Dia_chi = CType(dmView(SelRow)("Dia_chi"), String)
+            NoiTruEntity.Dia_chi = dmView(SelRow)("Dia_chi").ToString
             NoiTruEntity.ID_nha_KTX = CType(dmView(SelRow)("ID_nha_KTX"), Integer)
             Dim Kiemtra As New GarviLin.BLL.Business.NoiNgoaiTru_BLL(mID_lops)
             Dim NoiTruForm As New frmNoiTru(NoiTruEntity)
@@ -204,6 +212,7 @@ Public Class frmNoiNgoaiTruList
             ' instead of adding one.
             NoiTruForm.Edit = True
             NoiTruForm.ShowDialog()
+            NoiTruForm.Dispose()
             Me.grdDanhSachSinhVien.DataSource = Load_noi_ngoai_tru()
         Catch ex As Exception
             Throw ex
@@ -214,7 +223,7 @@ Public Class frmNoiNgoaiTruList
         Try
             Dim dmView As New DataView
             dmView = CType(grdDanhSachSinhVien.DataSource, DataView)
-            If dmView.Count <= 0 Then
+            If dmView Is Nothing OrElse dmView.Count <= 0 Then
                 Exit Sub
             End If
             Dim ngoaiTruEntity As New GarviLin.Entity.Entity.NoiNgoaiTru
@@ -225,10 +234,12 @@ Public Class frmNoiNgoaiTruList
             ngoaiTruEntity.Ho_ten = CType(dmView(SelRow)("Ho_ten"), String)
             ngoaiTruEntity.Ngay_sinh = CType(dmView(SelRow)("Ngay_sinh"), Date)
 
-            ' A DBNull field gives "" from ToString. In that case the entity keeps its default
-            ' Tu_ngay and ID_phong_ktx instead of failing on the cast.
+            ' A DBNull field gives "" from ToString. A row without Tu_ngay has no record to
+            ' delete; without ID_phong_ktx the entity keeps its default instead of failing on the cast.
             If dmView(SelRow)("Tu_ngay").ToString <> "" Then
                 ngoaiTruEntity.Tu_ngay = CType(dmView(SelRow)("Tu_ngay"), Date)
+            Else
+                Exit Sub
             End If
             If dmView(SelRow)("ID_phong_ktx").ToString <> "" Then
                 ngoaiTruEntity.ID_phong_ktx = CType(dmView(SelRow)("ID_phong_ktx"), Integer)
@@ -252,7 +263,7 @@ Public Class frmNoiNgoaiTruList
         Try
             Dim dmView As New DataView
             dmView = CType(grdDanhSachSinhVien.DataSource, DataView)
-            If dmView.Count <= 0 Then
+            If dmView Is Nothing OrElse dmView.Count <= 0 Then
                 Exit Sub
             End If
             Dim NoiTruEntity As New GarviLin.Entity.Entity.NoiNgoaiTru
@@ -263,6 +274,7 @@ Public Class frmNoiNgoaiTruList
             NoiTruEntity.Ngay_sinh = CType(dmView(SelRow)("Ngay_sinh"), Date)
             Dim NgoaiTruForm As New frmNgoaiTru(NoiTruEntity)
             NgoaiTruForm.ShowDialog()
+            NgoaiTruForm.Dispose()
             Me.grdDanhSachSinhVien.DataSource = Load_noi_ngoai_tru()
         Catch ex As Exception
             Throw ex
@@ -273,7 +285,7 @@ Public Class frmNoiNgoaiTruList
         Try
             Dim dmView As New DataView
             dmView = CType(grdDanhSachSinhVien.DataSource, DataView)
-            If dmView.Count <= 0 Then
+            If dmView Is Nothing OrElse dmView.Count <= 0 Then
                 Exit Sub
             End If
             Dim NoiTruEntity As New GarviLin.Entity.Entity.NoiNgoaiTru
@@ -282,13 +294,17 @@ Public Class frmNoiNgoaiTruList
             NoiTruEntity.Ma_sv = CType(dmView(SelRow)("Ma_sv"), String)
             NoiTruEntity.Ho_ten = CType(dmView(SelRow)("Ho_ten"), String)
             NoiTruEntity.Ngay_sinh = CType(dmView(SelRow)("Ngay_sinh"), Date)
+            If dmView(SelRow)("Tu_ngay").ToString = "" Then
+                Exit Sub
+            End If
             NoiTruEntity.Tu_ngay = CType(dmView(SelRow)("Tu_ngay"), Date)
-            NoiTruEntity.Dia_chi = CType(dmView(SelRow)("Dia_chi"), String)
+            NoiTruEntity.Dia_chi = dmView(SelRow)("Dia_chi").ToString
             Dim ngoaiTruForm As New frmNgoaiTru(NoiTruEntity)
             ' With Edit set, frmNgoaiTru works on the existing record identified by ID_sv and
             ' Tu_ngay.
             ngoaiTruForm.Edit = True
             ngoaiTruForm.ShowDialog()
+            ngoaiTruForm.Dispose()
             Me.grdDanhSachSinhVien.DataSource = Load_noi_ngoai_tru()
         Catch ex As Exception
             Throw ex
@@ -299,7 +315,7 @@ Public Class frmNoiNgoaiTruList
         Try
             Dim dmView As New DataView
             dmView = CType(grdDanhSachSinhVien.DataSource, DataView)
-            If dmView.Count <= 0 Then
+            If dmView Is Nothing OrElse dmView.Count <= 0 Then
                 Exit Sub
             End If
             Dim ngoaiTruEntity As New GarviLin.Entity.Entity.NoiNgoaiTru
@@ -309,8 +325,11 @@ Public Class frmNoiNgoaiTruList
             ngoaiTruEntity.Ma_sv = CType(dmView(SelRow)("Ma_sv"), String)
             ngoaiTruEntity.Ho_ten = CType(dmView(SelRow)("Ho_ten"), String)
             ngoaiTruEntity.Ngay_sinh = CType(dmView(SelRow)("Ngay_sinh"), Date)
+            If dmView(SelRow)("Tu_ngay").ToString = "" Then
+                Exit Sub
+            End If
             ngoaiTruEntity.Tu_ngay = CType(dmView(SelRow)("Tu_ngay"), Date)
-            ngoaiTruEntity.Dia_chi = CType(dmView(SelRow)("Dia_chi"), String)
+            ngoaiTruEntity.Dia_chi = dmView(SelRow)("Dia_chi").ToString
             Dim Kiemtra As New GarviLin.BLL.Business.NoiNgoaiTru_BLL(mID_lops)
             ' The delete happens before the log text is built. The log records the values read
             ' from the grid row.
@@ -337,6 +356,7 @@ Public Class frmNoiNgoaiTruList
         ' The report gets the rows of the bound view, in its current sort, with trvLop.Tieu_de
         ' passed after the title.
         frmBaoCao.ShowDialog("RpDSSVNoiNgoaiTru", dtView, "DANH SÁCH SINH VIÊN NỘI NGOẠI TRÚ", strTenLop, " ", "", False)
+        frmBaoCao.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -362,6 +382,7 @@ Public Class frmNoiNgoaiTruList
 
             Dim frmBaoCao As New frmReportView
             frmBaoCao.ShowDialog("rpDanhSachSinhVienNoiTru", _nNgoailop, "", "", "", "", False)
+            frmBaoCao.Dispose()
         Catch ex As Exception
             mdlMsg.Thongbao(ex.ToString, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
