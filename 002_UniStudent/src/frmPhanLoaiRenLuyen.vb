@@ -39,8 +39,9 @@ Public Class frmPhanLoaiRenLuyen
 
     Private Sub frmPhanLoaiHocTap_Lop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim brush As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        Using brush As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub Format_fix_region(ByVal fg As C1.Win.C1FlexGrid.C1FlexGrid)
@@ -215,7 +216,10 @@ Public Class frmPhanLoaiRenLuyen
         Cursor = Cursors.WaitCursor
         Try
             ' The report needs the bound table, so printing is skipped when there is none.
-            If fgTongHop.DataSource Is Nothing Then Return
+            If fgTongHop.DataSource Is Nothing Then
+                Cursor = Cursors.Default
+                Return
+            End If
             Dim cls As GarviLin.BLL.Business.DiemRenLuyen_BLL = New GarviLin.BLL.Business.DiemRenLuyen_BLL
             Dim dtXeploai As DataTable = cls.Xep_loai()
             Dim dt As DataTable = CType(fgTongHop.DataSource, DataTable)
