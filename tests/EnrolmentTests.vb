@@ -767,6 +767,31 @@ Public Class EnrolmentTests
         Assert.Equal("0", Scalar("SELECT COUNT(*) FROM svHoSoSinhVienTemp WHERE Ho_ten = @t", "@t", "Hồ Tạm " & d.Ma))
     End Sub
 
+    ' 215: after Xóa, the other ticked applicant goes on to the chosen list with "Chọn >>".
+    <Fact>
+    Public Sub Class_assignment_moves_the_ticked_applicants_after_a_delete()
+        Dim d = TaoDuLieu()
+        Dim id = ThemSinhVien(d, "Hồ Xóa " & d.Ma & "XC", 0)
+        ThemSinhVien(d, "Hồ Giữ " & d.Ma & "XC", 1)
+        Dim frm As frmPhanLop = CType(MainWindow.OpenScreen(215), frmPhanLop)
+        Using m As New Messages()
+            frm.cmbF1.SelectedValue = "Ho_ten"
+            frm.cmbOpera.SelectedIndex = frm.cmbOpera.FindStringExact("like")
+            frm.cmbValue.Text = d.Ma & "XC"
+            frm.cmdSearch.PerformClick()
+            Dim dv As DataView = CType(frm.grdViewDanhSach.DataSource, DataView)
+            Bam_o_chon(frm.grdViewDanhSach, dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = id), 0, True)
+            frm.cmdDelete.PerformClick()
+            Assert.Equal(1, dv.Count)
+            Bam_o_chon(frm.grdViewDanhSach, 0, 0, True)
+            frm.grdViewDanhSach.EndEdit()
+            frm.btnAdd1.PerformClick()
+            Assert.Empty(m.Texts)
+            Assert.Equal("1", frm.lblSo_sv_chon.Text)
+        End Using
+        frm.Close()
+    End Sub
+
     ' Issue 32: the ticks of the student lists show as the user sets them: "Chọn tất cả", a tick clicked on or off once
     ' the current cell moves on, and the chosen students' ticks until their own "Chọn tất cả" clears them.
     <Fact>

@@ -19,6 +19,7 @@ Public Class frmPhanLop
         ' Fills the form top to bottom with a vertical gradient from gBgColor1 to gBgColor2.
         Dim linear As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(linear, 0, 0, Me.Width, Me.Height)
+        linear.Dispose()
     End Sub
 
     Private Sub frmPhanLop_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -175,7 +176,7 @@ Public Class frmPhanLop
             ' The class grid marks Chon with True/False, unlike the student grids, which use 1/0.
             ' The filter runs on a copy of the whole table, so ticked classes hidden by the combo
             ' filters are also used.
-            dvLop2.RowFilter = "chon=1"
+            dvLop2.RowFilter = "chon=true"
 
             If dvLop2.Count = 0 Then
                 Call mdlMsg.Thongbao("Bạn phải chọn lớp trên danh sách lớp !", _
@@ -352,7 +353,7 @@ Public Class frmPhanLop
             ' RowFilter move too. It runs backwards because rows are deleted inside it.
             For i As Integer = dv.Table.Rows.Count - 1 To 0 Step -1
                 ' Student rows mark the tick with 1/0, matching TrueValue "1" of the check column.
-                If dv.Table.Rows(i).Item("Chon") = 1 Then
+                If dv.Table.Rows(i).RowState <> DataRowState.Deleted AndAlso dv.Table.Rows(i).Item("Chon") = 1 Then
                     Dim Dr As DataRow
                     Dr = dv1.Table.NewRow
                     Dr.ItemArray = dv.Table.Rows(i).ItemArray
