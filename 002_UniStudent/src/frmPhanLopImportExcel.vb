@@ -24,6 +24,7 @@ Public Class frmPhanLopImportExcel
                        gBgColor2, 90)
         Dim g As Graphics = e.Graphics
         g.FillRectangle(bBackBrush, 0, 0, Me.Width, Me.Height)
+        bBackBrush.Dispose()
     End Sub
 
     Private Sub frmNhapDiemExcel_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -156,6 +157,8 @@ Public Class frmPhanLopImportExcel
 
         Catch ex As Exception
             Thongbao(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -169,7 +172,7 @@ Public Class frmPhanLopImportExcel
             If dlgSaveFile.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim xlsFile As String = dlgSaveFile.FileName
                 Dim arrContent As New MemoryStream(My.Resources.DanhSachPhanLopMau)
-                Dim fsDest As FileStream = File.OpenWrite(xlsFile)
+                Dim fsDest As FileStream = File.Create(xlsFile)
                 arrContent.WriteTo(fsDest)
                 fsDest.Close()
                 If Thongbao("Đã tải file mẫu thành công, bạn có muốn mở file không?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
@@ -206,6 +209,7 @@ Public Class frmPhanLopImportExcel
         ' Iterating the DefaultView is stable here because only ID_sv, ID_lop and Ket_qua are
         ' written, and the RowFilter tests only Ma_sv, so no row drops out mid-loop.
         For nRow = 0 To dtSV.DefaultView.Count - 1
+            dtSV.DefaultView(nRow)("Ket_qua") = ""
             If dtSV.DefaultView(nRow)("Ma_sv").ToString.Trim <> "" Then
                 IDSV = objHoSo.GetID_SV(dtSV.DefaultView(nRow)("Ma_sv").ToString.Trim)
             Else
