@@ -19,6 +19,7 @@ Public Class frmQuanLyDichVuOnline
         ' covering the whole form.
         Dim myBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
 
     Private Sub frmDoiTuongChinhSach_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -111,9 +112,10 @@ Public Class frmQuanLyDichVuOnline
                 End If
             Next
             Thongbao("Đã cập nhật xử lý thành công ")
-            ' Reloading gives both grids new views, which drops any RowFilter set by the search
-            ' boxes until one of them changes again.
+            ' Reloading gives both grids new views, so the RowFilter from the search boxes is
+            ' applied to them again.
             cmdSeach_Click(Nothing, Nothing)
+            txtMa_sv_TextChanged(Nothing, Nothing)
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -138,6 +140,7 @@ Public Class frmQuanLyDichVuOnline
             Next
             Thongbao("Đã xóa xử lý thành công ")
             cmdSeach_Click(Nothing, Nothing)
+            txtMa_sv_TextChanged(Nothing, Nothing)
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -149,6 +152,7 @@ Public Class frmQuanLyDichVuOnline
         Dim n As Integer
         Dim dv As New DataView
         dv = grdDanhSachSinhVienToiDuong.DataSource
+        If dv Is Nothing Then Exit Sub
         If dv.Count = 0 Then Exit Sub
         For n = 0 To dv.Count - 1
             dv(n)("Chon") = optAll1.Checked
