@@ -43,6 +43,7 @@ Public Class frmQuanLyHopLop
         ' The angle of 90 draws the gradient from top to bottom across the whole client area.
         Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
     Private Sub trvLop_Select() Handles HeKhoaKhoaLop1.HeKhoaKhoaChuyenNganhLop_Selected_
         ' Ignore tree selections raised while the form is still loading.
@@ -278,21 +279,17 @@ Public Class frmQuanLyHopLop
             idGV = gvBll.Load_GiaoVienChuNhiemLop_ID_lop(HeKhoaKhoaLop1.cmbID_lop.SelectedValue)
             ' An add needs a homeroom teacher on the chosen class. An edit can fall back on the
             ' teacher stored with the selected row.
-            If idGV = 0 And mID_gv = 0 Then
+            If idGV = 0 And (mEdit = False Or mID_gv = 0) Then
                 Thongbao("Bạn phải gán giáo viên chủ nhiệm cho lớp!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
             End If
 
             Dim new_HopLopSV As New GarviLin.Entity.Entity.HopLopSinhVien
             Dim HopLopSVBLL As New HopLopSinhVien_BLL
-            ' An edit keeps the class size and teacher stored with the row. An add reads the
+            ' An edit keeps the class, class size and teacher stored with the row. An add reads the
             ' class's current size and teacher.
             If mEdit = True Then
-                If HeKhoaKhoaLop1.cmbID_lop.SelectedIndex < 0 Then
-                    new_HopLopSV.ID_lop = mID_lop
-                Else
-                    new_HopLopSV.ID_lop = HeKhoaKhoaLop1.cmbID_lop.SelectedValue
-                End If
+                new_HopLopSV.ID_lop = mID_lop
                 new_HopLopSV.So_sv_lop = mSo_sv_lop
                 new_HopLopSV.ID_gv = mID_gv
             Else
@@ -333,12 +330,13 @@ Public Class frmQuanLyHopLop
                 HopLopSVBLL.Update_HopLopSinhVien(new_HopLopSV, mID_hop_lop)
             Else
                 ' When adding, a meeting that already matches on class, teacher, date, semester
-                ' and year goes to Update with mID_hop_lop instead of Insert.
+                ' and year is reported and nothing is written.
                 If HopLopSVBLL.CheckExist_svHopLopSinhVien(new_HopLopSV.ID_lop, new_HopLopSV.ID_gv, new_HopLopSV.Ngay_hop_lop, _
                                                                new_HopLopSV.Hoc_ky, new_HopLopSV.Nam_hoc) = False Then
                     HopLopSVBLL.Insert_HopLopSinhVien(new_HopLopSV)
                 Else
-                    HopLopSVBLL.Update_HopLopSinhVien(new_HopLopSV, mID_hop_lop)
+                    Thongbao("Buổi họp lớp này đã tồn tại, Vui lòng kiểm tra lại!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    Exit Sub
                 End If
 
             End If
@@ -427,9 +425,8 @@ Public Class frmQuanLyHopLop
             Dim strTitle2 As String = ""
             strTitle1 = HeKhoaKhoaLop1.Tieu_de
             Dim rpt As New frmReportView
-            ' dv.Table passes every loaded row to the report, not only the rows left by the date
-            ' filter and sort.
-            rpt.ShowDialog("BaoCaoDanhSachHopLop", dv.Table, Tieu_de, strTitle1, strTitle2, "", False)
+            ' dv.ToTable passes only the rows left by the date filter, in the view's sort order.
+            rpt.ShowDialog("BaoCaoDanhSachHopLop", dv.ToTable(), Tieu_de, strTitle1, strTitle2, "", False)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -448,9 +445,9 @@ Public Class frmQuanLyHopLop
             Dim strTitle2 As String = ""
             strTitle1 = HeKhoaKhoaLop1.Tieu_de
             Dim rpt As New frmReportView
-            ' Gets the same full table as the list report. The report grouping by faculty is done
+            ' Gets the same rows as the list report. The report grouping by faculty is done
             ' by the report layout named here.
-            rpt.ShowDialog("BaoCaoTanXuatHopLopTheoKhoa", dv.Table, Tieu_de, strTitle1, strTitle2, "", False)
+            rpt.ShowDialog("BaoCaoTanXuatHopLopTheoKhoa", dv.ToTable(), Tieu_de, strTitle1, strTitle2, "", False)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -470,7 +467,7 @@ Public Class frmQuanLyHopLop
             strTitle1 = HeKhoaKhoaLop1.Tieu_de
             Dim rpt As New frmReportView
             ' Same data as the other reports; only the report name and title differ.
-            rpt.ShowDialog("BaoCaoTanXuatHopLopGiaoVienChuNhiem", dv.Table, Tieu_de, strTitle1, strTitle2, "", False)
+            rpt.ShowDialog("BaoCaoTanXuatHopLopGiaoVienChuNhiem", dv.ToTable(), Tieu_de, strTitle1, strTitle2, "", False)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -484,6 +481,7 @@ Public Class frmQuanLyHopLop
     ''' </summary>
     Private Sub cmbNam_hoc_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbNam_hoc.SelectedIndexChanged, cmbHoc_ky.SelectedIndexChanged
         If loader = False Then Exit Sub
+        If cmbHoc_ky.Text.Trim = "" Then Exit Sub
         If HeKhoaKhoaLop1.ID_lop_list Is Nothing = False Then
             mID_lops_new = HeKhoaKhoaLop1.ID_lop_list_new 'get list id lop 
             Dim dv As DataView = Load_QuanLyHopLop(mID_lops_new, cmbHoc_ky.Text, cmbNam_hoc.Text).DefaultView
