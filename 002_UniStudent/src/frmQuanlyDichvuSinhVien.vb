@@ -33,6 +33,7 @@ Public Class frmQuanlyDichvuSinhVien
         Dim myRectangle As New Rectangle(0, 0, Width, Height)
         BackBrush = New LinearGradientBrush(myRectangle, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(BackBrush, 0, 0, Width, Height)
+        BackBrush.Dispose()
     End Sub
     ''' <summary>
     ''' The Delete key is handled for the whole form, not a single control, by passing the form
@@ -202,7 +203,7 @@ Public Class frmQuanlyDichvuSinhVien
 
             ' Without this column the cell stays DBNull rather than empty, because the column is
             ' typed Date.
-            If dtbSV.Columns.Contains("Ngay_sinh") Then
+            If dtbSV.Columns.Contains("Ngay_sinh") AndAlso Not IsDBNull(dtbSV.Rows(0)("Ngay_sinh")) Then
                 drSV("Ngay_sinh") = CDate(dtbSV.Rows(0)("Ngay_sinh")).Date
             Else
             End If
@@ -212,10 +213,11 @@ Public Class frmQuanlyDichvuSinhVien
                 drSV("Noi_sinh") = ""
             End If
 
-            If dtbSV.Columns.Contains("Gioi_tinh") Then
-                If CBool(dtbSV.Columns.Contains("Gioi_tinh").ToString.ToUpper) Then
+            If dtbSV.Columns.Contains("Gioi_tinh") AndAlso Not IsDBNull(dtbSV.Rows(0)("Gioi_tinh")) Then
+                ' Gioi_tinh holds the name from svGioiTinh: "Nam" or "Nữ".
+                If dtbSV.Rows(0)("Gioi_tinh").ToString.ToUpper = "NAM" Then
                     drSV("Gioi_tinh_nam") = "X"
-                ElseIf Not CBool(dtbSV.Columns.Contains("Gioi_tinh").ToString.ToUpper) Then
+                ElseIf dtbSV.Rows(0)("Gioi_tinh").ToString.ToUpper = "NỮ" Then
                     drSV("Gioi_tinh_nu") = "X"
                 End If
             End If
