@@ -16,6 +16,7 @@ Public Class frmQuyetDinhThoiHocImportExcel
         ' An angle of 90 makes the gradient run from top to bottom.
         oBrush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
 
     Private Sub frmNhapDiemExcel_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -113,14 +114,15 @@ Public Class frmQuyetDinhThoiHocImportExcel
                         objQD.Ly_do = dv.Item(i)("Noi_dung").ToString
                         objQD.Loai_qd = dv.Item(i)("Loai_qd")
                         objQD.UserName = gobjUser.UserName
-                        ' Only decision types 1 to 6 with a number, a term above 0 and a year are
-                        ' saved. Other rows are skipped without being counted.
-                        If objQD.Loai_qd >= 1 And objQD.Loai_qd <= 6 And objQD.So_qd <> "" And objQD.Hoc_ky > 0 And objQD.Nam_hoc <> "" Then
+                        ' Only decision types 1 to 6 with a number, a term above 0 and a year, and
+                        ' for type 4 a new class, are saved. Other rows are skipped without being counted.
+                        If objQD.Loai_qd >= 1 And objQD.Loai_qd <= 6 And objQD.So_qd <> "" And objQD.Hoc_ky > 0 And objQD.Nam_hoc <> "" And (objQD.Loai_qd <> 4 OrElse dv.Item(i)("ID_lop_moi") > 0) Then
                             ' A header is inserted once per run of consecutive rows with the same
                             ' So_qd, so rows of one decision must be adjacent. For example, rows
                             ' A, A, B, A insert three headers.
                             If nSo_QD <> objQD.So_qd Then
                                 nID_QD = objQD_BLL.Insert_QuyetDinhThoiHoc(objQD)
+                                nSo_QD = objQD.So_qd
                             End If
 
                             Dim objDSXLL As New GarviLin.Entity.Entity.DanhSachXetLenLop
@@ -143,9 +145,6 @@ Public Class frmQuyetDinhThoiHocImportExcel
                             nSoSVXetHTiep = nSoSVXetHTiep + 1
                         End If
                     End If
-                    ' This runs for every row, including skipped ones, so the next row is always
-                    ' compared with the row just before it.
-                    nSo_QD = dv.Item(i)("So_qd").ToString
                 Next
 
                 If nSoSVXetHTiep > 0 Or nSoSVKhongdat > 0 Then
@@ -161,6 +160,8 @@ Public Class frmQuyetDinhThoiHocImportExcel
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
