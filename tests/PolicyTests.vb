@@ -1202,6 +1202,39 @@ Public Class PolicyTests
         End Using
     End Sub
 
+    ' Two decisions of one student ticked under the name filter are both deleted, and no other decision.
+    <Fact>
+    Public Sub Leave_decisions_ticked_under_a_filter_are_all_deleted()
+        PolicyData.Ensure()
+        Dim frm = CType(MainWindow.OpenScreen(2290), frmQuyetDinhThoiHocList)
+        Dim hk As Integer = If(frm.cmbHoc_Ky.Text = "", 1, CInt(frm.cmbHoc_Ky.Text))
+        Dim ids As New List(Of Integer)
+        For Each q In {({"104/QĐ-CĐ", "2026-10-02"}), ({"105/QĐ-CĐ", "2000-01-02"}), ({"106/QĐ-CĐ", "2000-01-01"})}
+            Dim id_qd As Integer = UDB.InsertIdentity("INSERT INTO svQuyetDinhThoiHoc (So_qd, Ngay_qd, Loai_qd, Hoc_ky, Nam_hoc) VALUES (@so, @ngay, 2, @hk, @nh)", "@so", q(0), "@ngay", q(1), "@hk", hk, "@nh", frm.cmbNam_Hoc.Text)
+            UDB.ExecuteSQL("INSERT INTO svQuyetDinhThoiHocChiTiet (ID_qd, ID_sv, ID_lop_cu) VALUES (@qd, @sv, @lop)", "@qd", id_qd, "@sv", PolicyData.ID_sv(If(ids.Count = 0, 1, 0)), "@lop", PolicyData.ID_lop1)
+            ids.Add(id_qd)
+        Next
+        Try
+            Using m As New Messages()
+                PolicyData.ChonHe(frm.HeKhoaKhoaLop2)
+                frm.txtHo_ten.Text = UDB.ExecuteScalar("SELECT Ma_sv FROM svHoSoSinhVien WHERE ID_sv = @sv", "@sv", PolicyData.ID_sv(0)).ToString
+                Dim dv As DataView = frm.grdViewQuyetDinh.DataSource
+                frm.grdViewQuyetDinh.CurrentCell = frm.grdViewQuyetDinh.Rows(0).Cells("Ma_sv")
+                dv.Table.Select("ID_qd = " & ids(1))(0)("Chon") = True
+                dv.Table.Select("ID_qd = " & ids(2))(0)("Chon") = True
+                m.Answer = MsgBoxResult.Yes
+                frm.cmdDelete.PerformClick()
+            End Using
+            Assert.Equal({ids(0)}, UDB.SelectTable("SELECT ID_qd FROM svQuyetDinhThoiHoc WHERE ID_qd IN (@a, @b, @c)", "@a", ids(0), "@b", ids(1), "@c", ids(2)).Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        Finally
+            frm.Close()
+            For Each id_qd In ids
+                UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd = @qd", "@qd", id_qd)
+                UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHoc WHERE ID_qd = @qd", "@qd", id_qd)
+            Next
+        End Try
+    End Sub
+
     ' A year with no decisions emptied the list and Mono's grid kept its current cell: the next year picked answered 'Index was out of range'.
     ' A term, type or end year picked keeps the focus through the search, so Delete empties it.
     <Fact>

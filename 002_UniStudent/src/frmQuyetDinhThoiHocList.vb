@@ -143,6 +143,7 @@ Public Class frmQuyetDinhThoiHocList
         ' An angle of 90 degrees draws the gradient top to bottom, from gBgColor1 to gBgColor2.
         Dim gGrayBrush As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(gGrayBrush, 0, 0, Me.Width, Me.Height)
+        gGrayBrush.Dispose()
     End Sub
 
     Private Sub frmHoSoSinhVien_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -200,6 +201,7 @@ Public Class frmQuyetDinhThoiHocList
             ' Mono's grid takes the focus when it is filtered: the combo picked from gets it back, here and below.
             If focused Then sender.Focus()
         Catch ex
+            Thongbao(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -257,6 +259,9 @@ Public Class frmQuyetDinhThoiHocList
                 End If
                 Dim dv As System.Data.DataView = CType(grdViewQuyetDinh.DataSource, System.Data.DataView)
                 Dim dtTemp As DataTable = dv.Table.Clone
+                For Each drv As DataRowView In dv
+                    If drv.Item("Chon") Then dtTemp.ImportRow(drv.Row)
+                Next
                 If dtTemp.Rows.Count > 0 Then
                     Dim frm As New frmQuyetDinhThoiHoc(HeKhoaKhoaLop2.ID_lop_list, "", 0, 0, "", False)
                     FillLoai_QD(frm.cmbLoai_qd)
@@ -354,6 +359,7 @@ Public Class frmQuyetDinhThoiHocList
             End If
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message)
         End Try
     End Sub
@@ -396,6 +402,7 @@ Public Class frmQuyetDinhThoiHocList
 
                 ' A single confirmation covers every ticked decision.
                 If Thongbao("Bạn có muốn xóa quyết định này không ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                    Dim strFilter As String = dv.RowFilter
                     For i = 0 To dv.Count - 1
                         If dv.Item(i).Item("Chon") Then
                             strMa_sv = "Xóa quyết định thôi học, ngừng học Số QĐ" & dv.Item(i).Item("So_QD").ToString() & "; ID_QD=" & dv.Item(i).Item("ID_QD").ToString() & " bao gồm SV sau: "
@@ -411,11 +418,12 @@ Public Class frmQuyetDinhThoiHocList
                                     ' is appended to the log text.
                                     clsDSXetLenLop.Delete_QuyetDinhThoiHocChiTiet(ID_qd, .Item(j).Item("ID_SV"), .Item(j).Item("ID_lop_cu"), .Item(j).Item("Loai_QD"))
                                     strMa_sv += .Item(j).Item("Ma_sv").ToString() & "; "
+                                    .Item(j).Item("Chon") = False
                                 Next
                                 clsDSXetLenLop.Delete_QuyetDinhThoiHoc(ID_qd)
                                 Call cmbLoai_QD_SelectedIndexChanged(sender, e)
                                 SaveLog(LoaiSuKien.Xoa, strMa_sv)
-                                dv.RowFilter = ""
+                                dv.RowFilter = strFilter
                                 Thongbao("Bạn đã xoá quyết định thành công !")
                             End With
 
