@@ -24,9 +24,9 @@ Public Class frmReportImport
 
     Private Sub frmReportImport_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rect As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim Mybrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-
-        e.Graphics.FillRectangle(Mybrush, 0, 0, Me.Width, Me.Height)
+        Using Mybrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(Mybrush, 0, 0, Me.Width, Me.Height)
+        End Using
 
     End Sub
 
