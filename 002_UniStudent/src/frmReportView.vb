@@ -312,22 +312,20 @@ Public Class frmReportView
                 End If
                 ' This rebinds whatever subreport the field currently holds, including one stored
                 ' inside the main layout when the separate sub layout was empty. If the field
-                ' holds no subreport, Subreport is Nothing and the access throws, and the Catch
-                ' rethrows it to the caller.
-                If Not (rptName_sub1 = "") And C1Report1.Fields.Contains(FieldReportSub1) Then
+                ' holds no subreport, nothing is rebound.
+                If Not (rptName_sub1 = "") AndAlso C1Report1.Fields.Contains(FieldReportSub1) AndAlso C1Report1.Fields.Item(FieldReportSub1).Subreport IsNot Nothing Then
                     C1Report1.Fields.Item(FieldReportSub1).Subreport.DataSource.Recordset = dtRpt_sub1
                 End If
                 ' A field named after the sub layout itself is also accepted. The main layout may
                 ' host the subreport under either name.
-                If Not (rptName_sub1 = "") And C1Report1.Fields.Contains(rptName_sub1) Then
+                If Not (rptName_sub1 = "") AndAlso C1Report1.Fields.Contains(rptName_sub1) AndAlso C1Report1.Fields.Item(rptName_sub1).Subreport IsNot Nothing Then
                     C1Report1.Fields.Item(rptName_sub1).Subreport.DataSource.Recordset = dtRpt_sub1
                 End If
                 If C1Report1.Fields.Contains(rptName_sub1) Then
                 End If
-                ' Unlike the first subreport, this branch checks only the name. When rptName_sub2
-                ' is non-empty but its stored layout is empty, LoadXml throws and the exception is
-                ' rethrown to the caller.
-                If Not (rptName_sub2 = "") Then
+                ' Like the first subreport, this branch is taken only when both the name and its
+                ' stored layout are non-empty.
+                If Not (rptName_sub2 = "") And Not (strmxml_Sub2 = "") Then
                     Dim rpData_sub2 As New System.Xml.XmlDocument
                     rpData_sub2.LoadXml(strmxml_Sub2)
                     rptData_sub2.Load(rpData_sub2, rptName_sub2)
@@ -494,11 +492,12 @@ Public Class frmReportView
                     End If
                 End If
                 ' Rebinds dtRpt_sub1 to whatever subreport that field holds, including one stored
-                ' in the main layout when the separate sub layout was empty.
-                If Not (rptName_sub1 = "") And C1Report1.Fields.Contains(FieldReportSub1) Then
+                ' in the main layout when the separate sub layout was empty. If the field holds no
+                ' subreport, nothing is rebound.
+                If Not (rptName_sub1 = "") AndAlso C1Report1.Fields.Contains(FieldReportSub1) AndAlso C1Report1.Fields(FieldReportSub1).Subreport IsNot Nothing Then
                     C1Report1.Fields(FieldReportSub1).Subreport.DataSource.Recordset = dtRpt_sub1
                 End If
-                If Not (rptName_sub1 = "") And C1Report1.Fields.Contains(rptName_sub1) Then
+                If Not (rptName_sub1 = "") AndAlso C1Report1.Fields.Contains(rptName_sub1) AndAlso C1Report1.Fields(rptName_sub1).Subreport IsNot Nothing Then
                     C1Report1.Fields(rptName_sub1).Subreport.DataSource.Recordset = dtRpt_sub1
                 End If
                 If C1Report1.Fields.Contains(rptName_sub1) Then
@@ -947,12 +946,13 @@ Public Class frmReportView
                 Else
                     Me.ShowDialog()
                 End If
+                Return
             End If
         Catch ex As Exception
             Throw ex
         End Try
-        ' The dialog opens here, after the Try, so it is reached on every path that does not
-        ' throw. Inside the Try this method only binds the document.
+        ' The dialog opens here, after the Try, once the main layout has been bound. Inside the
+        ' Try this method only binds the document.
         Me.ShowDialog()
     End Sub
 
@@ -1437,10 +1437,10 @@ Public Class frmReportView
                 C1Prev.Document = C1Report1.Document
                 C1Prev.Document.Print()
             Else
-                Thongbao("Không có nội dung báo cáo " & rptName_main, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
+                Thongbao("Không có nội dung báo cáo " & rptName_main1, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
                     Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = rptName_main
+                    frm.txtTen_cao_cao.Text = rptName_main1
                     frm.ShowDialog()
                 Else
                     Me.ShowDialog()
@@ -1683,12 +1683,14 @@ Public Class frmReportView
                 Else
                     Me.ShowDialog()
                 End If
+                Return
             End If
         Catch ex As Exception
-
+            Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
+            Return
         End Try
-        ' The Catch above neither reports nor rethrows, so this line also runs after a failure and
-        ' shows whatever document C1Prev last held.
+        ' The Catch above shows the error and returns, so this line is not reached after a
+        ' failure.
         Me.ShowDialog()
     End Sub
 
@@ -1720,6 +1722,7 @@ Public Class frmReportView
                 Else
                     Me.ShowDialog()
                 End If
+                Return
             End If
         Catch ex As Exception
             Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
