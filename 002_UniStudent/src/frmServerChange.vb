@@ -17,10 +17,12 @@ Public Class frmServerChange
                 'Đọc giá trị tủ file ini vào cho biến giá trị hằng số
                 txtServerName.Text = x.ReadValue("EVRENIA_SERVER", "ServerName").Trim
                 txtDatabaseName.Text = x.ReadValue("EVRENIA_SERVER", "DatabaseName").Trim
-                ' CInt throws on a non-numeric value, and SelectedIndex throws outside -1 to 1
-                ' because the combo has two items. Either way URL, ServerIP, HostName and Port are
-                ' then skipped.
-                cmbdbType.SelectedIndex = CInt(x.ReadValue("EVRENIA_SERVER", "DBType").Trim)
+                ' A non-numeric value, or one outside -1 to the last combo item, is ignored, so the
+                ' combo keeps its default and URL, ServerIP, HostName and Port are still read.
+                Dim intDbType As Integer
+                If Integer.TryParse(x.ReadValue("EVRENIA_SERVER", "DBType").Trim, intDbType) AndAlso intDbType >= -1 AndAlso intDbType < cmbdbType.Items.Count Then
+                    cmbdbType.SelectedIndex = intDbType
+                End If
                 txtURL.Text = x.ReadValue("EVRENIA_UPDATE", "URL").Trim
 
                 txtServerIP.Text = x.ReadValue("EVRENIA_SERVER", "ServerIP").Trim
@@ -39,6 +41,7 @@ Public Class frmServerChange
         myBrush = New System.Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, _
           gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
 
     Private Sub cmdCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCheck.Click
@@ -86,11 +89,11 @@ Public Class frmServerChange
         ' This writes only into an existing file; when the file is missing, nothing is saved.
         If File.Exists(strFileName) Then
             LuuCauHinh(strFileName)
+            Thongbao("Đã lưu lại thiết lập cấu hình cài đặt !", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
+            Me.Close()
         Else
             Thongbao("Không có file thiết lập cấu hình EvreniaSetup.ini", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
         End If
-        Thongbao("Đã lưu lại thiết lập cấu hình cài đặt !", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
-        Me.Close()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
