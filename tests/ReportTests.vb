@@ -354,6 +354,34 @@ Public Class ReportTests
         ts.Update_ThamSoHeThong("Ten_truong", "Trường Cao đẳng", "admin")
     End Sub
 
+    <Fact>
+    Public Sub System_parameters_edited_in_another_group_are_saved_too_and_the_group_stays()
+        Dim frm As frmThamSoHeThong = CType(MainWindow.OpenScreen(265), frmThamSoHeThong)
+        Dim Sua = Sub(ten As String, gia_tri As String)
+                      Dim dv As DataView = CType(frm.grdThamSoHeThong.DataSource, DataView)
+                      For i As Integer = 0 To dv.Count - 1
+                          If dv(i)("ID_tham_so").ToString = ten Then Go_o(frm.grdThamSoHeThong, i, "gia_tri", gia_tri)
+                      Next
+                  End Sub
+        Using m As New Messages()
+            frm.cmbNhomThamso.SelectedValue = "Thông tin chung"
+            Sua("Ten_truong", "Trường Cao đẳng Nhóm")
+            ' Another group is picked: the edit above is hidden, and one more is made there.
+            frm.cmbNhomThamso.SelectedValue = "Hỗ trợ học phí"
+            Sua("So_nguyen_vong_dang_ky_ho_tro_hoc_phi", "3")
+            frm.cmdSave.PerformClick()
+            Assert.Equal("Đã cập nhật 2 tham số hệ thống thành công !", m.Last)
+            Dim dv As DataView = CType(frm.grdThamSoHeThong.DataSource, DataView)
+            Assert.True(dv.Cast(Of DataRowView).All(Function(r) r("Nhom_tham_so").ToString = "Hỗ trợ học phí"))
+        End Using
+        frm.Close()
+        Dim ts As New ThamSoHeThong_BLL
+        Assert.Equal("Trường Cao đẳng Nhóm", ts.Doc_tham_so(ts.Load_ThamSoHeThong(2).DefaultView, "Ten_truong"))
+        Assert.Equal("3", ts.Doc_tham_so(ts.Load_ThamSoHeThong(2).DefaultView, "So_nguyen_vong_dang_ky_ho_tro_hoc_phi"))
+        ts.Update_ThamSoHeThong("Ten_truong", "Trường Cao đẳng", "admin")
+        ts.Update_ThamSoHeThong("So_nguyen_vong_dang_ky_ho_tro_hoc_phi", "1", "admin")
+    End Sub
+
     ''' <summary>A long value of a column that the seeded layouts print: by the column's type in the database, or by its name where a
     ''' print's query makes it (codes, phone numbers and given names as long as real ones; text longer than a line).</summary>
     Private Shared Function Gia_tri_dai(ByVal cot As String, ByVal kieu As String) As Object

@@ -38,18 +38,20 @@ Public Class frmThamSoHeThong
             Dim nRowUpdate As Integer = 0
             Dim DV As DataView
             DV = CType(grdThamSoHeThong.DataSource, DataView)
-            For i As Integer = 0 To DV.Count - 1
-                ' Only rows edited since the last load count, and only those visible under the
-                ' current filter.
-                If DV.Item(i).Row.RowState = DataRowState.Modified Then
-                    clsTS.Update_ThamSoHeThong(CStr(DV.Item(i).Item("ID_tham_so")), DV.Item(i).Item("Gia_tri").ToString.Trim, gobjUser.UserName)
+            For i As Integer = 0 To DV.Table.Rows.Count - 1
+                ' Only rows edited since the last load count, in every group, whether or not
+                ' visible under the current filter.
+                If DV.Table.Rows(i).RowState = DataRowState.Modified Then
+                    clsTS.Update_ThamSoHeThong(CStr(DV.Table.Rows(i).Item("ID_tham_so")), DV.Table.Rows(i).Item("Gia_tri").ToString.Trim, gobjUser.UserName)
                     nRowUpdate += 1
                 End If
             Next
             If nRowUpdate > 0 Then
                 SaveLog(LoaiSuKien.Sua, "Cập nhật " & nRowUpdate.ToString & " tham số hệ thống")
-                ' Reloading gives a fresh view, so saved rows are no longer marked Modified.
+                ' Reloading gives a fresh view, so saved rows are no longer marked Modified; the
+                ' selected group filter is then applied again to the new view.
                 Load_data()
+                cmbNhomThamso_SelectedIndexChanged(cmbNhomThamso, EventArgs.Empty)
                 Thongbao("Đã cập nhật " & nRowUpdate.ToString & " tham số hệ thống thành công !", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
             Else
                 Thongbao("Bạn hãy sửa giá trị tham số để cập nhật !", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
