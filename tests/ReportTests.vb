@@ -254,6 +254,35 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub Regulation_parameters_edited_under_another_group_and_on_the_current_row_are_saved()
+        If CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHe WHERE Ma_he='P1QC'")) = 0 Then
+            UDB.ExecuteSQL("INSERT INTO svHe (Ma_he, Ten_he, Quy_che) VALUES ('P1QC', 'Cao đẳng P1', 43)")
+        End If
+        Dim frm As frmThamSoQuyChe = CType(MainWindow.OpenScreen(261), frmThamSoQuyChe)
+        frm.cmbQuy_che.SelectedIndex = frm.cmbQuy_che.FindStringExact("43")
+        Dim Hang = Function(ma As String) CType(frm.grdThamSoQC.DataSource, DataView).Cast(Of DataRowView).ToList.FindIndex(Function(r) r("Ma_tham_so").ToString = ma)
+        Try
+            Using m As New Messages()
+                frm.cmbNhom.SelectedIndex = frm.cmbNhom.FindStringExact("Rèn luyện")
+                Go_o(frm.grdThamSoQC, Hang("TBCRL_lam_tron"), "Gia_tri", "2")
+                ' Another group hides that edit; there a cell is typed on the current row, which the save button then takes.
+                frm.cmbNhom.SelectedIndex = frm.cmbNhom.FindStringExact("Học bổng")
+                frm.grdThamSoQC.Focus()
+                frm.grdThamSoQC.CurrentCell = frm.grdThamSoQC.Rows(Hang("Diem_thi_dat_xethocbong")).Cells("Gia_tri")
+                frm.grdThamSoQC.BeginEdit(True)
+                frm.grdThamSoQC.EditingControl.Text = "5"
+                frm.cmdSave.PerformClick()
+                Assert.StartsWith("Đã thay đổi ", m.Last)
+            End Using
+        Finally
+            frm.Close()
+        End Try
+        Assert.Equal(2, CDbl(UDB.ExecuteScalar("SELECT Gia_tri FROM svThamSoQuyChe WHERE Quy_che=43 AND Ma_tham_so='TBCRL_lam_tron'")))
+        Assert.Equal(5, CDbl(UDB.ExecuteScalar("SELECT Gia_tri FROM svThamSoQuyChe WHERE Quy_che=43 AND Ma_tham_so='Diem_thi_dat_xethocbong'")))
+        UDB.ExecuteSQL("UPDATE svThamSoQuyChe SET Gia_tri=0 WHERE Quy_che=43 AND Ma_tham_so IN ('TBCRL_lam_tron', 'Diem_thi_dat_xethocbong')")
+    End Sub
+
+    <Fact>
     Public Sub Report_titles_are_saved_and_printed_on_the_reports_of_every_unit()
         UDB.ExecuteSQL("DELETE FROM BaoCaoTieuDe")
         Dim frm As frmTieuDeBaoCao = CType(MainWindow.OpenScreen(263), frmTieuDeBaoCao)

@@ -20,8 +20,9 @@ Public Class frmThamSoQuyChe
 
     Private Sub frmThamSoQuyChe_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim r As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        Using b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub frmThamSoQuyChe_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -65,18 +66,19 @@ Public Class frmThamSoQuyChe
             If grdThamSoQC.DataSource Is Nothing Then Exit Sub
             ' Commits the cell still being edited so its row reads as Modified in the scan below.
             grdThamSoQC.EndEdit()
+            Me.BindingContext(grdThamSoQC.DataSource).EndCurrentEdit()
 
             Dim dataview As DataView = CType(grdThamSoQC.DataSource, DataView)
             If Thongbao("Bạn có thực sự muốn thay đổi không ? ", MsgBoxStyle.OkCancel, "Thông Báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Ok Then
-                ' Only rows that pass the current filter are scanned, so changes in hidden rows
-                ' are not saved.
-                For i As Integer = 0 To dataview.Count - 1
-                    If dataview(i).Row.RowState = DataRowState.Modified Then
+                ' Every row of the table is scanned, so changes in rows hidden by the current
+                ' filter are saved as well.
+                For Each row As DataRow In dataview.Table.Rows
+                    If row.RowState = DataRowState.Modified Then
                         ' An inactive parameter is always stored with the value 0.
-                        If Not CBool(dataview(i).Item("Active")) Then
-                            dataview(i).Item("Gia_tri") = 0
+                        If Not CBool(row("Active")) Then
+                            row("Gia_tri") = 0
                         End If
-                        ClsQC.Update_ThamSoQuyChe(CInt(dataview(i).Item("ID_tham_so_qc")), CDbl(dataview(i).Item("Gia_tri")), CBool(dataview(i).Item("Active")), gobjUser.UserName)
+                        ClsQC.Update_ThamSoQuyChe(CInt(row("ID_tham_so_qc")), CDbl(row("Gia_tri")), CBool(row("Active")), gobjUser.UserName)
                         Count_ChangeRows += 1
                     End If
                 Next
