@@ -67,7 +67,7 @@ Public Class frmThemSinhVienDangKyTuyenSinh
         ' records.
         If txtMa_sv.Text.Trim = "" Then
         Else
-            If hosobll.CheckExist_MaSinhVien(txtMa_sv.Text) = True Then
+            If (objHSSV Is Nothing OrElse txtMa_sv.Text.Trim <> CStr(objHSSV.Ma_sv).Trim) AndAlso hosobll.CheckExist_MaSinhVien(txtMa_sv.Text) = True Then
                 SetErrPro(txtMa_sv, ErrorProvider1, "Bạn hãy nhập lại mã sinh viên,mã này đã tồn tại!", ErrorIconAlignment.MiddleLeft)
                 If (oCtrlFocus Is Nothing) Then oCtrlFocus = txtMa_sv
             End If
@@ -180,6 +180,7 @@ Public Class frmThemSinhVienDangKyTuyenSinh
         ' A vertical gradient from gBgColor1 to gBgColor2 fills the whole form.
         myBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        CType(myBrush, IDisposable).Dispose()
     End Sub
 
     Private Sub frmDanhsach_lop_add_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -247,7 +248,7 @@ Public Class frmThemSinhVienDangKyTuyenSinh
                 'Update
                 ID_sv = objHSSV.ID_sv
                 ID_sv = hosobll.Update_HoSo(hoso, ID_sv)
-                strDescriptionLog = "Cập nhật sinh viên " + hoso.Ho_ten + "; ID_sv=" + hoso.ID_sv.ToString()
+                strDescriptionLog = "Cập nhật sinh viên " + hoso.Ho_ten + "; ID_sv=" + objHSSV.ID_sv.ToString()
                 SaveLog(LoaiSuKien.Sua, strDescriptionLog)
                 ThongBao("Đã cập nhật thành công thông tin sinh viên :" + txtHo_Ten.Text, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
