@@ -37,8 +37,9 @@ Public Class frmThiSinhRutHoSo
 
     Private Sub frmThiSinhRutHoSo_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         '    Background màu xanh sáng
-        Dim flBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(flBrush, 0, 0, Me.Width, Me.Height)
+        Using flBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(flBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
 
