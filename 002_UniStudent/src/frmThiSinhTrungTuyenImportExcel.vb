@@ -17,6 +17,7 @@ Public Class frmThiSinhTrungTuyenImportExcel
     Private Sub frmNhapDiemExcel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
     Private Sub frmNhapDiemExcel_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' This fires here because the form has KeyPreview on.
@@ -123,6 +124,8 @@ Public Class frmThiSinhTrungTuyenImportExcel
             End If
         Catch ex As Exception
             Thongbao(ex.Message, 64, "Thông báo", ContentAlignment.MiddleCenter)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
