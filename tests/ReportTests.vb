@@ -365,6 +365,32 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub Report_entries_renamed_then_filtered_out_are_saved_once()
+        UDB.ExecuteSQL("DELETE FROM BaoCaoThietLap WHERE ID_chuc_nang=251")
+        Dim n1 As New ToolStripDropDownButton("In")
+        n1.DropDownItems.Add("Danh sách sinh viên") : n1.DropDownItems.Add("Thống kê theo lớp")
+        mdlCommon.gFunctionID = 251
+        mdlCommon.ThietLapHienThiBaoCao(n1, New ToolStripDropDownButton("Xuất"))
+        Dim id = CInt(UDB.ExecuteScalar("SELECT ID_bao_cao_thiet_lap FROM BaoCaoThietLap WHERE ID_chuc_nang=251 AND Nhom=1 AND STT=1"))
+        Dim frm As frmThietLapHienThiBaoCao = CType(MainWindow.OpenScreen(264), frmThietLapHienThiBaoCao)
+        Try
+            Using m As New Messages()
+                Dim dv As DataView = CType(frm.grdMauBaoCaoThietLap.DataSource, DataView)
+                Go_o(frm.grdMauBaoCaoThietLap, dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_bao_cao_thiet_lap")) = id), "Nhan_moi", "Danh sách lớp")
+                ' A name that no function has hides the renamed entry before the save.
+                frm.txtTen_chuc_nang.Text = "Không có chức năng này"
+                frm.cmdSave.PerformClick()
+                Assert.Equal("Đã thay đổi thiết lập 1 báo cáo !", m.Last)
+                frm.cmdSave.PerformClick()
+                Assert.Equal("Không có thiết lập báo cáo nào được thay đổi, bạn hãy thay đổi nhãn để lưu !", m.Last)
+            End Using
+        Finally
+            frm.Close()
+        End Try
+        Assert.Equal("Danh sách lớp", UDB.ExecuteScalar("SELECT Nhan_moi FROM BaoCaoThietLap WHERE ID_bao_cao_thiet_lap=@i", "@i", id).ToString)
+    End Sub
+
+    <Fact>
     Public Sub System_parameters_are_changed_and_read_after_sign_in()
         Dim frm As frmThamSoHeThong = CType(MainWindow.OpenScreen(265), frmThamSoHeThong)
         Dim dv As DataView = CType(frm.grdThamSoHeThong.DataSource, DataView)

@@ -6,7 +6,7 @@ Public Class frmThietLapHienThiBaoCao
         SetUpDataGridView(grdMauBaoCaoThietLap)
         Dim objBCTD As New BaoCaoTieuDe_BLL
         Dim dt As DataTable = objBCTD.Load_BaoCaoThietLap_PhanHe(2)
-        ' Filtering and saving both read this same DefaultView.
+        ' Filtering reads this DefaultView; saving reads its whole table.
         grdMauBaoCaoThietLap.DataSource = dt.DefaultView
     End Sub
 
@@ -15,6 +15,7 @@ Public Class frmThietLapHienThiBaoCao
         Dim brush As System.Drawing.Brush
         brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
 
     End Sub
 
@@ -61,13 +62,13 @@ Public Class frmThietLapHienThiBaoCao
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Try
             Dim objBCTD As New BaoCaoTieuDe_BLL
-            Dim dv As DataView = CType(grdMauBaoCaoThietLap.DataSource, DataView)
+            Dim dv As New DataView(CType(grdMauBaoCaoThietLap.DataSource, DataView).Table)
             Dim hideValue As Integer = 0
             Dim i As Integer
             Dim j As Integer = 0
             For i = 0 To dv.Count - 1
-                ' Only rows that pass the current RowFilter are visited, and of those only edited
-                ' ones are sent.
+                ' Every row of the table is visited, whatever the current RowFilter, and of those
+                ' only edited ones are sent.
                 If dv.Item(i).Row.RowState = DataRowState.Modified Then
                     ' A null Hide turns into an empty string, which CBool rejects; the loop then
                     ' stops, and rows already updated stay saved while no count is shown.
@@ -77,6 +78,7 @@ Public Class frmThietLapHienThiBaoCao
                         hideValue = 0
                     End If
                     objBCTD.Update_BaoCaoThietLap(CInt(dv.Item(i).Item("ID_bao_cao_thiet_lap").ToString), dv.Item(i).Item("Nhan_moi").ToString, hideValue)
+                    dv.Item(i).Row.AcceptChanges()
                     j = j + 1
                 End If
             Next
