@@ -36,6 +36,7 @@ Public Class frmThongKeBDSinhVien
         ' angle runs the gradient from top to bottom.
         gBrush = New System.Drawing.Drawing2D.LinearGradientBrush(gRec, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(gBrush, 0, 0, Me.Width, Me.Height)
+        gBrush.Dispose()
     End Sub
 
 
