@@ -372,6 +372,16 @@ Public Class SearchStatsTests
             Dim r = CType(frm.dg.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) CInt(x("ID_lop")) = idLop)
             ' Four months ago to this month: none, An and Chi, Bình too, Bình gone, the same.
             Assert.Equal({"0", "2", "3", "2", "2"}, {4, 3, 2, 1, 0}.Select(Function(lui) r("So_sv_thang_" & thang(lui).Month & "_nam_" & thang(lui).Year).ToString).ToArray)
+            ' From December of the year before, and from the whole of that year (an empty month): the same months.
+            frm.cmbTuNam.Text = (thang(4).Year - 1).ToString
+            For Each tu In {12, 0}
+                frm.cmbTuThang.SelectedIndex = tu
+                frm.cmbTongHopThu.PerformClick()
+                Assert.Empty(m.Texts)
+                r = CType(frm.dg.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) CInt(x("ID_lop")) = idLop)
+                Assert.Equal({"0", "2", "3", "2", "2"}, {4, 3, 2, 1, 0}.Select(Function(lui) r("So_sv_thang_" & thang(lui).Month & "_nam_" & thang(lui).Year).ToString).ToArray)
+            Next
+            Assert.Equal("0", r("So_sv_thang_1_nam_" & (thang(4).Year - 1)).ToString)
             frm.Close()
         End Using
     End Sub

@@ -9,6 +9,7 @@ Public Class frmThongKeBienDongSinhVien
         ' Vertical gradient between the two shared background colours, drawn over the whole form.
         br = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
@@ -240,7 +241,7 @@ Public Class frmThongKeBienDongSinhVien
                 End If
                 r("So_sv_thang_" & r("Thang") & "_nam_" & r("Nam")) = r("So_sv")
 
-                Dim So_sv_giam, So_sv_tang As Integer
+                Dim So_sv_giam As Integer = 0, So_sv_tang As Integer = 0
                 ' Decisions are matched by year, month and class. Only the first matching row is
                 ' used.
                 dv_QD.RowFilter = "Nam=" & r("Nam") & "  and Thang=" & r("Thang") & " and ID_lop=" & r("ID_lop")
@@ -253,14 +254,16 @@ Public Class frmThongKeBienDongSinhVien
                     Dim th2 As Integer
                     Dim thang As Integer
                     If Nam = r("nam") Then
-                        ' In the row's own year the walk starts one month before the row's month
-                        ' and stops at the from-month. If the row's month is at or before the
-                        ' from-month, nothing runs for that year. Every other year runs from
-                        ' December down to January.
-                        th2 = CInt(r("Thang") - 1) : thang = CInt(cmbTuThang.Text)
+                        ' In the row's own year the walk starts one month before the row's month.
+                        ' Every other year starts at December. The from-year stops at the
+                        ' from-month (January when the box is empty) and every other year stops
+                        ' at January. If nothing lies in between, nothing runs for that year.
+                        th2 = CInt(r("Thang") - 1)
                     Else
-                        th2 = 12 : thang = 1
+                        th2 = 12
                     End If
+                    thang = 1
+                    If Nam = CInt(cmbTuNam.Text) And Not cmbTuThang.Text = "" Then thang = CInt(cmbTuThang.Text)
                     For th As Integer = th2 To thang Step -1
 
                         Dim thang1, nam1 As Integer
