@@ -27,6 +27,7 @@ Public Class frmThongKeBieuMauTheoBGDDT
         rec = New Rectangle(0, 0, Me.Width, Me.Height)
         b = New Drawing2D.LinearGradientBrush(rec, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
     Private Sub frmThongKeBieuMauTheoQDBGDDT_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Escape closes the form the same way cmdClose does.
