@@ -10,6 +10,8 @@ Imports GarviLin.BLL.Business
 
 Public Class frmThongKeBieuMauTheoBLDTBXH
 
+    Private mBieuMauDaTai As Integer = -1
+
 #Region "Form Event"
     Private Sub frmThongKeBieuMauTheoQDBLDTBXH_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Add_Nam(cmbNam)
@@ -25,6 +27,7 @@ Public Class frmThongKeBieuMauTheoBLDTBXH
         ' client area.
         bgBrush = New System.Drawing.Drawing2D.LinearGradientBrush(bgRect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        bgBrush.Dispose()
     End Sub
 
     'Xu ly phim tat
@@ -55,11 +58,13 @@ Public Class frmThongKeBieuMauTheoBLDTBXH
                     ' CInt throws on an empty or non-numeric year; the Catch below turns that into
                     ' a message and the grid keeps its previous contents.
                     fgKetQuaThongKe.DataSource = objThongKeBieuMauTheoQDBLDTBXH_BLL.ThongKe_BieuMauSo01_Load_List(CInt(cmbNam.Text), dtpTu_ngay.Value, dtpDen_ngay.Value).DefaultView
+                    mBieuMauDaTai = 0
                     ' Format after binding: setting DataSource rebuilds rows and columns, which
                     ' would wipe headings and widths set earlier.
                     FormatFlexGrid_BieuMauSo01()
                 Case 1  'Bieu mau so 02
                     fgKetQuaThongKe.DataSource = objThongKeBieuMauTheoQDBLDTBXH_BLL.ThongKe_BieuMauSo02_Load_List(CInt(cmbNam.Text), dtpTu_ngay.Value, dtpDen_ngay.Value).DefaultView
+                    mBieuMauDaTai = 1
                     FormatFlexGrid_BieuMauSo02()
                 Case 2
                 Case 3
@@ -79,6 +84,7 @@ Public Class frmThongKeBieuMauTheoBLDTBXH
             If fgKetQuaThongKe.DataSource Is Nothing Then Exit Sub
             ' The report file is fixed per menu item. The view is whichever template was loaded
             ' last.
+            If mBieuMauDaTai <> 0 Then Exit Sub
             Dim dtData As DataView = CType(fgKetQuaThongKe.DataSource, DataView)
             Me.Cursor = Cursors.WaitCursor
             Dim objView As New frmReportView
@@ -94,6 +100,7 @@ Public Class frmThongKeBieuMauTheoBLDTBXH
                                 strFacultyName, _
                                 "", _
                                 False)
+            Me.Cursor = Cursors.Default
         Catch ex As Exception
             ' Put the cursor back before showing the message so the form does not stay in the wait
             ' state after a failure.
@@ -106,6 +113,7 @@ Public Class frmThongKeBieuMauTheoBLDTBXH
         Try
             ' Same precondition as the enrolment report: no loaded statistic, no print.
             If fgKetQuaThongKe.DataSource Is Nothing Then Exit Sub
+            If mBieuMauDaTai <> 1 Then Exit Sub
             Dim dtData As DataView = CType(fgKetQuaThongKe.DataSource, DataView)
             Me.Cursor = Cursors.WaitCursor
             Dim objView As New frmReportView
@@ -121,6 +129,7 @@ Public Class frmThongKeBieuMauTheoBLDTBXH
                                 strFacultyName, _
                                 "", _
                                 False)
+            Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -141,7 +150,7 @@ Public Class frmThongKeBieuMauTheoBLDTBXH
                 arrTitles.Add(New GarviLin.UniLibrary.Xls_title("A1", "B1", objBaoCaoTieuDe_BLL.BaoCaoTieuDe(0).Tieu_de_ten_bo, New Font("Times New Roman", 13, FontStyle.Bold), Color.Black))
                 arrTitles.Add(New GarviLin.UniLibrary.Xls_title("A2", "B2", objBaoCaoTieuDe_BLL.BaoCaoTieuDe(0).Tieu_de_Ten_truong, New Font("Times New Roman", 13, FontStyle.Bold), Color.Black))
             End If
-            Select Case cmbBieu_mau.SelectedIndex
+            Select Case mBieuMauDaTai
                 Case 0  'Bieu mau so 01
                     ' The title spans A3 to S3, 19 columns. If the enrolment template gains or
                     ' loses columns, this range has to change with it. The plan year is the
@@ -155,8 +164,8 @@ Public Class frmThongKeBieuMauTheoBLDTBXH
                 Case 3
                 Case 4
             End Select
-            ' Exports what the grid currently shows, so the titles above describe whichever
-            ' template was last loaded only if the combo has not been changed since.
+            ' Exports what the grid currently shows, and the titles above follow the template
+            ' that was last loaded.
             objExcel.ExportFromC1flexgridToExcel(Me.fgKetQuaThongKe, arrTitles, 5, 1, False, "Times New Roman", 12, "", "")
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
