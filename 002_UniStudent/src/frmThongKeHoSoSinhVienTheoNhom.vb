@@ -180,6 +180,7 @@ Public Class frmThongKeHoSoSinhVienTheoNhom
         ' The 90-degree angle gives a top-to-bottom gradient across the whole form.
         brush = New System.Drawing.Drawing2D.LinearGradientBrush(rec, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     ''' <summary>
