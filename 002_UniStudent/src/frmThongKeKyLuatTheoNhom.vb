@@ -214,6 +214,7 @@ Public Class frmThongKeKyLuatTheoNhom
         ' bottom.
         linearBrush = New System.Drawing.Drawing2D.LinearGradientBrush(gradientRectangle, gBgColor1, gBgColor2, 90.0!)
         e.Graphics.FillRectangle(linearBrush, 0, 0, Me.Width, Me.Height)
+        linearBrush.Dispose()
     End Sub
 
     Private Sub frmThongKeXepLoaiTheoLop_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
