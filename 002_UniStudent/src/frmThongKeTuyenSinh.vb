@@ -191,8 +191,9 @@ Public Class frmThongKeTuyenSinh
     End Sub
     Private Sub frmThongKeXepLoaiTheoLop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim r As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim b As Drawing.Brush = New Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(b, 0, 0, Width, Height)
+        Using b As Drawing.Brush = New Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(b, 0, 0, Width, Height)
+        End Using
     End Sub
     Private Sub frmThongKeXepLoaiTheoLop_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Delete Then
