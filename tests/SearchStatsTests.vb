@@ -292,6 +292,8 @@ Public Class SearchStatsTests
             ' The long class name grows in its cell.
             Assert.Equal("", Ban_in(AddressOf frm.cmdPrintMau1.PerformClick, "", Function(x) Cat(x, "d_Ten_lop")))
             Assert.Empty(m.Texts)
+            ' The title names the semester and year the statistics were run for.
+            Assert.Equal("THỐNG KÊ XẾP LOẠI HỌC TẬP HỌC KỲ 1 NĂM HỌC 2025-2026", frm.C1Report1.Fields("Tieu_de1").Text)
             ' The grade captions end where the caption row does, above the rows.
             Assert.Equal(1335.0, frm.C1Report1.Sections(C1.C1Report.SectionTypeEnum.PageHeader).Height)
             frm.Close()

@@ -178,8 +178,8 @@ Public Class frmThongKeXepLoaiRenLuyen
 
     ''' <summary>
     ''' Values are only stored here for Load to preselect the filters, and Show is used rather than
-    ''' ShowDialog, so this call returns at once. The report and Excel titles later read mHoc_ky and
-    ''' mNam_hoc from here, not from the combos.
+    ''' ShowDialog, so this call returns at once. Each statistics run then sets mHoc_ky and mNam_hoc
+    ''' to the values it used, and the report and Excel titles read them.
     ''' </summary>
     Public Shadows Sub ShowDialog(ByVal ID_he As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, Optional ByVal KyThongKe As Integer = 0, Optional ByVal Tich_luy As Boolean = False)
         mID_he = ID_he
@@ -212,6 +212,7 @@ Public Class frmThongKeXepLoaiRenLuyen
         Dim drawRect As New Rectangle(0, 0, Me.Width, Me.Height)
         drawBrush = New Drawing2D.LinearGradientBrush(drawRect, mdlCommon.gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(drawBrush, 0, 0, Me.Width, Me.Height)
+        drawBrush.Dispose()
     End Sub
 
     Private Sub frmThongKeXepLoaiTheoLop_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -240,6 +241,8 @@ Public Class frmThongKeXepLoaiRenLuyen
                 ' Binding must come before formatting, since the format step looks columns up by
                 ' name. The chart reads mdvLop, so it is drawn last.
                 fgKetQuaThongKe.DataSource = mdvLop
+                mHoc_ky = If(cmbKyThongKe.SelectedIndex = 0, cmbHoc_ky.SelectedIndex + 1, 0)
+                mNam_hoc = If(cmbKyThongKe.SelectedIndex <= 1, cmbNam_hoc.Text, "")
                 Call FormatFlexGrid_ThongKeXepLoai(clsDiemCore, mdvLop.Table)
                 Call FormatChart_ThongKeXepLoai(clsDiemCore)
             Else
