@@ -26,8 +26,9 @@ Public Class frmTienTrinh
     Private Sub frmChuyenDuLieuView_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim r As New Rectangle(0, 0, Me.Width, Me.Height)
         ' Angle 90 runs gradient top to bottom.
-        Dim br As Brush = New Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90.0F)
-        ' nền
-        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        Using br As Brush = New Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90.0F)
+            ' nền
+            e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 End Class
