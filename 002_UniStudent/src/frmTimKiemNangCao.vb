@@ -76,6 +76,7 @@ Public Class frmTimKiemNangCao
         ' at the bottom.
         bgBrush = New System.Drawing.Drawing2D.LinearGradientBrush(formRec, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        bgBrush.Dispose()
     End Sub
 
     Private Sub frmTimKiemDonGian_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -177,6 +178,7 @@ Public Class frmTimKiemNangCao
             ' Conditions are added to a new instance each time, so nothing added during an earlier
             ' search is reused.
             clsSearch = New TimKiemNangCao_BLL
+            clsSearch.gLang_tran = gLang_tran
 
             ' A condition row is skipped when its value is blank, even if a field and an operator
             ' are chosen.
@@ -240,6 +242,7 @@ Public Class frmTimKiemNangCao
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
