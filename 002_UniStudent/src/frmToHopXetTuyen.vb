@@ -92,8 +92,8 @@ Public Class frmToHopXetTuyen
         txtHS2.Text = dr.Cells("HS2").Value
         txtM3.Text = dr.Cells("M3").Value
         txtHS3.Text = dr.Cells("HS3").Value
-        txtDiem_xet_tuyen_THPT.Text = dr.Cells("Diem_xet_tuyen_THPT").Value
-        txtDiem_xet_tuyen_HB.Text = dr.Cells("Diem_xet_tuyen_HB").Value
+        txtDiem_xet_tuyen_THPT.Text = dr.Cells("Diem_xet_tuyen_THPT").Value.ToString
+        txtDiem_xet_tuyen_HB.Text = dr.Cells("Diem_xet_tuyen_HB").Value.ToString
     End Sub
     ''' <summary>
     ''' Every field is checked so that all errors are marked at once. ctrFocus keeps only the first
@@ -102,7 +102,7 @@ Public Class frmToHopXetTuyen
     Private Function CheckInputData() As Boolean
         Dim ctrFocus As Control = Nothing
         If ErrorProvider1 IsNot Nothing Then ErrorProvider1.Dispose()
-        If cmbID_nganh.SelectedValue.ToString = "" Then
+        If cmbID_nganh.SelectedValue Is Nothing OrElse cmbID_nganh.SelectedValue.ToString = "" Then
             SetErrPro(cmbID_nganh, ErrorProvider1, "Bạn hãy chọn Ngành!", ErrorIconAlignment.MiddleLeft)
             If ctrFocus Is Nothing Then ctrFocus = cmbID_nganh
         End If
@@ -253,8 +253,8 @@ Public Class frmToHopXetTuyen
             End If
             Visible_cmd(True)
             Enable_Controls(False)
-            Dim dt As DataTable = clsToHopXetTuyen.Load_TuyenSinhToHopXetTuyen_List(CInt(cmbNam_tuyen_sinh.Text))
-            grdDanhSachToHopXetTuyen.DataSource = dt.DefaultView
+            mdtToHopXetTuyen = clsToHopXetTuyen.Load_TuyenSinhToHopXetTuyen_List(CInt(cmbNam_tuyen_sinh.Text))
+            grdDanhSachToHopXetTuyen.DataSource = mdtToHopXetTuyen.DefaultView
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -266,8 +266,8 @@ Public Class frmToHopXetTuyen
             If Not clsToHopXetTuyen.CheckExist_ToHopXetTuyen_TuyenSinh(mID_to_hop_xet_tuyen) Then
                 clsToHopXetTuyen.Delete_TuyenSinhToHopXetTuyen(mID_to_hop_xet_tuyen)
                 Thongbao("Xóa thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-                Dim dt As DataTable = clsToHopXetTuyen.Load_TuyenSinhToHopXetTuyen_List(CInt(cmbNam_tuyen_sinh.Text))
-                grdDanhSachToHopXetTuyen.DataSource = dt.DefaultView
+                mdtToHopXetTuyen = clsToHopXetTuyen.Load_TuyenSinhToHopXetTuyen_List(CInt(cmbNam_tuyen_sinh.Text))
+                grdDanhSachToHopXetTuyen.DataSource = mdtToHopXetTuyen.DefaultView
             Else
                 Thongbao("Tổ hợp tuyển sinh đã tồn tại trong hồ sơ tuyển sinh, bạn không thể xóa!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
@@ -399,8 +399,8 @@ Public Class frmToHopXetTuyen
                     objToHopXetTuyen.HS2 = CDbl(dt.Rows(i).Item("HS2"))
                     objToHopXetTuyen.M3 = CStr(dt.Rows(i).Item("M3"))
                     objToHopXetTuyen.HS3 = CDbl(dt.Rows(i).Item("HS3"))
-                    objToHopXetTuyen.Diem_xet_tuyen_HB = CDbl(dt.Rows(i).Item("Diem_xet_tuyen_HB"))
-                    objToHopXetTuyen.Diem_xet_tuyen_THPT = CDbl(dt.Rows(i).Item("Diem_xet_tuyen_THPT"))
+                    If Not IsDBNull(dt.Rows(i).Item("Diem_xet_tuyen_HB")) Then objToHopXetTuyen.Diem_xet_tuyen_HB = CDbl(dt.Rows(i).Item("Diem_xet_tuyen_HB"))
+                    If Not IsDBNull(dt.Rows(i).Item("Diem_xet_tuyen_THPT")) Then objToHopXetTuyen.Diem_xet_tuyen_THPT = CDbl(dt.Rows(i).Item("Diem_xet_tuyen_THPT"))
                     objToHopXetTuyen.Nam_tuyen_sinh = CInt(cmbNam_tuyen_sinh.SelectedValue) + 1
                     clsToHopXetTuyen.Insert_TuyenSinhToHopXetTuyen(objToHopXetTuyen)
                 Next
