@@ -750,6 +750,8 @@ Public Class frmTongHopHocKy
                 If (Mid(fg.Cols(intcolIndex).Name, 1, 1) = "M" And fg(introwIndex, intcolIndex).ToString() <> "") AndAlso _
                 (fg(introwIndex, intcolIndex).ToString() = "F" Or fg(introwIndex, intcolIndex).ToString() = "0") Then
                     fg.SetCellStyle(introwIndex, intcolIndex, fg.Styles("ThiLai_Style"))
+                Else
+                    fg.SetCellStyle(introwIndex, intcolIndex, CType(Nothing, CellStyle))
                 End If
             Next
         Next
@@ -880,6 +882,7 @@ Public Class frmTongHopHocKy
         gDrawingBrush = New Drawing2D.LinearGradientBrush(gBounds, gBgColor1, gBgColor2, 90)
 
         e.Graphics.FillRectangle(gDrawingBrush, 0, 0, Me.Width, Me.Height)
+        gDrawingBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -1257,7 +1260,7 @@ Public Class frmTongHopHocKy
                 For k = 0 To clsDiemCore.MonHoc.Count - 1
                     Dim colname As String = Dv.Table.Columns(i).ColumnName
                     Dim Result As String = "M" & clsDiemCore.MonHoc.ChuongTrinhDaoTaoChiTiet(k).ID_mon.ToString & "_" & clsDiemCore.MonHoc.ChuongTrinhDaoTaoChiTiet(k).So_hoc_trinh.ToString
-                    If colname.Contains(Result) Then
+                    If colname = Result Then
                         Dim dv1 As DataView = dtDanhSachSV.DefaultView
                         dv1.RowFilter = "M" & clsDiemCore.MonHoc.ChuongTrinhDaoTaoChiTiet(k).ID_mon.ToString & "_" & clsDiemCore.MonHoc.ChuongTrinhDaoTaoChiTiet(k).So_hoc_trinh.ToString & "<>''"
                         If dtDanhSachSV.DefaultView.Count > 0 Then countHocphan = countHocphan + 1
@@ -1319,7 +1322,7 @@ Public Class frmTongHopHocKy
                     Dim colname As String = Dv.Table.Columns(i).ColumnName
                     Dim Result As String = "M" & clsDiemCore.MonHoc.ChuongTrinhDaoTaoChiTiet(k).ID_mon.ToString & "_" & clsDiemCore.MonHoc.ChuongTrinhDaoTaoChiTiet(k).So_hoc_trinh.ToString
 
-                    If colname.Contains(Result) Then
+                    If colname = Result Then
                         Dim dv1 As DataView = dtDanhSachSV.DefaultView
                         dv1.RowFilter = "M" & clsDiemCore.MonHoc.ChuongTrinhDaoTaoChiTiet(k).ID_mon.ToString & "_" & clsDiemCore.MonHoc.ChuongTrinhDaoTaoChiTiet(k).So_hoc_trinh.ToString & "<>''"
                         If dtDanhSachSV.DefaultView.Count > 0 Then countHocphan = countHocphan + 1
