@@ -17,6 +17,7 @@ Public Class frmTongHopNopTienNhapHoc
         ' An angle of 90 degrees draws the gradient top to bottom across the whole form.
         LinearGradientBrush = New Drawing.Drawing2D.LinearGradientBrush(rfLinearGradientBrush, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0F)
         e.Graphics.FillRectangle(LinearGradientBrush, 0, 0, Me.Width, Me.Height)
+        LinearGradientBrush.Dispose()
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
@@ -91,6 +92,8 @@ Public Class frmTongHopNopTienNhapHoc
                 If mdvSv.Item(i)("ID_sv").ToString <> "" Then
                     ' This keeps only semester 1 receipts of mNam_hoc for the current student.
                     mdtBL.DefaultView.RowFilter = "Hoc_ky=1 and Nam_hoc='" & mNam_hoc & "' and ID_sv=" & mdvSv.Item(i)("ID_sv")
+                Else
+                    mdtBL.DefaultView.RowFilter = "1=0"
                 End If
                 drReported = dtTam.NewRow
                 drReported.Item("SBD") = mdvSv.Item(i)("SBD")
@@ -101,13 +104,13 @@ Public Class frmTongHopNopTienNhapHoc
                 drReported.Item("Nganh_tuyen_sinh") = mdvSv.Item(i)("Nganh_tuyen_sinh")
                 drReported.Item("So_phieu") = mdvSv.Item(i)("So_phieu")
                 Dim clsPT As New BienLaiThu_BLL
-                drReported.Item("Sap_xep") = clsPT.ConvertToNumber(strUnicode, CStr(mdvSv.Item(i)("So_phieu")))
+                drReported.Item("Sap_xep") = clsPT.ConvertToNumber(strUnicode, mdvSv.Item(i)("So_phieu").ToString)
                 Dim TongTien As Double = 0
                 For ii As Integer = 0 To mdtBL.DefaultView.Count - 1
                     If dtTam.Columns.Contains("TC_" & mdtBL.DefaultView.Item(ii)("ID_thu_chi").ToString) Then
                         ' The "###,###" format turns a zero amount into an empty string, and the
                         ' per-fee total loop below skips empty cells.
-                        drReported.Item("TC_" & mdtBL.DefaultView.Item(ii)("ID_thu_chi").ToString) = Format(mdtBL.DefaultView.Item(ii)("So_tien_thu_chi"), "###,###")
+                        drReported.Item("TC_" & mdtBL.DefaultView.Item(ii)("ID_thu_chi").ToString) = Format(TongTheoLoai(mdtBL.DefaultView, mdtBL.DefaultView.Item(ii)("ID_thu_chi").ToString), "###,###")
                         TongTien = TongTien + Convert.ToDecimal(mdtBL.DefaultView.Item(ii)("So_tien_thu_chi"))
                     End If
                     ' The payment date comes from the last receipt in the filtered view, even one
@@ -149,6 +152,15 @@ Public Class frmTongHopNopTienNhapHoc
             mdlMsg.Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
+    Private Function TongTheoLoai(ByVal dv As DataView, ByVal idThuChi As String) As Decimal
+        Dim tong As Decimal = 0
+        For k As Integer = 0 To dv.Count - 1
+            If dv.Item(k)("ID_thu_chi").ToString = idThuChi Then
+                tong = tong + Convert.ToDecimal(dv.Item(k)("So_tien_thu_chi"))
+            End If
+        Next
+        Return tong
+    End Function
     Private Sub FormatDataView(ByVal dtTC As DataView)
 
 
@@ -308,6 +320,7 @@ Public Class frmTongHopNopTienNhapHoc
             Me.C1Report1.DataSource.Recordset = dv
             Dim obj As New frmReportView
             obj.ShowDialog(Me.C1Report1)
+            obj.Dispose()
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
