@@ -18,9 +18,10 @@ Public Class frmToHopXetTuyen
         ' The first list is for the current year, matching the default chosen in the year combo.
         mdtToHopXetTuyen = clsToHopXetTuyen.Load_TuyenSinhToHopXetTuyen_List(Date.Now.Year)
         grdDanhSachToHopXetTuyen.DataSource = mdtToHopXetTuyen.DefaultView
-        ' Set last so that the selection and filter handlers ignore events raised while the combos
-        ' and grid are being filled.
+        ' Set after the combos and grid are filled, so the selection and filter handlers ignore the
+        ' events raised meanwhile; the fields are then loaded from the current row.
         loaded = True
+        grdDanhSachToHopXetTuyen_SelectionChanged(sender, e)
     End Sub
     Public Sub LoadComBox()
         Add_Nam(cmbNam_tuyen_sinh)
@@ -246,6 +247,7 @@ Public Class frmToHopXetTuyen
                     Thongbao("Thêm mới thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Else
                     Thongbao("Mã tổ hợp đã tồn tại, vui lòng kiểm tra lại!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    Exit Sub
                 End If
             Else
                 clsToHopXetTuyen.Update_TuyenSinhToHopXetTuyen(objToHopXetTuyen, mID_to_hop_xet_tuyen)
@@ -309,10 +311,10 @@ Public Class frmToHopXetTuyen
                 st = st & " And ID_nganh_tuyen_sinh = " & cmbID_nganh_timkiem.SelectedValue.ToString
             End If
             If txtTen_to_hop_tim_kiem.Text.Trim <> "" Then
-                ' Single quotes are doubled so an apostrophe in the search text stays inside the
-                ' string literal. The whole trimmed text is the Like pattern for both the code and
-                ' the name.
-                st = st & " And (Ma_to_hop Like '" & txtTen_to_hop_tim_kiem.Text.Trim.Replace("'", "''") & "' OR Ten_to_hop_xet_tuyen Like '" & txtTen_to_hop_tim_kiem.Text.Trim.Replace("'", "''") & "')"
+                ' Single quotes are doubled and brackets are enclosed so an apostrophe or a bracket
+                ' in the search text stays literal. The whole trimmed text is the Like pattern for
+                ' both the code and the name.
+                st = st & " And (Ma_to_hop Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "' OR Ten_to_hop_xet_tuyen Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "')"
             End If
             If st <> "1 = 1" Then
                 Dv.RowFilter = st
@@ -322,6 +324,20 @@ Public Class frmToHopXetTuyen
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
+
+    Private Function EscapeLikeValue(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            If c = "["c OrElse c = "]"c Then
+                sb.Append("[").Append(c).Append("]")
+            ElseIf c = "'"c Then
+                sb.Append("''")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString
+    End Function
 
     Private Sub txtTen_to_hop_tim_kiem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTen_to_hop_tim_kiem.TextChanged
         Try
@@ -335,7 +351,7 @@ Public Class frmToHopXetTuyen
                 st = st & " And ID_nganh_tuyen_sinh = " & cmbID_nganh_timkiem.SelectedValue.ToString
             End If
             If txtTen_to_hop_tim_kiem.Text.Trim <> "" Then
-                st = st & " And (Ma_to_hop Like '" & txtTen_to_hop_tim_kiem.Text.Trim.Replace("'", "''") & "' OR Ten_to_hop_xet_tuyen Like '" & txtTen_to_hop_tim_kiem.Text.Trim.Replace("'", "''") & "')"
+                st = st & " And (Ma_to_hop Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "' OR Ten_to_hop_xet_tuyen Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "')"
             End If
             If st <> "1 = 1" Then
                 Dv.RowFilter = st
@@ -430,7 +446,7 @@ Public Class frmToHopXetTuyen
                 st = st & " And ID_nganh_tuyen_sinh = " & cmbID_nganh_timkiem.SelectedValue.ToString
             End If
             If txtTen_to_hop_tim_kiem.Text.Trim <> "" Then
-                st = st & " And (Ma_to_hop Like '" & txtTen_to_hop_tim_kiem.Text.Trim.Replace("'", "''") & "' OR Ten_to_hop_xet_tuyen Like '" & txtTen_to_hop_tim_kiem.Text.Trim.Replace("'", "''") & "')"
+                st = st & " And (Ma_to_hop Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "' OR Ten_to_hop_xet_tuyen Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "')"
             End If
             If st <> "1 = 1" Then
                 Dv.RowFilter = st

@@ -41,9 +41,10 @@ Public Class frmTruongTHPT
             Dim dt As DataTable
             dt = clsTruongTHPT.Load_TruongTHPT_List()
             grdDanhSachTruongTHPT.DataSource = dt.DefaultView
-            ' Set last, after the grid is bound, so the binding's own SelectionChanged does not
-            ' run CheckSelectedGridView early.
+            ' Set after the grid is bound, so the binding's own SelectionChanged does not run
+            ' CheckSelectedGridView early; it then runs once for the current row.
             loaded = True
+            CheckSelectedGridView()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -122,6 +123,20 @@ Public Class frmTruongTHPT
 
     End Sub
 
+    Private Function EscapeLikeValue(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            If c = "["c OrElse c = "]"c Then
+                sb.Append("[").Append(c).Append("]")
+            ElseIf c = "'"c Then
+                sb.Append("''")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString
+    End Function
+
     Private Sub grdDanhSachTruongTHPT_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles grdDanhSachTruongTHPT.SelectionChanged
         If Not loaded Then Exit Sub
         CheckSelectedGridView()
@@ -163,6 +178,7 @@ Public Class frmTruongTHPT
                     mMa_tinh_tim_kiem = cmbTinh_timkiem.SelectedValue
                 End If
             Else
+                mMa_tinh_tim_kiem = ""
                 FillCombo(cmbHuyen_timkiem, dv_huyen)
             End If
 
@@ -175,13 +191,15 @@ Public Class frmTruongTHPT
 
             If txtTen_truong_tim_kiem.Text.Trim <> "" Then
                 ' DataView Like matches the whole value unless the user types a * or % wildcard.
-                strFilter += " And (Ma_truong_THPT Like '" & txtTen_truong_tim_kiem.Text.Trim & "' OR  Ten_truong_THPT Like '" & txtTen_truong_tim_kiem.Text.Trim & "')"
+                strFilter += " And (Ma_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "' OR  Ten_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "')"
             End If
 
-            ' When no condition is set, the view keeps whatever RowFilter it already had.
+            ' When no condition is set, the view's RowFilter is cleared.
             If strFilter <> "1 = 1" Then
                 dv.RowFilter = strFilter
                 grdDanhSachTruongTHPT.DataSource = dv
+            Else
+                dv.RowFilter = ""
             End If
 
         Catch ex As Exception
@@ -215,7 +233,7 @@ Public Class frmTruongTHPT
                 End If
 
                 If txtTen_truong_tim_kiem.Text.Trim <> "" Then
-                    strFilter += " And (Ma_truong_THPT Like '" & txtTen_truong_tim_kiem.Text.Trim & "' OR Ten_truong_THPT Like '" & txtTen_truong_tim_kiem.Text.Trim & "')"
+                    strFilter += " And (Ma_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "' OR Ten_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "')"
                 End If
 
                 If strFilter <> "1 = 1" Then
@@ -232,28 +250,28 @@ Public Class frmTruongTHPT
     Private Sub txtTen_truong_tim_kiem_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtTen_truong_tim_kiem.TextChanged
         Try
             If Not loaded Then Exit Sub
-            ' Text changes refilter the grid only while the box holds non-blank text.
-            If txtTen_truong_tim_kiem.Text.Trim <> "" Then
+            ' Every text change refilters the grid.
 
-                Dim dv As DataView = CType(grdDanhSachTruongTHPT.DataSource, DataView)
-                Dim strFilter As String = "1 = 1"
-                If cmbTinh_timkiem.SelectedIndex >= 0 Then
-                    strFilter += " And Ma_tinh_THPT = " & cmbTinh_timkiem.SelectedValue.ToString
-                End If
-                If cmbHuyen_timkiem.SelectedIndex >= 0 Then
-                    strFilter += " And Ma_huyen_THPT = " & cmbHuyen_timkiem.SelectedValue.ToString
-                End If
-
-                If txtTen_truong_tim_kiem.Text.Trim <> "" Then
-                    strFilter += " And (Ma_truong_THPT Like '" & txtTen_truong_tim_kiem.Text.Trim & "' OR Ten_truong_THPT Like '" & txtTen_truong_tim_kiem.Text.Trim & "')"
-                End If
-
-                If strFilter <> "1 = 1" Then
-                    dv.RowFilter = strFilter
-                    grdDanhSachTruongTHPT.DataSource = dv
-                End If
-
+            Dim dv As DataView = CType(grdDanhSachTruongTHPT.DataSource, DataView)
+            Dim strFilter As String = "1 = 1"
+            If cmbTinh_timkiem.SelectedIndex >= 0 Then
+                strFilter += " And Ma_tinh_THPT = " & cmbTinh_timkiem.SelectedValue.ToString
             End If
+            If cmbHuyen_timkiem.SelectedIndex >= 0 Then
+                strFilter += " And Ma_huyen_THPT = " & cmbHuyen_timkiem.SelectedValue.ToString
+            End If
+
+            If txtTen_truong_tim_kiem.Text.Trim <> "" Then
+                strFilter += " And (Ma_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "' OR Ten_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "')"
+            End If
+
+            If strFilter <> "1 = 1" Then
+                dv.RowFilter = strFilter
+                grdDanhSachTruongTHPT.DataSource = dv
+            Else
+                dv.RowFilter = ""
+            End If
+
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -324,6 +342,7 @@ Public Class frmTruongTHPT
                     Thongbao("Thêm mới thành công!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Else
                     Thongbao("Mã trường đã tồn tại, vui lòng kiểm tra lại!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    Exit Sub
                 End If
 
             Else
