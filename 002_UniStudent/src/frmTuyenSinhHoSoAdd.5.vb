@@ -279,8 +279,9 @@ Partial Public Class frmTuyenSinhHoSoAdd
 
             Dim myRec1 As New Rectangle(0, 0, Me.Width, Me.Height)
             ' The angle 90 runs the gradient top to bottom, from gBgColor1 to gBgColor2.
-            Dim myBrush1 As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(myRec1, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
-            e.Graphics.FillRectangle(myBrush1, 0, 0, Me.Width, Me.Height)
+            Using myBrush1 As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(myRec1, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
+                e.Graphics.FillRectangle(myBrush1, 0, 0, Me.Width, Me.Height)
+            End Using
 
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -392,6 +393,7 @@ Partial Public Class frmTuyenSinhHoSoAdd
             grdViewGiayTo.EndEdit()
 
             'kiểm tra thông tin đủ điều kiện tiếp nhận hồ sơ của Công an tỉnh.
+            If mdlCommon.gDon_vi_su_dung = "SOLVEVIK" Then Me.GET_DATA_INPUT()
             If mdlCommon.gDon_vi_su_dung = "SOLVEVIK" AndAlso Me.Check_thongtin_batbuoc() = False Then
                 Exit Sub
             End If
@@ -422,7 +424,7 @@ Partial Public Class frmTuyenSinhHoSoAdd
 
                 Catch ex As Exception
                     mdlMsg.Thongbao(ex.ToString, MsgBoxStyle.Information, "Đã xảy ra lỗi " & ex.Message, ContentAlignment.MiddleCenter)
-
+                    Exit Sub
                 End Try
 
 
@@ -446,7 +448,7 @@ Partial Public Class frmTuyenSinhHoSoAdd
                 Me.txtMa_ho_so.Text = Me.SinhMaHoSo()
             End If
             ' This runs after both the add and the edit branch, once ID_ho_so holds the file id.
-            ' On edit it still runs when the inner Try has caught and shown an error.
+            ' On edit it is skipped when the inner Try has caught and shown an error.
             objHoSoBLL.Update_HoSoTuyenSinh_NopLePhi(ID_ho_so, _hosotuyensinh.Da_nop_le_phi)
         Catch ex As Exception
             mdlMsg.Thongbao(ex.ToString, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
