@@ -13,8 +13,9 @@ Public Class frmTuyenSinhHoSoImport
 
     Private Sub frmChuyenDuLieuList_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rect As New Rectangle(0, 0, Width, Height)
-        Dim brush As New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(brush, 0, 0, Width, Height)
+        Using brush As New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(brush, 0, 0, Width, Height)
+        End Using
     End Sub
 
     Private Sub frmChuyenDuLieuList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -101,14 +102,15 @@ Public Class frmTuyenSinhHoSoImport
     End Sub
 
     Private Sub cmdImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImport.Click
-        Dim f As New frmChuyenDuLieu
-        f.cmdUpdate.Visible = False
-        f.ShowDialog()
-        ' The grid reloads only when the import dialog sets its Tag to 1.
-        If f.Tag = 1 Then
-            grdDanhSachSinhVien.DataSource = LoadDuLieu()
-            CountNamNu()
-        End If
+        Using f As New frmChuyenDuLieu
+            f.cmdUpdate.Visible = False
+            f.ShowDialog()
+            ' The grid reloads only when the import dialog sets its Tag to 1.
+            If f.Tag = 1 Then
+                grdDanhSachSinhVien.DataSource = LoadDuLieu()
+                CountNamNu()
+            End If
+        End Using
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
@@ -177,8 +179,9 @@ Public Class frmTuyenSinhHoSoImport
             dv.Sort = "Hoten_Order"
             Return dv
         Catch ex As Exception
-            ' On any failure an empty view is returned, so the grid shows no rows and counts 0
-            ' without any message.
+            ' On any failure the error is shown and an empty view is returned, so the grid shows
+            ' no rows and counts 0.
+            Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Dim dv As New DataView
             Return dv
         End Try
