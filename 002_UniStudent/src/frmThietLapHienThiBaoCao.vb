@@ -24,25 +24,6 @@ Public Class frmThietLapHienThiBaoCao
     End Sub
 
     ''' <summary>
-    ''' Escapes text for a DataView LIKE pattern: brackets and wildcards go inside brackets and a
-    ''' single quote is doubled, so "50%" becomes "50[%]".
-    ''' </summary>
-    Private Shared Function EscapeLikeValue(ByVal value As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each ch As Char In value
-            Select Case ch
-                Case "["c, "]"c, "*"c, "%"c
-                    sb.Append("[").Append(ch).Append("]")
-                Case "'"c
-                    sb.Append("''")
-                Case Else
-                    sb.Append(ch)
-            End Select
-        Next
-        Return sb.ToString()
-    End Function
-
-    ''' <summary>
     ''' Both inputs rebuild the whole filter, so neither condition can be left stale.
     ''' </summary>
     Private Sub txtTen_chuc_nang_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTen_chuc_nang.TextChanged, chkHiden.CheckedChanged

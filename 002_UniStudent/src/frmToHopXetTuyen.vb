@@ -314,7 +314,7 @@ Public Class frmToHopXetTuyen
                 ' Single quotes are doubled and brackets are enclosed so an apostrophe or a bracket
                 ' in the search text stays literal. The whole trimmed text is the Like pattern for
                 ' both the code and the name.
-                st = st & " And (Ma_to_hop Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "' OR Ten_to_hop_xet_tuyen Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "')"
+                st = st & " And (Ma_to_hop Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim, True) & "' OR Ten_to_hop_xet_tuyen Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim, True) & "')"
             End If
             If st <> "1 = 1" Then
                 Dv.RowFilter = st
@@ -324,20 +324,6 @@ Public Class frmToHopXetTuyen
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
-
-    Private Function EscapeLikeValue(ByVal s As String) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each c As Char In s
-            If c = "["c OrElse c = "]"c Then
-                sb.Append("[").Append(c).Append("]")
-            ElseIf c = "'"c Then
-                sb.Append("''")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString
-    End Function
 
     Private Sub txtTen_to_hop_tim_kiem_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTen_to_hop_tim_kiem.TextChanged
         Try
@@ -351,7 +337,7 @@ Public Class frmToHopXetTuyen
                 st = st & " And ID_nganh_tuyen_sinh = " & cmbID_nganh_timkiem.SelectedValue.ToString
             End If
             If txtTen_to_hop_tim_kiem.Text.Trim <> "" Then
-                st = st & " And (Ma_to_hop Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "' OR Ten_to_hop_xet_tuyen Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "')"
+                st = st & " And (Ma_to_hop Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim, True) & "' OR Ten_to_hop_xet_tuyen Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim, True) & "')"
             End If
             If st <> "1 = 1" Then
                 Dv.RowFilter = st
@@ -446,7 +432,7 @@ Public Class frmToHopXetTuyen
                 st = st & " And ID_nganh_tuyen_sinh = " & cmbID_nganh_timkiem.SelectedValue.ToString
             End If
             If txtTen_to_hop_tim_kiem.Text.Trim <> "" Then
-                st = st & " And (Ma_to_hop Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "' OR Ten_to_hop_xet_tuyen Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim) & "')"
+                st = st & " And (Ma_to_hop Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim, True) & "' OR Ten_to_hop_xet_tuyen Like '" & EscapeLikeValue(txtTen_to_hop_tim_kiem.Text.Trim, True) & "')"
             End If
             If st <> "1 = 1" Then
                 Dv.RowFilter = st

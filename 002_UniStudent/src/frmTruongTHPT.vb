@@ -123,20 +123,6 @@ Public Class frmTruongTHPT
 
     End Sub
 
-    Private Function EscapeLikeValue(ByVal s As String) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each c As Char In s
-            If c = "["c OrElse c = "]"c Then
-                sb.Append("[").Append(c).Append("]")
-            ElseIf c = "'"c Then
-                sb.Append("''")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString
-    End Function
-
     Private Sub grdDanhSachTruongTHPT_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles grdDanhSachTruongTHPT.SelectionChanged
         If Not loaded Then Exit Sub
         CheckSelectedGridView()
@@ -191,7 +177,7 @@ Public Class frmTruongTHPT
 
             If txtTen_truong_tim_kiem.Text.Trim <> "" Then
                 ' DataView Like matches the whole value unless the user types a * or % wildcard.
-                strFilter += " And (Ma_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "' OR  Ten_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "')"
+                strFilter += " And (Ma_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim, True) & "' OR  Ten_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim, True) & "')"
             End If
 
             ' When no condition is set, the view's RowFilter is cleared.
@@ -233,7 +219,7 @@ Public Class frmTruongTHPT
                 End If
 
                 If txtTen_truong_tim_kiem.Text.Trim <> "" Then
-                    strFilter += " And (Ma_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "' OR Ten_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "')"
+                    strFilter += " And (Ma_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim, True) & "' OR Ten_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim, True) & "')"
                 End If
 
                 If strFilter <> "1 = 1" Then
@@ -262,7 +248,7 @@ Public Class frmTruongTHPT
             End If
 
             If txtTen_truong_tim_kiem.Text.Trim <> "" Then
-                strFilter += " And (Ma_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "' OR Ten_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim) & "')"
+                strFilter += " And (Ma_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim, True) & "' OR Ten_truong_THPT Like '" & EscapeLikeValue(txtTen_truong_tim_kiem.Text.Trim, True) & "')"
             End If
 
             If strFilter <> "1 = 1" Then

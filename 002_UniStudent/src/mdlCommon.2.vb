@@ -133,6 +133,27 @@ Partial Module mdlCommon
             .MultiSelect = False
         End With
     End Sub
+    ''' <summary>
+    ''' Escapes text for a DataView LIKE pattern: brackets and wildcards go inside brackets and a
+    ''' single quote is doubled, so "50%" becomes "50[%]". With KeepWildcards a * or % typed by the
+    ''' user stays a wildcard.
+    ''' </summary>
+    Public Function EscapeLikeValue(ByVal value As String, Optional ByVal KeepWildcards As Boolean = False) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each ch As Char In value
+            Select Case ch
+                Case "["c, "]"c
+                    sb.Append("[").Append(ch).Append("]")
+                Case "*"c, "%"c
+                    If KeepWildcards Then sb.Append(ch) Else sb.Append("[").Append(ch).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(ch)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
     Public Function FormatWordsWithFirstCapital(ByVal Phrase As String) As String
         Dim objCollection As MatchCollection = Regex.Matches(Phrase, "\b\w")
         Phrase = Phrase.ToLower()
