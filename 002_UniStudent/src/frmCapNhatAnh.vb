@@ -60,21 +60,9 @@ Public Class frmCapNhatAnh
         If cmbID_lop.SelectedValue > 0 Then
             DanhSachSinhVien_BLL = New DanhSachSinhVien_BLL(cmbID_lop.SelectedValue.ToString, False)
         Else
-            ' The "1=1" seed lets each filter be appended with " and " whether or not an earlier
-            ' one was added.
-            Dim strdk As String = "1=1"
             Dim Lop_BLL As New Lop_BLL(gobjUser.dsID_lop_sql)
             Dim dv As DataView = Lop_BLL.Danh_sach_lop_dang_hoc.DefaultView
-            If cmbID_he.SelectedValue > 0 Then
-                strdk = strdk + (" and ID_he=" & cmbID_he.SelectedValue)
-            End If
-            If cmbID_khoa.SelectedValue > 0 Then
-                strdk = strdk + (" and ID_khoa=" & cmbID_khoa.SelectedValue)
-            End If
-            If cmbKhoa_hoc.SelectedValue > 0 Then
-                strdk = strdk + (" and Khoa_hoc=" & cmbKhoa_hoc.SelectedValue)
-            End If
-            dv.RowFilter = strdk
+            dv.RowFilter = Dieu_kien_lop()
 
             ' Starting with "0" keeps the ID list non-empty when no class matches. For example,
             ' classes 12 and 15 give "0,12,15".
@@ -232,22 +220,28 @@ Public Class frmCapNhatAnh
         End Try
     End Sub
 
+    ' The classes of the system, faculty and intake picked. The "1=1" seed lets each filter be
+    ' appended with " and " whether or not an earlier one was added.
+    Private Function Dieu_kien_lop() As String
+        Dim strdk As String = "1=1"
+        If cmbID_he.SelectedValue > 0 Then
+            strdk = strdk + (" and ID_he=" & cmbID_he.SelectedValue)
+        End If
+        If cmbID_khoa.SelectedValue > 0 Then
+            strdk = strdk + (" and ID_khoa=" & cmbID_khoa.SelectedValue)
+        End If
+        If cmbKhoa_hoc.SelectedValue > 0 Then
+            strdk = strdk + (" and Khoa_hoc=" & cmbKhoa_hoc.SelectedValue)
+        End If
+        Return strdk
+    End Function
+
     Private Sub cmbKhoa_hoc_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbKhoa_hoc.SelectedIndexChanged
         Try
             If Not loader Then Exit Sub
             Dim Lop_BLL As New Lop_BLL(gobjUser.dsID_lop_sql)
             Dim dv As DataView = Lop_BLL.Lop.DefaultView
-            Dim strdk As String = "1=1"
-            If cmbID_he.SelectedValue > 0 Then
-                strdk = strdk + (" and ID_he=" & cmbID_he.SelectedValue)
-            End If
-            If cmbID_khoa.SelectedValue > 0 Then
-                strdk = strdk + (" and ID_khoa=" & cmbID_khoa.SelectedValue)
-            End If
-            If cmbKhoa_hoc.SelectedValue > 0 Then
-                strdk = strdk + (" and Khoa_hoc=" & cmbKhoa_hoc.SelectedValue)
-            End If
-            dv.RowFilter = strdk
+            dv.RowFilter = Dieu_kien_lop()
 
             FillCombo(cmbID_lop, dv)
         Catch ex As Exception
