@@ -668,43 +668,14 @@ Public Class ClassListTests
             frm.Close()
         End Try
     End Sub
-    ' Sửa with another Từ năm: the officer's row takes the new years and title (nothing was changed before).
+    ' Sửa with another Từ năm, and Thêm of another student of the class in the dialog: the officer's row takes the
+    ' new years and title (nothing was changed before), and the added student is saved with them.
     <Fact>
     Public Sub Editing_a_class_officer_saves_the_new_start_year()
         Seed()
         Dim ID_cd = UDB.InsertIdentity("INSERT INTO svChucDanh (Ma_chuc_danh, Chuc_danh) VALUES ('P4BT', 'Bí thư')")
         Dim ID_lop = Lop("P4-CB2")
         Dim s1 = SinhVien(ID_lop, "Vi Văn Vũ", 0)
-        UDB.ExecuteSQL("INSERT INTO svCanBoLop (ID_sv, ID_chuc_danh, Nam_bat_dau, Nam_ket_thuc) VALUES (@S, @C, 2025, 2026)", "@S", s1, "@C", ID_cd)
-        Dim frm = CType(MainWindow.OpenScreen(225), frmCanBoLopList)
-        Try
-            Using m As New Messages()
-                Chon_lop(frm.trvLop, ID_lop)
-                Tick(frm.grdViewLop, Ma(s1))
-                Dim tm = Khi_mo(Of frmCanBoLop)(
-                    Sub(d)
-                        d.cmbTu_nam.SelectedValue = 2026
-                        d.cmbDen_nam.SelectedValue = 2027
-                        d.cmdSave.PerformClick()
-                        d.Close()
-                    End Sub)
-                frm.cmdEdit.PerformClick()
-                tm.Dispose()
-                Assert.Equal("Bạn đã cập nhật chức danh thành công !", m.Last)
-            End Using
-            Assert.Equal("2026-2027", UDB.ExecuteScalar("SELECT CONCAT(Nam_bat_dau, '-', Nam_ket_thuc) FROM svCanBoLop WHERE ID_sv = @S", "@S", s1).ToString)
-        Finally
-            frm.Close()
-        End Try
-    End Sub
-
-    ' Sửa, then Thêm of another student of the class in the dialog: the added student is saved with the title too.
-    <Fact>
-    Public Sub A_student_added_while_editing_class_officers_is_saved()
-        Seed()
-        Dim ID_cd = UDB.InsertIdentity("INSERT INTO svChucDanh (Ma_chuc_danh, Chuc_danh) VALUES ('P4TQ', 'Thủ quỹ')")
-        Dim ID_lop = Lop("P4-CB3")
-        Dim s1 = SinhVien(ID_lop, "Hà Văn Hải", 0)
         Dim s2 = SinhVien(ID_lop, "Đinh Thị Duyên", 1)
         UDB.ExecuteSQL("INSERT INTO svCanBoLop (ID_sv, ID_chuc_danh, Nam_bat_dau, Nam_ket_thuc) VALUES (@S, @C, 2025, 2026)", "@S", s1, "@C", ID_cd)
         Dim frm = CType(MainWindow.OpenScreen(225), frmCanBoLopList)
@@ -718,8 +689,8 @@ Public Class ClassListTests
                             d.cmdAdd.PerformClick()
                         End Using
                         d.cmbChucDanh.SelectedValue = ID_cd
-                        d.cmbTu_nam.SelectedValue = 2025
-                        d.cmbDen_nam.SelectedValue = 2026
+                        d.cmbTu_nam.SelectedValue = 2026
+                        d.cmbDen_nam.SelectedValue = 2027
                         d.cmdSave.PerformClick()
                         d.Close()
                     End Sub)
@@ -727,8 +698,9 @@ Public Class ClassListTests
                 tm.Dispose()
                 Assert.Equal("Bạn đã cập nhật chức danh thành công !", m.Last)
             End Using
-            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svCanBoLop WHERE ID_sv = @S AND ID_chuc_danh = @C AND Nam_bat_dau = 2025", "@S", s2, "@C", ID_cd)))
+            Assert.Equal("2026-2027", UDB.ExecuteScalar("SELECT CONCAT(Nam_bat_dau, '-', Nam_ket_thuc) FROM svCanBoLop WHERE ID_sv = @S", "@S", s1).ToString)
             Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svCanBoLop WHERE ID_sv = @S", "@S", s1)))
+            Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svCanBoLop WHERE ID_sv = @S AND ID_chuc_danh = @C AND Nam_bat_dau = 2026", "@S", s2, "@C", ID_cd)))
         Finally
             frm.Close()
         End Try

@@ -94,13 +94,18 @@ Public Class EnrolmentTests
         Return path
     End Function
 
-    ' Opens the file in the import screen as its Open button does after the file dialog, then imports.
-    Private Shared Sub NhapFile(ByVal frm As frmChuyenDuLieu, ByVal path As String, ByVal Font As String)
+    ' Opens the file in the import screen as its Open button does after the file dialog, on its first sheet.
+    Private Shared Sub MoFile(ByVal frm As frmChuyenDuLieu, ByVal path As String, ByVal Font As String)
         GetType(frmChuyenDuLieu).GetField("xlsFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, path)
         frm.cmbFont.Text = Font
         Dim sheets = New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(path)
         FillCombo(frm.cmbChonSheet, sheets.DefaultView, "SheetName", "SheetName1")
         frm.cmbChonSheet.SelectedIndex = 0
+    End Sub
+
+    ' Opens the file as MoFile does, then imports.
+    Private Shared Sub NhapFile(ByVal frm As frmChuyenDuLieu, ByVal path As String, ByVal Font As String)
+        MoFile(frm, path, Font)
         frm.cmdImportData.PerformClick()
     End Sub
 
@@ -154,9 +159,7 @@ Public Class EnrolmentTests
         Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
         Using m As New Messages()
             KhiHien(Of frmChuyenDuLieu)(Sub(f)
-                                            GetType(frmChuyenDuLieu).GetField("xlsFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, path)
-                                            FillCombo(f.cmbChonSheet, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(path).DefaultView, "SheetName", "SheetName1")
-                                            f.cmbChonSheet.SelectedIndex = 0
+                                            MoFile(f, path, "Unicode")
                                             f.cmdUpdate.PerformClick()
                                             f.Close()
                                         End Sub, Sub() list.cmdImport.PerformClick())
@@ -179,9 +182,7 @@ Public Class EnrolmentTests
         Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
         Using m As New Messages()
             KhiHien(Of frmChuyenDuLieu)(Sub(f)
-                                            GetType(frmChuyenDuLieu).GetField("xlsFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, path)
-                                            FillCombo(f.cmbChonSheet, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(path).DefaultView, "SheetName", "SheetName1")
-                                            f.cmbChonSheet.SelectedIndex = 0
+                                            MoFile(f, path, "Unicode")
                                             f.cmdUpdate.PerformClick()
                                             f.Close()
                                         End Sub, Sub() list.cmdImport.PerformClick())
@@ -209,10 +210,7 @@ Public Class EnrolmentTests
         Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
         Using m As New Messages()
             KhiHien(Of frmChuyenDuLieu)(Sub(f)
-                                            GetType(frmChuyenDuLieu).GetField("xlsFile", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, path)
-                                            f.cmbFont.Text = "TCVN3 (ABC)"
-                                            FillCombo(f.cmbChonSheet, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(path).DefaultView, "SheetName", "SheetName1")
-                                            f.cmbChonSheet.SelectedIndex = 0
+                                            MoFile(f, path, "TCVN3 (ABC)")
                                             f.cmdViewData.PerformClick()
                                             Application.OpenForms.OfType(Of frmChuyenDuLieuView)().First().Close()
                                             f.cmbChonSheet.SelectedIndex = 1
