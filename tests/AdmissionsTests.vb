@@ -230,8 +230,9 @@ Public Class AdmissionsTests
     Public Sub Review_reads_a_cut_off_with_a_decimal_comma()
         Using m As New Messages()
             AddTwoFiles(m)
-            UDB.ExecuteSQL("INSERT INTO svXetTuyenSinh (Nam_tuyen_sinh, ID_he, ID_chuyen_nganh, Tong_diem) VALUES (@Nam, @ID_he, @ID_cn, 21.6)", "@Nam", mNam, "@ID_he", mID_he, "@ID_cn", mID_nganh)
+            UDB.ExecuteSQL("INSERT INTO svXetTuyenSinh (Nam_tuyen_sinh, ID_he, ID_chuyen_nganh, Hinh_thuc_xet_tuyen, Tong_diem) VALUES (@Nam, @ID_he, @ID_cn, 'Xét theo tổng điểm', 21.6)", "@Nam", mNam, "@ID_he", mID_he, "@ID_cn", mID_nganh)
             Dim frm = OpenReview()
+            Assert.Equal("Xét theo tổng điểm", frm.cmbPhuong_an_xet.Text)
             ' The saved cut-off 21,6, then the same typed anew: the file scoring 21,5 is left out.
             Assert.Equal(0, CType(frm.grdDanhSachThiSinh.DataSource, DataView).Count)
             frm.txtTong_diem.Text = ""

@@ -131,7 +131,7 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
                 If (dataview.Item(0)("ID_chuyen_nganh").ToString() <> "") Then
                     Me.cmbID_chuyen_nganh.SelectedValue = dataview.Item(0)("ID_chuyen_nganh")
                 End If
-                Me.cmbPhuong_an_xet.SelectedText = dataview.Item(0)("Hinh_thuc_xet_tuyen").ToString()
+                Me.cmbPhuong_an_xet.Text = dataview.Item(0)("Hinh_thuc_xet_tuyen").ToString()
                 txtTong_diem.Text = dataview.Item(0)("Tong_diem").ToString()
             Else
                 ' DBNull.Value.ToString() is an empty string, which is not numeric, so the score
