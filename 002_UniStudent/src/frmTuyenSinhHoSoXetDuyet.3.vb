@@ -513,9 +513,9 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
     Private Sub frmTuyenSinhHoSoList_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Try
             Dim Rect As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
-            Dim brush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(Rect, gBgColor1, gBgColor2, 90.0F)
-            e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
-            brush.Dispose()
+            Using brush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(Rect, gBgColor1, gBgColor2, 90.0F)
+                e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+            End Using
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
