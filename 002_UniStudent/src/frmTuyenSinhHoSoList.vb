@@ -311,9 +311,10 @@ Public Class frmTuyenSinhHoSoList
 
                 frmTuyenSinhHoSoAdd.is_edit = True
 
-                Dim newfrm As New frmTuyenSinhHoSoAdd
+                Using newfrm As New frmTuyenSinhHoSoAdd
 
-                newfrm.ShowDialog()
+                    newfrm.ShowDialog()
+                End Using
 
                 cmdSeach_Click(Nothing, Nothing)
             Else

@@ -235,8 +235,9 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
                 frmTuyenSinhHoSoAdd.Ho_so = dv
                 frmTuyenSinhHoSoAdd.is_edit = True
 
-                Dim frm As New frmTuyenSinhHoSoAdd
-                frm.ShowDialog()
+                Using frm As New frmTuyenSinhHoSoAdd
+                    frm.ShowDialog()
+                End Using
                 cmdSeach_Click(Nothing, Nothing)
             Else
                 ThongBao("Chưa có hồ sơ nào được chọn!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
