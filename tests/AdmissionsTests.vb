@@ -360,6 +360,11 @@ Public Class AdmissionsTests
             frm.cmdInGiayBao.PerformClick()
             ' One notice for each of the two.
             Assert.Equal(2, m.Closed.FindAll(Function(n) n = "frmReportView").Count)
+            ' The military notice for the first only: the list keeps showing both.
+            MainWindow.Bam_o_chon(frm.grdViewGiayBaoNhaohoc, 1, 0, False)
+            frm.cmdPrint_QS.PerformClick()
+            Assert.Equal(3, m.Closed.FindAll(Function(n) n = "frmReportView").Count)
+            Assert.Equal(2, frm.grdViewGiayBaoNhaohoc.Rows.Count)
             frm.Close()
             MainWindow.Main().Size = size
         End Using

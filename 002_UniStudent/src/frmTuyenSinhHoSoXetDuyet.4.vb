@@ -374,9 +374,8 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
                         k("Khoa_hoc") = Me.txtKhoa_hoc.Text
                         k("Dia_diem") = Me.txtDia_diem.Text
                         k("Thoi_gian") = Me.txtThoi_gian.Text
-                        ' Keeps the first ten characters of the culture-formatted date and time.
-                        ' With a dd/MM/yyyy short date, that is the date alone.
-                        k("Ngay_nhap") = Me.dtmNgay_nhap.Value.ToString.Substring(0, 10)
+                        ' Keeps only the date part, in the current culture's short date format.
+                        k("Ngay_nhap") = Me.dtmNgay_nhap.Value.ToShortDateString
                         dtTemp.Rows.Add(k)
                         Khoa_Gioi_Thieu = CInt(dtTemp.Rows(0)("ID_Nganh_Trung_Tuyen"))
                         Dim Id_He_Nhap_Hoc As Integer = CInt(dtTemp.Rows(0)("id_he_nhap_hoc"))

@@ -15,10 +15,10 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
 
                 If sMsg = "" Then
                     Dim vw As DataView = CType(grdViewGiayBaoNhaohoc.DataSource, DataView)
-                    ' vwT is the same object as vw, so the filter below also applies to vw and to
-                    ' the grid bound to it. The loop's vw.Item(i) therefore walks only the
-                    ' selected rows, and the grid keeps showing only those rows after printing.
-                    Dim vwT As DataView = vw
+                    ' vwT is a separate view over the same table, so the filter below does not
+                    ' touch vw or the grid bound to it. The loop's vwT.Item(i) walks only the
+                    ' selected rows, and the grid keeps showing all its rows after printing.
+                    Dim vwT As DataView = New DataView(vw.Table, "", vw.Sort, DataViewRowState.CurrentRows)
                     grdViewGiayBaoNhaohoc.CurrentCell = Nothing
                     vwT.RowFilter = " Chon = " & True.ToString
                     If vwT.Count = 0 Then
@@ -47,14 +47,13 @@ Partial Public Class frmTuyenSinhHoSoXetDuyet
                         dt = New DataTable
                         dt = vw.Table.Clone
                         Dim r As DataRow = dt.NewRow
-                        r.ItemArray = vw.Item(i).Row.ItemArray
+                        r.ItemArray = vwT.Item(i).Row.ItemArray
                         r.Item("Khoa_hoc") = txtKhoa_hoc.Text
                         r.Item("Dia_diem") = txtDia_diem.Text
                         r.Item("Thoi_gian") = txtThoi_gian.Text
-                        ' This keeps the first 10 characters of the date in the current culture's
-                        ' format, e.g. "15/08/2015 07:30:00" becomes "15/08/2015". A shorter
-                        ' format makes Substring throw, and the inner Catch reports it.
-                        r.Item("Ngay_nhap") = dtmNgay_nhap.Value.ToString.Substring(0, 10)
+                        ' This keeps only the date part in the current culture's short date
+                        ' format, e.g. "15/08/2015 07:30:00" becomes "15/08/2015".
+                        r.Item("Ngay_nhap") = dtmNgay_nhap.Value.ToShortDateString
                         dt.Rows.Add(r)
                         frm.ShowDialog(sReportFile, dt, sTitle, sFooter, sSignature, "", chkInTructiep.Checked)
                     Next
