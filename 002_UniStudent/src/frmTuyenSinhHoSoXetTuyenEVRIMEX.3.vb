@@ -45,13 +45,13 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
                     ' A selected value of zero or less means no program was chosen, and the rows
                     ' are not narrowed by program.
                     If cmbID_he1.SelectedValue > 0 Then
-                        RowFilter += "AND id_he_nhap_hoc =" & cmbID_he1.SelectedValue
+                        RowFilter += " AND id_he_nhap_hoc =" & cmbID_he1.SelectedValue
                     End If
 
                     ' Same rule for the major: only a positive id restricts rows, matched against
                     ' the major the applicant was admitted to.
                     If cmbID_chuyen_nganh1.SelectedValue > 0 Then
-                        RowFilter += "AND ID_Nganh_Trung_Tuyen =" & cmbID_chuyen_nganh1.SelectedValue
+                        RowFilter += " AND ID_Nganh_Trung_Tuyen =" & cmbID_chuyen_nganh1.SelectedValue
                     End If
                     ' The admitted condition is always added, whatever the combos hold. A row
                     ' passes if admitted on either its first or second choice. True.ToString
