@@ -39,10 +39,11 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
                 If txtThoi_gian.Text = "" Then strmessage = strmessage & "Bạn cần nhập thời gian!" & vbCrLf
                 If dtmNgay_nhap.Checked = False Then strmessage = strmessage & "Bạn cần chọn ngày nhập!" & vbCrLf
                 If strmessage = "" Then
-                    Dim vDataview As DataView = grdViewGiayBaoNhaohoc.DataSource
+                    Dim vGridView As DataView = grdViewGiayBaoNhaohoc.DataSource
+                    Dim vDataview As DataView = New DataView(vGridView.Table, "", vGridView.Sort, DataViewRowState.CurrentRows)
                     With vDataview
-                        ' The filter is set on the grid's own bound view, so only ticked rows are
-                        ' counted and printed.
+                        ' The filter is set on a separate view of the grid's table, so only ticked
+                        ' rows are counted and printed while the grid keeps showing every row.
                         .RowFilter = " Chon = " & True.ToString
                         If .Count = 0 Then
                             Thongbao("Bạn cần chọn sinh viên để in giấy báo nhập học!", MsgBoxStyle.Information, "Không có bản ghi nào được chọn", ContentAlignment.MiddleCenter)
@@ -87,10 +88,8 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
                             vDataRow("Khoa_hoc") = txtKhoa_hoc.Text
                             vDataRow("Dia_diem") = txtDia_diem.Text
                             vDataRow("Thoi_gian") = txtThoi_gian.Text
-                            ' Takes the first 10 characters of the culture-formatted date and
-                            ' time, which is the date part only when day and month are two digits,
-                            ' as in dd/MM/yyyy.
-                            vDataRow("Ngay_nhap") = dtmNgay_nhap.Value.ToString.Substring(0, 10)
+                            ' Takes the culture-formatted short date, without the time part.
+                            vDataRow("Ngay_nhap") = dtmNgay_nhap.Value.ToShortDateString
                             vDataTable.Rows.Add(vDataRow)
 
                             ' Called once per selected row. The last argument passes the
@@ -137,10 +136,10 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
     Private Sub cmdPrint_TongHopHoSo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrint_TongHopHoSo.Click
         Try
             Dim vdataView As New DataView
-            Dim vDataViewSource As DataView = grdDanhSachThiSinh.DataSource
+            Dim vDataViewSource As DataView = New DataView(CType(grdDanhSachThiSinh.DataSource, DataView).Table)
             vDataViewSource.Sort = "Nganh_Trung_Tuyen ASC"
-            ' Keeps applicants admitted on either the first or the second choice. This is the same
-            ' view the detailed list uses, so that list is limited by this filter afterwards.
+            ' Keeps applicants admitted on either the first or the second choice. The filter is set
+            ' on a separate view of the table, so the grid and the detailed list are not limited by it.
             vDataViewSource.RowFilter = " Trung_tuyen = " & True.ToString & " OR Trung_tuyen_nv2 = " & True.ToString
             If vDataViewSource.Count = 0 Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
