@@ -59,9 +59,9 @@ Public Class frmXemHoSoMinhChung
     End Sub
 
     Public Sub SaveUrl(ByVal aUrl As String)
+        Dim wres As WebResponse = Nothing
         Try
             Dim wreq As WebRequest = WebRequest.Create(aUrl)
-            Dim wres As WebResponse
             wres = wreq.GetResponse()
             Dim s As Stream = wres.GetResponseStream()
             Dim sr As New StreamReader(s)
@@ -89,7 +89,11 @@ Public Class frmXemHoSoMinhChung
             s.Close()
             sr.Close()
         Catch ex As Exception
-
+            mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
+        Finally
+            If wres IsNot Nothing Then
+                wres.Close()
+            End If
         End Try
     End Sub
 End Class
