@@ -168,6 +168,7 @@ Public Class ScholarshipTests
             Assert.Equal(2000000.0, CDbl(Dong(dv, "P7001")("HB_HT")))
             Assert.Equal(9.3, CDbl(Dong(dv, "P7001")("TBCHT10")))
             Assert.Equal(95.0, CDbl(Dong(dv, "P7001")("Tong_diem_rl")))
+            Assert.True(frm.grdView.Columns.Contains("Diem_RL_QD"))   ' the converted conduct score is shown
             ' Both lists before the review print the four students who have a level: the first with each one's
             ' TBCMR, the second with the table of counts per class, whose field grows to hold its heads and 8 rows and
             ' so pushes the signatures onto a second page; a long class name prints whole in both tables.

@@ -424,6 +424,7 @@ Partial Public Class frmXetHocBong
                 .DefaultCellStyle.NullValue = ""
                 .ReadOnly = True
             End With
+            grdView.Columns.Add(DRLQĐ)
 
             '___TBCMR
             Dim DTBCMR As New DataGridViewTextBoxColumn

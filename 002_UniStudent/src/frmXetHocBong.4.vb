@@ -159,6 +159,7 @@ Partial Public Class frmXetHocBong
                 .DefaultCellStyle.NullValue = ""
                 .ReadOnly = True
             End With
+            grdView.Columns.Add(colDiem_RL_QD)
             Dim colTBCMR As New DataGridViewTextBoxColumn
             With colTBCMR
                 .Name = "TBCMR"
@@ -169,6 +170,7 @@ Partial Public Class frmXetHocBong
                 .DefaultCellStyle.NullValue = ""
                 .ReadOnly = True
             End With
+            grdView.Columns.Add(colTBCMR)
             ''''Cột xếp loại rèn luyện
             Dim colXep_loai_rl As New DataGridViewTextBoxColumn
             With colXep_loai_rl
@@ -350,6 +352,7 @@ Partial Public Class frmXetHocBong
             End If
             Return dtTongHop_RL
         Catch ex As Exception
+            ThongBao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Return Nothing
         End Try
     End Function
@@ -371,7 +374,7 @@ Partial Public Class frmXetHocBong
 
             ' Format checks run only when at least one of these fields holds text. All of them
             ' left empty is accepted.
-            If txtSo_sv_hb.Text <> "" Or txtPhan_tram_sv.Text <> "" Or txtSo_tien.Text <> "" Then
+            If txtSo_xuat_hb.Text <> "" Or txtPhan_tram_sv.Text <> "" Or txtSo_tien.Text <> "" Then
                 If txtSo_xuat_hb.Text <> "" Then
                     If Not IsNumeric(txtSo_xuat_hb.Text) Then
                         SetErrPro(txtSo_xuat_hb, ErrorProvider1, "Bạn hãy nhập số suất học bổng là kiểu số nguyên", ErrorIconAlignment.MiddleLeft)
