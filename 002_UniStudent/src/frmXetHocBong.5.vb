@@ -124,6 +124,7 @@ Partial Public Class frmXetHocBong
             Dim myTable As New DataTable
             myTable = grdView.DataSource.table
             If myTable.Rows.Count = 0 Then
+                Me.Cursor = Cursors.Default
                 Return
             End If
             Dim tbReport As DataTable = myTable.Copy
@@ -236,6 +237,7 @@ Partial Public Class frmXetHocBong
             Dim myTable As New DataTable
             myTable = grdView.DataSource.table
             If myTable.Rows.Count = 0 Then
+                Me.Cursor = Cursors.Default
                 Return
             End If
             Dim tbReport As DataTable = myTable.Copy
@@ -295,6 +297,7 @@ Partial Public Class frmXetHocBong
             ' The copy below is what gets filtered, so the grid's table keeps all its rows.
             Dim myTable As New DataTable : myTable = grdView.DataSource.table
             If myTable.Rows.Count = 0 Then
+                Me.Cursor = Cursors.Default
                 Return
             End If
             Dim tbReport As DataTable = myTable.Copy
