@@ -352,6 +352,31 @@ Public Class ScholarshipTests
     End Sub
 
     <Fact>
+    Public Sub Shares_of_each_level_per_class_are_rounded_to_the_nearest_hundredth()
+        ' Class A with three more students: 6 of its 7 holders are XS, 85,714 %.
+        UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
+        UDB.ExecuteSQL("INSERT INTO svHoSoSinhVien (ID_sv, Ma_sv, Ho_ten, Ngay_sinh) VALUES (7195, 'P7095', 'Ngô Văn Hải', '2006-01-05'), (7196, 'P7096', 'Đặng Thị Lan', '2006-01-06'), (7197, 'P7097', 'Bùi Văn Minh', '2006-01-07')")
+        UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Active) VALUES (7195, 7101, 1), (7196, 7101, 1), (7197, 7101, 1)")
+        UDB.ExecuteSQL("INSERT INTO mkDiem (ID_diem, ID_sv, ID_mon, Hoc_ky, Nam_hoc, TBCHP) VALUES (7195, 7195, 7101, 1, '2025-2026', 9), (7196, 7196, 7101, 1, '2025-2026', 9), (7197, 7197, 7101, 1, '2025-2026', 9)")
+        UDB.ExecuteSQL("INSERT INTO svDanhSachHocBong (ID_sv, ID_xep_loai_hb, HB_HT, Hoc_ky, Nam_hoc, Phuong_an_xet) SELECT ID_sv, IF(ID_sv = 7104, 7102, 7101), 0, 1, '2025-2026', '1' FROM svDanhSach WHERE ID_lop = 7101")
+        Dim pt As String = Nothing
+        Try
+            Dim frm = XetHocBong()
+            Using m As New Messages()
+                frm.optDa_xet.Checked = True
+                frm.cmdSeach.PerformClick()
+            End Using
+            pt = Ban_in(AddressOf frm.cmdPhanLoai.PerformClick, "", Function(x) CType(x.C1Report1.DataSource.Recordset, DataView).Cast(Of DataRowView).First(Function(r) r("ID_lop").ToString = "7101")("PT_XS").ToString)
+        Finally
+            UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106 OR ID_sv BETWEEN 7195 AND 7197")
+            For Each t In {"mkDiem", "svDanhSach", "svHoSoSinhVien"}
+                UDB.ExecuteSQL("DELETE FROM " & t & " WHERE ID_sv BETWEEN 7195 AND 7197")
+            Next
+        End Try
+        Assert.Equal(85.71, CDbl(pt))
+    End Sub
+
+    <Fact>
     Public Sub Reviewed_list_of_another_faculty_holds_none_of_the_first_faculty()
         UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")
         UDB.ExecuteSQL("INSERT IGNORE INTO svKhoa (ID_khoa, Ma_khoa, Ten_khoa) VALUES (7102, 'KQP7', 'Khoa Quản trị P7')")

@@ -45,10 +45,9 @@ Partial Public Class frmXetHocBong
                         ' A class with no students in the list gets 0% instead of dividing by
                         ' zero.
                         If dta.DefaultView.Count > 0 Then
-                            ' Adding 0.001 pushes exact halves upward instead of to the even
-                            ' digit. For example, 3 of 7 students is 42.857%, which becomes 42.858
-                            ' and rounds to 42.86.
-                            dtcls.Rows(j)("PT_" + dtxloai.Rows(i)("Ma_xep_loai").ToString()) = System.Math.Round((CDbl(dt.DefaultView.Count) / CDbl(dta.DefaultView.Count) * 100) + 0.001, 2)
+                            ' Rounding away from zero pushes exact halves upward instead of to the
+                            ' even digit. For example, 3 of 7 students is 42.857%, which rounds to 42.86.
+                            dtcls.Rows(j)("PT_" + dtxloai.Rows(i)("Ma_xep_loai").ToString()) = System.Math.Round(CDbl(dt.DefaultView.Count) / CDbl(dta.DefaultView.Count) * 100, 2, System.MidpointRounding.AwayFromZero)
                         Else : dtcls.Rows(j)("PT_" + dtxloai.Rows(i)("Ma_xep_loai").ToString()) = 0
                         End If
                     Next
