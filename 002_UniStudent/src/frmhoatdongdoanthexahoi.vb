@@ -58,29 +58,30 @@ Public Class frmHoatDongDoanTheXaHoi
         Dim oRectangle As New Rectangle(0, 0, Me.Width, Me.Height)
         ' An angle of 90 gives a vertical gradient from gBgColor1 at the top to gBgColor2 at the
         ' bottom, across the whole form.
-        Dim oBrush As Brush = New LinearGradientBrush(oRectangle, gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
-        oBrush.Dispose()
+        Using oBrush As Brush = New LinearGradientBrush(oRectangle, gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 #End Region
 
 #Region "Nut lenh click"
     Private Sub cmdTim_sv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTim_sv.Click
         Try
-            Dim frmSearchSV As New frmSearchSinhVien
-            frmSearchSV.HoatDongXH = 1
-            frmSearchSV.ShowDialog()
-            ' Student fields are copied only when the search form's Tag equals 1; otherwise the
-            ' previous student is kept.
-            If frmSearchSV.Tag = 1 Then
-                Dim HoatDongXH As New GarviLin.Entity.Entity.HoatDongXaHoi
-                HoatDongXH = frmSearchSV.objHoatDongXH
-                mHoatDongXH.ID_sv = HoatDongXH.ID_sv
-                mHoatDongXH.Ma_sv = HoatDongXH.Ma_sv
-                mHoatDongXH.Ho_ten = HoatDongXH.Ho_ten
-                mHoatDongXH.Ten_lop = HoatDongXH.Ten_lop
-                Load_data_after()
-            End If
+            Using frmSearchSV As New frmSearchSinhVien
+                frmSearchSV.HoatDongXH = 1
+                frmSearchSV.ShowDialog()
+                ' Student fields are copied only when the search form's Tag equals 1; otherwise the
+                ' previous student is kept.
+                If frmSearchSV.Tag = 1 Then
+                    Dim HoatDongXH As New GarviLin.Entity.Entity.HoatDongXaHoi
+                    HoatDongXH = frmSearchSV.objHoatDongXH
+                    mHoatDongXH.ID_sv = HoatDongXH.ID_sv
+                    mHoatDongXH.Ma_sv = HoatDongXH.Ma_sv
+                    mHoatDongXH.Ho_ten = HoatDongXH.Ho_ten
+                    mHoatDongXH.Ten_lop = HoatDongXH.Ten_lop
+                    Load_data_after()
+                End If
+            End Using
         Catch ex As Exception
             mdlMsg.Thongbao(ex.ToString, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
