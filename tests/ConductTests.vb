@@ -300,18 +300,24 @@ Public Class ConductTests
         Assert.Equal(58.0, CDbl(Diem(c(2), YT)))
     End Sub
 
-    ' 231: the class's marks for the criterion are printed, the heading with the long class name whole.
+    ' 231: the class's marks for the criterion are printed, the heading with the long class name whole, and the mark in the criterion's column.
     <Fact>
     Public Sub ClassMarksArePrinted()
         Dim c() As Integer = NewClass("P6L231P", Ten_dai:=True)
         Mark(c(1), 1, "2024-2025", YT, 50)
         Dim f = Open231(c(0), YT)
         Try
-            Assert.Equal("", Ban_in(AddressOf f.cmdInDiemRenLuyen.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de2")))
+            Assert.Equal("50", Ban_in(AddressOf f.cmdInDiemRenLuyen.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "Tieu_de2") & Diem_in(x, c(1))))
         Finally
             f.Close()
         End Try
     End Sub
+
+    ' The mark a print shows in the criterion's column on a student's row.
+    Private Shared Function Diem_in(ByVal x As frmReportView, ByVal ID_sv As Integer) As String
+        Dim rp = CType(x.C1Prev.Document, C1.C1Report.C1Report.ReportDocument).Report
+        Return C1.C1Report.C1Report.TextOf(rp.Fields("1" & YT), CType(rp.DataSource.Recordset, DataView).Cast(Of DataRowView).First(Function(r) CInt(r("ID_sv")) = ID_sv), Nothing, 1, 1)
+    End Function
 
     Private Shared Function OpenSummary(Of T As Form)(ByVal FunctionID As Integer, ByVal ID_lop As Integer) As T
         Dim f = CType(OpenScreen(FunctionID), T)

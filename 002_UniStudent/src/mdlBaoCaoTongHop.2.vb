@@ -253,8 +253,8 @@ Partial Module mdlBaoCaoTongHop
                 With c1r.Sections(C1.C1Report.SectionTypeEnum.Detail)
 
                     ' Without Co_diem the detail band gets only the rules and the criterion cells
-                    ' stay empty. With it, every criterion column evaluates the same expression,
-                    ' Diem.
+                    ' stay empty. With it, the caller passes the one chosen criterion, whose
+                    ' mark is the grid's Diem column.
                     If Co_diem Then
                         cField = .Fields.Add("1" & dtTieuChi.Rows(j).Item("ID_loai_RL").ToString, "Diem", ViTriLeTrai_TC + 30, 0, DoRongCotTieuChi, 340)
                         cField.Calculated = True
@@ -361,10 +361,11 @@ Partial Module mdlBaoCaoTongHop
             ' Behaviour columns run from 5130 to 7830 (5130 + 2700). Handling columns start 30
             ' later, at 7860, and span 6210.
             VTFieldXuLy = 7860
-            ' dvHanhVi.Count is not checked. With handling rows present and no behaviours, 2700 /
-            ' 0 is infinite and the conversion to Integer throws OverflowException. Behaviour
+            ' With no behaviours the width stays 0 and no behaviour columns are built. Behaviour
             ' columns only appear when dtXuLy has rows.
-            DoRongCotHanhVi = 2700 / (dvHanhVi.Count)
+            If dvHanhVi.Count > 0 Then
+                DoRongCotHanhVi = 2700 / (dvHanhVi.Count)
+            End If
             VTField = 5130
             For i = 0 To dvHanhVi.Count - 1
                 With c1r.Sections(C1.C1Report.SectionTypeEnum.Header)
