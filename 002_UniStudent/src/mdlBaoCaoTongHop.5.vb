@@ -217,9 +217,9 @@ Partial Module mdlBaoCaoTongHop
         ' Any missing field falls back to fixed sizes.
         TaoBaoCaoMau(c1r, ReportName, DataReport, Tieu_de1, Tieu_de2, Tieu_de3, "")
 
-        ' Counts every score column across all subjects: the base column, the exam and
-        ' practical-exam columns, and each checked component. Sub-columns fill the Do_rong width
-        ' exactly only when this count equals the number of header cells drawn below.
+        ' Counts every score column of the subjects that have a base column: the base column,
+        ' the exam and practical-exam columns, and each checked component. Sub-columns fill the
+        ' Do_rong width exactly only when this count equals the number of header cells drawn below.
         Dim NumCols As Double = 0
         For i1 = 0 To clsDiem.MonHoc.Count - 1
             Dim ct_dao_tao As GarviLin.MarkCore.Entity.ChuongTrinhDaoTaoChiTiet = clsDiem.MonHoc(i1)
@@ -230,23 +230,23 @@ Partial Module mdlBaoCaoTongHop
             If dtDiemTH.Columns.Contains(ibtn) Then
                 NumCols = NumCols + 1
             End If
-            If dtDiemTH.Columns.Contains(ibtn & "_thi") Then
+            If dtDiemTH.Columns.Contains(ibtn) AndAlso dtDiemTH.Columns.Contains(ibtn & "_thi") Then
                 NumCols = NumCols + 1
             End If
-            If dtDiemTH.Columns.Contains(ibtn & "_thi_TH") Then
+            If dtDiemTH.Columns.Contains(ibtn) AndAlso dtDiemTH.Columns.Contains(ibtn & "_thi_TH") Then
                 NumCols = NumCols + 1
             End If
             For j1 = 0 To clsDiem.ThanhPhanDiem.Count - 1
                 If clsDiem.ThanhPhanDiem(j1).Checked Then
-                    If dtDiemTH.Columns.Contains(ibtn & "_" & clsDiem.ThanhPhanDiem(j1).ID_thanh_phan.ToString) Then
+                    If dtDiemTH.Columns.Contains(ibtn) AndAlso dtDiemTH.Columns.Contains(ibtn & "_" & clsDiem.ThanhPhanDiem(j1).ID_thanh_phan.ToString) Then
                         NumCols = NumCols + 1
                     End If
                 End If
             Next
         Next
 
-        ' With no subjects, nothing is added and c1r stays as it was.
-        If clsDiem.MonHoc.Count > 0 Then
+        ' With no subjects or no score columns, nothing is added and c1r stays as it was.
+        If clsDiem.MonHoc.Count > 0 AndAlso NumCols > 0 Then
             Dim ch_rong As Double
             Dim ch_cao As Double
             Dim ch_cao0 As Double
@@ -262,8 +262,8 @@ Partial Module mdlBaoCaoTongHop
             ' three take the fixed numbers.
             If c1r.Fields.Contains("Le_trai") Then ch_TBC = c1r.Fields("Le_trai").Left : ch_le_trai = CInt(c1r.Fields("Le_trai").Left) : ch_cao1 = c1r.Fields("Le_trai").Height Else ch_TBC = 8659.279411764706 : ch_le_trai = 8659 : ch_cao1 = 2100
             ' Each score sub-column gets an equal share of the Do_rong width. With 8 columns and
-            ' the 7440 fallback, that is 930 twips. If no column matched, NumCols is 0, the share
-            ' becomes Infinity, and the CInt that sets col_left_sv throws OverflowException.
+            ' the 7440 fallback, that is 930 twips. NumCols is never 0 here, since the block is
+            ' skipped when no column matched.
             If c1r.Fields.Contains("Do_rong") Then ch_rong_MH = c1r.Fields("Do_rong").Width / NumCols : itop_MH = c1r.Fields("Do_rong").Top + 5 : ch_cao0 = c1r.Fields("Do_rong").Top Else itop_MH = 1155 : ch_rong_MH = 7440 / NumCols : ch_cao0 = 885
             ' Height of the component label row: the distance between the Do_rong and Do_rong1
             ' tops, or 450 if either is missing.
@@ -409,9 +409,9 @@ Partial Module mdlBaoCaoTongHop
                     f.BorderStyle = BorderStyleEnum.Solid
                     f.BorderColor = Color.Black
 
-                    ' The credit cell sits at ch_cao1 - ch_cao, which is 2100 - 450 = 1650 with
+                    ' The credit cell sits at ch_cao1 - ch_rong, which is 2100 - 450 = 1650 with
                     ' the fallbacks. It has the same width as the name.
-                    f = sc1.Fields.Add("3M" & ID_mon.ToString, So_hoc_trinh, col_left, ch_cao1 - ch_cao, idong, ch_rong)
+                    f = sc1.Fields.Add("3M" & ID_mon.ToString, So_hoc_trinh, col_left, ch_cao1 - ch_rong, idong, ch_rong)
                     f.Align = FieldAlignEnum.RightMiddle
                     f.Font.Name = "Times New Roman"
                     f.Font.Size = 7
