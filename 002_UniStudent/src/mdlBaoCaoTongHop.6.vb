@@ -30,7 +30,14 @@ Partial Module mdlBaoCaoTongHop
         Dim y, y1, height As Double
         Dim Ten_mon As String
         If dtMonHoc.Rows.Count > 0 Then
-            l = dtMonHoc.Rows.Count
+            l = 0
+            For i = 0 To dtMonHoc.Rows.Count - 1
+                Dim Ma_cot As String = "M" & dtMonHoc.Rows(i)("ID_mon").ToString & "_" & dtMonHoc.Rows(i)("So_hoc_trinh").ToString.Replace(",", "_")
+                If DataReport.Table.Columns.Contains(Ma_cot) Then
+                    dtTemp.DefaultView.RowFilter = "[" & Ma_cot & "]<>''"
+                    If dtTemp.DefaultView.Count > 0 Then l = l + 1
+                End If
+            Next
 
             ' x is the left edge of the first subject column. y is the height of the header
             ' separator lines. The fixed numbers are used only when the template has no Le_trai
@@ -43,8 +50,8 @@ Partial Module mdlBaoCaoTongHop
                 y = 1335.0
             End If
             If c1r.Fields.Contains("Do_rong") Then
-                ' The width is split over every row of dtMonHoc, including subjects skipped below.
-                ' For example, 7800 over 4 subjects gives 1950 per column.
+                ' The width is split over the subjects drawn below. For example, 7800 over 4
+                ' subjects gives 1950 per column.
                 width = c1r.Fields("Do_rong").Width / l
                 y1 = c1r.Fields("Do_rong").Top + 5
                 ' x1 is used as a height: the name cell runs from 0 down to the top of Do_rong.
@@ -139,7 +146,7 @@ Partial Module mdlBaoCaoTongHop
                         mytextfield.BorderColor = Color.Black
                         s2 = Nothing
                         ' x moves on only after a subject is drawn, so skipped subjects leave no
-                        ' gap. Their share of the width stays unused at the right.
+                        ' gap.
                         x = x + width
                         Dim s As C1.C1Report.Section
                         s = c1r.Sections(C1.C1Report.SectionTypeEnum.Footer)
@@ -180,7 +187,7 @@ Partial Module mdlBaoCaoTongHop
         For i As Integer = Tu_mon To So_mon
             Dim mh As GarviLin.MarkCore.Entity.ChuongTrinhDaoTaoChiTiet = clsDiem.MonHoc.ChuongTrinhDaoTaoChiTiet(i)
             For u As Integer = 0 To clsDiem.ThanhPhanDiem.Count - 1
-                If dtDiemTH.Columns.Contains("T_" & mh.ID_mon.ToString & "_" & clsDiem.ThanhPhanDiem.ThanhPhanDiem(u).ID_thanh_phan.ToString) = True Then
+                If dtDiemTH.Columns.Contains("M" & mh.ID_mon.ToString) = True AndAlso dtDiemTH.Columns.Contains("T_" & mh.ID_mon.ToString & "_" & clsDiem.ThanhPhanDiem.ThanhPhanDiem(u).ID_thanh_phan.ToString) = True Then
                     demDiem += 1
                 End If
             Next
@@ -197,15 +204,14 @@ Partial Module mdlBaoCaoTongHop
         Dim h, x, y, w As Integer
         Dim ten_mon As String
         If clsDiem.MonHoc.Count > 0 Then
-            ' If no column is found, n is 0. The quotient is then infinite and CInt throws an
-            ' OverflowException.
-            w = CInt(15765 / n)
+            ' If no column is found, n is 0 and the widths stay 0, since no subject is drawn.
+            If n > 0 Then w = CInt(15765 / n)
             ' All three running positions start at the same left edge: h steps through the header
             ' cells, x marks the start of each subject block, and z steps through the detail
             ' cells.
             h = 7178
             x = 7178
-            y = CInt(15765 / n)
+            If n > 0 Then y = CInt(15765 / n)
             Dim z As Integer = 7178
             ten_mon = ""
             ten_mon = "Ghi chú tên học phần: " & vbNewLine
