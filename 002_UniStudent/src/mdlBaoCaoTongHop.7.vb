@@ -49,10 +49,10 @@ Partial Module mdlBaoCaoTongHop
                 numPageHor = numPageHor + 1
             End If
             'Cộng điểm thi
-            If dtDiemTH.Columns.Contains(Ma_mon_hoc & "_thi") Then
+            If dtDiemTH.Columns.Contains(Ma_mon_hoc) AndAlso dtDiemTH.Columns.Contains(Ma_mon_hoc & "_thi") Then
                 numPageHor = numPageHor + 1
             End If
-            If dtDiemTH.Columns.Contains(Ma_mon_hoc & "_thi_TH") Then
+            If dtDiemTH.Columns.Contains(Ma_mon_hoc) AndAlso dtDiemTH.Columns.Contains(Ma_mon_hoc & "_thi_TH") Then
                 numPageHor = numPageHor + 1
             End If
             'Duyệt qua thành phần điểm để đếm số cột
@@ -60,7 +60,7 @@ Partial Module mdlBaoCaoTongHop
                 ' Only checked components get columns. The header and detail loops below use the
                 ' same test, so all three loops must stay in step.
                 If clsDiem.ThanhPhanDiem(j).Checked Then
-                    If dtDiemTH.Columns.Contains(Ma_mon_hoc & "_" & clsDiem.ThanhPhanDiem(j).ID_thanh_phan.ToString) Then
+                    If dtDiemTH.Columns.Contains(Ma_mon_hoc) AndAlso dtDiemTH.Columns.Contains(Ma_mon_hoc & "_" & clsDiem.ThanhPhanDiem(j).ID_thanh_phan.ToString) Then
                         numPageHor = numPageHor + 1
                     End If
                 End If
@@ -72,7 +72,7 @@ Partial Module mdlBaoCaoTongHop
         GhiChuTenHocPhan = "Ghi chú tên học phần: " & vbCrLf
         ' With no courses nothing is laid out, but the footer below is still filled, with only the
         ' heading line of the course note.
-        If clsDiem.MonHoc.Count > 0 Then
+        If clsDiem.MonHoc.Count > 0 AndAlso numPageHor > 0 Then
             Dim lFromLeft As Double
             Dim lFromLeft01 As Integer              'Tọa độ trái của cột điểm ở phần chi tiết
             Dim lFromHeight As Double
@@ -283,7 +283,7 @@ Partial Module mdlBaoCaoTongHop
                     fieldData.BorderColor = System.Drawing.Color.Black
                     ' The credits row sits at the bottom of the header. For example, 2100 - 450
                     ' puts its top at 1650.
-                    fieldData = sectionHeader3.Fields.Add("3M" & lIDMonHoctong.ToString, lFrom3Width, lNumWidthPage, lFromHeight - lFromHeightMonHoc, lSttcol, lFromHeightLineMonHoc)
+                    fieldData = sectionHeader3.Fields.Add("3M" & lIDMonHoctong.ToString, lFrom3Width, lNumWidthPage, lFromHeight - lFromHeightLineMonHoc, lSttcol, lFromHeightLineMonHoc)
                     fieldData.Align = FieldAlignEnum.RightMiddle
                     'Mặc định cho phần Font chữ: Times New Roman + size 7 + In đậm
                     fieldData.Font.Name = "Times New Roman"
@@ -476,7 +476,14 @@ Partial Module mdlBaoCaoTongHop
         ' When there are no courses, nothing is drawn and the footer fields are left as they are
         ' in the template. The semester report fills its footer in either case.
         If dtMonHoc.Rows.Count > 0 Then
-            soL = dtMonHoc.Rows.Count
+            soL = 0
+            For k As Integer = 0 To dtMonHoc.Rows.Count - 1
+                Dim Ma_cot As String = "M" & dtMonHoc.Rows(k)("ID_mon").ToString & "_" & dtMonHoc.Rows(k)("So_hoc_trinh").ToString.Replace(",", "_")
+                If DataReport.Table.Columns.Contains(Ma_cot) Then
+                    dtDataReport.DefaultView.RowFilter = "[" & Ma_cot & "]" & "<>''"
+                    If dtDataReport.DefaultView.Count > 0 Then soL = soL + 1
+                End If
+            Next
             Dim lFromLeft As Double
             Dim lFromHeight As Double
             ' These are fallbacks used only when the template has no Le_trai field.
@@ -492,7 +499,7 @@ Partial Module mdlBaoCaoTongHop
             Dim lFromTop As Double                  ' Tọa độ theo chiều dọc bắt đầu là 0
             Dim lFromHeightMonHoc As Double        'Chiều cao theo tên môn học
             If c1r.Fields.Contains("Do_rong") Then
-                ' This divides by every row in dtMonHoc, including courses skipped below. For
+                ' This divides by the number of courses drawn below. For
                 ' example, 14895 / 15 = 993 per column.
                 lFromWidth = c1r.Fields("Do_rong").Width / soL
                 lFromTop = c1r.Fields("Do_rong").Top + 5
