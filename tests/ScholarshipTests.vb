@@ -221,7 +221,8 @@ Public Class ScholarshipTests
                     cat = Ban_in(AddressOf dlg.cmdInBangDiemChiTiet.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten"))
                     ' with the component marks shown, both sheets of the check list print too
                     dlg.chkHien_thi_diem_TP.Checked = True
-                    cat &= Ban_in(AddressOf dlg.cmdBangDiemKiemTraTo1.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten"))
+                    cat &= Ban_in(AddressOf dlg.cmdBangDiemKiemTraTo1.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten")) &
+                           Ban_in(AddressOf dlg.cmdBangDiemKiemTraTo2.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten"))
                 End Sub)
             frm.cmdTongHopDiemKy.PerformClick()
             Assert.Empty(m.Texts)

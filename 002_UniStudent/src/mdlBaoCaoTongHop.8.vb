@@ -49,10 +49,16 @@ Partial Module mdlBaoCaoTongHop
             ' the top of the credits row below it.
             Dim Height_Name As Double = 885
             If c1r.Fields.Contains("2LHo_ten") Then Height_Name = c1r.Fields("2LHo_ten").Height
-            Dim So_mon As Integer = dtMonHoc.Rows.Count
-            ' The fixed width is split over every row of dtMonHoc, including subjects skipped
-            ' below, so a skipped subject's share stays unused. For example, 5 subjects give 2979
-            ' per group and 993 per sub-column.
+            Dim So_mon As Integer = 0
+            For i As Integer = 0 To dtMonHoc.Rows.Count - 1
+                Dim Ma_cot As String = "M" & dtMonHoc.Rows(i)("ID_mon").ToString & "_" & dtMonHoc.Rows(i)("So_hoc_trinh").ToString.Replace(",", "_")
+                If DataReport.Table.Columns.Contains(Ma_cot) Then
+                    dt.DefaultView.RowFilter = "[" & Ma_cot & "]<>''"
+                    If dt.DefaultView.Count > 0 Then So_mon = So_mon + 1
+                End If
+            Next
+            ' The fixed width is split over the subjects drawn below. For example, 5 subjects
+            ' give 2979 per group and 993 per sub-column.
             Width = 14895 / So_mon
             Left = 6034
             Dim Left2 As Double
@@ -232,7 +238,7 @@ Partial Module mdlBaoCaoTongHop
         For i As Integer = Tu_mon + 1 To So_mon - 1
             With clsDiem.MonHoc.ChuongTrinhDaoTaoChiTiet(i)
                 For j As Integer = 0 To clsDiem.ThanhPhanDiem.Count - 1
-                    If dtDiemTH.Columns.Contains("T_" & .ID_mon.ToString & "_" & clsDiem.ThanhPhanDiem.ThanhPhanDiem(j).ID_thanh_phan.ToString) Then
+                    If dtDiemTH.Columns.Contains("M" & .ID_mon.ToString) AndAlso dtDiemTH.Columns.Contains("T_" & .ID_mon.ToString & "_" & clsDiem.ThanhPhanDiem.ThanhPhanDiem(j).ID_thanh_phan.ToString) Then
                         So_dau_diem += 1
                     End If
                 Next
@@ -242,21 +248,20 @@ Partial Module mdlBaoCaoTongHop
             End With
         Next
         ' Each subject with an M column gets three slots (TBKT, THI and TBMH) on top of its
-        ' component columns. Component columns of subjects without an M column are still counted
-        ' here, although those subjects get no columns below.
+        ' component columns. Subjects without an M column get no slots, as they get no columns.
         So_dau_diem_mon = So_dau_diem + (So_mon_thi_ket_thuc * 3)
         If clsDiem.MonHoc.Count > 0 Then
-            ' When no subject in the range has an M column, the slot count is zero, the division
-            ' gives infinity and CInt throws OverflowException. For example, four subjects with
+            ' When no subject in the range has an M column, the slot count is zero and the widths
+            ' stay 0, as no columns are drawn. For example, four subjects with
             ' final exams and two component columns each give 8 + 4 * 3 = 20 slots, so each slot
             ' is CInt(15765 / 20) = 788 wide.
-            Dim Width As Integer = CInt(15765 / So_dau_diem_mon)
+            Dim Width As Integer = If(So_dau_diem_mon > 0, CInt(15765 / So_dau_diem_mon), 0)
             ' Three cursors start at 7178. Left is for the name and credit rows, Left2 for the
             ' slot labels and Left3 for the detail cells. All three advance by the same amount per
             ' slot, so they stay aligned.
             Dim Left As Integer = 1380 + 885 + 2880 + 2033
             Dim Left2 As Integer = 1380 + 885 + 2880 + 2033
-            Dim Width2 As Integer = CInt(15765 / So_dau_diem_mon)
+            Dim Width2 As Integer = If(So_dau_diem_mon > 0, CInt(15765 / So_dau_diem_mon), 0)
             Dim Left3 As Integer = 1380 + 885 + 2880 + 2033
             Dim GhiChu2 As String = ""
             GhiChu2 = "Ghi chú tên học phần: " & vbNewLine
