@@ -155,9 +155,10 @@ Public Class frmReportView
                 ' form with the report name already filled in.
                 Thongbao("Không có nội dung báo cáo " & ReportName, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = ReportName
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = ReportName
+                        frm.ShowDialog()
+                    End Using
                 Else
                     ' Declining the import still opens the viewer, showing whatever C1Prev last
                     ' held.
@@ -354,9 +355,10 @@ Public Class frmReportView
             Else
                 Thongbao("Không có nội dung báo cáo " & rptName_main, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = rptName_main
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = rptName_main
+                        frm.ShowDialog()
+                    End Using
                 Else
                     Me.ShowDialog()
                 End If
@@ -513,9 +515,10 @@ Public Class frmReportView
             Else
                 Thongbao("Không có nội dung báo cáo " & rptName_main, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = rptName_main
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = rptName_main
+                        frm.ShowDialog()
+                    End Using
                 Else
                     Me.ShowDialog()
                 End If
@@ -643,9 +646,10 @@ Public Class frmReportView
             Else
                 Thongbao("Không có nội dung báo cáo " & ReportName, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = ReportName
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = ReportName
+                        frm.ShowDialog()
+                    End Using
                 Else
                     Me.ShowDialog()
                 End If
@@ -770,9 +774,10 @@ Public Class frmReportView
             Else
                 Thongbao("Không có nội dung báo cáo " & ReportName, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = ReportName
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = ReportName
+                        frm.ShowDialog()
+                    End Using
                 Else
                     Me.ShowDialog()
                 End If
@@ -795,9 +800,10 @@ Public Class frmReportView
             If c1r.ReportName = Nothing AndAlso Not mReportName = "TaoBaoCao_ThongKe_NopGiayTo" Then
                 Thongbao("Không có nội dung báo cáo " & mReportName, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = mReportName
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = mReportName
+                        frm.ShowDialog()
+                    End Using
                 Else
                     ' Declining the import still previews c1r, even if it has no content.
                     ' Accepting opens the import form and skips the preview.
@@ -940,9 +946,10 @@ Public Class frmReportView
             Else
                 Thongbao("Không có nội dung báo cáo " & rptName_main, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = rptName_main
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = rptName_main
+                        frm.ShowDialog()
+                    End Using
                 Else
                     Me.ShowDialog()
                 End If
@@ -1103,9 +1110,10 @@ Public Class frmReportView
             Else
                 Thongbao("Không có nội dung báo cáo " & rptName_main, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = rptName_main
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = rptName_main
+                        frm.ShowDialog()
+                    End Using
                 Else
                     Me.ShowDialog()
                 End If
@@ -1178,9 +1186,10 @@ Public Class frmReportView
             Else
                 Thongbao("Không có nội dung báo cáo " & rptName_main, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = rptName_main
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = rptName_main
+                        frm.ShowDialog()
+                    End Using
                 Else
                     Me.ShowDialog()
                 End If
@@ -1439,9 +1448,10 @@ Public Class frmReportView
             Else
                 Thongbao("Không có nội dung báo cáo " & rptName_main1, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = rptName_main1
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = rptName_main1
+                        frm.ShowDialog()
+                    End Using
                 Else
                     Me.ShowDialog()
                 End If
@@ -1677,9 +1687,10 @@ Public Class frmReportView
             Else
                 Thongbao("Không có nội dung báo cáo " & rptName_main, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = rptName_main
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = rptName_main
+                        frm.ShowDialog()
+                    End Using
                 Else
                     Me.ShowDialog()
                 End If
@@ -1716,9 +1727,10 @@ Public Class frmReportView
             Else
                 Thongbao("Không có nội dung báo cáo " & ReportName, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
                 If Thongbao("Bạn có bổ sung báo cáo vào không?", vbYesNo, "Thông báo", ContentAlignment.MiddleCenter) = vbYes Then
-                    Dim frm As New frmReportImport
-                    frm.txtTen_cao_cao.Text = ReportName
-                    frm.ShowDialog()
+                    Using frm As New frmReportImport
+                        frm.txtTen_cao_cao.Text = ReportName
+                        frm.ShowDialog()
+                    End Using
                 Else
                     Me.ShowDialog()
                 End If

@@ -231,9 +231,10 @@ Partial Module mdlBaoCaoTongHop
         Else
             Thongbao("Không có nội dung báo cáo " & ReportName, MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
             If Thongbao("Bạn có bổ sung báo cáo vào không?", MsgBoxStyle.YesNo, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
-                Dim oReportImport As New frmReportImport
-                oReportImport.txtTen_cao_cao.Text = ReportName
-                oReportImport.ShowDialog()
+                Using oReportImport As New frmReportImport
+                    oReportImport.txtTen_cao_cao.Text = ReportName
+                    oReportImport.ShowDialog()
+                End Using
             End If
         End If
     End Sub
