@@ -80,22 +80,25 @@ BeginLine:
             conn.Open("Provider=MSDASQL.1;Driver={Microsoft Access Driver (*.mdb)};DBQ=N:\Path_scanform.mdb;ReadOnly=True;Persist Security Info=True;User ID=admin;Password=YOUR_PASSWORD;Jet OLEDB:System database=" & "N:\Scanform.mdw", "admin", "YOUR_PASSWORD", 0)
             ' Cursor type 3 and lock type 3 are the ADO values for a static cursor with optimistic
             ' locking.
-            selectRecord.Open("Select * from Pathselect", conn, 3, 3)
-            Do Until selectRecord.EOF
-                ' The body runs at most once per row because of Exit While, and only while j is at
-                ' most Fields.Count - 1. Since j rises by one per row, only the first Fields.Count
-                ' - 1 rows assign, and the last of those wins. With three fields, rows 1 and 2
-                ' assign and row 2's paths remain.
-                While j <= selectRecord.Fields.Count - 1
-                    commonPath = selectRecord.Fields(0).Value
-                    commonCdPath = selectRecord.Fields(1).Value
-                    commonSelectCdPath = selectRecord.Fields(2).Value
-                    j = j + 1
-                    Exit While
-                End While
-                selectRecord.MoveNext()
-            Loop
-            conn.Close()
+            Try
+                selectRecord.Open("Select * from Pathselect", conn, 3, 3)
+                Do Until selectRecord.EOF
+                    ' The body runs at most once per row because of Exit While, and only while j is at
+                    ' most Fields.Count - 1. Since j rises by one per row, only the first Fields.Count
+                    ' - 1 rows assign, and the last of those wins. With three fields, rows 1 and 2
+                    ' assign and row 2's paths remain.
+                    While j <= selectRecord.Fields.Count - 1
+                        commonPath = selectRecord.Fields(0).Value
+                        commonCdPath = selectRecord.Fields(1).Value
+                        commonSelectCdPath = selectRecord.Fields(2).Value
+                        j = j + 1
+                        Exit While
+                    End While
+                    selectRecord.MoveNext()
+                Loop
+            Finally
+                conn.Close()
+            End Try
         End If
 
     End Sub
@@ -116,16 +119,19 @@ BeginLine:
 BeginLine:
             rsExture = New Recordset
             conn.Open("Provider=MSDASQL.1;Driver={Microsoft Access Driver (*.mdb)};DBQ=N:\Path_scanform.mdb;ReadOnly=True;Persist Security Info=True;User ID=admin;Password=YOUR_PASSWORD;Jet OLEDB:System database=" & "N:\Scanform.mdw", "admin", "YOUR_PASSWORD", 0)
-            rsExture.Open("Select * from Duongdantep", conn, 3, 3)
-            Do Until rsExture.EOF
-                While j <= rsExture.Fields.Count - 1
-                    commonFCFile = rsExture.Fields(0).Value
-                    j = j + 1
-                    Exit While
-                End While
-                rsExture.MoveNext()
-            Loop
-            conn.Close()
+            Try
+                rsExture.Open("Select * from Duongdantep", conn, 3, 3)
+                Do Until rsExture.EOF
+                    While j <= rsExture.Fields.Count - 1
+                        commonFCFile = rsExture.Fields(0).Value
+                        j = j + 1
+                        Exit While
+                    End While
+                    rsExture.MoveNext()
+                Loop
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
     Public m_FindComDial As OpenFileDialog
@@ -181,22 +187,25 @@ BeginLine:
             rsUC = New Recordset
 
             conn.Open("Provider=MSDASQL.1;Driver={Microsoft Access Driver (*.mdb)};DBQ=N:\Path_scanform.mdb;ReadOnly=True;Persist Security Info=True;User ID=admin;Password=YOUR_PASSWORD;Jet OLEDB:System database=" & "N:\Scanform.mdw", "admin", "YOUR_PASSWORD", 0)
-            rsUC.Open("Select * from PathUC where ID='001'", conn, 3, 3)
-            Do Until rsUC.EOF
-                While j <= rsUC.Fields.Count - 1
-                    gStrServer = rsUC.Fields(1).Value
-                    gStrCatalog = rsUC.Fields(2).Value
-                    gStrUid = rsUC.Fields(3).Value
-                    gStrPass = rsUC.Fields(4).Value
-                    gMaTinh = rsUC.Fields(5).Value
-                    gMaTruong = rsUC.Fields(6).Value
+            Try
+                rsUC.Open("Select * from PathUC where ID='001'", conn, 3, 3)
+                Do Until rsUC.EOF
+                    While j <= rsUC.Fields.Count - 1
+                        gStrServer = rsUC.Fields(1).Value
+                        gStrCatalog = rsUC.Fields(2).Value
+                        gStrUid = rsUC.Fields(3).Value
+                        gStrPass = rsUC.Fields(4).Value
+                        gMaTinh = rsUC.Fields(5).Value
+                        gMaTruong = rsUC.Fields(6).Value
 
-                    j = j + 1
-                    Exit While
-                End While
-                rsUC.MoveNext()
-            Loop
-            conn.Close()
+                        j = j + 1
+                        Exit While
+                    End While
+                    rsUC.MoveNext()
+                Loop
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
 
@@ -298,11 +307,11 @@ BeginLine:
     'doi sang chu hoa
     Public Function CapitalChar(ByVal s As String) As String
         ' Capitalises the first letter of each space-separated word and lower-cases the rest, e.g.
-        ' "nguyEN vAN a" gives "Nguyen Van A". Two spaces in a row, or an empty string, yield an
-        ' empty word, on which Substring(0, 1) throws.
-        Dim rv As String
+        ' "nguyEN vAN a" gives "Nguyen Van A". Runs of spaces are skipped, and an empty string
+        ' gives an empty result.
+        Dim rv As String = ""
         Dim arraCharSpace() As String
-        arraCharSpace = s.Trim().Split(" ")
+        arraCharSpace = s.Trim().Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
         For i As Integer = 0 To arraCharSpace.Length - 1
             rv = rv & arraCharSpace(i).Substring(0, 1).ToUpper + arraCharSpace(i).Substring(1, arraCharSpace(i).Trim().Length - 1).ToLower & " "
         Next
@@ -337,9 +346,9 @@ BeginLine:
     ''' </summary>
     Public Function MoneyNormal(ByVal iTien As Double) As String
         Dim iResult As New Object
-        ' "0,000" rounds to a whole number, inserts the culture's group separator and pads to four
-        ' digits. Under en-US, 5 gives "0,005" and 1234567.8 gives "1,234,568".
-        iResult = String.Format("{0:0,000}", iTien)
+        ' "#,##0" rounds to a whole number and inserts the culture's group separator. Under en-US,
+        ' 5 gives "5" and 1234567.8 gives "1,234,568".
+        iResult = String.Format("{0:#,##0}", iTien)
         Return iResult.ToString.Replace(",", ",")
     End Function
 
