@@ -142,6 +142,12 @@ Public Class AdmissionsTests
             Assert.Equal("2", list.lblSo_ho_so.Text)
             list.grdDanhSachThiSinh.CurrentCell = list.grdDanhSachThiSinh.Rows(1).Cells("Ho_ten")
             list.grdDanhSachThiSinh.Item(0, 0).Value = True
+            ' Answered No: no message follows the question.
+            m.Answer = MsgBoxResult.No
+            list.cmdDel.PerformClick()
+            Assert.Equal("Bạn có muốn xóa các hồ sơ đã chọn khỏi danh sách không?", m.Last)
+            list.grdDanhSachThiSinh.CurrentCell = list.grdDanhSachThiSinh.Rows(1).Cells("Ho_ten")
+            list.grdDanhSachThiSinh.Item(0, 0).Value = True
             m.Answer = MsgBoxResult.Yes
             list.cmdDel.PerformClick()
             Assert.Contains("Đã xóa thành công 1 hồ sơ", m.Texts)
@@ -199,8 +205,10 @@ Public Class AdmissionsTests
 
     <Fact>
     Public Sub List_asks_for_a_year_before_printing_and_searching()
+        UDB.ExecuteSQL("INSERT INTO svHoSoTuyenSinh (Ho_ten, ID_he_nhap_hoc, Nam_tuyen_sinh) VALUES ('Lê Văn An', @h, @y)", "@h", mID_he, "@y", mNam)
         Using m As New Messages()
-            frmTuyenSinhHoSoList._dataview = Nothing
+            ' A list searched and closed before leaves nothing to print in the one opened anew.
+            OpenList().Close()
             Dim list = CType(MainWindow.OpenScreen(281), frmTuyenSinhHoSoList)
             list.cmdPrint_HSTuyenSinh.PerformClick()
             Assert.Equal("Bảng chưa có dữ liệu để xuất! Bạn cần chọn năm tuyển sinh để lấy dữ liệu!", m.Last)

@@ -225,8 +225,7 @@ Public Class frmTuyenSinhHoSoList
 
 
                     grdDanhSachThiSinh.DataSource = dt
-                    ' Must be assigned together with DataSource, because the print handlers test
-                    ' _dataview to decide whether data exists.
+                    ' Kept in step with DataSource.
                     _dataview = dt
 
                     ' A new view has no RowFilter, so the filters currently entered are applied
@@ -354,12 +353,12 @@ Public Class frmTuyenSinhHoSoList
 
                 Next
 
-            End If
+                If SoLuong > 0 Then
+                    Thongbao("Đã xóa thành công " & SoLuong.ToString & " hồ sơ", MsgBoxStyle.Information, "Thao tác thành công", ContentAlignment.MiddleCenter)
+                Else
+                    Thongbao("Bạn phải chọn hồ sơ để xóa !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                End If
 
-            If SoLuong > 0 Then
-                Thongbao("Đã xóa thành công " & SoLuong.ToString & " hồ sơ", MsgBoxStyle.Information, "Thao tác thành công", ContentAlignment.MiddleCenter)
-            Else
-                Thongbao("Bạn phải chọn hồ sơ để xóa !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
 
             cmdSeach_Click(Nothing, Nothing)
@@ -533,9 +532,9 @@ Public Class frmTuyenSinhHoSoList
         Try
 
             Dim dv As New DataView
-            ' Before any search, _dataview is Nothing. The message is shown instead of reading a
+            ' Before any search, the grid has no source. The message is shown instead of reading a
             ' grid with no source.
-            If _dataview Is Nothing OrElse _dataview.Count = 0 Then
+            If grdDanhSachThiSinh.DataSource Is Nothing OrElse CType(grdDanhSachThiSinh.DataSource, DataView).Count = 0 Then
                 Thongbao("Bảng chưa có dữ liệu để xuất! Bạn cần chọn năm tuyển sinh để lấy dữ liệu!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
             Else
@@ -571,7 +570,7 @@ Public Class frmTuyenSinhHoSoList
         Try
 
             Dim dv As New DataView
-            If _dataview Is Nothing OrElse _dataview.Count = 0 Then
+            If grdDanhSachThiSinh.DataSource Is Nothing OrElse CType(grdDanhSachThiSinh.DataSource, DataView).Count = 0 Then
                 Thongbao("Bảng chưa có dữ liệu để xuất! Bạn cần chọn năm tuyển sinh để lấy dữ liệu!", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
             Else
