@@ -528,6 +528,9 @@ Public Class AdmissionsTests
                 frm.cmdPrint_TongHopHoSo.PerformClick()
                 Assert.Equal(2, m.Closed.Count)
                 frm.Close()
+                ' Opened again, it shows no message.
+                MainWindow.OpenScreen(282).Close()
+                Assert.Equal("Đã chuyển dữ liệu thành công !", m.Last)
             End Using
         Finally
             mdlCommon.gDon_vi_su_dung = don_vi

@@ -30,6 +30,7 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
 #Region "Khởi tạo form"
     Private Sub frmTuyenSinhHoSoList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            is_loaded = False
             SetUpDataGridView(grdDanhSachThiSinh)
             LoadCombos()
             ' This is set only after the combos are filled. The change events raised while filling
@@ -319,11 +320,11 @@ Public Class frmTuyenSinhHoSoXetDuyetZENNONIX
             Dim mdtbVView As New DataView
             mdtbTable = CType(grdDanhSachThiSinh.DataSource, DataView)
             mdtbTable.Sort = "Nganh_Trung_Tuyen ASC"
-            ' True.ToString gives "True", so this filter reads "Trung_tuyen = True OR
+            ' Trung_tuyen uses status code 1 (eligible), so this filter reads "Trung_tuyen = 1 OR
             ' Trung_tuyen_nv2 = True". It replaces the combo filter on the grid's own view, so
             ' after printing the grid shows these rows and lblSo_ho_so keeps the old count.
             grdDanhSachThiSinh.CurrentCell = Nothing
-            mdtbTable.RowFilter = " Trung_tuyen = " & True.ToString & " OR Trung_tuyen_nv2 = " & True.ToString
+            mdtbTable.RowFilter = " Trung_tuyen = 1 OR Trung_tuyen_nv2 = " & True.ToString
             If mdtbTable.Count = 0 Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
 
