@@ -52,7 +52,7 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
             If txtMa_ho_so.Text.Trim <> "" Then
                 ' Quotes are doubled so a name containing an apostrophe cannot break the RowFilter
                 ' expression. A row matches on the exact code or on a name containing the text.
-                filter += " AND (Ma_ho_so='" + txtMa_ho_so.Text.Trim.Replace("'", "''") + "' OR Ho_ten LIKE '%" + txtMa_ho_so.Text.Replace("'", "''") + "%')"
+                filter += " AND (Ma_ho_so='" + txtMa_ho_so.Text.Trim.Replace("'", "''") + "' OR Ho_ten LIKE '%" + txtMa_ho_so.Text.Trim.Replace("'", "''") + "%')"
             End If
             ' A value of 0 or less means "all majors" and adds no condition.
             If cmbID_nganh.SelectedValue > 0 Then
@@ -177,10 +177,15 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
                             MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
                     ' The recalculation runs for the selected system and year and may take long,
                     ' hence the confirmation and wait cursor.
-                    Me.Cursor = Cursors.WaitCursor
-                    hoso_bll.TinhDiemToHop_HoSoTuyenSinh_HocBa_EVRIMEX(cmbID_he.SelectedValue, cmbNam_tuyen_sinh.SelectedValue)
-                    Me.Cursor = Cursors.Default
-                    Thongbao("Đã tổng hợp điểm xong !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    Try
+                        Me.Cursor = Cursors.WaitCursor
+                        hoso_bll.TinhDiemToHop_HoSoTuyenSinh_HocBa_EVRIMEX(cmbID_he.SelectedValue, cmbNam_tuyen_sinh.SelectedValue)
+                        Me.Cursor = Cursors.Default
+                        Thongbao("Đã tổng hợp điểm xong !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    Catch ex As Exception
+                        Me.Cursor = Cursors.Default
+                        Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                    End Try
                 End If
 
 
@@ -238,6 +243,7 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
                 End If
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -449,9 +455,9 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
                         iRowNew("Khoa_hoc") = txtKhoa_hoc.Text
                         iRowNew("Dia_diem") = txtDia_diem.Text
                         iRowNew("Thoi_gian") = txtThoi_gian.Text
-                        ' This relies on the current culture writing the date part of the value in
-                        ' exactly 10 characters.
-                        iRowNew("Ngay_nhap") = dtmNgay_nhap.Value.ToString.Substring(0, 10)
+                        ' The date part of the value is written in the current culture's short
+                        ' date format.
+                        iRowNew("Ngay_nhap") = dtmNgay_nhap.Value.ToShortDateString
                         dt1.Rows.Add(iRowNew)
                         ' danh sach khoan thu danh rieng cho moi nganh TUYENSINH_MONTHI_NGANH
                         Dim id_nganh_trung_tuyen, id_he_nhap_hoc As Integer
