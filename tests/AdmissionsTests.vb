@@ -463,6 +463,7 @@ Public Class AdmissionsTests
         Call New GarviLin.BLL.Business.HoSoTuyenSinh_BLL().Insert_HoSoTuyenSinh_Import_HVCTKQHCM(New GarviLin.Entity.Entity.HoSoTuyenSinh With {.Ho_ten = "Phan Văn Cũ", .Nam_tuyen_sinh = mNam, .id_he_nhap_hoc = mID_he})
         Dim don_vi As String = mdlCommon.gDon_vi_su_dung
         mdlCommon.gDon_vi_su_dung = "ZENNONIX"
+        Dim oCursor As Cursor = Nothing
         Try
             Using m As New Messages()
                 Dim frm = CType(MainWindow.OpenScreen(282), frmTuyenSinhHoSoXetDuyetZENNONIX)
@@ -471,6 +472,9 @@ Public Class AdmissionsTests
                 ' The file dialog is skipped: the file name is set as the dialog would set it.
                 Using t = OnDialog("frmDanhSachTuyenSinhImportZENNONIX", Sub(f)
                                                                      Dim d = CType(f, frmTuyenSinhImportZENNONIX)
+                                                                     ' Saved before a sheet is chosen: only the message, and the cursor comes back.
+                                                                     d.cmdSave.PerformClick()
+                                                                     oCursor = d.Cursor
                                                                      GetType(frmTuyenSinhImportZENNONIX).GetField("xlsFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(d, file)
                                                                      FillCombo(d.cmbChonFile, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(file).DefaultView, "SheetName", "SheetName1")
                                                                      d.cmbChonFile.SelectedIndex = 0
@@ -479,6 +483,7 @@ Public Class AdmissionsTests
                     frm.cmdImportHoSo.PerformClick()
                 End Using
                 Assert.Contains("Đã thêm mới 3 học viên và cập nhật 0 học viên thành công !", m.Texts)
+                Assert.Equal(Cursors.Default, oCursor)
                 frm.Close()
             End Using
         Finally

@@ -198,6 +198,8 @@ Public Class frmTuyenSinhImportZENNONIX
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
