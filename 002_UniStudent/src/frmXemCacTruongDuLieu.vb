@@ -10,9 +10,10 @@ Public Class frmXemCacTruongDuLieu
         Try
             SetUpDataGridView(dgvDanhSach)
             dgvDanhSach.AutoGenerateColumns = True
-            ' Any binding error is swallowed here, which leaves the grid empty.
+            ' Any binding error is shown to the user here, and the grid stays empty.
             dgvDanhSach.DataSource = data
         Catch ex As Exception
+            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
 
         End Try
     End Sub
