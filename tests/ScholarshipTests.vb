@@ -461,6 +461,7 @@ Public Class TitleTests
         ' saved and listed again: saved students are on the right only, with the conduct total of their marks
         Using m As New Messages()
             frm.cmdSave.PerformClick()
+            Assert.Equal(95.0, CDbl(UDB.ExecuteScalar("SELECT Tong_diem_rl FROM svDanhHieuThiDuaCaNhan WHERE ID_sv = 7101 AND Hoc_ky = 0")))
             frm.cmdProcess.PerformClick()
             Assert.Equal(2, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
             Assert.Equal(2, CType(frm.grdDanhSachXet.DataSource, DataView).Count)
@@ -474,7 +475,24 @@ Public Class TitleTests
             UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'P7A' WHERE ID_lop = 7101")
             Assert.Equal("", cat)
             ' Every student moved down, up, down and up again, their boxes clicked: each list shows its students (as on 244).
+            ' A semester picked meanwhile: the year's titles are still saved and removed under semester 0.
+            frm.cmbHoc_ky.SelectedIndex = 1
             Chuyen_qua_lai(frm.grdDanhSachSinhVien, frm.grdDanhSachXet, AddressOf frm.btnAdd1.PerformClick, AddressOf frm.btnReMove1.PerformClick)
+            Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaCaNhan WHERE ID_sv BETWEEN 7101 AND 7106")))
+            ' By semester, on a new screen whose semester 01 is chosen (already shown from September to January): saved under semester 1.
+            UDB.ExecuteSQL("UPDATE svThamSoQuyChe SET Gia_tri = 1 WHERE Quy_che = 71 AND Ma_tham_so = 'Xet_theo_nam'")
+            Try
+                frm = CType(P7Data.Mo(242), frmXetDanhHieuThiDuaCaNhan)
+                P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+                P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+                frm.cmdProcess.PerformClick()
+                P7Data.Tick(frm.grdDanhSachSinhVien, "P7001")
+                frm.btnAdd1.PerformClick()
+                Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaCaNhan WHERE ID_sv = 7101 AND Hoc_ky = 1")))
+            Finally
+                UDB.ExecuteSQL("UPDATE svThamSoQuyChe SET Gia_tri = 0 WHERE Quy_che = 71 AND Ma_tham_so = 'Xet_theo_nam'")
+                UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaCaNhan WHERE ID_sv BETWEEN 7101 AND 7106")
+            End Try
         End Using
     End Sub
 

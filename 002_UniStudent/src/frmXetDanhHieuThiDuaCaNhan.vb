@@ -17,8 +17,8 @@ Public Class frmXetDanhHieuThiDuaCaNhan
     Dim Loader As Boolean = False
     Dim dsID_lop As String = ""
     ''' <summary>
-    ''' Set only by the semester combo after Load; until the user changes that combo it stays 0. The
-    ''' score load reads the combo text directly instead.
+    ''' Set by the semester combo after Load, and from the combo text when Process runs in semester
+    ''' mode; otherwise it stays 0 until the user changes that combo.
     ''' </summary>
     Dim mHoc_ky As Integer = 0
     Dim TBCMH_Dat_XetHocBong As Double = 0.0 ' Điểm TBCMH tối thiểu để xét đạt loại học bổng
@@ -182,6 +182,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
                 obj.TBCHT10 = CDbl(dv.Item(i).Item("TBCHT10"))
                 obj.TBCHT4 = CDbl(dv.Item(i).Item("TBCHT4"))
                 obj.TBCMR = CDbl(dv.Item(i).Item("TBCMR"))
+                obj.Tong_diem_rl = CDbl(dv.Item(i).Item("Tong_diem_rl"))
                 ' Upsert keyed on student, stored semester and year: a student keeps one record
                 ' per period, and saving again overwrites it.
                 If (clsDanhHieuTD.CheckExist_svDanhHieuThiDuaCaNhan(obj.ID_sv, obj.Hoc_ky, obj.Nam_hoc)) Then
@@ -223,6 +224,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -421,6 +423,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
                     dr("Ngay_sinh") = dv.Item(i).Item("Ngay_sinh")
                     dr("DiemRLQD") = dv.Item(i).Item("DiemRLQD")
                     dr("ID_danh_hieu") = dv.Item(i).Item("ID_danh_hieu")
+                    dr("Ma_danh_hieu") = dv.Item(i).Item("Ma_danh_hieu")
                     dr("Danh_hieu") = dv.Item(i).Item("Danh_hieu")
                     dr("TBCHT10") = dv.Item(i).Item("TBCHT10")
                     dr("TBCHT4") = dv.Item(i).Item("TBCHT4")
@@ -431,7 +434,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
                     dr("TBCMR") = dv.Item(i).Item("TBCMR")
                     ' The database delete happens per row, inside the loop; if it throws on a
                     ' later row, the earlier deletes have already been made.
-                    clsDanhHieuTD.Delete_DanhHieuThiDuaCaNhan(CInt(dv.Item(i).Item("ID_sv")), mHoc_ky, cmbNam_hoc.Text)
+                    clsDanhHieuTD.Delete_DanhHieuThiDuaCaNhan(CInt(dv.Item(i).Item("ID_sv")), CInt(IIf(Xet_theo_nam = 0, 0, mHoc_ky)), cmbNam_hoc.Text)
                     dv.Item(i).Row.Delete()
                     dvXet.Table.Rows.Add(dr)
                     mMsg = mMsg & dr("Ma_sv").ToString & "; "
@@ -480,6 +483,7 @@ Public Class frmXetDanhHieuThiDuaCaNhan
             ' Rules and the student list are already loaded when this returns early, so a call
             ' before Load finishes still changes the form state.
             If Not Loader Then Exit Sub
+            If Xet_theo_nam <> 0 Then mHoc_ky = CInt(Me.cmbHoc_ky.Text)
             Dim dvDSSV As DataView = LoadDS_SinhVien()
             grdDanhSachSinhVien.DataSource = dvDSSV
 
