@@ -187,6 +187,7 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub

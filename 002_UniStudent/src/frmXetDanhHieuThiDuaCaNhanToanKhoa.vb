@@ -168,6 +168,8 @@ Public Class frmXetDanhHieuThiDuaCaNhanToanKhoa
             Cursor = Cursors.Default
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo")
+        Finally
+            Cursor = Cursors.Default
         End Try
     End Sub
     Private Sub cmdExportExcel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExportExcel.Click
@@ -335,6 +337,7 @@ Public Class frmXetDanhHieuThiDuaCaNhanToanKhoa
                     NewRow("Ngay_sinh") = Myview1(i)("Ngay_sinh")
                     NewRow("DiemRLQD") = Myview1(i)("DiemRLQD")
                     NewRow("ID_danh_hieu") = Myview1(i)("ID_danh_hieu")
+                    NewRow("Ma_danh_hieu") = Myview1(i)("Ma_danh_hieu")
                     NewRow("Danh_hieu") = Myview1(i)("Danh_hieu")
                     NewRow("TBCHT10") = Myview1(i)("TBCHT10")
                     NewRow("TBCHT4") = Myview1(i)("TBCHT4")
