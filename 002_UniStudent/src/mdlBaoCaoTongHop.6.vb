@@ -7,6 +7,18 @@ Imports System.String
 Imports System.Drawing
 Partial Module mdlBaoCaoTongHop
 
+    ''' <summary>
+    ''' Counts the subjects of dtMonHoc that the reports draw: those whose column (M, ID_mon, "_",
+    ''' then the credits with commas as underscores) is in dt and holds a mark on at least one row.
+    ''' </summary>
+    Private Function SoMonCoDiem(ByVal dtMonHoc As DataTable, ByVal dt As DataTable) As Integer
+        Dim n As Integer = 0
+        For i As Integer = 0 To dtMonHoc.Rows.Count - 1
+            Dim Ma_cot As String = "M" & dtMonHoc.Rows(i)("ID_mon").ToString & "_" & dtMonHoc.Rows(i)("So_hoc_trinh").ToString.Replace(",", "_")
+            If dt.Columns.Contains(Ma_cot) AndAlso New DataView(dt, "[" & Ma_cot & "]<>''", "", DataViewRowState.CurrentRows).Count > 0 Then n = n + 1
+        Next
+        Return n
+    End Function
 
     Public Sub TaoBaoCaoTongHopDiem_Hoc_Ky(ByVal c1r As C1.C1Report.C1Report, ByVal ReportName As String, ByVal DataReport As DataView, ByVal dtMonHoc As DataTable, ByVal Hien_thi_ten_hp As Boolean, ByVal PhanLoaiKetQuaHocTap As String, ByVal Tieu_de1 As String, ByVal Tieu_de2 As String, ByVal Tieu_de3 As String, ByVal Tieu_de4 As String, ByVal Hien_thi_TBCHT_thang_diem As Integer)
         ' The copy is filtered per subject below, so the filters never touch the view the report
@@ -30,14 +42,7 @@ Partial Module mdlBaoCaoTongHop
         Dim y, y1, height As Double
         Dim Ten_mon As String
         If dtMonHoc.Rows.Count > 0 Then
-            l = 0
-            For i = 0 To dtMonHoc.Rows.Count - 1
-                Dim Ma_cot As String = "M" & dtMonHoc.Rows(i)("ID_mon").ToString & "_" & dtMonHoc.Rows(i)("So_hoc_trinh").ToString.Replace(",", "_")
-                If DataReport.Table.Columns.Contains(Ma_cot) Then
-                    dtTemp.DefaultView.RowFilter = "[" & Ma_cot & "]<>''"
-                    If dtTemp.DefaultView.Count > 0 Then l = l + 1
-                End If
-            Next
+            l = SoMonCoDiem(dtMonHoc, DataReport.Table)
 
             ' x is the left edge of the first subject column. y is the height of the header
             ' separator lines. The fixed numbers are used only when the template has no Le_trai

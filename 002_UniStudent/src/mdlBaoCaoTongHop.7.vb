@@ -476,14 +476,7 @@ Partial Module mdlBaoCaoTongHop
         ' When there are no courses, nothing is drawn and the footer fields are left as they are
         ' in the template. The semester report fills its footer in either case.
         If dtMonHoc.Rows.Count > 0 Then
-            soL = 0
-            For k As Integer = 0 To dtMonHoc.Rows.Count - 1
-                Dim Ma_cot As String = "M" & dtMonHoc.Rows(k)("ID_mon").ToString & "_" & dtMonHoc.Rows(k)("So_hoc_trinh").ToString.Replace(",", "_")
-                If DataReport.Table.Columns.Contains(Ma_cot) Then
-                    dtDataReport.DefaultView.RowFilter = "[" & Ma_cot & "]" & "<>''"
-                    If dtDataReport.DefaultView.Count > 0 Then soL = soL + 1
-                End If
-            Next
+            soL = SoMonCoDiem(dtMonHoc, DataReport.Table)
             Dim lFromLeft As Double
             Dim lFromHeight As Double
             ' These are fallbacks used only when the template has no Le_trai field.

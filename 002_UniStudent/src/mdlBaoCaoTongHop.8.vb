@@ -49,14 +49,7 @@ Partial Module mdlBaoCaoTongHop
             ' the top of the credits row below it.
             Dim Height_Name As Double = 885
             If c1r.Fields.Contains("2LHo_ten") Then Height_Name = c1r.Fields("2LHo_ten").Height
-            Dim So_mon As Integer = 0
-            For i As Integer = 0 To dtMonHoc.Rows.Count - 1
-                Dim Ma_cot As String = "M" & dtMonHoc.Rows(i)("ID_mon").ToString & "_" & dtMonHoc.Rows(i)("So_hoc_trinh").ToString.Replace(",", "_")
-                If DataReport.Table.Columns.Contains(Ma_cot) Then
-                    dt.DefaultView.RowFilter = "[" & Ma_cot & "]<>''"
-                    If dt.DefaultView.Count > 0 Then So_mon = So_mon + 1
-                End If
-            Next
+            Dim So_mon As Integer = SoMonCoDiem(dtMonHoc, DataReport.Table)
             ' The fixed width is split over the subjects drawn below. For example, 5 subjects
             ' give 2979 per group and 993 per sub-column.
             Width = 14895 / So_mon
