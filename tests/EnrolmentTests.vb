@@ -103,6 +103,24 @@ Public Class EnrolmentTests
         frm.cmbChonSheet.SelectedIndex = 0
     End Sub
 
+    ' 211's update from Excel on the file, after Truoc on the opened dialog if given: the message it ends with.
+    Private Shared Function CapNhat(ByVal path As String, ByVal Font As String, Optional ByVal Truoc As Action(Of frmChuyenDuLieu) = Nothing) As String
+        Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
+        Try
+            Using m As New Messages()
+                KhiHien(Of frmChuyenDuLieu)(Sub(f)
+                                                MoFile(f, path, Font)
+                                                If Truoc IsNot Nothing Then Truoc(f)
+                                                f.cmdUpdate.PerformClick()
+                                                f.Close()
+                                            End Sub, Sub() list.cmdImport.PerformClick())
+                Return m.Last
+            End Using
+        Finally
+            list.Close()
+        End Try
+    End Function
+
     ' Opens the file as MoFile does, then imports.
     Private Shared Sub NhapFile(ByVal frm As frmChuyenDuLieu, ByVal path As String, ByVal Font As String)
         MoFile(frm, path, Font)
@@ -156,19 +174,10 @@ Public Class EnrolmentTests
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Email = 'cu@x.vn', Dienthoai_canhan = '0900' WHERE ID_sv = @s", "@s", id)
         Dim path = TaoExcel({New Object() {"Ma_sv", "Email", "Dienthoai_canhan", "Ngay_sinh"},
                              New Object() {d.Ma & "U1", "moi@x.vn", "", "15/04/2005"}})
-        Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
-        Using m As New Messages()
-            KhiHien(Of frmChuyenDuLieu)(Sub(f)
-                                            MoFile(f, path, "Unicode")
-                                            f.cmdUpdate.PerformClick()
-                                            f.Close()
-                                        End Sub, Sub() list.cmdImport.PerformClick())
-            Assert.Equal("Bạn đã cập nhật dữ liệu thành công !", m.Last)
-        End Using
+        Assert.Equal("Bạn đã cập nhật dữ liệu thành công !", CapNhat(path, "Unicode"))
         Assert.Equal("moi@x.vn", Scalar("SELECT Email FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
         Assert.Equal("0900", Scalar("SELECT Dienthoai_canhan FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
         Assert.Equal(New Date(2005, 4, 15), CDate(UDB.ExecuteScalar("SELECT Ngay_sinh FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id)))
-        list.Close()
     End Sub
 
     ' Issue 56: a row whose statement fails is told of, not reported as updated.
@@ -179,16 +188,7 @@ Public Class EnrolmentTests
         ' The staging list has a faculty name column; the student record has none, so the row's update fails.
         Dim path = TaoExcel({New Object() {"Ma_sv", "Khoa_nhap_hoc"},
                              New Object() {d.Ma & "U3", "Khoa CNTT " & d.Ma}})
-        Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
-        Using m As New Messages()
-            KhiHien(Of frmChuyenDuLieu)(Sub(f)
-                                            MoFile(f, path, "Unicode")
-                                            f.cmdUpdate.PerformClick()
-                                            f.Close()
-                                        End Sub, Sub() list.cmdImport.PerformClick())
-            Assert.StartsWith("Có 1 dòng dữ liệu cập nhật không thành công", m.Last)
-        End Using
-        list.Close()
+        Assert.StartsWith("Có 1 dòng dữ liệu cập nhật không thành công", CapNhat(path, "Unicode"))
     End Sub
 
     ' Issue 56: a sheet picked after the preview is turned from its font into Unicode too.
@@ -207,20 +207,12 @@ Public Class EnrolmentTests
             Next
             p.SaveAs(New FileInfo(path))
         End Using
-        Dim list As frmChuyenDuLieuList = CType(MainWindow.OpenScreen(211), frmChuyenDuLieuList)
-        Using m As New Messages()
-            KhiHien(Of frmChuyenDuLieu)(Sub(f)
-                                            MoFile(f, path, "TCVN3 (ABC)")
-                                            f.cmdViewData.PerformClick()
-                                            Application.OpenForms.OfType(Of frmChuyenDuLieuView)().First().Close()
-                                            f.cmbChonSheet.SelectedIndex = 1
-                                            f.cmdUpdate.PerformClick()
-                                            f.Close()
-                                        End Sub, Sub() list.cmdImport.PerformClick())
-            Assert.Equal("Bạn đã cập nhật dữ liệu thành công !", m.Last)
-        End Using
+        Assert.Equal("Bạn đã cập nhật dữ liệu thành công !", CapNhat(path, "TCVN3 (ABC)", Sub(f)
+                                                                                              f.cmdViewData.PerformClick()
+                                                                                              Application.OpenForms.OfType(Of frmChuyenDuLieuView)().First().Close()
+                                                                                              f.cmbChonSheet.SelectedIndex = 1
+                                                                                          End Sub))
         Assert.Equal("Nguyễn Văn Đức", Scalar("SELECT Ho_ten FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id))
-        list.Close()
     End Sub
 
     <Fact>

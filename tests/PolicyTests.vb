@@ -1073,8 +1073,7 @@ Public Class PolicyTests
         Using m As New Messages()
             PolicyData.ChonCay(frm.trvLop, PolicyData.ID_lop1)
             For Each sv In {New With {.Ma = "CS002", .Dia_chi = "12 ngõ 5 Láng Hạ", .Co_ngay = True}, New With {.Ma = "CS003", .Dia_chi = "", .Co_ngay = False}}
-                Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
-                frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Table.Rows.IndexOf(dv.Table.Select("Ma_sv = '" & sv.Ma & "'")(0))).Cells("Ma_sv")
+                ChonSinhVien(frm, sv.Ma)
                 Using ngoai_tru As New KhiMo(Of frmNgoaiTru)(Sub(f)
                                                                   Assert.Equal(sv.Dia_chi, f.txtDia_chi.Text)
                                                                   Assert.Equal(sv.Co_ngay, f.dtmTu_ngay.Checked)
@@ -1086,8 +1085,7 @@ Public Class PolicyTests
                     Assert.Empty(ngoai_tru.Loi)
                 End Using
             Next
-            Dim ds As DataView = frm.grdDanhSachSinhVien.DataSource
-            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(ds.Table.Rows.IndexOf(ds.Table.Select("Ma_sv = 'CS003'")(0))).Cells("Ma_sv")
+            ChonSinhVien(frm, "CS003")
             Using noi_tru As New KhiMo(Of frmNoiTru)(Sub(f)
                                                           Assert.False(f.dtmTu_ngay.Checked)
                                                           f.Close()
@@ -1100,6 +1098,12 @@ Public Class PolicyTests
         End Using
     End Sub
 
+    ' Makes the student with code Ma the current row of 2292's list.
+    Private Shared Sub ChonSinhVien(ByVal frm As frmNhapSinhVienNoiNgoaiTruList, ByVal Ma As String)
+        Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
+        frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Table.Rows.IndexOf(dv.Table.Select("Ma_sv = '" & Ma & "'")(0))).Cells("Ma_sv")
+    End Sub
+
     ' CS002 lodged from 01/09/2025 to 01/02/2026 and has lived in room 101 since; 2292 Xem chi tiết, Sửa on that lodging.
     Private Shared Sub SuaLanNgoaiTruCu(ByVal Doi As Action(Of frmNgoaiTruSua))
         PolicyData.Ensure()
@@ -1109,8 +1113,7 @@ Public Class PolicyTests
         Dim frm = CType(MainWindow.OpenScreen(2292), frmNhapSinhVienNoiNgoaiTruList)
         Using m As New Messages()
             PolicyData.ChonCay(frm.trvLop, PolicyData.ID_lop1)
-            Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
-            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Table.Rows.IndexOf(dv.Table.Select("Ma_sv = 'CS002'")(0))).Cells("Ma_sv")
+            ChonSinhVien(frm, "CS002")
             Using sua As New KhiMo(Of frmNgoaiTruSua)(Sub(f)
                                                            Doi(f)
                                                            f.cmdSave.PerformClick()
