@@ -2,13 +2,6 @@ Imports GarviLin
 Imports GarviLin.UniLibrary
 
 Public Class frmTuyenSinhHoSoList
-    ''' <summary>
-    ''' Set in cmdSeach_Click to the same DataView the grid is bound to, so it carries the current
-    ''' RowFilter. It is Shared, so every open instance of this form sees the last search made by
-    ''' any of them.
-    ''' </summary>
-    Public Shared _dataview As DataView
-
     Private mIn_nhieu As Boolean = False
 
     ''' <summary>
@@ -225,8 +218,6 @@ Public Class frmTuyenSinhHoSoList
 
 
                     grdDanhSachThiSinh.DataSource = dt
-                    ' Kept in step with DataSource.
-                    _dataview = dt
 
                     ' A new view has no RowFilter, so the filters currently entered are applied
                     ' again here.
