@@ -3,7 +3,7 @@
 #   scripts/db.sh [--fresh] [DATA_DIR] [PORT]
 # It listens on 127.0.0.1:PORT (3307 by default) with its data in DATA_DIR (.run/db by default),
 # creates the database "unistudent" and its login unistudent/unistudent when missing (anew with
-# --fresh), and loads 002_UniStudent/db/*.sql in order, which add only the tables and rows missing.
+# --fresh), and loads UniStudent/db/*.sql in order, which add only the tables and rows missing.
 set -euo pipefail
 ROOT=$(cd "$(dirname "$0")/.." && pwd)
 FRESH=0
@@ -34,7 +34,7 @@ $SQL -e "CREATE DATABASE IF NOT EXISTS unistudent CHARACTER SET utf8mb4 COLLATE 
   GRANT ALL ON unistudent.* TO 'unistudent'@'127.0.0.1';
   GRANT ALL ON unistudent.* TO 'unistudent'@'localhost';"
 # The files only add what is missing (CREATE ... IF NOT EXISTS, INSERT IGNORE), so they load every time.
-for f in "$ROOT"/002_UniStudent/db/*.sql; do
+for f in "$ROOT"/UniStudent/db/*.sql; do
   $SQL unistudent < "$f"
 done
 echo "MariaDB on 127.0.0.1:$PORT, data in $DATA"

@@ -7,9 +7,9 @@ ROOT=$(cd "$(dirname "$0")/.." && pwd)
 APP=${UNISTUDENT_APP_DIR:-/tmp/unistudent}
 PORT=${UNISTUDENT_DB_PORT:-3307}
 "$ROOT/scripts/db.sh" "${UNISTUDENT_DB_DIR:-$ROOT/.run/db}" "$PORT"
-dotnet build "$ROOT/002_UniStudent/src/UniStudent.vbproj" -v q -nologo -clp:ErrorsOnly
+dotnet build "$ROOT/UniStudent/src/UniStudent.vbproj" -v q -nologo -clp:ErrorsOnly
 mkdir -p "$APP"
-cp -r "$ROOT"/002_UniStudent/src/bin/Debug/net48/. "$APP"/
+cp -r "$ROOT"/UniStudent/src/bin/Debug/net48/. "$APP"/
 sed -i "s/^ServerName=.*/ServerName=127.0.0.1;Port=$PORT/" "$APP/EvreniaSetup.ini"
 cd "$APP"
 RUN=(mono UniStudent.exe "$@")

@@ -15,7 +15,7 @@ RUNNER=$(dirname "$(find "$(dotnet nuget locals global-packages -l | sed 's/^[^:
 cp -r "$RUNNER"/. "$OUT"/
 PORT=${UNISTUDENT_TEST_PORT:-3308}
 "$ROOT/scripts/db.sh" --fresh "$OUT/db" "$PORT" >/dev/null
-sed "s/^ServerName=.*/ServerName=127.0.0.1;Port=$PORT/" "$ROOT/002_UniStudent/src/EvreniaSetup.ini" > "$OUT/EvreniaSetup.ini"
+sed "s/^ServerName=.*/ServerName=127.0.0.1;Port=$PORT/" "$ROOT/UniStudent/src/EvreniaSetup.ini" > "$OUT/EvreniaSetup.ini"
 cp "$ROOT/stubs/EvreNia/EvreNiaServer.ini" "$OUT/"
 cd "$OUT"
 set +e
