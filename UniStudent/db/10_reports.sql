@@ -1,4 +1,4 @@
--- P1 Reports: report titles, report item settings per function, stored report layouts.
+-- Reports: report titles, report item settings per function, stored report layouts.
 -- MariaDB (lower_case_table_names=1, utf8mb4). Read by GarviLin.BLL.Business.BaoCaoTieuDe_BLL
 -- and ReportView_BLL.
 

@@ -1,4 +1,4 @@
--- P5 Khen thưởng, kỷ luật (function 228 frmKhenThuongList / frmKhenThuong,
+-- Khen thưởng, kỷ luật (function 228 frmKhenThuongList / frmKhenThuong,
 -- function 229 frmKyLuatList / frmKyLuat / frmKyLuatXoaAn).
 -- Read and written by GarviLin.BLL.Business.KhenThuong_BLL and KyLuat_BLL.
 -- The catalogues svLoaiKhenThuong, svCapKhenThuongKyLuat, svHanhVi, svXuLy are in 70_catalogue.sql;

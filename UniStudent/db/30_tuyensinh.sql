@@ -1,4 +1,4 @@
--- P2 Tuyển sinh (function 281 frmTuyenSinhHoSoList / frmTuyenSinhHoSoAdd / frmTuyenSinhHoSoImport,
+-- Tuyển sinh (function 281 frmTuyenSinhHoSoList / frmTuyenSinhHoSoAdd / frmTuyenSinhHoSoImport,
 -- function 282 frmTuyenSinhHoSoXetDuyet, frmTuyenSinhHoSoXetDuyetZENNONIX, frmThongTinXetTuyen).
 -- Read and written by HoSoTuyenSinh_BLL, HoSoNopTuyenSinh_BLL and BienLaiThu_BLL.
 -- The catalogues the admission screens fill their combos from, where no other file has them.
