@@ -2,8 +2,7 @@
 ''' Tree of the credit classes of the semester and year chosen in the two boxes: one node per
 ''' course, under it one node per credit class. Each node's Tag is the DataRow it stands for
 ''' (course columns ID_mon_tc, Ten_mon, So_tin_chi; a class row adds ID_lop_tc, Ten_lop_tc,
-''' Phong_hoc). Selecting a node fills the properties and raises TreeNodeSelected_. Loading the
-''' years and the classes belongs to the class-list part (issue 7).
+''' Phong_hoc). Selecting a node fills the properties and raises TreeNodeSelected_.
 ''' </summary>
 Public Class TreeViewLopTinChi
     Private mHoc_ky As Integer = 0
