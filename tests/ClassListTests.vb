@@ -44,7 +44,7 @@ Public Module Ban_in_man_hinh
 End Module
 
 ''' <summary>
-''' Part P4 (issue 7): class lists (221), off-budget students (222), documents handed in (223) and
+''' Class lists (221), off-budget students (222), documents handed in (223) and
 ''' given back (224), class officers (225), driven through the program's screens.
 ''' </summary>
 <Collection("UI")>
@@ -202,7 +202,7 @@ Public Class ClassListTests
             Assert.Equal({"DanhSachSinhVien:2:Trường Cao đẳng P4", "Danhsachsinhviennoisinh:2:Trường Cao đẳng P4", "DanhsachSinhVienSBD:2:Trường Cao đẳng P4",
                           "DanhsachSinhVienTongDiem:2:Trường Cao đẳng P4", "DanhSachSinhVienNhanHoSo:2:Trường Cao đẳng P4", "SoDangBa:2:Trường Cao đẳng P4"},
                          ds.Select(Function(b) Ban_in(AddressOf b.PerformClick)).ToArray)
-            ' Nobody ticked (issue 28.2): no cards, and the list stays whole to tick.
+            ' Nobody ticked: no cards, and the list stays whole to tick.
             Array.ForEach({frm.cmdPrint_InTheSV_Mattruoc, frm.cmdPrint_InTheSV_Mattruoc, frm.cmdPrint_InTheSV_MatSau, frm.cmdPrint_InTheSV_MatSau}, Sub(b) b.PerformClick())
             Assert.Equal(2, frm.grdDanhSachSinhVien.Rows.Count)
             Tick(frm.grdDanhSachSinhVien, Ma(s1))
@@ -877,7 +877,7 @@ Public Class ClassListTests
         End Try
     End Sub
 
-    ' Issue 24.2: after the cards are printed, a student is unticked and another row clicked; the next print takes the new choice.
+    ' After the cards are printed, a student is unticked and another row clicked; the next print takes the new choice.
     <Fact>
     Public Sub Cards_printed_again_after_a_student_is_unticked_take_the_new_choice()
         Seed()

@@ -180,7 +180,7 @@ Public Class EnrolmentTests
         Assert.Equal(New Date(2005, 4, 15), CDate(UDB.ExecuteScalar("SELECT Ngay_sinh FROM svHoSoSinhVien WHERE ID_sv = @s", "@s", id)))
     End Sub
 
-    ' Issue 56: a row whose statement fails is told of, not reported as updated.
+    ' A row whose statement fails is told of, not reported as updated.
     <Fact>
     Public Sub Update_from_Excel_tells_of_the_rows_it_could_not_write()
         Dim d = TaoDuLieu()
@@ -191,7 +191,7 @@ Public Class EnrolmentTests
         Assert.StartsWith("Có 1 dòng dữ liệu cập nhật không thành công", CapNhat(path, "Unicode"))
     End Sub
 
-    ' Issue 56: a sheet picked after the preview is turned from its font into Unicode too.
+    ' A sheet picked after the preview is turned from its font into Unicode too.
     <Fact>
     Public Sub Update_from_Excel_converts_the_sheet_picked_after_the_preview()
         Dim d = TaoDuLieu()
@@ -641,7 +641,7 @@ Public Class EnrolmentTests
             frm.cmdSearch.PerformClick()
             Dim dv As DataView = CType(frm.grdViewDanhSach.DataSource, DataView)
             Assert.Equal(3, dv.Count)
-            ' Issue 28.3: a click on the tick of the first class, the current row, is seen (nobody is chosen, so nobody is placed),
+            ' A click on the tick of the first class, the current row, is seen (nobody is chosen, so nobody is placed),
             ' and a search after "Chọn tất cả" and "Chọn >>" lists the applicants again.
             frm.btnAdd1.PerformClick()
             frm.grdDsLopChon.Focus()
@@ -657,7 +657,7 @@ Public Class EnrolmentTests
             ' No class chosen: nothing is assigned.
             frm.cmdProcess.PerformClick()
             Assert.Equal("Bạn phải chọn ít nhất một lớp trên danh sách để phân !", m.Last)
-            ' Issue 28: the system, a course year with none of its classes, then the test's course year lists the classes
+            ' The system, a course year with none of its classes, then the test's course year lists the classes
             ' again, and their ticks are clicked. A second Phân lớp, on the emptied chosen list, runs too.
             frm.cmbHe.SelectedValue = d.ID_he
             frm.cmbKhoaHoc.SelectedValue = d.Khoa_hoc + 100
@@ -683,7 +683,7 @@ Public Class EnrolmentTests
         frm.Close()
     End Sub
 
-    ' Issue 32.2: "Tìm theo" Giới tính, then Đăng ký học on the result before, "=" and a picked value list their applicants.
+    ' "Tìm theo" Giới tính, then Đăng ký học on the result before, "=" and a picked value list their applicants.
     <Fact>
     Public Sub Class_assignment_search_by_gender_and_registration_lists_the_applicants_of_the_picked_value()
         Dim d = TaoDuLieu()
@@ -782,7 +782,7 @@ Public Class EnrolmentTests
         frm.Close()
     End Sub
 
-    ' Issue 32: the ticks of the student lists show as the user sets them: "Chọn tất cả", a tick clicked on or off once
+    ' The ticks of the student lists show as the user sets them: "Chọn tất cả", a tick clicked on or off once
     ' the current cell moves on, and the chosen students' ticks until their own "Chọn tất cả" clears them.
     <Fact>
     Public Sub Class_assignment_shows_the_ticks_of_the_students()

@@ -297,7 +297,7 @@ Public Class PolicyTests
         frm.Close()
     End Sub
 
-    ' Issue 24.1: a filter (category, code or name) that leaves the left list empty, then Tìm kiếm, or Delete in the semester box: the class is listed again.
+    ' A filter (category, code or name) that leaves the left list empty, then Tìm kiếm, or Delete in the semester box: the class is listed again.
     <Fact>
     Public Sub Policy_search_after_a_filter_that_hides_every_student_lists_the_class_again()
         PolicyData.Ensure()
@@ -350,7 +350,7 @@ Public Class PolicyTests
         frm.Close()
     End Sub
 
-    ' Issue 28.1: a code, name or decision number typed key by key into a filter box (222, 223, 226, 227, 2291, 245 and its
+    ' A code, name or decision number typed key by key into a filter box (222, 223, 226, 227, 2291, 245 and its
     ' two dialogs, 246) stays in it with the focus, the list follows it, and emptying the box lists everyone again.
     <Fact>
     Public Sub Filter_boxes_keep_the_focus_and_every_key_typed()
@@ -433,7 +433,7 @@ Public Class PolicyTests
         End Using
     End Sub
 
-    ' Issue 32 (QA): "Chọn tất cả" ends the grid's pending cell edit, which Mono's grid otherwise writes back over the
+    ' "Chọn tất cả" ends the grid's pending cell edit, which Mono's grid otherwise writes back over the
     ' current row once its cell is left: the row showed ticked but was not added, saved or printed.
     <Fact>
     Public Sub Tick_all_boxes_keep_every_row_once_the_current_cell_moves()

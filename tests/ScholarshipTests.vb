@@ -707,7 +707,7 @@ Public Class SupportTests
         Assert.Equal(2025, CInt(lich.Rows(0)("Tu_khoa_hoc")))
     End Sub
 
-    ' Issue 32.1: a code typed into the Mã SV box lists its student; the box emptied lists everyone again with the
+    ' A code typed into the Mã SV box lists its student; the box emptied lists everyone again with the
     ' count, and Tìm kiếm with the caret in the box shows no message.
     <Fact>
     Public Sub Emptying_the_code_box_lists_every_application_again()
@@ -785,7 +785,7 @@ Public Class SupportTests
         Assert.Equal({"2", "-1/4"}, So)
     End Sub
 
-    ' Issue 41.3: the class's registrations approved, the registered list's filter leaves it empty; Thêm then lists its two
+    ' The class's registrations approved, the registered list's filter leaves it empty; Thêm then lists its two
     ' new registrations with their count, and Xóa đăng ký takes one off, with no raw message.
     <Fact>
     Public Sub Registration_Add_and_Remove_list_their_students_when_the_others_are_approved()
