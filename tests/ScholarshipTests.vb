@@ -4,11 +4,11 @@ Imports Xunit
 
 ''' <summary>
 ''' Term results of two classes (entered by SQL, as the marks program writes them), conduct marks, one
-''' discipline, the scholarship levels and the regulation parameters (code 71) of the training system; used by the P7 screens.
+''' discipline, the scholarship levels and the regulation parameters (code 71) of the training system; used by the scholarship, award and support screens.
 ''' Class A: An 9,3 RL 95 (XS), Bình 8,3 RL 85 (GI), Cường 9,0 RL 92 reprimanded (GI), Dũng 7,0 with a failed course.
 ''' Class B: Em 7,5 RL 70 (KH), Giang 6,0 RL 60.
 ''' </summary>
-Public Module P7Data
+Public Module ScholarshipData
     Public Const NAM_HOC As String = "2025-2026"
     Private mDone As Boolean
 
@@ -47,7 +47,7 @@ Public Module P7Data
         mDone = True
     End Sub
 
-    ''' <summary>Chooses the P7 training system, faculty and intake in a screen's selector.</summary>
+    ''' <summary>Chooses the seeded training system, faculty and intake in a screen's selector.</summary>
     Public Sub ChonLop(ByVal h As HeKhoaKhoaLop)
         h.cmbID_he.SelectedValue = 7101
         h.cmbID_khoa.SelectedValue = 7101
@@ -132,13 +132,13 @@ End Module
 <Collection("UI")>
 Public Class ScholarshipTests
     Public Sub New()
-        P7Data.Seed()
+        ScholarshipData.Seed()
     End Sub
 
     Private Function XetHocBong() As frmXetHocBong
-        Dim frm = CType(P7Data.Mo(241), frmXetHocBong)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
-        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Dim frm = CType(ScholarshipData.Mo(241), frmXetHocBong)
+        ScholarshipData.ChonLop(frm.HeKhoaKhoaLop1)
+        ScholarshipData.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
         frm.cmbPhuongan.SelectedIndex = 0
         Return frm
     End Function
@@ -174,7 +174,7 @@ Public Class ScholarshipTests
             ' so pushes the signatures onto a second page; a long class name prints whole in both tables.
             For Each mnu In {frm.cmdDanhSachTruocKhiXetCoDiemTBCMR, frm.cmdDanhSachTruocKhiXetCoPhanLoai}
                 Dim n As Integer = -1, co As Boolean, cat_lop As String = Nothing
-                P7Data.KhiMo(Of frmReportView)(
+                ScholarshipData.KhiMo(Of frmReportView)(
                     Sub(f)
                         n = CType(f.C1Report1.DataSource.Recordset, DataView).Count
                         If mnu Is frm.cmdDanhSachTruocKhiXetCoDiemTBCMR Then
@@ -203,7 +203,7 @@ Public Class ScholarshipTests
         Assert.Equal(4, shown.Count)
         Assert.Equal("P7001", shown(0)("Ma_sv"))
         Assert.Equal("4", frm.lblTong_sv.Text)
-        Assert.Equal(P7Data.XepLoaiRL(95), frm.grdView.Rows(0).Cells("Xep_loai_rl").Value.ToString)   ' An's conduct grade, as printed
+        Assert.Equal(ScholarshipData.XepLoaiRL(95), frm.grdView.Rows(0).Cells("Xep_loai_rl").Value.ToString)   ' An's conduct grade, as printed
 
         ' the printed list of holders and the term summary of their marks, a four-word name whole on its row
         Assert.Equal("", Ban_in(AddressOf frm.cmdPrintDuocCap.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ho_ten", "d_Ten_lop", "d_Xep_loai_rl", "d_Xep_loai_HB")) &
@@ -211,10 +211,10 @@ Public Class ScholarshipTests
                          Ban_in(AddressOf frm.cmdPhanLoai.PerformClick, "", Function(x) SearchStatsTests.Cat(x, "d_Ten_lop")))
         Dim so As String = "", cat As String = Nothing
         Using m As New Messages()
-            P7Data.KhiMo(Of frmTongHopHocKy)(
+            ScholarshipData.KhiMo(Of frmTongHopHocKy)(
                 Sub(dlg)
-                    P7Data.ChonLop(dlg.HeKhoaKhoaLop1)
-                    P7Data.ChonKy(dlg.cmbHoc_ky, dlg.cmbNam_hoc)
+                    ScholarshipData.ChonLop(dlg.HeKhoaKhoaLop1)
+                    ScholarshipData.ChonKy(dlg.cmbHoc_ky, dlg.cmbNam_hoc)
                     dlg.cmbPA_xet_hoc_bong.SelectedIndex = 0
                     dlg.cmdTongHop.PerformClick()
                     so = dlg.labSo_ban_ghi.Text
@@ -282,7 +282,7 @@ Public Class ScholarshipTests
         UDB.ExecuteSQL("INSERT INTO svHoSoTuyenSinh (Ma_ho_so, Ho_ten, Nam_tuyen_sinh, ID_he_nhap_hoc) VALUES ('7101', 'Nguyễn Văn An', 2071, 7101)")
         AddHandler Application.ThreadException, h
         Try
-            Dim f235 = CType(P7Data.Mo(235), frmDiemThuongRenLuyen)
+            Dim f235 = CType(ScholarshipData.Mo(235), frmDiemThuongRenLuyen)
             f235.cmbHoc_ky.SelectedValue = 1
             f235.cmbNam_hoc.SelectedValue = 2024
             ConductData.PickClass(f235.trvLop, c1(0))
@@ -290,7 +290,7 @@ Public Class ScholarshipTests
             ConductData.PickClass(f235.trvLop, c2(0))
             Assert.Equal(2, f235.grdDanhSachSinhVien.Rows.Count)
             f235.Close()
-            Dim f251 = CType(P7Data.Mo(251), frmTimKiemDonGian)
+            Dim f251 = CType(ScholarshipData.Mo(251), frmTimKiemDonGian)
             f251.HeKhoaKhoaLop1.cmbID_he.SelectedValue = 7101
             f251.txtHo_ten.Text = "Văn"
             f251.cmdSearch.PerformClick()
@@ -298,7 +298,7 @@ Public Class ScholarshipTests
             f251.cmdSearch.PerformClick()
             Application.DoEvents()
             f251.Close()
-            Dim f282 = CType(P7Data.Mo(282), frmTuyenSinhHoSoXetDuyet)
+            Dim f282 = CType(ScholarshipData.Mo(282), frmTuyenSinhHoSoXetDuyet)
             f282.cmbNam_tuyen_sinh.SelectedValue = 2071
             f282.cmdSeach.PerformClick()
             last(f282.grdDanhSachThiSinh)
@@ -349,7 +349,7 @@ Public Class ScholarshipTests
             Dim dv As DataView = frm.grdView.DataSource
             Assert.Equal(2, dv.Count)
             Assert.Equal("Phương án xét: 1.", frm.txtGhi_chu.Text)
-            P7Data.Tick(frm.grdView, "P7005")
+            ScholarshipData.Tick(frm.grdView, "P7005")
             frm.cmdDelete.PerformClick()
         End Using
         Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachHocBong WHERE ID_sv BETWEEN 7101 AND 7106")))
@@ -418,7 +418,7 @@ Public Class ScholarshipTests
             frm.HeKhoaKhoaLop1.cmbID_khoa.SelectedValue = 7101
             frm.HeKhoaKhoaLop1.cmbKhoa_hoc.SelectedValue = 2025
             frm.cmdSeach.PerformClick()
-            Assert.Equal(8.0, CDbl(P7Data.Dong(CType(frm.grdView.DataSource, DataView), "P7007")("TBCHT10")))
+            Assert.Equal(8.0, CDbl(ScholarshipData.Dong(CType(frm.grdView.DataSource, DataView), "P7007")("TBCHT10")))
         End Using
         UDB.ExecuteSQL("DELETE FROM svDanhSachHocBong WHERE ID_sv = 7190")
         UDB.ExecuteSQL("DELETE FROM svDanhSach WHERE ID_sv = 7190")
@@ -429,15 +429,15 @@ End Class
 <Collection("UI")>
 Public Class TitleTests
     Public Sub New()
-        P7Data.Seed()
+        ScholarshipData.Seed()
     End Sub
 
     <Fact>
     Public Sub Individual_titles_of_a_year_are_saved_and_make_a_reward()
         UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaCaNhan WHERE ID_sv BETWEEN 7101 AND 7106")
-        Dim frm = CType(P7Data.Mo(242), frmXetDanhHieuThiDuaCaNhan)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
-        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Dim frm = CType(ScholarshipData.Mo(242), frmXetDanhHieuThiDuaCaNhan)
+        ScholarshipData.ChonLop(frm.HeKhoaKhoaLop1)
+        ScholarshipData.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
         Using m As New Messages("frmKhenThuong")
             frm.cmdProcess.PerformClick()
             Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
@@ -447,14 +447,14 @@ Public Class TitleTests
             Assert.Equal("Sinh viên giỏi", Dong(dv, "P7002")("Danh_hieu"))
             Assert.Equal("Sinh viên tiên tiến", Dong(dv, "P7005")("Danh_hieu"))
             Assert.Null(Dong(dv, "P7003"))
-            P7Data.Tick(frm.grdDanhSachSinhVien, "P7001")
-            P7Data.Tick(frm.grdDanhSachSinhVien, "P7002")
+            ScholarshipData.Tick(frm.grdDanhSachSinhVien, "P7001")
+            ScholarshipData.Tick(frm.grdDanhSachSinhVien, "P7002")
             frm.btnAdd1.PerformClick()
             Assert.Equal("2", frm.txtSo_sv1.Text)
             Assert.Equal(2, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaCaNhan WHERE ID_sv BETWEEN 7101 AND 7106 AND Hoc_ky = 0 AND Nam_hoc = '2025-2026'")))
 
             Dim xet As DataView = frm.grdDanhSachXet.DataSource
-            P7Data.Tick(frm.grdDanhSachXet, "P7001")
+            ScholarshipData.Tick(frm.grdDanhSachXet, "P7001")
             frm.ToolStripButton1.PerformClick()
             Assert.Contains("frmKhenThuong", m.Closed)
         End Using
@@ -467,7 +467,7 @@ Public Class TitleTests
             Assert.Equal(2, CType(frm.grdDanhSachXet.DataSource, DataView).Count)
             Dim an = Dong(frm.grdDanhSachXet.DataSource, "P7001")
             Assert.Equal(95.0, CDbl(an("Tong_diem_rl")))
-            Assert.Equal(P7Data.XepLoaiRL(95), an("Xep_loai_rl").ToString)
+            Assert.Equal(ScholarshipData.XepLoaiRL(95), an("Xep_loai_rl").ToString)
             ' The saved list prints a class code of wide letters on its line.
             UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24MMT1' WHERE ID_lop = 7101")
             frm.cmdProcess.PerformClick()
@@ -482,11 +482,11 @@ Public Class TitleTests
             ' By semester, on a new screen whose semester 01 is chosen (already shown from September to January): saved under semester 1.
             UDB.ExecuteSQL("UPDATE svThamSoQuyChe SET Gia_tri = 1 WHERE Quy_che = 71 AND Ma_tham_so = 'Xet_theo_nam'")
             Try
-                frm = CType(P7Data.Mo(242), frmXetDanhHieuThiDuaCaNhan)
-                P7Data.ChonLop(frm.HeKhoaKhoaLop1)
-                P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+                frm = CType(ScholarshipData.Mo(242), frmXetDanhHieuThiDuaCaNhan)
+                ScholarshipData.ChonLop(frm.HeKhoaKhoaLop1)
+                ScholarshipData.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
                 frm.cmdProcess.PerformClick()
-                P7Data.Tick(frm.grdDanhSachSinhVien, "P7001")
+                ScholarshipData.Tick(frm.grdDanhSachSinhVien, "P7001")
                 frm.btnAdd1.PerformClick()
                 Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaCaNhan WHERE ID_sv = 7101 AND Hoc_ky = 1")))
             Finally
@@ -499,22 +499,22 @@ Public Class TitleTests
     <Fact>
     Public Sub Whole_course_titles_are_listed_and_removed()
         UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaCaNhan WHERE ID_sv BETWEEN 7101 AND 7106")
-        Dim frm = CType(P7Data.Mo(243), frmDanhHieuThiDuaCaNhanToanKhoa)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        Dim frm = CType(ScholarshipData.Mo(243), frmDanhHieuThiDuaCaNhanToanKhoa)
+        ScholarshipData.ChonLop(frm.HeKhoaKhoaLop1)
         Using m As New Messages()
             frm.cmdProcess.PerformClick()
             Dim dv As DataView = frm.grdDanhSachSinhVien.DataSource
             Assert.Equal(4, dv.Count)
-            P7Data.Tick(frm.grdDanhSachSinhVien, "P7005")
+            ScholarshipData.Tick(frm.grdDanhSachSinhVien, "P7005")
             frm.btnAdd1.PerformClick()
             Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDanhHieuThiDuaCaNhan WHERE ID_sv = 7105 AND Nam_hoc = ''")))
             frm.cmdSave.PerformClick()
             frm.cmdProcess.PerformClick()
             Dim em = Dong(frm.grdDanhSachXet.DataSource, "P7005")
             Assert.Equal(70.0, CDbl(em("Tong_diem_rl")))
-            Assert.Equal(P7Data.XepLoaiRL(70), em("Xep_loai_rl").ToString)
+            Assert.Equal(ScholarshipData.XepLoaiRL(70), em("Xep_loai_rl").ToString)
             Dim xet As DataView = frm.grdDanhSachXet.DataSource
-            P7Data.Tick(frm.grdDanhSachXet, "P7005")
+            ScholarshipData.Tick(frm.grdDanhSachXet, "P7005")
             frm.btnReMove1.PerformClick()
             Assert.Equal("Bạn đã xóa thành công danh hiệu thi đua cá nhân !", m.Last)
             ' As in 242: every student moved down, up, down and up again.
@@ -536,8 +536,8 @@ Public Class TitleTests
             Assert.Equal("Tập thể lớp tiên tiến", dv(1)("Danh_hieu"))  ' P7B: 6,75
             frm.cmbID_cap.SelectedValue = 7101
             frm.txtLy_do.Text = "Thành tích học tập tốt"
-            P7Data.TickRow(frm.grdDanhSachLop, 0)
-            P7Data.TickRow(frm.grdDanhSachLop, 1)
+            ScholarshipData.TickRow(frm.grdDanhSachLop, 0)
+            ScholarshipData.TickRow(frm.grdDanhSachLop, 1)
             frm.btnAdd1.PerformClick()
             frm.cmdSave.PerformClick()
             Assert.Equal("Đã cập nhật thành công danh sách lớp xét danh hiệu thi đua !", m.Last)
@@ -565,9 +565,9 @@ Public Class TitleTests
     ''' <summary>244 opened anew on the two classes and the term, with no title stored for them.</summary>
     Private Function Mo244() As frmDanhHieuThiDuaTapThe
         UDB.ExecuteSQL("DELETE FROM svDanhHieuThiDuaTapThe WHERE ID_lop IN (7101, 7102)")
-        Dim frm = CType(P7Data.Mo(244), frmDanhHieuThiDuaTapThe)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
-        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Dim frm = CType(ScholarshipData.Mo(244), frmDanhHieuThiDuaTapThe)
+        ScholarshipData.ChonLop(frm.HeKhoaKhoaLop1)
+        ScholarshipData.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
         Return frm
     End Function
 
@@ -590,23 +590,23 @@ End Class
 <Collection("UI")>
 Public Class SupportTests
     Public Sub New()
-        P7Data.Seed()
+        ScholarshipData.Seed()
     End Sub
 
     Private Sub DangKy(ByVal Ma_svs As String())
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
-        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        Dim frm = CType(ScholarshipData.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        ScholarshipData.ChonLop(frm.HeKhoaKhoaLop1)
         Using m As New Messages()
-            P7Data.KhiMo(Of frmDanhSachHoTroHocPhiAdd)(
+            ScholarshipData.KhiMo(Of frmDanhSachHoTroHocPhiAdd)(
                 Sub(dlg)
-                    P7Data.ChonLop(dlg.HeKhoaKhoaLop1)
+                    ScholarshipData.ChonLop(dlg.HeKhoaKhoaLop1)
                     dlg.cmdList.PerformClick()
                     Dim dv As DataView = dlg.grdDanhSachSinhVien.DataSource
                     ' No codes: Chọn tất cả, with the grid's editor open on the first row's tick box, as the list leaves it.
                     If Ma_svs Is Nothing Then dlg.chkAllSV.Checked = True
                     For Each ma_sv In If(Ma_svs, New String() {})
-                        P7Data.Tick(dlg.grdDanhSachSinhVien, ma_sv)
+                        ScholarshipData.Tick(dlg.grdDanhSachSinhVien, ma_sv)
                     Next
                     dlg.cmbID_loai_chi_tieu.SelectedValue = 2
                     dlg.cmbID_tinh_dau_thau.SelectedValue = 7101
@@ -634,15 +634,15 @@ Public Class SupportTests
             Assert.Equal(3, dv.Count)
             Assert.Equal("Chưa duyệt", dv(0)("Ten_trang_thai"))
             Assert.Equal("Tỉnh Một P7", dv(0)("Ten_tinh_dau_thau"))
-            P7Data.Tick(frm.grdViewSinhVienHoTroHPDangKy, "P7001")
-            P7Data.Tick(frm.grdViewSinhVienHoTroHPDangKy, "P7005")
+            ScholarshipData.Tick(frm.grdViewSinhVienHoTroHPDangKy, "P7001")
+            ScholarshipData.Tick(frm.grdViewSinhVienHoTroHPDangKy, "P7005")
             ' no decision number: refused
             frm.txtSo_QD.Text = ""
             frm.cmdDuyet_dang_ky.PerformClick()
             Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
             frm.txtSo_QD.Text = "15/QĐ-P7"
             frm.dtmNgay_qd.Checked = True
-            P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+            ScholarshipData.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
             frm.radDuDK.Checked = True
             frm.cmdDuyet_dang_ky.PerformClick()
             Assert.Equal("Đã xét duyệt 2 sinh viên đủ điều kiện hỗ trợ học phí thành công !", m.Last)
@@ -666,14 +666,14 @@ Public Class SupportTests
 
     <Fact>
     Public Sub Quota_types_get_their_provinces_and_registration_periods_are_kept()
-        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        Dim frm = CType(ScholarshipData.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        ScholarshipData.ChonLop(frm.HeKhoaKhoaLop1)
         Using m As New Messages()
-            P7Data.KhiMo(Of frmLoaiChiTieuTinh)(
+            ScholarshipData.KhiMo(Of frmLoaiChiTieuTinh)(
                 Sub(dlg)
                     Dim dv As DataView = dlg.grdViewTinh.DataSource
                     For i = 0 To dv.Count - 1
-                        If dv(i)("Ten_tinh").ToString = "Tỉnh Hai P7" Then P7Data.TickRow(dlg.grdViewTinh, i)
+                        If dv(i)("Ten_tinh").ToString = "Tỉnh Hai P7" Then ScholarshipData.TickRow(dlg.grdViewTinh, i)
                     Next
                     dlg.cmdSave.PerformClick()
                 End Sub)
@@ -682,9 +682,9 @@ Public Class SupportTests
             Assert.Equal(1, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svLoaiChiTieuTinh WHERE ID_loai_chi_tieu = 1 AND ID_tinh = '7102'")))
             Assert.Equal(0, CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svLoaiChiTieuTinh WHERE ID_loai_chi_tieu = 1 AND ID_tinh = '7101'")))
 
-            P7Data.KhiMo(Of frmDanhSachHoTroHocPhiThoiGianDangKy)(
+            ScholarshipData.KhiMo(Of frmDanhSachHoTroHocPhiThoiGianDangKy)(
                 Sub(dlg)
-                    P7Data.ChonKy(dlg.cmbHoc_ky, dlg.cmbNam_hoc)
+                    ScholarshipData.ChonKy(dlg.cmbHoc_ky, dlg.cmbNam_hoc)
                     dlg.dtpTu_ngay1.Checked = False
                     dlg.cmdSave.PerformClick()
                     dlg.dtpTu_ngay1.Checked = True
@@ -713,8 +713,8 @@ Public Class SupportTests
     Public Sub Emptying_the_code_box_lists_every_application_again()
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
         UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 0), (7102, 1, 1, 0), (7105, 1, 1, 0)")
-        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        Dim frm = CType(ScholarshipData.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        ScholarshipData.ChonLop(frm.HeKhoaKhoaLop1)
         Using m As New Messages()
             frm.cmdSearchDK.PerformClick()
             Go(frm.txtMa_ten_sv, frm.grdViewSinhVienHoTroHPDangKy, "P7001", "P7002")
@@ -734,8 +734,8 @@ Public Class SupportTests
     Public Sub Delete_after_picking_a_quota_type_lists_every_application_again()
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
         UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES (7101, 1, 1, 0), (7102, 1, 1, 0), (7103, 1, 2, 0), (7105, 1, 2, 0)")
-        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
+        Dim frm = CType(ScholarshipData.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        ScholarshipData.ChonLop(frm.HeKhoaKhoaLop1)
         Using m As New Messages()
             frm.cmdSearchDK.PerformClick()
             frm.cmbID_loai_chi_tieu.Focus()
@@ -749,14 +749,14 @@ Public Class SupportTests
         frm.Close()
     End Sub
 
-    ' Opens 245's Đăng ký dialog with the P7 students' applications given (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu,
+    ' Opens 245's Đăng ký dialog with the seeded students' applications given (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu,
     ' Trang_thai), lists the classes' students, takes the steps and closes it; the messages shown.
     Private Function Trong_DangKy(ByVal Don As String, ByVal Buoc As Action(Of frmDanhSachHoTroHocPhiAdd)) As List(Of String)
         UDB.ExecuteSQL("DELETE FROM svDanhSachHoTroHocPhi WHERE ID_sv BETWEEN 7101 AND 7106")
         UDB.ExecuteSQL("INSERT INTO svDanhSachHoTroHocPhi (ID_sv, Thu_tu_uu_tien, ID_loai_chi_tieu, Trang_thai) VALUES " & Don)
-        Dim frm = CType(P7Data.Mo(245), frmDanhSachHoTroHocPhiOnline)
+        Dim frm = CType(ScholarshipData.Mo(245), frmDanhSachHoTroHocPhiOnline)
         Using m As New Messages(), dk As New KhiMo(Of frmDanhSachHoTroHocPhiAdd)(Sub(f)
-                                                                                    P7Data.ChonLop(f.HeKhoaKhoaLop1)
+                                                                                    ScholarshipData.ChonLop(f.HeKhoaKhoaLop1)
                                                                                     f.cmdList.PerformClick()
                                                                                     Buoc(f)
                                                                                     f.Close()
@@ -794,11 +794,11 @@ Public Class SupportTests
                      Trong_DangKy("(7101, 1, 1, 1), (7105, 1, 1, 1)",
                                   Sub(f)
                                       f.cmbID_loai_chi_tieu.SelectedValue = 1
-                                      P7Data.Tick(f.grdDanhSachSinhVien, "P7002")
-                                      P7Data.Tick(f.grdDanhSachSinhVien, "P7003")
+                                      ScholarshipData.Tick(f.grdDanhSachSinhVien, "P7002")
+                                      ScholarshipData.Tick(f.grdDanhSachSinhVien, "P7003")
                                       f.cmdAdd.PerformClick()
                                       So.Add(f.txtSo_sv_dt_hp.Text & "/" & f.grdViewDanhSachDoiTuongHP.RowCount)
-                                      P7Data.Tick(f.grdViewDanhSachDoiTuongHP, "P7003")
+                                      ScholarshipData.Tick(f.grdViewDanhSachDoiTuongHP, "P7003")
                                       f.cmdRemove.PerformClick()
                                       So.Add(f.txtSo_sv_dt_hp.Text & "/" & f.grdViewDanhSachDoiTuongHP.RowCount)
                                   End Sub))
@@ -813,9 +813,9 @@ Public Class SupportTests
         ' A four-word name and an eight-character class code of wide letters, to print whole on their row.
         UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Ho_ten = 'Nguyễn Thị Thanh Hương' WHERE ID_sv = 7101")
         UDB.ExecuteSQL("UPDATE svLop SET Ten_lop = 'CD24MMT1' WHERE ID_lop = 7101")
-        Dim frm = CType(P7Data.Mo(246), frmDanhSachDuyetHoTroSinhHoatPhi)
-        P7Data.ChonLop(frm.HeKhoaKhoaLop1)
-        P7Data.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
+        Dim frm = CType(ScholarshipData.Mo(246), frmDanhSachDuyetHoTroSinhHoatPhi)
+        ScholarshipData.ChonLop(frm.HeKhoaKhoaLop1)
+        ScholarshipData.ChonKy(frm.cmbHoc_ky, frm.cmbNam_hoc)
         Using m As New Messages()
             frm.cmbTu_thang.SelectedValue = CByte(9)
             frm.cmbDen_thang.SelectedValue = CByte(12)
