@@ -134,11 +134,11 @@ Public Class ClassListTests
     ' Ticks a student's row through the grid's cell, as a click does (the screens end the grid's
     ' edit before they read Chon).
     Private Shared Sub Tick(ByVal grd As DataGridView, ByVal Ma_sv As String)
-        O(grd, "Ma_sv", Ma_sv, "Chon", True)
+        Dat_o(grd, "Ma_sv", Ma_sv, "Chon", True)
     End Sub
 
     ' Sets the cell of column Cot (by its DataPropertyName) in the row whose Khoa column holds Gia_tri.
-    Private Shared Sub O(ByVal grd As DataGridView, ByVal Khoa As String, ByVal Gia_tri As Object, ByVal Cot As String, ByVal Value As Object)
+    Private Shared Sub Dat_o(ByVal grd As DataGridView, ByVal Khoa As String, ByVal Gia_tri As Object, ByVal Cot As String, ByVal Value As Object)
         Dim col = grd.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DataPropertyName = Cot)
         Dim dv As DataView = CType(grd.DataSource, DataView)
         For i As Integer = 0 To dv.Count - 1
@@ -502,7 +502,7 @@ Public Class ClassListTests
                 ' Moving in the student grid reloads the document lists, so the document comes last.
                 Tick(frm.grdDanhSachSinhVien, Ma(s1))
                 Tick(frm.grdDanhSachSinhVien, Ma(s2))
-                O(frm.grdGiayToConThieu, "ID_giay_to", ID_gks, "Chon", True)
+                Dat_o(frm.grdGiayToConThieu, "ID_giay_to", ID_gks, "Chon", True)
                 frm.btnAdd1.PerformClick()
                 Assert.Equal("Bạn đã nộp thành công !", m.Last)
             End Using
@@ -579,8 +579,8 @@ Public Class ClassListTests
                 Chon_lop(frm.trvLop, ID_lop)
                 Dim dv = CType(frm.grdHoSoNop.DataSource, DataView)
                 Assert.Equal(1, dv.Count)
-                O(frm.grdHoSoNop, "ID_giay_to", ID_gks, "Da_tra", True)
-                O(frm.grdHoSoNop, "ID_giay_to", ID_gks, "Ghi_chu_tra", "Trả khi thôi học")
+                Dat_o(frm.grdHoSoNop, "ID_giay_to", ID_gks, "Da_tra", True)
+                Dat_o(frm.grdHoSoNop, "ID_giay_to", ID_gks, "Ghi_chu_tra", "Trả khi thôi học")
                 frm.cmdSave.PerformClick()
                 Assert.Equal("Bạn đã lưu trả thành công !", m.Last)
             End Using
@@ -658,7 +658,7 @@ Public Class ClassListTests
             ' Deleting the first one.
             Using m As New Messages()
                 m.Answer = MsgBoxResult.Yes
-                O(frm.grdViewLop, "ID_sv", cb(0)("ID_sv"), "Chon", True)
+                Dat_o(frm.grdViewLop, "ID_sv", cb(0)("ID_sv"), "Chon", True)
                 frm.cmdDelete.PerformClick()
                 Assert.Equal("Bạn đã xóa chức danh của các sinh viên đã chọn !", m.Last)
             End Using
