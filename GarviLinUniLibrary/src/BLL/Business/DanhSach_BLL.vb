@@ -19,15 +19,13 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function Insert_DanhSach(ByVal obj As Global.GarviLin.Entity.Entity.DanhSach) As Integer
-            Dim n As Integer = UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Mat_khau, Active, Ngay_vao_lop) VALUES (@ID_sv, @ID_lop, @Mat_khau, @Active, @Ngay)" &
-                                              " ON DUPLICATE KEY UPDATE Active = @Active",
-                                              "@ID_sv", obj.ID_sv, "@ID_lop", obj.ID_lop, "@Mat_khau", obj.Mat_khau, "@Active", obj.Active, "@Ngay", Date.Now)
-            Return n
+            Return UDB.ExecuteSQL("INSERT INTO svDanhSach (ID_sv, ID_lop, Mat_khau, Active, Ngay_vao_lop) VALUES (@ID_sv, @ID_lop, @Mat_khau, @Active, @Ngay)" &
+                                  " ON DUPLICATE KEY UPDATE Active = @Active",
+                                  "@ID_sv", obj.ID_sv, "@ID_lop", obj.ID_lop, "@Mat_khau", obj.Mat_khau, "@Active", obj.Active, "@Ngay", Date.Now)
         End Function
 
         Public Function Delete_DanhSach(ByVal ID_sv As Integer, ByVal ID_lop As Integer) As Integer
-            Dim n As Integer = UDB.ExecuteSQL("DELETE FROM svDanhSach WHERE ID_sv = @ID_sv AND ID_lop = @ID_lop", "@ID_sv", ID_sv, "@ID_lop", ID_lop)
-            Return n
+            Return UDB.ExecuteSQL("DELETE FROM svDanhSach WHERE ID_sv = @ID_sv AND ID_lop = @ID_lop", "@ID_sv", ID_sv, "@ID_lop", ID_lop)
         End Function
 
         Public Function GetMa_sv() As String
