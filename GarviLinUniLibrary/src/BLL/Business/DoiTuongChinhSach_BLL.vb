@@ -48,9 +48,8 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function CheckExist_svDoiTuongChinhSach_HocKy(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String) As Boolean
-            Dim n As Object = UDB.ExecuteScalar("SELECT COUNT(*) FROM svDoiTuongChinhSach WHERE ID_sv = @ID_sv AND Hoc_ky = @Hoc_ky AND Nam_hoc = @Nam_hoc", _
-                                               "@ID_sv", ID_sv, "@Hoc_ky", Hoc_ky, "@Nam_hoc", Nam_hoc)
-            Return CInt(n) > 0
+            Return CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svDoiTuongChinhSach WHERE ID_sv = @ID_sv AND Hoc_ky = @Hoc_ky AND Nam_hoc = @Nam_hoc", _
+                                          "@ID_sv", ID_sv, "@Hoc_ky", Hoc_ky, "@Nam_hoc", Nam_hoc)) > 0
         End Function
 
         Public Function Insert_DoiTuongChinhSach(ByVal obj As GarviLin.Entity.Entity.DoiTuongChinhSach) As Integer

@@ -67,14 +67,12 @@ Namespace Global.GarviLin.BLL.Business
 
         ''' <summary>Đã có quyết định khen thưởng mang số này chưa.</summary>
         Public Function CheckExist_svKhenThuong(ByVal So_QD As String) As Boolean
-            Dim n As Object = UDB.ExecuteScalar("SELECT COUNT(*) FROM svKhenThuong WHERE So_QD = @So_QD", "@So_QD", So_QD)
-            Return CInt(n) > 0
+            Return CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svKhenThuong WHERE So_QD = @So_QD", "@So_QD", So_QD)) > 0
         End Function
 
         Public Function CheckExist_svKhenThuongSinhVien(ByVal ID_sv As Integer, ByVal ID_khen_thuong As Integer) As Boolean
-            Dim n As Object = UDB.ExecuteScalar("SELECT COUNT(*) FROM svKhenThuongSinhVien WHERE ID_sv = @ID_sv AND ID_khen_thuong = @ID_khen_thuong", _
-                                               "@ID_sv", ID_sv, "@ID_khen_thuong", ID_khen_thuong)
-            Return CInt(n) > 0
+            Return CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svKhenThuongSinhVien WHERE ID_sv = @ID_sv AND ID_khen_thuong = @ID_khen_thuong", _
+                                          "@ID_sv", ID_sv, "@ID_khen_thuong", ID_khen_thuong)) > 0
         End Function
 
         ''' <summary>ID của quyết định khen thưởng thêm sau cùng (0 khi chưa có).</summary>

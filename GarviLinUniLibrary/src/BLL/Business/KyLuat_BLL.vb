@@ -128,9 +128,8 @@ Namespace Global.GarviLin.BLL.Business
         End Function
 
         Public Function CheckExist_svKyLuatSinhVien(ByVal ID_sv As Integer, ByVal ID_ky_luat As Integer) As Boolean
-            Dim n As Object = UDB.ExecuteScalar("SELECT COUNT(*) FROM svKyLuatSinhVien WHERE ID_sv = @ID_sv AND ID_ky_luat = @ID_ky_luat", _
-                                               "@ID_sv", ID_sv, "@ID_ky_luat", ID_ky_luat)
-            Return So_nguyen(n) > 0
+            Return So_nguyen(UDB.ExecuteScalar("SELECT COUNT(*) FROM svKyLuatSinhVien WHERE ID_sv = @ID_sv AND ID_ky_luat = @ID_ky_luat", _
+                                               "@ID_sv", ID_sv, "@ID_ky_luat", ID_ky_luat)) > 0
         End Function
 
         ''' <summary>Thêm sinh viên vào quyết định kỷ luật; ngày và lý do xoá kỷ luật chỉ lưu khi Xoa_ky_luat khác 0.</summary>
