@@ -735,10 +735,9 @@ Namespace Global.C1.C1Report
             Dim sheet As Size = Paper()
             Dim w As Integer = sheet.Width, h As Integer = sheet.Height
             Dim pages As List(Of List(Of DrawItem)) = BuildPages(PrintableArea())
-            Dim pw As Integer = w, ph As Integer = h
             Return New PreviewPages With {.Count = pages.Count, .Size = New Size(w, h), .Render = _
                 Function(i As Integer) As Bitmap
-                    Dim b As New Bitmap(pw, ph)
+                    Dim b As New Bitmap(w, h)
                     b.SetResolution(100, 100)
                     Using g As Graphics = Graphics.FromImage(b)
                         g.Clear(Color.White)
