@@ -33,11 +33,11 @@ Partial Module mdlBaoCaoTongHop
                     grW = PageWidthA4
                 Else
                     ' loai kho giay nay:16839.9
-                    grW = 16839.9
+                    grW = PageHeightA4
                 End If
             Case Printing.PaperKind.A3
                 If mOrientation = OrientationEnum.Portrait Then
-                    grW = 16839.9
+                    grW = PageWidthA3
                 Else
                     grW = PageHeightA3
                 End If
@@ -98,7 +98,7 @@ Partial Module mdlBaoCaoTongHop
         BCChiTiet.FieldAlign = 2
         BCChiTiet.FieldSize = 0.7
         ' 1.5 cm, which is 850.5 twips.
-        BCChiTiet.FieldHeight = 567 * 1.5
+        BCChiTiet.FieldHeight = gDonvi_do * 1.5
         BCChiTiet.FieldObject = 1
         clsBCDiemRL.BaoCaoChiTiet.Add(BCChiTiet)
 
@@ -109,7 +109,7 @@ Partial Module mdlBaoCaoTongHop
         BCChiTiet.FieldType = 1
         BCChiTiet.FieldAlign = 2
         BCChiTiet.FieldSize = 2.5
-        BCChiTiet.FieldHeight = 567 * 1.5
+        BCChiTiet.FieldHeight = gDonvi_do * 1.5
         BCChiTiet.FieldObject = 1
         clsBCDiemRL.BaoCaoChiTiet.Add(BCChiTiet)
 
@@ -121,7 +121,7 @@ Partial Module mdlBaoCaoTongHop
         BCChiTiet.FieldType = 1
         BCChiTiet.FieldSize = 4
         BCChiTiet.FieldAlign = 1
-        BCChiTiet.FieldHeight = 567 * 1.5
+        BCChiTiet.FieldHeight = gDonvi_do * 1.5
         BCChiTiet.FieldObject = 1
         clsBCDiemRL.BaoCaoChiTiet.Add(BCChiTiet)
 
@@ -131,7 +131,7 @@ Partial Module mdlBaoCaoTongHop
         BCChiTiet.FieldName = "TÊN"
         BCChiTiet.FieldType = 1
         BCChiTiet.FieldSize = 1.5
-        BCChiTiet.FieldHeight = 567 * 1.5
+        BCChiTiet.FieldHeight = gDonvi_do * 1.5
         BCChiTiet.FieldAlign = 1
         BCChiTiet.FieldObject = 1
         clsBCDiemRL.BaoCaoChiTiet.Add(BCChiTiet)
@@ -142,7 +142,7 @@ Partial Module mdlBaoCaoTongHop
         BCChiTiet.FieldName = "NGÀY SINH"
         BCChiTiet.FieldType = 1
         BCChiTiet.FieldSize = 2
-        BCChiTiet.FieldHeight = 567 * 1.5
+        BCChiTiet.FieldHeight = gDonvi_do * 1.5
         BCChiTiet.FieldAlign = 2
         BCChiTiet.FieldObject = 1
         clsBCDiemRL.BaoCaoChiTiet.Add(BCChiTiet)
@@ -172,7 +172,7 @@ Partial Module mdlBaoCaoTongHop
                 BCChiTiet.FieldName = "Năm thứ" & (j + 1).ToString
                 BCChiTiet.FieldType = 1
                 BCChiTiet.FieldSize = ch_rong_31 / gDonvi_do
-                BCChiTiet.FieldHeight = 567 * 1.5
+                BCChiTiet.FieldHeight = gDonvi_do * 1.5
                 BCChiTiet.FieldAlign = 2
                 BCChiTiet.FieldObject = 1
                 BCChiTiet.ColFix = False
@@ -188,7 +188,7 @@ Partial Module mdlBaoCaoTongHop
         BCChiTiet.FieldName = "Điểm toàn khóa"
         BCChiTiet.FieldType = 1
         BCChiTiet.FieldSize = 1.5
-        BCChiTiet.FieldHeight = 567 * 1.5
+        BCChiTiet.FieldHeight = gDonvi_do * 1.5
         BCChiTiet.FieldAlign = 2
         BCChiTiet.FieldObject = 1
         clsBCDiemRL.BaoCaoChiTiet.Add(BCChiTiet)
@@ -199,7 +199,7 @@ Partial Module mdlBaoCaoTongHop
         BCChiTiet.FieldName = "XẾP LOẠI"
         BCChiTiet.FieldType = 1
         BCChiTiet.FieldSize = 2
-        BCChiTiet.FieldHeight = 567 * 1.5
+        BCChiTiet.FieldHeight = gDonvi_do * 1.5
         BCChiTiet.FieldAlign = 2
         BCChiTiet.FieldObject = 1
         clsBCDiemRL.BaoCaoChiTiet.Add(BCChiTiet)
