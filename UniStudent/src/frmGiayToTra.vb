@@ -22,8 +22,8 @@ Public Class frmGiayToTra
     Private Sub trvLop_Select() Handles trvLop.TreeNodeSelected_
         ' With no class list or major chosen, the student grid keeps its previous list.
         If Not (trvLop.ID_lop_list Is Nothing) AndAlso trvLop.ID_chuyen_nganh > 0 Then
-            Dim dahl As New DanhSachSinhVien_BLL(trvLop.ID_lop_list, False)
-            Dim dv As DataView = dahl.Danh_sach_sinh_vien().DefaultView
+            Dim objsinhvien As New DanhSachSinhVien_BLL(trvLop.ID_lop_list, False)
+            Dim dv As DataView = objsinhvien.Danh_sach_sinh_vien().DefaultView
 
             ' Rows can be edited but not added or deleted.
             dv.AllowDelete = False
