@@ -528,7 +528,7 @@ Public Class frmGiayToNhan
             Dim solanNop As Integer = 0
             If dv.Count <= 0 Then Exit Sub
             '
-            Dim strIP As String = "Thêm giấy tờ gồm những sinh viên sau: "
+            Dim strNoiDung As String = "Thêm giấy tờ gồm những sinh viên sau: "
             '
             For i As Integer = 0 To dv.Count - 1
                 If dv(i).Item("Chon") Then
@@ -538,7 +538,7 @@ Public Class frmGiayToNhan
                     ' One HoSoNop object is reused; ID_sv and ID_giay_to are overwritten before
                     ' each insert.
                     hoso.ID_sv = ID_sv
-                    strIP = strIP & dv(i).Item("Ma_sv").ToString & "; "
+                    strNoiDung = strNoiDung & dv(i).Item("Ma_sv").ToString & "; "
                     '
                     For j As Integer = 0 To dvgiayTo.Count - 1
                         If dvgiayTo(j).Item("Chon") Then
@@ -555,7 +555,7 @@ Public Class frmGiayToNhan
                 End If
             Next
             ' The log entry is written even when solanNop is 0.
-            Call SaveLog(LoaiSuKien.Them, strIP)
+            Call SaveLog(LoaiSuKien.Them, strNoiDung)
             If solanNop > 0 Then
                 Thongbao("Bạn đã nộp thành công !")
             Else
@@ -592,7 +592,7 @@ Public Class frmGiayToNhan
             Dim ID_sv As Integer = 0
             Dim ID_giay_to As Integer = 0
             '
-            Dim strIP As String = "Xóa giấy tờ gồm những sinh viên sau: "
+            Dim strNoiDung As String = "Xóa giấy tờ gồm những sinh viên sau: "
             '
             ID_giay_to = dvGiayTo.Item(grdGiayToNop.CurrentRow.Index).Item("ID_giay_to")
             '
@@ -602,11 +602,11 @@ Public Class frmGiayToNhan
                     Dim cls As New HoSoNop_BLL()
                     cls.Delete_HoSoNop(ID_sv, ID_giay_to)
                     '
-                    strIP = strIP & dv.Item(i).Item("Ma_sv").ToString & "; "
+                    strNoiDung = strNoiDung & dv.Item(i).Item("Ma_sv").ToString & "; "
                     '
                 End If
             Next
-            Call SaveLog(LoaiSuKien.Xoa, strIP)
+            Call SaveLog(LoaiSuKien.Xoa, strNoiDung)
             '
             grdGiayToConThieu.DataSource = LoadGiayToThieu()
             grdGiayToNop.DataSource = LoadHoSoNop()
