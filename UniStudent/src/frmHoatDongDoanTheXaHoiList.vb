@@ -125,9 +125,9 @@ Public Class frmHoatDongDoanTheXaHoiList
             ' sort applied in the grid.
             Dim dt As DataTable = grdDanhSachSinhVien.DataSource.Table
             Me.Cursor = Cursors.WaitCursor
-            Dim mIndentifer As String = HeKhoaKhoaLop1.Tieu_de
+            Dim tieuDe As String = HeKhoaKhoaLop1.Tieu_de
             Dim frm As New frmReportView
-            frm.ShowDialog("RpDanhSachHDXH_A4ngang", dt, "", mIndentifer, "", "", False)
+            frm.ShowDialog("RpDanhSachHDXH_A4ngang", dt, "", tieuDe, "", "", False)
             frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
