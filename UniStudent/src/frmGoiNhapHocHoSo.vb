@@ -950,8 +950,7 @@ Public Class frmGoiNhapHocHoSo
     ''' listed code it shows the paid flag instead of the amount.
     ''' </summary>
     Private Sub TuyBienTheoDonViSuDung()
-        Dim NOX As String = gDon_vi_su_dung
-        Select Case NOX
+        Select Case gDon_vi_su_dung
             Case "IXVIZO"
                 grdDanhSachSinhVien.Columns("So_tien").Visible = False
                 grdDanhSachSinhVien.Columns("Da_nop_tien").Visible = True
