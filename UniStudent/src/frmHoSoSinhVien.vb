@@ -111,8 +111,7 @@ Public Class frmHoSoSinhVien
             txtHo_ten.Focus()
             Return False
         End If
-        Dim iTrung As Object = UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoSinhVien WHERE Ma_sv = @Ma_sv AND ID_sv <> @ID_sv", "@Ma_sv", txtMa_sv.Text.Trim, "@ID_sv", mID_sv)
-        If CInt(iTrung) > 0 Then
+        If CInt(UDB.ExecuteScalar("SELECT COUNT(*) FROM svHoSoSinhVien WHERE Ma_sv = @Ma_sv AND ID_sv <> @ID_sv", "@Ma_sv", txtMa_sv.Text.Trim, "@ID_sv", mID_sv)) > 0 Then
             Thongbao("Mã sinh viên này đã tồn tại, hãy nhập mã khác !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             txtMa_sv.Focus()
             Return False
