@@ -60,7 +60,7 @@ Partial Module mdlBaoCaoTongHop
                     ' this column from the next one. It is as tall as the header labels (1335).
                     AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String),
                     "", PositionField + WidthField, 0, 5, 1335)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
@@ -73,7 +73,7 @@ Partial Module mdlBaoCaoTongHop
 
                         AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String),
                         "", PositionField + WidthField + WidthField, 0, 5, 1335)
-                        AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                        AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                         AddField.LineWidth = 5
                         AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                         AddField.BorderColor = Drawing.Color.Black
@@ -95,7 +95,7 @@ Partial Module mdlBaoCaoTongHop
 
                     AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("Ky_hieu"), String),
                     "", PositionField + WidthField, 0, 5, 340)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
                     If hien_thi_xep_lai_cac_tieu_chi = True Then
@@ -106,7 +106,7 @@ Partial Module mdlBaoCaoTongHop
                         AddField.Font.Size = 12
                         AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("Ky_hieu"), String),
                             "", PositionField + WidthField + WidthField, 0, 5, 340)
-                        AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                        AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                         AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                         AddField.BorderColor = Drawing.Color.Black
                     End If
@@ -176,7 +176,7 @@ Partial Module mdlBaoCaoTongHop
 
                     AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String),
                     "", PositionField + WidthField, 0, 5, 645)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
@@ -190,7 +190,7 @@ Partial Module mdlBaoCaoTongHop
 
                         AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String),
                         "", PositionField + WidthField + WidthField, 0, 5, 645)
-                        AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                        AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                         AddField.LineWidth = 5
                         AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                         AddField.BorderColor = Drawing.Color.Black
@@ -209,7 +209,7 @@ Partial Module mdlBaoCaoTongHop
 
                     AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("Ky_hieu"), String),
                     "", PositionField + WidthField, 0, 5, 340)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
                     If Hien_thi_xep_lai_cac_tieu_chi = True Then
@@ -222,7 +222,7 @@ Partial Module mdlBaoCaoTongHop
 
                         AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("Ky_hieu"), String),
                         "", PositionField + WidthField + WidthField, 0, 5, 340)
-                        AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                        AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                         AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                         AddField.BorderColor = Drawing.Color.Black
                     End If
@@ -308,7 +308,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.Font.Bold = True
                     AddField = .Fields.Add(CType(Ten_Field_DiemTB & CStr(Chu_xthu), String),
                     "", PositionField + WidthField, 0, 5, 1335)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
@@ -324,7 +324,7 @@ Partial Module mdlBaoCaoTongHop
 
                     AddField = .Fields.Add(CType(Ten_Field_DiemTB & CStr(Chu_xthu), String),
                     "", PositionField + WidthField, 0, 5, 340)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
 
@@ -381,7 +381,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.Font.Bold = True
                     AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String),
                     "", PositionField + WidthFieldSL, 915, 5, 900 / 2)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
@@ -392,7 +392,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.Font.Bold = True
                     AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String),
                     "", PositionField + WidthField, 0, 5, 1335)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
@@ -409,7 +409,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.Font.Size = 12
                     AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai"), String),
                     "", PositionField + WidthFieldSL, 0, 5, 340)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
                     AddField = .Fields.Add("1" & "PT" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), "PT" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), PositionField + 30 + WidthFieldSL, 0, WidthFieldSL, 340)
@@ -419,7 +419,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.Font.Size = 12
                     AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai"), String),
                     "", PositionField + WidthField, 0, 5, 340)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
 
@@ -471,7 +471,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.Font.Bold = True
                     AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String),
                     "", PositionField + WidthFieldSL, 915, 5, 900 / 2)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
@@ -482,7 +482,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.Font.Bold = True
                     AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String),
                     "", PositionField + WidthField, 0, 5, 1335)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
@@ -500,7 +500,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.Font.Size = 12
                     AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai"), String),
                     "", PositionField + WidthFieldSL, 0, 5, 340)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
                     AddField = .Fields.Add("1" & "Tong_pt_sv_XL" & CStr(i + 1).ToString, "Tong_pt_sv_XL" & CStr(i + 1).ToString, PositionField + 30 + WidthFieldSL, 0, WidthFieldSL, 340)
@@ -510,7 +510,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.Font.Size = 12
                     AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai"), String),
                     "", PositionField + WidthField, 0, 5, 340)
-                    AddField.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
 

@@ -124,7 +124,7 @@ Partial Module mdlBaoCaoTongHop
                         ' This is the vertical line at the column's right edge. It spans the
                         ' header height taken from Le_trai.
                         mytextfield = s1.Fields.Add("M" & dtMonHoc.Rows(i)("ID_mon").ToString & "_" & dtMonHoc.Rows(i)("So_hoc_trinh").ToString.Replace(",", "_"), "", x + width, 0, 15, y)
-                        mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                        mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                         mytextfield.LineWidth = 15
                         mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                         mytextfield.BorderColor = Color.Black
@@ -145,7 +145,7 @@ Partial Module mdlBaoCaoTongHop
                             mytextfield.Font.Size = 12
                         End If
                         mytextfield = s2.Fields.Add(dtMonHoc.Rows(i)("Ten_mon"), "", x + width, 0, 15, s2.Height)
-                        mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                        mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                         mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                         mytextfield.LineWidth = 15
                         mytextfield.BorderColor = Color.Black
@@ -245,7 +245,7 @@ Partial Module mdlBaoCaoTongHop
                             ' name and credits cells can span the whole block.
                             demDiem_mon += w
                             mytextfield = s1.Fields.Add("M" & tempMon.ToString, "", h + w, 1155, 15, 525)
-                            mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                            mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                             mytextfield.LineWidth = 15
                             mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                             mytextfield.BorderColor = Color.Black
@@ -260,7 +260,7 @@ Partial Module mdlBaoCaoTongHop
                     mytextfield.Font.Bold = False
                     demDiem_mon += w
                     mytextfield = s1.Fields.Add("M" & tempMon.ToString, "", h + w, 1155, 15, 525)
-                    mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     mytextfield.LineWidth = 15
                     mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     mytextfield.BorderColor = Color.Black
@@ -272,7 +272,7 @@ Partial Module mdlBaoCaoTongHop
                     mytextfield.Font.Bold = False
                     demDiem_mon += w
                     mytextfield = s1.Fields.Add("M" & tempMon.ToString, "", h + w, 1155, 15, 525)
-                    mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     mytextfield.LineWidth = 15
                     mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     mytextfield.BorderColor = Color.Black
@@ -292,7 +292,7 @@ Partial Module mdlBaoCaoTongHop
                     ' At this point h is the left edge of TBMH, so h + w is the block's right
                     ' edge.
                     mytextfield = s1.Fields.Add("M" & tempMon.ToString, "", h + w, 0, 15, 2100)
-                    mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     mytextfield.LineWidth = 15
                     mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     mytextfield.BorderColor = Color.Black
@@ -303,7 +303,7 @@ Partial Module mdlBaoCaoTongHop
                     mytextfield.Font.Bold = True
 
                     mytextfield = s1.Fields.Add("M" & tempMon.ToString, "", h + w, 0, 15, 1170)
-                    mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     mytextfield.LineWidth = 15
                     mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     mytextfield.BorderColor = Color.Black
@@ -328,7 +328,7 @@ Partial Module mdlBaoCaoTongHop
                             mytextfield.Font.Size = 8
                             z += y
                             mytextfield = s2.Fields.Add(ten_mon_temp, "", z, 0, 15, 340)
-                            mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                            mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                             mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                             mytextfield.LineWidth = 15
                             mytextfield.BorderColor = Color.Black
@@ -345,7 +345,7 @@ Partial Module mdlBaoCaoTongHop
                     mytextfield.Font.Size = 8
                     z += y
                     mytextfield = s2.Fields.Add(ten_mon_temp, "", z, 0, 15, 340)
-                    mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     mytextfield.LineWidth = 15
                     mytextfield.BorderColor = Color.Black
@@ -357,7 +357,7 @@ Partial Module mdlBaoCaoTongHop
                     mytextfield.Font.Size = 8
                     z += y
                     mytextfield = s2.Fields.Add(ten_mon_temp, "", z, 0, 15, 340)
-                    mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     mytextfield.LineWidth = 15
                     mytextfield.BorderColor = Color.Black
@@ -370,7 +370,7 @@ Partial Module mdlBaoCaoTongHop
                     ' The last separator is placed one width ahead before z moves, so the next
                     ' subject starts after it.
                     mytextfield = s2.Fields.Add(ten_mon_temp, "", z + y, 0, 15, 340)
-                    mytextfield.LineSlant = CType(1, C1.C1Report.LineSlantEnum)
+                    mytextfield.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     mytextfield.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     mytextfield.LineWidth = 15
                     mytextfield.BorderColor = Color.Black
