@@ -130,18 +130,18 @@ Public Class frmMain
         End If
 
         For i = 0 To gobjUser.Quyen.Count - 1
-            If DirectCast(gobjUser.Quyen.Quyen(i), Quyen).ID_nhom_quyen = 8 Then
-                tvTuyenSinh.Nodes.Add(DirectCast(gobjUser.Quyen.Quyen(i), Quyen).Ten_quyen, DirectCast(gobjUser.Quyen.Quyen(i), Quyen).Ten_quyen, 1, 1)
+            If gobjUser.Quyen.Quyen(i).ID_nhom_quyen = 8 Then
+                tvTuyenSinh.Nodes.Add(gobjUser.Quyen.Quyen(i).Ten_quyen, gobjUser.Quyen.Quyen(i).Ten_quyen, 1, 1)
                 ' index is the position of the item just added, so every tree and drop-down must
                 ' start empty. If this ran a second time, the Tags would be written onto the first
                 ' items again, not onto the new ones.
-                tvTuyenSinh.Nodes(index).Tag = DirectCast(gobjUser.Quyen.Quyen(i), Quyen).ID_quyen
+                tvTuyenSinh.Nodes(index).Tag = gobjUser.Quyen.Quyen(i).ID_quyen
                 tvTuyenSinh.Nodes(index).ImageIndex = imgIndex
                 tvTuyenSinh.Nodes(index).SelectedImageIndex = imgIndex
-                mnuTuyenSinh.DropDownItems.Add(DirectCast(gobjUser.Quyen.Quyen(i), Quyen).Ten_quyen, imgTuyenSinh.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
+                mnuTuyenSinh.DropDownItems.Add(gobjUser.Quyen.Quyen(i).Ten_quyen, imgTuyenSinh.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
                 ' Both the tree node Tag and the menu item Tag carry ID_quyen as text. That text
                 ' is the FunctionID that Show_form switches on.
-                mnuTuyenSinh.DropDownItems(index).Tag = DirectCast(gobjUser.Quyen.Quyen(i), Quyen).ID_quyen
+                mnuTuyenSinh.DropDownItems(index).Tag = gobjUser.Quyen.Quyen(i).ID_quyen
                 ' The image index rises by one per entry and then stays on the last image. For
                 ' example, imgXetDuyet holds 4 images, so the 5th and later entries in that group
                 ' all show image 3.
@@ -158,13 +158,13 @@ Public Class frmMain
         End If
 
         For i = 0 To gobjUser.Quyen.Count - 1
-            If DirectCast(gobjUser.Quyen.Quyen(i), Quyen).ID_nhom_quyen = 1 Then
-                tvNhapTruong.Nodes.Add(DirectCast(gobjUser.Quyen.Quyen(i), Quyen).Ten_quyen, DirectCast(gobjUser.Quyen.Quyen(i), Quyen).Ten_quyen, 1, 1)
-                tvNhapTruong.Nodes(index).Tag = DirectCast(gobjUser.Quyen.Quyen(i), Quyen).ID_quyen
+            If gobjUser.Quyen.Quyen(i).ID_nhom_quyen = 1 Then
+                tvNhapTruong.Nodes.Add(gobjUser.Quyen.Quyen(i).Ten_quyen, gobjUser.Quyen.Quyen(i).Ten_quyen, 1, 1)
+                tvNhapTruong.Nodes(index).Tag = gobjUser.Quyen.Quyen(i).ID_quyen
                 tvNhapTruong.Nodes(index).ImageIndex = imgIndex
                 tvNhapTruong.Nodes(index).SelectedImageIndex = imgIndex
-                mnuSinhVienNhapTruong.DropDownItems.Add(DirectCast(gobjUser.Quyen.Quyen(i), Quyen).Ten_quyen, imgSV_nhaptruong.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
-                mnuSinhVienNhapTruong.DropDownItems(index).Tag = DirectCast(gobjUser.Quyen.Quyen(i), Quyen).ID_quyen
+                mnuSinhVienNhapTruong.DropDownItems.Add(gobjUser.Quyen.Quyen(i).Ten_quyen, imgSV_nhaptruong.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
+                mnuSinhVienNhapTruong.DropDownItems(index).Tag = gobjUser.Quyen.Quyen(i).ID_quyen
                 If imgIndex < Me.imgSV_nhaptruong.Images.Count - 1 Then imgIndex += 1
                 index += 1
             End If
@@ -179,14 +179,14 @@ Public Class frmMain
         End If
 
         For i = 0 To gobjUser.Quyen.Count - 1
-            If DirectCast(gobjUser.Quyen.Quyen(i), Quyen).ID_nhom_quyen = 2 Then
+            If gobjUser.Quyen.Quyen(i).ID_nhom_quyen = 2 Then
 
-                tvHoSo.Nodes.Add(DirectCast(gobjUser.Quyen.Quyen(i), Quyen).Ten_quyen, DirectCast(gobjUser.Quyen.Quyen(i), Quyen).Ten_quyen, 1, 1)
-                tvHoSo.Nodes(index).Tag = DirectCast(gobjUser.Quyen.Quyen(i), Quyen).ID_quyen
+                tvHoSo.Nodes.Add(gobjUser.Quyen.Quyen(i).Ten_quyen, gobjUser.Quyen.Quyen(i).Ten_quyen, 1, 1)
+                tvHoSo.Nodes(index).Tag = gobjUser.Quyen.Quyen(i).ID_quyen
                 tvHoSo.Nodes(index).ImageIndex = imgIndex
                 tvHoSo.Nodes(index).SelectedImageIndex = imgIndex
-                mnuHoSo.DropDownItems.Add(DirectCast(gobjUser.Quyen.Quyen(i), Quyen).Ten_quyen, imgHoSo.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
-                mnuHoSo.DropDownItems(index).Tag = DirectCast(gobjUser.Quyen.Quyen(i), Quyen).ID_quyen
+                mnuHoSo.DropDownItems.Add(gobjUser.Quyen.Quyen(i).Ten_quyen, imgHoSo.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
+                mnuHoSo.DropDownItems(index).Tag = gobjUser.Quyen.Quyen(i).ID_quyen
                 If imgIndex < Me.imgHoSo.Images.Count - 1 Then imgIndex += 1
                 index += 1
             End If
@@ -200,13 +200,13 @@ Public Class frmMain
         End If
 
         For j = 0 To gobjUser.Quyen.Count - 1
-            If DirectCast(gobjUser.Quyen.Quyen(j), Quyen).ID_nhom_quyen = 3 Then
-                tvDiemRenLuyen.Nodes.Add(DirectCast(gobjUser.Quyen.Quyen(j), Quyen).Ten_quyen, DirectCast(gobjUser.Quyen.Quyen(j), Quyen).Ten_quyen, 1, 1)
-                tvDiemRenLuyen.Nodes(index).Tag = DirectCast(gobjUser.Quyen.Quyen(j), Quyen).ID_quyen
+            If gobjUser.Quyen.Quyen(j).ID_nhom_quyen = 3 Then
+                tvDiemRenLuyen.Nodes.Add(gobjUser.Quyen.Quyen(j).Ten_quyen, gobjUser.Quyen.Quyen(j).Ten_quyen, 1, 1)
+                tvDiemRenLuyen.Nodes(index).Tag = gobjUser.Quyen.Quyen(j).ID_quyen
                 tvDiemRenLuyen.Nodes(index).ImageIndex = imgIndex
                 tvDiemRenLuyen.Nodes(index).SelectedImageIndex = imgIndex
-                mnuDiemRenLuyen.DropDownItems.Add(DirectCast(gobjUser.Quyen.Quyen(j), Quyen).Ten_quyen, Me.imgDiemRenLuyen.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
-                mnuDiemRenLuyen.DropDownItems(index).Tag = DirectCast(gobjUser.Quyen.Quyen(j), Quyen).ID_quyen
+                mnuDiemRenLuyen.DropDownItems.Add(gobjUser.Quyen.Quyen(j).Ten_quyen, Me.imgDiemRenLuyen.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
+                mnuDiemRenLuyen.DropDownItems(index).Tag = gobjUser.Quyen.Quyen(j).ID_quyen
                 If imgIndex < Me.imgDiemRenLuyen.Images.Count - 1 Then imgIndex += 1
                 index += 1
             End If
@@ -221,13 +221,13 @@ Public Class frmMain
         End If
 
         For k = 0 To gobjUser.Quyen.Count - 1
-            If DirectCast(gobjUser.Quyen.Quyen(k), Quyen).ID_nhom_quyen = 4 Then
-                tvXetDuyet.Nodes.Add(DirectCast(gobjUser.Quyen.Quyen(k), Quyen).Ten_quyen, DirectCast(gobjUser.Quyen.Quyen(k), Quyen).Ten_quyen, 1, 1)
-                tvXetDuyet.Nodes(index).Tag = DirectCast(gobjUser.Quyen.Quyen(k), Quyen).ID_quyen
+            If gobjUser.Quyen.Quyen(k).ID_nhom_quyen = 4 Then
+                tvXetDuyet.Nodes.Add(gobjUser.Quyen.Quyen(k).Ten_quyen, gobjUser.Quyen.Quyen(k).Ten_quyen, 1, 1)
+                tvXetDuyet.Nodes(index).Tag = gobjUser.Quyen.Quyen(k).ID_quyen
                 tvXetDuyet.Nodes(index).ImageIndex = imgIndex
                 tvXetDuyet.Nodes(index).SelectedImageIndex = imgIndex
-                mnuXetDuyet.DropDownItems.Add(DirectCast(gobjUser.Quyen.Quyen(k), Quyen).Ten_quyen, imgXetDuyet.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
-                mnuXetDuyet.DropDownItems(index).Tag = DirectCast(gobjUser.Quyen.Quyen(k), Quyen).ID_quyen
+                mnuXetDuyet.DropDownItems.Add(gobjUser.Quyen.Quyen(k).Ten_quyen, imgXetDuyet.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
+                mnuXetDuyet.DropDownItems(index).Tag = gobjUser.Quyen.Quyen(k).ID_quyen
                 If imgIndex < Me.imgXetDuyet.Images.Count - 1 Then imgIndex += 1
                 index += 1
             End If
@@ -241,13 +241,13 @@ Public Class frmMain
             uiTimKiemThongKe.Enabled = False
         End If
         For l = 0 To gobjUser.Quyen.Count - 1
-            If DirectCast(gobjUser.Quyen.Quyen(l), Quyen).ID_nhom_quyen = 5 Then
-                tvTimKiemThongKe.Nodes.Add(DirectCast(gobjUser.Quyen.Quyen(l), Quyen).Ten_quyen, DirectCast(gobjUser.Quyen.Quyen(l), Quyen).Ten_quyen, 1, 1)
-                tvTimKiemThongKe.Nodes(index).Tag = DirectCast(gobjUser.Quyen.Quyen(l), Quyen).ID_quyen
+            If gobjUser.Quyen.Quyen(l).ID_nhom_quyen = 5 Then
+                tvTimKiemThongKe.Nodes.Add(gobjUser.Quyen.Quyen(l).Ten_quyen, gobjUser.Quyen.Quyen(l).Ten_quyen, 1, 1)
+                tvTimKiemThongKe.Nodes(index).Tag = gobjUser.Quyen.Quyen(l).ID_quyen
                 tvTimKiemThongKe.Nodes(index).ImageIndex = imgIndex
                 tvTimKiemThongKe.Nodes(index).SelectedImageIndex = imgIndex
-                mnuTimKiem.DropDownItems.Add(DirectCast(gobjUser.Quyen.Quyen(l), Quyen).Ten_quyen, imgTimKiemThongKe.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
-                mnuTimKiem.DropDownItems(index).Tag = DirectCast(gobjUser.Quyen.Quyen(l), Quyen).ID_quyen
+                mnuTimKiem.DropDownItems.Add(gobjUser.Quyen.Quyen(l).Ten_quyen, imgTimKiemThongKe.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
+                mnuTimKiem.DropDownItems(index).Tag = gobjUser.Quyen.Quyen(l).ID_quyen
                 If imgIndex < Me.imgTimKiemThongKe.Images.Count - 1 Then imgIndex += 1
                 index += 1
             End If
@@ -261,13 +261,13 @@ Public Class frmMain
         End If
 
         For m = 0 To gobjUser.Quyen.Count - 1
-            If DirectCast(gobjUser.Quyen.Quyen(m), Quyen).ID_nhom_quyen = 6 Then
-                tvHeThong.Nodes.Add(DirectCast(gobjUser.Quyen.Quyen(m), Quyen).Ten_quyen, DirectCast(gobjUser.Quyen.Quyen(m), Quyen).Ten_quyen, 1, 1)
-                tvHeThong.Nodes(index).Tag = DirectCast(gobjUser.Quyen.Quyen(m), Quyen).ID_quyen
+            If gobjUser.Quyen.Quyen(m).ID_nhom_quyen = 6 Then
+                tvHeThong.Nodes.Add(gobjUser.Quyen.Quyen(m).Ten_quyen, gobjUser.Quyen.Quyen(m).Ten_quyen, 1, 1)
+                tvHeThong.Nodes(index).Tag = gobjUser.Quyen.Quyen(m).ID_quyen
                 tvHeThong.Nodes(index).ImageIndex = imgIndex
                 tvHeThong.Nodes(index).SelectedImageIndex = imgIndex
-                mnuHeThong.DropDownItems.Add(DirectCast(gobjUser.Quyen.Quyen(m), Quyen).Ten_quyen, imgHeThong.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
-                mnuHeThong.DropDownItems(index).Tag = DirectCast(gobjUser.Quyen.Quyen(m), Quyen).ID_quyen
+                mnuHeThong.DropDownItems.Add(gobjUser.Quyen.Quyen(m).Ten_quyen, imgHeThong.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
+                mnuHeThong.DropDownItems(index).Tag = gobjUser.Quyen.Quyen(m).ID_quyen
                 If imgIndex < Me.imgHeThong.Images.Count - 1 Then imgIndex += 1
                 index += 1
             End If
@@ -280,13 +280,13 @@ Public Class frmMain
             uiDanhMuc.Enabled = False
         End If
         For n = 0 To gobjUser.Quyen.Count - 1
-            If DirectCast(gobjUser.Quyen.Quyen(n), Quyen).ID_nhom_quyen = 7 Then
-                trvDanhMuc.Nodes.Add(DirectCast(gobjUser.Quyen.Quyen(n), Quyen).Ten_quyen, DirectCast(gobjUser.Quyen.Quyen(n), Quyen).Ten_quyen, 1, 1)
-                trvDanhMuc.Nodes(index).Tag = DirectCast(gobjUser.Quyen.Quyen(n), Quyen).ID_quyen
+            If gobjUser.Quyen.Quyen(n).ID_nhom_quyen = 7 Then
+                trvDanhMuc.Nodes.Add(gobjUser.Quyen.Quyen(n).Ten_quyen, gobjUser.Quyen.Quyen(n).Ten_quyen, 1, 1)
+                trvDanhMuc.Nodes(index).Tag = gobjUser.Quyen.Quyen(n).ID_quyen
                 trvDanhMuc.Nodes(index).ImageIndex = imgIndex
                 trvDanhMuc.Nodes(index).SelectedImageIndex = imgIndex
-                mnuDanhMuc.DropDownItems.Add(DirectCast(gobjUser.Quyen.Quyen(n), Quyen).Ten_quyen, imgDanh_muc.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
-                mnuDanhMuc.DropDownItems(index).Tag = DirectCast(gobjUser.Quyen.Quyen(n), Quyen).ID_quyen
+                mnuDanhMuc.DropDownItems.Add(gobjUser.Quyen.Quyen(n).Ten_quyen, imgDanh_muc.Images(imgIndex), New System.EventHandler(AddressOf mnuChuc_nang_Click))
+                mnuDanhMuc.DropDownItems(index).Tag = gobjUser.Quyen.Quyen(n).ID_quyen
                 If imgIndex < Me.imgDanh_muc.Images.Count - 1 Then imgIndex += 1
                 index += 1
             End If
