@@ -226,7 +226,7 @@ Partial Module mdlBaoCaoTongHop
             ' The column key is "M" & ID_mon & "_" & So_hoc_trinh; for example, ID_mon 12 with 3
             ' credits gives "M12_3". So_hoc_trinh is a Double formatted with the current culture,
             ' so a fractional value must be written the same way in dtDiemTH's column names.
-            Dim ibtn As String = "M" & CType(ct_dao_tao, MonHoc).ID_mon.ToString & "_" & ct_dao_tao.So_hoc_trinh.ToString
+            Dim ibtn As String = "M" & ct_dao_tao.ID_mon.ToString & "_" & ct_dao_tao.So_hoc_trinh.ToString
             If dtDiemTH.Columns.Contains(ibtn) Then
                 NumCols = NumCols + 1
             End If
@@ -291,14 +291,14 @@ Partial Module mdlBaoCaoTongHop
             ten_phan = "Ghi chú tên học phần: " & vbCrLf
             For j = 0 To clsDiem.MonHoc.Count - 1
                 Dim ct_dao_tao As GarviLin.MarkCore.Entity.ChuongTrinhDaoTaoChiTiet = clsDiem.MonHoc(j)
-                Dim ibtn_ As String = "M" & CType(ct_dao_tao, MonHoc).ID_mon.ToString & "_" & ct_dao_tao.So_hoc_trinh.ToString
+                Dim ibtn_ As String = "M" & ct_dao_tao.ID_mon.ToString & "_" & ct_dao_tao.So_hoc_trinh.ToString
                 ' Subjects without a base column get no header or detail cells, even if their exam
                 ' or component columns exist.
                 If dtDiemTH.Columns.Contains(ibtn_) Then
                     idong = 0
-                    ten_phan = ten_phan & CType(ct_dao_tao, MonHoc).Ky_hieu & ": " & CType(ct_dao_tao, MonHoc).Ten_mon & vbCrLf
-                    ID_mon = CType(ct_dao_tao, MonHoc).ID_mon
-                    Ten_mon = CType(ct_dao_tao, MonHoc).Ten_mon.ToString
+                    ten_phan = ten_phan & ct_dao_tao.Ky_hieu & ": " & ct_dao_tao.Ten_mon & vbCrLf
+                    ID_mon = ct_dao_tao.ID_mon
+                    Ten_mon = ct_dao_tao.Ten_mon.ToString
                     So_hoc_trinh = ct_dao_tao.So_hoc_trinh
                     Dim sc1 As Section = c1r.Sections(SectionTypeEnum.PageHeader)
                     For k = 0 To clsDiem.ThanhPhanDiem.Count - 1
