@@ -142,10 +142,10 @@ Public Class frmGiayToTra
             End If
 
             ' Only the first row carries the student fields. The other rows leave them empty.
-            dt.Rows(0).Item("Ma_sv") = CStr(Ma_sv)
-            dt.Rows(0).Item("Ho_ten") = CStr(Ho_ten)
+            dt.Rows(0).Item("Ma_sv") = Ma_sv
+            dt.Rows(0).Item("Ho_ten") = Ho_ten
             dt.Rows(0).Item("Ngay_sinh") = CDate(Ngay_sinh).Date
-            dt.Rows(0).Item("Ten_lop") = CStr(Ten_lop)
+            dt.Rows(0).Item("Ten_lop") = Ten_lop
 
             For Each dr As DataRow In dt.Rows
                 ' Da_tra1 turns the flag into a printable "X" or a blank.
