@@ -50,7 +50,7 @@ Partial Module mdlBaoCaoTongHop
                     ' Fields starting with "2" are header labels and fields starting with "1" are
                     ' detail values. The bare ID names the divider line. The +30 offset keeps the
                     ' text clear of the divider on the left.
-                    AddField = .Fields.Add("2" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), CType(dtTieuChi.Rows(i).Item("Ky_hieu"), String), PositionField + 30, 0, WidthField, 1335)
+                    AddField = .Fields.Add("2" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, CType(dtTieuChi.Rows(i).Item("Ky_hieu"), String), PositionField + 30, 0, WidthField, 1335)
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
                     AddField.Font.Size = 12
@@ -58,20 +58,20 @@ Partial Module mdlBaoCaoTongHop
 
                     ' This 5-wide field, drawn as a line at the column's right edge, separates
                     ' this column from the next one. It is as tall as the header labels (1335).
-                    AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String),
+                    AddField = .Fields.Add(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString,
                     "", PositionField + WidthField, 0, 5, 1335)
                     AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
                     If hien_thi_xep_lai_cac_tieu_chi = True Then
-                        AddField = .Fields.Add("2" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), "XL " & dtTieuChi.Rows(i).Item("Ky_hieu"), PositionField + 30 + WidthField, 0, WidthField, 1335)
+                        AddField = .Fields.Add("2" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, "XL " & dtTieuChi.Rows(i).Item("Ky_hieu"), PositionField + 30 + WidthField, 0, WidthField, 1335)
                         AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                         AddField.Font.Name = "Times New Roman"
                         AddField.Font.Size = 12
                         AddField.Font.Bold = True
 
-                        AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String),
+                        AddField = .Fields.Add(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString,
                         "", PositionField + WidthField + WidthField, 0, 5, 1335)
                         AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                         AddField.LineWidth = 5
@@ -87,7 +87,7 @@ Partial Module mdlBaoCaoTongHop
                     ' Calculated makes the Text an expression evaluated per record, so the data
                     ' must contain a field named "T" plus ID_loai_RL. The rating column further
                     ' down reads "Xep_loai_" plus the ID.
-                    AddField = .Fields.Add("1" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), "T" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), PositionField + 30, 0, WidthField, 340)
+                    AddField = .Fields.Add("1" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, "T" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, PositionField + 30, 0, WidthField, 340)
                     AddField.Calculated = True
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
@@ -99,7 +99,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
                     If hien_thi_xep_lai_cac_tieu_chi = True Then
-                        AddField = .Fields.Add("1" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), "Xep_loai_" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), PositionField + 30 + WidthField, 0, WidthField, 340)
+                        AddField = .Fields.Add("1" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, "Xep_loai_" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, PositionField + 30 + WidthField, 0, WidthField, 340)
                         AddField.Calculated = True
                         AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                         AddField.Font.Name = "Times New Roman"
@@ -167,28 +167,28 @@ Partial Module mdlBaoCaoTongHop
                 With c1r.Sections(C1.C1Report.SectionTypeEnum.PageHeader)
                     ' The A4 header is 645 high instead of 1335, so the labels and dividers here
                     ' use that height.
-                    AddField = .Fields.Add("2" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), CType(dtTieuChi.Rows(i).Item("Ky_hieu"), String), PositionField + 30, 0, WidthField, 645)
+                    AddField = .Fields.Add("2" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, CType(dtTieuChi.Rows(i).Item("Ky_hieu"), String), PositionField + 30, 0, WidthField, 645)
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
                     AddField.Font.Size = 12
                     AddField.Font.Bold = True
 
 
-                    AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String),
+                    AddField = .Fields.Add(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString,
                     "", PositionField + WidthField, 0, 5, 645)
                     AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
                     If Hien_thi_xep_lai_cac_tieu_chi = True Then
-                        AddField = .Fields.Add("2" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), "XL " & dtTieuChi.Rows(i).Item("Ky_hieu"), PositionField + 30 + WidthField, 0, WidthField, 645)
+                        AddField = .Fields.Add("2" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, "XL " & dtTieuChi.Rows(i).Item("Ky_hieu"), PositionField + 30 + WidthField, 0, WidthField, 645)
                         AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                         AddField.Font.Name = "Times New Roman"
                         AddField.Font.Size = 12
                         AddField.Font.Bold = True
 
 
-                        AddField = .Fields.Add(CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String),
+                        AddField = .Fields.Add(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString,
                         "", PositionField + WidthField + WidthField, 0, 5, 645)
                         AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                         AddField.LineWidth = 5
@@ -200,7 +200,7 @@ Partial Module mdlBaoCaoTongHop
 
                 'Tạo các field cho vùng tổng
                 With c1r.Sections(C1.C1Report.SectionTypeEnum.Detail)
-                    AddField = .Fields.Add("1" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), "T" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), PositionField + 30, 0, WidthField, 340)
+                    AddField = .Fields.Add("1" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, "T" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, PositionField + 30, 0, WidthField, 340)
                     AddField.Calculated = True
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
@@ -213,7 +213,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
                     If Hien_thi_xep_lai_cac_tieu_chi = True Then
-                        AddField = .Fields.Add("1" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), "Xep_loai_" & CType(dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, String), PositionField + 30 + WidthField, 0, WidthField, 340)
+                        AddField = .Fields.Add("1" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, "Xep_loai_" & dtTieuChi.Rows(i).Item("ID_loai_RL").ToString, PositionField + 30 + WidthField, 0, WidthField, 340)
                         AddField.Calculated = True
                         AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                         AddField.Font.Name = "Times New Roman"
@@ -366,7 +366,7 @@ Partial Module mdlBaoCaoTongHop
             For i = 0 To dtXepLoai.Rows.Count - 1
                 'Tạo các field cho vùng header
                 With c1r.Sections(C1.C1Report.SectionTypeEnum.PageHeader)
-                    AddField = .Fields.Add("2" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), CType(dtXepLoai.Rows(i).Item("Xep_loai"), String), PositionField + 30, 0, WidthField, 1335)
+                    AddField = .Fields.Add("2" & dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, CType(dtXepLoai.Rows(i).Item("Xep_loai"), String), PositionField + 30, 0, WidthField, 1335)
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
                     AddField.Font.Size = 12
@@ -374,23 +374,23 @@ Partial Module mdlBaoCaoTongHop
                     ' The "3" and "4" fields form a second header row at 915, under the grade
                     ' name. The short divider between them is 450 high, so it only splits that
                     ' lower row.
-                    AddField = .Fields.Add("3" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), "SL", PositionField + 30, 915, WidthFieldSL, 360)
+                    AddField = .Fields.Add("3" & dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, "SL", PositionField + 30, 915, WidthFieldSL, 360)
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
                     AddField.Font.Size = 12
                     AddField.Font.Bold = True
-                    AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String),
+                    AddField = .Fields.Add(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString,
                     "", PositionField + WidthFieldSL, 915, 5, 900 / 2)
                     AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
-                    AddField = .Fields.Add("4" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), "%", PositionField + 30 + WidthFieldSL, 915, WidthFieldSL, 360)
+                    AddField = .Fields.Add("4" & dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, "%", PositionField + 30 + WidthFieldSL, 915, WidthFieldSL, 360)
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
                     AddField.Font.Size = 12
                     AddField.Font.Bold = True
-                    AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String),
+                    AddField = .Fields.Add(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString,
                     "", PositionField + WidthField, 0, 5, 1335)
                     AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
@@ -402,7 +402,7 @@ Partial Module mdlBaoCaoTongHop
                 With c1r.Sections(C1.C1Report.SectionTypeEnum.Detail)
                     ' The data must carry "SL" plus ID_xep_loai for the count and "PT" plus
                     ' ID_xep_loai for the percentage.
-                    AddField = .Fields.Add("1" & "SL" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), "SL" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), PositionField + 30, 0, WidthFieldSL, 340)
+                    AddField = .Fields.Add("1" & "SL" & dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, "SL" & dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, PositionField + 30, 0, WidthFieldSL, 340)
                     AddField.Calculated = True
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
@@ -412,7 +412,7 @@ Partial Module mdlBaoCaoTongHop
                     AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
-                    AddField = .Fields.Add("1" & "PT" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), "PT" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), PositionField + 30 + WidthFieldSL, 0, WidthFieldSL, 340)
+                    AddField = .Fields.Add("1" & "PT" & dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, "PT" & dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, PositionField + 30 + WidthFieldSL, 0, WidthFieldSL, 340)
                     AddField.Calculated = True
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
@@ -459,28 +459,28 @@ Partial Module mdlBaoCaoTongHop
             For i = 0 To dtXepLoai.Rows.Count - 1
                 'Tạo các field cho vùng header
                 With c1r.Sections(C1.C1Report.SectionTypeEnum.PageHeader)
-                    AddField = .Fields.Add("2" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), CType(dtXepLoai.Rows(i).Item("Xep_loai"), String), PositionField + 30, 0, WidthField, 1335)
+                    AddField = .Fields.Add("2" & dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, CType(dtXepLoai.Rows(i).Item("Xep_loai"), String), PositionField + 30, 0, WidthField, 1335)
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
                     AddField.Font.Size = 12
                     AddField.Font.Bold = True
-                    AddField = .Fields.Add("3" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), "SL", PositionField + 30, 915, WidthFieldSL, 360)
+                    AddField = .Fields.Add("3" & dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, "SL", PositionField + 30, 915, WidthFieldSL, 360)
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
                     AddField.Font.Size = 12
                     AddField.Font.Bold = True
-                    AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String),
+                    AddField = .Fields.Add(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString,
                     "", PositionField + WidthFieldSL, 915, 5, 900 / 2)
                     AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
                     AddField.BorderStyle = C1.C1Report.BorderStyleEnum.Solid
                     AddField.BorderColor = Drawing.Color.Black
-                    AddField = .Fields.Add("4" & CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String), "%", PositionField + 30 + WidthFieldSL, 915, WidthFieldSL, 360)
+                    AddField = .Fields.Add("4" & dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, "%", PositionField + 30 + WidthFieldSL, 915, WidthFieldSL, 360)
                     AddField.Align = CType(7, C1.C1Report.FieldAlignEnum)
                     AddField.Font.Name = "Times New Roman"
                     AddField.Font.Size = 12
                     AddField.Font.Bold = True
-                    AddField = .Fields.Add(CType(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString, String),
+                    AddField = .Fields.Add(dtXepLoai.Rows(i).Item("ID_xep_loai").ToString,
                     "", PositionField + WidthField, 0, 5, 1335)
                     AddField.LineSlant = C1.C1Report.LineSlantEnum.Forward
                     AddField.LineWidth = 5
