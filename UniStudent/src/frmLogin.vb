@@ -78,7 +78,7 @@ Public Class frmLogin
 
                         Dim bolCheckpass As Boolean = False
                         Dim userbll As Users_BLL = New Users_BLL
-                        Dim userbll1 As Users_BLL = New Users_BLL(2, mUser, mdlCommon.gLang_tran)
+                        Dim userbll1 As Users_BLL = New Users_BLL(gID_ph, mUser, mdlCommon.gLang_tran)
                         If userbll1.Count > 0 Then
                             mdlCommon.gobjUser = userbll1.Users(0)
                         Else

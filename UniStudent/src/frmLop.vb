@@ -140,7 +140,7 @@ Public Class frmLop
                 Thongbao("Đã cập nhật thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Else ' Them
                 mID_lop &= "," & objBll.Insert_Lop(myObj)
-                Dim objUserNew As New BLL.Business.Users_BLL(2, gobjUser.UserName, False)
+                Dim objUserNew As New BLL.Business.Users_BLL(gID_ph, gobjUser.UserName, False)
                 If objUserNew.Count > 0 Then
                     gobjUser = objUserNew.Users(0)
                 End If

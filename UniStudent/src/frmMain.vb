@@ -20,7 +20,7 @@ Public Class frmMain
         Dim objBLL As New ThamSoHeThong_BLL
         Dim objQuyChe As New QuyCheDaoTao
         'Quy chế đào tạo
-        Dim dvthamso As DataView = objBLL.Load_ThamSoHeThong(2).DefaultView
+        Dim dvthamso As DataView = objBLL.Load_ThamSoHeThong(gID_ph).DefaultView
         gDon_vi_su_dung = objBLL.Doc_tham_so(dvthamso, "Don_vi_su_dung")
         gTen_truong = objBLL.Doc_tham_so(dvthamso, "Ten_truong")
         Quy_che = objQuyChe.Check_QuyChe()

@@ -163,7 +163,7 @@ Partial Module mdlCommon
         Return Phrase
     End Function
     Public Sub FormatGridView(ByVal clsSearch As GarviLin.BLL.Business.TimKiemNangCao_BLL, ByVal FieldGroup As String, ByVal grdView As DataGridView, Optional ByVal Chon As Boolean = False)
-        clsSearch.AddFieldShow(CInt(FieldGroup), gobjUser.UserID, 2, gTruong_he_thong, gobjUser.UserID)
+        clsSearch.AddFieldShow(CInt(FieldGroup), gobjUser.UserID, gID_ph, gTruong_he_thong, gobjUser.UserID)
         SetUpDataGridView(grdView)
         ScrollToFirstColumn(grdView)
         ' Mono's grid leaves the current cell of rows it drops when its columns are cleared.
@@ -717,7 +717,7 @@ Partial Module mdlCommon
         If frm.ConnectDatabase Then
             Dim bResult As Boolean = False
             Dim Objuser As New GarviLin.BLL.Business.Users_BLL
-            Objuser = New GarviLin.BLL.Business.Users_BLL(2, UserName, gLang_tran)
+            Objuser = New GarviLin.BLL.Business.Users_BLL(gID_ph, UserName, gLang_tran)
             If Objuser.Count > 0 Then
                 gobjUser = Objuser.Users(0)
                 Return True
