@@ -409,7 +409,7 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
             If s = "" Then
                 ' Val reads only the leading digits, so the title shows the year text, then "-",
                 ' then that number plus 1. Non-numeric text gives "-1" after it.
-                Dim highthankyou As String = "GIẤY BÁO NHẬP HỌC NĂM HỌC " + cmbNam_tuyen_sinh1.Text + "-" + (Val(cmbNam_tuyen_sinh1.Text) + 1).ToString
+                Dim sTieuDe As String = "GIẤY BÁO NHẬP HỌC NĂM HỌC " + cmbNam_tuyen_sinh1.Text + "-" + (Val(cmbNam_tuyen_sinh1.Text) + 1).ToString
                 Dim footleft As String = ""
                 Dim footright As String = ""
                 Dim f As New frmReportView
@@ -470,7 +470,7 @@ Partial Public Class frmTuyenSinhHoSoXetTuyenEVRIMEX
                         Dim evrimex_dt1 As DataTable = khoanthu_bll.Load_DanhsachKhoanThuNhapHoc_Tuyensinh(id_he_nhap_hoc, id_nganh_trung_tuyen, (CInt(cmbNam_tuyen_sinh1.Text).ToString + "-" + (CInt(cmbNam_tuyen_sinh1.Text) + 1).ToString).ToString)
 
                         ' chkInTructiep is passed through to the report viewer.
-                        f.ShowDialog(s_report_code, dt1, "GiayBaoNhapHocSub", evrimex_dt1, "SubReport1", highthankyou, footleft, footright, "", chkInTructiep.Checked, "", Nothing, "", Nothing)
+                        f.ShowDialog(s_report_code, dt1, "GiayBaoNhapHocSub", evrimex_dt1, "SubReport1", sTieuDe, footleft, footright, "", chkInTructiep.Checked, "", Nothing, "", Nothing)
                     End If
                 Next
 
