@@ -195,14 +195,14 @@ Public Class frmThongKeKhenThuongTheoNhom
         fg.Styles.Normal.TextAlign = C1.Win.C1FlexGrid.TextAlignEnum.CenterCenter
     End Sub
     Public Shared Sub Flexgrid_setup(ByVal fg As C1.Win.C1FlexGrid.C1FlexGrid)
-        Dim CETA_font As New Font("Times New Roman", 11, FontStyle.Regular, GraphicsUnit.Point)
+        Dim fontNormal As New Font("Times New Roman", 11, FontStyle.Regular, GraphicsUnit.Point)
 
         Dim ThiLai_Style As C1.Win.C1FlexGrid.CellStyle
         ThiLai_Style = fg.Styles.Add("ThiLai_Style")
         ThiLai_Style.BackColor = Color.LightGray
         ThiLai_Style.Border.Color = Color.Gray
         ThiLai_Style.ForeColor = Color.Red
-        ThiLai_Style.Font = CETA_font
+        ThiLai_Style.Font = fontNormal
         ThiLai_Style.TextAlign = C1.Win.C1FlexGrid.TextAlignEnum.CenterCenter
 
     End Sub
