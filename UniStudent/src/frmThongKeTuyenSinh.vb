@@ -167,16 +167,16 @@ Public Class frmThongKeTuyenSinh
 
     End Sub
     Public Shared Sub Flexgrid_setup(ByVal fg As C1.Win.C1FlexGrid.C1FlexGrid)
-        Dim cutStyle As CellStyle
+        Dim thiLaiStyle As CellStyle
         Dim myFont As Font = New Font("Times New Roman", 11, FontStyle.Regular, GraphicsUnit.Point)
 
         'ThiLai_Style
-        cutStyle = fg.Styles.Add("ThiLai_Style")
-        cutStyle.BackColor = Color.LightGray
-        cutStyle.Border.Color = Color.Gray
-        cutStyle.ForeColor = Color.Red
-        cutStyle.Font = myFont
-        cutStyle.TextAlign = TextAlignEnum.CenterCenter
+        thiLaiStyle = fg.Styles.Add("ThiLai_Style")
+        thiLaiStyle.BackColor = Color.LightGray
+        thiLaiStyle.Border.Color = Color.Gray
+        thiLaiStyle.ForeColor = Color.Red
+        thiLaiStyle.Font = myFont
+        thiLaiStyle.TextAlign = TextAlignEnum.CenterCenter
     End Sub
 #End Region
 
