@@ -4,7 +4,7 @@ Public Class frmThamSoHeThong
     Dim Loaded As Boolean = False
     Private Sub frmThamSoHeThong_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         SetUpDataGridView(grdThamSoHeThong)
-        FillCombo(cmbNhomThamso, clsTS.Load_NhomThamSoHeThong(2))
+        FillCombo(cmbNhomThamso, clsTS.Load_NhomThamSoHeThong(gID_ph))
         Load_data()
         Loaded = True
         SetQuyenTruyCap(Nothing, cmdSave, Nothing, Nothing)
@@ -66,7 +66,7 @@ Public Class frmThamSoHeThong
     End Sub
     Private Sub Load_data()
         clsTS = New ThamSoHeThong_BLL
-        Dim DT As DataTable = clsTS.Load_ThamSoHeThong(2)
+        Dim DT As DataTable = clsTS.Load_ThamSoHeThong(gID_ph)
         grdThamSoHeThong.DataSource = DT.DefaultView
         For i As Integer = 0 To grdThamSoHeThong.Rows.Count - 1
             grdThamSoHeThong.Rows(i).Height = 40

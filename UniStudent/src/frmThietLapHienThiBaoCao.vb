@@ -5,7 +5,7 @@ Public Class frmThietLapHienThiBaoCao
         SetQuyenTruyCap(cmdSave, cmdSave, Nothing, Nothing)
         SetUpDataGridView(grdMauBaoCaoThietLap)
         Dim objBCTD As New BaoCaoTieuDe_BLL
-        Dim dt As DataTable = objBCTD.Load_BaoCaoThietLap_PhanHe(2)
+        Dim dt As DataTable = objBCTD.Load_BaoCaoThietLap_PhanHe(gID_ph)
         ' Filtering reads this DefaultView; saving reads its whole table.
         grdMauBaoCaoThietLap.DataSource = dt.DefaultView
     End Sub
