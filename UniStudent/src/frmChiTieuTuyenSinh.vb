@@ -146,7 +146,7 @@ Public Class frmChiTieuTuyenSinh
                     End If
                 Else
                     Dim row As DataGridViewRow = grdChiTieuTuyenSinh.CurrentRow
-                    If row Is Nothing OrElse CInt(row.Cells("ID_he").Value) <> CInt(clsEnTity.ID_he) OrElse CInt(row.Cells("ID_nganh").Value) <> CInt(clsEnTity.ID_nganh) OrElse CInt(row.Cells("Nam_tuyen_sinh").Value) <> CInt(clsEnTity.Nam_tuyen_sinh) Then
+                    If row Is Nothing OrElse CInt(row.Cells("ID_he").Value) <> clsEnTity.ID_he OrElse CInt(row.Cells("ID_nganh").Value) <> clsEnTity.ID_nganh OrElse CInt(row.Cells("Nam_tuyen_sinh").Value) <> clsEnTity.Nam_tuyen_sinh Then
                         If clsChiTieu.CheckExits_ChiTieuTuyenSinh(clsEnTity.ID_he, clsEnTity.ID_nganh, clsEnTity.Nam_tuyen_sinh) Then
                             Thongbao("Ngành đã tồn tại chỉ tiêu vui lòng kiểm tra lại!", MsgBoxStyle.Information, "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
                             Exit Sub
