@@ -66,8 +66,7 @@ Public Class frmChiTieuTuyenSinhEVRIMEX
         If Not mTohopCache.ContainsKey(mKey) Then
             mTohopCache(mKey) = clsChiTieu.Load_TuyenSinhToHopXetTuyen_Load_List(mDV.Item(_index).Item("ID_nganh"), cmbNam_tuyen_sinh_tim_kiem.SelectedValue).DefaultView
         End If
-        Dim mDVTohop As DataView = mTohopCache(mKey)
-        grdViewTohopxet.DataSource = mDVTohop
+        grdViewTohopxet.DataSource = mTohopCache(mKey)
     End Sub
 
     Private Sub frmTruongTHPT_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -113,10 +112,9 @@ Public Class frmChiTieuTuyenSinhEVRIMEX
                 Next
 
                 '-Lưu quy đổi mã tổ hợp phương thức 01
-                Dim mDVTOHOPXET As DataView = grdViewTohopxet.DataSource
                 ' The combinations of every major viewed since the last load are kept, so offset
                 ' edits made before picking another major are saved too.
-                For Each mDVTOHOPXET In mTohopCache.Values
+                For Each mDVTOHOPXET As DataView In mTohopCache.Values
                     For j As Integer = 0 To mDVTOHOPXET.Count - 1
                         If mDVTOHOPXET.Item(j).Row.RowState = DataRowState.Modified Then
                             clsChiTieu.Update_TuyenSinhToHopXetTuyen_DiemChenh(mDVTOHOPXET.Item(j).Item("ID_to_hop_xet_tuyen"), mDVTOHOPXET.Item(j).Item("Diem_chenh_to_hop"))
