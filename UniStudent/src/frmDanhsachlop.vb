@@ -532,9 +532,9 @@ Public Class frmDanhSachLop
                     obj.Add(dtb(i)("ID_sv"))
                 Next
 
-                Dim quantity As Integer = CInt(grdDanhSachSinhVien.CurrentRow.Index)
+                Dim Pos As Integer = grdDanhSachSinhVien.CurrentRow.Index
                 Dim ID_lops As String = trvLop.ID_lop_list
-                Dim frm As New frmHoSoSinhVien(obj, quantity, ID_lops)
+                Dim frm As New frmHoSoSinhVien(obj, Pos, ID_lops)
                 frm.mID_lops = trvLop.ID_lop_list
                 frm.mID_dt = trvLop.ID_dt_list
                 frm.mID_he = trvLop.ID_he
