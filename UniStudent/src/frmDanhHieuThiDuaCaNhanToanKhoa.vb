@@ -44,12 +44,12 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
         Dim b1 As Brush
         Dim r1 As New Rectangle(0, 0, Me.Width, Me.Height)
         b1 = New System.Drawing.Drawing2D.LinearGradientBrush(r1, gBgColor1, gBgColor2, 90)
-        CType(e.Graphics, Graphics).FillRectangle(b1, 0, 0, Me.Width, Me.Height)
+        e.Graphics.FillRectangle(b1, 0, 0, Me.Width, Me.Height)
         b1.Dispose()
     End Sub
     Private Sub frmDanhHieuThiDuaTapThe_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Delete Then HeKhoaKhoaLop1.HeKhoaKhoaLop_KeyDown(sender, e)
-        If e.KeyCode = Keys.Delete Then HandleCombo_Delkey(CType(Me, Form))
+        If e.KeyCode = Keys.Delete Then HandleCombo_Delkey(Me)
     End Sub
     ''' <summary>
     ''' Keeps the last class list and training system picked. If ID_lop_list comes back Nothing, the
@@ -1054,7 +1054,7 @@ Public Class frmDanhHieuThiDuaCaNhanToanKhoa
     ''' boxes.
     ''' </summary>
     Private Sub frmDanhHieuThiDuaCaNhan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Delete Then HandleCombo_Delkey(CType(Me, Form))
+        If e.KeyCode = Keys.Delete Then HandleCombo_Delkey(Me)
     End Sub
     ''' <summary>
     ''' An empty handler stops the grid's default error dialog for bad cell values in the candidate
