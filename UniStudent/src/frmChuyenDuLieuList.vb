@@ -105,7 +105,7 @@ Public Class frmChuyenDuLieuList
                 If HeKhoaKhoaLop1.ID_khoa > 0 Then
                     objSinhVien.ID_khoa_nhap_hoc = HeKhoaKhoaLop1.ID_khoa
                 Else
-                    objSinhVien.ID_khoa_nhap_hoc = Tim_ID_khoa(dvKhoa, CStr(dr("Khoa_nhap_hoc").ToString))
+                    objSinhVien.ID_khoa_nhap_hoc = Tim_ID_khoa(dvKhoa, dr("Khoa_nhap_hoc").ToString)
                     If objSinhVien.ID_khoa_nhap_hoc <= 0 AndAlso _
                         dr("ID_khoa_nhap_hoc").ToString <> "" AndAlso dr("ID_khoa_nhap_hoc") > 0 Then
                         objSinhVien.ID_khoa_nhap_hoc = CInt(dr("ID_khoa_nhap_hoc").ToString)
@@ -119,9 +119,9 @@ Public Class frmChuyenDuLieuList
                 ' The screen's major name is used only when a specialization is also chosen;
                 ' otherwise the record's major is looked up, falling back to its own ID column.
                 If HeKhoaKhoaLop1.ID_chuyen_nganh > 0 AndAlso HeKhoaKhoaLop1.Nganh_dao_tao <> "" Then
-                    objSinhVien.ID_nganh_nhap_hoc = Tim_ID_nganh(dvNganh, CStr(HeKhoaKhoaLop1.Nganh_dao_tao))
+                    objSinhVien.ID_nganh_nhap_hoc = Tim_ID_nganh(dvNganh, HeKhoaKhoaLop1.Nganh_dao_tao)
                 Else
-                    objSinhVien.ID_nganh_nhap_hoc = Tim_ID_nganh(dvNganh, CStr(dr("Nganh_tuyen_sinh").ToString))
+                    objSinhVien.ID_nganh_nhap_hoc = Tim_ID_nganh(dvNganh, dr("Nganh_tuyen_sinh").ToString)
                     If objSinhVien.ID_nganh_nhap_hoc <= 0 AndAlso _
                           dr("ID_nganh_nhap_hoc").ToString <> "" AndAlso dr("ID_nganh_nhap_hoc") > 0 Then
                         objSinhVien.ID_nganh_nhap_hoc = CInt(dr("ID_nganh_nhap_hoc").ToString)
@@ -132,7 +132,7 @@ Public Class frmChuyenDuLieuList
                 If HeKhoaKhoaLop1.ID_chuyen_nganh > 0 Then
                     objSinhVien.ID_chuyen_nganh_nhap_hoc = HeKhoaKhoaLop1.ID_chuyen_nganh
                 Else
-                    objSinhVien.ID_chuyen_nganh_nhap_hoc = Tim_ID_chuyen_nganh(dvChuyen_nganh, CStr(dr("Chuyen_nganh_dang_ky").ToString))
+                    objSinhVien.ID_chuyen_nganh_nhap_hoc = Tim_ID_chuyen_nganh(dvChuyen_nganh, dr("Chuyen_nganh_dang_ky").ToString)
                 End If
 
                 If cmbNam_nhap_hoc.Text <> "" Then objSinhVien.Nam_nhap_hoc = CInt(cmbNam_nhap_hoc.Text)
