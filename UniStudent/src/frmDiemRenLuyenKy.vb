@@ -435,8 +435,8 @@ Public Class frmDiemRenLuyenKy
     ''' then given the key.
     ''' </summary>
     Private Sub frmDiemRenLuyenKy_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = 46 Then HeKhoaKhoaLop1.HeKhoaKhoaLop_KeyDown(sender, e)
-        If e.KeyCode = 46 Then HandleCombo_Delkey(Me)
+        If e.KeyCode = Keys.Delete Then HeKhoaKhoaLop1.HeKhoaKhoaLop_KeyDown(sender, e)
+        If e.KeyCode = Keys.Delete Then HandleCombo_Delkey(Me)
     End Sub
 
     ''' <summary>
