@@ -1797,7 +1797,7 @@ Public Class frmReportView
                     ' Permission entries are scanned in order. An entry with this ID whose Sua is
                     ' not 1 does not end the scan, so a later entry with the same ID can still
                     ' grant access.
-                    If CType(gobjUser.Quyen.Quyen(i), Entity.Quyen).ID_quyen = 27998 Then
+                    If gobjUser.Quyen.Quyen(i).ID_quyen = 27998 Then
                         ' Only Sua = 1 grants access. Other values on a matching entry let the
                         ' scan continue.
                         If gobjUser.Quyen.Quyen(i).Sua = 1 Then
