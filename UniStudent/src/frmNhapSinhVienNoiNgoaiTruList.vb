@@ -56,10 +56,8 @@ Public Class frmNhapSinhVienNoiNgoaiTruList
     End Sub
     Private Function Load_noi_ngoai_tru() As DataView
         Try
-            Dim dv As New DataView
             Dim noinoaitru As New BLL.Business.NoiNgoaiTru_BLL
-            dv = noinoaitru.Load_NoiNgoaiTru(mID_lops).DefaultView
-            Return dv
+            Return noinoaitru.Load_NoiNgoaiTru(mID_lops).DefaultView
         Catch ex As Exception
             Throw ex
         End Try

@@ -11,11 +11,9 @@ Public Class frmNoiNgoaiTruList
     End Sub
     Private Function Load_noi_ngoai_tru() As DataView
         Try
-            Dim dtView As New DataView
             Dim ngoaitru_Bll As New GarviLin.BLL.Business.NoiNgoaiTru_BLL
             ' Only the DefaultView of the loaded table is returned. Callers bind it to the grid.
-            dtView = ngoaitru_Bll.Load_NoiNgoaiTru(mID_lops).DefaultView
-            Return dtView
+            Return ngoaitru_Bll.Load_NoiNgoaiTru(mID_lops).DefaultView
         Catch ex As Exception
             Throw ex
         End Try

@@ -170,8 +170,7 @@ Public Class frmQuanLyDichVuOnline
         TableName = "SELECT CAST(0 AS Bit) AS Chon, Ma_sv, Ho_ten, Ngay_sinh, Ten_lop, dv.* " & _
                     "FROM svDichVuOnline dv INNER JOIN v_svHoSoSinhVien hs ON dv.ID_sv=hs.ID_sv " & _
                     "WHERE Ngay_xu_ly='' AND ID_lop IN (" & HeKhoaKhoaLop1.ID_lop_list & ")"
-        Dim dtTable As DataTable = objBLL.LoadDanhMuc(TableName)
-        Return dtTable.DefaultView
+        Return objBLL.LoadDanhMuc(TableName).DefaultView
     End Function
 
     Private Function LoadDanhSach_SinhVien_DT() As DataView
@@ -181,8 +180,7 @@ Public Class frmQuanLyDichVuOnline
         TableName = "SELECT CAST(0 AS Bit) AS Chon, Ma_sv, Ho_ten, Ngay_sinh, Ten_lop, dv.* " & _
                     "FROM svDichVuOnline dv INNER JOIN v_svHoSoSinhVien hs ON dv.ID_sv=hs.ID_sv " & _
                     "WHERE Ngay_xu_ly<>'' AND ID_lop IN (" & HeKhoaKhoaLop1.ID_lop_list & ")"
-        Dim dtTable As DataTable = objBLL.LoadDanhMuc(TableName)
-        Return dtTable.DefaultView
+        Return objBLL.LoadDanhMuc(TableName).DefaultView
     End Function
 
 

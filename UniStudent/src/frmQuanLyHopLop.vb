@@ -132,8 +132,7 @@ Public Class frmQuanLyHopLop
     End Sub
     Function Load_QuanLyHopLop(ByVal dsID_lop As String, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String) As DataTable
         Dim qlHopLop_BLL As New HopLopSinhVien_BLL
-        Dim tb As DataTable = qlHopLop_BLL.HopLopSinhVien_Load(dsID_lop, Hoc_ky, Nam_hoc)
-        Return tb
+        Return qlHopLop_BLL.HopLopSinhVien_Load(dsID_lop, Hoc_ky, Nam_hoc)
     End Function
 #End Region
 
