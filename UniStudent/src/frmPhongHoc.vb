@@ -32,8 +32,7 @@ Public Class frmPhongHoc
     Private Sub Load_DanhMuc()
         ' Campuses are those of the residence buildings; the floors run from 1 to the most floors of a building.
         Dim cls As New GarviLin.BLL.Business.DanhMuc_BLL
-        Dim dtCoSo As DataTable = cls.DanhMuc_Load("SELECT DISTINCT ID_co_so, CONCAT('Cơ sở ', ID_co_so) AS Ten_co_so FROM svToaNhaKyTucXa ORDER BY ID_co_so")
-        FillCombo(cmbID_co_so, dtCoSo)
+        FillCombo(cmbID_co_so, cls.DanhMuc_Load("SELECT DISTINCT ID_co_so, CONCAT('Cơ sở ', ID_co_so) AS Ten_co_so FROM svToaNhaKyTucXa ORDER BY ID_co_so"))
         FillCombo(cmbID_nha_ktx, cls.DanhMuc_Load("SELECT ID_nha_ktx, Ten_nha FROM svToaNhaKyTucXa ORDER BY Ten_nha"))
         Dim dtTang As New DataTable
         dtTang.Columns.Add("ID_tang", GetType(Integer))
