@@ -248,7 +248,7 @@ Public Class frmDoiTuongTroCap
             End If
             Cursor = Cursors.WaitCursor
             Dim dt_Add As New DataTable
-            Dim Mdsnx As String = "Thêm đối tượng trợ cấp " & cmbDoi_tuong_hb.Text & " gồm những sinh viên sau: "
+            Dim strNoiDung As String = "Thêm đối tượng trợ cấp " & cmbDoi_tuong_hb.Text & " gồm những sinh viên sau: "
             dt_Add = grdDanhSachSinhVien.DataSource.Table
             If dt_Add.Rows.Count <= 0 Then Cursor = Cursors.Default : Exit Sub
 
@@ -272,7 +272,7 @@ Public Class frmDoiTuongTroCap
                     dt_Add.Rows(iRow)("Chon") = False
                     dt_Add.Rows(iRow)("ID_dt_hb") = cmbDoi_tuong_hb.SelectedValue
                     dt_Add.Rows(iRow)("Ten_dt_hb") = cmbDoi_tuong_hb.Text
-                    Mdsnx &= dt_Add.Rows(iRow)("Ma_sv").ToString & "; "
+                    strNoiDung &= dt_Add.Rows(iRow)("Ma_sv").ToString & "; "
                     Dim newrow As DataRow = dt_New.NewRow
                     newrow.ItemArray = dt_Add.Rows(iRow).ItemArray
                     dt_New.Rows.Add(newrow)
@@ -307,7 +307,7 @@ Public Class frmDoiTuongTroCap
             For I = 0 To dtv_Delete.Count - 1
                 objHoSo_BLL.Update_HoSoDTTroCap(dtv_Delete(I)("ID_dt_hb"), dtv_Delete(I)("ID_sv"))
             Next
-            SaveLog(LoaiSuKien.Them, Mdsnx)
+            SaveLog(LoaiSuKien.Them, strNoiDung)
             lblSo_sv.Text = dtv_Add.Count
             Cursor = Cursors.Default
         Catch ex As Exception
@@ -323,7 +323,7 @@ Public Class frmDoiTuongTroCap
                 grdDanhSachSinhVienToiDuong.EndEdit()
                 Dim dtv_Delete As DataView = grdDanhSachSinhVienToiDuong.DataSource
                 Dim dtv_Add As New DataView
-                Dim Mdsnx As String = "Xóa đối tượng trợ cấp gồm những sinh viên sau: "
+                Dim strNoiDung As String = "Xóa đối tượng trợ cấp gồm những sinh viên sau: "
                 If dtv_Delete.Count <= 0 Then Cursor = Cursors.Default : Exit Sub
                 dtv_Add.AllowNew = True
                 dtv_Add.AllowDelete = True
@@ -349,7 +349,7 @@ Public Class frmDoiTuongTroCap
                             dtv_Delete.Table.Rows(iR)("ID_dt_hb") = DBNull.Value
                             dtv_Delete.Table.Rows(iR)("Ten_dt_hb") = DBNull.Value
                             dtv_Delete.Table.Rows(iR)("Ma_dt_hb") = DBNull.Value
-                            Mdsnx &= dtv_Delete.Table.Rows(iR)("Ma_sv").ToString & "; "
+                            strNoiDung &= dtv_Delete.Table.Rows(iR)("Ma_sv").ToString & "; "
 
                             Dim newrow As DataRow = dtv_Add.Table.NewRow
                             newrow.ItemArray = dtv_Delete.Table.Rows(iR).ItemArray
@@ -381,7 +381,7 @@ Public Class frmDoiTuongTroCap
                 For I = 0 To dtv_Delete.Count - 1
                     objHoSo_BLL.Update_HoSoDTTroCap(dtv_Delete(I)("ID_dt_hb"), dtv_Delete(I)("ID_sv"))
                 Next
-                SaveLog(LoaiSuKien.Xoa, Mdsnx)
+                SaveLog(LoaiSuKien.Xoa, strNoiDung)
                 lblSo_sv.Text = dtv_Add.Count
                 Cursor = Cursors.Default
             Else
