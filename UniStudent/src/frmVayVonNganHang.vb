@@ -44,8 +44,8 @@ Public Class frmVayVonNganHang
             cmdAdd.Enabled = False
             cmdDelete.Enabled = False
             Dim DV As New DataView
-            Dim SVV As New VayVonNganHang_BLL(mID_lops, mHoc_ky, mNam_hoc)
-            DV = SVV.Load_SinhVienVayVon(mID_vay_von).DefaultView
+            Dim objVayVonBll As New VayVonNganHang_BLL(mID_lops, mHoc_ky, mNam_hoc)
+            DV = objVayVonBll.Load_SinhVienVayVon(mID_vay_von).DefaultView
             ' This only finds a matching item because Fill_combo has already filled the combos.
             cmbHoc_ky.SelectedValue = mHoc_ky
             cmbNam_hoc.Text = mNam_hoc
