@@ -214,8 +214,8 @@ Public Class frmDangVienSinhVienList
 
             ID_kyluat = dtTam.Rows(CurrentRow).Item("ID_ky_luat")
 
-            Dim ada As KyLuat_BLL = New KyLuat_BLL(mID_lops_new)
-            dt = ada.Load_SinhVienKyLuat(ID_kyluat)
+            Dim mBll As KyLuat_BLL = New KyLuat_BLL(mID_lops_new)
+            dt = mBll.Load_SinhVienKyLuat(ID_kyluat)
             Return dt
         Catch ex As Exception
             Throw (ex)
