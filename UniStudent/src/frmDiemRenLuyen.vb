@@ -45,12 +45,12 @@ Public Class frmDiemRenLuyen
             End If
             mID_lops = trvLop.ID_lop_list
             cls = New GarviLin.BLL.Business.DiemRenLuyen_BLL(mID_lops, cmbHoc_ky.Text, cmbNam_hoc.Text, False)
-            Dim Viewz As DataView = Load_DiemRL()
+            Dim dvDiemRL As DataView = Load_DiemRL()
             ' The view allows editing only, matching the grid's ban on adding and deleting rows.
-            Viewz.AllowDelete = False
-            Viewz.AllowEdit = True
-            Viewz.AllowNew = False
-            grdDanhSachSinhVien.DataSource = Viewz
+            dvDiemRL.AllowDelete = False
+            dvDiemRL.AllowEdit = True
+            dvDiemRL.AllowNew = False
+            grdDanhSachSinhVien.DataSource = dvDiemRL
             Dim Lock As Boolean = False
             KhoaDuLieu(Lock)
         End If
