@@ -210,36 +210,36 @@ Public Class frmDiemRenLuyen_Excel
 #End Region
 #Region "Clear and Check valid"
     Private Function Check_valid() As Boolean
-        Dim la As Control = Nothing
+        Dim ctrFocus As Control = Nothing
         If Not ErrorProvider1 Is Nothing Then ErrorProvider1.Dispose()
         If cmbChonFile.SelectedIndex < 0 Then
             SetErrPro(cmbChonFile, ErrorProvider1, "Bạn phải chọn Sheet ", ErrorIconAlignment.MiddleLeft)
-            If la Is Nothing Then la = cmbChonFile
+            If ctrFocus Is Nothing Then ctrFocus = cmbChonFile
         End If
         If cmbCot_ma.SelectedIndex < 0 Then
             SetErrPro(cmbCot_ma, ErrorProvider1, "Bạn phải chọn cột mã", ErrorIconAlignment.MiddleLeft)
-            If la Is Nothing Then la = cmbCot_ma
+            If ctrFocus Is Nothing Then ctrFocus = cmbCot_ma
         End If
         ' Either a score column or a note column is enough. Only the code and score columns are
         ' checked for being the same.
         If cmbCot_diem.SelectedIndex < 0 And cmbCot_ghichu.SelectedIndex < 0 Then
             SetErrPro(cmbCot_diem, ErrorProvider1, "Bạn phải chọn cột điểm hoặc cột ghi chú", ErrorIconAlignment.MiddleLeft)
             SetErrPro(cmbCot_ghichu, ErrorProvider1, "Bạn phải chọn cột điểm hoặc cột ghi chú", ErrorIconAlignment.MiddleLeft)
-            If la Is Nothing Then la = cmbCot_diem
+            If ctrFocus Is Nothing Then ctrFocus = cmbCot_diem
         End If
         If cmbCot_ma.Text.Trim <> "" And cmbCot_ma.Text = cmbCot_diem.Text Then
             SetErrPro(cmbCot_ma, ErrorProvider1, "Cột mã và cột điểm không được trùng nhau", ErrorIconAlignment.MiddleLeft)
             SetErrPro(cmbCot_diem, ErrorProvider1, "Cột mã và cột điểm không được trùng nhau", ErrorIconAlignment.MiddleLeft)
-            If la Is Nothing Then la = cmbCot_ma
+            If ctrFocus Is Nothing Then ctrFocus = cmbCot_ma
         End If
-        ' la holds the first invalid control, which receives focus after the message.
-        If la Is Nothing Then
+        ' ctrFocus holds the first invalid control, which receives focus after the message.
+        If ctrFocus Is Nothing Then
             Return True
         End If
         Beep()
         Thongbao("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
         Check_valid = False
-        la.Focus()
+        ctrFocus.Focus()
     End Function
 #End Region
 
