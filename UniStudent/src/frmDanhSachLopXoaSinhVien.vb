@@ -173,41 +173,41 @@ Public Class frmDanhSachLopXoaSinhVien
         Me.Close()
     End Sub
     Private Function CheckInputData() As Boolean
-        Dim Cnt As Control = Nothing
+        Dim ctrFocus As Control = Nothing
         Dim clsHoSo As HoSo_BLL = New HoSo_BLL
         If ErrorProvider1 IsNot Nothing Then ErrorProvider1.Dispose()
         If cmbHoc_ky.SelectedValue < 0 Then
             Call SetErrPro(cmbHoc_ky, ErrorProvider1, "Bạn hãy chọn học kỳ !", ErrorIconAlignment.MiddleLeft)
-            If Cnt Is Nothing Then Cnt = cmbHoc_ky
+            If ctrFocus Is Nothing Then ctrFocus = cmbHoc_ky
         End If
         If cmbNam_hoc.SelectedValue < 0 Then
             Call SetErrPro(cmbNam_hoc, ErrorProvider1, "Bạn hãy chọn năm học !", ErrorIconAlignment.MiddleLeft)
-            If Cnt Is Nothing Then Cnt = cmbNam_hoc
+            If ctrFocus Is Nothing Then ctrFocus = cmbNam_hoc
         End If
         If dtmNgay_qd.Checked = False Then
             Call SetErrPro(dtmNgay_qd, ErrorProvider1, "Bạn hãy chọn ngày QĐ !", ErrorIconAlignment.MiddleLeft)
-            If Cnt Is Nothing Then Cnt = dtmNgay_qd
+            If ctrFocus Is Nothing Then ctrFocus = dtmNgay_qd
         End If
         If cmbLoai_qd.Text.Trim = "" Then
             Call SetErrPro(cmbLoai_qd, ErrorProvider1, "Bạn hãy chọn Loại quyết định !", ErrorIconAlignment.MiddleLeft)
-            If Cnt Is Nothing Then Cnt = cmbLoai_qd
+            If ctrFocus Is Nothing Then ctrFocus = cmbLoai_qd
         End If
         If txtLy_do.Text = "" Then
             Call SetErrPro(txtLy_do, ErrorProvider1, "Bạn hãy nhập nội dung của quyết định !", ErrorIconAlignment.MiddleLeft)
-            If Cnt Is Nothing Then Cnt = txtLy_do
+            If ctrFocus Is Nothing Then ctrFocus = txtLy_do
         End If
         ' The number is checked on every save, including when the box is empty.
         If clsDSXetLenLop.Check_QuyetDinhThoiHoc(txtSo_QD.Text) Then
             Call SetErrPro(txtSo_QD, ErrorProvider1, "Số quyết định này đã tồn tại, bạn nhập số QĐ khác !", ErrorIconAlignment.MiddleLeft)
-            If Cnt Is Nothing Then Cnt = txtSo_QD
+            If ctrFocus Is Nothing Then ctrFocus = txtSo_QD
         End If
         ' Every failing field gets a red mark, but focus goes to the first one in the order
         ' checked above.
-        If Cnt Is Nothing Then
+        If ctrFocus Is Nothing Then
         Else
             Beep()
             Thongbao("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
-            Cnt.Focus()
+            ctrFocus.Focus()
             Return False
         End If
         Return True
