@@ -55,7 +55,7 @@ Public Class frmMainEvreNia
                 Case 6
                     System.Diagnostics.Process.Start(ApplicationAddress & "\UniMark\UniMark.exe", gobjUser.UserName)
                 Case 7
-                    System.Diagnostics.Process.Start("C:\Program Files\Mozilla Firefox\firefox.exe", "http://localhost:91/Account/autologin?cat=teacher&username=admin&token=YOUR_AUTOLOGIN_TOKEN")
+                    System.Diagnostics.Process.Start("C:\Program Files\Mozilla Firefox\firefox.exe", "http://localhost:91/Account/autologin?cat=teacher&username=" & Uri.EscapeDataString(gobjUser.UserName) & "&token=YOUR_AUTOLOGIN_TOKEN")
                 Case 8
                     System.Diagnostics.Process.Start("C:\Program Files\Mozilla Firefox\firefox.exe", "http://localhost:8060/")
                 Case 10
