@@ -511,7 +511,7 @@ Partial Module mdlCommon
         nCurYear = Today.Year
         Dim arrData As New ArrayList
         Try
-            If Not ComboBoxName.DataSource Is Nothing Then ComboBoxName.Items.Clear()
+            If Not ComboBoxName.DataSource Is Nothing Then ComboBoxName.DataSource = Nothing
             Dim i As Integer
             For i = nCurYear - 5 To nCurYear + 5
                 arrData.Add(New cboData(i, CStr(i) & "-" & i + 1))
