@@ -984,7 +984,7 @@ Partial Module mdlCommon
     End Function
     Function SoTp(ByVal Tien As String) As String
         Dim i As Byte
-        i = Len(Tien.ToString)
+        i = Len(Fix(CDbl(Tien)).ToString)
         If i = Len(Tien.ToString) Then Tien = CStr(0) Else Tien = CLng(Mid(Tien.ToString, i + 2, 2))
         Return BaChuMot(Tien)
     End Function
