@@ -192,9 +192,9 @@ Public Class frmImportHoSoTuyenSinhKDCN
                                 End If
                             ElseIf HoSoTuyenSinh.So_ho_so.Length > 7 Then
                                 If txtDauMa.Text.Contains("HB") Then
-                                    HoSoTuyenSinh.Ma_sinh_vien = (txtKhoa_nhap_hoc.Text + (Me.cmbNam_tuyen_sinh.Text.ToString.Substring(2, 2) + "1" & HoSoTuyenSinh.So_ho_so.Substring(3, 5))).ToString
-                                Else
                                     HoSoTuyenSinh.Ma_sinh_vien = (txtKhoa_nhap_hoc.Text + (Me.cmbNam_tuyen_sinh.Text.ToString.Substring(2, 2) + "2" & HoSoTuyenSinh.So_ho_so.Substring(3, 5))).ToString
+                                Else
+                                    HoSoTuyenSinh.Ma_sinh_vien = (txtKhoa_nhap_hoc.Text + (Me.cmbNam_tuyen_sinh.Text.ToString.Substring(2, 2) + "1" & HoSoTuyenSinh.So_ho_so.Substring(3, 5))).ToString
                                 End If
                             End If
                         End If
