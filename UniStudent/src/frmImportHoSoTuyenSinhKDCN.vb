@@ -53,8 +53,8 @@ Public Class frmImportHoSoTuyenSinhKDCN
         dvTinh = DanhMuc_BLL.LoadDanhMuc("Select Distinct Ma_tinh_THPT, Ten_tinh_THPT from svTruongTHPT order by Ma_tinh_THPT").DefaultView
         dvHuyen = DanhMuc_BLL.LoadDanhMuc("Select Distinct Ma_huyen_THPT, Ten_huyen_THPT,Ma_tinh_THPT from svTruongTHPT order by Ma_tinh_THPT, Ma_huyen_THPT").DefaultView
         dvTruongTHPT = DanhMuc_BLL.LoadDanhMuc("Select * from svTruongTHPT order by Ma_tinh_THPT, Ma_huyen_THPT, Ma_truong_THPT").DefaultView
-        ' The subject groups are loaded once, for the year shown when the form loads.
-        dvToHopXetTuyen = DanhMuc_BLL.LoadDanhMuc("Select * from svTuyenSinhToHopXetTuyen where Nam_tuyen_sinh = '" & cmbNam_tuyen_sinh.Text.Trim & "' order by ID_nganh_tuyen_sinh, Ma_to_hop").DefaultView
+        ' The subject groups of every year are loaded once; the save picks those of the year chosen then.
+        dvToHopXetTuyen = DanhMuc_BLL.LoadDanhMuc("Select * from svTuyenSinhToHopXetTuyen order by ID_nganh_tuyen_sinh, Ma_to_hop").DefaultView
     End Sub
     Private Sub cmdOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpen.Click
         With dlgOpenFile
@@ -263,7 +263,7 @@ Public Class frmImportHoSoTuyenSinhKDCN
                     ' This depends on ID_nganh_nhap_hoc being resolved above, so the major lookup
                     ' must stay before this one. If no major matched, the filter uses the
                     ' property's unchanged value.
-                    dvToHopXetTuyen.RowFilter = "ID_nganh_tuyen_sinh = '" & HoSoTuyenSinh.ID_nganh_nhap_hoc.ToString & "' And Ma_to_hop = '" & Khoi & "'"
+                    dvToHopXetTuyen.RowFilter = "Nam_tuyen_sinh = '" & HoSoTuyenSinh.Nam_tuyen_sinh.ToString & "' And ID_nganh_tuyen_sinh = '" & HoSoTuyenSinh.ID_nganh_nhap_hoc.ToString & "' And Ma_to_hop = '" & Khoi & "'"
                     If dvToHopXetTuyen.Count > 0 Then
                         HoSoTuyenSinh.ID_to_hop_xet_tuyen = dvToHopXetTuyen(0)!ID_to_hop_xet_tuyen
                     End If
