@@ -357,9 +357,10 @@ Public Class frmImportHoSoTuyenSinhKDCN
                 End If
 
                 If tblData.Columns.Contains("NAMTN") Then
-                    ' CInt throws on an empty or non-numeric cell, which aborts the whole save
-                    ' part way through.
-                    HoSoTuyenSinh.Nam_tot_nghiep = CInt(tblData.Rows(i)("NAMTN").ToString)
+                    ' An empty or non-numeric cell leaves the year at 0 rather than aborting the save.
+                    If IsNumeric(tblData.Rows(i)("NAMTN").ToString.Trim) Then
+                        HoSoTuyenSinh.Nam_tot_nghiep = CInt(tblData.Rows(i)("NAMTN").ToString)
+                    End If
                 End If
                 If tblData.Columns.Contains("HANHKIEM") Then
                     HoSoTuyenSinh.Xep_hang_hanh_kiem = tblData.Rows(i)("HANHKIEM").ToString
