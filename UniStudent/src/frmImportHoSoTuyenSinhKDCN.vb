@@ -248,7 +248,7 @@ Public Class frmImportHoSoTuyenSinhKDCN
                     MaNganh = tblData.Rows(i)("MANGANH").ToString
                     ' Each lookup replaces the shared view's RowFilter. An unknown code leaves
                     ' ID_nganh_nhap_hoc unchanged.
-                    dvNganhTuyenSinh.RowFilter = "Ma_nganh = '" & MaNganh & "'"
+                    dvNganhTuyenSinh.RowFilter = "Ma_nganh = '" & MaNganh.Replace("'", "''") & "'"
                     If dvNganhTuyenSinh.Count > 0 Then
                         HoSoTuyenSinh.ID_nganh_nhap_hoc = dvNganhTuyenSinh(0)!ID_nganh
                     End If
@@ -263,7 +263,7 @@ Public Class frmImportHoSoTuyenSinhKDCN
                     ' This depends on ID_nganh_nhap_hoc being resolved above, so the major lookup
                     ' must stay before this one. If no major matched, the filter uses the
                     ' property's unchanged value.
-                    dvToHopXetTuyen.RowFilter = "Nam_tuyen_sinh = '" & HoSoTuyenSinh.Nam_tuyen_sinh.ToString & "' And ID_nganh_tuyen_sinh = '" & HoSoTuyenSinh.ID_nganh_nhap_hoc.ToString & "' And Ma_to_hop = '" & Khoi & "'"
+                    dvToHopXetTuyen.RowFilter = "Nam_tuyen_sinh = '" & HoSoTuyenSinh.Nam_tuyen_sinh.ToString & "' And ID_nganh_tuyen_sinh = '" & HoSoTuyenSinh.ID_nganh_nhap_hoc.ToString & "' And Ma_to_hop = '" & Khoi.Replace("'", "''") & "'"
                     If dvToHopXetTuyen.Count > 0 Then
                         HoSoTuyenSinh.ID_to_hop_xet_tuyen = dvToHopXetTuyen(0)!ID_to_hop_xet_tuyen
                     End If
@@ -271,7 +271,7 @@ Public Class frmImportHoSoTuyenSinhKDCN
                 If tblData.Columns.Contains("KHUVUC") Then
                     Dim KhuVuc As String
                     KhuVuc = tblData.Rows(i)("KHUVUC").ToString
-                    dvKhuVuc.RowFilter = "Ma_kv = '" & KhuVuc & "'"
+                    dvKhuVuc.RowFilter = "Ma_kv = '" & KhuVuc.Replace("'", "''") & "'"
                     If dvKhuVuc.Count > 0 Then
                         HoSoTuyenSinh.ID_khu_vuc_tuyen_sinh = dvKhuVuc(0)!ID_kv
                     End If
@@ -323,14 +323,14 @@ Public Class frmImportHoSoTuyenSinhKDCN
                         If tblData.Columns.Contains("TINH") Then
                             ' Partial name match: the first province in Ma_tinh_THPT order whose
                             ' name contains the text is taken.
-                            dvTinh.RowFilter = "Ten_tinh_THPT Like '%" & tblData.Rows(i)("TINH").ToString.Trim & "%'"
+                            dvTinh.RowFilter = "Ten_tinh_THPT Like '%" & tblData.Rows(i)("TINH").ToString.Trim.Replace("'", "''") & "%'"
                             If dvTinh.Count > 0 Then
                                 HoSoTuyenSinh.Ma_tinh_THPT = dvTinh(0)!Ma_tinh_THPT.ToString.Trim
                             End If
                         End If
                     End If
                 ElseIf tblData.Columns.Contains("TINH") Then
-                    dvTinh.RowFilter = "Ten_tinh_THPT Like '%" & tblData.Rows(i)("TINH").ToString.Trim & "%'"
+                    dvTinh.RowFilter = "Ten_tinh_THPT Like '%" & tblData.Rows(i)("TINH").ToString.Trim.Replace("'", "''") & "%'"
                     If dvTinh.Count > 0 Then
                         HoSoTuyenSinh.Ma_tinh_THPT = dvTinh(0)!Ma_tinh_THPT.ToString.Trim
                     End If
@@ -343,14 +343,14 @@ Public Class frmImportHoSoTuyenSinhKDCN
                         If tblData.Columns.Contains("HUYEN") Then
                             ' The district name is matched without restricting it to the province.
                             ' The first hit, in Ma_tinh_THPT then Ma_huyen_THPT order, wins.
-                            dvHuyen.RowFilter = "Ten_huyen_THPT Like '%" & tblData.Rows(i)("HUYEN").ToString.Trim & "%'"
+                            dvHuyen.RowFilter = "Ten_huyen_THPT Like '%" & tblData.Rows(i)("HUYEN").ToString.Trim.Replace("'", "''") & "%'"
                             If dvHuyen.Count > 0 Then
                                 HoSoTuyenSinh.Ma_huyen_THPT = dvHuyen(0)!Ma_huyen_THPT.ToString.Trim
                             End If
                         End If
                     End If
                 ElseIf tblData.Columns.Contains("HUYEN") Then
-                    dvHuyen.RowFilter = "Ten_huyen_THPT Like '%" & tblData.Rows(i)("HUYEN").ToString.Trim & "%'"
+                    dvHuyen.RowFilter = "Ten_huyen_THPT Like '%" & tblData.Rows(i)("HUYEN").ToString.Trim.Replace("'", "''") & "%'"
                     If dvHuyen.Count > 0 Then
                         HoSoTuyenSinh.Ma_huyen_THPT = dvHuyen(0)!Ma_huyen_THPT.ToString.Trim
                     End If
@@ -376,22 +376,22 @@ Public Class frmImportHoSoTuyenSinhKDCN
                     Dim MaTruong As String
                     MaTruong = tblData.Rows(i)("MATRUONG").ToString
                     ' The exact match needs the province and district codes resolved above, so
-                    ' those blocks must run first. Quotes in the names below are replaced with
-                    ' spaces so the RowFilter string stays valid. An empty name becomes '%%',
+                    ' those blocks must run first. Apostrophes in the names below are doubled, as
+                    ' a RowFilter string reads them. An empty name becomes '%%',
                     ' which matches every row.
-                    dvTruongTHPT.RowFilter = "Ma_tinh_THPT = '" & HoSoTuyenSinh.Ma_tinh_THPT.Trim & "' And Ma_huyen_THPT = '" & HoSoTuyenSinh.Ma_huyen_THPT.Trim & "' And Ma_truong_THPT = '" & MaTruong.Trim & "'"
+                    dvTruongTHPT.RowFilter = "Ma_tinh_THPT = '" & HoSoTuyenSinh.Ma_tinh_THPT.Trim.Replace("'", "''") & "' And Ma_huyen_THPT = '" & HoSoTuyenSinh.Ma_huyen_THPT.Trim.Replace("'", "''") & "' And Ma_truong_THPT = '" & MaTruong.Trim.Replace("'", "''") & "'"
                     If dvTruongTHPT.Count > 0 Then
                         HoSoTuyenSinh.ID_truong_THPT = dvTruongTHPT(0)!ID_truong_THPT
                     Else
                         Dim TenTinh As String = "", TenHuyen As String = "", TenTruong As String = ""
                         If tblData.Columns.Contains("TINH") Then
-                            TenTinh = tblData.Rows(i)("TINH").ToString.Trim.Replace("'", " ")
+                            TenTinh = tblData.Rows(i)("TINH").ToString.Trim.Replace("'", "''")
                         End If
                         If tblData.Columns.Contains("HUYEN") Then
-                            TenHuyen = tblData.Rows(i)("HUYEN").ToString.Trim.Replace("'", " ")
+                            TenHuyen = tblData.Rows(i)("HUYEN").ToString.Trim.Replace("'", "''")
                         End If
                         If tblData.Columns.Contains("TRUONG") Then
-                            TenTruong = tblData.Rows(i)("TRUONG").ToString.Trim.Replace("'", " ")
+                            TenTruong = tblData.Rows(i)("TRUONG").ToString.Trim.Replace("'", "''")
                         End If
                         dvTruongTHPT.RowFilter = "Ten_tinh_THPT Like '%" & TenTinh & "%' And Ten_huyen_THPT Like '%" & TenHuyen & "%' And Ten_truong_THPT Like '%" & TenTruong & "%'"
                         If dvTruongTHPT.Count > 0 Then
@@ -405,13 +405,13 @@ Public Class frmImportHoSoTuyenSinhKDCN
                 Else
                     Dim TenTinh As String = "", TenHuyen As String = "", TenTruong As String = ""
                     If tblData.Columns.Contains("TINH") Then
-                        TenTinh = tblData.Rows(i)("TINH").ToString.Replace("'", " ")
+                        TenTinh = tblData.Rows(i)("TINH").ToString.Replace("'", "''")
                     End If
                     If tblData.Columns.Contains("HUYEN") Then
-                        TenHuyen = tblData.Rows(i)("HUYEN").ToString.Replace("'", " ")
+                        TenHuyen = tblData.Rows(i)("HUYEN").ToString.Replace("'", "''")
                     End If
                     If tblData.Columns.Contains("TRUONG") Then
-                        TenTruong = tblData.Rows(i)("TRUONG").ToString.Replace("'", " ")
+                        TenTruong = tblData.Rows(i)("TRUONG").ToString.Replace("'", "''")
                     End If
                     dvTruongTHPT.RowFilter = "Ten_tinh_THPT Like '%" & TenTinh & "%' And Ten_huyen_THPT Like '%" & TenHuyen & "%' And Ten_truong_THPT Like '%" & TenTruong & "%'"
                     If dvTruongTHPT.Count > 0 Then
