@@ -1,6 +1,6 @@
 ''' <summary>
-''' Imports a sheet of decisions, shows it in the grid and saves it. Import is set True only after
-''' at least one row is saved, so the caller can check it after the form closes.
+''' Imports a sheet of decisions, shows it in the grid and saves it. Import is set True once the
+''' first decision is saved, even if a later row fails, so the caller can check it after the form closes.
 ''' </summary>
 Public Class frmQuyetDinhThoiHocImportExcel
     Private Loader As Boolean = False
@@ -122,6 +122,7 @@ Public Class frmQuyetDinhThoiHocImportExcel
                             ' A, A, B, A insert three headers.
                             If nSo_QD <> objQD.So_qd Then
                                 nID_QD = objQD_BLL.Insert_QuyetDinhThoiHoc(objQD)
+                                Import = True
                                 nSo_QD = objQD.So_qd
                             End If
 
