@@ -589,4 +589,40 @@ Public Class AdmissionsTests
             End Try
         End Using
     End Sub
+    ''' <summary>The KDCN sheet import, for a year other than the one shown at load: numbers made with a three-letter HB prefix, an empty graduation year, that year's subject group and a district and school with an apostrophe.</summary>
+    <Fact>
+    Public Sub Kdcn_import_codes_the_rows_for_the_year_chosen()
+        Dim nam As Integer = mNam - 1
+        Dim id_cu = UDB.InsertIdentity("INSERT INTO svTuyenSinhToHopXetTuyen (ID_nganh_tuyen_sinh, Nam_tuyen_sinh, Ma_to_hop) VALUES (@n, @y, 'A00')", "@n", mID_nganh, "@y", nam)
+        UDB.ExecuteSQL("INSERT INTO svTuyenSinhToHopXetTuyen (ID_nganh_tuyen_sinh, Nam_tuyen_sinh, Ma_to_hop) VALUES (@n, @y, 'A00')", "@n", mID_nganh, "@y", mNam)
+        Dim id_truong = UDB.InsertIdentity("INSERT INTO svTruongTHPT (Ma_truong_THPT, Ten_truong_THPT, Ma_tinh_THPT, Ten_tinh_THPT, Ma_huyen_THPT, Ten_huyen_THPT)" &
+                                           " VALUES ('4005T1', 'THPT Ea H''leo', '40', 'Đắk Lắk', '4005', 'Huyện Ea H''leo')")
+        Dim dt As New DataTable
+        For Each c In {"HOTEN", "SOCMT", "NAMTN", "MANGANH", "KHOI", "TINH", "HUYEN", "TRUONG"}
+            dt.Columns.Add(c)
+        Next
+        Dim ma_nganh = UDB.ExecuteScalar("SELECT Ma_nganh FROM svNganh WHERE ID_nganh = @n", "@n", mID_nganh).ToString
+        dt.Rows.Add("Y Khiêm Niê", "066090000001", "", ma_nganh, "A00", "Đắk Lắk", "Ea H'leo", "THPT Ea H'leo")
+        dt.Rows.Add("H'Hen Niê", "066090000002", "2024", ma_nganh, "A00", "Đắk Lắk", "Ea H'leo", "THPT Ea H'leo")
+        Try
+            Using m As New Messages(), f As New frmImportHoSoTuyenSinhKDCN
+                f.Show()
+                f.cmbNam_tuyen_sinh.SelectedValue = nam
+                f.txtDauMa.Text = "HBK"
+                f.cmbChonFile.Items.Add("Sheet1")
+                f.cmbChonFile.SelectedIndex = 0
+                f.grdViewDiem.DataSource = dt
+                f.cmdSave.PerformClick()
+                Assert.Equal("Đã nhập thành công hồ sơ tuyển sinh", m.Last)
+            End Using
+            Dim k As String = (nam Mod 100 + 5).ToString & (nam Mod 100).ToString("00") & "2"
+            Assert.Equal({k & "90001 0 " & id_cu & " 4005 " & id_truong, k & "90002 2024 " & id_cu & " 4005 " & id_truong},
+                         UDB.SelectTable("SELECT Ma_sinh_vien, Nam_tot_nghiep, ID_to_hop_xet_tuyen, Ma_huyen_THPT, ID_truong_THPT FROM svHoSoTuyenSinhKDCN WHERE So_ho_so LIKE 'HBK%' ORDER BY ID_ho_so").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
+        Finally
+            UDB.ExecuteSQL("DELETE FROM svHoSoTuyenSinh WHERE Ma_ho_so LIKE 'HBK%'")
+            UDB.ExecuteSQL("DELETE FROM svHoSoTuyenSinhKDCN WHERE So_ho_so LIKE 'HBK%'")
+            UDB.ExecuteSQL("DELETE FROM svTuyenSinhToHopXetTuyen WHERE ID_nganh_tuyen_sinh = @n", "@n", mID_nganh)
+            UDB.ExecuteSQL("DELETE FROM svTruongTHPT WHERE ID_truong_THPT = @t", "@t", id_truong)
+        End Try
+    End Sub
 End Class

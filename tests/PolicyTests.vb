@@ -1299,6 +1299,34 @@ Public Class PolicyTests
         End Try
     End Sub
 
+    ' A sheet of leave decisions whose second row has no date fails at that row: the first decision stays saved, and the screen tells its caller so.
+    <Fact>
+    Public Sub A_leave_decision_sheet_failing_part_way_tells_that_it_saved()
+        PolicyData.Ensure()
+        Dim dt As New DataTable
+        For Each c In {"Hoc_ky", "Nam_hoc", "So_qd", "Ngay_qd", "Noi_dung", "Loai_qd", "Ma_sv", "Ten_lop"}
+            dt.Columns.Add(c)
+        Next
+        For Each c In {"ID_sv", "ID_lop_cu", "ID_lop_moi"}
+            dt.Columns.Add(c, GetType(Integer))
+        Next
+        dt.Rows.Add("1", "2025-2026", "107/QĐ-CĐ", "01/10/2026", "Tự nguyện xin thôi học", "2", "CS005", "", PolicyData.ID_sv(4), PolicyData.ID_lop2, 0)
+        dt.Rows.Add("1", "2025-2026", "108/QĐ-CĐ", "", "Tự nguyện xin thôi học", "2", "CS004", "", PolicyData.ID_sv(3), PolicyData.ID_lop2, 0)
+        Try
+            Using m As New Messages(), f As New frmQuyetDinhThoiHocImportExcel
+                f.Show()
+                f.grdViewQuyetDinh.DataSource = dt.DefaultView
+                f.cmdSave.PerformClick()
+                Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svQuyetDinhThoiHoc WHERE So_qd IN ('107/QĐ-CĐ', '108/QĐ-CĐ')"))
+                Assert.True(f.Import)
+            End Using
+        Finally
+            UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHocChiTiet WHERE ID_qd IN (SELECT ID_qd FROM svQuyetDinhThoiHoc WHERE So_qd IN ('107/QĐ-CĐ', '108/QĐ-CĐ'))")
+            UDB.ExecuteSQL("DELETE FROM svQuyetDinhThoiHoc WHERE So_qd IN ('107/QĐ-CĐ', '108/QĐ-CĐ')")
+            UDB.ExecuteSQL("UPDATE svDanhSach SET Active = 1 WHERE ID_lop = @lop", "@lop", PolicyData.ID_lop2)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Reward_decisions_are_made_with_their_students_printed_and_deleted()
         PolicyData.Ensure()
