@@ -584,6 +584,17 @@ Public Class EnrolmentTests
             Assert.Contains("Tên lớp này đã tồn tại trong chuyên ngành!", m.Texts)
         End Using
         Assert.Equal(Ten & "X", Scalar("SELECT Ten_lop FROM svLop WHERE ID_lop = @l", "@l", ID_lop))
+        ' "Ra trường" takes the system's classes off the list of classes studying; in the graduated list "Vào trường" takes them back.
+        Using m As New Messages()
+            For Each Ra_truong In {False, True}
+                list.chkRa_truong.Checked = Ra_truong
+                Chon(ID_lop)
+                If Ra_truong Then list.cmdIn.PerformClick() Else list.cmdOut.PerformClick()
+                Assert.Equal(0, CType(list.grdViewLop.DataSource, DataView).Count)
+            Next
+            list.chkRa_truong.Checked = False
+            Assert.Equal({"Đã cho ra trường thành công !", "Đã cho nhập trường thành công !"}, m.Texts)
+        End Using
         ' A class with a student is not deleted; an empty one is.
         VaoLop(ThemSinhVien(d, "Đỗ Có Lớp", 0), ID_lop)
         Chon(ID_lop)

@@ -224,7 +224,8 @@ Public Class frmLopList
                 dt.RowFilter = "Ra_truong=0"
             End If
 
-            Dim SC As String = "1=1"
+            ' The other conditions are added to the graduated filter above.
+            Dim SC As String = dt.RowFilter
 
             If ID_he > 0 Then SC &= " And ID_he=" & ID_he
             If ID_khoa > 0 Then SC &= " And ID_khoa=" & ID_khoa
