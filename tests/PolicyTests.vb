@@ -1063,12 +1063,14 @@ Public Class PolicyTests
         End Using
     End Sub
 
-    ' 2292 Sửa on CS002's lodging shows it; on a student with no residence yet it opens the lodging form empty.
+    ' 2292 Sửa on CS002's lodging shows it; on a student with no residence yet it opens the lodging form empty; on CS001's
+    ' dormitory stay it shows the room.
     <Fact>
     Public Sub Residence_edit_shows_the_lodging_and_opens_for_a_student_with_no_residence()
         PolicyData.Ensure()
         UDB.ExecuteSQL("DELETE FROM svNoiNgoaiTru")
         UDB.ExecuteSQL("INSERT INTO svNoiNgoaiTru (ID_sv, Tu_ngay, Ten_chu_ho, Dia_chi, ID_phuong, Trang_thai) VALUES (@sv, '2025-09-01', 'Đỗ Văn Hùng', '12 ngõ 5 Láng Hạ', @p, 1)", "@sv", PolicyData.ID_sv(1), "@p", PolicyData.ID_phuong)
+        UDB.ExecuteSQL("INSERT INTO svNoiNgoaiTru (ID_sv, Tu_ngay, ID_nha_ktx, ID_tang, ID_phong_ktx, Trang_thai) VALUES (@sv, '2025-09-01', @n, 2, @ph, 1)", "@sv", PolicyData.ID_sv(0), "@n", PolicyData.ID_nha, "@ph", PolicyData.ID_phong2)
         Dim frm = CType(MainWindow.OpenScreen(2292), frmNhapSinhVienNoiNgoaiTruList)
         Using m As New Messages()
             PolicyData.ChonCay(frm.trvLop, PolicyData.ID_lop1)
@@ -1085,15 +1087,18 @@ Public Class PolicyTests
                     Assert.Empty(ngoai_tru.Loi)
                 End Using
             Next
-            ChonSinhVien(frm, "CS003")
-            Using noi_tru As New KhiMo(Of frmNoiTru)(Sub(f)
-                                                          Assert.False(f.dtmTu_ngay.Checked)
-                                                          f.Close()
-                                                      End Sub)
-                frm.cmdEditNoiTru.PerformClick()
-                Assert.Equal(1, noi_tru.Lan)
-                Assert.Empty(noi_tru.Loi)
-            End Using
+            For Each sv In {New With {.Ma = "CS003", .Co_ngay = False, .Phong = -1}, New With {.Ma = "CS001", .Co_ngay = True, .Phong = PolicyData.ID_phong2}}
+                ChonSinhVien(frm, sv.Ma)
+                Using noi_tru As New KhiMo(Of frmNoiTru)(Sub(f)
+                                                              Assert.Equal(sv.Co_ngay, f.dtmTu_ngay.Checked)
+                                                              If sv.Co_ngay Then Assert.Equal(sv.Phong, CInt(f.cmbSo_phong.SelectedValue))
+                                                              f.Close()
+                                                          End Sub)
+                    frm.cmdEditNoiTru.PerformClick()
+                    Assert.Equal(1, noi_tru.Lan)
+                    Assert.Empty(noi_tru.Loi)
+                End Using
+            Next
             Assert.Empty(m.Texts)
         End Using
     End Sub

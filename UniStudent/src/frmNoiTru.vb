@@ -31,9 +31,10 @@ Public Class frmNoiTru
             SetQuyenTruyCap(cmdSave, Nothing, Nothing, Nothing)
             ' Loaded is set only after Fill_combo, so filling the combos does not trigger room
             ' filtering. The edit values below are set after it, so setting the building does
-            ' refilter the rooms.
+            ' refilter the rooms; the building is set first, so the refill keeps the saved room.
             Loaded = True
             If Edit Then
+                cmbToa_nha.SelectedValue = mNoiNgoaiTru.ID_nha_KTX
                 cmbSo_phong.SelectedValue = mNoiNgoaiTru.ID_phong_ktx
                 txtGhi_chu.Text = mNoiNgoaiTru.Ghi_chu
                 ' A student with no residence yet has no start date: the picker stays unchecked.
@@ -41,7 +42,6 @@ Public Class frmNoiTru
                     dtmTu_ngay.Checked = True
                     dtmTu_ngay.Value = mNoiNgoaiTru.Tu_ngay
                 End If
-                cmbToa_nha.SelectedValue = mNoiNgoaiTru.ID_nha_KTX
 
             End If
         Catch ex As Exception
