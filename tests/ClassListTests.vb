@@ -710,6 +710,10 @@ Public Class ClassListTests
     Public Sub With_custom_fields_the_class_list_shows_the_fields_chosen_for_it()
         Seed()
         SinhVien(mLopA, "Uông Văn Út", 0)
+        ' A class with a student who left it (Dang_hoc 0).
+        Dim ID_lop = Lop("P4-TB1")
+        SinhVien(ID_lop, "Lò Văn Học", 0)
+        UDB.ExecuteSQL("UPDATE svDanhSach SET Active = 0 WHERE ID_sv = @S", "@S", SinhVien(ID_lop, "Lò Văn Nghỉ", 0))
         UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = '1' WHERE ID_tham_so = 'Hien_thi_truong_thong_tin_tuy_bien'")
         Dim frm As frmDanhSachLop = Nothing
         Try
@@ -741,6 +745,12 @@ Public Class ClassListTests
             ' A name that matches no one, then the class picked again: its list is loaded again.
             frm.txtHo_ten.Text = "Không có ai"
             Chon_lop(frm.trvLop, mLopA)
+            ' "Đang học": a name typed narrows the studying students; the one who left stays out of the list and counts.
+            Chon_lop(frm.trvLop, ID_lop)
+            frm.txtHo_ten.Text = "Lò Văn"
+            dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Assert.Equal({"Lò Văn Học"}, dv.Cast(Of DataRowView).Select(Function(r) r("Ho_ten").ToString))
+            Assert.Equal("1", frm.txtSo_sv.Text)
         Finally
             UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = '0' WHERE ID_tham_so = 'Hien_thi_truong_thong_tin_tuy_bien'")
             If frm IsNot Nothing Then frm.Close()

@@ -20,6 +20,10 @@ Public Class frmDanhSachLop
 
     'Dùng để in nhiều lớp
     Dim mIn_nhieu As Boolean = False
+    ''' <summary>
+    ''' The display mode's filter the list was loaded with; the name filter is added to it.
+    ''' </summary>
+    Private mLoc_hien_thi As String = ""
 #Region "SetFormat Colums"
 
     Private clsSearch As New TimKiemNangCao_BLL
@@ -120,6 +124,7 @@ Public Class frmDanhSachLop
                 dt.RowFilter = "So_tien_no>0 AND Gioi_tinh='Nữ'"
                 txtNu.Text = dt.Count
                 dt.RowFilter = "So_tien_no>0"
+                mLoc_hien_thi = dt.RowFilter
                 txtSo_sv.Text = dt.Count
                 grdDanhSachSinhVien.DataSource = dt
             End If
@@ -172,6 +177,7 @@ Public Class frmDanhSachLop
         so_sv_nam = objDanhSach.So_sv_nam(dtb)
         so_sv_nu = objDanhSach.So_sv_nu(dtb)
 
+        mLoc_hien_thi = dtb.RowFilter
         grdDanhSachSinhVien.DataSource = dtb
         txtSo_sv.Text = dtb.Count
         txtNam.Text = so_sv_nam
@@ -223,6 +229,7 @@ Public Class frmDanhSachLop
         End If
 
 
+        mLoc_hien_thi = dtb.RowFilter
         grdDanhSachSinhVien.DataSource = dtb
         txtSo_sv.Text = dtb.Count
         txtNam.Text = so_sv_nam
@@ -329,8 +336,9 @@ Public Class frmDanhSachLop
     Private Sub txtHo_ten_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHo_ten.TextChanged
         Try
             Dim dtb As DataView = CType(grdDanhSachSinhVien.DataSource, DataView)
-            ' A base of "1=1" lets every later condition be appended with " AND ".
-            Dim sFilter As String = "1=1"
+            ' A base of "1=1" lets every later condition be appended with " AND ", after the
+            ' display mode's filter.
+            Dim sFilter As String = "1=1" & If(mLoc_hien_thi = "", "", " AND " & mLoc_hien_thi)
 
 
             If txtHo_ten.Text <> "" Then
