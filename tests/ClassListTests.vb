@@ -187,6 +187,21 @@ Public Class ClassListTests
         End Try
     End Sub
 
+    ' 221 before a class is picked: "Chuyển lớp" has no list to work on.
+    <Fact>
+    Public Sub Class_list_buttons_before_a_class_is_picked_do_nothing()
+        Seed()
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Try
+            Using m As New Messages()
+                frm.cmdRemove.PerformClick()
+                Assert.Empty(m.Texts)
+            End Using
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     ' 221: each list of the print menu shows the class's students with the school's title; the cards show the ticked one.
     <Fact>
     Public Sub Class_list_prints_each_list_of_its_menu_and_the_cards_of_the_ticked_students()

@@ -589,7 +589,7 @@ Public Class frmDanhSachLop
         ' Chon before the loop reads it.
         txtNu.Focus()
         Dim Dtb As DataView = CType(grdDanhSachSinhVien.DataSource, DataView)
-        If Dtb.Table.Rows.Count <= 0 Then Exit Sub
+        If Dtb Is Nothing OrElse Dtb.Table.Rows.Count <= 0 Then Exit Sub
         Dim khoa_hoc_lop As Integer = 0
 
         khoa_hoc_lop = trvLop.Khoa_hoc
