@@ -187,17 +187,21 @@ Public Class ClassListTests
         End Try
     End Sub
 
-    ' 221 before a class is picked: "Chuyển lớp" has no list to work on.
+    ' 221 before a class is picked: "Chuyển lớp" and, at a site with practice groups, "Cập nhật tổ" have no list to work on.
     <Fact>
     Public Sub Class_list_buttons_before_a_class_is_picked_do_nothing()
         Seed()
+        Dim don_vi As String = mdlCommon.gDon_vi_su_dung
+        mdlCommon.gDon_vi_su_dung = "ZALRELIO"
         Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
         Try
             Using m As New Messages()
                 frm.cmdRemove.PerformClick()
+                frm.cmdUpdateToThucHanh.PerformClick()
                 Assert.Empty(m.Texts)
             End Using
         Finally
+            mdlCommon.gDon_vi_su_dung = don_vi
             frm.Close()
         End Try
     End Sub

@@ -556,6 +556,7 @@ Public Class frmDanhSachLop
     End Sub
     Private Sub cmdUpdateToThucHanh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdUpdateToThucHanh.Click
         Dim dt As DataView = CType(grdDanhSachSinhVien.DataSource, DataView)
+        If dt Is Nothing Then Exit Sub
         Dim cls As New HoSo_BLL
         ' Writes Ten_to for every row in the current view, ticked or not.
         For i As Integer = 0 To dt.Count - 1
