@@ -971,6 +971,10 @@ Public Class ClassListTests
             Assert.Equal("TheSinhVien:1:Trường Cao đẳng P4", Ban_in(AddressOf frm.cmdPrint_InTheSV_Mattruoc.PerformClick))
             Assert.Equal("TheSinhVienMatSau:1:", Ban_in(AddressOf frm.cmdPrint_InTheSV_MatSau.PerformClick))
             Assert.Equal("Vi Thị Vân", String.Join(",", CType(g.DataSource, DataView).Table.Select("Chon = True").Select(Function(r) r("Ho_ten"))))
+            ' A name typed in the name box still narrows the list after the cards are printed.
+            frm.txtHo_ten.Text = "Vân"
+            Ban_in(AddressOf frm.cmdPrint_InTheSV_MatSau.PerformClick)
+            Assert.Equal(1, CType(g.DataSource, DataView).Count)
         Finally
             frm.Close()
         End Try

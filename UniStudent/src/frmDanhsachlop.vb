@@ -987,14 +987,14 @@ Public Class frmDanhSachLop
             Label7.Focus()
             Dim Dtb As New DataView
             Dtb = CType(grdDanhSachSinhVien.DataSource, DataView)
-            ' Only ticked rows are printed. The filter is then set to "1=1", which shows every row
-            ' of the table rather than the filter that was in place before.
+            ' Only ticked rows are printed. The filter that was in place before is then set back.
             ' Under Mono the grid's edit and the current row's stay open: the filter would drop their tick or empty the grid.
             grdDanhSachSinhVien.EndEdit()
             BindingContext(Dtb).EndCurrentEdit()
+            Dim sLoc As String = Dtb.RowFilter
             Dtb.RowFilter = "Chon=True"
             If Dtb.Count = 0 Then
-                Dtb.RowFilter = "1=1"
+                Dtb.RowFilter = sLoc
                 Exit Sub
             End If
             Cursor = Cursors.WaitCursor
@@ -1004,7 +1004,7 @@ Public Class frmDanhSachLop
             Cursor = Cursors.Default
             ' Mono's grid opens an edit on the first ticked row, which would tick the row put there next.
             grdDanhSachSinhVien.EndEdit()
-            Dtb.RowFilter = "1=1"
+            Dtb.RowFilter = sLoc
         Catch ex As Exception
             Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -1015,14 +1015,14 @@ Public Class frmDanhSachLop
             Label7.Focus()
             Dim Dtb As New DataView
             Dtb = CType(grdDanhSachSinhVien.DataSource, DataView)
-            ' Only ticked rows are printed. The filter is then set to "1=1", which shows every row
-            ' of the table rather than the filter that was in place before.
+            ' Only ticked rows are printed. The filter that was in place before is then set back.
             ' Under Mono the grid's edit and the current row's stay open: the filter would drop their tick or empty the grid.
             grdDanhSachSinhVien.EndEdit()
             BindingContext(Dtb).EndCurrentEdit()
+            Dim sLoc As String = Dtb.RowFilter
             Dtb.RowFilter = "Chon=True"
             If Dtb.Count = 0 Then
-                Dtb.RowFilter = "1=1"
+                Dtb.RowFilter = sLoc
                 Exit Sub
             End If
             Cursor = Cursors.WaitCursor
@@ -1032,7 +1032,7 @@ Public Class frmDanhSachLop
             Cursor = Cursors.Default
             ' Mono's grid opens an edit on the first ticked row, which would tick the row put there next.
             grdDanhSachSinhVien.EndEdit()
-            Dtb.RowFilter = "1=1"
+            Dtb.RowFilter = sLoc
         Catch ex As Exception
             Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
