@@ -14,4 +14,12 @@ Public Class SignInTests
             Assert.True(bll.Users(0).Quyen.Count(nhom) > 0, "nhóm " & nhom)
         Next
     End Sub
+
+    <Fact>
+    Public Sub Library_SHA256_agrees_with_the_stored_password_hash()
+        For Each pass In {"Admin@2026", "Mật khẩu", "Mặt khẩu"}
+            Dim hex = BitConverter.ToString(Convert.FromBase64String(GarviLin.UniLibrary.XCrypto.SHA256(pass))).Replace("-", "").ToLower()
+            Assert.Equal(Users_BLL.MaHoa(pass), hex)
+        Next
+    End Sub
 End Class

@@ -164,10 +164,10 @@ Public Class XCrypto
     ''' algorithm instance per call, so calls share no state.
     ''' </summary>
     Private Shared Function HashData(ByVal algo As Security.Cryptography.HashAlgorithm, ByVal data As String) As String
-        ' ASCII encoding turns every non-ASCII character into '?', so texts that differ only in
-        ' such characters hash alike. Hashes compared against this output must be made with the
-        ' same encoding. A Nothing argument throws here.
-        Dim bdata = Encoding.ASCII.GetBytes(data)
+        ' UTF-8 gives ASCII text the same bytes as ASCII encoding did, and keeps every other
+        ' character distinct, as the sign-in's password hash does. Hashes compared against this
+        ' output must be made with the same encoding. A Nothing argument throws here.
+        Dim bdata = Encoding.UTF8.GetBytes(data)
         Dim hashed = algo.ComputeHash(bdata)
         ' Base64 length follows the digest size: MD5's 16 bytes give 24 characters, SHA-1's 20
         ' give 28, SHA-256's 32 give 44, SHA-384's 48 give 64, and SHA-512's 64 give 88.
