@@ -245,7 +245,8 @@ Public Class MoodleTests
             mu.core_cohort_add_cohort_members(moodle.Url, t, "CNTT-K15", "sv002")
             Dim state As JToken = moodle.GetJson("/stub/state")
             Assert.Equal(2, state("cohort_members").Count())
-            Assert.Contains(state("role_assignments"), Function(r) CInt(r("userid")) = an.id AndAlso CInt(r("roleid")) = 5)
+            Assert.Contains(state("role_assignments"), Function(r) CInt(r("userid")) = an.id AndAlso CInt(r("roleid")) = 5 AndAlso
+                                                             r("contextlevel").ToString = "system" AndAlso r("instanceid").ToString = "0")
 
             Assert.Equal("null", mu.core_user_delete_users(moodle.Url, t, an.id))
             Assert.False(mu.CheckExistUser(moodle.Url, t, "sv001"))

@@ -101,8 +101,8 @@ Public Class MoodleIntegrationUser
         Dim postResData() As Byte
         Dim responseStream As String
         Dim resultAdd As User = New User()
-        ' Every role is assigned in the user context level with instance 1, whatever the user.
-        request = String.Format(urlHost + "/webservice/rest/server.php?wsfunction=core_role_assign_roles&moodlewsrestformat=json&wstoken={0}&assignments[0][roleid]={1}&assignments[0][userid]={2}&assignments[0][contextlevel]=user&assignments[0][instanceid]=1",
+        ' Every role is assigned in the system context, instance 0, as groups are created there.
+        request = String.Format(urlHost + "/webservice/rest/server.php?wsfunction=core_role_assign_roles&moodlewsrestformat=json&wstoken={0}&assignments[0][roleid]={1}&assignments[0][userid]={2}&assignments[0][contextlevel]=system&assignments[0][instanceid]=0",
                                 EncodeQueryValue(Token), roleid, userid)
         Try
             client.Headers("content-type") = "application/json"
