@@ -825,6 +825,24 @@ Public Class ClassListTests
             UDB.ExecuteSQL("DELETE FROM svTinh WHERE ID_tinh = @T", "@T", ID_tinh)
         End Try
     End Sub
+    ''' <summary>A list sheet whose header row leaves a cell empty: every value stays under its own header.</summary>
+    <Fact>
+    Public Sub Import_sheet_keeps_values_under_their_headers_past_an_empty_header_cell()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "p4_gap_" & Guid.NewGuid.ToString("N") & ".xlsx")
+        Using p As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            Dim ws = p.Workbook.Worksheets.Add("DanhSach")
+            ws.Cells(1, 1).Value = "Ma_sv" : ws.Cells(1, 2).Value = "Ho_ten" : ws.Cells(1, 4).Value = "Email"
+            ws.Cells(2, 1).Value = "P4GAP1" : ws.Cells(2, 2).Value = "Lò Văn Gấp" : ws.Cells(2, 3).Value = "ghi chú" : ws.Cells(2, 4).Value = "gap@example.com"
+            p.Save()
+        End Using
+        Try
+            Dim dt = New GarviLin.UniLibrary.ExportToExcel().GetDataTable(file, "DanhSach", 1)
+            Assert.Equal("Lò Văn Gấp", dt.Rows(0)("Ho_ten"))
+            Assert.Equal("gap@example.com", dt.Rows(0)("Email"))
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
     ''' <summary>221's list exported to Excel: birth dates are dates shown dd/MM/yyyy, texts are text.</summary>
     <Fact>
     Public Sub Exported_class_list_keeps_dates_and_texts_in_their_formats()

@@ -570,6 +570,11 @@ Public Class ExportToExcel
                 Dim rowStart = ws.Dimension.End.Row
                 Dim rowIndex = If(hasHeader, 2, 1)
                 For Each firstRowCell As OfficeOpenXml.ExcelRangeBase In ws.Cells(1, 1, 1, colStart)
+                    ' Only the cells the sheet stores come here: an empty header cell before this
+                    ' one still takes a column, so that data keeps to the header above it.
+                    Do While dt.Columns.Count < firstRowCell.Start.Column - 1
+                        dt.Columns.Add(String.Format("Column {0}", dt.Columns.Count + 1), GetType(String))
+                    Loop
 
                     'Create columns in the DataTable 
                     Dim colName As String = If(hasHeader, firstRowCell.Text, String.Format("Column {0}", firstRowCell.Start.Column))
