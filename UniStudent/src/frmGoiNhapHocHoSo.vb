@@ -167,7 +167,7 @@ Public Class frmGoiNhapHocHoSo
             If Not CheckInputData() Then
                 Exit Sub
             End If
-            If chkPhanLop.Checked And cmbKhoa_hoc.SelectedIndex < 0 And cmbChuyenNganh.SelectedValue < 0 Then
+            If chkPhanLop.Checked And (cmbKhoa_hoc.SelectedIndex < 0 Or cmbChuyenNganh.SelectedIndex < 0) Then
                 Thongbao("Bạn phải chọn đến chuyên ngành và khóa học lớp để phân lớp", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
             End If
