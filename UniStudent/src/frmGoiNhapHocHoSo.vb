@@ -291,7 +291,7 @@ Public Class frmGoiNhapHocHoSo
             dv(row)("He_nhap_hoc") = objSv.He_nhap_hoc
             dv(row)("Nganh_tuyen_sinh") = objSv.Nganh_tuyen_sinh
             dv(row)("Xep_loai_tot_nghiep") = objSv.Xep_loai_tot_nghiep
-            dv(row)("Ten_lop") = cmbID_lop.Text
+            If ID_lop > 0 Then dv(row)("Ten_lop") = cmbID_lop.Text
             Dim objHoSoNop As New Entity.HoSoNop
             Dim clsHoSoNop As New Business.HoSoNop_BLL
             dvGiayTo = New DataView
