@@ -413,7 +413,8 @@ Public Class frmGoiNhapHocHoSo
 
             dvGiaytoDaNop.RowFilter = Rf
             ' Missing names are laid into the rows of the submitted list, row n beside row n, so
-            ' one table feeds both columns.
+            ' one table feeds both columns. Missing names past the last submitted row get rows of
+            ' their own, unless nothing was submitted.
             dt1.Columns.Add("Ten_giay_to_thieu")
             Dim n As Integer = -1
             For i1 As Integer = 0 To dt1.Rows.Count - 1
@@ -422,6 +423,11 @@ Public Class frmGoiNhapHocHoSo
                     dt1.Rows(i1)("Ten_giay_to_thieu") = dt2.Rows(n).Item("Ten_giay_to")
                 End If
             Next
+            If dt1.Rows.Count > 0 Then
+                For n = n + 1 To dt2.Rows.Count - 1
+                    dt1.Rows.Add(Nothing, Nothing, dt2.Rows(n).Item("Ten_giay_to"))
+                Next
+            End If
 
             ' The cursor is still the default here, so this early exit needs no reset.
             If dt1.Rows.Count = 0 Then Exit Sub
