@@ -437,6 +437,54 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
+    Public Sub Enrolment_call_asks_for_the_course_to_place_and_its_papers_show_every_missing_document()
+        Dim d = TaoDuLieu()
+        ' A training system of its own with three mandatory documents, each in a group of its own.
+        Dim Ten_he = "Trung cấp " & d.Ma
+        Dim he = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @t)", "@m", d.Ma & "T", "@t", Ten_he)
+        Dim gt = {1, 2, 3}.Select(Function(k) UDB.InsertIdentity("INSERT INTO svLoaiGiayTo(Ma_giay_to, Ten_giay_to, ID_he, STT, Bat_buoc, Nhom) VALUES (@m, @t, @h, @k, 1, @k)",
+                                                                 "@m", "T" & k, "@t", "Giấy " & k, "@h", he, "@k", k)).ToArray
+        Dim id = ThemSinhVien(d, "Tô Thiếu Hai", 0, "", 2027)
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET ID_he_nhap_hoc = @h, He_nhap_hoc = @t WHERE ID_sv = @s", "@h", he, "@t", Ten_he, "@s", id)
+        Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+        Try
+            Using m As New Messages()
+                frm.cmbNam_nhap_hoc.Text = "2027"
+                frm.cmdRefresh.PerformClick()
+                frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(0).Cells("Ho_ten")
+                frm.cmbTrinhDo.SelectedIndex = 0
+                frm.cmbNganh.SelectedValue = d.Ma
+                frm.chkIn_phieu.Checked = False
+                ' Placement with the major picked but no course: refused.
+                frm.cmbChuyenNganh.SelectedValue = d.ID_cn
+                frm.grdViewGiayTo.CurrentCell = Nothing
+                CType(frm.grdViewGiayTo.DataSource, DataView).Cast(Of DataRowView).First(Function(r) CInt(r("ID_giay_to")) = gt(0)).Row("Chon") = True
+                frm.chkPhanLop.Checked = True
+                frm.cmdSave.PerformClick()
+                Assert.Equal("Bạn phải chọn đến chuyên ngành và khóa học lớp để phân lớp", m.Last)
+                Assert.Equal("0", Scalar("SELECT COUNT(*) FROM svHoSoNop WHERE ID_sv = @s", "@s", id))
+                frm.chkPhanLop.Checked = False
+                frm.cmdSave.PerformClick()
+                Assert.Equal("Thu giấy tờ thành công!", m.Last)
+            End Using
+            ' The receipt asks for both missing documents, though one only was handed in.
+            frm.optAll.Checked = True
+            frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(0).Cells("Ho_ten")
+            Assert.Equal("Giấy 2,Giấy 3", Ban_in(AddressOf frm.cmdPrintPhieu.PerformClick, "",
+                Function(x) String.Join(",", CType(x.C1Report1.Fields("rptSub2").Subreport.DataSource.Recordset, DataView).Cast(Of DataRowView).Select(Function(r) r("Ten_giay_to_thieu")))))
+            ' The summary takes the documents of the system searched, while the entry shows another one.
+            Using m As New Messages()
+                frm.cmbID_he_search.SelectedValue = he
+                frm.cmbID_he.SelectedValue = d.ID_he
+            End Using
+            Assert.Equal("X,Thiếu,Thiếu", Ban_in(AddressOf frm.cmdPrintTongHop.PerformClick, "",
+                Function(x) String.Join(",", gt.Select(Function(g) If(CType(x.mdtData, DataView).Table.Columns.Contains("GT_" & g), CType(x.mdtData, DataView)(0)("GT_" & g).ToString, "-")))))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Enrolment_call_stores_the_first_major_of_the_list_when_it_is_picked()
         Dim d = TaoDuLieu()
         Dim id = ThemSinhVien(d, "Hà Ngành Đầu", 0, "", 2017)

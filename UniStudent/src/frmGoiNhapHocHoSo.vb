@@ -713,7 +713,7 @@ Public Class frmGoiNhapHocHoSo
 
             Dim cls As New Business.DanhMuc_BLL
             Dim strSql As String
-            strSql = "Select * from svLoaiGiayTo where ID_he=" & cmbID_he.SelectedValue & " Order by STT"
+            strSql = "Select * from svLoaiGiayTo where ID_he=" & cmbID_he_search.SelectedValue & " Order by STT"
             Dim dt1 As DataTable = cls.DanhMuc_Load(strSql)
             Dim dtTam As DataTable = dt1.Copy
 
