@@ -903,6 +903,19 @@ Public Class PolicyTests
     End Sub
 
     <Fact>
+    Public Sub Social_activity_is_not_added_before_a_student_is_chosen()
+        PolicyData.Ensure()
+        Using m As New Messages(), frm As New frmHoatDongDoanTheXaHoi(New GarviLin.Entity.Entity.HoatDongXaHoi With {.Hoc_ky = 1, .Nam_hoc = "2098-2099"})
+            frm.Show()
+            frm.dtmNgay_thang.Checked = True
+            frm.txtKet_qua.Text = "Tốt"
+            frm.cmdSave.PerformClick()
+            Assert.Equal("Bạn chưa chọn sinh viên", m.Last)
+        End Using
+        Assert.Equal(0, PolicyData.Dem("SELECT COUNT(*) FROM svHoatDongXaHoi WHERE Nam_hoc = '2098-2099'"))
+    End Sub
+
+    <Fact>
     Public Sub Secondary_school_diplomas_are_listed_by_class()
         PolicyData.Ensure()
         Dim frm = CType(MainWindow.OpenScreen(2296), frmDanhSachBangPhoThong)

@@ -177,6 +177,11 @@ Public Class frmHoatDongDoanTheXaHoi
     Private Function Check_value() As Boolean
         Try
             If Not mEdit Then
+                ' A student is chosen through the search button, which also fills the name.
+                If lblHo_ten.Text = "" Then
+                    mdlMsg.Thongbao("Bạn chưa chọn sinh viên", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
+                    Return False
+                End If
                 ' The duplicate check runs only when adding, for the student held in mHoatDongXH.
                 If clsHoatDongXH.CheckExist_svHoatDongXaHoi(mHoatDongXH) Then
                     mdlMsg.Thongbao("Đã có quá trình hoạt động của sinh viên này rồi", MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
