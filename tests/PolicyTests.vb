@@ -881,12 +881,16 @@ Public Class PolicyTests
             Dim loai As String = ""
             Using sua As New KhiMo(Of frmDangVienSinhVienAdd)(Sub(f)
                                                                    Assert.Equal(1, CType(f.grdDanhSachSinhVien.DataSource, DataView).Count)
+                                                                   ' No category picked: the save is refused.
+                                                                   f.cmdSave.PerformClick()
+                                                                   Assert.Equal("Hãy nhập lại các thông tin trong hộp có dấu đỏ bên cạnh", m.Last)
                                                                    f.cmbLoai_doi_tuong.SelectedIndex = 1
                                                                    loai = f.cmbLoai_doi_tuong.Text
                                                                    f.cmdSave.PerformClick()
                                                                End Sub)
                 frm.grdViewLop.CurrentCell = frm.grdViewLop.Rows(0).Cells("Ma_sv")
                 frm.cmdEdit.PerformClick()
+                Assert.Empty(sua.Loi)
             End Using
             Assert.Equal(1, PolicyData.Dem("SELECT COUNT(*) FROM svDangVienSinhVien WHERE Doi_tuong_dang = @l", "@l", loai))
 

@@ -174,7 +174,7 @@ Public Class frmDangVienSinhVienAdd
 
         Dim ctrlFocus As Control = Nothing
         If ErrorProvider1 IsNot Nothing Then ErrorProvider1.Dispose()
-        If cmbLoai_doi_tuong.SelectedValue < 0 Then
+        If cmbLoai_doi_tuong.SelectedIndex < 0 Then
             SetErrPro(cmbLoai_doi_tuong, ErrorProvider1, "Bạn hãy loại đối tượng !", ErrorIconAlignment.MiddleLeft)
             If ctrlFocus Is Nothing Then ctrlFocus = cmbLoai_doi_tuong
         End If
