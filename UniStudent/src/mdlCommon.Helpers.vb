@@ -541,7 +541,7 @@ Partial Module mdlCommon
         Dim arrData As New ArrayList
         Try
             If Not ComboBoxName.DataSource Is Nothing Then
-                ComboBoxName.Items.Clear()
+                ComboBoxName.DataSource = Nothing
             End If
             Dim i As Integer
             For i = nCurYear - 1 To nCurYear + 2
