@@ -654,7 +654,7 @@ Public Class frmGoiNhapHocHoSo
         Dim frm As New frmHoSoSinhVien
         Dim dv As New DataView
         dv = CType(grdDanhSachSinhVien.DataSource, DataView)
-        If dv.Count = 0 Then Exit Sub
+        If dv Is Nothing OrElse dv.Count = 0 Then Exit Sub
         Dim arr As New ArrayList
         arr.Add(dv(grdDanhSachSinhVien.CurrentRow.Index)("ID_sv"))
         frm.marrID_sv = arr
