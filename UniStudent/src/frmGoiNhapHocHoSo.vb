@@ -550,7 +550,7 @@ Public Class frmGoiNhapHocHoSo
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDel.Click
         Dim dv As New DataView
         dv = CType(grdDanhSachSinhVien.DataSource, DataView)
-        If dv.Count <= 0 Then
+        If dv Is Nothing OrElse dv.Count <= 0 Then
             Exit Sub
         End If
 
