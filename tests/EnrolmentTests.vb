@@ -485,6 +485,39 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
+    Public Sub Enrolment_call_Delete_before_loading_stays_up_and_a_received_student_without_entry_date_shows_its_own_system()
+        Dim d = TaoDuLieu()
+        ' B, received with no entry date, has a training system and a major other than A's.
+        Dim Ten_he = "Liên thông " & d.Ma
+        Dim he = UDB.InsertIdentity("INSERT INTO svHe(Ma_he, Ten_he) VALUES (@m, @t)", "@m", d.Ma & "L", "@t", Ten_he)
+        UDB.ExecuteSQL("INSERT INTO svNganh(Ma_nganh, Ten_nganh, ID_khoa) VALUES (@m, @t, @k)", "@m", "B" & d.Ma, "@t", "Kế toán B " & d.Ma, "@k", d.ID_khoa)
+        Dim ids = {ThemSinhVien(d, "Vũ Nhận Có Ngày", 0, "", 2023), ThemSinhVien(d, "Vũ Nhận Không Ngày", 1, "", 2023)}
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dang_ky_hoc = 1, UserName_tiep_nhan = 'admin', Ngay_nhap_hoc = '2026-09-03' WHERE ID_sv = @a", "@a", ids(0))
+        UDB.ExecuteSQL("UPDATE svHoSoSinhVien SET Dang_ky_hoc = 1, UserName_tiep_nhan = 'admin', Ngay_nhap_hoc = NULL, ID_he_nhap_hoc = @h, He_nhap_hoc = @th, Nganh_tuyen_sinh = @n WHERE ID_sv = @b",
+                       "@h", he, "@th", Ten_he, "@n", "Kế toán B " & d.Ma, "@b", ids(1))
+        Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
+        Try
+            Using m As New Messages()
+                ' Cancel registration before the list is loaded: nothing to cancel.
+                frm.cmdDel.PerformClick()
+                frm.cmbNam_nhap_hoc.Text = "2023"
+                frm.cmdRefresh.PerformClick()
+                frm.optAll.Checked = True
+                Dim dv As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+                For Each id In ids
+                    frm.grdDanhSachSinhVien.CurrentCell = frm.grdDanhSachSinhVien.Rows(dv.Cast(Of DataRowView).ToList.FindIndex(Function(r) CInt(r("ID_sv")) = id)).Cells("Ho_ten")
+                Next
+            End Using
+            Assert.Equal(Ten_he, frm.cmbID_he.Text)
+            Assert.Equal("Kế toán B " & d.Ma, frm.cmbNganh.Text)
+            ' No date is taken over from A: the save asks for one.
+            Assert.False(frm.dtpNgay_nhap_hoc.Checked)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Enrolment_call_stores_the_first_major_of_the_list_when_it_is_picked()
         Dim d = TaoDuLieu()
         Dim id = ThemSinhVien(d, "Hà Ngành Đầu", 0, "", 2017)

@@ -902,7 +902,8 @@ Public Class frmGoiNhapHocHoSo
     ''' <summary>
     ''' Loads the entry fields for the selected student. Someone not yet received gets today's
     ''' server date and the admission values. Someone already received gets the saved date, hệ,
-    ''' level and major. Then the document list is reloaded.
+    ''' level and major; with no saved date the date is left unchecked, so the save asks for one.
+    ''' Then the document list is reloaded.
     ''' </summary>
     Private Sub grdDanhSachSinhVien_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdDanhSachSinhVien.CurrentCellChanged
         Try
@@ -922,7 +923,11 @@ Public Class frmGoiNhapHocHoSo
             Else
                 dtpNgay_nhap_hoc.Checked = True
                 If Not grdDanhSachSinhVien.CurrentRow Is Nothing Then
-                    dtpNgay_nhap_hoc.Value = dv(grdDanhSachSinhVien.CurrentRow.Index).Item("Ngay_nhap_hoc")
+                    If IsDBNull(dv(grdDanhSachSinhVien.CurrentRow.Index).Item("Ngay_nhap_hoc")) Then
+                        dtpNgay_nhap_hoc.Checked = False
+                    Else
+                        dtpNgay_nhap_hoc.Value = dv(grdDanhSachSinhVien.CurrentRow.Index).Item("Ngay_nhap_hoc")
+                    End If
                     cmbID_he.Text = dv(grdDanhSachSinhVien.CurrentRow.Index).Item("He_nhap_hoc").ToString
                     cmbTrinhDo.Text = dv(grdDanhSachSinhVien.CurrentRow.Index).Item("Xep_loai_tot_nghiep").ToString
                     cmbNganh.Text = dv(grdDanhSachSinhVien.CurrentRow.Index).Item("Nganh_tuyen_sinh").ToString
