@@ -485,7 +485,7 @@ Public Class EnrolmentTests
     End Sub
 
     <Fact>
-    Public Sub Enrolment_call_Delete_before_loading_stays_up_and_a_received_student_without_entry_date_shows_its_own_system()
+    Public Sub Enrolment_call_Delete_and_Edit_before_loading_stay_up_and_a_received_student_without_entry_date_shows_its_own_system()
         Dim d = TaoDuLieu()
         ' B, received with no entry date, has a training system and a major other than A's.
         Dim Ten_he = "Liên thông " & d.Ma
@@ -498,8 +498,9 @@ Public Class EnrolmentTests
         Dim frm As frmGoiNhapHocHoSo = CType(MainWindow.OpenScreen(212), frmGoiNhapHocHoSo)
         Try
             Using m As New Messages()
-                ' Cancel registration before the list is loaded: nothing to cancel.
+                ' Cancel registration and edit before the list is loaded: nothing to act on.
                 frm.cmdDel.PerformClick()
+                frm.cmdEdit.PerformClick()
                 frm.cmbNam_nhap_hoc.Text = "2023"
                 frm.cmdRefresh.PerformClick()
                 frm.optAll.Checked = True
