@@ -209,6 +209,7 @@ Public Class ReportTests
         Dim tep As String = Path.Combine(Path.GetTempPath(), "p1_export.xlsx")
         Dim titles As New ArrayList
         titles.Add(New GarviLin.UniLibrary.Xls_title("A1", "A1", "DANH SÁCH SINH VIÊN", New System.Drawing.Font("Times New Roman", 14, System.Drawing.FontStyle.Bold), System.Drawing.Color.Black))
+        titles.Add(New GarviLin.UniLibrary.Xls_title("A2", "A2", Global.UniStudent.My.Resources.Resources.key_yellow, New System.Drawing.Font("Times New Roman", 14), System.Drawing.Color.Black))
         Dim ex As New GarviLin.UniLibrary.ExportToExcel With {.Hien_thi_tien_trinh = False}
         ex.ExportFromDataGridViewToExcel(grd, titles, 3, 1, FileName1:=tep)
         Using p As New ExcelPackage(New FileInfo(tep))
@@ -221,6 +222,9 @@ Public Class ReportTests
             Assert.Equal("SV02", ws.Cells("A5").Text)
             ' The "Chon" column is left out.
             Assert.Equal("", ws.Cells("C3").Text)
+            ' The bitmap title is a picture at its start cell.
+            Assert.Equal(1, ws.Drawings.Count)
+            Assert.Equal(1, ws.Drawings(0).From.Row)
         End Using
     End Sub
 

@@ -101,7 +101,7 @@ Public Class ExportToExcel
             If n1.Value.GetType().FullName <> "System.Drawing.Bitmap" Then
                 range.Value = n1.Value
             Else
-                range.Value()(, ) = CType(n1.Value, System.Drawing.Bitmap)
+                ws.Drawings.AddPicture(n1.First, CType(n1.Value, System.Drawing.Bitmap)).SetPosition(saddr.Start.Row - 1, 0, saddr.Start.Column - 1, 0)
             End If
         Next
     End Sub
@@ -128,7 +128,7 @@ Public Class ExportToExcel
                 If Not OfficeXP Then s = s.Replace(Chr(13) & Chr(10), Chr(10))
                 range.Value = n1.Value
             Else
-                range.Value()(, ) = CType(n1.Value, System.Drawing.Bitmap)
+                ws.Drawings.AddPicture(n1.First, CType(n1.Value, System.Drawing.Bitmap)).SetPosition(saddr.Start.Row - 1, 0, saddr.Start.Column - 1, 0)
             End If
         Next
     End Sub
