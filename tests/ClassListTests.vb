@@ -232,6 +232,34 @@ Public Class ClassListTests
         End Try
     End Sub
 
+    ' 221 at a site that fetches the students' photos: when the photo cannot be had, each certificate shows the failure and
+    ' opens no empty report.
+    <Fact>
+    Public Sub Class_list_certificates_whose_photo_cannot_be_fetched_show_the_failure_and_open_no_report()
+        Seed()
+        Dim ID_lop = Lop("P4-ANH")
+        Dim s1 = SinhVien(ID_lop, "Hà Văn Ảnh", 0)
+        UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = 'http://127.0.0.1:1/' WHERE ID_tham_so = 'URL_file_anh'")
+        Dim frm = CType(MainWindow.OpenScreen(221), frmDanhSachLop)
+        Dim don_vi As String = mdlCommon.gDon_vi_su_dung
+        mdlCommon.gDon_vi_su_dung = "BELVITIX"
+        Try
+            Chon_lop(frm.trvLop, ID_lop)
+            Tick(frm.grdDanhSachSinhVien, Ma(s1))
+            Using m As New Messages("frmReportView")
+                frm.cmdPrint_GiayChungNhanSinhVien.PerformClick()
+                frm.cmdPrint_GiayXacNhanVayVon.PerformClick()
+                frm.cmdPrint_ve_xe.PerformClick()
+                Assert.Empty(m.Closed)
+                Assert.Equal(3, m.Texts.Count)
+            End Using
+        Finally
+            mdlCommon.gDon_vi_su_dung = don_vi
+            UDB.ExecuteSQL("UPDATE htThamSoHeThong SET Gia_tri = '' WHERE ID_tham_so = 'URL_file_anh'")
+            frm.Close()
+        End Try
+    End Sub
+
     ' 221: a three-word name, the parents' names, place of birth and residence and the conduct grade of the list's first
     ' student in Sổ đăng bạ, an 8-digit SBD and the branch in the SBD list, the SBD in the score list, a three-word Họ đệm,
     ' the given name Nguyên, a long place of birth, residence and class name in the other lists, of one class and of several,

@@ -736,10 +736,11 @@ Public Class frmDanhSachLop
             Dim tieu_de As String = ""
 
             ' Walks the whole table, including rows hidden by the filter, and opens one report
-            ' dialog for each ticked student.
+            ' dialog for each ticked student whose information loaded (a failure is shown instead).
             For i As Integer = 0 To dt.Rows.Count - 1
                 If dt.Rows(i)("Chon") = True Then
                     Dim ttsv As DataTable = ThongTinSinhVien(dt.Rows(i)("ID_sv"))
+                    If ttsv Is Nothing Then Continue For
                     ' The title comes from the first report header entry; with no entries it stays
                     ' empty.
                     If obj.Count > 0 Then
@@ -771,6 +772,7 @@ Public Class frmDanhSachLop
             For i As Integer = 0 To dt.Rows.Count - 1
                 If dt.Rows(i)("Chon") = True Then
                     Dim ttsv As DataTable = ThongTinSinhVien(dt.Rows(i)("ID_sv"))
+                    If ttsv Is Nothing Then Continue For
                     If obj.Count > 0 Then
                         tieu_de = obj.BaoCaoTieuDe(0).Tieu_de_Ten_truong.ToUpper & " XÁC NHẬN"
                     End If
@@ -1050,6 +1052,7 @@ Public Class frmDanhSachLop
             For i As Integer = 0 To dt.Rows.Count - 1
                 If dt.Rows(i)("Chon") = True Then
                     Dim ttsv As DataTable = ThongTinSinhVien(dt.Rows(i)("ID_sv"))
+                    If ttsv Is Nothing Then Continue For
                     If obj.Count > 0 Then
                         tieu_de = obj.BaoCaoTieuDe(0).Tieu_de_Ten_truong.ToUpper & " XÁC NHẬN"
                     End If
